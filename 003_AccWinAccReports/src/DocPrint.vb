@@ -1,0 +1,201 @@
+Imports System.Drawing.Printing
+Imports AccWinData.dsReports
+Imports System.Data.SqlClient
+Imports AccWin.AccTools
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports FenletorLib
+
+''' <summary>
+''' Voucher print form. ShowReport either prints straight away or opens a preview, and btnPrint
+''' reprints that preview.
+''' </summary>
+Public Class DocPrint : Inherits BaseForm
+    Private PrintDialog1 As New PrintDialog
+
+    Public Sub ShowReport(ByVal dt As AccWinData.dsReports.ViwDocumentDataTable, ByRef Options As PrinterOptions, ByVal MdiParent As Form, ByVal PrintUserNumber As Boolean)
+        Dim crxa As ReportClass
+        ' Holding Ctrl picks rptDocumentAlterio whatever the paper and code-column settings. Ctrl
+        ' is read again below, so that layout also gets portrait A4 and comma-separated dates.
+        If My.Computer.Keyboard.CtrlKeyDown Then
+            crxa = New rptDocumentAlterio
+        Else
+            If SharedData.AppConfig.DefDocument.PrintCodeColumn Then
+                If Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Then
+                    crxa = New rptDocumentCode
+                Else
+                    crxa = New rptDocumentLandscapeCode
+                End If
+            Else
+                If Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Then
+                    crxa = New rptDocument
+                Else
+                    crxa = New rptDocumentLandscape
+                End If
+            End If
+
+        End If
+        ' When TarikhShamsi is False, every DocDatePer is rewritten with "/". When it is True,
+        ' rows are rewritten only under Ctrl, with ","; otherwise they keep the value they arrived
+        ' with. This runs before SetDataSource, so the report binds to the edited rows.
+        If SharedData.AppConfig.Company.TarikhShamsi = False Then
+            For Each dr As AccWinData.dsReports.ViwDocumentRow In dt
+                dr.DocDatePer = New PersianDate(dr.DocDate).Value(False, False, Not SharedData.AppConfig.Company.TarikhBaGharn, "/")
+            Next
+        Else
+            If My.Computer.Keyboard.CtrlKeyDown Then
+                For Each dr As AccWinData.dsReports.ViwDocumentRow In dt
+                    dr.DocDatePer = New PersianDate(dr.DocDate).Value(True, False, Not SharedData.AppConfig.Company.TarikhBaGharn, ",")
+                Next
+            End If
+        End If
+
+        crxa.SetDataSource(dt)
+        crxa.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
+        If (Options.Paper = AccTools.PrinterOptions.PaperType.Horizental And Not My.Computer.Keyboard.CtrlKeyDown) Then 'Landscape
+            crxa.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+        ElseIf Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Or My.Computer.Keyboard.CtrlKeyDown Then 'Potrait
+            crxa.PrintOptions.PaperOrientation = PaperOrientation.Portrait
+            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+        Else
+            crxa.PrintOptions.PaperOrientation = PaperOrientation.Portrait
+            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA3
+        End If
+
+        ' The parameter is set to an empty string rather than skipped, so the report always has a
+        ' value for it.
+        If Options.cbPrintDate.Checked Then
+            Dim t As New PersianDate
+            crxa.SetParameterValue("PrintDate", "زمان چاپ: " & t.GetLongDateTime(3, Not SharedData.AppConfig.Company.TarikhBaGharn, True, SharedData.AppConfig.Company.TarikhShamsi))
+        Else
+            crxa.SetParameterValue("PrintDate", "")
+        End If
+        crxa.SetParameterValue("CoName", SharedData.AppConfig.Company.Title)
+        crxa.SetParameterValue("MultiLine", Options.cbMultiLine.Checked)
+        ' Holding Shift while this runs leaves the banner empty.
+        If Not My.Computer.Keyboard.ShiftKeyDown Then
+            crxa.SetParameterValue("Banner", "سیستم مكانیزه مالی Tel:(0000)0000000 vendor.example")
+        Else
+            crxa.SetParameterValue("Banner", String.Empty)
+        End If
+        crxa.SetParameterValue("Decimal", SharedData.AppConfig.Company.Decimals)
+        crxa.SetParameterValue("Sign1", SharedData.AppConfig.DefDocument.Sign1)
+        crxa.SetParameterValue("Sign2", SharedData.AppConfig.DefDocument.Sign2)
+        crxa.SetParameterValue("Sign3", SharedData.AppConfig.DefDocument.Sign3)
+
+        crxa.SetParameterValue("NumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfNumbersInReports))
+        ' A strikeout number font sends -1 instead of 7.
+        If AccWin.AccTools.AccToolsSettings.FontOfNumbersInReports.Strikeout Then
+            crxa.SetParameterValue("ReduceFontSize", -1)
+        Else
+            crxa.SetParameterValue("ReduceFontSize", 7)
+        End If
+
+        crxa.SetParameterValue("TextFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTextsInReports))
+        crxa.SetParameterValue("MainTitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfMainTitleInReports))
+        crxa.SetParameterValue("CoNameFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfCoNameInReports))
+        crxa.SetParameterValue("TitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTitlesInReports))
+        crxa.SetParameterValue("SumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSumsInReports))
+        crxa.SetParameterValue("SignFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSignsInReports))
+
+        crxa.SetParameterValue("PrintUserNumber", PrintUserNumber)
+        ' A failure on either object is ignored. If BoxTitle fails, BoxSumEnd is not suppressed
+        ' either.
+        If Options.cbUseAlternate.Checked = False Then
+            Try
+                crxa.ReportDefinition.ReportObjects("BoxTitle").ObjectFormat.EnableSuppress = True
+                crxa.ReportDefinition.ReportObjects("BoxSumEnd").ObjectFormat.EnableSuppress = True
+            Catch ex As Exception
+
+            End Try
+        End If
+
+        ' Swaps the left and right margins, since PageMargins takes left, top, right, bottom. For
+        ' example, left 500 and right 300 become left 300 and right 500.
+        If SharedData.AppConfig.Global.LeftMargin = True Then
+            Dim pm As PageMargins
+            With crxa.PrintOptions.PageMargins
+                pm = New PageMargins(.rightMargin, .topMargin, .leftMargin, .bottomMargin)
+            End With
+            crxa.PrintOptions.ApplyPageMargins(pm)
+        End If
+
+        ' On direct printing the form is never shown, and the viewer gets no report source.
+        If Options.rbPrintOn.IsChecked Then
+            crxa.PrintOptions.PrinterName = CType(Options.cbPrinterList.SelectedItem(), String)
+            If Options.rbPageSelected.IsChecked Then
+                Dim fromPg As Int32 = CType(Options.txtPageFrom.Value, Int32)
+                Dim toPg As Int32 = CType(Options.txtPageTo.Value, Int32)
+            End If
+            ' Prints one uncollated copy of pages 1 through 10000.
+            crxa.PrintToPrinter(1, False, 1, 10000)
+
+        Else
+            CrystalReportViewer.ReportSource = crxa
+            ' Carries the report's record selection into the viewer.
+            CrystalReportViewer.ViewTimeSelectionFormula = crxa.RecordSelectionFormula
+            Me.MdiParent = MdiParent
+            Me.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Releases the report held by the viewer when the form closes.
+    ''' </summary>
+    Private Sub TheFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        With CrystalReportViewer.ReportSource
+            .Close()
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub rptCrysAccList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        SharedData.SetHelpFile("Report\PrintPreview.htm")
+        CrystalReport.SetReport(CrystalReportViewer, "سند حسابداری")
+        Me.WindowState = FormWindowState.Maximized
+    End Sub
+
+    Private Sub CrystalReportViewer1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrystalReportViewer.Click
+        CrystalReport.SetToolbar(CrystalReportViewer)
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
+        ' Assumes the preview path of ShowReport set ReportSource.
+        Dim crxa As ReportClass = CType(CrystalReportViewer.ReportSource, ReportClass)
+        ' The dialog allows only all pages or a page range.
+        PrintDialog1.AllowCurrentPage = False
+        PrintDialog1.AllowPrintToFile = False
+        PrintDialog1.AllowSelection = False
+        PrintDialog1.AllowSomePages = True
+        PrintDialog1.UseEXDialog = True
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            Dim settings As PrinterSettings = PrintDialog1.PrinterSettings
+            crxa.PrintOptions.PrinterName = settings.PrinterName
+            Dim fromPg As Int32 = settings.FromPage
+            Dim toPg As Int32 = settings.ToPage
+            Select Case settings.PrintRange
+                Case PrintRange.AllPages
+                Case PrintRange.Selection
+                Case PrintRange.SomePages
+            End Select
+            Try
+                ' Print errors are shown to the user and not rethrown.
+                crxa.PrintToPrinter(settings.Copies, settings.Collate, fromPg, toPg)
+            Catch ex As Exception
+                azExceptionShow.Show(ex)
+            End Try
+            settings = Nothing
+        End If
+    End Sub
+
+    Private Sub This_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+        ' The viewer starts disabled in the designer and is enabled only once the form is first
+        ' shown.
+        Me.CrystalReportViewer.Enabled = True
+    End Sub
+End Class

@@ -1,0 +1,57 @@
+Partial Class LedgerElectronic
+    Inherits AccTools.BaseFormRad
+
+    Friend WithEvents pnlUp As System.Windows.Forms.Panel
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents pnlDown As System.Windows.Forms.Panel
+    Friend WithEvents lblDebitItem As FenletorLib.AccRialLabel
+    Friend WithEvents dsMain As AccWinData.dsReports
+    Friend WithEvents lblDebitRem As FenletorLib.AccRialLabel
+    Friend WithEvents lblDebitSum As FenletorLib.AccRialLabel
+    Friend WithEvents lblCreditRem As FenletorLib.AccRialLabel
+    Friend WithEvents lblCreditSum As FenletorLib.AccRialLabel
+    Friend WithEvents btnShowDoc As Telerik.WinControls.UI.RadButton
+    Friend WithEvents btnSelect As Telerik.WinControls.UI.RadButton
+    Friend WithEvents lblCreditItem As FenletorLib.AccRialLabel
+    Friend WithEvents daDocumentGoods As SqlClient.SqlDataAdapter
+    Friend WithEvents grdMainNoAutoSize As AccTools.azDataGridViw
+    Friend WithEvents btnPrint As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Panel As Panel
+    Friend WithEvents pnlSelectionSum As Panel
+    Friend WithEvents lblSelDebitRem As FenletorLib.AccRialLabel
+    Friend WithEvents lblSelDebitSum As FenletorLib.AccRialLabel
+    Friend WithEvents lblSelCreditRem As FenletorLib.AccRialLabel
+    Friend WithEvents lblSelCreditSum As FenletorLib.AccRialLabel
+    Friend WithEvents btnEnd As Telerik.WinControls.UI.RadButton
+    Friend WithEvents pnlBalanced As Panel
+    Friend WithEvents Label17 As Label
+    Friend WithEvents SqlConnection1 As SqlClient.SqlConnection
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents btnWeightedMean As Telerik.WinControls.UI.RadButton
+    Friend WithEvents btnShowSelected As Telerik.WinControls.UI.RadButton
+    Friend WithEvents BindingNavigator1 As BindingNavigator
+    Friend WithEvents BindingNavigatorCountItem As ToolStripLabel
+    Friend WithEvents BindingNavigatorMoveFirstItem As ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As ToolStripSeparator
+    Friend WithEvents BindingNavigatorSeparator1 As ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As ToolStripButton
+    Friend WithEvents txtSearch As FenletorLib.SearchBox
+    Friend WithEvents btnUnselectAll As Telerik.WinControls.UI.RadButton
+    Friend WithEvents miShowDoc As ToolStripMenuItem
+    Friend WithEvents miSelect As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents miExit As ToolStripMenuItem
+    Friend WithEvents btnSaveList As Telerik.WinControls.UI.RadButton
+    Friend WithEvents lblComputing As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents txtDescription As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents lblSumDebitPrev As FenletorLib.AccRialLabel
+    Friend WithEvents btnDailyBenefit As Telerik.WinControls.UI.RadButton
+    Friend WithEvents miShowFull As ToolStripMenuItem
+    Friend WithEvents cmMain As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miCreateExcel As ToolStripMenuItem
+End Class

@@ -1,0 +1,103 @@
+Imports AccWinData
+Imports AccWin.AccTools
+
+Public Class WareCountPanel
+    Inherits AccWin.AccTools.BaseForm
+
+    Private Sub Warehouse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Me.DesignMode Then Exit Sub
+    End Sub
+
+    Private Function ValidateOk() As Boolean
+        Return True
+    End Function
+
+
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        Dim opt As New PrinterOptions()
+        opt.SetEnablePaper(PrinterOptions.PaperType.A4, True)
+        opt.SetEnablePaper(PrinterOptions.PaperType.A5, True)
+        opt.cbUseAlternate.Enabled = True
+        opt.cbMultiLine.Enabled = True
+        opt.rbA4Portrait.IsChecked = True
+        If opt.ShowDialog() = DialogResult.OK Then
+            Dim Report As New WareCountPrint
+            Dim ds As New dsReports2
+            PrepareData(ds)
+            Report.ShowReport("لیست شمارش انبارگردانی", ds.ViwWareCount, opt, Me.MdiParent)
+        End If
+    End Sub
+
+    Private Sub miPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miPrint.Click
+        btnPrint_Click(sender, e)
+    End Sub
+
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        If Me.acAccount.Enabled Then Me.acAccount.txtTitle.Focus()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Close()
+    End Sub
+
+#Region " Preview - Print Functiones "
+    Public Sub PrepareData(ByRef ds As dsReports2)
+
+        Dim acleaf As dsAccounts.AccListRow = Me.acAccount.SelectedRow
+        Dim strFilter As String = "Type=4"
+        Dim strTitle As String
+        ' With no selection, every warehouse account is listed.
+        If acleaf Is Nothing Then
+            strTitle = "«كلیه انبارها»"
+        Else
+            ' Prefix match picks up every account under the chosen warehouse; quotes are doubled
+            ' for the filter expression.
+            strFilter &= " AND Code Like '" & acleaf.Code.Replace("'", "''") & "%'"
+            strTitle = acleaf.Title
+            Dim wareCode As String = acleaf.Code
+        End If
+        Dim acID As Long
+        Dim u As Long
+        Dim us As String = ""
+        Dim dtUnit As dsApplication.SmallListsDataTable = Common.GetSmallList(1)
+
+        ds.WareCount.Clear()
+
+        u = -1
+        ds.EnforceConstraints = False
+
+        Dim f() = SharedData.dsoAccounts.AccList.Select(strFilter)
+        For Each j As dsAccounts.AccListRow In f
+            If Common.IsAccountLeaf(j.Code) Then
+                Dim acinfo As dsAccounts.AccWarehouseInfoRow = Common.GetWarehouseInfo(j)
+                ' Accounts without warehouse info fall back to the configured default unit.
+                If acinfo IsNot Nothing Then acID = acinfo.Unit Else acID = SharedData.AppConfig.Global.DefaultUnit
+                ' Consecutive rows with the same unit reuse the previous title; u starts at -1 so
+                ' the first row always does the lookup.
+                If acID <> u Then
+                    Dim acRow = dtUnit.FindByID(acID)
+                    If acRow IsNot Nothing Then us = acRow.Title
+                End If
+                Dim code As String = j.Code
+                ' Drops the selected warehouse's code and the two characters after it, so rows
+                ' show codes relative to it; the selected account itself keeps its full code.
+                If acleaf IsNot Nothing AndAlso code.Length > acleaf.Code.Length Then code = code.Substring(acleaf.Code.Length + 2)
+                With j
+                    Dim row As dsReports2.ViwWareCountRow = ds.ViwWareCount.AddViwWareCountRow(.TotalID, .ControlID, .DetailID1, .DetailID2, acID, 0, 0, 0, 1, 0, 0, 0, .Title,
+                                                                             Now(), Now(), 0, "", "", code, us, 0, 0, strTitle, 0)
+                    ' Count columns are nulled so the printed sheet shows blank boxes to fill in
+                    ' rather than zeros.
+                    row.SetCount1Null()
+                    row.SetCount2Null()
+                    row.SetCount3Null()
+                End With
+
+                u = acID
+            End If
+        Next
+    End Sub
+
+#End Region
+
+
+End Class

@@ -1,0 +1,517 @@
+Option Strict Off
+Option Explicit On
+
+Imports AccWinData.dsDoc
+Imports CrystalDecisions.CrystalReports.Engine
+Imports AccWin.AccTools
+Imports AccWin.AccTools.SharedData
+
+Partial Public Class Warehouse
+    Implements IDisposable
+
+    ''' <summary>
+    ''' Builds the two balancing rows for one goods line: a debit and a credit of tr.TotalPrice
+    ''' on the accounts chosen by Type. Both rows take their description, cost center and
+    ''' project from the parent warehouse row, and are left with HeaderID and RelationID 0.
+    ''' </summary>
+    Public Function GenerateDetailedArticle(ByVal tr As AccWinData.dsDoc.AccWarehouseDetailsRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
+        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim dsc As String = GenerateDocDescription(tr, Type)
+        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        Select Case Type
+            ' TafviliKhanjiBarAsasKala is not in this list, unlike in the discount and freight
+            ' methods. Its goods lines therefore take the Case Else path and are debited from
+            ' the order account.
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                Dim aro As AccWinData.dsAccounts.AccListRow = AccWin.AccTools.SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                ' When UseTotalBuyForDoc is set, the corresponding Buy account replaces the
+                ' account-list lookup.
+                If AccWin.AccTools.SharedData.AppConfig.Warehouse.UseTotalBuyForDoc = True Then
+                    aro = AccTools.Common.GetCorespondAcc(Common.AccountType.Buy, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                End If
+                ' Nothing means no account row was found. The order IDs from the detail are
+                ' then posted as they stand.
+                If aro Is Nothing Then
+                    arcr.TotalID = tr.OrderTotalID
+                    arcr.ControlID = tr.OrderControlID
+                    arcr.DetailID1 = tr.OrderDetailID1
+                    arcr.DetailID2 = tr.OrderDetailID2
+                Else
+                    arcr.TotalID = aro.TotalID
+                    arcr.ControlID = aro.ControlID
+                    arcr.DetailID1 = aro.DetailID1
+                    arcr.DetailID2 = aro.DetailID2
+                End If
+            Case Else
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala OrElse Type = AccWin.AccTools.AccTypes.WarehouseType.ForoshKala Then
+                    ' The Sale-corresponding account is used only when UseTotalFinalForDoc is
+                    ' on and a final total account with TotalID above 0 is configured.
+                    ' Otherwise FixedOutAccount is used, then the person.
+                    If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
+                        Dim asll As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                        asll = Common.GetCorespondAcc(Common.AccountType.Sale, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        If asll Is Nothing Then
+                            arcr.TotalID = tr.OrderTotalID
+                            arcr.ControlID = tr.OrderControlID
+                            arcr.DetailID1 = tr.OrderDetailID1
+                            arcr.DetailID2 = tr.OrderDetailID2
+                        Else
+                            arcr.TotalID = asll.TotalID
+                            arcr.ControlID = asll.ControlID
+                            arcr.DetailID1 = asll.DetailID1
+                            arcr.DetailID2 = asll.DetailID2
+                        End If
+                    Else
+                        ' A TotalID of 0 means no fixed out account is configured, so the
+                        ' document's person account is used instead.
+                        If AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                        Else
+                            arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
+                            arcr.ControlID = tr.AccWarehouseRow.PersonControlID
+                            arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                            arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                        End If
+                    End If
+                Else
+                    Dim amd As AccWinData.dsAccounts.AccListRow
+                    ' For TafviliKhanjiBarAsasKala the debit comes from the item's order
+                    ' account; every other remaining type uses the person account. Either way,
+                    ' a failed lookup falls back to the person IDs.
+                    If Type = AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala Then
+                        amd = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                    Else
+                        amd = SharedData.FindAccListRow(tr.AccWarehouseRow.PersonTotalID, tr.AccWarehouseRow.PersonControlID, tr.AccWarehouseRow.PersonDetailID1, tr.AccWarehouseRow.PersonDetailID2, True, False)
+                    End If
+                    If amd Is Nothing = False Then
+                        arcr.TotalID = amd.TotalID
+                        arcr.ControlID = amd.ControlID
+                        arcr.DetailID1 = amd.DetailID1
+                        arcr.DetailID2 = amd.DetailID2
+                    Else
+                        arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
+                        arcr.ControlID = tr.AccWarehouseRow.PersonControlID
+                        arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                        arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                    End If
+                End If
+        End Select
+
+        arcr.Credit = 0
+        arcr.Debit = tr.TotalPrice
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder
+        ' ShowOrder is passed ByVal, so this increment stays local and the caller's counter is
+        ' unchanged. With the + 1 below, the pair gets ShowOrder and ShowOrder + 2, e.g. 5 and
+        ' 7.
+        ShowOrder += 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = tr.AccWarehouseRow.CostCenter
+        arcr.Project = tr.AccWarehouseRow.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+
+        arcr = tarc.NewAccDocItemRow
+        Select Case Type
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                Dim afi As AccTools.AccConfigurationValues.Account = AccWin.AccTools.AccConfigurationValues.GetFixedInAccount(CInt(tr.AccWarehouseRow.WarehouseID))
+                ' The warehouse's fixed-in account is used only for ResidKala. The other
+                ' incoming types credit the person even when such an account is configured.
+                If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                    arcr.TotalID = afi.TotalID
+                    arcr.ControlID = afi.ControlID
+                    arcr.DetailID1 = afi.DetailID1
+                    arcr.DetailID2 = afi.DetailID2
+                Else
+                    arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
+                    arcr.ControlID = tr.AccWarehouseRow.PersonControlID
+                    arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                    arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                End If
+            Case Else
+                Dim aro1 As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                ' For TafviliKhanjiBarAsasKala the credit follows the same order as the
+                ' KharidKala and ForoshKala debit: Sale-corresponding account, else
+                ' FixedOutAccount, else person.
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala Then
+                    If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
+                        aro1 = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                        aro1 = Common.GetCorespondAcc(Common.AccountType.Sale, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        If aro1 Is Nothing Then
+                            arcr.TotalID = tr.OrderTotalID
+                            arcr.ControlID = tr.OrderControlID
+                            arcr.DetailID1 = tr.OrderDetailID1
+                            arcr.DetailID2 = tr.OrderDetailID2
+                        Else
+                            arcr.TotalID = aro1.TotalID
+                            arcr.ControlID = aro1.ControlID
+                            arcr.DetailID1 = aro1.DetailID1
+                            arcr.DetailID2 = aro1.DetailID2
+                        End If
+                    Else
+                        If AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                        Else
+                            arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
+                            arcr.ControlID = tr.AccWarehouseRow.PersonControlID
+                            arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                            arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                        End If
+                    End If
+                Else
+                    ' Other types credit the item's order account, taken through the account
+                    ' list when it has a matching row.
+                    If aro1 Is Nothing Then
+                        arcr.TotalID = tr.OrderTotalID
+                        arcr.ControlID = tr.OrderControlID
+                        arcr.DetailID1 = tr.OrderDetailID1
+                        arcr.DetailID2 = tr.OrderDetailID2
+                    Else
+                        arcr.TotalID = aro1.TotalID
+                        arcr.ControlID = aro1.ControlID
+                        arcr.DetailID1 = aro1.DetailID1
+                        arcr.DetailID2 = aro1.DetailID2
+                    End If
+                End If
+        End Select
+        arcr.Credit = tr.TotalPrice
+        arcr.Debit = 0
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder + 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = tr.AccWarehouseRow.CostCenter
+        arcr.Project = tr.AccWarehouseRow.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+        Return tarc
+    End Function
+    ''' <summary>
+    ''' Builds the discount pair for Row.Takhfif. Incoming types, here including
+    ''' TafviliKhanjiBarAsasKala, debit the fixed-in or person account and credit
+    ''' TakhfifAccount. Outgoing types debit TakhfifAccount and credit the fixed out or person
+    ''' account.
+    ''' </summary>
+    Public Function GenerateTakhfifArticle(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
+        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت تخفیف ")
+
+        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        Select Case Type
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
+                ' As for goods lines, the fixed-in account applies only to ResidKala with a
+                ' nonzero TotalID.
+                If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                    arcr.TotalID = afi.TotalID
+                    arcr.ControlID = afi.ControlID
+                    arcr.DetailID1 = afi.DetailID1
+                    arcr.DetailID2 = afi.DetailID2
+                Else
+                    arcr.TotalID = Row.PersonTotalID
+                    arcr.ControlID = Row.PersonControlID
+                    arcr.DetailID1 = Row.PersonDetailID1
+                    arcr.DetailID2 = Row.PersonDetailID2
+                End If
+            Case Else
+                arcr.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
+                arcr.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
+                arcr.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
+                arcr.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
+
+        End Select
+        arcr.Credit = 0
+        arcr.Debit = Row.Takhfif
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder
+        ShowOrder += 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = Row.CostCenter
+        arcr.Project = Row.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+
+        arcr = tarc.NewAccDocItemRow
+        Select Case Type
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                arcr.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
+                arcr.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
+                arcr.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
+                arcr.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
+
+            Case Else
+                ' Only KharidKala uses FixedOutAccount here; ForoshKala and other outgoing
+                ' types credit the person.
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                        AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                    arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                    arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                    arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                    arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                Else
+                    arcr.TotalID = Row.PersonTotalID
+                    arcr.ControlID = Row.PersonControlID
+                    arcr.DetailID1 = Row.PersonDetailID1
+                    arcr.DetailID2 = Row.PersonDetailID2
+                End If
+        End Select
+        arcr.Credit = Row.Takhfif
+        arcr.Debit = 0
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder + 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = Row.CostCenter
+        arcr.Project = Row.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+        Return tarc
+    End Function
+    ''' <summary>
+    ''' Builds the freight and other-cost pair for Row.HamlAndOther, credit row first. Each side
+    ''' is chosen by the low bits of Flags, then by type, and the row-level HamlDoc account,
+    ''' when set, replaces the result.
+    ''' </summary>
+    Public Function GenerateHamlArticle(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
+        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
+
+        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        ' Only the low three bits of Flags are examined. A value of 4 (e.g. Flags = 12, since
+        ' 12 And 7 = 4) puts the person on the credit side whatever the type.
+        If (Row.Flags And 7) = 4 Then
+            arcr.TotalID = Row.PersonTotalID
+            arcr.ControlID = Row.PersonControlID
+            arcr.DetailID1 = Row.PersonDetailID1
+            arcr.DetailID2 = Row.PersonDetailID2
+        Else
+            Select Case Type
+                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                    Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
+                    If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                        arcr.TotalID = afi.TotalID
+                        arcr.ControlID = afi.ControlID
+                        arcr.DetailID1 = afi.DetailID1
+                        arcr.DetailID2 = afi.DetailID2
+                    Else
+                        ' Reached when the type is not ResidKala or the warehouse has no
+                        ' fixed-in account. A low-bits value of 0 uses the person; any other
+                        ' value except 4 uses afi as returned for this warehouse.
+                        If (Row.Flags And 7) = 0 Then
+                            arcr.TotalID = Row.PersonTotalID
+                            arcr.ControlID = Row.PersonControlID
+                            arcr.DetailID1 = Row.PersonDetailID1
+                            arcr.DetailID2 = Row.PersonDetailID2
+                        Else
+                            arcr.TotalID = afi.TotalID
+                            arcr.ControlID = afi.ControlID
+                            arcr.DetailID1 = afi.DetailID1
+                            arcr.DetailID2 = afi.DetailID2
+
+                        End If
+                    End If
+                Case Else
+                    arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+                    arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+                    arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+                    arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+            End Select
+        End If
+        ' Applied after every choice above, so a nonnull, positive HamlDocCreditTotalID on the
+        ' row overrides all branches, including the Flags ones. All four IDs are taken from
+        ' the row together.
+        If Not Row.IsHamlDocCreditTotalIDNull AndAlso Row.HamlDocCreditTotalID > 0 Then
+            arcr.TotalID = Row.HamlDocCreditTotalID
+            arcr.ControlID = Row.HamlDocCreditControlID
+            arcr.DetailID1 = Row.HamlDocCreditDetailID1
+            arcr.DetailID2 = Row.HamlDocCreditDetailID2
+        End If
+        arcr.Credit = Row.HamlAndOther
+        arcr.Debit = 0
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder
+        ShowOrder += 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = Row.CostCenter
+        arcr.Project = Row.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+
+        arcr = tarc.NewAccDocItemRow
+        ' A low-bits value of 2 puts the person on the debit side. Values 4 and 2 cannot both
+        ' hold, so this test sends at most one side to the person; the value 0 can still reach
+        ' the person on either side below.
+        If (Row.Flags And 7) = 2 Then
+            arcr.TotalID = Row.PersonTotalID
+            arcr.ControlID = Row.PersonControlID
+            arcr.DetailID1 = Row.PersonDetailID1
+            arcr.DetailID2 = Row.PersonDetailID2
+        Else
+            Select Case Type
+                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                    arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+                    arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+                    arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+                    arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+
+                Case Else
+                    If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                            AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                        arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                        arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                        arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                        arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                    Else
+                        ' A low-bits value of 0 uses the person; any other value except 2 uses
+                        ' FixedOutAccount as configured.
+                        If (Row.Flags And 7) = 0 Then
+                            arcr.TotalID = Row.PersonTotalID
+                            arcr.ControlID = Row.PersonControlID
+                            arcr.DetailID1 = Row.PersonDetailID1
+                            arcr.DetailID2 = Row.PersonDetailID2
+                        Else
+                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                        End If
+                    End If
+            End Select
+        End If
+        ' Same override for the debit side, keyed on HamlDocDebitTotalID; it wins over the
+        ' Flags and type branches.
+        If Not Row.IsHamlDocDebitTotalIDNull AndAlso Row.HamlDocDebitTotalID > 0 Then
+            arcr.TotalID = Row.HamlDocDebitTotalID
+            arcr.ControlID = Row.HamlDocDebitControlID
+            arcr.DetailID1 = Row.HamlDocDebitDetailID1
+            arcr.DetailID2 = Row.HamlDocDebitDetailID2
+        End If
+        arcr.Credit = 0
+        arcr.Debit = Row.HamlAndOther
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder + 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = Row.CostCenter
+        arcr.Project = Row.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+        Return tarc
+    End Function
+    ''' <summary>
+    ''' Variant of GenerateHamlArticle that spreads the debit over goods lines. It adds one
+    ''' debit row for each detail with a positive Haml, then one credit row for
+    ''' Row.HamlAndOther. The result balances only when those Haml values add up to
+    ''' HamlAndOther, e.g. details 300 and 200 against HamlAndOther 500. With no qualifying
+    ''' details, only the credit row is returned.
+    ''' </summary>
+    Public Function GenerateHamlArticle2(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
+        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
+
+        Dim warehouseDetails() As AccWinData.dsDoc.AccWarehouseDetailsRow
+        warehouseDetails = Row.GetAccWarehouseDetailsRows()
+        Dim arcr As AccWinData.dsDoc.AccDocItemRow
+        For Each warehouseDetail As AccWinData.dsDoc.AccWarehouseDetailsRow In warehouseDetails
+            ' Details with a null, zero or negative Haml produce no row.
+            If Not warehouseDetail.IsHamlNull AndAlso warehouseDetail.Haml > 0 Then
+                arcr = tarc.NewAccDocItemRow
+                ' By default each debit goes to the detail's order account. KharidKala uses
+                ' the configured fixed out account instead when its TotalID is nonzero.
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                    AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                    arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                    arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                    arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                    arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                Else
+                    arcr.TotalID = warehouseDetail.OrderTotalID
+                    arcr.ControlID = warehouseDetail.OrderControlID
+                    arcr.DetailID1 = warehouseDetail.OrderDetailID1
+                    arcr.DetailID2 = warehouseDetail.OrderDetailID2
+                End If
+
+                ' The row-level debit override replaces the per-detail account on each debit
+                ' row, so all of them then post to that one account.
+                If Not Row.IsHamlDocDebitTotalIDNull AndAlso Row.HamlDocDebitTotalID > 0 Then
+                    arcr.TotalID = Row.HamlDocDebitTotalID
+                    arcr.ControlID = Row.HamlDocDebitControlID
+                    arcr.DetailID1 = Row.HamlDocDebitDetailID1
+                    arcr.DetailID2 = Row.HamlDocDebitDetailID2
+                End If
+
+                arcr.Credit = 0
+                arcr.Debit = warehouseDetail.Haml
+                arcr.Description = dsc
+                arcr.RelationID = 0
+                arcr.HeaderID = 0
+                ' Every debit row gets ShowOrder + 1 and the credit row gets ShowOrder. The
+                ' credit therefore sorts ahead of the debits, which all share one number.
+                arcr.ShowOrder = ShowOrder + 1
+                arcr.UpdateDate = Now
+                arcr.Updater = 0
+                arcr.CostCenter = Row.CostCenter
+                arcr.Project = Row.Project
+
+                tarc.AddAccDocItemRow(arcr)
+            End If
+        Next
+        ' The single credit goes to HamlAccount unless the row carries its own credit account.
+        arcr = tarc.NewAccDocItemRow
+        arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+        arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+        arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+        arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+
+
+        If Not Row.IsHamlDocCreditTotalIDNull AndAlso Row.HamlDocCreditTotalID > 0 Then
+            arcr.TotalID = Row.HamlDocCreditTotalID
+            arcr.ControlID = Row.HamlDocCreditControlID
+            arcr.DetailID1 = Row.HamlDocCreditDetailID1
+            arcr.DetailID2 = Row.HamlDocCreditDetailID2
+        End If
+        arcr.Credit = Row.HamlAndOther
+        arcr.Debit = 0
+        arcr.Description = dsc
+        arcr.RelationID = 0
+        arcr.HeaderID = 0
+        arcr.ShowOrder = ShowOrder
+        ShowOrder += 1
+        arcr.UpdateDate = Now
+        arcr.Updater = 0
+        arcr.CostCenter = Row.CostCenter
+        arcr.Project = Row.Project
+
+        tarc.AddAccDocItemRow(arcr)
+
+        Return tarc
+    End Function
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class WarehouseShow
+    Inherits AccWin.AccTools.BaseForm
+
+End Class
