@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Builds everything and runs the tests under Mono and Xvfb, against the SQL Server stand-in.
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build AccWin.sln -nologo -v q -clp:ErrorsOnly
+if [ -f stubs/SqlServer/start.sh ]; then
+  bash stubs/SqlServer/start.sh start
+  trap 'bash stubs/SqlServer/start.sh stop' EXIT
+fi
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+export MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" bin/AccWin.Tests.dll -parallel none -noshadow
