@@ -66,7 +66,7 @@ Partial Public Class FactorList
                     ' A corrected invoice adds its own amounts and subtracts the invoice that IrID
                     ' points to. Example: original 1000, correction 1200, so the sum gains 200.
                     Select Case CType(Factor.TaxIns, InsStatus)
-                        Case InsStatus.اصلاحی
+                        Case InsStatus.InsModify
                             lblSumPaied.Value += Factor.PaiedPrice
                             lblSumTotal.Value += Factor.TotalPrice
                             lblSumAvarez.Value += Factor.Avarez
@@ -85,7 +85,7 @@ Partial Public Class FactorList
                             End If
                         ' A cancellation contributes none of its own amounts. It only removes the
                         ' referenced original, so 1000 plus its cancellation nets to 0.
-                        Case InsStatus.ابطالی
+                        Case InsStatus.InsCancel
                             Dim irRow As dsFactor.AccFactorRow = dsoMain.AccFactor.FindByID(Factor.IrID)
                             If irRow IsNot Nothing Then
                                 lblSumPaied.Value -= irRow.PaiedPrice
@@ -95,7 +95,7 @@ Partial Public Class FactorList
                                 lblSumTakhfif.Value -= irRow.Discont
                             End If
                         ' A return from sale is subtracted in full.
-                        Case InsStatus.برگشت_از_فروش
+                        Case InsStatus.InsReturn
                             lblSumPaied.Value -= Factor.PaiedPrice
                             lblSumTotal.Value -= Factor.TotalPrice
                             lblSumAvarez.Value -= Factor.Avarez
@@ -337,11 +337,11 @@ Partial Public Class FactorList
             CurrentFactor.SellTypeName = IIf(CurrentFactor.SellType = 1, "فروش داخلی", "صادراتی")
 
             Select Case CType(CurrentFactor.TaxIns, InsStatus)
-                Case InsStatus.اصلاحی
+                Case InsStatus.InsModify
                     CurrentFactor.SellTypeName += "- اصلاحی"
-                Case InsStatus.ابطالی
+                Case InsStatus.InsCancel
                     CurrentFactor.SellTypeName += "- ابطالی"
-                Case InsStatus.برگشت_از_فروش
+                Case InsStatus.InsReturn
                     CurrentFactor.SellTypeName += "- برگشت از فروش"
             End Select
 
@@ -375,7 +375,7 @@ Partial Public Class FactorList
             Else
                 Select Case CType(CurrentFactor.TaxIns, InsStatus)
 
-                    Case InsStatus.اصلاحی
+                    Case InsStatus.InsModify
                         lblSumPaied.Value += CurrentFactor.PaiedPrice
                         lblSumTotal.Value += CurrentFactor.TotalPrice
                         lblSumAvarez.Value += CurrentFactor.Avarez
@@ -389,7 +389,7 @@ Partial Public Class FactorList
                         lblSumAvarez.Value -= irRow.Avarez
                         lblSumHaml.Value -= irRow.Haml
                         lblSumTakhfif.Value -= irRow.Discont
-                    Case InsStatus.ابطالی
+                    Case InsStatus.InsCancel
                         Dim irRow As dsFactor.AccFactorRow = dsoMain.AccFactor.FindByID(CurrentFactor.IrID)
                         If irRow Is Nothing Then Continue For
                         lblSumPaied.Value -= irRow.PaiedPrice
@@ -397,7 +397,7 @@ Partial Public Class FactorList
                         lblSumAvarez.Value -= irRow.Avarez
                         lblSumHaml.Value -= irRow.Haml
                         lblSumTakhfif.Value -= irRow.Discont
-                    Case InsStatus.برگشت_از_فروش
+                    Case InsStatus.InsReturn
                         lblSumPaied.Value -= CurrentFactor.PaiedPrice
                         lblSumTotal.Value -= CurrentFactor.TotalPrice
                         lblSumAvarez.Value -= CurrentFactor.Avarez

@@ -229,20 +229,20 @@ Partial Public Class FactorList
                     lblSelHaml.Value += drBrowse.Haml
                     lblSelTakhfif.Value += drBrowse.Discont
                 Else
-                    ' With cbSumAll unchecked, rows count by TaxIns. Correction counts its own
-                    ' amounts minus the row it points to through IrID. CorrectedFactor counts only
-                    ' minus that row. CancelHistory counts minus its own amounts. Any other status
-                    ' counts plus. For example, a Correction of 120 against a row of 100 adds a
+                    ' With cbSumAll unchecked, rows count by TaxIns. InsModify counts its own
+                    ' amounts minus the row it points to through IrID. InsCancel counts only
+                    ' minus that row. InsReturn counts minus its own amounts. Any other status
+                    ' counts plus. For example, an InsModify of 120 against a row of 100 adds a
                     ' net 20.
                     Select Case drBrowse.TaxIns
-                        Case Tools.Tax.InsStatus.Correction
+                        Case Tools.Tax.InsStatus.InsModify
                             lblSelPaied.Value += drBrowse.PaiedPrice
                             lblSelTotal.Value += drBrowse.TotalPrice
                             lblSelAvarez.Value += drBrowse.Avarez
                             lblSelHaml.Value += drBrowse.Haml
                             lblSelTakhfif.Value += drBrowse.Discont
                             ' The row referenced by IrID is looked up only among the loaded rows.
-                            ' If it is outside the current date range, the Correction counts at
+                            ' If it is outside the current date range, the InsModify row counts at
                             ' its full amount.
                             Dim drCF = dsoMain.AccFactor.FindByID(drBrowse.IrID)
                             If Not drCF Is Nothing Then
@@ -252,7 +252,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value -= drCF.Haml
                                 lblSelTakhfif.Value -= drCF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CorrectedFactor
+                        Case Tools.Tax.InsStatus.InsCancel
                             Dim drCOF = dsoMain.AccFactor.FindByID(drBrowse.IrID)
                             If Not drCOF Is Nothing Then
                                 lblSelPaied.Value -= drCOF.PaiedPrice
@@ -261,7 +261,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value -= drCOF.Haml
                                 lblSelTakhfif.Value -= drCOF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CancelHistory
+                        Case Tools.Tax.InsStatus.InsReturn
                             lblSelPaied.Value -= drBrowse.PaiedPrice
                             lblSelTotal.Value -= drBrowse.TotalPrice
                             lblSelAvarez.Value -= drBrowse.Avarez
@@ -289,7 +289,7 @@ Partial Public Class FactorList
                     lblSelTakhfif.Value -= drBrowse.Discont
                 Else
                     Select Case drBrowse.TaxIns
-                        Case Tools.Tax.InsStatus.Correction
+                        Case Tools.Tax.InsStatus.InsModify
 
                             lblSelPaied.Value -= drBrowse.PaiedPrice
                             lblSelTotal.Value -= drBrowse.TotalPrice
@@ -304,7 +304,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value += drCF.Haml
                                 lblSelTakhfif.Value += drCF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CorrectedFactor
+                        Case Tools.Tax.InsStatus.InsCancel
                             Dim drCOF = dsoMain.AccFactor.FindByID(drBrowse.IrID)
                             If Not drCOF Is Nothing Then
                                 lblSelPaied.Value += drCOF.PaiedPrice
@@ -313,7 +313,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value += drCOF.Haml
                                 lblSelTakhfif.Value += drCOF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CancelHistory
+                        Case Tools.Tax.InsStatus.InsReturn
                             lblSelPaied.Value += drBrowse.PaiedPrice
                             lblSelTotal.Value += drBrowse.TotalPrice
                             lblSelAvarez.Value += drBrowse.Avarez
@@ -336,7 +336,7 @@ Partial Public Class FactorList
                     lblSelTakhfif.Value += drBrowse.Discont
                 Else
                     Select Case drBrowse.TaxIns
-                        Case Tools.Tax.InsStatus.Correction
+                        Case Tools.Tax.InsStatus.InsModify
                             lblSelPaied.Value += drBrowse.PaiedPrice
                             lblSelTotal.Value += drBrowse.TotalPrice
                             lblSelAvarez.Value += drBrowse.Avarez
@@ -350,7 +350,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value -= drCF.Haml
                                 lblSelTakhfif.Value -= drCF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CorrectedFactor
+                        Case Tools.Tax.InsStatus.InsCancel
                             Dim drCOF = dsoMain.AccFactor.FindByID(drBrowse.IrID)
                             If Not drCOF Is Nothing Then
                                 lblSelPaied.Value -= drCOF.PaiedPrice
@@ -359,7 +359,7 @@ Partial Public Class FactorList
                                 lblSelHaml.Value -= drCOF.Haml
                                 lblSelTakhfif.Value -= drCOF.Discont
                             End If
-                        Case Tools.Tax.InsStatus.CancelHistory
+                        Case Tools.Tax.InsStatus.InsReturn
                             lblSelPaied.Value -= drBrowse.PaiedPrice
                             lblSelTotal.Value -= drBrowse.TotalPrice
                             lblSelAvarez.Value -= drBrowse.Avarez

@@ -51,13 +51,13 @@ Partial Public Class FactorPrint
         End If
         If SharedData.AppConfig.Factor.PrintTaxs Then
             Select Case CType(MainRow.TaxIns, Global.Tools.Tax.InsStatus)
-                Case Global.Tools.Tax.InsStatus.Asli
+                Case Global.Tools.Tax.InsStatus.InsMain
                     TaxIns = "اصلی"
-                Case Global.Tools.Tax.InsStatus.Eslahi
+                Case Global.Tools.Tax.InsStatus.InsModify
                     TaxIns = "اصلاحی"
-                Case Global.Tools.Tax.InsStatus.Ebtali
+                Case Global.Tools.Tax.InsStatus.InsCancel
                     TaxIns = "ابطالی"
-                Case Global.Tools.Tax.InsStatus.Baryafti
+                Case Global.Tools.Tax.InsStatus.InsReturn
                     TaxIns = "برگشتی"
             End Select
             Using FClass As New Factor
