@@ -32,13 +32,14 @@ namespace TaxCollectData.Library.Business
 
         /// <summary>
         /// Sets the identity every later call uses. Calling it again replaces the identity and drops the
-        /// token taken under the previous one.
+        /// token taken under the previous one. The stand-in service runs in process, so apiUrl (the
+        /// national service's address) and the connection properties are not used.
         /// </summary>
         public void Init(string clientId, SignatoryConfig signatoryConfig, NormalProperties properties, string apiUrl)
         {
             if (signatoryConfig == null)
                 throw new ArgumentNullException(nameof(signatoryConfig));
-            _taxApis = new TaxApis(LocalTaxService.Shared, (clientId ?? string.Empty).Trim(), signatoryConfig, properties ?? new NormalProperties(), apiUrl);
+            _taxApis = new TaxApis(LocalTaxService.Shared, (clientId ?? string.Empty).Trim(), signatoryConfig);
         }
     }
 }

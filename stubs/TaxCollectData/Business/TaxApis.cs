@@ -8,7 +8,6 @@ using System.Text.RegularExpressions;
 using TaxCollectData.Library.Dto;
 using TaxCollectData.Library.Dto.Config;
 using TaxCollectData.Library.Dto.Content;
-using TaxCollectData.Library.Dto.Properties;
 using TaxCollectData.Library.Dto.Transfer;
 using TaxCollectData.Library.Service;
 
@@ -21,18 +20,12 @@ namespace TaxCollectData.Library.Business
         private readonly SignatoryConfig _signatory;
         private string _token;
 
-        internal TaxApis(LocalTaxService service, string clientId, SignatoryConfig signatory, NormalProperties properties, string apiUrl)
+        internal TaxApis(LocalTaxService service, string clientId, SignatoryConfig signatory)
         {
             _service = service;
             _clientId = clientId;
             _signatory = signatory;
-            Properties = properties;
-            ApiUrl = apiUrl;
         }
-
-        public NormalProperties Properties { get; }
-
-        public string ApiUrl { get; }
 
         public ServerInformationModel GetServerInformation()
         {
