@@ -1,0 +1,136 @@
+''' <summary>
+''' The kinds the program passes between its forms: book and balance levels, invoice, warehouse
+''' and cheque kinds, and the choices of the account picker. Bare numbers stand for the same
+''' values, as they are stored in the database.
+''' </summary>
+Public Class AccTypes
+
+    ''' <summary>Level of a ledger or balance (account level 0..3), or the journal.</summary>
+    Public Enum BookType
+        Total = 0
+        Control = 1
+        Detail1 = 2
+        Detail2 = 3
+        Journal = 4
+    End Enum
+
+    ''' <summary>Kind of an invoice (AccFactor.Type; the same kind plus 1000 is its tax copy).</summary>
+    Public Enum FactorType
+        Sell = 0
+        Buy = 1
+        ReturnFactor = 2
+        Refound = 3
+        Pish = 4
+        FakeFactor = 5
+        AmaniOrder = 6
+    End Enum
+
+    ''' <summary>Grouping of the invoice report.</summary>
+    Public Enum FactorReportType
+        Person = 0
+        PersonOrder = 1
+        OrderPerson = 2
+        WareList = 3
+    End Enum
+
+    ''' <summary>Layout of the sell-factor (order) report.</summary>
+    Public Enum SellFactorReportType
+        Normal = 0
+        Trucks = 1
+        LadingCard = 2
+        ForRice = 3
+    End Enum
+
+    ''' <summary>Summary of the sell factors by side.</summary>
+    Public Enum SellFactorSummaryType
+        Seller = 0
+        Buyer = 1
+        SellSummary = 2
+        BuySummary = 3
+    End Enum
+
+    ''' <summary>Kind of a warehouse form (AccWarehouse.FormType), in the order of the form names.</summary>
+    Public Enum WarehouseType
+        ResidKala = 0
+        HavaleKala = 1
+        FirstMojodi = 2
+        BargashtAzKharid = 3
+        BargashtAzMasraf = 4
+        AmaniMaNazdDigaran = 5
+        BargashtAmaniMaNazdDigaran = 6
+        ResidAmaniKala = 7
+        BargashtAmaniDigaranNazdMa = 8
+        ResidTolidKala = 9
+        BargashtBeTolid = 10
+        ForoshKala = 11
+        EntghalBeAnbar = 12
+        BargashtAzForoshKala = 13
+        EntghalAzAnbar = 120
+    End Enum
+
+    ''' <summary>State of a cheque (Status column of the cheque tables); All selects every state.</summary>
+    Public Enum ChequeStatus
+        All = -1
+        UnCashed = 0
+        Cashed = 1
+        Refunded = 2
+        Returned = 3
+        Fraudulent = 4
+        Substituted = 5
+        Assigned = 6
+    End Enum
+
+    ''' <summary>Which code an account picker or a goods list shows and takes.</summary>
+    Public Enum CodeTypes
+        AccCode = 0
+        BarCode = 1
+        IranCode = 2
+        StandardCode = 3
+        InventoryCode = 4
+    End Enum
+
+    ''' <summary>Which committee (account group) an account picker is limited to.</summary>
+    Public Enum CommitteeType1
+        None = 0
+        [Public] = 1
+        UnionCommitee = 2
+        AccountInvoiceBuySell = 3
+        Both = 4
+    End Enum
+
+    ''' <summary>Which rows an account picker offers.</summary>
+    Public Enum AccSellectType
+        None = 0
+        Account = 1
+        Deleted = 2
+        Both = 3
+    End Enum
+
+    ''' <summary>Kind of an account row (AccList.Type); Undefined takes every kind.</summary>
+    Public Enum AccType
+        Undefined = -1
+        Warehouse = 4
+        CostCenterCostCenter = 21
+        CostCenterProject = 22
+        People = 23
+    End Enum
+
+    ''' <summary>How many characters an account picker's code takes before it looks the code up.</summary>
+    Public Enum TextLength
+        Undefined = 0
+        Length13 = 13
+    End Enum
+
+    ''' <summary>State of an invoice at the tax service.</summary>
+    Public Enum TaxStatus
+        Normal = 0
+        Edit = 1
+        Back = 2
+        CreditOff = 3
+    End Enum
+
+    ''' <summary>An invoice kind that is saved as it stands (tax copies, numbered 1000 and up, are not).</summary>
+    Public Shared Function SaveableFactorType(ByVal Type As FactorType) As Boolean
+        Return Type >= 0 AndAlso Type < 1000
+    End Function
+End Class

@@ -1,0 +1,92 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Values that hold for the whole run: the connection settings of the company's database, the
+''' signed-in user and the active year.
+''' </summary>
+Public Module PublicValues
+
+    ''' <summary>
+    ''' The connection string of the company's database, set by the start before anything opens a
+    ''' connection. Its Initial Catalog names the company (and the year) in use.
+    ''' </summary>
+    Public Property ConnectionString As String = ""
+
+    ''' <summary>The user signed in; Access holds the user's rights, a bit per permitted action.</summary>
+    Public CurUser As New UserInfo
+
+    ''' <summary>The financial year of the database in use (the number that ends its name, e.g. "AccWin 1405").</summary>
+    Public ReadOnly Property ActiveYear As Integer
+        Get
+            Dim Parts() As String = New SqlConnectionStringBuilder(ConnectionString).InitialCatalog.Split(" "c)
+            Dim Y As Integer
+            If Parts.Length > 1 AndAlso Integer.TryParse(Parts(Parts.Length - 1), Y) Then Return Y
+            Return 0
+        End Get
+    End Property
+
+    ''' <summary>A new, closed connection to the company's database; Timeout is the connect timeout in seconds.</summary>
+    Public Function GetConnection(ByVal Timeout As Integer) As SqlConnection
+        Dim csb As New SqlConnectionStringBuilder(ConnectionString)
+        If Timeout > 0 Then csb.ConnectTimeout = Timeout
+        Return New SqlConnection(csb.ConnectionString)
+    End Function
+
+    ''' <summary>A new, closed connection to another database of the same server (another year of the company).</summary>
+    Public Function GetConnection(ByVal DataBaseName As String, Optional ByVal Timeout As Integer = 240) As SqlConnection
+        Dim csb As New SqlConnectionStringBuilder(ConnectionString)
+        If DataBaseName IsNot Nothing AndAlso DataBaseName.Trim <> "" Then csb.InitialCatalog = DataBaseName.Trim
+        If Timeout > 0 Then csb.ConnectTimeout = Timeout
+        Return New SqlConnection(csb.ConnectionString)
+    End Function
+
+    ''' <summary>
+    ''' The program's databases on the server, each as "caption,database", for the reports that
+    ''' combine years. The program's databases end in the year; Year other than 0 keeps that year's only.
+    ''' </summary>
+    Public Function AccWinDatabSelist(ByVal Year As Integer) As ArrayList
+        Dim List As New ArrayList
+        Dim Current As String = New SqlConnectionStringBuilder(ConnectionString).InitialCatalog
+        Dim Prefix As String = Current
+        Dim Parts() As String = Current.Split(" "c)
+        If Parts.Length > 1 AndAlso IsNumeric(Parts(Parts.Length - 1)) Then Prefix = Current.Substring(0, Current.Length - Parts(Parts.Length - 1).Length)
+        Using cn As SqlConnection = GetConnection(30)
+            cn.Open()
+            Using com As New SqlCommand("SELECT name FROM sys.databases WHERE name LIKE @Prefix ORDER BY name", cn)
+                com.Parameters.AddWithValue("@Prefix", Prefix.Replace("[", "[[]").Replace("%", "[%]").Replace("_", "[_]") & "%")
+                Using rd As SqlDataReader = com.ExecuteReader
+                    While rd.Read
+                        Dim Name As String = rd.GetString(0)
+                        If Year <> 0 AndAlso Not Name.EndsWith(" " & Year) Then Continue While
+                        List.Add(Name & "," & Name)
+                    End While
+                End Using
+            End Using
+        End Using
+        Return List
+    End Function
+
+    ''' <summary>The signed-in user.</summary>
+    Public Class UserInfo
+        Public ID As Integer
+        Public UserName As String = ""
+        Public Title As String = ""
+        Public Access As New UserAccess
+    End Class
+
+    ''' <summary>A user's rights: each field is a set of bits, one per permitted action of that part of the program.</summary>
+    Public Class UserAccess
+        Public Account As Long
+        Public Document As Long
+        Public Reports As Long
+        Public Cheque As Long
+        Public Factor As Long
+        Public Kharid As Long
+        Public Warehouse As Long
+        Public POS As Long
+        ''' <summary>The warehouses the user may use, their numbers separated by "و" (e.g. "1و3"); empty for all.</summary>
+        Public Warehouses As String = ""
+        ''' <summary>A row filter of AccList rows the user may not see; empty for none.</summary>
+        Public AccountNotViewFilter As String = ""
+    End Class
+End Module
