@@ -27,47 +27,47 @@ Partial Class POSCash
         Me.btnEnd = New System.Windows.Forms.Button()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label13 = New System.Windows.Forms.Label()
-        Me.txtRefreshTime = New AzimiLib.azNumericUpDown()
+        Me.txtRefreshTime = New FenletorLib.azNumericUpDown()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.lblDateTime = New System.Windows.Forms.Label()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.FlowLayoutPanel2 = New System.Windows.Forms.FlowLayoutPanel()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.txtCashInitial = New AzimiLib.AccNumber()
+        Me.txtCashInitial = New FenletorLib.AccNumber()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
-        Me.txtCashPay = New AzimiLib.AccNumber()
+        Me.txtCashPay = New FenletorLib.AccNumber()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label15 = New System.Windows.Forms.Label()
-        Me.txtCashMissed = New AzimiLib.AccNumber()
+        Me.txtCashMissed = New FenletorLib.AccNumber()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.txtCashAdd = New AzimiLib.AccNumber()
+        Me.txtCashAdd = New FenletorLib.AccNumber()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.txtCashOut = New AzimiLib.AccNumber()
+        Me.txtCashOut = New FenletorLib.AccNumber()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.txtCashSum = New AzimiLib.AccNumber()
+        Me.txtCashSum = New FenletorLib.AccNumber()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.btnCashList = New System.Windows.Forms.Button()
         Me.btnCashSave = New System.Windows.Forms.Button()
         Me.btnPrintCash = New System.Windows.Forms.Button()
         Me.pnlIncome = New System.Windows.Forms.FlowLayoutPanel()
         Me.Label24 = New System.Windows.Forms.Label()
-        Me.txtPayCash = New AzimiLib.AccNumber()
+        Me.txtPayCash = New FenletorLib.AccNumber()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.Label21 = New System.Windows.Forms.Label()
-        Me.txtPayPOS = New AzimiLib.AccNumber()
+        Me.txtPayPOS = New FenletorLib.AccNumber()
         Me.Label19 = New System.Windows.Forms.Label()
         Me.Label28 = New System.Windows.Forms.Label()
-        Me.txtPayCredit = New AzimiLib.AccNumber()
+        Me.txtPayCredit = New FenletorLib.AccNumber()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.Label22 = New System.Windows.Forms.Label()
-        Me.txtPaySum = New AzimiLib.AccNumber()
+        Me.txtPaySum = New FenletorLib.AccNumber()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.Label20 = New System.Windows.Forms.Label()
-        Me.txtPayDiscont = New AzimiLib.AccNumber()
+        Me.txtPayDiscont = New FenletorLib.AccNumber()
         Me.btnRefresh = New System.Windows.Forms.Button()
         Me.btnEndShift = New System.Windows.Forms.Button()
         Me.btnSellList = New System.Windows.Forms.Button()
@@ -94,7 +94,7 @@ Partial Class POSCash
         Me.pnlDoc = New System.Windows.Forms.Panel()
         Me.Label26 = New System.Windows.Forms.Label()
         Me.lblDocNum = New System.Windows.Forms.Label()
-        Me.NumDocNumber = New AzimiLib.azNumericUpDown()
+        Me.NumDocNumber = New FenletorLib.azNumericUpDown()
         Me.Label27 = New System.Windows.Forms.Label()
         Me.CheckBox2 = New System.Windows.Forms.CheckBox()
         Me.pnlKeys.SuspendLayout()
@@ -1072,24 +1072,24 @@ Partial Class POSCash
     Friend WithEvents btnEnd As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents FlowLayoutPanel2 As System.Windows.Forms.FlowLayoutPanel
-    Friend WithEvents txtCashSum As AzimiLib.AccNumber
+    Friend WithEvents txtCashSum As FenletorLib.AccNumber
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtCashInitial As AzimiLib.AccNumber
+    Friend WithEvents txtCashInitial As FenletorLib.AccNumber
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtCashPay As AzimiLib.AccNumber
-    Friend WithEvents txtCashMissed As AzimiLib.AccNumber
+    Friend WithEvents txtCashPay As FenletorLib.AccNumber
+    Friend WithEvents txtCashMissed As FenletorLib.AccNumber
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents txtCashOut As AzimiLib.AccNumber
+    Friend WithEvents txtCashOut As FenletorLib.AccNumber
     Friend WithEvents Label14 As System.Windows.Forms.Label
-    Friend WithEvents txtCashAdd As AzimiLib.AccNumber
+    Friend WithEvents txtCashAdd As FenletorLib.AccNumber
     Friend WithEvents pnlIncome As System.Windows.Forms.FlowLayoutPanel
-    Friend WithEvents txtPaySum As AzimiLib.AccNumber
+    Friend WithEvents txtPaySum As FenletorLib.AccNumber
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents txtPayCash As AzimiLib.AccNumber
+    Friend WithEvents txtPayCash As FenletorLib.AccNumber
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents txtPayPOS As AzimiLib.AccNumber
+    Friend WithEvents txtPayPOS As FenletorLib.AccNumber
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    Friend WithEvents txtPayCredit As AzimiLib.AccNumber
+    Friend WithEvents txtPayCredit As FenletorLib.AccNumber
     Friend WithEvents btnEndShift As System.Windows.Forms.Button
     Friend WithEvents btnCashSave As System.Windows.Forms.Button
     Friend WithEvents Label32 As System.Windows.Forms.Label
@@ -1113,7 +1113,7 @@ Partial Class POSCash
     Friend WithEvents lblDateTime As System.Windows.Forms.Label
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents Label20 As System.Windows.Forms.Label
-    Friend WithEvents txtPayDiscont As AzimiLib.AccNumber
+    Friend WithEvents txtPayDiscont As FenletorLib.AccNumber
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents miEndShift As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents miSellList As System.Windows.Forms.ToolStripMenuItem
@@ -1127,7 +1127,7 @@ Partial Class POSCash
     Friend WithEvents cbCashNames As System.Windows.Forms.ComboBox
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
-    Friend WithEvents txtRefreshTime As AzimiLib.azNumericUpDown
+    Friend WithEvents txtRefreshTime As FenletorLib.azNumericUpDown
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents lblUser As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
@@ -1140,6 +1140,6 @@ Partial Class POSCash
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents lblDocNum As System.Windows.Forms.Label
-    Friend WithEvents NumDocNumber As AzimiLib.azNumericUpDown
+    Friend WithEvents NumDocNumber As FenletorLib.azNumericUpDown
     Friend WithEvents Label27 As System.Windows.Forms.Label
 End Class

@@ -1,4 +1,4 @@
-Imports AzimiLib
+Imports FenletorLib
 Imports AccWin.AccTools
 Imports POS.dsPOS
 Imports AccData

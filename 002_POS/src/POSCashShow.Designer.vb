@@ -26,7 +26,7 @@ Partial Class POSCashShow
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.pnlUp = New System.Windows.Forms.Panel()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.txtSearch = New AzimiLib.SearchBox()
+        Me.txtSearch = New FenletorLib.SearchBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lblFrom = New System.Windows.Forms.Label()
         Me.pnlDown = New System.Windows.Forms.Panel()
@@ -41,9 +41,9 @@ Partial Class POSCashShow
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.lblCounter = New System.Windows.Forms.Label()
-        Me.lblPayPOS = New AzimiLib.AccRialLabel()
-        Me.lblRemainder = New AzimiLib.AccRialLabel()
-        Me.lblTotal = New AzimiLib.AccRialLabel()
+        Me.lblPayPOS = New FenletorLib.AccRialLabel()
+        Me.lblRemainder = New FenletorLib.AccRialLabel()
+        Me.lblTotal = New FenletorLib.AccRialLabel()
         Me.DsPOSBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.dsoPOS = New dsPOS()
         Me.grdMain = New AccWin.AccTools.azDataGridViw()
@@ -427,7 +427,7 @@ Partial Class POSCashShow
     End Sub
     Friend WithEvents pnlUp As Panel
     Friend WithEvents Panel1 As Panel
-    Friend WithEvents txtSearch As AzimiLib.SearchBox
+    Friend WithEvents txtSearch As FenletorLib.SearchBox
     Friend WithEvents Label1 As Label
     Friend WithEvents lblFrom As Label
     Friend WithEvents pnlDown As Panel
@@ -443,9 +443,9 @@ Partial Class POSCashShow
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label
     Friend WithEvents Label4 As Label
-    Friend WithEvents lblPayPOS As AzimiLib.AccRialLabel
-    Friend WithEvents lblRemainder As AzimiLib.AccRialLabel
-    Friend WithEvents lblTotal As AzimiLib.AccRialLabel
+    Friend WithEvents lblPayPOS As FenletorLib.AccRialLabel
+    Friend WithEvents lblRemainder As FenletorLib.AccRialLabel
+    Friend WithEvents lblTotal As FenletorLib.AccRialLabel
     Friend WithEvents Label12 As Label
     Friend WithEvents lblCounter As Label
     Friend WithEvents Selected As DataGridViewCheckBoxColumn

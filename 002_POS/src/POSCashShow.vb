@@ -32,7 +32,7 @@ Public Class POSCashShow
                 Filter = " CashName = N'" & Replace(My.Settings.CashName, "'", "''") & "'"
             End If
             _POSData.FillCash(dsoPOS, Filter)
-            Dim MyDate As New AzimiLib.PersianDate
+            Dim MyDate As New FenletorLib.PersianDate
             For Each Row As dsPOS.POSCashRow In dsoPOS.POSCash
                 MyDate.GeorgianValue = Row.UpdateDate
                 Row.PerUpdateDate = MyDate.GetDateTime(True, False)
@@ -121,7 +121,7 @@ Public Class POSCashShow
     End Sub
 
     Private Sub btnShowDoc_Click(sender As Object, e As EventArgs) Handles btnShowDoc.Click
-        AzimiLib.AzMsgBox.ShowUnderConstruction()
+        FenletorLib.AzMsgBox.ShowUnderConstruction()
     End Sub
 
     Private Sub btnSelect_Click(sender As Object, e As EventArgs) Handles btnSelect.Click

@@ -1,5 +1,5 @@
 Imports System.Drawing.Printing
-Imports AzimiLib
+Imports FenletorLib
 Imports AccData
 Imports AccWin.AccTools
 Imports AccWinData

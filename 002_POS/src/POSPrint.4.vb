@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports AccWin.AccTools
 Imports AccWin.AccTools.SharedData
-Imports AzimiLib
+Imports FenletorLib
 
 Partial Public Class POSPrint
     Inherits AccWin.AccTools.BaseForm

@@ -1,5 +1,5 @@
 Imports AccWin.AccTools
-Imports AzimiLib
+Imports FenletorLib
 Imports AzimiTools
 Imports System.Windows.Forms
 Imports System.ComponentModel
@@ -173,7 +173,7 @@ Public Class POSPrintList
 
         Catch Ex As Exception
             ReportErrors(Ex)
-            AzimiLib.azExceptionShow.Show(Ex)
+            FenletorLib.azExceptionShow.Show(Ex)
         Finally
             daSmallLists.SelectCommand.CommandText = OldQuery
         End Try
@@ -1704,7 +1704,7 @@ Public Class POSPrintList
                     Paper.Height = Integer.Parse(Vals(18))
                 Catch ex As Exception
                     ReportErrors(ex)
-                    AzimiLib.azExceptionShow.Show(ex)
+                    FenletorLib.azExceptionShow.Show(ex)
                 End Try
             End With
         End Set
@@ -1732,7 +1732,7 @@ Public Class POSPrintList
                                         0)
             Catch ex As Exception
                 ReportErrors(ex)
-                AzimiLib.azExceptionShow.Show(ex)
+                FenletorLib.azExceptionShow.Show(ex)
             End Try
 
             If PM.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -1754,7 +1754,7 @@ Public Class POSPrintList
     ''' Resets the layout in memory only; the stored copy changes only on Save.
     ''' </summary>
     Private Sub miInitialState_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miInitialState.Click
-        If AzimiLib.AzMsgBox.Show("آيا مي‌خواهيد همه تغييرات شما در اين فرم از بين بروند؟" & vbCrLf & vbCrLf & _
+        If FenletorLib.AzMsgBox.Show("آيا مي‌خواهيد همه تغييرات شما در اين فرم از بين بروند؟" & vbCrLf & vbCrLf & _
                 "در صورت تاييد نماي ظاهري رسيد فروش به صورت اوليه درمي‌آيد" & vbCrLf, "دقت نماييد", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             LoadDefaults()
             SetPictureSize()

@@ -1,6 +1,6 @@
 Imports AccWin.AccTools.SharedData
 Imports AccWin.AccData
-Imports AccWin.FenletorLib
+Imports FenletorLib
 Imports AccWin.AccTools
 Imports AccWin.FenletorTools.DBFenletorDataSet
 Imports AccWin.FenletorTools.DBFenletorTableAdapters

@@ -4,7 +4,7 @@ Imports AccWin.AccData
 Imports Microsoft.VisualBasic.CompilerServices
 Imports AccWinData
 Imports FenletorTools
-Imports AccWin.FenletorLib
+Imports FenletorLib
 Imports System.Data.SqlClient
 Imports AccWinData.dsActions
 Imports AccWin.AccReports.AccReport

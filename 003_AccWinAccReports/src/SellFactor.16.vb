@@ -1,5 +1,5 @@
 Imports FenletorLib.Language
-Imports FenletorLib.msgBox
+Imports FenletorLib
 Imports AccWin.AccReports.Common
 Imports AccWin.AccTools
 Imports AccWinData

@@ -72,7 +72,7 @@ Partial Public Class SellFactor
                         ' replaces the text. Long.Parse throws if any of these fields is not
                         ' numeric.
                         If Destination.StartsWith("@ac") Then
-                            Dim res() = Azimilib.Language.ReversNumFromStandardText(Destination).Split(";")
+                            Dim res() = FenletorLib.Language.ReversNumFromStandardText(Destination).Split(";")
                             If res.Length >= 5 Then
                                 Dim dR = SharedData.FindAccListRow(Long.Parse(res(1)), Long.Parse(res(2)), Long.Parse(res(3)), Long.Parse(res(4)), True, False)
                                 If dR IsNot Nothing Then
@@ -102,7 +102,7 @@ Partial Public Class SellFactor
 
                                 Dim tmpDest As String = CType(IIf(reader.IsDBNull(3), String.Empty, reader(3)).trim(), String)
                                 If tmpDest.StartsWith("@ac") Then
-                                    Dim res() = Azimilib.Language.ReversNumFromStandardText(tmpDest).Split(";")
+                                    Dim res() = FenletorLib.Language.ReversNumFromStandardText(tmpDest).Split(";")
                                     If res.Length >= 5 Then
                                         Dim dR = SharedData.FindAccListRow(Long.Parse(res(1)), Long.Parse(res(2)), Long.Parse(res(3)), Long.Parse(res(4)), True, False)
                                         If dR IsNot Nothing Then
