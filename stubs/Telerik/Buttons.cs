@@ -32,6 +32,8 @@ namespace Telerik.WinControls.UI
     /// <summary>A button that stays pressed: a check box with the button look; ToggleState follows CheckState.</summary>
     public class RadToggleButton : CheckBox, ISupportInitialize
     {
+        private CheckState raisedState;
+
         public RadToggleButton()
         {
             Appearance = Appearance.Button;
@@ -50,8 +52,18 @@ namespace Telerik.WinControls.UI
 
         public bool IsChecked { get => Checked; set => Checked = value; }
 
+        // Whichever of Checked and CheckState is set (Mono's Checked raises only CheckedChanged),
+        // CheckStateChanged and ToggleStateChanged are raised once for each change of state.
+        protected override void OnCheckedChanged(EventArgs e)
+        {
+            base.OnCheckedChanged(e);
+            if (CheckState != raisedState) OnCheckStateChanged(EventArgs.Empty);
+        }
+
         protected override void OnCheckStateChanged(EventArgs e)
         {
+            if (CheckState == raisedState) return;
+            raisedState = CheckState;
             base.OnCheckStateChanged(e);
             ToggleStateChanged?.Invoke(this, new StateChangedEventArgs(ToggleState));
         }
