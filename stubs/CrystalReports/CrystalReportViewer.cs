@@ -43,6 +43,7 @@ namespace CrystalDecisions.Windows.Forms
             grid.RowHeadersVisible = false;
             grid.BackgroundColor = SystemColors.Window;
             grid.Click += (s, e) => OnClick(e);
+            grid.DataBindingComplete += (s, e) => CaptionHeaders();
 
             parametersLabel.Dock = DockStyle.Top;
             parametersLabel.AutoSize = false;
@@ -195,9 +196,21 @@ namespace CrystalDecisions.Windows.Forms
                 return;
             }
             titleLabel.Text = content.Title;
-            parametersLabel.Text = string.Join("    ", content.Parameters.Where(p => p.Value.Length > 0).Select(p => p.Key + ": " + p.Value));
+            parametersLabel.Text = string.Join("    ", content.ShownParameters().Select(p => p.Key + ": " + p.Value));
             FitParameters();
             grid.DataSource = content.Rows;
+        }
+
+        /// <summary>Column headers from the columns' captions.</summary>
+        private void CaptionHeaders()
+        {
+            var view = grid.DataSource as System.Data.DataView;
+            if (view == null) return;
+            foreach (DataGridViewColumn c in grid.Columns)
+            {
+                var column = view.Table.Columns[c.DataPropertyName];
+                if (column != null) c.HeaderText = column.Caption;
+            }
         }
 
         /// <summary>Makes the parameter label as tall as its wrapped text.</summary>

@@ -152,12 +152,17 @@ namespace CrystalDecisions
             return Columns.Select(c => string.IsNullOrEmpty(c.Caption) ? c.ColumnName : c.Caption).ToArray();
         }
 
+        /// <summary>The parameters given a text, but the one shown as the title.</summary>
+        public IEnumerable<KeyValuePair<string, string>> ShownParameters()
+        {
+            return Parameters.Where(p => p.Value.Length > 0 && !(p.Value == Title && string.Equals(p.Key, "Title", StringComparison.OrdinalIgnoreCase)));
+        }
+
         /// <summary>Title and parameter lines.</summary>
         private IEnumerable<string> HeadLines()
         {
             yield return Title;
-            foreach (var p in Parameters)
-                if (p.Value.Length > 0) yield return p.Key + ": " + p.Value;
+            foreach (var p in ShownParameters()) yield return p.Key + ": " + p.Value;
         }
 
         /// <summary>Writes the report to the file: CSV or tab separated rows, or the whole report as text.</summary>
@@ -234,12 +239,17 @@ namespace CrystalDecisions
                 doc.BeginPrint += (s, e) => { pager.Reset(); pageNumber = 1; };
                 doc.PrintPage += (s, e) =>
                 {
+                    // Laid out in points: Mono's printing places text in points whatever the
+                    // page unit, so lines and text agree only there.
+                    e.Graphics.PageUnit = GraphicsUnit.Point;
+                    var b = e.MarginBounds;
+                    var bounds = new RectangleF(b.X * 0.72f, b.Y * 0.72f, b.Width * 0.72f, b.Height * 0.72f);
                     while (pageNumber < fromPage && !pager.Done)
                     {
-                        pager.LayPage(e.Graphics, e.MarginBounds, pageNumber, false);
+                        pager.LayPage(e.Graphics, bounds, pageNumber, false);
                         pageNumber++;
                     }
-                    pager.LayPage(e.Graphics, e.MarginBounds, pageNumber, true);
+                    pager.LayPage(e.Graphics, bounds, pageNumber, true);
                     pageNumber++;
                     e.HasMorePages = !pager.Done && pageNumber <= toPage;
                 };
@@ -275,7 +285,7 @@ namespace CrystalDecisions
                 headDone = false;
             }
 
-            public void LayPage(Graphics g, Rectangle bounds, int pageNumber, bool draw)
+            public void LayPage(Graphics g, RectangleF bounds, int pageNumber, bool draw)
             {
                 using (var titleFont = new Font(FontFamily.GenericSansSerif, 12f, FontStyle.Bold))
                 using (var font = new Font(FontFamily.GenericSansSerif, 8f))
@@ -322,7 +332,7 @@ namespace CrystalDecisions
                 }
             }
 
-            private void DrawRow(Graphics g, string[] cells, Font font, StringFormat format, Rectangle bounds, float y, float lineHeight)
+            private void DrawRow(Graphics g, string[] cells, Font font, StringFormat format, RectangleF bounds, float y, float lineHeight)
             {
                 // The first column stands at the right.
                 float x = bounds.Right;
