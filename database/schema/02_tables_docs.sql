@@ -1,0 +1,203 @@
+-- Vouchers (اسناد حسابداری), their lines and attachments, users, notes, live-hen records.
+-- AccDocHeader.Flags: 0 = note (یادداشت), 1 = ordinary, 2 = opening (افتتاحیه), 3 = closing (اختتامیه).
+-- AccDocHeader.IsPermanent: 1 = made permanent (قطعی).
+-- Dates are datetime (Gregorian); Persian text comes from dbo.FARSI_DATE2.
+
+CREATE TABLE dbo.AccDocHeader (
+    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Number       int           NOT NULL DEFAULT (0),
+    UserNumber   int           NOT NULL DEFAULT (0),
+    DocDate      datetime      NOT NULL DEFAULT (GETDATE()),
+    DocValue     decimal(18,2) NOT NULL DEFAULT (0),
+    Description  nvarchar(1000) NULL,
+    Flags        int           NOT NULL DEFAULT (1),
+    IsPermanent  bit           NOT NULL DEFAULT (0),
+    UpdateDate   datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater      int           NOT NULL DEFAULT (0),
+    DocDatePer   nvarchar(10)  NULL
+)
+GO
+
+-- Voucher lines. The account is the four IDs (TotalID, ControlID, DetailID1, DetailID2; 0 = none).
+-- RelationID groups the lines written together for one operation; RelationTable/RelationTableID
+-- name the row that produced them (1, 2, 21 sales order trucks; 9 warehouse line; 12, 13 invoice
+-- line; ...). FormData holds the cash / Paya transfer record ("Cash<type>;field;field;...").
+CREATE TABLE dbo.AccDocItem (
+    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    HeaderID         int           NOT NULL DEFAULT (0),
+    TotalID          int           NOT NULL DEFAULT (0),
+    ControlID        int           NOT NULL DEFAULT (0),
+    DetailID1        int           NOT NULL DEFAULT (0),
+    DetailID2        int           NOT NULL DEFAULT (0),
+    Credit           decimal(18,2) NOT NULL DEFAULT (0),
+    Debit            decimal(18,2) NOT NULL DEFAULT (0),
+    Description      nvarchar(1000) NULL,
+    ShowOrder        int           NOT NULL DEFAULT (0),
+    RelationID       int           NOT NULL DEFAULT (0),
+    UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater          int           NOT NULL DEFAULT (0),
+    RelationTable    int           NOT NULL DEFAULT (0),
+    RelationTableID  int           NOT NULL DEFAULT (0),
+    Confirmed        bigint        NOT NULL DEFAULT (0),
+    DocItemRelationID int          NOT NULL DEFAULT (0),
+    FormData         nvarchar(1000) NOT NULL DEFAULT (''),
+    CostCenter       int           NOT NULL DEFAULT (0),
+    Project          int           NOT NULL DEFAULT (0)
+)
+GO
+
+CREATE TABLE dbo.AccDocAttach (
+    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DocHeaderID  int            NOT NULL DEFAULT (0),
+    FileName     nvarchar(500)  NULL,
+    Description  nvarchar(500)  NULL,
+    Data         varbinary(max) NULL,
+    UpdateDate   datetime       NOT NULL DEFAULT (GETDATE()),
+    Updater      int            NOT NULL DEFAULT (0)
+)
+GO
+
+-- What a voucher line pays for (a warehouse receipt, an invoice, ...).
+CREATE TABLE dbo.AccPaiedFor (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DocItemID   int           NOT NULL DEFAULT (0),
+    ForType     int           NOT NULL DEFAULT (0),
+    ForID       int           NOT NULL DEFAULT (0),
+    Value       decimal(18,2) NOT NULL DEFAULT (0),
+    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater     int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Sales and purchase form 1: goods quantities written beside a voucher line.
+CREATE TABLE dbo.AccSelAndBuyForm1 (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TotalID     int           NOT NULL DEFAULT (0),
+    ControlID   int           NOT NULL DEFAULT (0),
+    DetailID1   int           NOT NULL DEFAULT (0),
+    DetailID2   int           NOT NULL DEFAULT (0),
+    Value       decimal(18,3) NOT NULL DEFAULT (0),
+    Unit        int           NOT NULL DEFAULT (0),
+    Price       decimal(18,2) NOT NULL DEFAULT (0),
+    TimeType    smallint      NOT NULL DEFAULT (0),
+    [Time]      int           NOT NULL DEFAULT (0),
+    TruckNo     nvarchar(50)  NULL,
+    Address     nvarchar(500) NULL,
+    Description nvarchar(500) NULL,
+    IsAdvanced  bit           NOT NULL DEFAULT (0),
+    DocItemID   int           NOT NULL DEFAULT (0),
+    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater     int           NOT NULL DEFAULT (0),
+    FactorNo    int           NOT NULL DEFAULT (0),
+    WarehouseNo int           NOT NULL DEFAULT (0),
+    Value2      decimal(18,3) NOT NULL DEFAULT (0),
+    Unit2       int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Users. Password holds the stored password text the program writes (SecChangedPass).
+CREATE TABLE dbo.SecUser (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserName    nvarchar(50)  NOT NULL DEFAULT (''),
+    Name        nvarchar(100) NOT NULL DEFAULT (''),
+    Title       nvarchar(100) NOT NULL DEFAULT (''),
+    Password    nvarchar(200) NULL,
+    Access      nvarchar(max) NULL,
+    Status      int           NOT NULL DEFAULT (0),
+    IsAdmin     bit           NOT NULL DEFAULT (0),
+    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater     int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Program log (SecLog.SaveLog).
+CREATE TABLE dbo.SecLog (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID      int            NOT NULL DEFAULT (0),
+    LogDate     datetime       NOT NULL DEFAULT (GETDATE()),
+    Computer    nvarchar(100)  NULL,
+    Description nvarchar(max)  NULL
+)
+GO
+
+-- Calendar notes of the users (azCalendar, azCalendarNote).
+CREATE TABLE dbo.UserNotes (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID      int            NOT NULL DEFAULT (0),
+    NoteDate    datetime       NOT NULL DEFAULT (GETDATE()),
+    Subject     nvarchar(200)  NULL,
+    Description nvarchar(max)  NULL,
+    Status      int            NOT NULL DEFAULT (0),
+    InsertDate  datetime       NOT NULL DEFAULT (GETDATE()),
+    Inserter    int            NOT NULL DEFAULT (0)
+)
+GO
+
+-- Live-hen records (مرغ زنده): an order with its buyer, seller and truck.
+CREATE TABLE dbo.Chicken (
+    ID                int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Number            int           NOT NULL DEFAULT (0),
+    OrderDate         datetime      NOT NULL DEFAULT (GETDATE()),
+    OrderTotalID      int           NOT NULL DEFAULT (0),
+    OrderControlID    int           NOT NULL DEFAULT (0),
+    OrderDetailID1    int           NOT NULL DEFAULT (0),
+    OrderDetailID2    int           NOT NULL DEFAULT (0),
+    SellerTotalID     int           NOT NULL DEFAULT (0),
+    SellerControlID   int           NOT NULL DEFAULT (0),
+    SellerDetailID1   int           NOT NULL DEFAULT (0),
+    SellerDetailID2   int           NOT NULL DEFAULT (0),
+    BuyerTotalID      int           NOT NULL DEFAULT (0),
+    BuyerControlID    int           NOT NULL DEFAULT (0),
+    BuyerDetailID1    int           NOT NULL DEFAULT (0),
+    BuyerDetailID2    int           NOT NULL DEFAULT (0),
+    TruckTotalID      int           NOT NULL DEFAULT (0),
+    TruckControlID    int           NOT NULL DEFAULT (0),
+    TruckDetailID1    int           NOT NULL DEFAULT (0),
+    TruckDetailID2    int           NOT NULL DEFAULT (0),
+    Request           decimal(18,3) NOT NULL DEFAULT (0),
+    Box               int           NOT NULL DEFAULT (0),
+    EachBox           decimal(18,3) NOT NULL DEFAULT (0),
+    Zayeat            decimal(18,3) NULL DEFAULT (0),
+    SellPrice         decimal(18,2) NOT NULL DEFAULT (0),
+    BuyPrice          decimal(18,2) NOT NULL DEFAULT (0),
+    SellType          smallint      NOT NULL DEFAULT (0),
+    BuyType           smallint      NOT NULL DEFAULT (0),
+    SellDays          int           NOT NULL DEFAULT (0),
+    BuyDays           int           NOT NULL DEFAULT (0),
+    SellPayTime       datetime      NULL,
+    BuyPayTime        datetime      NULL,
+    TruckNo           nvarchar(50)  NULL,
+    TruckDate         datetime      NULL,
+    Morghdari         nvarchar(200) NULL,
+    MelliCode         nvarchar(20)  NULL,
+    Address           nvarchar(500) NULL,
+    Destination       nvarchar(200) NULL,
+    City              nvarchar(100) NULL,
+    Description       nvarchar(1000) NULL,
+    ControlA          bit           NOT NULL DEFAULT (0),
+    ControlB          bit           NOT NULL DEFAULT (0),
+    ControlC          bit           NOT NULL DEFAULT (0),
+    ControlD          bit           NOT NULL DEFAULT (0),
+    Flags             int           NULL DEFAULT (0),
+    PrintCount        int           NOT NULL DEFAULT (0),
+    ReportDate        datetime      NULL,
+    SendDate          datetime      NULL,
+    CancelDate        datetime      NULL,
+    DocHeaderID       int           NOT NULL DEFAULT (0),
+    DocItemID         int           NOT NULL DEFAULT (0),
+    DocItemRelationID int           NOT NULL DEFAULT (0),
+    InsertDate        datetime      NOT NULL DEFAULT (GETDATE()),
+    Inserter          int           NOT NULL DEFAULT (0),
+    UpdateDate        datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater           int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Helper table of CreateBreifByDateNumbers: each voucher's number and date mapped to the
+-- first number and date of its run of @DAYS days (brief-by-date ledgers).
+CREATE TABLE dbo.TempBreifByDate (
+    HeaderID    int      NOT NULL PRIMARY KEY,
+    TempNumber  int      NOT NULL DEFAULT (0),
+    TempDate    datetime NULL
+)
+GO

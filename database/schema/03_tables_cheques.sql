@@ -1,0 +1,200 @@
+-- Cheques. Status (AccTypes.ChequeStatus): 0 = not cashed (وصول نشده), 1 = cashed (وصول شده),
+-- 2 = returned to the customer, 3 = bounced by the bank, 4 = counted as not cashed, others as the
+-- program defines them. Debit* is the account the cheque was booked to (cheques in hand, bank),
+-- Credit* the party's account. DocItemID is the voucher line that recorded the cheque, CashDocItemID
+-- the one that cashed it, ReturnDocItemID the one that returned it.
+
+-- Received cheques.
+CREATE TABLE dbo.AccChequeIn (
+    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Number               int           NOT NULL DEFAULT (0),
+    ChequeNo             nvarchar(50)  NOT NULL DEFAULT (''),
+    ChequeDate           datetime      NOT NULL DEFAULT (GETDATE()),
+    ChequeValue          decimal(18,2) NOT NULL DEFAULT (0),
+    BankName             nvarchar(100) NULL,
+    BankBranch           nvarchar(100) NULL,
+    AccountNo            nvarchar(50)  NULL,
+    SerialNo             nvarchar(50)  NULL,
+    Description          nvarchar(1000) NULL,
+    Status               int           NOT NULL DEFAULT (0),
+    DebitTotalID         int           NOT NULL DEFAULT (0),
+    DebitControlID       int           NOT NULL DEFAULT (0),
+    DebitDetailID1       int           NOT NULL DEFAULT (0),
+    DebitDetailID2       int           NOT NULL DEFAULT (0),
+    CreditTotalID        int           NOT NULL DEFAULT (0),
+    CreditControlID      int           NOT NULL DEFAULT (0),
+    CreditDetailID1      int           NOT NULL DEFAULT (0),
+    CreditDetailID2      int           NOT NULL DEFAULT (0),
+    DocItemID            int           NOT NULL DEFAULT (0),
+    DocItemRelationID    int           NOT NULL DEFAULT (0),
+    CashDocItemID        int           NOT NULL DEFAULT (0),
+    CashItemRelationID   int           NOT NULL DEFAULT (0),
+    CashDate             datetime      NULL,
+    ReturnDocItemID      int           NOT NULL DEFAULT (0),
+    ReturnItemRelationID int           NOT NULL DEFAULT (0),
+    ReturnDate           datetime      NULL,
+    ForType              int           NOT NULL DEFAULT (0),
+    ForID                int           NOT NULL DEFAULT (0),
+    CostCenter           int           NOT NULL DEFAULT (0),
+    Project              int           NOT NULL DEFAULT (0),
+    UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater              int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- The accounts a received cheque is credited to (one cheque may settle several persons).
+CREATE TABLE dbo.AccChequeInCredit (
+    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeInID   int           NOT NULL DEFAULT (0),
+    TotalID      int           NOT NULL DEFAULT (0),
+    ControlID    int           NOT NULL DEFAULT (0),
+    DetailID1    int           NOT NULL DEFAULT (0),
+    DetailID2    int           NOT NULL DEFAULT (0),
+    ChequeValue  decimal(18,2) NOT NULL DEFAULT (0),
+    Description  nvarchar(500) NULL,
+    CostCenter   int           NOT NULL DEFAULT (0),
+    Project      int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- The owners (signers) of a received cheque.
+CREATE TABLE dbo.AccChequeInOwner (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeInID  int           NOT NULL DEFAULT (0),
+    OwnerName   nvarchar(200) NULL,
+    MelliCode   nvarchar(20)  NULL,
+    AccountNo   nvarchar(50)  NULL,
+    Tel         nvarchar(50)  NULL,
+    Description nvarchar(500) NULL
+)
+GO
+
+-- Cheque books of the bank accounts (numbers NoFrom..NoTo).
+CREATE TABLE dbo.AccChequeInfo (
+    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TotalID     int           NOT NULL DEFAULT (0),
+    ControlID   int           NOT NULL DEFAULT (0),
+    DetailID1   int           NOT NULL DEFAULT (0),
+    DetailID2   int           NOT NULL DEFAULT (0),
+    Title       nvarchar(200) NULL,
+    Serial      nvarchar(50)  NULL,
+    NoFrom      bigint        NOT NULL DEFAULT (0),
+    NoTo        bigint        NOT NULL DEFAULT (0),
+    Status      int           NOT NULL DEFAULT (0),
+    ForeColor   int           NOT NULL DEFAULT (0),
+    Description nvarchar(500) NULL,
+    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater     int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Issued cheques: the payment (one voucher line) ...
+CREATE TABLE dbo.AccChequeOut (
+    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Number               int           NOT NULL DEFAULT (0),
+    Description          nvarchar(1000) NULL,
+    CreditTotalID        int           NOT NULL DEFAULT (0),
+    CreditControlID      int           NOT NULL DEFAULT (0),
+    CreditDetailID1      int           NOT NULL DEFAULT (0),
+    CreditDetailID2      int           NOT NULL DEFAULT (0),
+    DocItemID            int           NULL DEFAULT (0),
+    DocItemRelationID    int           NOT NULL DEFAULT (0),
+    CashDocItemID        int           NULL DEFAULT (0),
+    ReturnDocItemID      int           NULL DEFAULT (0),
+    UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater              int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- ... its cheques (from a cheque book) ...
+CREATE TABLE dbo.AccChequeOutItemInfo (
+    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeOutID          int           NOT NULL DEFAULT (0),
+    ChequeInfoID         int           NOT NULL DEFAULT (0),
+    ChequeNo             bigint        NOT NULL DEFAULT (0),
+    ChequeDate           datetime      NOT NULL DEFAULT (GETDATE()),
+    ChequeValue          decimal(18,2) NOT NULL DEFAULT (0),
+    Status               int           NOT NULL DEFAULT (0),
+    Description          nvarchar(1000) NULL,
+    CashDocItemID        int           NULL DEFAULT (0),
+    CashItemRelationID   int           NOT NULL DEFAULT (0),
+    CashDate             datetime      NULL,
+    ReturnDocItemID      int           NULL DEFAULT (0),
+    ReturnItemRelationID int           NOT NULL DEFAULT (0),
+    ForType              int           NOT NULL DEFAULT (0),
+    ForID                int           NOT NULL DEFAULT (0),
+    Flags                int           NOT NULL DEFAULT (0),
+    UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater              int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- ... and the accounts it is debited to.
+CREATE TABLE dbo.AccChequeOutDebit (
+    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeOutID  int           NOT NULL DEFAULT (0),
+    TotalID      int           NOT NULL DEFAULT (0),
+    ControlID    int           NOT NULL DEFAULT (0),
+    DetailID1    int           NOT NULL DEFAULT (0),
+    DetailID2    int           NOT NULL DEFAULT (0),
+    ChequeValue  decimal(18,2) NOT NULL DEFAULT (0),
+    Description  nvarchar(500) NULL,
+    CostCenter   int           NOT NULL DEFAULT (0),
+    Project      int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Cheques written in a voucher line without the cheque forms (چک آزاد).
+-- CashDocItemID: 1 = a received cheque, 0 = an issued one (ViewChequeFreeReport filters on it).
+CREATE TABLE dbo.AccChequeFree (
+    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeNo         bigint        NOT NULL DEFAULT (0),
+    ChequeDate       datetime      NOT NULL DEFAULT (GETDATE()),
+    ChequeValue      decimal(18,2) NOT NULL DEFAULT (0),
+    BankName         nvarchar(100) NULL,
+    Description      nvarchar(1000) NULL,
+    Status           int           NOT NULL DEFAULT (0),
+    DocItemID        int           NOT NULL DEFAULT (0),
+    CashDocItemID    int           NOT NULL DEFAULT (0),
+    DebitTotalID     int           NOT NULL DEFAULT (0),
+    DebitControlID   int           NOT NULL DEFAULT (0),
+    DebitDetailID1   int           NOT NULL DEFAULT (0),
+    DebitDetailID2   int           NOT NULL DEFAULT (0),
+    CreditTotalID    int           NOT NULL DEFAULT (0),
+    CreditControlID  int           NOT NULL DEFAULT (0),
+    CreditDetailID1  int           NOT NULL DEFAULT (0),
+    CreditDetailID2  int           NOT NULL DEFAULT (0),
+    UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater          int           NOT NULL DEFAULT (0)
+)
+GO
+
+-- Bank deposit slips of received cheques (رسید بانک).
+CREATE TABLE dbo.AccChequeReceipt (
+    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Numbr            int           NOT NULL DEFAULT (0),
+    ChequeDate       datetime      NOT NULL DEFAULT (GETDATE()),
+    Description      nvarchar(1000) NULL,
+    Status           int           NOT NULL DEFAULT (0),
+    BankTotalID      int           NOT NULL DEFAULT (0),
+    BankControlID    int           NOT NULL DEFAULT (0),
+    BankDetailID1    int           NOT NULL DEFAULT (0),
+    BankDetailID2    int           NOT NULL DEFAULT (0),
+    DocItemID        int           NOT NULL DEFAULT (0),
+    CashDocItemID    int           NOT NULL DEFAULT (0),
+    UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
+    Updater          int           NOT NULL DEFAULT (0)
+)
+GO
+
+CREATE TABLE dbo.AccChequeReceiptItem (
+    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeReceiptID  int           NOT NULL DEFAULT (0),
+    ChequeInID       int           NOT NULL DEFAULT (0),
+    ChequeNo         nvarchar(50)  NULL,
+    ChequeDate       datetime      NULL,
+    ChequeValue      decimal(18,2) NOT NULL DEFAULT (0),
+    BankName         nvarchar(100) NULL,
+    Description      nvarchar(500) NULL
+)
+GO
