@@ -1,0 +1,654 @@
+// Stands in for SQL Server's statement execution: each T-SQL statement kind, run on PostgreSQL or here.
+using System.Text;
+using Microsoft.SqlServer.TransactSql.ScriptDom;
+using Npgsql;
+
+namespace SqlServerStandIn;
+
+public sealed partial class Session
+{
+    static string Src(TSqlFragment f)
+    {
+        var sb = new StringBuilder();
+        for (int i = f.FirstTokenIndex; i <= f.LastTokenIndex; i++) sb.Append(f.ScriptTokenStream[i].Text);
+        return sb.ToString();
+    }
+
+    void Run(TSqlStatement st, Frame f)
+    {
+        switch (st)
+        {
+            case BeginEndBlockStatement b:
+                foreach (var s in b.StatementList.Statements) Run(s, f);
+                break;
+            case IfStatement i:
+                if (Test(i.Predicate, f)) Run(i.ThenStatement, f);
+                else if (i.ElseStatement != null) Run(i.ElseStatement, f);
+                break;
+            case WhileStatement wh:
+                for (int guard = 0; Test(wh.Predicate, f); guard++)
+                {
+                    if (guard > 1_000_000) throw new SqlError(50000, "WHILE loop runs too long");
+                    try { Run(wh.Statement, f); }
+                    catch (BreakSignal) { break; }
+                    catch (ContinueSignal) { }
+                }
+                break;
+            case BreakStatement: throw new BreakSignal();
+            case ContinueStatement: throw new ContinueSignal();
+            case ReturnStatement r:
+                throw new ReturnSignal(r.Expression == null ? 0 : Convert.ToInt32(Eval(r.Expression, f) ?? 0));
+            case DeclareVariableStatement d:
+                foreach (var e in d.Declarations)
+                {
+                    var v = f.Vars[e.VariableName.Value] = NewVar(e.VariableName.Value, e.DataType);
+                    if (e.Value != null) Assign(v, Eval(e.Value, f));
+                }
+                break;
+            case DeclareTableVariableStatement dt:
+                {
+                    var name = Translator.Q(dt.Body.VariableName.Value);
+                    Exec($"drop table if exists pg_temp.{name}");
+                    Exec($"create temp table {name} ({Columns(dt.Body.Definition, dt, f)})");
+                    f.Temps.Add(name);
+                    break;
+                }
+            case SetVariableStatement sv:
+                {
+                    if (!f.Vars.TryGetValue(sv.Variable.Name, out var v)) throw new SqlError(137, $"Must declare the scalar variable \"{sv.Variable.Name}\".", 15);
+                    var val = Eval(sv.Expression, f);
+                    if (sv.AssignmentKind != AssignmentKind.Equals)
+                    {
+                        var (tr, ps) = Tr(sv.Expression, f);
+                        var op = sv.AssignmentKind switch { AssignmentKind.AddEquals => "+", AssignmentKind.SubtractEquals => "-", AssignmentKind.MultiplyEquals => "*", AssignmentKind.DivideEquals => "/", _ => "+" };
+                        ps.Add(Bind(v));
+                        val = Rows($"SELECT ${ps.Count}::{(v.Pg.StartsWith("public.") ? "int4" : v.Pg)} {op} ({tr.Emit(sv.Expression)})", ps, out _)[0][0];
+                    }
+                    Assign(v, val);
+                    break;
+                }
+            case SelectStatement s:
+                Select(s, f);
+                break;
+            case InsertStatement ins:
+                if (fmtOnly) break;
+                Insert(ins, f);
+                break;
+            case UpdateStatement up:
+                if (fmtOnly) break;
+                Update(up.UpdateSpecification, f);
+                break;
+            case DeleteStatement del:
+                if (fmtOnly) break;
+                Delete(del.DeleteSpecification, f);
+                break;
+            case ExecuteStatement ex:
+                if (fmtOnly) break;
+                Execute(ex.ExecuteSpecification, f);
+                break;
+            case BeginTransactionStatement: BeginTran(); break;
+            case CommitTransactionStatement: CommitTran(false); break;
+            case RollbackTransactionStatement rb:
+                if (rb.Name != null && tranCount > 0 && rb.Name.Value != null && !rb.Name.Value.StartsWith('@') && savepoints.Contains(rb.Name.Value))
+                    Exec($"rollback to savepoint {Translator.Q(rb.Name.Value)}");
+                else RollbackTran();
+                break;
+            case SaveTransactionStatement sav:
+                if (tranCount > 0) { Exec($"savepoint {Translator.Q(sav.Name.Value)}"); savepoints.Add(sav.Name.Value); }
+                break;
+            case TryCatchStatement tc:
+                {
+                    bool sp = tranCount > 0;
+                    if (sp) Exec("savepoint tds_try");
+                    try
+                    {
+                        foreach (var s2 in tc.TryStatements.Statements) Run(s2, f);
+                    }
+                    catch (SqlError e)
+                    {
+                        if (sp) Exec("rollback to savepoint tds_try");
+                        LastErrorNumber = e.Number; LastErrorMessage = e.Message;
+                        foreach (var s2 in tc.CatchStatements.Statements) Run(s2, f);
+                    }
+                    break;
+                }
+            case RaiseErrorStatement re:
+                {
+                    var msg = TdsWriter.ToText(Eval(re.FirstParameter, f) ?? "");
+                    var args = re.OptionalParameters.Select(p => Eval(p, f)).ToArray();
+                    int k = 0;
+                    msg = System.Text.RegularExpressions.Regex.Replace(msg, "%[-+ 0#]*[0-9]*[dsiuoxX]", m => k < args.Length ? TdsWriter.ToText(args[k++] ?? "(null)") : m.Value);
+                    int sev = Convert.ToInt32(Eval(re.SecondParameter, f) ?? 16);
+                    if (sev > 10) throw new SqlError(50000, msg, (byte)sev, (byte)Convert.ToInt32(Eval(re.ThirdParameter, f) ?? 1));
+                    w.Message(false, 50000, 1, 0, msg);
+                    break;
+                }
+            case ThrowStatement th:
+                if (th.ErrorNumber == null) throw new SqlError(LastErrorNumber, LastErrorMessage ?? "");
+                throw new SqlError(Convert.ToInt32(Eval(th.ErrorNumber, f)), TdsWriter.ToText(Eval(th.Message, f)), 16, (byte)Convert.ToInt32(Eval(th.State, f) ?? 1));
+            case PrintStatement pr:
+                w.Message(false, 0, 1, 0, TdsWriter.ToText(Eval(pr.Expression, f) ?? ""));
+                break;
+            case PredicateSetStatement ps:
+                if (ps.Options.HasFlag(SetOptions.NoCount)) noCount = ps.IsOn;
+                if (ps.Options.HasFlag(SetOptions.FmtOnly)) fmtOnly = ps.IsOn;
+                break;
+            case SetIdentityInsertStatement ii:
+                if (!ii.IsOn) SyncIdentity(Translator.Q(ii.Table.BaseIdentifier.Value));
+                break;
+            case UseStatement u:
+                {
+                    var old = Database;
+                    Use(u.DatabaseName.Value);
+                    w.EnvChange(1, Database, old);
+                    break;
+                }
+            case CreateDatabaseStatement cd:
+                {
+                    var name = cd.DatabaseName.Value;
+                    if (Exists(name)) throw new SqlError(1801, $"Database '{name}' already exists. Choose a different database name.");
+                    Exec($"create schema {Translator.Q(name)}");
+                    Exec("insert into public.tds_databases values ($1, $2)", P(name), P(name.ToLowerInvariant()));
+                    break;
+                }
+            case DropDatabaseStatement dd:
+                foreach (var db in dd.Databases)
+                {
+                    Exec($"drop schema if exists {Translator.Q(db.Value)} cascade");
+                    Exec("delete from public.tds_databases where lower(name) = lower($1)", P(db.Value));
+                    Exec("delete from public.tds_procs where schema = lower($1)", P(db.Value));
+                }
+                break;
+            case CreateTableStatement ct:
+                CreateTable(ct, f);
+                break;
+            case AlterTableAddTableElementStatement at:
+                {
+                    var (tr, _) = Tr(at, f);
+                    var table = tr.Name(at.SchemaObjectName);
+                    foreach (var c in at.Definition.ColumnDefinitions)
+                        Exec($"alter table {table} add column {Column(c, tr)}");
+                    Remember(at.Definition.ColumnDefinitions.Select(c => c.ColumnIdentifier.Value));
+                    break;
+                }
+            case ViewStatementBody v:
+                {
+                    var (tr, ps) = Tr(v, f);
+                    var name = tr.Name(v.SchemaObjectName);
+                    var cols = v.Columns.Count > 0 ? "(" + string.Join(", ", v.Columns.Select(c => Translator.Q(c.Value))) + ")" : "";
+                    Exec($"drop view if exists {name} cascade");
+                    Exec($"create view {name}{cols} as {tr.Emit(v.SelectStatement)}");
+                    Remember(new[] { v.SchemaObjectName.BaseIdentifier.Value }.Concat(v.Columns.Select(c => c.Value)).Concat(tr.Names.Values));
+                    break;
+                }
+            case ProcedureStatementBody p when p is CreateProcedureStatement or AlterProcedureStatement or CreateOrAlterProcedureStatement:
+                {
+                    var pr = ((dynamic)p).ProcedureReference.Name as SchemaObjectName;
+                    var schema = pr.DatabaseIdentifier?.Value ?? Database;
+                    Exec("insert into public.tds_procs values (lower($1), lower($2), $3) on conflict (schema, name) do update set body = excluded.body",
+                        P(schema), P(pr.BaseIdentifier.Value), P(Src(p)));
+                    break;
+                }
+            case FunctionStatementBody fn:
+                CreateFunction(fn, f);
+                break;
+            case DropObjectsStatement drop:
+                foreach (var o in drop.Objects)
+                {
+                    var (tr, _) = Tr(o, f);
+                    var name = tr.Name(o);
+                    if (drop is DropProcedureStatement)
+                        Exec("delete from public.tds_procs where schema = lower($1) and name = lower($2)", P(o.DatabaseIdentifier?.Value ?? Database), P(o.BaseIdentifier.Value));
+                    else if (drop is DropFunctionStatement)
+                        Exec($"drop function if exists {name} cascade");
+                    else if (drop is DropViewStatement)
+                        Exec($"drop view {(drop.IsIfExists ? "if exists " : "")}{name} cascade");
+                    else if (drop is DropTableStatement)
+                    {
+                        if (!drop.IsIfExists && Scalar("select to_regclass($1)::text", P(name)) == null)
+                            throw new SqlError(3701, $"Cannot drop the table '{o.BaseIdentifier.Value}', because it does not exist or you do not have permission.");
+                        Exec($"drop table if exists {name} cascade");
+                    }
+                }
+                break;
+            case TruncateTableStatement tt:
+                {
+                    var (tr, _) = Tr(tt, f);
+                    Exec($"truncate table {tr.Name(tt.TableName)} restart identity");
+                    break;
+                }
+            case DeclareCursorStatement dc:
+                {
+                    var (tr, ps) = Tr(dc.CursorDefinition.Select, f);
+                    f.Cursors[dc.Name.Value] = (tr.Emit(dc.CursorDefinition.Select), null, 0, ps);
+                    break;
+                }
+            case OpenCursorStatement oc:
+                {
+                    var c = f.Cursors[oc.Cursor.Name.Value];
+                    f.Cursors[oc.Cursor.Name.Value] = (c.sql, Rows(c.sql, c.ps.Select(p => p.Clone()).ToList(), out _), 0, c.ps);
+                    break;
+                }
+            case FetchCursorStatement fc:
+                {
+                    var c = f.Cursors[fc.Cursor.Name.Value];
+                    if (c.rows != null && c.pos < c.rows.Count)
+                    {
+                        var row = c.rows[c.pos];
+                        for (int i = 0; i < fc.IntoVariables.Count && i < row.Length; i++) Assign(f.Vars[fc.IntoVariables[i].Name], row[i]);
+                        f.Cursors[fc.Cursor.Name.Value] = (c.sql, c.rows, c.pos + 1, c.ps);
+                        fetchStatus = 0;
+                    }
+                    else fetchStatus = -1;
+                    break;
+                }
+            case CloseCursorStatement: break;
+            case DeallocateCursorStatement dc2: f.Cursors.Remove(dc2.Cursor.Name.Value); break;
+            case CreateIndexStatement:
+            case SetCommandStatement:
+            case SetTransactionIsolationLevelStatement:
+            case SetRowCountStatement:
+            case SetTextSizeStatement:
+            case AlterTableConstraintModificationStatement:
+            case AlterTableStatement:
+            case CreateStatisticsStatement:
+            case UpdateStatisticsStatement:
+            case GrantStatement:
+            case DenyStatement:
+            case RevokeStatement:
+            case SetOnOffStatement:
+                break;
+            default:
+                {
+                    var (tr, ps) = Tr(st, f);
+                    Query(tr.Emit(st), ps, f, 0, tr);
+                    break;
+                }
+        }
+    }
+
+    readonly HashSet<string> savepoints = new(StringComparer.OrdinalIgnoreCase);
+
+    void Remember(IEnumerable<string> ids)
+    {
+        foreach (var id in ids)
+        {
+            if (string.IsNullOrEmpty(id) || id == id.ToLowerInvariant()) continue;
+            if (names.TryGetValue(id, out var old) && old == id) continue;
+            names[id] = id;
+            Exec("insert into public.tds_names values (lower($1), $1) on conflict (lname) do update set name = excluded.name", P(id));
+        }
+    }
+
+    void SyncIdentity(string table)
+    {
+        using var cmd = new NpgsqlCommand(@"select a.attname from pg_attribute a where a.attrelid = to_regclass($1) and a.attidentity <> ''", Pg);
+        cmd.Parameters.Add(P(table));
+        var col = cmd.ExecuteScalar() as string;
+        if (col != null)
+            Exec($"select setval(pg_get_serial_sequence($1, $2), coalesce((select max({Translator.Q(col)}) from {table}), 0) + 1, false)", P(table), P(col));
+    }
+
+    /// <summary>Sets every identity sequence of the current database past the largest value its table holds.</summary>
+    public void SyncAllIdentities()
+    {
+        var tables = new List<string>();
+        using (var cmd = new NpgsqlCommand("select distinct c.relname from pg_attribute a join pg_class c on c.oid = a.attrelid join pg_namespace n on n.oid = c.relnamespace where n.nspname = lower($1) and a.attidentity <> ''", Pg))
+        {
+            cmd.Parameters.Add(P(Database));
+            using var r = cmd.ExecuteReader();
+            while (r.Read()) tables.Add(r.GetString(0));
+        }
+        foreach (var t in tables) SyncIdentity(Translator.Q(Database) + "." + Translator.Q(t));
+    }
+
+    string Column(ColumnDefinition c, Translator tr)
+    {
+        var sb = new StringBuilder(Translator.Q(c.ColumnIdentifier.Value));
+        if (c.ComputedColumnExpression != null)
+            return sb.Append(" text generated always as ((").Append(tr.Emit(c.ComputedColumnExpression)).Append(")::text) stored").ToString();
+        sb.Append(' ').Append(Translator.PgType(c.DataType));
+        if (c.IdentityOptions != null) sb.Append(" generated by default as identity");
+        if (c.DefaultConstraint != null) sb.Append(" default ").Append(tr.Emit(c.DefaultConstraint.Expression));
+        foreach (var k in c.Constraints)
+        {
+            if (k is NullableConstraintDefinition n && !n.Nullable) sb.Append(" not null");
+            if (k is UniqueConstraintDefinition u) sb.Append(u.IsPrimaryKey ? " primary key" : " unique");
+        }
+        return sb.ToString();
+    }
+
+    string Columns(TableDefinition d, TSqlFragment root, Frame f)
+    {
+        var (tr, _) = Tr(root, f);
+        var parts = d.ColumnDefinitions.Select(c => Column(c, tr)).ToList();
+        foreach (var k in d.TableConstraints)
+            if (k is UniqueConstraintDefinition u)
+                parts.Add((u.IsPrimaryKey ? "primary key (" : "unique (") + string.Join(", ", u.Columns.Select(c => Translator.Q(c.Column.MultiPartIdentifier.Identifiers[^1].Value))) + ")");
+        return string.Join(", ", parts);
+    }
+
+    void CreateTable(CreateTableStatement ct, Frame f)
+    {
+        var (tr, _) = Tr(ct, f);
+        var temp = ct.SchemaObjectName.BaseIdentifier.Value.StartsWith('#');
+        var name = tr.Name(ct.SchemaObjectName);
+        if (!temp && Scalar("select to_regclass($1)::text", P(name)) != null)
+            throw new SqlError(2714, $"There is already an object named '{ct.SchemaObjectName.BaseIdentifier.Value}' in the database.");
+        Exec($"create {(temp ? "temp " : "")}table {name} ({Columns(ct.Definition, ct, f)})");
+        if (temp) f.Temps.Add(name);
+        Remember(new[] { ct.SchemaObjectName.BaseIdentifier.Value }.Concat(ct.Definition.ColumnDefinitions.Select(c => c.ColumnIdentifier.Value)));
+    }
+
+    // ---------- SELECT / INSERT / UPDATE / DELETE ----------
+    void Select(SelectStatement s, Frame f)
+    {
+        var qs = s.QueryExpression as QuerySpecification;
+        var sets = qs?.SelectElements.OfType<SelectSetVariable>().ToList();
+        var (tr, ps) = Tr(s, f);
+        if (sets == null || sets.Count == 0)
+        {
+            if (s.Into != null)
+            {
+                if (fmtOnly) return;
+                Rows(tr.Emit(s), ps, out _);
+                if (s.Into.BaseIdentifier.Value.StartsWith('#')) f.Temps.Add(Translator.Q(s.Into.BaseIdentifier.Value));
+                w.Done(DoneStatus(true), 0xC1, rowCount, DoneToken(f));
+                return;
+            }
+            Query(tr.Emit(s), ps, f, 0xC1, tr, Expected(s.QueryExpression));
+            return;
+        }
+        // SELECT @a = x, @b = y FROM ...: the last row's values go to the variables
+        var list = string.Join(", ", sets.Select((e, i) => tr.Emit(e.Expression) + $" AS c{i}"));
+        var first = qs.SelectElements[0].FirstTokenIndex;
+        var last = qs.SelectElements[^1].LastTokenIndex;
+        var head = tr.Emit(s.FirstTokenIndex, first - 1);
+        if (qs.TopRowFilter != null) head = tr.Emit(s.FirstTokenIndex, qs.TopRowFilter.FirstTokenIndex - 1) + " " + tr.Emit(qs.TopRowFilter.LastTokenIndex + 1, first - 1);
+        var tail = tr.Emit(last + 1, s.LastTokenIndex);
+        if (qs.TopRowFilter != null) tail += " LIMIT " + tr.Emit(qs.TopRowFilter.Expression);
+        var rows = Rows(head + " " + list + " " + tail, ps, out _);
+        if (rows.Count > 0)
+            for (int i = 0; i < sets.Count; i++)
+            {
+                if (!f.Vars.TryGetValue(sets[i].Variable.Name, out var v)) throw new SqlError(137, $"Must declare the scalar variable \"{sets[i].Variable.Name}\".", 15);
+                if (sets[i].AssignmentKind == AssignmentKind.AddEquals && v.Value != null)
+                    Assign(v, v.Kind == Kind.NVarChar ? TdsWriter.ToText(v.Value) + TdsWriter.ToText(rows[^1][i]) : (object)(Convert.ToDecimal(v.Value) + Convert.ToDecimal(rows[^1][i])));
+                else Assign(v, rows[^1][i]);
+            }
+        rowCount = rows.Count;
+    }
+
+    void Insert(InsertStatement ins, Frame f)
+    {
+        var spec = ins.InsertSpecification;
+        var (tr, ps) = Tr(ins, f);
+        var cols = spec.Columns.Count > 0 ? " (" + string.Join(", ", spec.Columns.Select(c => Translator.Q(c.MultiPartIdentifier.Identifiers[^1].Value))) + ")" : "";
+        var target = spec.Target is NamedTableReference nt ? tr.Name(nt.SchemaObject) : tr.Emit(spec.Target);
+        if (spec.InsertSource is ExecuteInsertSource exs)
+        {
+            // INSERT INTO t EXEC proc: the procedure's first result set becomes the rows
+            var rows = Capture(() => Execute(exs.Execute, f));
+            int n = 0;
+            foreach (var r in rows)
+            {
+                var vals = string.Join(", ", r.Select((_, i) => $"${i + 1}"));
+                Exec($"insert into {target}{cols} values ({vals})", r.Select(P).ToArray());
+                n++;
+            }
+            rowCount = n;
+            w.Done(DoneStatus(true), 0xC3, n, DoneToken(f));
+            return;
+        }
+        var source = spec.InsertSource is ValuesInsertSource v && v.IsDefaultValues ? "DEFAULT VALUES" : tr.Emit(spec.InsertSource);
+        Query($"INSERT INTO {target}{cols} {source}", ps, f, 0xC3, tr);
+    }
+
+    /// <summary>Runs an action with the client's output held back, and returns the rows of the first result set it sent.</summary>
+    List<object[]> Capture(Action a)
+    {
+        capture = new List<object[]>();
+        captured = false;
+        try { a(); return capture; }
+        finally { capture = null; }
+    }
+    List<object[]> capture; bool captured;
+
+    /// <summary>The table a T-SQL UPDATE/DELETE target names inside its FROM clause, if it is an alias there.</summary>
+    static NamedTableReference FindTarget(FromClause from, string name)
+    {
+        NamedTableReference found = null;
+        void Walk(TableReference t)
+        {
+            switch (t)
+            {
+                case NamedTableReference n:
+                    if ((n.Alias?.Value ?? n.SchemaObject.BaseIdentifier.Value).Equals(name, StringComparison.OrdinalIgnoreCase)) found ??= n;
+                    break;
+                case JoinTableReference j: Walk(j.FirstTableReference); Walk(j.SecondTableReference); break;
+                case JoinParenthesisTableReference p: Walk(p.Join); break;
+            }
+        }
+        foreach (var t in from.TableReferences) Walk(t);
+        return found;
+    }
+
+    void Update(UpdateSpecification u, Frame f)
+    {
+        var (tr, ps) = Tr(u, f);
+        var sets = string.Join(", ", u.SetClauses.Select(c => c switch
+        {
+            AssignmentSetClause a when a.Column != null && a.Variable == null =>
+                Translator.Q(a.Column.MultiPartIdentifier.Identifiers[^1].Value) + " = " + (a.AssignmentKind == AssignmentKind.Equals ? "" : Translator.Q(a.Column.MultiPartIdentifier.Identifiers[^1].Value) + (a.AssignmentKind == AssignmentKind.AddEquals ? " + " : " - ")) + "(" + tr.Emit(a.NewValue) + ")",
+            _ => throw new SqlError(50000, "UPDATE SET @variable is not supported")
+        }));
+        var where = u.WhereClause != null ? tr.Emit(u.WhereClause.SearchCondition) : null;
+        string sql;
+        var targetName = (u.Target as NamedTableReference)?.SchemaObject;
+        if (u.FromClause != null && targetName != null)
+        {
+            var alias = targetName.BaseIdentifier.Value;
+            var real = targetName.SchemaIdentifier == null ? FindTarget(u.FromClause, alias) : null;
+            var table = tr.Name(real?.SchemaObject ?? targetName);
+            var aliasQ = Translator.Q(real?.Alias?.Value ?? real?.SchemaObject.BaseIdentifier.Value ?? alias);
+            sql = $"UPDATE {table} AS tds_u SET {sets} FROM {string.Join(", ", u.FromClause.TableReferences.Select(tr.Emit))} WHERE tds_u.ctid = {aliasQ}.ctid" + (where != null ? $" AND ({where})" : "");
+        }
+        else
+        {
+            var target = targetName != null ? tr.Name(targetName) + ((u.Target as NamedTableReference).Alias is { } al ? " AS " + Translator.Q(al.Value) : "") : tr.Emit(u.Target);
+            sql = $"UPDATE {target} SET {sets}" + (where != null ? $" WHERE {where}" : "");
+            if (u.TopRowFilter != null) sql = $"UPDATE {target} SET {sets} WHERE ctid IN (SELECT ctid FROM {target}{(where != null ? " WHERE " + where : "")} LIMIT {tr.Emit(u.TopRowFilter.Expression)})";
+        }
+        Query(sql, ps, f, 0xC5, tr);
+    }
+
+    void Delete(DeleteSpecification d, Frame f)
+    {
+        var (tr, ps) = Tr(d, f);
+        var where = d.WhereClause != null ? tr.Emit(d.WhereClause.SearchCondition) : null;
+        var targetName = (d.Target as NamedTableReference)?.SchemaObject;
+        string sql;
+        if (d.FromClause != null && targetName != null)
+        {
+            var alias = targetName.BaseIdentifier.Value;
+            var real = targetName.SchemaIdentifier == null ? FindTarget(d.FromClause, alias) : null;
+            var table = tr.Name(real?.SchemaObject ?? targetName);
+            var aliasQ = Translator.Q(real?.Alias?.Value ?? real?.SchemaObject.BaseIdentifier.Value ?? alias);
+            sql = $"DELETE FROM {table} AS tds_d USING {string.Join(", ", d.FromClause.TableReferences.Select(tr.Emit))} WHERE tds_d.ctid = {aliasQ}.ctid" + (where != null ? $" AND ({where})" : "");
+        }
+        else
+        {
+            var target = targetName != null ? tr.Name(targetName) : tr.Emit(d.Target);
+            sql = $"DELETE FROM {target}" + (where != null ? $" WHERE {where}" : "");
+            if (d.TopRowFilter != null) sql = $"DELETE FROM {target} WHERE ctid IN (SELECT ctid FROM {target}{(where != null ? " WHERE " + where : "")} LIMIT {tr.Emit(d.TopRowFilter.Expression)})";
+        }
+        Query(sql, ps, f, 0xC4, tr);
+    }
+
+    // ---------- EXEC ----------
+    void Execute(ExecuteSpecification spec, Frame f)
+    {
+        if (spec.ExecutableEntity is ExecutableStringList sl)
+        {
+            var sql = string.Concat(sl.Strings.Select(s => TdsWriter.ToText(Eval(s, f) ?? "")));
+            var inner = new Frame { Depth = f.Depth + 1 };
+            try { RunScript(sql, inner); }
+            finally { DropTemps(inner); }
+            return;
+        }
+        var pr = (ExecutableProcedureReference)spec.ExecutableEntity;
+        SchemaObjectName name = pr.ProcedureReference.ProcedureReference?.Name;
+        if (name == null)
+        {
+            var pv = pr.ProcedureReference.ProcedureVariable;
+            name = ParseName(TdsWriter.ToText(f.Vars[pv.Name].Value));
+        }
+        var args = new List<(string name, object val, bool output, Var outVar)>();
+        foreach (var p in pr.Parameters)
+        {
+            Var ov = null;
+            if (p.IsOutput && p.ParameterValue is VariableReference vr) f.Vars.TryGetValue(vr.Name, out ov);
+            args.Add((p.Variable?.Name, Eval(p.ParameterValue, f), p.IsOutput, ov));
+        }
+        var status = CallProc(name, args, f.Depth + 1, f);
+        if (spec.Variable != null) Assign(f.Vars[spec.Variable.Name], status);
+    }
+
+    /// <summary>Runs a stored procedure (or sp_executesql) with its arguments; output arguments are written back.</summary>
+    int CallProc(SchemaObjectName name, List<(string name, object val, bool output, Var outVar)> args, int depth, Frame caller = null)
+    {
+        var pname = name.BaseIdentifier.Value.ToLowerInvariant();
+        if (pname == "sp_executesql")
+        {
+            var f = new Frame { Depth = depth };
+            var sql = TdsWriter.ToText(args.ElementAtOrDefault(0).val ?? "");
+            Declare(f, args.Count > 1 ? args[1].val as string : null);
+            foreach (var a in args.Skip(2))
+                if (a.name != null && f.Vars.TryGetValue(a.name, out var v)) Assign(v, a.val);
+            RunScript(sql, f);
+            foreach (var a in args.Skip(2))
+                if (a.output && a.outVar != null && f.Vars.TryGetValue(a.name, out var v)) Assign(a.outVar, v.Value);
+            return 0;
+        }
+        if (pname == "sp_rename" || pname == "sp_addextendedproperty" || pname == "sp_reset_connection") return 0;
+        var schema = (name.DatabaseIdentifier?.Value ?? Database).ToLowerInvariant();
+        var body = Scalar("select body from public.tds_procs where schema = $1 and name = $2", P(schema), P(pname)) as string
+            ?? throw new SqlError(2812, $"Could not find stored procedure '{name.BaseIdentifier.Value}'.");
+        var proc = (ProcedureStatementBody)((TSqlScript)Parse(body)).Batches[0].Statements[0];
+        var frame = new Frame { Depth = depth };
+        var declared = new List<(ProcedureParameter p, Var v)>();
+        foreach (var p in proc.Parameters)
+        {
+            var v = frame.Vars[p.VariableName.Value] = NewVar(p.VariableName.Value, p.DataType);
+            if (p.Value != null) Assign(v, Eval(p.Value, frame));
+            declared.Add((p, v));
+        }
+        int pos = 0;
+        var outs = new List<(Var target, Var source)>();
+        foreach (var a in args)
+        {
+            if (a.name != null && a.name.Equals("@RETURN_VALUE", StringComparison.OrdinalIgnoreCase)) continue;
+            Var v;
+            if (a.name != null) { if (!frame.Vars.TryGetValue(a.name, out v)) throw new SqlError(8145, $"{a.name} is not a parameter for procedure {name.BaseIdentifier.Value}."); }
+            else if (pos < declared.Count) v = declared[pos].v;
+            else throw new SqlError(8144, $"Procedure or function {name.BaseIdentifier.Value} has too many arguments specified.");
+            pos++;
+            if (a.val != null || a.name != null) Assign(v, a.val);
+            if (a.output && a.outVar != null) outs.Add((a.outVar, v));
+        }
+        foreach (var (p, v) in declared)
+            if (p.Value == null && !args.Any(a => a.name != null && a.name.Equals(p.VariableName.Value, StringComparison.OrdinalIgnoreCase)) && declared.IndexOf((p, v)) >= args.Count(a => a.name == null))
+                throw new SqlError(201, $"Procedure or function '{name.BaseIdentifier.Value}' expects parameter '{p.VariableName.Value}', which was not supplied.");
+        int status = 0;
+        bool savedNoCount = noCount;
+        try
+        {
+            foreach (var st in proc.StatementList?.Statements ?? Enumerable.Empty<TSqlStatement>()) Run(st, frame);
+        }
+        catch (ReturnSignal r) { status = r.Value; }
+        finally { DropTemps(frame); noCount = savedNoCount; }
+        foreach (var (target, source) in outs) Assign(target, source.Value);
+        return status;
+    }
+
+    // ---------- functions ----------
+    void CreateFunction(FunctionStatementBody fn, Frame f)
+    {
+        var (tr, _) = Tr(fn, f);
+        var name = tr.Name(fn.Name);
+        var pars = string.Join(", ", fn.Parameters.Select(p => Translator.Q(p.VariableName.Value) + " " + Translator.PgType(p.DataType)));
+        string pl(string v) => Translator.Q(v);
+        var ftr = new Translator(this, fn, pl);
+        Exec($"drop function if exists {name} cascade");
+        if (fn.ReturnType is ScalarFunctionReturnType sr)
+        {
+            var decls = new List<string>();
+            var body = PlStatements(fn.StatementList.Statements, ftr, decls);
+            var sql = $"create function {name}({pars}) returns {Translator.PgType(sr.DataType)} language plpgsql as $tds$\ndeclare tds_r record;\n{string.Join("\n", decls)}\nbegin\n{body}\nend $tds$";
+            Exec(sql);
+        }
+        else if (fn.ReturnType is SelectFunctionReturnType sel)
+        {
+            // inline table-valued: the columns are found from a view of the query with the parameters as typed NULLs
+            var ntr = new Translator(this, fn, v => "NULL::" + Translator.PgType(fn.Parameters.First(p => p.VariableName.Value.Equals(v, StringComparison.OrdinalIgnoreCase)).DataType));
+            var probe = ntr.Emit(sel.SelectStatement);
+            Exec($"create temp view tds_probe as {probe}");
+            var cols = new List<string>();
+            using (var cmd = new NpgsqlCommand("select attname, format_type(atttypid, atttypmod) from pg_attribute where attrelid = 'tds_probe'::regclass and attnum > 0 order by attnum", Pg))
+            using (var r = cmd.ExecuteReader())
+                while (r.Read()) cols.Add(Translator.Q(r.GetString(0)) + " " + (r.GetString(1) == "tbit" ? "public.tbit" : r.GetString(1) == "ttinyint" ? "public.ttinyint" : r.GetString(1)));
+            Exec("drop view pg_temp.tds_probe");
+            Exec($"create function {name}({pars}) returns table ({string.Join(", ", cols)}) language sql stable as $tds$ {ftr.Emit(sel.SelectStatement)} $tds$");
+            Remember(ftr.Names.Values);
+        }
+        else throw new SqlError(50000, "multi-statement table-valued functions are not supported by the stand-in");
+    }
+
+    /// <summary>T-SQL function body statements as PL/pgSQL.</summary>
+    string PlStatements(IEnumerable<TSqlStatement> list, Translator tr, List<string> decls)
+    {
+        var sb = new StringBuilder();
+        foreach (var st in list)
+        {
+            switch (st)
+            {
+                case BeginEndBlockStatement b: sb.Append(PlStatements(b.StatementList.Statements, tr, decls)); break;
+                case DeclareVariableStatement d:
+                    foreach (var e in d.Declarations)
+                    {
+                        decls.Add($"{Translator.Q(e.VariableName.Value)} {Translator.PgType(e.DataType)};");
+                        if (e.Value != null) sb.AppendLine($"{Translator.Q(e.VariableName.Value)} := {tr.Emit(e.Value)};");
+                    }
+                    break;
+                case SetVariableStatement sv:
+                    sb.AppendLine($"{Translator.Q(sv.Variable.Name)} := " + (sv.AssignmentKind == AssignmentKind.Equals ? "" : Translator.Q(sv.Variable.Name) + (sv.AssignmentKind == AssignmentKind.AddEquals ? " + " : " - ")) + $"({tr.Emit(sv.Expression)});");
+                    break;
+                case IfStatement i:
+                    sb.AppendLine($"if {tr.Emit(i.Predicate)} then").Append(PlStatements(new[] { i.ThenStatement }, tr, decls));
+                    if (i.ElseStatement != null) sb.AppendLine("else").Append(PlStatements(new[] { i.ElseStatement }, tr, decls));
+                    sb.AppendLine("end if;");
+                    break;
+                case WhileStatement wh:
+                    sb.AppendLine($"while {tr.Emit(wh.Predicate)} loop").Append(PlStatements(new[] { wh.Statement }, tr, decls)).AppendLine("end loop;");
+                    break;
+                case BreakStatement: sb.AppendLine("exit;"); break;
+                case ContinueStatement: sb.AppendLine("continue;"); break;
+                case ReturnStatement r: sb.AppendLine($"return {(r.Expression != null ? tr.Emit(r.Expression) : "")};"); break;
+                case SelectStatement s when s.QueryExpression is QuerySpecification qs && qs.SelectElements.All(e => e is SelectSetVariable):
+                    {
+                        var sets = qs.SelectElements.Cast<SelectSetVariable>().ToList();
+                        var list2 = string.Join(", ", sets.Select((e, k) => tr.Emit(e.Expression) + $" AS c{k}"));
+                        var first = qs.SelectElements[0].FirstTokenIndex; var last = qs.SelectElements[^1].LastTokenIndex;
+                        var head = qs.TopRowFilter != null ? tr.Emit(s.FirstTokenIndex, qs.TopRowFilter.FirstTokenIndex - 1) + " " + tr.Emit(qs.TopRowFilter.LastTokenIndex + 1, first - 1) : tr.Emit(s.FirstTokenIndex, first - 1);
+                        var tail = tr.Emit(last + 1, s.LastTokenIndex) + (qs.TopRowFilter != null ? " LIMIT " + tr.Emit(qs.TopRowFilter.Expression) : "");
+                        sb.AppendLine($"for tds_r in {head} {list2} {tail} loop");
+                        for (int k = 0; k < sets.Count; k++) sb.AppendLine($"{Translator.Q(sets[k].Variable.Name)} := tds_r.c{k};");
+                        sb.AppendLine("end loop;");
+                        break;
+                    }
+                default: sb.AppendLine(tr.Emit(st) + ";"); break;
+            }
+        }
+        return sb.ToString();
+    }
+}

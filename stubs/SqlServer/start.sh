@@ -1,0 +1,91 @@
+#!/usr/bin/env bash
+# Stands in for the SQL Server instance: starts PostgreSQL and the TDS stand-in (SqlServer.dll) in front of it,
+# creates the company databases from database/ when they are missing, and stops both.
+#   bash stubs/SqlServer/start.sh start|stop|status
+# Settings (environment): ACC_SQL_PORT (14330), ACC_PG_PORT (54330), ACC_PG_DATA (/tmp/accwin-pg).
+set -euo pipefail
+here=$(cd "$(dirname "$0")" && pwd)
+repo=$(cd "$here/../.." && pwd)
+port=${ACC_SQL_PORT:-14330}
+pgport=${ACC_PG_PORT:-54330}
+pgdata=${ACC_PG_DATA:-/tmp/accwin-pg}
+run=$pgdata.run
+pgbin=$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | sort -V | tail -1)
+dll=$here/bin/SqlServer.dll
+
+as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
+answers() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
+
+start_pg() {
+  mkdir -p "$run"
+  if [ ! -f "$pgdata/PG_VERSION" ]; then
+    mkdir -p "$pgdata"
+    [ "$(id -u)" = 0 ] && chown postgres: "$pgdata" "$run"
+    as_pg "$pgbin/initdb" -D "$pgdata" -U postgres -A trust -E UTF8 --locale=C.UTF-8 >/dev/null
+  fi
+  [ "$(id -u)" = 0 ] && chown postgres: "$run"
+  if ! as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
+    as_pg "$pgbin/pg_ctl" -D "$pgdata" -w -l "$run/postgres.log" \
+      -o "-c listen_addresses=127.0.0.1 -p $pgport -k $run -c fsync=off -c synchronous_commit=off -c full_page_writes=off" start >/dev/null
+  fi
+}
+
+start_tds() {
+  if answers "$port"; then return; fi
+  if [ ! -f "$dll" ] || [ -n "$(find "$here" -name '*.cs' -newer "$dll" -not -path '*/obj*' 2>/dev/null)" ]; then
+    (cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly >/dev/null)
+  fi
+  ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" \
+    nohup dotnet "$dll" "$port" >"$run/tds.log" 2>&1 &
+  echo $! >"$run/tds.pid"
+  for _ in $(seq 1 100); do answers "$port" && return; sleep 0.2; done
+  echo "SqlServer stand-in did not start; see $run/tds.log" >&2; exit 1
+}
+
+# Loads database/schema/*.sql then database/sample/*.sql into each company database that is missing.
+# A sample file names its database on a line "-- database: <name>" (or USE [<name>]); otherwise "AccWin 1405".
+load_db() {
+  local files=() f db
+  shopt -s nullglob
+  files=("$repo"/database/schema/*.sql)
+  [ ${#files[@]} -eq 0 ] && return 0
+  local dbs=()
+  for f in "$repo"/database/sample/*.sql; do
+    db=$(grep -m1 -oP '^--\s*database:\s*\K.*\S' "$f" || true)
+    [ -z "$db" ] && db=$(grep -m1 -ioP '^\s*USE\s+\[\K[^\]]+' "$f" || true)
+    dbs+=("${db:-AccWin 1405}")
+  done
+  [ ${#dbs[@]} -eq 0 ] && dbs=("AccWin 1405")
+  local seen=""
+  for db in "${dbs[@]}"; do
+    case "|$seen|" in *"|$db|"*) continue;; esac
+    seen="$seen|$db"
+    dotnet "$dll" --exists "$port" "$db" && continue
+    echo "creating database [$db] from database/" >&2
+    local load=("${files[@]}")
+    for f in "$repo"/database/sample/*.sql; do
+      local fdb
+      fdb=$(grep -m1 -oP '^--\s*database:\s*\K.*\S' "$f" || true)
+      [ -z "$fdb" ] && fdb=$(grep -m1 -ioP '^\s*USE\s+\[\K[^\]]+' "$f" || true)
+      [ "${fdb:-AccWin 1405}" = "$db" ] && load+=("$f")
+    done
+    dotnet "$dll" --load "$port" "$db" "${load[@]}"
+  done
+}
+
+case "${1:-start}" in
+  start)
+    start_pg
+    start_tds
+    load_db
+    echo "$port";;
+  stop)
+    if [ -f "$run/tds.pid" ]; then kill "$(cat "$run/tds.pid")" 2>/dev/null || true; rm -f "$run/tds.pid"; fi
+    if [ -f "$pgdata/PG_VERSION" ] && as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
+      as_pg "$pgbin/pg_ctl" -D "$pgdata" -w -m fast stop >/dev/null
+    fi;;
+  status)
+    answers "$port" && echo "stand-in on $port" || echo "stand-in not running"
+    as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1 && echo "postgres on $pgport" || echo "postgres not running";;
+  *) echo "usage: $0 start|stop|status" >&2; exit 2;;
+esac
