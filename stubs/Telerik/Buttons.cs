@@ -68,6 +68,37 @@ namespace Telerik.WinControls.UI
             ToggleStateChanged?.Invoke(this, new StateChangedEventArgs(ToggleState));
         }
 
+        // Check boxes and radio buttons draw their glyph on the reading side: on the right when
+        // RightToLeft is Yes, with the text beside it.
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            if (Appearance == Appearance.Button)
+            {
+                base.OnPaint(e);
+                return;
+            }
+            const int glyph = 13;
+            bool rtl = RightToLeft == RightToLeft.Yes;
+            Rectangle area = new Rectangle(Padding.Left, Padding.Top,
+                ClientSize.Width - Padding.Horizontal, ClientSize.Height - Padding.Vertical);
+            int y = area.Top + (area.Height - glyph) / 2;
+            int x = rtl ? area.Right - glyph - 1 : area.Left + 1;
+            ButtonState state = CheckState != CheckState.Unchecked ? ButtonState.Checked : ButtonState.Normal;
+            if (!Enabled) state |= ButtonState.Inactive;
+            DrawGlyph(e.Graphics, new Rectangle(x, y, glyph, glyph), state);
+
+            Rectangle textArea = rtl
+                ? Rectangle.FromLTRB(area.Left, area.Top, x - 3, area.Bottom)
+                : Rectangle.FromLTRB(x + glyph + 3, area.Top, area.Right, area.Bottom);
+            TextFormatFlags flags = TextFormatFlags.VerticalCenter | TextFormatFlags.WordBreak
+                | (rtl ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left);
+            TextRenderer.DrawText(e.Graphics, Text, Font, textArea,
+                Enabled ? ForeColor : SystemColors.GrayText, flags);
+            if (Focused && ShowFocusCues) ControlPaint.DrawFocusRectangle(e.Graphics, textArea);
+        }
+
+        private protected virtual void DrawGlyph(Graphics g, Rectangle bounds, ButtonState state) { }
+
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
     }
@@ -80,6 +111,12 @@ namespace Telerik.WinControls.UI
             TextAlign = ContentAlignment.MiddleLeft;
             AutoSize = true;
         }
+
+        private protected override void DrawGlyph(Graphics g, Rectangle bounds, ButtonState state)
+        {
+            if (CheckState == CheckState.Indeterminate) ControlPaint.DrawMixedCheckBox(g, bounds, state);
+            else ControlPaint.DrawCheckBox(g, bounds, state);
+        }
     }
 
     /// <summary>
@@ -88,8 +125,6 @@ namespace Telerik.WinControls.UI
     /// </summary>
     public class RadRadioButton : RadToggleButton
     {
-        private const int Glyph = 13;
-
         public RadRadioButton()
         {
             Appearance = Appearance.Normal;
@@ -116,26 +151,8 @@ namespace Telerik.WinControls.UI
             base.OnCheckedChanged(e);
         }
 
-        protected override void OnPaint(PaintEventArgs e)
-        {
-            bool rtl = RightToLeft == RightToLeft.Yes;
-            Rectangle area = new Rectangle(Padding.Left, Padding.Top,
-                ClientSize.Width - Padding.Horizontal, ClientSize.Height - Padding.Vertical);
-            int y = area.Top + (area.Height - Glyph) / 2;
-            int x = rtl ? area.Right - Glyph - 1 : area.Left + 1;
-            ButtonState state = Checked ? ButtonState.Checked : ButtonState.Normal;
-            if (!Enabled) state |= ButtonState.Inactive;
-            ControlPaint.DrawRadioButton(e.Graphics, x, y, Glyph, Glyph, state);
-
-            Rectangle textArea = rtl
-                ? Rectangle.FromLTRB(area.Left, area.Top, x - 3, area.Bottom)
-                : Rectangle.FromLTRB(x + Glyph + 3, area.Top, area.Right, area.Bottom);
-            TextFormatFlags flags = TextFormatFlags.VerticalCenter | TextFormatFlags.WordBreak
-                | (rtl ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left);
-            TextRenderer.DrawText(e.Graphics, Text, Font, textArea,
-                Enabled ? ForeColor : SystemColors.GrayText, flags);
-            if (Focused && ShowFocusCues) ControlPaint.DrawFocusRectangle(e.Graphics, textArea);
-        }
+        private protected override void DrawGlyph(Graphics g, Rectangle bounds, ButtonState state) =>
+            ControlPaint.DrawRadioButton(g, bounds, state);
     }
 
     /// <summary>The button part of a menu item.</summary>
