@@ -1,0 +1,68 @@
+Imports System.ComponentModel
+
+''' <summary>
+''' The base of the program's forms: right to left, with the program's font, and F1 opening the
+''' help page that the form (or the last report shown) set through SharedData.SetHelpFile.
+''' </summary>
+Public Class BaseForm
+    Inherits Form
+
+    Public Sub New()
+        MyBase.New()
+        BaseFormSetup(Me)
+    End Sub
+
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.F1 AndAlso ShowHelpFile(Me) Then e.Handled = True
+        MyBase.OnKeyDown(e)
+    End Sub
+
+    ''' <summary>The form settings all the program's forms share.</summary>
+    Friend Shared Sub BaseFormSetup(ByVal f As Form)
+        f.RightToLeft = RightToLeft.Yes
+        f.KeyPreview = True
+        f.AutoScaleMode = AutoScaleMode.None
+    End Sub
+
+    ''' <summary>Opens the help page set for the program (under the program's Help folder). False when there is none.</summary>
+    Friend Shared Function ShowHelpFile(ByVal f As Form) As Boolean
+        If String.IsNullOrEmpty(SharedData.HelpFile) Then Return False
+        Dim Page As String = IO.Path.Combine(Application.StartupPath, "Help", SharedData.HelpFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        If Not IO.File.Exists(Page) Then Return False
+        Help.ShowHelp(f, Page)
+        Return True
+    End Function
+End Class
+
+''' <summary>The base of the forms drawn with the Telerik controls (RadForm); as BaseForm.</summary>
+Public Class BaseFormRad
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Public Sub New()
+        MyBase.New()
+        BaseForm.BaseFormSetup(Me)
+    End Sub
+
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.F1 AndAlso BaseForm.ShowHelpFile(Me) Then e.Handled = True
+        MyBase.OnKeyDown(e)
+    End Sub
+End Class
+
+''' <summary>The base of the forms drawn with the Krypton controls: a KryptonForm with the palette its designers set (BasePalette); as BaseForm.</summary>
+Public Class BaseFormKryp
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    ''' <summary>The palette of the form's Krypton controls.</summary>
+    Protected WithEvents BasePalette As New ComponentFactory.Krypton.Toolkit.KryptonPalette
+
+    Public Sub New()
+        MyBase.New()
+        BaseForm.BaseFormSetup(Me)
+    End Sub
+
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.F1 AndAlso BaseForm.ShowHelpFile(Me) Then e.Handled = True
+        MyBase.OnKeyDown(e)
+    End Sub
+End Class

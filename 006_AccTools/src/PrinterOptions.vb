@@ -1,0 +1,247 @@
+Imports System.ComponentModel
+Imports System.Drawing.Printing
+Imports Telerik.WinControls.UI
+
+''' <summary>
+''' The print options dialog of the reports: the paper (PaperType), the printer, which rows
+''' (all, marked, unmarked) and which pages to print, the order of the rows, and the options of
+''' the report (alternate row colours, several lines per row, the print date).
+''' </summary>
+Public Class PrinterOptions
+    Inherits BaseForm
+
+    ''' <summary>The paper and its orientation.</summary>
+    Public Enum PaperType
+        A4Portrait = 0
+        A4Landscape = 1
+        A3Portrait = 2
+        A3Landscape = 3
+        A5Portrait = 4
+        A5Landscape = 5
+    End Enum
+
+    Friend WithEvents gbPaperType As RadGroupBox
+    Friend WithEvents rbA4Portrait As RadRadioButton
+    Friend WithEvents rbA4Landscape As RadRadioButton
+    Friend WithEvents rbA3Portrait As RadRadioButton
+    Friend WithEvents rbA3Landscape As RadRadioButton
+    Friend WithEvents rbA5Portrait As RadRadioButton
+    Friend WithEvents rbA5Landscape As RadRadioButton
+    Friend WithEvents gbPrintRegion As RadGroupBox
+    Friend WithEvents rbPrintAll As RadRadioButton
+    Friend WithEvents rbPrintSelected As RadRadioButton
+    Friend WithEvents rbPrintUnselected As RadRadioButton
+    Friend WithEvents gbSortOn As RadGroupBox
+    Friend WithEvents rbSortAsDefault As RadRadioButton
+    Friend WithEvents rbSortAsGrid As RadRadioButton
+    Friend WithEvents gbPrinter As RadGroupBox
+    Friend WithEvents rbPrintOn As RadRadioButton
+    Friend WithEvents rbPrintPreview As RadRadioButton
+    Friend WithEvents cbPrinterList As ComboBox
+    Friend WithEvents rbPageAll As RadRadioButton
+    Friend WithEvents rbPageSelected As RadRadioButton
+    Friend WithEvents txtPageFrom As NumericUpDown
+    Friend WithEvents txtPageTo As NumericUpDown
+    Friend WithEvents cbUseAlternate As RadCheckBox
+    Friend WithEvents cbMultiLine As RadCheckBox
+    Friend WithEvents cbPrintDate As RadCheckBox
+    Friend WithEvents btnOk As RadButton
+    Friend WithEvents btnCancel As RadButton
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        For Each p As String In PrinterSettings.InstalledPrinters
+            cbPrinterList.Items.Add(p)
+        Next
+        Dim Def As String = New PrinterSettings().PrinterName
+        If cbPrinterList.Items.Contains(Def) Then cbPrinterList.SelectedItem = Def Else If cbPrinterList.Items.Count > 0 Then cbPrinterList.SelectedIndex = 0
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.gbPaperType = New RadGroupBox()
+        Me.rbA4Portrait = New RadRadioButton()
+        Me.rbA4Landscape = New RadRadioButton()
+        Me.rbA3Portrait = New RadRadioButton()
+        Me.rbA3Landscape = New RadRadioButton()
+        Me.rbA5Portrait = New RadRadioButton()
+        Me.rbA5Landscape = New RadRadioButton()
+        Me.gbPrintRegion = New RadGroupBox()
+        Me.rbPrintAll = New RadRadioButton()
+        Me.rbPrintSelected = New RadRadioButton()
+        Me.rbPrintUnselected = New RadRadioButton()
+        Me.gbSortOn = New RadGroupBox()
+        Me.rbSortAsDefault = New RadRadioButton()
+        Me.rbSortAsGrid = New RadRadioButton()
+        Me.gbPrinter = New RadGroupBox()
+        Me.rbPrintOn = New RadRadioButton()
+        Me.rbPrintPreview = New RadRadioButton()
+        Me.cbPrinterList = New ComboBox()
+        Me.rbPageAll = New RadRadioButton()
+        Me.rbPageSelected = New RadRadioButton()
+        Me.txtPageFrom = New NumericUpDown()
+        Me.txtPageTo = New NumericUpDown()
+        Me.cbUseAlternate = New RadCheckBox()
+        Me.cbMultiLine = New RadCheckBox()
+        Me.cbPrintDate = New RadCheckBox()
+        Me.btnOk = New RadButton()
+        Me.btnCancel = New RadButton()
+        Me.SuspendLayout()
+        '
+        'gbPaperType
+        '
+        Me.gbPaperType.Text = "نوع کاغذ"
+        Me.gbPaperType.Location = New Point(250, 8)
+        Me.gbPaperType.Size = New Size(230, 120)
+        AddRadio(Me.gbPaperType, Me.rbA4Portrait, "A4 عمودی", 0, 0)
+        AddRadio(Me.gbPaperType, Me.rbA4Landscape, "A4 افقی", 0, 1)
+        AddRadio(Me.gbPaperType, Me.rbA3Portrait, "A3 عمودی", 0, 2)
+        AddRadio(Me.gbPaperType, Me.rbA3Landscape, "A3 افقی", 1, 2)
+        AddRadio(Me.gbPaperType, Me.rbA5Portrait, "A5 عمودی", 1, 0)
+        AddRadio(Me.gbPaperType, Me.rbA5Landscape, "A5 افقی", 1, 1)
+        Me.rbA4Portrait.IsChecked = True
+        '
+        'gbPrintRegion
+        '
+        Me.gbPrintRegion.Text = "ردیف‌ها"
+        Me.gbPrintRegion.Location = New Point(250, 134)
+        Me.gbPrintRegion.Size = New Size(230, 100)
+        AddRadio(Me.gbPrintRegion, Me.rbPrintAll, "همه ردیف‌ها", 0, 0)
+        AddRadio(Me.gbPrintRegion, Me.rbPrintSelected, "ردیف‌های انتخاب شده", 0, 1)
+        AddRadio(Me.gbPrintRegion, Me.rbPrintUnselected, "ردیف‌های انتخاب نشده", 0, 2)
+        Me.rbPrintAll.IsChecked = True
+        '
+        'gbSortOn
+        '
+        Me.gbSortOn.Text = "ترتیب"
+        Me.gbSortOn.Location = New Point(250, 240)
+        Me.gbSortOn.Size = New Size(230, 75)
+        AddRadio(Me.gbSortOn, Me.rbSortAsDefault, "ترتیب گزارش", 0, 0)
+        AddRadio(Me.gbSortOn, Me.rbSortAsGrid, "ترتیب لیست", 0, 1)
+        Me.rbSortAsDefault.IsChecked = True
+        '
+        'gbPrinter
+        '
+        Me.gbPrinter.Text = "چاپگر"
+        Me.gbPrinter.Location = New Point(8, 8)
+        Me.gbPrinter.Size = New Size(236, 226)
+        AddRadio(Me.gbPrinter, Me.rbPrintPreview, "پیش نمایش", 0, 0)
+        AddRadio(Me.gbPrinter, Me.rbPrintOn, "چاپ روی", 0, 1)
+        Me.rbPrintPreview.IsChecked = True
+        Me.cbPrinterList.DropDownStyle = ComboBoxStyle.DropDownList
+        Me.cbPrinterList.Location = New Point(10, 84)
+        Me.cbPrinterList.Size = New Size(216, 24)
+        Me.gbPrinter.Controls.Add(Me.cbPrinterList)
+        AddRadio(Me.gbPrinter, Me.rbPageAll, "همه صفحه‌ها", 0, 3)
+        AddRadio(Me.gbPrinter, Me.rbPageSelected, "صفحه‌های", 0, 4)
+        Me.rbPageAll.IsChecked = True
+        Me.txtPageFrom.Minimum = 1 : Me.txtPageFrom.Maximum = 100000 : Me.txtPageFrom.Value = 1
+        Me.txtPageFrom.Location = New Point(80, 190) : Me.txtPageFrom.Size = New Size(60, 24)
+        Me.txtPageTo.Minimum = 1 : Me.txtPageTo.Maximum = 100000 : Me.txtPageTo.Value = 1
+        Me.txtPageTo.Location = New Point(10, 190) : Me.txtPageTo.Size = New Size(60, 24)
+        Me.gbPrinter.Controls.Add(Me.txtPageFrom)
+        Me.gbPrinter.Controls.Add(Me.txtPageTo)
+        '
+        'cbUseAlternate, cbMultiLine, cbPrintDate
+        '
+        Me.cbUseAlternate.Text = "رنگ یک در میان ردیف‌ها"
+        Me.cbUseAlternate.Location = New Point(8, 244) : Me.cbUseAlternate.Size = New Size(236, 22)
+        Me.cbMultiLine.Text = "شرح چند سطری"
+        Me.cbMultiLine.Location = New Point(8, 268) : Me.cbMultiLine.Size = New Size(236, 22)
+        Me.cbPrintDate.Text = "چاپ تاریخ چاپ"
+        Me.cbPrintDate.Location = New Point(8, 292) : Me.cbPrintDate.Size = New Size(236, 22)
+        Me.cbPrintDate.Checked = True
+        '
+        'btnOk, btnCancel
+        '
+        Me.btnOk.Text = "تأیید"
+        Me.btnOk.DialogResult = DialogResult.OK
+        Me.btnOk.Location = New Point(300, 325) : Me.btnOk.Size = New Size(85, 28)
+        Me.btnCancel.Text = "انصراف"
+        Me.btnCancel.DialogResult = DialogResult.Cancel
+        Me.btnCancel.Location = New Point(395, 325) : Me.btnCancel.Size = New Size(85, 28)
+        '
+        'PrinterOptions
+        '
+        Me.AcceptButton = Me.btnOk
+        Me.CancelButton = Me.btnCancel
+        Me.ClientSize = New Size(490, 362)
+        Me.Controls.AddRange(New Control() {Me.gbPaperType, Me.gbPrintRegion, Me.gbSortOn, Me.gbPrinter, Me.cbUseAlternate, Me.cbMultiLine, Me.cbPrintDate, Me.btnOk, Me.btnCancel})
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PrinterOptions"
+        Me.RightToLeftLayout = True
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.Text = "تنظیمات چاپ"
+        Me.ResumeLayout(False)
+    End Sub
+
+    Private Shared Sub AddRadio(ByVal Box As Control, ByVal rb As RadRadioButton, ByVal Text As String, ByVal Column As Integer, ByVal Row As Integer)
+        rb.Text = Text
+        rb.Location = New Point(10 + (1 - Column) * (Box.Width \ 2), 22 + Row * 24)
+        rb.Size = New Size(Box.Width \ 2 - 14, 22)
+        Box.Controls.Add(rb)
+    End Sub
+
+    Private Function PaperButton(ByVal Type As PaperType) As RadRadioButton
+        Select Case Type
+            Case PaperType.A4Landscape : Return rbA4Landscape
+            Case PaperType.A3Portrait : Return rbA3Portrait
+            Case PaperType.A3Landscape : Return rbA3Landscape
+            Case PaperType.A5Portrait : Return rbA5Portrait
+            Case PaperType.A5Landscape : Return rbA5Landscape
+            Case Else : Return rbA4Portrait
+        End Select
+    End Function
+
+    ''' <summary>The paper chosen.</summary>
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+    Public Property Paper As PaperType
+        Get
+            For Each t As PaperType In [Enum].GetValues(GetType(PaperType))
+                If PaperButton(t).IsChecked Then Return t
+            Next
+            Return PaperType.A4Portrait
+        End Get
+        Set(ByVal value As PaperType)
+            PaperButton(value).IsChecked = True
+        End Set
+    End Property
+
+    ''' <summary>Offers a paper or not; a paper no longer offered is no longer chosen.</summary>
+    Public Sub SetEnablePaper(ByVal Type As PaperType, ByVal Enabled As Boolean)
+        Dim rb As RadRadioButton = PaperButton(Type)
+        rb.Enabled = Enabled
+        If Not Enabled AndAlso rb.IsChecked Then
+            For Each t As PaperType In [Enum].GetValues(GetType(PaperType))
+                If PaperButton(t).Enabled Then PaperButton(t).IsChecked = True : Exit For
+            Next
+        End If
+    End Sub
+
+    ''' <summary>The pages are printed on a printer (not shown first).</summary>
+    Public ReadOnly Property PrintOnPrinter As Boolean
+        Get
+            Return rbPrintOn.IsChecked
+        End Get
+    End Property
+
+    Private Sub rbPrintOn_ToggleStateChanged(ByVal sender As Object, ByVal args As StateChangedEventArgs) Handles rbPrintOn.ToggleStateChanged, rbPageSelected.ToggleStateChanged
+        cbPrinterList.Enabled = rbPrintOn.IsChecked
+        rbPageAll.Enabled = rbPrintOn.IsChecked
+        rbPageSelected.Enabled = rbPrintOn.IsChecked
+        txtPageFrom.Enabled = rbPrintOn.IsChecked AndAlso rbPageSelected.IsChecked
+        txtPageTo.Enabled = txtPageFrom.Enabled
+    End Sub
+
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        rbPrintOn_ToggleStateChanged(Me, Nothing)
+    End Sub
+
+    Private Sub txtPageFrom_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPageFrom.ValueChanged
+        If txtPageTo.Value < txtPageFrom.Value Then txtPageTo.Value = txtPageFrom.Value
+    End Sub
+End Class
