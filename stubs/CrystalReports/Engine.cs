@@ -84,12 +84,22 @@ namespace CrystalDecisions.CrystalReports.Engine
             tables.Add(dataTable);
         }
 
-        /// <summary>Rows given as objects: each public property becomes a column.</summary>
-        public virtual void SetDataSource(IEnumerable enumerable)
+        /// <summary>
+        /// A data set, a table, or rows given as objects (each public property becomes a column).
+        /// Typed tables are also enumerable, so this one overload takes the enumerables.
+        /// </summary>
+        public virtual void SetDataSource(object dataSource)
         {
-            if (enumerable == null) throw new ArgumentNullException(nameof(enumerable));
-            tables.Clear();
-            tables.Add(ReportContent.TableOf(enumerable));
+            if (dataSource == null) throw new ArgumentNullException(nameof(dataSource));
+            if (dataSource is DataSet ds) SetDataSource(ds);
+            else if (dataSource is DataTable dt) SetDataSource(dt);
+            else if (dataSource is DataView dv) SetDataSource(dv.ToTable(dv.Table.TableName));
+            else if (dataSource is IEnumerable items)
+            {
+                tables.Clear();
+                tables.Add(ReportContent.TableOf(items));
+            }
+            else throw new ArgumentException("A report reads a DataSet, a DataTable or an enumerable of rows.", nameof(dataSource));
         }
 
         /// <summary>Gives the named parameter its value; the value shows above the rows.</summary>
@@ -310,10 +320,16 @@ namespace CrystalDecisions.CrystalReports.Engine
     }
 
     /// <summary>One sort of the report's rows: a field and its direction.</summary>
-    public class SortField
+    public class SortField : IDisposable
     {
         public FieldDefinition Field { get; set; }
         public SortDirection SortDirection { get; set; } = SortDirection.AscendingOrder;
+
+        /// <summary>Empties the slot: it sorts no more.</summary>
+        public void Dispose()
+        {
+            Field = null;
+        }
     }
 
     /// <summary>
