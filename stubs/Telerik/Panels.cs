@@ -240,13 +240,79 @@ namespace Telerik.WinControls.UI
         void ISupportInitialize.EndInit() { }
     }
 
-    public class RadProgressBar : ProgressBar, ISupportInitialize
+    /// <summary>
+    /// A progress bar that fills from the left in proportion to Value1 between Minimum and Maximum,
+    /// with its Text over the bar. Value1 outside the range is refused; a narrowed range pulls
+    /// Value1 (and the other bound) inside.
+    /// </summary>
+    public class RadProgressBar : Control, ISupportInitialize
     {
-        public int Value1 { get => Value; set => Value = value; }
+        private int minimum, maximum = 100, value1;
+
+        public RadProgressBar()
+        {
+            SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer
+                | ControlStyles.AllPaintingInWmPaint | ControlStyles.UserPaint, true);
+        }
+
         public ProgressOrientation ProgressOrientation { get; set; }
         public Color SeparatorColor1 { get; set; }
         public Color SeparatorColor2 { get; set; }
         public int SweepAngle { get; set; }
+
+        public int Minimum
+        {
+            get => minimum;
+            set
+            {
+                minimum = value;
+                if (maximum < value) maximum = value;
+                if (value1 < value) value1 = value;
+                Invalidate();
+            }
+        }
+
+        public int Maximum
+        {
+            get => maximum;
+            set
+            {
+                maximum = value;
+                if (minimum > value) minimum = value;
+                if (value1 > value) value1 = value;
+                Invalidate();
+            }
+        }
+
+        public int Value1
+        {
+            get => value1;
+            set
+            {
+                if (value < minimum || value > maximum)
+                    throw new ArgumentOutOfRangeException(nameof(Value1), value, "Value1 must lie between Minimum and Maximum.");
+                value1 = value;
+                Invalidate();
+            }
+        }
+
+        protected override void OnTextChanged(EventArgs e)
+        {
+            base.OnTextChanged(e);
+            Invalidate();
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            Rectangle track = new Rectangle(0, 0, Width - 1, Height - 1);
+            int filled = maximum > minimum ? (int)((long)(value1 - minimum) * (Width - 2) / (maximum - minimum)) : 0;
+            if (filled > 0)
+                e.Graphics.FillRectangle(SystemBrushes.Highlight, new Rectangle(1, 1, filled, Height - 2));
+            e.Graphics.DrawRectangle(SystemPens.ControlDark, track);
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor,
+                TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter
+                | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.RightToLeft : 0));
+        }
 
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
