@@ -9,4 +9,6 @@ if [ -f stubs/SqlServer/start.sh ]; then
 fi
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 export MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" bin/AccWin.Tests.dll -parallel none -noshadow
+dlls=()
+for proj in tests/*/*.??proj; do dlls+=("bin/$(basename "${proj%.*}").dll"); done
+xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "${dlls[@]}" -parallel none -noshadow
