@@ -44,7 +44,7 @@ public sealed partial class Session : IDisposable
     public string Database;
     readonly string loginDatabase;
     int tranCount; long tranId;
-    bool noCount, fmtOnly, rpc;
+    bool noCount, fmtOnly, rpc, browse;
     int rowCount, fetchStatus = -1;
     public int LastErrorNumber; public string LastErrorMessage;
     /// <summary>Called with each error sent (the loader prints them).</summary>
@@ -66,6 +66,8 @@ public sealed partial class Session : IDisposable
     {
         w = writer;
         Pg = source.OpenConnection();
+        using (var r = new NpgsqlCommand("select lname, name from public.tds_names", Pg).ExecuteReader())
+            while (r.Read()) names[r.GetString(0)] = r.GetString(1);
         loginDatabase = Use(db);
     }
 
@@ -150,7 +152,9 @@ public sealed partial class Session : IDisposable
     {
         if (Log.Verbose) Log.Write("batch: " + sql);
         rpc = false;
-        Request(() => RunScript(sql, new Frame()));
+        browse = sql.Contains("NO_BROWSETABLE ON", StringComparison.OrdinalIgnoreCase);
+        try { Request(() => RunScript(sql, new Frame())); }
+        finally { browse = false; }
     }
 
     void Request(Action a)
@@ -464,9 +468,34 @@ public sealed partial class Session : IDisposable
             }
             cols = schema.Select((c, i) => MakeCol(c, i, rows, tr)).ToList();
             rowCount = rows.Count;
+            r.Close();
+            if (browse) Browse(schema, cols);
         }
         catch (PostgresException e) { Log.Write("failed: " + sql); throw ToSqlError(e); }
         return rows;
+    }
+
+    /// <summary>Fills the base table, column, key and identity of each column that comes straight from a table.</summary>
+    void Browse(IReadOnlyList<Npgsql.Schema.NpgsqlDbColumn> schema, List<Col> cols)
+    {
+        var oids = schema.Where(c => c.TableOID != 0).Select(c => (long)c.TableOID).Distinct().ToArray();
+        if (oids.Length == 0) return;
+        var info = new Dictionary<(long, int), (string table, string column, bool ident, bool key)>();
+        using (var cmd = new NpgsqlCommand(@"select a.attrelid::int8, a.attnum::int, c.relname::text, a.attname::text, a.attidentity <> '',
+                exists(select 1 from pg_index i where i.indrelid = c.oid and i.indisprimary and a.attnum = any(i.indkey))
+                from pg_attribute a join pg_class c on c.oid = a.attrelid where a.attrelid = any($1) and a.attnum > 0", Pg))
+        {
+            cmd.Parameters.Add(new NpgsqlParameter { Value = oids });
+            using var r = cmd.ExecuteReader();
+            while (r.Read()) info[(r.GetInt64(0), r.GetInt32(1))] = (r.GetString(2), r.GetString(3), r.GetBoolean(4), r.GetBoolean(5));
+        }
+        for (int i = 0; i < cols.Count; i++)
+            if (schema[i].TableOID != 0 && schema[i].ColumnAttributeNumber is short n && info.TryGetValue(((long)schema[i].TableOID, n), out var x))
+            {
+                cols[i].BaseTable = names.TryGetValue(x.table, out var tn) ? tn : x.table;
+                cols[i].BaseColumn = names.TryGetValue(x.column, out var cn) ? cn : x.column;
+                cols[i].IsKey = x.key; cols[i].IsIdentity = x.ident;
+            }
     }
 
     static object FromText(string type, string s)

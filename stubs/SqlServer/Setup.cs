@@ -55,7 +55,10 @@ end $$;
 create or replace function public.tbit(int4) returns public.tbit as 'select public.tbit_in((case when $1 <> 0 then ''1'' else ''0'' end)::cstring)' language sql immutable strict;
 create or replace function public.tbit(bool) returns public.tbit as 'select public.tbit_in((case when $1 then ''1'' else ''0'' end)::cstring)' language sql immutable strict;
 create or replace function public.tbit(text) returns public.tbit as 'select public.tbit_in((case when lower(btrim($1)) in (''1'', ''true'') then ''1'' when $1 ~ ''^\s*-?[0-9]+\s*$'' and $1::int8 <> 0 then ''1'' else ''0'' end)::cstring)' language sql immutable strict;
-create or replace function public.getdate() returns timestamp as 'select localtimestamp(3)' language sql stable;
+-- GETDATE keeps SQL Server's datetime precision (1/300 s), so values read back compare equal
+create or replace function public.getdate() returns timestamp as $$
+  select (date_trunc('second', t) + round((extract(microseconds from t)::numeric % 1000000) * 0.0003) / 0.3 * interval '1 millisecond')::timestamp(3)
+  from (select localtimestamp as t) x $$ language sql stable;
 create or replace function public.len(text) returns int as 'select length(rtrim($1))' language sql immutable;
 create or replace function public.charindex(text, text, int default 1) returns int as
   'select case when $3 <= 1 then strpos($2, $1) else coalesce(nullif(strpos(substr($2, $3), $1), 0) + $3 - 1, 0) end' language sql immutable;

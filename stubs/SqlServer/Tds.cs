@@ -16,6 +16,8 @@ public sealed class Col
     public Kind Kind;
     public byte Precision = 38, Scale;
     public bool Max;
+    /// <summary>Browse-mode information (SET NO_BROWSETABLE ON): the base table and column, key and identity.</summary>
+    public string BaseTable, BaseColumn; public bool IsKey, IsIdentity;
     public Col() { }
     public Col(string name, Kind kind) { Name = name; Kind = kind; }
 }
@@ -112,7 +114,22 @@ public sealed class TdsWriter
         Token(0x81); U16(cols.Count);
         foreach (var c in cols)
         {
-            I32(0); U16(0x09 | (c.Kind == Kind.Bit ? 0 : 0)); TypeInfo(c); BVarChar(c.Name);
+            I32(0); U16(0x09 | (c.IsIdentity ? 0x10 : 0)); TypeInfo(c); BVarChar(c.Name);
+        }
+        var tables = cols.Where(c => c.BaseTable != null).Select(c => c.BaseTable).Distinct().ToList();
+        if (tables.Count == 0) return;
+        // TABNAME and COLINFO: which table and column each result column comes from, and the key columns
+        Token(0xA4);
+        U16(tables.Sum(t => 1 + 2 + t.Length * 2));
+        foreach (var t in tables) { B(1); UsVarChar(t); }
+        Token(0xA5);
+        U16(cols.Sum(c => 3 + (c.BaseTable != null ? 1 + c.BaseColumn.Length * 2 : 0)));
+        for (int i = 0; i < cols.Count; i++)
+        {
+            var c = cols[i];
+            B((byte)(i + 1));
+            if (c.BaseTable == null) { B(0); B(0x04); continue; }
+            B((byte)(tables.IndexOf(c.BaseTable) + 1)); B((byte)(0x20 | (c.IsKey ? 0x08 : 0))); BVarChar(c.BaseColumn);
         }
     }
 

@@ -74,7 +74,7 @@ public sealed class Translator : TSqlFragmentVisitor
         TSqlTokenType.Variable => variable(t.Text),
         TSqlTokenType.SingleLineComment or TSqlTokenType.MultilineComment => " ",
         TSqlTokenType.Semicolon => " ",
-        TSqlTokenType.HexLiteral => $"'\\x{t.Text[2..]}'::bytea",
+        TSqlTokenType.HexLiteral => $"'\\x{(t.Text.Length % 2 == 1 ? "0" : "")}{t.Text[2..]}'::bytea",
         TSqlTokenType.Money => t.Text.TrimStart('$'),
         _ => t.Text
     };
@@ -192,7 +192,7 @@ public sealed class Translator : TSqlFragmentVisitor
             case ParameterlessCall pc:
                 Add(pc, () => pc.ParameterlessCallType switch
                 {
-                    ParameterlessCallType.CurrentTimestamp => "localtimestamp(3)",
+                    ParameterlessCallType.CurrentTimestamp => "public.getdate()",
                     ParameterlessCallType.CurrentUser or ParameterlessCallType.SessionUser or ParameterlessCallType.SystemUser or ParameterlessCallType.User => "'dbo'",
                     _ => "NULL"
                 });
@@ -226,6 +226,8 @@ public sealed class Translator : TSqlFragmentVisitor
     {
         var name = type.Name.BaseIdentifier.Value.ToLowerInvariant();
         var pg = PgType(type);
+        if (name == "uniqueidentifier" && arg.Contains("::bytea"))
+            return $"(lpad(rpad(encode({arg}, 'hex'), 32, '0'), 32, '0'))::uuid";
         if (style != null && name is "datetime" or "smalldatetime" or "date" or "datetime2")
             return $"public.tsql_convert_datetime(({arg})::text, {style})::{pg}";
         if (style != null && name is "varchar" or "nvarchar" or "char" or "nchar")
@@ -264,7 +266,7 @@ public sealed class Translator : TSqlFragmentVisitor
             case "str": return $"public.tsql_str(({P(0)})::float8{(f.Parameters.Count > 1 ? ", (" + P(1) + ")::int" : "")}{(f.Parameters.Count > 2 ? ", (" + P(2) + ")::int" : "")})";
             case "ceiling": return $"ceiling({P(0)})";
             case "round": return f.Parameters.Count > 1 ? $"round(({P(0)})::numeric, ({P(1)})::int)" : $"round({P(0)})";
-            case "getdate": case "sysdatetime": case "getutcdate": return "localtimestamp(3)";
+            case "getdate": case "sysdatetime": case "getutcdate": return "public.getdate()";
             case "newid": return "gen_random_uuid()";
             case "scope_identity": case "ident_current": return "public.tds_lastval()";
             case "db_name": return f.Parameters.Count == 0 ? "'" + s.Database.Replace("'", "''") + "'" : $"(SELECT name FROM sys.databases WHERE database_id = {P(0)})";
