@@ -129,6 +129,11 @@ Public Class AccTypes
         CreditOff = 3
     End Enum
 
+    ''' <summary>Kind of a small list (SmallLists.Type).</summary>
+    Public Enum SmallListTypes
+        Unit = 1
+    End Enum
+
     ''' <summary>An invoice kind that is saved as it stands (tax copies, numbered 1000 and up, are not).</summary>
     Public Shared Function SaveableFactorType(ByVal Type As FactorType) As Boolean
         Return Type >= 0 AndAlso Type < 1000
