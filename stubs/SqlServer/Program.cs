@@ -1,7 +1,7 @@
 // Stands in for a Microsoft SQL Server instance: listens on 127.0.0.1 for TDS clients and hands their work to PostgreSQL.
 //   dotnet SqlServer.dll [port]                         serve (default 14330); PostgreSQL from ACC_PG
-//   dotnet SqlServer.dll --exists <port> <db>           exit 0 when the database exists
-//   dotnet SqlServer.dll --load <port> <db> files...    create the database and run the T-SQL scripts into it
+//   dotnet SqlServer.dll --exists <port> <db> [hash]           exit 0 when the database exists (loaded from scripts with that hash)
+//   dotnet SqlServer.dll --load <port> <db> <hash> files...    (re)create the database and run the T-SQL scripts into it
 using System.Net;
 using System.Net.Sockets;
 using SqlServerStandIn;
@@ -11,17 +11,20 @@ pg += ";Pooling=true;Maximum Pool Size=200;Include Error Detail=true;Timeout=30;
 Session.Init(pg);
 
 if (args.Length > 0 && args[0] == "--exists")
-    return Session.Exists(args[2]) ? 0 : 1;
+    return Session.Exists(args[2], args.Length > 3 ? args[3] : null) ? 0 : 1;
 
 if (args.Length > 0 && args[0] == "--load")
 {
     var db = args[2];
+    var hash = args[3];
     int errors = 0;
+    Log.Quiet = true;
     using var s = new Session(new TdsWriter(Stream.Null), "master");
     s.OnError = m => { errors++; Console.Error.WriteLine(m); };
-    if (!Session.Exists(db)) s.RunBatch($"CREATE DATABASE [{db.Replace("]", "]]")}]");
+    if (Session.Exists(db)) s.RunBatch($"DROP DATABASE [{db.Replace("]", "]]")}]");
+    s.RunBatch($"CREATE DATABASE [{db.Replace("]", "]]")}]");
     s.RunBatch($"USE [{db.Replace("]", "]]")}]");
-    foreach (var file in args.Skip(3))
+    foreach (var file in args.Skip(4))
     {
         Console.Error.WriteLine("  " + Path.GetFileName(file));
         foreach (var batch in System.Text.RegularExpressions.Regex.Split(File.ReadAllText(file), @"^\s*GO\s*;?\s*$", System.Text.RegularExpressions.RegexOptions.Multiline | System.Text.RegularExpressions.RegexOptions.IgnoreCase))
@@ -33,6 +36,7 @@ if (args.Length > 0 && args[0] == "--load")
         }
     }
     s.SyncAllIdentities();
+    Session.Loaded(db, hash);
     return errors == 0 ? 0 : 1;
 }
 

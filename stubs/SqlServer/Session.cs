@@ -82,12 +82,23 @@ public sealed partial class Session : IDisposable
         return name;
     }
 
-    public static bool Exists(string db)
+    /// <summary>Whether the database exists (and, given a hash of its scripts, was loaded from those scripts).</summary>
+    public static bool Exists(string db, string hash = null)
     {
         using var c = source.OpenConnection();
-        using var cmd = new NpgsqlCommand("select 1 from public.tds_databases where lower(name) = lower($1)", c);
+        using var cmd = new NpgsqlCommand("select coalesce(source, '') from public.tds_databases where lower(name) = lower($1)", c);
         cmd.Parameters.Add(new NpgsqlParameter { Value = db });
-        return cmd.ExecuteScalar() != null;
+        var v = cmd.ExecuteScalar() as string;
+        return v != null && (hash == null || v == hash);
+    }
+
+    public static void Loaded(string db, string hash)
+    {
+        using var c = source.OpenConnection();
+        using var cmd = new NpgsqlCommand("update public.tds_databases set source = $2 where lower(name) = lower($1)", c);
+        cmd.Parameters.Add(new NpgsqlParameter { Value = db });
+        cmd.Parameters.Add(new NpgsqlParameter { Value = hash });
+        cmd.ExecuteNonQuery();
     }
 
     // ---------- PostgreSQL helpers ----------
@@ -127,12 +138,19 @@ public sealed partial class Session : IDisposable
             2627 => $"Violation of PRIMARY KEY or UNIQUE KEY constraint '{e.ConstraintName}'. Cannot insert duplicate key in object '{e.TableName}'. {e.Detail}",
             547 => $"The statement conflicted with the FOREIGN KEY constraint \"{e.ConstraintName}\". {e.Detail}",
             515 => $"Cannot insert the value NULL into column '{e.ColumnName}', table '{e.TableName}'; column does not allow nulls.",
-            208 => "Invalid object name: " + e.MessageText,
-            207 => "Invalid column name: " + e.MessageText,
+            208 => $"Invalid object name '{Quoted(e.MessageText)}'.",
+            207 => $"Invalid column name '{Quoted(e.MessageText)}'.",
             8134 => "Divide by zero error encountered.",
             _ => e.MessageText
         };
         return new SqlError(n, msg);
+    }
+
+    static string Quoted(string m)
+    {
+        var x = System.Text.RegularExpressions.Regex.Match(m, "\"([^\"]+)\"");
+        var n = x.Success ? x.Groups[1].Value : m;
+        return names.TryGetValue(n, out var orig) ? orig : n;
     }
 
     // ---------- requests ----------

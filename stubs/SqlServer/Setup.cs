@@ -4,7 +4,8 @@ namespace SqlServerStandIn;
 public static class Setup
 {
     public const string Sql = """
-create table if not exists public.tds_databases(name text primary key, schema text not null);
+create table if not exists public.tds_databases(name text primary key, schema text not null, source text);
+alter table public.tds_databases add column if not exists source text;
 create table if not exists public.tds_procs(schema text, name text, body text not null, primary key(schema, name));
 create table if not exists public.tds_names(lname text primary key, name text not null);
 insert into public.tds_databases values ('master', 'master') on conflict do nothing;
@@ -56,6 +57,28 @@ create or replace function public.tbit(int4) returns public.tbit as 'select publ
 create or replace function public.tbit(bool) returns public.tbit as 'select public.tbit_in((case when $1 then ''1'' else ''0'' end)::cstring)' language sql immutable strict;
 create or replace function public.tbit(text) returns public.tbit as 'select public.tbit_in((case when lower(btrim($1)) in (''1'', ''true'') then ''1'' when $1 ~ ''^\s*-?[0-9]+\s*$'' and $1::int8 <> 0 then ''1'' else ''0'' end)::cstring)' language sql immutable strict;
 -- GETDATE keeps SQL Server's datetime precision (1/300 s), so values read back compare equal
+-- SQL Server converts between strings and numbers where PostgreSQL would not: comparisons of a text with a number compare numbers,
+-- and text goes into number and date columns.
+do $$ declare t text; op text; s text; begin
+  foreach t in array array['int4', 'int8', 'numeric'] loop
+    foreach op in array array['=', '<>', '<', '>', '<=', '>='] loop
+      if not exists (select 1 from pg_operator where oprname = op and oprleft = 'text'::regtype and oprright = t::regtype) then
+        execute format('create function public.tds_cmp_%s_%s(text, %s) returns bool as ''select $1::numeric %s $2'' language sql immutable', t, md5(op), t, op);
+        execute format('create operator public.%s (leftarg = text, rightarg = %s, function = public.tds_cmp_%s_%s)', op, t, t, md5(op));
+        execute format('create function public.tds_cmp2_%s_%s(%s, text) returns bool as ''select $1 %s $2::numeric'' language sql immutable', t, md5(op), t, op);
+        execute format('create operator public.%s (leftarg = %s, rightarg = text, function = public.tds_cmp2_%s_%s)', op, t, t, md5(op));
+      end if;
+    end loop;
+  end loop;
+  foreach s in array array['text', 'varchar'] loop
+    foreach t in array array['int2', 'int4', 'int8', 'numeric', 'float8', 'timestamp', 'date'] loop
+      if not exists (select 1 from pg_cast where castsource = s::regtype and casttarget = t::regtype) then
+        execute format('create cast (%s as %s) with inout as assignment', s, t);
+      end if;
+    end loop;
+  end loop;
+end $$;
+
 create or replace function public.getdate() returns timestamp as $$
   select (date_trunc('second', t) + round((extract(microseconds from t)::numeric % 1000000) * 0.0003) / 0.3 * interval '1 millisecond')::timestamp(3)
   from (select localtimestamp as t) x $$ language sql stable;

@@ -562,7 +562,7 @@ public sealed class TdsConnection
 
 public static class Log
 {
-    public static bool Verbose = Environment.GetEnvironmentVariable("ACC_SQL_LOG") == "1";
+    public static bool Verbose = Environment.GetEnvironmentVariable("ACC_SQL_LOG") == "1", Quiet;
     static readonly object gate = new();
-    public static void Write(string s) { lock (gate) Console.Error.WriteLine($"{DateTime.Now:HH:mm:ss} {s}"); }
+    public static void Write(string s) { if (!Quiet) lock (gate) Console.Error.WriteLine($"{DateTime.Now:HH:mm:ss} {s}"); }
 }

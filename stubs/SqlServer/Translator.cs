@@ -186,6 +186,9 @@ public sealed class Translator : TSqlFragmentVisitor
             case VariableReference v:
                 Add(v, () => variable(v.Name));
                 break;
+            case ExistsPredicate ep:
+                Add(ep, () => "EXISTS (" + Emit(ep.Subquery.QueryExpression) + ")");
+                break;
             case IIfCall iif:
                 Add(iif, () => $"(CASE WHEN {Emit(iif.Predicate)} THEN {Emit(iif.ThenExpression)} ELSE {Emit(iif.ElseExpression)} END)");
                 break;
@@ -250,7 +253,7 @@ public sealed class Translator : TSqlFragmentVisitor
             return prefix + Q(name) + "(" + Args(f) + ")";
         }
         string P(int i) => Emit(f.Parameters[i]);
-        string Part(int i) => f.Parameters[i] is ColumnReferenceExpression c ? c.MultiPartIdentifier.Identifiers[0].Value.ToLowerInvariant() : "day";
+        string Part(int i) => Unquote(toks[f.Parameters[i].FirstTokenIndex].Text).Trim('\'').ToLowerInvariant();
         switch (name)
         {
             case "isnull": return $"COALESCE({P(0)}, {P(1)})";
@@ -270,13 +273,11 @@ public sealed class Translator : TSqlFragmentVisitor
             case "newid": return "gen_random_uuid()";
             case "scope_identity": case "ident_current": return "public.tds_lastval()";
             case "db_name": return f.Parameters.Count == 0 ? "'" + s.Database.Replace("'", "''") + "'" : $"(SELECT name FROM sys.databases WHERE database_id = {P(0)})";
-            case "year": return $"extract(year from {P(0)})::int";
-            case "month": return $"extract(month from {P(0)})::int";
-            case "day": return $"extract(day from {P(0)})::int";
+            case "year": case "month": case "day": return $"extract({name} from ({P(0)})::timestamp)::int";
             case "datepart":
                 {
                     var part = Part(0) switch { "yy" or "yyyy" => "year", "mm" or "m" => "month", "dd" or "d" => "day", "dw" or "weekday" => "dow", "hh" => "hour", "mi" or "n" => "minute", "ss" or "s" => "second", var x => x };
-                    return part == "dow" ? $"(extract(dow from {P(1)})::int + 1)" : $"extract({part} from {P(1)})::int";
+                    return part == "dow" ? $"(extract(dow from ({P(1)})::timestamp)::int + 1)" : $"extract({part} from ({P(1)})::timestamp)::int";
                 }
             case "dateadd":
                 {

@@ -35,43 +35,40 @@ start_tds() {
   if [ ! -f "$dll" ] || [ -n "$(find "$here" -name '*.cs' -newer "$dll" -not -path '*/obj*' 2>/dev/null)" ]; then
     (cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly >/dev/null)
   fi
-  ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" \
-    nohup dotnet "$dll" "$port" >"$run/tds.log" 2>&1 &
+  nohup env ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" dotnet "$dll" "$port" >"$run/tds.log" 2>&1 &
   echo $! >"$run/tds.pid"
   for _ in $(seq 1 100); do answers "$port" && return; sleep 0.2; done
   echo "SqlServer stand-in did not start; see $run/tds.log" >&2; exit 1
 }
 
-# Loads database/schema/*.sql then database/sample/*.sql into each company database that is missing.
-# A sample file names its database on a line "-- database: <name>" (or USE [<name>]); otherwise "AccWin 1405".
+# Loads database/schema/*.sql then database/sample/*.sql into each company database that is missing or whose
+# scripts changed since it was loaded. A sample file names its database on a line "-- database: <name>"
+# (or in USE [<name>]); a file that names none goes to "AccWin 1405".
+sample_db() {
+  local db
+  db=$(grep -m1 -oP '^--\s*database:\s*\K.*\S' "$1" || true)
+  [ -z "$db" ] && db=$(grep -m1 -ioP '^\s*USE\s+\[\K[^\]]+' "$1" || true)
+  echo "${db:-AccWin 1405}"
+}
+
 load_db() {
-  local files=() f db
   shopt -s nullglob
-  files=("$repo"/database/schema/*.sql)
-  [ ${#files[@]} -eq 0 ] && return 0
-  local dbs=()
-  for f in "$repo"/database/sample/*.sql; do
-    db=$(grep -m1 -oP '^--\s*database:\s*\K.*\S' "$f" || true)
-    [ -z "$db" ] && db=$(grep -m1 -ioP '^\s*USE\s+\[\K[^\]]+' "$f" || true)
-    dbs+=("${db:-AccWin 1405}")
-  done
-  [ ${#dbs[@]} -eq 0 ] && dbs=("AccWin 1405")
-  local seen=""
-  for db in "${dbs[@]}"; do
-    case "|$seen|" in *"|$db|"*) continue;; esac
-    seen="$seen|$db"
-    dotnet "$dll" --exists "$port" "$db" && continue
-    echo "creating database [$db] from database/" >&2
-    local load=("${files[@]}")
-    for f in "$repo"/database/sample/*.sql; do
-      local fdb
-      fdb=$(grep -m1 -oP '^--\s*database:\s*\K.*\S' "$f" || true)
-      [ -z "$fdb" ] && fdb=$(grep -m1 -ioP '^\s*USE\s+\[\K[^\]]+' "$f" || true)
-      [ "${fdb:-AccWin 1405}" = "$db" ] && load+=("$f")
-    done
-    dotnet "$dll" --load "$port" "$db" "${load[@]}"
+  local schema=("$repo"/database/schema/*.sql) samples=("$repo"/database/sample/*.sql) dbs=() f db
+  [ ${#schema[@]} -eq 0 ] && return 0
+  dbs=("AccWin 1405")
+  for f in "${samples[@]}"; do dbs+=("$(sample_db "$f")"); done
+  printf '%s\n' "${dbs[@]}" | sort -u | while IFS= read -r db; do
+    local load=("${schema[@]}")
+    for f in "${samples[@]}"; do [ "$(sample_db "$f")" = "$db" ] && load+=("$f"); done
+    local hash
+    hash=$(cat "${load[@]}" | sha1sum | cut -c1-40)
+    tds --exists "$port" "$db" "$hash" && continue
+    echo "loading database [$db] from database/" >&2
+    tds --load "$port" "$db" "$hash" "${load[@]}" || echo "database [$db]: some statements failed (above)" >&2
   done
 }
+
+tds() { ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" dotnet "$dll" "$@"; }
 
 case "${1:-start}" in
   start)
