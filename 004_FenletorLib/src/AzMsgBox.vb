@@ -1,6 +1,6 @@
 ''' <summary>
-''' Right-to-left message box. The text may mark parts with &lt;B&gt; (bold) and &lt;RED&gt;, &lt;GRN&gt;,
-''' &lt;BLU&gt; (colours); the tags are not shown.
+''' Right-to-left message box with the buttons asked for. The text may mark parts with &lt;B&gt; (bold)
+''' and &lt;RED&gt;, &lt;GRN&gt;, &lt;BLU&gt; (colours); the marks are not shown.
 ''' </summary>
 Public NotInheritable Class AzMsgBox
 
@@ -25,60 +25,24 @@ Public NotInheritable Class AzMsgBox
         Return Nothing
     End Function
 
-    ''' <summary>Writes marked text into a RichTextBox: &lt;B&gt; bold, &lt;RED&gt; &lt;GRN&gt; &lt;BLU&gt; colours.</summary>
-    Friend Shared Sub WriteMarked(ByVal Box As RichTextBox, ByVal Text As String)
-        Box.Clear()
-        Dim bold As Integer = 0
-        Dim colors As New Stack(Of Color)
-        Dim baseFont As Font = Box.Font
-        Dim parts() As String = System.Text.RegularExpressions.Regex.Split(If(Text, ""), "(</?(?:B|RED|GRN|BLU)>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        For Each p As String In parts
-            Select Case p.ToUpperInvariant
-                Case "<B>" : bold += 1
-                Case "</B>" : bold = Math.Max(0, bold - 1)
-                Case "<RED>" : colors.Push(Color.Red)
-                Case "<GRN>" : colors.Push(Color.Green)
-                Case "<BLU>" : colors.Push(Color.Blue)
-                Case "</RED>", "</GRN>", "</BLU>" : If colors.Count > 0 Then colors.Pop()
-                Case Else
-                    If p.Length = 0 Then Continue For
-                    Box.SelectionStart = Box.TextLength
-                    Box.SelectionLength = 0
-                    Box.SelectionFont = If(bold > 0, New Font(baseFont, FontStyle.Bold), baseFont)
-                    Box.SelectionColor = If(colors.Count > 0, colors.Peek, Box.ForeColor)
-                    Box.AppendText(p.Replace(vbCrLf, vbLf))
-            End Select
-        Next
-        Box.SelectionStart = 0
-    End Sub
-
-    ''' <summary>Text without its marks.</summary>
-    Friend Shared Function PlainText(ByVal Text As String) As String
-        Return System.Text.RegularExpressions.Regex.Replace(If(Text, ""), "</?(?:B|RED|GRN|BLU)>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-    End Function
-
     Private Class MsgForm
         Inherits Form
 
         Public Sub New(ByVal Text As String, ByVal Caption As String, ByVal Buttons As MessageBoxButtons, ByVal Icon As MessageBoxIcon, ByVal DefaultButton As MessageBoxDefaultButton)
             Me.Text = Caption
             RightToLeft = RightToLeft.Yes
-            RightToLeftLayout = True
             FormBorderStyle = FormBorderStyle.FixedDialog
             MaximizeBox = False
             MinimizeBox = False
             ShowInTaskbar = False
             StartPosition = FormStartPosition.CenterParent
             Font = New Font("Tahoma", 9.0!)
-            Dim plain As String = PlainText(Text)
-            Dim sz As Size = TextRenderer.MeasureText(plain, New Font(Font, FontStyle.Bold), New Size(420, 0), TextFormatFlags.WordBreak)
-            Dim iconBox As New PictureBox With {.Size = New Size(40, 40), .SizeMode = PictureBoxSizeMode.CenterImage, .Location = New Point(12, 14)}
             Dim ic As Icon = IconOf(Icon)
+            Dim width As Integer = Math.Max(220, Math.Min(460, TextRenderer.MeasureText(MarkedText.PlainText(Text), New Font(Font, FontStyle.Bold)).Width + 30))
+            Dim msg As New MarkedText(Text, width, Font) With {.Location = New Point(12, 14)}
+            ' The icon stands on the right of the text, as a right-to-left reader expects.
+            Dim iconBox As New PictureBox With {.Size = New Size(40, 40), .SizeMode = PictureBoxSizeMode.CenterImage, .Location = New Point(msg.Right + 8, 14)}
             If ic IsNot Nothing Then iconBox.Image = ic.ToBitmap
-            Dim msg As New RichTextBox With {.ReadOnly = True, .BorderStyle = BorderStyle.None, .BackColor = BackColor, .RightToLeft = RightToLeft.Yes,
-                .ScrollBars = RichTextBoxScrollBars.None, .TabStop = False, .Font = Font,
-                .Location = New Point(If(ic Is Nothing, 12, 60), 14), .Size = New Size(Math.Max(200, sz.Width + 20), Math.Min(500, sz.Height + 20))}
-            WriteMarked(msg, Text)
             Controls.Add(msg)
             If ic IsNot Nothing Then Controls.Add(iconBox)
             Dim results() As DialogResult = ResultsOf(Buttons)
@@ -101,7 +65,7 @@ Public NotInheritable Class AzMsgBox
                 CancelButton = btns(0)
             End If
             ActiveControl = btns(def)
-            ClientSize = New Size(Math.Max(msg.Right + 12, btns.Count * 86 + 24), Math.Max(msg.Bottom, 54) + 12 + bar.Height)
+            ClientSize = New Size(Math.Max(If(ic Is Nothing, msg.Right, iconBox.Right) + 12, btns.Count * 86 + 24), Math.Max(msg.Bottom, 54) + 12 + bar.Height)
         End Sub
 
         Private Shared Function IconOf(ByVal i As MessageBoxIcon) As Icon

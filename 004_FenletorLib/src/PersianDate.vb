@@ -6,11 +6,10 @@ Imports System.Globalization
 ''' </summary>
 <Serializable()>
 Public Class PersianDate
-    Implements IComparable
 
     Private Shared ReadOnly Cal As New PersianCalendar
-    Public Shared ReadOnly MonthNames() As String = {"فروردین", "اردیبهشت", "خرداد", "تیر", "مرداد", "شهریور", "مهر", "آبان", "آذر", "دی", "بهمن", "اسفند"}
-    Public Shared ReadOnly DayNames() As String = {"یکشنبه", "دوشنبه", "سه‌شنبه", "چهارشنبه", "پنجشنبه", "جمعه", "شنبه"}
+    Private Shared ReadOnly MonthNames() As String = {"فروردین", "اردیبهشت", "خرداد", "تیر", "مرداد", "شهریور", "مهر", "آبان", "آذر", "دی", "بهمن", "اسفند"}
+    Private Shared ReadOnly DayNames() As String = {"یکشنبه", "دوشنبه", "سه‌شنبه", "چهارشنبه", "پنجشنبه", "جمعه", "شنبه"}
 
     Private _Value As Date
     Private _Error As Integer
@@ -28,12 +27,6 @@ Public Class PersianDate
     Public Sub New(ByVal Year As Integer, ByVal Month As Integer, ByVal Day As Integer)
         _Value = Date.Today
         SetPersian(Year, Month, Day)
-    End Sub
-
-    ''' <summary>A Persian date as text: "yyyy/MM/dd", "yy/MM/dd" or with "-" (Persian or standard digits).</summary>
-    Public Sub New(ByVal PersianText As String)
-        _Value = Date.Today
-        Me.Value = PersianText
     End Sub
 
     Private Sub SetPersian(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer)
@@ -113,22 +106,10 @@ Public Class PersianDate
         End Get
     End Property
 
-    ''' <summary>Persian day of week: 1 for Saturday (شنبه) up to 7 for Friday (جمعه).</summary>
+    ''' <summary>Day of the Persian week: 0 for Saturday (شنبه) up to 6 for Friday (جمعه).</summary>
     Public ReadOnly Property DayOfWeek() As Integer
         Get
-            Return ((CInt(_Value.DayOfWeek) + 1) Mod 7) + 1
-        End Get
-    End Property
-
-    Public ReadOnly Property DayName() As String
-        Get
-            Return DayNames(CInt(_Value.DayOfWeek))
-        End Get
-    End Property
-
-    Public ReadOnly Property MonthName() As String
-        Get
-            Return MonthNames(Month - 1)
+            Return (CInt(_Value.DayOfWeek) + 1) Mod 7
         End Get
     End Property
 
@@ -144,14 +125,6 @@ Public Class PersianDate
             Return Cal.IsLeapYear(Year)
         End Get
     End Property
-
-    Public Shared Function IsLeapYear(ByVal Year As Integer) As Boolean
-        Return Cal.IsLeapYear(Year)
-    End Function
-
-    Public Shared Function DaysInMonth(ByVal Year As Integer, ByVal Month As Integer) As Integer
-        Return Cal.GetDaysInMonth(Year, Month)
-    End Function
 
     ''' <summary>
     ''' The date as text. Shamsi False gives the Georgian date. Reverse writes it day first.
@@ -199,8 +172,8 @@ Public Class PersianDate
         If IsEmpty Then Return ""
         If Level <= 1 Then Return Value(Shamsi, False, TarikhBaGharn, "/")
         Dim y As Integer = If(Shamsi, Year, _Value.Year)
-        Dim s As String = CStr(If(Shamsi, Day, _Value.Day)) & " " & If(Shamsi, MonthName, CultureInfo.InvariantCulture.DateTimeFormat.GetMonthName(_Value.Month)) & " " & If(TarikhBaGharn, (y Mod 100).ToString("00"), CStr(y))
-        If Level >= 3 Then s = If(Shamsi, DayName, _Value.DayOfWeek.ToString) & " " & s
+        Dim s As String = CStr(If(Shamsi, Day, _Value.Day)) & " " & If(Shamsi, MonthNames(Month - 1), CultureInfo.InvariantCulture.DateTimeFormat.GetMonthName(_Value.Month)) & " " & If(TarikhBaGharn, (y Mod 100).ToString("00"), CStr(y))
+        If Level >= 3 Then s = If(Shamsi, DayNames(CInt(_Value.DayOfWeek)), _Value.DayOfWeek.ToString) & " " & s
         Return s
     End Function
 
@@ -218,9 +191,9 @@ Public Class PersianDate
         Return _Value.ToString(If(ShowSeconds, "HH:mm:ss", "HH:mm"), CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Adds to this date: "D" days, "M" Persian months, "Y" Persian years, "W" weeks.</summary>
+    ''' <summary>Adds to this date: "D" (or "DAY") days, "M" ("MONTH") Persian months, "Y" ("YEAR") Persian years, "W" ("WEEK") weeks.</summary>
     Public Sub Add(ByVal Interval As String, ByVal Number As Integer)
-        Select Case Interval.ToUpperInvariant
+        Select Case Interval.Substring(0, 1).ToUpperInvariant
             Case "D" : _Value = _Value.AddDays(Number)
             Case "W" : _Value = _Value.AddDays(7 * Number)
             Case "M" : _Value = Cal.AddMonths(_Value, Number)
@@ -231,7 +204,7 @@ Public Class PersianDate
 
     ''' <summary>Date1 - Date2 in "D" days, "W" weeks, "M" Persian months or "Y" Persian years.</summary>
     Public Shared Function Diff(ByVal Interval As String, ByVal Date1 As PersianDate, ByVal Date2 As PersianDate) As Integer
-        Select Case Interval.ToUpperInvariant
+        Select Case Interval.Substring(0, 1).ToUpperInvariant
             Case "D" : Return CInt((Date1._Value.Date - Date2._Value.Date).TotalDays)
             Case "W" : Return CInt(Math.Truncate((Date1._Value.Date - Date2._Value.Date).TotalDays / 7))
             Case "M" : Return (Date1.Year - Date2.Year) * 12 + Date1.Month - Date2.Month
@@ -245,16 +218,7 @@ Public Class PersianDate
         Return New PersianDate(GeorgianDate).Value(Not Georgian, False, TarikhBaGharn, Separator)
     End Function
 
-    ''' <summary>Persian date text ("yyyy/MM/dd") as a Georgian date.</summary>
-    Public Shared Function PersianToGeorgian(ByVal PersianText As String) As Date
-        Return New PersianDate(PersianText).GeorgianValue
-    End Function
-
     Public Overrides Function ToString() As String
         Return Value(True, False, False, "/")
-    End Function
-
-    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
-        Return _Value.CompareTo(CType(obj, PersianDate)._Value)
     End Function
 End Class

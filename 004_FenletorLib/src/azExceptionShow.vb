@@ -23,9 +23,8 @@ Public NotInheritable Class azExceptionShow
             ShowInTaskbar = False
             StartPosition = FormStartPosition.CenterParent
             Font = New Font("Tahoma", 9.0!)
-            ClientSize = New Size(460, 170)
-            Dim msg As New RichTextBox With {.ReadOnly = True, .BorderStyle = BorderStyle.None, .BackColor = BackColor, .Dock = DockStyle.Fill, .RightToLeft = RightToLeft.Yes, .TabStop = False}
-            AzMsgBox.WriteMarked(msg, If(String.IsNullOrEmpty(Message), "", Message & vbCrLf & vbCrLf) & "<RED>" & ex.Message & "</RED>")
+            ClientSize = New Size(460, 100)
+            Dim msg As New MarkedText(If(String.IsNullOrEmpty(Message), "", Message & vbCrLf & vbCrLf) & "<RED>" & ex.Message & "</RED>", 436, Font) With {.Location = New Point(12, 12)}
             Dim details As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Bottom, .Height = 160,
                 .RightToLeft = RightToLeft.No, .Visible = False, .Text = ex.ToString.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf)}
             Dim bar As New FlowLayoutPanel With {.FlowDirection = FlowDirection.RightToLeft, .Dock = DockStyle.Bottom, .Height = 38, .Padding = New Padding(6), .RightToLeft = RightToLeft.No}
@@ -40,6 +39,7 @@ Public NotInheritable Class azExceptionShow
             Controls.Add(msg)
             Controls.Add(details)
             Controls.Add(bar)
+            ClientSize = New Size(460, msg.Bottom + 12 + bar.Height)
             AcceptButton = ok
             CancelButton = ok
         End Sub
