@@ -13,7 +13,6 @@ Public Class AccNumber
     Private _Formatting As Boolean
 
     Public Sub New()
-        TextAlign = HorizontalAlignment.Right
         Text = "0"
     End Sub
 
@@ -76,14 +75,15 @@ Public Class AccNumber
             If NumberText.TryParse(Text, v) Then
                 If Not _Negative AndAlso v < 0 Then v = -v
                 _Value = v
-                If _Thousands AndAlso Focused Then Regroup()
+                ' Regrouping sets the text again, and that change is the one reported.
+                If _Thousands AndAlso Focused AndAlso Regroup() Then Return
             End If
         End If
         MyBase.OnTextChanged(e)
     End Sub
 
-    ''' <summary>Rewrites the separators of the typed text, keeping the caret at the same digit from the end.</summary>
-    Private Sub Regroup()
+    ''' <summary>Rewrites the separators of the typed text, keeping the caret at the same digit from the end; False when they were right.</summary>
+    Private Function Regroup() As Boolean
         Dim t As String = Text
         Dim intPart As String = t.Replace(",", "")
         Dim frac As String = ""
@@ -94,13 +94,14 @@ Public Class AccNumber
         Dim n As Decimal
         If intPart <> "" AndAlso Decimal.TryParse(intPart, n) Then intPart = n.ToString("#,##0", Globalization.CultureInfo.InvariantCulture)
         Dim s As String = sign & intPart & frac
-        If s = t Then Return
+        If s = t Then Return False
         Dim fromEnd As Integer = t.Length - SelectionStart
         _Formatting = True
         Text = s
         _Formatting = False
         SelectionStart = Math.Max(0, s.Length - fromEnd)
-    End Sub
+        Return True
+    End Function
 
     Protected Overrides Sub OnLeave(ByVal e As EventArgs)
         ShowValue()

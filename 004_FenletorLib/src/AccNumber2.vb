@@ -7,7 +7,6 @@ Public Class AccNumber2
     Private _Value As Decimal
 
     Public Sub New()
-        TextAlign = HorizontalAlignment.Right
         Text = "0"
     End Sub
 

@@ -8,7 +8,6 @@ Public Class AccRialLabel
     Private _Setting As Boolean
 
     Public Sub New()
-        TextAlign = HorizontalAlignment.Right
         Text = "0"
     End Sub
 
