@@ -221,11 +221,8 @@ namespace CrystalDecisions.Windows.Forms
                 parametersLabel.Height = 0;
                 return;
             }
-            using (var g = CreateGraphics())
-            {
-                var size = g.MeasureString(parametersLabel.Text, parametersLabel.Font, Math.Max(100, ClientSize.Width - 8));
-                parametersLabel.Height = (int)Math.Ceiling(size.Height) + 10;
-            }
+            var size = TextRenderer.MeasureText(parametersLabel.Text, parametersLabel.Font, new Size(Math.Max(100, ClientSize.Width - 8), int.MaxValue), TextFormatFlags.WordBreak);
+            parametersLabel.Height = size.Height + 10;
         }
 
         protected override void OnResize(EventArgs e)

@@ -350,7 +350,8 @@ namespace CrystalDecisions
                 for (int i = 0; i < headers.Length; i++)
                 {
                     float w = g.MeasureString(headers[i], bold).Width;
-                    foreach (var r in rows) w = Math.Max(w, g.MeasureString(r[i], font).Width);
+                    // The first rows give the widths, as a long report would take too long to measure.
+                    foreach (var r in rows.Take(500)) w = Math.Max(w, g.MeasureString(r[i], font).Width);
                     result[i] = Math.Min(w + 6, pageWidth / 3);
                 }
                 float total = result.Sum();
