@@ -17,8 +17,8 @@ Public NotInheritable Class azExceptionShow
         Public Sub New(ByVal ex As Exception, ByVal Title As String, ByVal Message As String)
             Text = Title
             RightToLeft = RightToLeft.Yes
-            RightToLeftLayout = True
-            FormBorderStyle = FormBorderStyle.Sizable
+            FormBorderStyle = FormBorderStyle.FixedDialog
+            MaximizeBox = False
             MinimizeBox = False
             ShowInTaskbar = False
             StartPosition = FormStartPosition.CenterParent
