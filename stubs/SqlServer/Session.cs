@@ -38,6 +38,7 @@ public sealed partial class Session : IDisposable
     static readonly ConcurrentDictionary<string, string> names = new(StringComparer.OrdinalIgnoreCase);
     static readonly ConcurrentDictionary<string, TSqlFragment> parsed = new();
     static long nextTran = 1;
+    readonly List<(string decl, string sql)> prepared = new();
 
     readonly TdsWriter w;
     public readonly NpgsqlConnection Pg;
@@ -208,9 +209,16 @@ public sealed partial class Session : IDisposable
     void RunScript(string sql, Frame f)
     {
         var script = Parse(sql);
-        foreach (var b in ((TSqlScript)script).Batches)
-            foreach (var st in b.Statements) Run(st, f);
-        DropTemps(f);
+        try
+        {
+            foreach (var b in ((TSqlScript)script).Batches)
+                foreach (var st in b.Statements) Run(st, f);
+        }
+        finally
+        {
+            // temp tables made by a batch live on in the session; those of a procedure or dynamic SQL end with it
+            if (f.Depth > 0) DropTemps(f);
+        }
     }
 
     static TSqlFragment Parse(string sql) => parsed.GetOrAdd(sql, text =>
@@ -238,17 +246,29 @@ public sealed partial class Session : IDisposable
         Request(() =>
         {
             var lname = name.ToLowerInvariant();
-            if (lname is "sp_executesql" or "sp_prepexec")
+            if (lname is "sp_executesql" or "sp_prepexec" or "sp_prepare" or "sp_execute")
             {
+                // sp_prepare(@handle OUTPUT, @params, @stmt), sp_execute(@handle, values), sp_prepexec = both
                 var f = new Frame { Depth = 1 };
-                int i = lname == "sp_prepexec" ? 1 : 0;
-                var sql = ps[i].Value as string ?? "";
-                var decl = ps.Count > i + 1 ? ps[i + 1].Value as string : null;
-                Declare(f, decl);
-                for (int k = i + 2; k < ps.Count; k++)
+                string sql, decl; int first;
+                if (lname == "sp_executesql") { sql = ps[0].Value as string ?? ""; decl = ps.Count > 1 ? ps[1].Value as string : null; first = 2; }
+                else if (lname == "sp_execute") { (decl, sql) = prepared[Convert.ToInt32(ps[0].Value)]; first = 1; }
+                else
+                {
+                    decl = ps[1].Value as string; sql = ps[2].Value as string ?? ""; first = 3;
+                    prepared.Add((decl, sql));
+                    var hv = NewVar(ps[0].Name, ps[0].Type); hv.Value = prepared.Count - 1;
+                    outs.Add((0, ps[0], hv));
+                    if (lname == "sp_prepare") return;
+                }
+                var declared = Declare(f, decl);
+                for (int k = first; k < ps.Count; k++)
                 {
                     var p = ps[k];
-                    if (!f.Vars.TryGetValue(p.Name, out var v)) continue;
+                    Var v = null;
+                    if (!string.IsNullOrEmpty(p.Name)) f.Vars.TryGetValue(p.Name, out v);
+                    else if (k - first < declared.Count) v = f.Vars[declared[k - first].VariableName.Value];
+                    if (v == null) continue;
                     Assign(v, p.Value);
                     if (p.Output) outs.Add((k, p, v));
                 }
