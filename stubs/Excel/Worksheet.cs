@@ -162,30 +162,38 @@ namespace Microsoft.Office.Interop.Excel
         /// <summary>
         /// With two indexes, the cell at that row and column (from 1, counted from the range's
         /// corner; a column may be a letter). With one, the row, the column or the cell at that
-        /// place, as the range is seen.
+        /// place, as the range is seen. Setting it sets that range's value, as in
+        /// Cells(row, column) = value.
         /// </summary>
-        public Range this[object RowIndex, object ColumnIndex = null]
+        public object this[object RowIndex, object ColumnIndex = null]
         {
-            get
+            get { return At(RowIndex, ColumnIndex); }
+            set
             {
-                if (Workbook.Given(ColumnIndex))
-                {
-                    int r = FirstRow + Convert.ToInt32(RowIndex) - 1;
-                    int c = FirstColumn + ColumnOf(ColumnIndex) - 1;
-                    return new Range(sheet, r, c, r, c, RangeKind.Cells);
-                }
-                int i = Convert.ToInt32(RowIndex);
-                switch (kind)
-                {
-                    case RangeKind.Rows:
-                        return new Range(sheet, FirstRow + i - 1, FirstColumn, FirstRow + i - 1, LastColumn, RangeKind.Cells);
-                    case RangeKind.Columns:
-                        return new Range(sheet, FirstRow, FirstColumn + i - 1, LastRow, FirstColumn + i - 1, RangeKind.Cells);
-                    default:
-                        int width = LastColumn - FirstColumn + 1;
-                        int row = FirstRow + (i - 1) / width, column = FirstColumn + (i - 1) % width;
-                        return new Range(sheet, row, column, row, column, RangeKind.Cells);
-                }
+                var other = value as Range;
+                At(RowIndex, ColumnIndex).Value = other != null ? other.Value : value;
+            }
+        }
+
+        private Range At(object RowIndex, object ColumnIndex)
+        {
+            if (Workbook.Given(ColumnIndex))
+            {
+                int r = FirstRow + Convert.ToInt32(RowIndex) - 1;
+                int c = FirstColumn + ColumnOf(ColumnIndex) - 1;
+                return new Range(sheet, r, c, r, c, RangeKind.Cells);
+            }
+            int i = Convert.ToInt32(RowIndex);
+            switch (kind)
+            {
+                case RangeKind.Rows:
+                    return new Range(sheet, FirstRow + i - 1, FirstColumn, FirstRow + i - 1, LastColumn, RangeKind.Cells);
+                case RangeKind.Columns:
+                    return new Range(sheet, FirstRow, FirstColumn + i - 1, LastRow, FirstColumn + i - 1, RangeKind.Cells);
+                default:
+                    int width = LastColumn - FirstColumn + 1;
+                    int row = FirstRow + (i - 1) / width, column = FirstColumn + (i - 1) % width;
+                    return new Range(sheet, row, column, row, column, RangeKind.Cells);
             }
         }
 
