@@ -2,9 +2,8 @@ Imports System.Globalization
 
 ''' <summary>
 ''' A date kept as a Georgian DateTime and read as a Persian (Shamsi) date through
-''' System.Globalization.PersianCalendar. An empty date (Ticks = 0) has Year 0.
+''' System.Globalization.PersianCalendar. An empty date (Ticks = 0, or before the calendar starts) has Year 0.
 ''' </summary>
-<Serializable()>
 Public Class PersianDate
 
     Private Shared ReadOnly Cal As New PersianCalendar
@@ -81,7 +80,7 @@ Public Class PersianDate
 
     Private ReadOnly Property IsEmpty() As Boolean
         Get
-            Return _Value.Ticks = 0
+            Return _Value < Cal.MinSupportedDateTime
         End Get
     End Property
 
