@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 Imports System.IO
-Imports AccWin.AccData
+Imports AccWinData
 
 Partial Public Class POSPrint
     Inherits AccWin.AccTools.BaseForm

@@ -1,7 +1,7 @@
 Imports FenletorLib
 Imports AccWin.AccTools
 Imports POS.dsPOS
-Imports AccData
+Imports AccWinData
 
 Public Class POSCash
 #Region "Enums"

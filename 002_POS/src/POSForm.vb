@@ -1,5 +1,5 @@
 Imports AccWin.AccTools
-Imports AccData
+Imports AccWinData
 Imports FenletorTools
 Imports FenletorLib
 

@@ -2,7 +2,7 @@ Imports AccWin.AccTools, FenletorLib, FenletorTools, Tools
 Imports System.Windows.Forms.Keys
 Imports System.Windows.Forms.Control
 Imports System.Windows.Forms.Cursors
-Imports AccData
+Imports AccWinData
 
 Partial Public Class BalancePanel
     Inherits BaseFormRad

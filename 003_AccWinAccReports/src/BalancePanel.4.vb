@@ -3,7 +3,7 @@ Imports AccWin.AccTools.AccTypes
 Imports AccWin.AccTools.AccToolsSettings
 Imports AccWin.AccTools.Common
 Imports AccWin.AccTools.SharedData
-Imports AccWin.AccWinData
+Imports AccWinData
 Imports Telerik.WinControls.UI
 Imports Telerik.WinControls.UI.Menu
 Imports AccWin.AccTools

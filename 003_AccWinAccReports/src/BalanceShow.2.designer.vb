@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports FenletorLib
-Imports AccWin.AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports FenletorTools
 

@@ -1,9 +1,9 @@
 Imports AccWin.AccTools
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Drawing.Printing
-Imports AccWin.AccWinData
-Imports AccWin.AccWinData.dsReportsTableAdapters
-Imports AccWin.AccWinData.dsAccountsTableAdapters
+Imports AccWinData
+Imports AccWinData.dsReportsTableAdapters
+Imports AccWinData.dsAccountsTableAdapters
 Imports AccWin.AccTools.AccBaseTable
 
 Partial Public Class BalanceShow

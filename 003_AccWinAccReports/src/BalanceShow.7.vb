@@ -5,7 +5,7 @@ Imports AccWin.AccTools.AccTypes
 Imports AccWin.AccTools.PublicValues
 Imports AccWin.AccTools.SharedData
 Imports AccWin.AccData.ReportData
-Imports AccWin.AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports Telerik.WinControls.Data
 

@@ -1,6 +1,6 @@
 Imports AccountingClass
 Imports AccTools
-Imports AccData
+Imports AccWinData
 Partial Public Class BalanceShow
     Inherits AccTools.BaseFormRad
 

@@ -1,4 +1,4 @@
-Imports AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports FenletorLib.AzMsgBoxInput
 

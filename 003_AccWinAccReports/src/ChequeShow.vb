@@ -1,5 +1,5 @@
 Imports AccTools.NumericTools
-Imports AccData
+Imports AccWinData
 Imports AccTools
 Imports FenletorTools
 Imports AccWin.AccTools

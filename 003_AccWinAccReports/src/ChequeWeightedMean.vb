@@ -1,4 +1,4 @@
-Imports AccWin.AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports FenletorLib
 Imports AccWinData.dsReports

@@ -1,6 +1,6 @@
 Imports Telerik.WinControls
 Imports Telerik.WinControls.UI
-Imports AccWin.AccData
+Imports AccWinData
 Imports AccWin.AccData.AccDB
 Imports AccWin.AccData.ReportDefinition
 Imports AccWin.AccTools.AccReports

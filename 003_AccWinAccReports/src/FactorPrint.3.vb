@@ -1,5 +1,5 @@
 Imports AccWin.AccTools.SharedData
-Imports AccWin.AccData
+Imports AccWinData
 Imports FenletorLib
 Imports AccWin.AccTools
 Imports AccWin.FenletorTools.DBFenletorDataSet

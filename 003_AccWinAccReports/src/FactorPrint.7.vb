@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports System.IO
 Imports System.Security.Cryptography
 Imports FenletorLib
-Imports AccWin.AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports Telerik.WinControls
 Imports Telerik.WinControls.UI

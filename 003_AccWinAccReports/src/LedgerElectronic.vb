@@ -4,7 +4,7 @@ Imports AccWin.AccTools
 Imports FenletorLib
 Imports FenletorTools
 Imports AccWin.AccTools.SharedData
-Imports AccData
+Imports AccWinData
 Imports AccData.SharedData
 Imports AccWin.AccTools.AccReports
 Imports AccWinData.dsReportsTableAdapters

@@ -1,5 +1,5 @@
 Imports AccData.AccountTableAdapters
-Imports AccData
+Imports AccWinData
 Imports AccWin.AccTools
 Imports System.Data.SqlClient
 Imports AccData.ReportDataSetTableAdapters

@@ -64,7 +64,7 @@ Partial Class LedgerUsanceBill
         Me.Usance = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SumDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.UsanceBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.DsTemp = New AccWin.AccTools.dsTemp
+        Me.DsTemp = New AccWinData.dsTemp
         Me.pnlPartialType = New System.Windows.Forms.Panel
         Me.rbPartialFull = New System.Windows.Forms.RadioButton
         Me.rbPartialDivide = New System.Windows.Forms.RadioButton
@@ -824,7 +824,7 @@ Partial Class LedgerUsanceBill
     Friend WithEvents lblUsance As FenletorLib.AccRialLabel
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents UsanceBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents DsTemp As AccWin.AccTools.dsTemp
+    Friend WithEvents DsTemp As AccWinData.dsTemp
     Friend WithEvents pnlPartialType As System.Windows.Forms.Panel
     Friend WithEvents rbPartialFull As System.Windows.Forms.RadioButton
     Friend WithEvents rbPartialDivide As System.Windows.Forms.RadioButton

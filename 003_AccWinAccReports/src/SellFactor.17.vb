@@ -142,7 +142,7 @@ Partial Public Class SellFactor
     ''' in memory.
     ''' </summary>
     Public Shared Sub UserStandardTexts()
-        Dim dt As dsUser = New dsUser()
+        Dim dt As dsUsers = New dsUsers()
         Dim cn As SqlClient.SqlConnection = PublicValues.GetConnection(240)
         Dim st As String
         Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(String.Empty, cn)
@@ -152,7 +152,7 @@ Partial Public Class SellFactor
                 dt.EnforceConstraints = False
                 cm.CommandText = "SELECT * FROM SecUser WITH (NOLOCK) ORDER BY ID"
                 dt.SecUser.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
-                For Each dr As dsUser.SecUserRow In dt.SecUser
+                For Each dr As dsUsers.SecUserRow In dt.SecUser
                     st = Language.StandardText(dr.Name, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     If dr.Name <> st Then
                         dr.Name = st

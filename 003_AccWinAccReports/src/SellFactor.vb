@@ -467,6 +467,6 @@ Partial Public Class SellFactor
     Private dtEmailAddressTempTable As AccWinData.dsReports2.ViwAccSellFactorDataTable = Nothing, StartupPath As String
 
     Private InfoRow As AccWinData.dsAccounts.AccWarehouseInfoRow = Nothing
-    Friend OrderTableAdapter As AccWinData.OrderToTalrovioDataSetTableAdapters.orderTableAdapter = Nothing
+    Friend OrderTableAdapter As AccWinData.OrderToEmaniDataSetTableAdapters.orderTableAdapter = Nothing
 
 End Class

@@ -1,4 +1,4 @@
-Imports AccWin.AccWinData
+Imports AccWinData
 Imports AccWin.AccTools
 
 Public Class ShowDocItem
