@@ -1133,13 +1133,15 @@ Partial Public Class dsTax
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("TaxStatus", GetType(String))
             Me.AddColumn("Bbc", GetType(String))
             Me.AddColumn("Bid", GetType(String))
             Me.AddColumn("Billid", GetType(String))
             Me.AddColumn("Bpc", GetType(String))
             Me.AddColumn("Bpn", GetType(String))
             Me.AddColumn("CapNaghdi", GetType(Decimal))
-            Me.AddColumn("Cdcd", GetType(Long))
+            Me.AddColumn("Cdcd", GetType(Integer))
             Me.AddColumn("Cdcn", GetType(String))
             Me.AddColumn("CreateDate", GetType(Date))
             Me.AddColumn("CreateDatePer", GetType(String))
@@ -1158,7 +1160,7 @@ Partial Public Class dsTax
             Me.AddColumn("Irtaxid", GetType(String))
             Me.AddColumn("Number", GetType(Integer))
             Me.AddColumn("PersonTitle", GetType(String))
-            Me.AddColumn("ReferenceNumber", GetType(String))
+            Me.AddColumn("ReferenceNumber", GetType(Global.System.Guid))
             Me.AddColumn("Sbc", GetType(String))
             Me.AddColumn("Scc", GetType(String))
             Me.AddColumn("Scln", GetType(String))
@@ -1178,12 +1180,24 @@ Partial Public Class dsTax
             Me.AddColumn("TprdisTotalPrice", GetType(Decimal))
             Me.AddColumn("TvamMaliatAfzodeh", GetType(Decimal))
             Me.AddColumn("TvopPaiedTax", GetType(Decimal))
-            Me.AddColumn("UID", GetType(Long))
+            Me.AddColumn("UID", GetType(Global.System.Guid))
             Me.AddColumn("UpdateDate", GetType(Date))
             Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("UserNumber", GetType(Integer))
             Me.AddColumn("Date", GetType(Date))
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property TaxStatusColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TaxStatus")
+            End Get
+        End Property
 
         Public ReadOnly Property BbcColumn() As Global.System.Data.DataColumn
             Get
@@ -1489,8 +1503,8 @@ Partial Public Class dsTax
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddFactorHeaderRow(ByVal Bbc As String, ByVal Bid As String, ByVal Billid As String, ByVal Bpc As String, ByVal Bpn As String, ByVal CapNaghdi As Decimal, ByVal Cdcd As Long, ByVal Cdcn As String, ByVal CreateDate As Date, ByVal CreateDatePer As String, ByVal Crn As String, ByVal DatePer As String, ByVal Description As String, ByVal Ft As Integer, ByVal ID As Long, ByVal Indati2m As Long, ByVal Indatim As Long, ByVal Inno As String, ByVal Inp As Integer, ByVal Ins As Integer, ByVal InspNesieh As Decimal, ByVal Inty As Integer, ByVal Irtaxid As String, ByVal Number As Integer, ByVal PersonTitle As String, ByVal ReferenceNumber As String, ByVal Sbc As String, ByVal Scc As String, ByVal Scln As String, ByVal Setm As Integer, ByVal Tadis As Decimal, ByVal Tax17 As Decimal, ByVal Taxid As String, ByVal TbillPaid As Decimal, ByVal TdisDiscont As Decimal, ByVal Tinb As String, ByVal Tins As String, ByVal Tob As Integer, ByVal Tocv As Decimal, ByVal TodamSayerMaliat As Decimal, ByVal Tonw As Decimal, ByVal Torv As Decimal, ByVal TprdisTotalPrice As Decimal, ByVal TvamMaliatAfzodeh As Decimal, ByVal TvopPaiedTax As Decimal, ByVal UID As Long, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal UserNumber As Integer, ByVal _Date As Date) As FactorHeaderRow
-            Return Me.AddRowValues(Bbc, Bid, Billid, Bpc, Bpn, CapNaghdi, Cdcd, Cdcn, CreateDate, CreateDatePer, Crn, DatePer, Description, Ft, ID, Indati2m, Indatim, Inno, Inp, Ins, InspNesieh, Inty, Irtaxid, Number, PersonTitle, ReferenceNumber, Sbc, Scc, Scln, Setm, Tadis, Tax17, Taxid, TbillPaid, TdisDiscont, Tinb, Tins, Tob, Tocv, TodamSayerMaliat, Tonw, Torv, TprdisTotalPrice, TvamMaliatAfzodeh, TvopPaiedTax, UID, UpdateDate, Updater, UserNumber, _Date)
+        Public Overloads Function AddFactorHeaderRow(ByVal Selected As Boolean, ByVal TaxStatus As String, ByVal Bbc As String, ByVal Bid As String, ByVal Billid As String, ByVal Bpc As String, ByVal Bpn As String, ByVal CapNaghdi As Decimal, ByVal Cdcd As Integer, ByVal Cdcn As String, ByVal CreateDate As Date, ByVal CreateDatePer As String, ByVal Crn As String, ByVal DatePer As String, ByVal Description As String, ByVal Ft As Integer, ByVal ID As Long, ByVal Indati2m As Long, ByVal Indatim As Long, ByVal Inno As String, ByVal Inp As Integer, ByVal Ins As Integer, ByVal InspNesieh As Decimal, ByVal Inty As Integer, ByVal Irtaxid As String, ByVal Number As Integer, ByVal PersonTitle As String, ByVal ReferenceNumber As Global.System.Guid, ByVal Sbc As String, ByVal Scc As String, ByVal Scln As String, ByVal Setm As Integer, ByVal Tadis As Decimal, ByVal Tax17 As Decimal, ByVal Taxid As String, ByVal TbillPaid As Decimal, ByVal TdisDiscont As Decimal, ByVal Tinb As String, ByVal Tins As String, ByVal Tob As Integer, ByVal Tocv As Decimal, ByVal TodamSayerMaliat As Decimal, ByVal Tonw As Decimal, ByVal Torv As Decimal, ByVal TprdisTotalPrice As Decimal, ByVal TvamMaliatAfzodeh As Decimal, ByVal TvopPaiedTax As Decimal, ByVal UID As Global.System.Guid, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal UserNumber As Integer, ByVal _Date As Date) As FactorHeaderRow
+            Return Me.AddRowValues(Selected, TaxStatus, Bbc, Bid, Billid, Bpc, Bpn, CapNaghdi, Cdcd, Cdcn, CreateDate, CreateDatePer, Crn, DatePer, Description, Ft, ID, Indati2m, Indatim, Inno, Inp, Ins, InspNesieh, Inty, Irtaxid, Number, PersonTitle, ReferenceNumber, Sbc, Scc, Scln, Setm, Tadis, Tax17, Taxid, TbillPaid, TdisDiscont, Tinb, Tins, Tob, Tocv, TodamSayerMaliat, Tonw, Torv, TprdisTotalPrice, TvamMaliatAfzodeh, TvopPaiedTax, UID, UpdateDate, Updater, UserNumber, _Date)
         End Function
 
         Public Function NewFactorHeaderRow() As FactorHeaderRow
@@ -1515,6 +1529,24 @@ Partial Public Class dsTax
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property TaxStatus() As String
+            Get
+                Return Me.GetValue(Of String)("TaxStatus")
+            End Get
+            Set(ByVal value As String)
+                Me("TaxStatus") = value
+            End Set
+        End Property
 
         Public Property Bbc() As String
             Get
@@ -1570,11 +1602,11 @@ Partial Public Class dsTax
             End Set
         End Property
 
-        Public Property Cdcd() As Long
+        Public Property Cdcd() As Integer
             Get
-                Return Me.GetValue(Of Long)("Cdcd")
+                Return Me.GetValue(Of Integer)("Cdcd")
             End Get
-            Set(ByVal value As Long)
+            Set(ByVal value As Integer)
                 Me("Cdcd") = value
             End Set
         End Property
@@ -1741,11 +1773,11 @@ Partial Public Class dsTax
             End Set
         End Property
 
-        Public Property ReferenceNumber() As String
+        Public Property ReferenceNumber() As Global.System.Guid
             Get
-                Return Me.GetValue(Of String)("ReferenceNumber")
+                Return Me.GetValue(Of Global.System.Guid)("ReferenceNumber")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Global.System.Guid)
                 Me("ReferenceNumber") = value
             End Set
         End Property
@@ -1921,11 +1953,11 @@ Partial Public Class dsTax
             End Set
         End Property
 
-        Public Property UID() As Long
+        Public Property UID() As Global.System.Guid
             Get
-                Return Me.GetValue(Of Long)("UID")
+                Return Me.GetValue(Of Global.System.Guid)("UID")
             End Get
-            Set(ByVal value As Long)
+            Set(ByVal value As Global.System.Guid)
                 Me("UID") = value
             End Set
         End Property
@@ -1965,6 +1997,22 @@ Partial Public Class dsTax
                 Me("Date") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTaxStatusNull() As Boolean
+            Return Me.IsNull("TaxStatus")
+        End Function
+
+        Public Sub SetTaxStatusNull()
+            Me("TaxStatus") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBbcNull() As Boolean
             Return Me.IsNull("Bbc")
@@ -2388,10 +2436,10 @@ Partial Public Class dsTax
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("UID", GetType(String))
-            Me.AddColumn("ReferenceNumber", GetType(String))
+            Me.AddColumn("UID", GetType(Global.System.Guid))
+            Me.AddColumn("ReferenceNumber", GetType(Global.System.Guid))
             Me.AddColumn("Status", GetType(String))
-            Me.AddColumn("ConfirmationReferenceId", GetType(String))
+            Me.AddColumn("ConfirmationReferenceId", GetType(Global.System.Guid))
             Me.AddColumn("Type", GetType(String))
             Me.AddColumn("code", GetType(String))
             Me.AddColumn("msg", GetType(String))
@@ -2464,7 +2512,7 @@ Partial Public Class dsTax
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddResultsRow(ByVal UID As String, ByVal ReferenceNumber As String, ByVal Status As String, ByVal ConfirmationReferenceId As String, ByVal Type As String, ByVal code As String, ByVal msg As String, ByVal Detail As String, ByVal FAILED As Integer, ByVal Description As String) As ResultsRow
+        Public Overloads Function AddResultsRow(ByVal UID As Global.System.Guid, ByVal ReferenceNumber As Global.System.Guid, ByVal Status As String, ByVal ConfirmationReferenceId As Global.System.Guid, ByVal Type As String, ByVal code As String, ByVal msg As String, ByVal Detail As String, ByVal FAILED As Integer, ByVal Description As String) As ResultsRow
             Return Me.AddRowValues(UID, ReferenceNumber, Status, ConfirmationReferenceId, Type, code, msg, Detail, FAILED, Description)
         End Function
 
@@ -2491,20 +2539,20 @@ Partial Public Class dsTax
             MyBase.New(rb)
         End Sub
 
-        Public Property UID() As String
+        Public Property UID() As Global.System.Guid
             Get
-                Return Me.GetValue(Of String)("UID")
+                Return Me.GetValue(Of Global.System.Guid)("UID")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Global.System.Guid)
                 Me("UID") = value
             End Set
         End Property
 
-        Public Property ReferenceNumber() As String
+        Public Property ReferenceNumber() As Global.System.Guid
             Get
-                Return Me.GetValue(Of String)("ReferenceNumber")
+                Return Me.GetValue(Of Global.System.Guid)("ReferenceNumber")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Global.System.Guid)
                 Me("ReferenceNumber") = value
             End Set
         End Property
@@ -2518,11 +2566,11 @@ Partial Public Class dsTax
             End Set
         End Property
 
-        Public Property ConfirmationReferenceId() As String
+        Public Property ConfirmationReferenceId() As Global.System.Guid
             Get
-                Return Me.GetValue(Of String)("ConfirmationReferenceId")
+                Return Me.GetValue(Of Global.System.Guid)("ConfirmationReferenceId")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Global.System.Guid)
                 Me("ConfirmationReferenceId") = value
             End Set
         End Property

@@ -2,17 +2,17 @@ Option Strict Off
 Option Explicit On
 
 '''<summary>
-'''Typed DataSet dsUser.
+'''Typed DataSet dsUsers.
 '''</summary>
 <Global.System.Serializable(),  _
  Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
  Global.System.ComponentModel.ToolboxItem(true),  _
- Global.System.Xml.Serialization.XmlRootAttribute("dsUser")>  _
-Partial Public Class dsUser
+ Global.System.Xml.Serialization.XmlRootAttribute("dsUsers")>  _
+Partial Public Class dsUsers
     Inherits AccDataSet
 
     Public Sub New()
-        MyBase.New("dsUser")
+        MyBase.New("dsUsers")
     End Sub
 
     Protected Overrides Sub InitClass()
