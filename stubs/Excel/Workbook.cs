@@ -1,5 +1,6 @@
-// Stands in for Excel's Workbook and Sheets: one workbook file, held in memory by ClosedXML and
-// written back on Save or SaveAs. See Application.cs.
+// Stands in for Excel's Workbook and Sheets: one workbook file (Office Open XML, old binary .xls,
+// XML Spreadsheet 2003 or CSV), held in memory by ClosedXML and written back on Save or SaveAs.
+// See Application.cs.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -9,6 +10,8 @@ using System.Linq;
 using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Text;
+using System.Xml;
+using System.Xml.Linq;
 using ClosedXML.Excel;
 using ExcelDataReader;
 
@@ -148,7 +151,63 @@ namespace Microsoft.Office.Interop.Excel
             // An Office Open XML workbook is a zip file.
             if (head[0] == (byte)'P' && head[1] == (byte)'K') return new XLWorkbook(path);
             if (string.Equals(Path.GetExtension(path), ".csv", StringComparison.OrdinalIgnoreCase)) return ReadCsv(path);
-            return ReadBinary(path);
+            // An old binary workbook starts with the compound file signature D0 CF 11 E0.
+            if (head[0] == 0xD0 && head[1] == 0xCF && head[2] == 0x11 && head[3] == 0xE0) return ReadBinary(path);
+            return ReadSpreadsheetXml(path);
+        }
+
+        /// <summary>An XML Spreadsheet 2003 file (often named .xls), its sheets' cells copied into a new book.</summary>
+        private static XLWorkbook ReadSpreadsheetXml(string path)
+        {
+            XNamespace ss = "urn:schemas-microsoft-com:office:spreadsheet";
+            XDocument xml;
+            try
+            {
+                xml = XDocument.Load(path);
+            }
+            catch (XmlException ex)
+            {
+                throw new COMException("'" + Path.GetFileName(path) + "' is not a workbook this program can read.", ex);
+            }
+            if (xml.Root == null || xml.Root.Name != ss + "Workbook") throw new COMException("'" + Path.GetFileName(path) + "' is not a workbook this program can read.");
+            var book = new XLWorkbook();
+            foreach (var worksheet in xml.Root.Elements(ss + "Worksheet"))
+            {
+                string name = (string)worksheet.Attribute(ss + "Name") ?? "Sheet" + (book.Worksheets.Count + 1);
+                var sheet = book.AddWorksheet(Truncate(name));
+                if ((string)worksheet.Attribute(ss + "RightToLeft") == "1") sheet.RightToLeft = true;
+                int row = 0;
+                foreach (var xrow in worksheet.Elements(ss + "Table").Elements(ss + "Row"))
+                {
+                    row = (int?)xrow.Attribute(ss + "Index") ?? row + 1;
+                    int column = 0;
+                    foreach (var cell in xrow.Elements(ss + "Cell"))
+                    {
+                        column = (int?)cell.Attribute(ss + "Index") ?? column + 1;
+                        var data = cell.Element(ss + "Data");
+                        if (data != null) Range.SetCell(sheet.Cell(row, column), ValueOf((string)data.Attribute(ss + "Type"), data.Value));
+                    }
+                }
+            }
+            if (book.Worksheets.Count == 0) book.AddWorksheet("Sheet1");
+            return book;
+        }
+
+        private static object ValueOf(string type, string text)
+        {
+            switch (type)
+            {
+                case "Number":
+                    double number;
+                    return double.TryParse(text, NumberStyles.Float, CultureInfo.InvariantCulture, out number) ? (object)number : text;
+                case "Boolean":
+                    return text.Trim() == "1" || string.Equals(text.Trim(), "true", StringComparison.OrdinalIgnoreCase);
+                case "DateTime":
+                    DateTime date;
+                    return DateTime.TryParse(text, CultureInfo.InvariantCulture, DateTimeStyles.None, out date) ? (object)date : text;
+                default:
+                    return text;
+            }
         }
 
         /// <summary>An old binary .xls workbook, its sheets' values copied into a new book.</summary>
