@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Text
 
 ''' <summary>
@@ -27,7 +26,6 @@ Public Module Language
             Select Case c
                 Case ChrW(&H64A), ChrW(&H649) : c = ChrW(&H6CC)   ' ي ى -> ی
                 Case ChrW(&H643) : c = ChrW(&H6A9)                ' ك -> ک
-                Case ChrW(&H6C0) : c = ChrW(&H647)                ' ۀ -> ه
             End Select
             Dim i As Integer = ArabicDigits.IndexOf(c)
             If i >= 0 Then c = PersianDigits(i)
