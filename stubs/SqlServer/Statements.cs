@@ -359,8 +359,27 @@ public sealed partial class Session
             Query(tr.Emit(s), ps, f, 0xC1, tr, Expected(s.QueryExpression));
             return;
         }
-        // SELECT @a = x, @b = y FROM ...: the last row's values go to the variables
-        var list = string.Join(", ", sets.Select((e, i) => tr.Emit(e.Expression) + $" AS c{i}"));
+        // SELECT @a = x, @b = y FROM ...: the variables take the values row by row (the last row's stay)
+        var assigned = new HashSet<string>(sets.Select(e => e.Variable.Name), StringComparer.OrdinalIgnoreCase);
+        var toks = s.ScriptTokenStream;
+        bool UsesAssigned(TSqlFragment x)
+        {
+            for (int k = x.FirstTokenIndex; k <= x.LastTokenIndex; k++)
+                if (toks[k].TokenType == TSqlTokenType.Variable && assigned.Contains(toks[k].Text)) return true;
+            return false;
+        }
+        // an expression that reads an assigned variable (@s = @s + x) is worked out per row: its parts that do not
+        // read one are fetched with the row, and the rest is computed row by row
+        var parts = new List<ScalarExpression>();
+        foreach (var e in sets.Where(e => UsesAssigned(e.Expression)))
+            e.Expression.Accept(new PartFinder(parts, UsesAssigned));
+        var accumulate = sets.Any(e => UsesAssigned(e.Expression));
+        var whole = new Dictionary<int, int>();
+        if (accumulate)
+            for (int i = 0; i < sets.Count; i++)
+                if (!UsesAssigned(sets[i].Expression)) { whole[i] = parts.Count; parts.Add(sets[i].Expression); }
+        var cols = accumulate ? parts.Select((e, i) => tr.Emit(e) + $" AS p{i}") : sets.Select((e, i) => tr.Emit(e.Expression) + $" AS c{i}");
+        var list = string.Join(", ", cols.DefaultIfEmpty("1"));
         var first = qs.SelectElements[0].FirstTokenIndex;
         var last = qs.SelectElements[^1].LastTokenIndex;
         var head = tr.Emit(s.FirstTokenIndex, first - 1);
@@ -368,15 +387,45 @@ public sealed partial class Session
         var tail = tr.Emit(last + 1, s.LastTokenIndex);
         if (qs.TopRowFilter != null) tail += " LIMIT " + tr.Emit(qs.TopRowFilter.Expression);
         var rows = Rows(head + " " + list + " " + tail, ps, out _);
-        if (rows.Count > 0)
-            for (int i = 0; i < sets.Count; i++)
-            {
-                if (!f.Vars.TryGetValue(sets[i].Variable.Name, out var v)) throw new SqlError(137, $"Must declare the scalar variable \"{sets[i].Variable.Name}\".", 15);
-                if (sets[i].AssignmentKind == AssignmentKind.AddEquals && v.Value != null)
-                    Assign(v, v.Kind == Kind.NVarChar ? TdsWriter.ToText(v.Value) + TdsWriter.ToText(rows[^1][i]) : (object)(Convert.ToDecimal(v.Value) + Convert.ToDecimal(rows[^1][i])));
-                else Assign(v, rows[^1][i]);
-            }
+        var vars = sets.Select(e => f.Vars.TryGetValue(e.Variable.Name, out var v) ? v : throw new SqlError(137, $"Must declare the scalar variable \"{e.Variable.Name}\".", 15)).ToList();
+        if (!accumulate)
+        {
+            if (rows.Count > 0)
+                for (int i = 0; i < sets.Count; i++) SetVar(vars[i], sets[i].AssignmentKind, rows[^1][i]);
+        }
+        else
+            foreach (var row in rows)
+                for (int i = 0; i < sets.Count; i++)
+                {
+                    if (whole.TryGetValue(i, out var wi)) { SetVar(vars[i], sets[i].AssignmentKind, row[wi]); continue; }
+                    var (rtr, rps) = Tr(sets[i].Expression, f);
+                    for (int k = 0; k < parts.Count; k++)
+                    {
+                        var val = row[k];
+                        rps.Add(new NpgsqlParameter { Value = val is bool bb ? (bb ? 1 : 0) : val ?? DBNull.Value });
+                        rtr.Replace(parts[k], val == null ? "NULL" : $"${rps.Count}");
+                    }
+                    SetVar(vars[i], sets[i].AssignmentKind, Rows("SELECT " + rtr.Emit(sets[i].Expression), rps, out _)[0][0]);
+                }
         rowCount = rows.Count;
+    }
+
+    static void SetVar(Var v, AssignmentKind kind, object val)
+    {
+        if (kind == AssignmentKind.AddEquals && v.Value != null && val != null)
+            Assign(v, v.Kind == Kind.NVarChar ? TdsWriter.ToText(v.Value) + TdsWriter.ToText(val) : (object)(Convert.ToDecimal(v.Value) + Convert.ToDecimal(val)));
+        else Assign(v, val);
+    }
+
+    /// <summary>Finds the largest parts of an expression that read none of the assigned variables.</summary>
+    sealed class PartFinder(List<ScalarExpression> parts, Func<TSqlFragment, bool> usesAssigned) : TSqlFragmentVisitor
+    {
+        public override void Visit(TSqlFragment node)
+        {
+            if (node is not ScalarExpression e || node is VariableReference || node is Literal || usesAssigned(node)) return;
+            if (parts.Any(p => p.FirstTokenIndex <= e.FirstTokenIndex && e.LastTokenIndex <= p.LastTokenIndex)) return;
+            parts.Add(e);
+        }
     }
 
     void Insert(InsertStatement ins, Frame f)

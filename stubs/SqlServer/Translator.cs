@@ -35,6 +35,13 @@ public sealed class Translator : TSqlFragmentVisitor
 
     readonly HashSet<TSqlFragment> active = new();
 
+    /// <summary>Puts fixed text in place of a fragment (ahead of any other override of it).</summary>
+    public void Replace(TSqlFragment f, string text)
+    {
+        if (!over.TryGetValue(f.FirstTokenIndex, out var l)) over[f.FirstTokenIndex] = l = new();
+        l.Insert(0, (f.LastTokenIndex, f, () => text));
+    }
+
     public string Emit(TSqlFragment f) => f == null ? "" : Emit(f.FirstTokenIndex, f.LastTokenIndex);
 
     /// <summary>The PostgreSQL text for tokens a..b; overrides apply except the one for 'self' (the caller itself).</summary>
