@@ -7,11 +7,13 @@ Partial Public Class POSPrint
 
     'Print Tool
     '---------------------------------------
+#If False Then
     Private Const DPM As Double = 3.7795275590551185
+#End If
 
     Private WithEvents pnlPaper As Panel
 
-    Public Function DrawText(gr As Graphics, IsActive As Boolean, ItemFont As Font, Loc As Rectangle, Text As String, Container As Rectangle) As Boolean
+    Public Function DrawText(gr As Graphics, IsActive As Boolean, ItemFont As Font, Loc As Rectangle, Text As String, Optional Container As Rectangle = Nothing) As Boolean
 
         dt += 1
 

@@ -56,7 +56,7 @@ Public Class POSCashShow
     ''' <summary>
     ''' Walks the rows in the order of POSCash.DefaultView, the same view the grid is bound to, so
     ''' totals follow the displayed order. Rows are added up to and including EndRow; Nothing adds
-    ''' every row. The remainder is POS − BASEVEJH − PAY + Curr; for example 500 − 100 − 50 + 20 =
+    ''' every row. The remainder is PayCash − CashOut − CashMissed + CashAdd; for example 500 − 100 − 50 + 20 =
     ''' 370.
     ''' </summary>
     Private Sub SumUpto(EndRow As dsPOS.POSCashRow)
@@ -65,17 +65,17 @@ Public Class POSCashShow
         For Each RowView As DataRowView In dsoPOS.POSCash.DefaultView
             Dim x As dsPOS.POSCashRow = CType(RowView.Row, dsPOS.POSCashRow)
             Select Case x.Action
-                Case POS.POSCash.ActionType.POS
+                Case POS.POSCash.CashTypes.PayCash
                     y1 += x.Value
-                Case POS.POSCash.ActionType.BASEVEJH
+                Case POS.POSCash.CashTypes.CashOut
                     y2 += x.Value
-                Case POS.POSCash.ActionType.PAY
+                Case POS.POSCash.CashTypes.CashMissed
                     y3 += x.Value
-                Case POS.POSCash.ActionType.Curr
+                Case POS.POSCash.CashTypes.CashAdd
                     y4 += x.Value
-                Case POS.POSCash.ActionType.Init
+                Case POS.POSCash.CashTypes.PayCredit
                     y5 += x.Value
-                Case POS.POSCash.ActionType.PayPOS
+                Case POS.POSCash.CashTypes.PayPOS
                     y6 += x.Value
             End Select
             ' Each row's colour reflects the running remainder up to that row: red when negative,

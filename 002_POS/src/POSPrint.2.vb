@@ -13,7 +13,7 @@ Partial Public Class POSPrint
     ''' Three modes: with no row and IsDefine set, the first sale is loaded as a sample; with no row
     ''' otherwise, Cancel is returned; else the given row is printed.
     ''' </summary>
-    Public Function ShowDialog(ByVal POSRow As dsPOS.POSMainRow, ByVal IsDefine As Boolean, Optional ByVal DirectPrint As Boolean = False) As Windows.Forms.DialogResult
+    Public Overloads Function ShowDialog(ByVal POSRow As dsPOS.POSMainRow, ByVal IsDefine As Boolean, Optional ByVal DirectPrint As Boolean = False) As Windows.Forms.DialogResult
         If POSRow Is Nothing AndAlso IsDefine Then
 
             Dim mainID As Long = 0

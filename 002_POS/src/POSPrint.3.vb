@@ -11,7 +11,9 @@ Partial Public Class POSPrint
     ''' Pixels per millimetre at 96 DPI (96 / 25.4 ≈ 3.78). An 80 mm roll is about 302 px wide at
     ''' zoom 1.
     ''' </summary>
+#If False Then
     Const DPM As Double = 1 / 25.4 * 96
+#End If
 
     Private Sub POSPrint_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         tspHelp.Text = ""

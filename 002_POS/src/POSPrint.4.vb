@@ -65,13 +65,13 @@ Partial Public Class POSPrint
             DetailRec.Height = .ItemHeight
             ' Any element whose draw call returns False ends the whole layout, so nothing after it
             ' is drawn. A failed logo therefore skips everything else.
-            If Not (.ShowFlag And ShowFlags.Logo) > 0 OrElse DrawImage(gr, IsScreen AndAlso ActiveItem = ActiveItems.Logo, .LogoLoc, .LogoFile) Then
+            If Not (.ShowFlag And POSPrintFlags.ShowLogo) > 0 OrElse DrawImage(gr, IsScreen AndAlso ActiveItem = ActiveItems.Logo, .LogoLoc, .LogoFile) Then
 
-                If (.ShowFlag And ShowFlags.SellerName) > 0 Then
+                If (.ShowFlag And POSPrintFlags.ShowSellerName) > 0 Then
                     StrFormat.Alignment = StringAlignment.Center
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.SelectName, .SellerNameFont, .SellerNameLoc, SharedData.AppConfig.POS.SellerName, .Margin) Then Return
                 End If
-                If (.ShowFlag And ShowFlags.Number) > 0 Then
+                If (.ShowFlag And POSPrintFlags.ShowFactorNo) > 0 Then
                     StrFormat.Alignment = StringAlignment.Far
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.NumberLbl, .LableFont, .NumberLblLoc, "شماره فاكتور:") Then Return
                     StrFormat.Alignment = StringAlignment.Near
@@ -79,20 +79,20 @@ Partial Public Class POSPrint
                 End If
 
                 Dim PDate As New PersianDate(MainRow._Date)
-                If (.ShowFlag And ShowFlags.DateOf) > 0 Then
+                If (.ShowFlag And POSPrintFlags.ShowDate) > 0 Then
                     StrFormat.Alignment = StringAlignment.Far
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.DateOfLbl, .LableFont, .DateLblLoc, "تاريخ:") Then Return
                     StrFormat.Alignment = StringAlignment.Near
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.DateOf, .ValueFont, .DateLoc, PDate.Value(SharedData.AppConfig.Company.TarikhShamsi, False, Not SharedData.AppConfig.Company.TarikhBaGharn)) Then Return
                 End If
 
-                If (.ShowFlag And ShowFlags.Debit) > 0 Then
+                If (.ShowFlag And POSPrintFlags.ShowDebitName) > 0 Then
                     StrFormat.Alignment = StringAlignment.Far
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.DebitLbl, .LableFont, .DebitLblLoc, "طرف حساب:") Then Return
                     StrFormat.Alignment = StringAlignment.Near
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.Debit, .ValueFont, .DebitLoc, "صندوق") Then Return
                 End If
-                If (.ShowFlag And ShowFlags.Time) > 0 Then
+                If (.ShowFlag And POSPrintFlags.ShowTime) > 0 Then
                     StrFormat.Alignment = StringAlignment.Far
                     If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.TimeLbl, .LableFont, .TimeLblLoc, "ساعت:") Then Return
                     StrFormat.Alignment = StringAlignment.Near
