@@ -21,18 +21,17 @@ namespace Microsoft.Office.Interop.Excel
     {
         private readonly Workbooks owner;
         private readonly bool readOnly;
+        // The file the workbook was opened from or last saved as; Nothing for a new one.
         private string fullName;
 
-        internal Workbook(Application application, Workbooks owner, string fileName, bool readOnly)
+        internal Workbook(Workbooks owner, string fileName, bool readOnly)
         {
-            Application = application;
             this.owner = owner;
             this.readOnly = readOnly;
             if (fileName == null)
             {
                 Book = new XLWorkbook();
                 Book.AddWorksheet("Sheet1");
-                fullName = "Book" + (owner.Count + 1);
             }
             else
             {
@@ -40,12 +39,9 @@ namespace Microsoft.Office.Interop.Excel
                 Book = Read(fullName);
             }
             Sheets = new Sheets(this);
-            ActiveSheet = Sheets.Count > 0 ? Sheets[1] : null;
         }
 
         internal XLWorkbook Book { get; }
-
-        public Application Application { get; }
 
         public Sheets Sheets { get; }
 
@@ -54,31 +50,9 @@ namespace Microsoft.Office.Interop.Excel
             get { return Sheets; }
         }
 
-        /// <summary>The sheet first in the book, or the one last added.</summary>
-        public object ActiveSheet { get; internal set; }
-
-        public string Name
-        {
-            get { return Path.GetFileName(fullName); }
-        }
-
-        public string FullName
-        {
-            get { return fullName; }
-        }
-
-        /// <summary>Writes the workbook to its file.</summary>
-        public void Save()
-        {
-            if (readOnly) throw new COMException("'" + Name + "' was opened read-only; save it under another name.");
-            if (!Path.IsPathRooted(fullName)) throw new COMException("The new workbook has no file yet; use SaveAs.");
-            Write(fullName, null);
-        }
-
         /// <summary>
-        /// Writes the workbook to the file: as comma separated text for xlCSV or a .csv name,
-        /// otherwise as an Office Open XML workbook (also under an old .xls name, which
-        /// spreadsheet programs open by its content).
+        /// Writes the workbook to the file: as comma separated text (its first sheet) for xlCSV or
+        /// a .csv name, otherwise as an Office Open XML workbook.
         /// </summary>
         public void SaveAs(object Filename, object FileFormat = null, object Password = null, object WriteResPassword = null,
             object ReadOnlyRecommended = null, object CreateBackup = null, object AccessMode = null,
@@ -91,13 +65,15 @@ namespace Microsoft.Office.Interop.Excel
             fullName = path;
         }
 
-        /// <summary>Closes the workbook, saving it first when SaveChanges is True.</summary>
+        /// <summary>Closes the workbook, saving it first (under Filename when given) when SaveChanges is True.</summary>
         public void Close(object SaveChanges = null, object Filename = null, object RouteWorkbook = null)
         {
             if (Given(SaveChanges) && Convert.ToBoolean(SaveChanges))
             {
                 if (Given(Filename)) SaveAs(Filename);
-                else Save();
+                else if (readOnly) throw new COMException("'" + Path.GetFileName(fullName) + "' was opened read-only; save it under another name.");
+                else if (fullName == null) throw new COMException("The new workbook has no file yet; name one.");
+                else Write(fullName, null);
             }
             owner.Remove(this);
             Book.Dispose();
@@ -123,7 +99,7 @@ namespace Microsoft.Office.Interop.Excel
         /// <summary>The active sheet as comma separated lines, as Excel writes it.</summary>
         private void WriteCsv(string path)
         {
-            var sheet = ((Worksheet)ActiveSheet).Sheet;
+            var sheet = Book.Worksheet(1);
             var used = sheet.RangeUsed();
             var lines = new List<string>();
             if (used != null)
@@ -281,13 +257,11 @@ namespace Microsoft.Office.Interop.Excel
     /// <summary>The sheets of a workbook, from 1.</summary>
     public class Sheets : IEnumerable
     {
-        private readonly Workbook book;
         private readonly List<Worksheet> items;
 
         internal Sheets(Workbook book)
         {
-            this.book = book;
-            items = book.Book.Worksheets.Select(s => new Worksheet(book, s)).ToList();
+            items = book.Book.Worksheets.Select(s => new Worksheet(s)).ToList();
         }
 
         public int Count
@@ -310,18 +284,6 @@ namespace Microsoft.Office.Interop.Excel
                 if (i < 1 || i > items.Count) throw new COMException("The workbook has no sheet " + i + ".");
                 return items[i - 1];
             }
-        }
-
-        /// <summary>A new empty sheet at the end; it becomes the active sheet.</summary>
-        public object Add(object Before = null, object After = null, object Count = null, object Type = null)
-        {
-            string name;
-            int n = items.Count + 1;
-            do name = "Sheet" + n++; while (book.Book.Worksheets.Contains(name));
-            var sheet = new Worksheet(book, book.Book.AddWorksheet(name));
-            items.Add(sheet);
-            book.ActiveSheet = sheet;
-            return sheet;
         }
 
         public IEnumerator GetEnumerator()

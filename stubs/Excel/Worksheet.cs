@@ -1,7 +1,6 @@
 // Stands in for Excel's Worksheet and Range: cells of a sheet held by ClosedXML, read and written
 // by value and by their shown text. See Application.cs.
 using System;
-using System.Collections;
 using System.Globalization;
 using ClosedXML.Excel;
 
@@ -11,21 +10,15 @@ namespace Microsoft.Office.Interop.Excel
     public interface _Worksheet
     {
         string Name { get; set; }
-        int Index { get; }
         Range Cells { get; }
-        Range Rows { get; }
-        Range Columns { get; }
         Range UsedRange { get; }
         Range Range(object Cell1, object Cell2 = null);
     }
 
     public class Worksheet : _Worksheet
     {
-        private readonly Workbook book;
-
-        internal Worksheet(Workbook book, IXLWorksheet sheet)
+        internal Worksheet(IXLWorksheet sheet)
         {
-            this.book = book;
             Sheet = sheet;
         }
 
@@ -37,26 +30,10 @@ namespace Microsoft.Office.Interop.Excel
             set { Sheet.Name = value; }
         }
 
-        /// <summary>The sheet's place in its workbook, from 1.</summary>
-        public int Index
-        {
-            get { return Sheet.Position; }
-        }
-
         /// <summary>Every cell of the sheet; Cells(row, column) is one cell.</summary>
         public Range Cells
         {
             get { return new Range(this, 1, 1, XLHelper.MaxRowNumber, XLHelper.MaxColumnNumber, RangeKind.Cells); }
-        }
-
-        public Range Rows
-        {
-            get { return new Range(this, 1, 1, XLHelper.MaxRowNumber, XLHelper.MaxColumnNumber, RangeKind.Rows); }
-        }
-
-        public Range Columns
-        {
-            get { return new Range(this, 1, 1, XLHelper.MaxRowNumber, XLHelper.MaxColumnNumber, RangeKind.Columns); }
         }
 
         /// <summary>From the first used cell to the last; A1 on an empty sheet.</summary>
@@ -98,7 +75,7 @@ namespace Microsoft.Office.Interop.Excel
     /// A block of cells. Seen as Cells, Rows or Columns, which decides what Count counts and what
     /// one index picks.
     /// </summary>
-    public class Range : IEnumerable
+    public class Range
     {
         private readonly Worksheet sheet;
         private readonly RangeKind kind;
@@ -118,23 +95,6 @@ namespace Microsoft.Office.Interop.Excel
         internal int LastRow { get; }
         internal int LastColumn { get; }
 
-        public Worksheet Worksheet
-        {
-            get { return sheet; }
-        }
-
-        /// <summary>The number of the range's first row.</summary>
-        public int Row
-        {
-            get { return FirstRow; }
-        }
-
-        /// <summary>The number of the range's first column.</summary>
-        public int Column
-        {
-            get { return FirstColumn; }
-        }
-
         public Range Rows
         {
             get { return new Range(sheet, FirstRow, FirstColumn, LastRow, LastColumn, RangeKind.Rows); }
@@ -143,11 +103,6 @@ namespace Microsoft.Office.Interop.Excel
         public Range Columns
         {
             get { return new Range(sheet, FirstRow, FirstColumn, LastRow, LastColumn, RangeKind.Columns); }
-        }
-
-        public Range Cells
-        {
-            get { return new Range(sheet, FirstRow, FirstColumn, LastRow, LastColumn, RangeKind.Cells); }
         }
 
         public int Count
@@ -237,25 +192,6 @@ namespace Microsoft.Office.Interop.Excel
             get { return TopLeft.GetFormattedString(); }
         }
 
-        /// <summary>The number format of the range's first cell; setting it formats every cell.</summary>
-        public object NumberFormat
-        {
-            get { return TopLeft.Style.NumberFormat.Format; }
-            set { Block().Style.NumberFormat.Format = Convert.ToString(value, CultureInfo.InvariantCulture); }
-        }
-
-        /// <summary>Widens the range's columns to their contents.</summary>
-        public object AutoFit()
-        {
-            sheet.Sheet.Columns(FirstColumn, LastColumn).AdjustToContents();
-            return true;
-        }
-
-        private IXLRange Block()
-        {
-            return sheet.Sheet.Range(FirstRow, FirstColumn, LastRow, LastColumn);
-        }
-
         private object Read(bool serialDates)
         {
             if (IsOneCell) return ValueOf(TopLeft, serialDates);
@@ -319,14 +255,6 @@ namespace Microsoft.Office.Interop.Excel
                 default:
                     return false;
             }
-        }
-
-        /// <summary>The range's cells, row by row.</summary>
-        public IEnumerator GetEnumerator()
-        {
-            for (int r = FirstRow; r <= LastRow; r++)
-                for (int c = FirstColumn; c <= LastColumn; c++)
-                    yield return new Range(sheet, r, c, r, c, RangeKind.Cells);
         }
     }
 }
