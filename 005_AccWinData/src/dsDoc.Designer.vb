@@ -6793,6 +6793,8 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("SellFactorID", GetType(Long))
+            Me.AddColumn("DocItemID", GetType(Long))
             Me.AddColumn("BSK", GetType(String))
             Me.AddColumn("BarName", GetType(String))
             Me.AddColumn("BarnameSerial", GetType(String))
@@ -6817,6 +6819,18 @@ Partial Public Class dsDoc
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property SellFactorIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("SellFactorID")
+            End Get
+        End Property
+
+        Public ReadOnly Property DocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DocItemID")
+            End Get
+        End Property
 
         Public ReadOnly Property BSKColumn() As Global.System.Data.DataColumn
             Get
@@ -6954,8 +6968,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorTrucksRow(ByVal BSK As String, ByVal BarName As String, ByVal BarnameSerial As String, ByVal ChaperControlID As Long, ByVal ChaperDetailID1 As Long, ByVal ChaperDetailID2 As Long, ByVal ChaperPrice As Decimal, ByVal ChaperTotalID As Long, ByVal DocHeaderID As Long, ByVal DocItemRelationID As Integer, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlPrice As Decimal, ByVal HamlTotalID As Long, ByVal Pack As Integer, ByVal TruckName As String, ByVal TruckNo As Integer, ByVal TruckTel As String, ByVal Weigh As Decimal, ByVal _Date As Date) As AccSellFactorTrucksRow
-            Return Me.AddRowValues(BSK, BarName, BarnameSerial, ChaperControlID, ChaperDetailID1, ChaperDetailID2, ChaperPrice, ChaperTotalID, DocHeaderID, DocItemRelationID, HamlControlID, HamlDetailID1, HamlDetailID2, HamlPrice, HamlTotalID, Pack, TruckName, TruckNo, TruckTel, Weigh, _Date, Nothing)
+        Public Overloads Function AddAccSellFactorTrucksRow(ByVal SellFactorID As Long, ByVal DocItemID As Long, ByVal BSK As String, ByVal BarName As String, ByVal BarnameSerial As String, ByVal ChaperControlID As Long, ByVal ChaperDetailID1 As Long, ByVal ChaperDetailID2 As Long, ByVal ChaperPrice As Decimal, ByVal ChaperTotalID As Long, ByVal DocHeaderID As Long, ByVal DocItemRelationID As Integer, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlPrice As Decimal, ByVal HamlTotalID As Long, ByVal Pack As Integer, ByVal TruckName As String, ByVal TruckNo As Integer, ByVal TruckTel As String, ByVal Weigh As Decimal, ByVal _Date As Date) As AccSellFactorTrucksRow
+            Return Me.AddRowValues(SellFactorID, DocItemID, BSK, BarName, BarnameSerial, ChaperControlID, ChaperDetailID1, ChaperDetailID2, ChaperPrice, ChaperTotalID, DocHeaderID, DocItemRelationID, HamlControlID, HamlDetailID1, HamlDetailID2, HamlPrice, HamlTotalID, Pack, TruckName, TruckNo, TruckTel, Weigh, _Date, Nothing)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccSellFactorTrucksRow
@@ -6984,6 +6998,24 @@ Partial Public Class dsDoc
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property SellFactorID() As Long
+            Get
+                Return Me.GetValue(Of Long)("SellFactorID")
+            End Get
+            Set(ByVal value As Long)
+                Me("SellFactorID") = value
+            End Set
+        End Property
+
+        Public Property DocItemID() As Long
+            Get
+                Return Me.GetValue(Of Long)("DocItemID")
+            End Get
+            Set(ByVal value As Long)
+                Me("DocItemID") = value
+            End Set
+        End Property
 
         Public Property BSK() As String
             Get
@@ -7182,6 +7214,22 @@ Partial Public Class dsDoc
                 Me("ID") = value
             End Set
         End Property
+
+        Public Function IsSellFactorIDNull() As Boolean
+            Return Me.IsNull("SellFactorID")
+        End Function
+
+        Public Sub SetSellFactorIDNull()
+            Me("SellFactorID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDocItemIDNull() As Boolean
+            Return Me.IsNull("DocItemID")
+        End Function
+
+        Public Sub SetDocItemIDNull()
+            Me("DocItemID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBSKNull() As Boolean
             Return Me.IsNull("BSK")
@@ -7399,6 +7447,7 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("ID", GetType(Long))
             Me.AddColumn("Canceler", GetType(Long))
             Me.AddColumn("CancelerName", GetType(String))
             Me.AddColumn("HamlControlID", GetType(Long))
@@ -7413,6 +7462,12 @@ Partial Public Class dsDoc
             Me.AddColumn("_Haml_Driver", GetType(String))
             Me.AddColumn("UnitName", GetType(String))
         End Sub
+
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ID")
+            End Get
+        End Property
 
         Public ReadOnly Property CancelerColumn() As Global.System.Data.DataColumn
             Get
@@ -7496,8 +7551,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorTrucksViewRow(ByVal Canceler As Long, ByVal CancelerName As String, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlTotalID As Long, ByVal Inserter As Long, ByVal InserterName As String, ByVal TruckTel As String, ByVal Updater As Long, ByVal UpdaterName As String, ByVal _Haml_Driver As String, ByVal UnitName As String) As AccSellFactorTrucksViewRow
-            Return Me.AddRowValues(Canceler, CancelerName, HamlControlID, HamlDetailID1, HamlDetailID2, HamlTotalID, Inserter, InserterName, TruckTel, Updater, UpdaterName, _Haml_Driver, UnitName)
+        Public Overloads Function AddAccSellFactorTrucksViewRow(ByVal ID As Long, ByVal Canceler As Long, ByVal CancelerName As String, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlTotalID As Long, ByVal Inserter As Long, ByVal InserterName As String, ByVal TruckTel As String, ByVal Updater As Long, ByVal UpdaterName As String, ByVal _Haml_Driver As String, ByVal UnitName As String) As AccSellFactorTrucksViewRow
+            Return Me.AddRowValues(ID, Canceler, CancelerName, HamlControlID, HamlDetailID1, HamlDetailID2, HamlTotalID, Inserter, InserterName, TruckTel, Updater, UpdaterName, _Haml_Driver, UnitName)
         End Function
 
         Public Function NewAccSellFactorTrucksViewRow() As AccSellFactorTrucksViewRow
@@ -7522,6 +7577,15 @@ Partial Public Class dsDoc
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property ID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ID") = value
+            End Set
+        End Property
 
         Public Property Canceler() As Long
             Get
@@ -7639,6 +7703,14 @@ Partial Public Class dsDoc
                 Me("UnitName") = value
             End Set
         End Property
+
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull("ID")
+        End Function
+
+        Public Sub SetIDNull()
+            Me("ID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsCancelerNull() As Boolean
             Return Me.IsNull("Canceler")
@@ -7822,6 +7894,8 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("HamlDocItemID", GetType(Long))
+            Me.AddColumn("TakhfifDocItemID", GetType(Long))
             Me.AddColumn("CostCenter", GetType(Decimal))
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("Flags", GetType(Integer))
@@ -7847,6 +7921,18 @@ Partial Public Class dsDoc
             Me.AddColumn("Date", GetType(Date))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property HamlDocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("HamlDocItemID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TakhfifDocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TakhfifDocItemID")
+            End Get
+        End Property
 
         Public ReadOnly Property CostCenterColumn() As Global.System.Data.DataColumn
             Get
@@ -7990,8 +8076,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouseRow(ByVal CostCenter As Decimal, ByVal Description As String, ByVal Flags As Integer, ByVal HamlAndOther As Decimal, ByVal HamlDocCreditControlID As Long, ByVal HamlDocCreditDetailID1 As Long, ByVal HamlDocCreditDetailID2 As Long, ByVal HamlDocCreditTotalID As Long, ByVal HamlDocDebitControlID As Long, ByVal HamlDocDebitDetailID1 As Long, ByVal HamlDocDebitDetailID2 As Long, ByVal HamlDocDebitTotalID As Long, ByVal InOROut As Integer, ByVal Number As Integer, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Decimal, ByVal Takhfif As Decimal, ByVal WarehouseID As Long, ByVal _Date As Date) As AccWarehouseRow
-            Return Me.AddRowValues(CostCenter, Description, Flags, HamlAndOther, HamlDocCreditControlID, HamlDocCreditDetailID1, HamlDocCreditDetailID2, HamlDocCreditTotalID, HamlDocDebitControlID, HamlDocDebitDetailID1, HamlDocDebitDetailID2, HamlDocDebitTotalID, Nothing, InOROut, Number, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTotalID, Project, Takhfif, WarehouseID, _Date)
+        Public Overloads Function AddAccWarehouseRow(ByVal HamlDocItemID As Long, ByVal TakhfifDocItemID As Long, ByVal CostCenter As Decimal, ByVal Description As String, ByVal Flags As Integer, ByVal HamlAndOther As Decimal, ByVal HamlDocCreditControlID As Long, ByVal HamlDocCreditDetailID1 As Long, ByVal HamlDocCreditDetailID2 As Long, ByVal HamlDocCreditTotalID As Long, ByVal HamlDocDebitControlID As Long, ByVal HamlDocDebitDetailID1 As Long, ByVal HamlDocDebitDetailID2 As Long, ByVal HamlDocDebitTotalID As Long, ByVal InOROut As Integer, ByVal Number As Integer, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Decimal, ByVal Takhfif As Decimal, ByVal WarehouseID As Long, ByVal _Date As Date) As AccWarehouseRow
+            Return Me.AddRowValues(HamlDocItemID, TakhfifDocItemID, CostCenter, Description, Flags, HamlAndOther, HamlDocCreditControlID, HamlDocCreditDetailID1, HamlDocCreditDetailID2, HamlDocCreditTotalID, HamlDocDebitControlID, HamlDocDebitDetailID1, HamlDocDebitDetailID2, HamlDocDebitTotalID, Nothing, InOROut, Number, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTotalID, Project, Takhfif, WarehouseID, _Date)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccWarehouseRow
@@ -8020,6 +8106,24 @@ Partial Public Class dsDoc
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property HamlDocItemID() As Long
+            Get
+                Return Me.GetValue(Of Long)("HamlDocItemID")
+            End Get
+            Set(ByVal value As Long)
+                Me("HamlDocItemID") = value
+            End Set
+        End Property
+
+        Public Property TakhfifDocItemID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TakhfifDocItemID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TakhfifDocItemID") = value
+            End Set
+        End Property
 
         Public Property CostCenter() As Decimal
             Get
@@ -8227,6 +8331,22 @@ Partial Public Class dsDoc
                 Me("Date") = value
             End Set
         End Property
+
+        Public Function IsHamlDocItemIDNull() As Boolean
+            Return Me.IsNull("HamlDocItemID")
+        End Function
+
+        Public Sub SetHamlDocItemIDNull()
+            Me("HamlDocItemID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTakhfifDocItemIDNull() As Boolean
+            Return Me.IsNull("TakhfifDocItemID")
+        End Function
+
+        Public Sub SetTakhfifDocItemIDNull()
+            Me("TakhfifDocItemID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsCostCenterNull() As Boolean
             Return Me.IsNull("CostCenter")
@@ -9923,6 +10043,7 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("ID", GetType(Long))
             Me.AddColumn("NetPrice", GetType(Decimal))
             Me.AddColumn("OrderTitle", GetType(String))
             Me.AddColumn("UnitName", GetType(String))
@@ -9930,6 +10051,12 @@ Partial Public Class dsDoc
             Me.AddColumn("Unit2Name", GetType(String))
             Me.AddColumn("UsedDocNumber", GetType(Decimal))
         End Sub
+
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ID")
+            End Get
+        End Property
 
         Public ReadOnly Property NetPriceColumn() As Global.System.Data.DataColumn
             Get
@@ -9971,8 +10098,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As Decimal) As ViwAccWarehouseDetailsRow
-            Return Me.AddRowValues(NetPrice, OrderTitle, UnitName, OrderCode, Unit2Name, UsedDocNumber)
+        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As Decimal) As ViwAccWarehouseDetailsRow
+            Return Me.AddRowValues(ID, NetPrice, OrderTitle, UnitName, OrderCode, Unit2Name, UsedDocNumber)
         End Function
 
         Public Function NewViwAccWarehouseDetailsRow() As ViwAccWarehouseDetailsRow
@@ -9997,6 +10124,15 @@ Partial Public Class dsDoc
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property ID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ID") = value
+            End Set
+        End Property
 
         Public Property NetPrice() As Decimal
             Get
@@ -10051,6 +10187,14 @@ Partial Public Class dsDoc
                 Me("UsedDocNumber") = value
             End Set
         End Property
+
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull("ID")
+        End Function
+
+        Public Sub SetIDNull()
+            Me("ID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsNetPriceNull() As Boolean
             Return Me.IsNull("NetPrice")

@@ -2385,6 +2385,7 @@ Partial Public Class dsFactor
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("FactorID", GetType(Long))
             Me.AddColumn("Avarez", GetType(Decimal))
             Me.AddColumn("Discont", GetType(Decimal))
             Me.AddColumn("DiscontTotal", GetType(Decimal))
@@ -2411,6 +2412,12 @@ Partial Public Class dsFactor
             Me.AddColumn("ZowjInUnit", GetType(String))
             Me.AddColumn("ZowjKol", GetType(Decimal))
         End Sub
+
+        Public ReadOnly Property FactorIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("FactorID")
+            End Get
+        End Property
 
         Public ReadOnly Property AvarezColumn() As Global.System.Data.DataColumn
             Get
@@ -2566,8 +2573,8 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccFactorDetailRow(ByVal Avarez As Decimal, ByVal Discont As Decimal, ByVal DiscontTotal As Decimal, ByVal GrandTotal As Decimal, ByVal Heigh As Decimal, ByVal ID As Long, ByVal Lenght As Decimal, ByVal Maliat As Decimal, ByVal MaliatAvarez As Decimal, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SumInFactor As Decimal, ByVal TotalPrice As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal Width As Decimal, ByVal ZowjInUnit As String, ByVal ZowjKol As Decimal) As ViwAccFactorDetailRow
-            Return Me.AddRowValues(Avarez, Discont, DiscontTotal, GrandTotal, Heigh, ID, Lenght, Maliat, MaliatAvarez, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, Request, SumInFactor, TotalPrice, Unit2Name, UnitName, Value2, Width, ZowjInUnit, ZowjKol)
+        Public Overloads Function AddViwAccFactorDetailRow(ByVal FactorID As Long, ByVal Avarez As Decimal, ByVal Discont As Decimal, ByVal DiscontTotal As Decimal, ByVal GrandTotal As Decimal, ByVal Heigh As Decimal, ByVal ID As Long, ByVal Lenght As Decimal, ByVal Maliat As Decimal, ByVal MaliatAvarez As Decimal, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SumInFactor As Decimal, ByVal TotalPrice As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal Width As Decimal, ByVal ZowjInUnit As String, ByVal ZowjKol As Decimal) As ViwAccFactorDetailRow
+            Return Me.AddRowValues(FactorID, Avarez, Discont, DiscontTotal, GrandTotal, Heigh, ID, Lenght, Maliat, MaliatAvarez, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, Request, SumInFactor, TotalPrice, Unit2Name, UnitName, Value2, Width, ZowjInUnit, ZowjKol)
         End Function
 
         Public Function NewViwAccFactorDetailRow() As ViwAccFactorDetailRow
@@ -2592,6 +2599,15 @@ Partial Public Class dsFactor
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property FactorID() As Long
+            Get
+                Return Me.GetValue(Of Long)("FactorID")
+            End Get
+            Set(ByVal value As Long)
+                Me("FactorID") = value
+            End Set
+        End Property
 
         Public Property Avarez() As Decimal
             Get
@@ -2817,6 +2833,14 @@ Partial Public Class dsFactor
                 Me("ZowjKol") = value
             End Set
         End Property
+
+        Public Function IsFactorIDNull() As Boolean
+            Return Me.IsNull("FactorID")
+        End Function
+
+        Public Sub SetFactorIDNull()
+            Me("FactorID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsAvarezNull() As Boolean
             Return Me.IsNull("Avarez")
