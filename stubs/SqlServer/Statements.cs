@@ -50,6 +50,7 @@ public sealed partial class Session
                     var name = Translator.Q(dt.Body.VariableName.Value);
                     Exec($"drop table if exists pg_temp.{name}");
                     Exec($"create temp table {name} ({Columns(dt.Body.Definition, dt, f)})");
+                    Remember(dt.Body.Definition.ColumnDefinitions.Select(c => c.ColumnIdentifier.Value));
                     f.Temps.Add(name);
                     break;
                 }
@@ -76,11 +77,11 @@ public sealed partial class Session
                 break;
             case UpdateStatement up:
                 if (fmtOnly) break;
-                Update(up.UpdateSpecification, f);
+                Update(up.UpdateSpecification, f, up, up.WithCtesAndXmlNamespaces);
                 break;
             case DeleteStatement del:
                 if (fmtOnly) break;
-                Delete(del.DeleteSpecification, f);
+                Delete(del.DeleteSpecification, f, del, del.WithCtesAndXmlNamespaces);
                 break;
             case ExecuteStatement ex:
                 if (fmtOnly) break;
@@ -434,6 +435,22 @@ public sealed partial class Session
         var (tr, ps) = Tr(ins, f);
         var cols = spec.Columns.Count > 0 ? " (" + string.Join(", ", spec.Columns.Select(c => Translator.Q(c.MultiPartIdentifier.Identifiers[^1].Value))) + ")" : "";
         var target = spec.Target is NamedTableReference nt ? tr.Name(nt.SchemaObject) : tr.Emit(spec.Target);
+        if (cols == "" && spec.InsertSource is not ValuesInsertSource { IsDefaultValues: true })
+        {
+            // without a column list SQL Server leaves out the identity and computed columns
+            using var cmd = new NpgsqlCommand(@"select string_agg(quote_ident(attname), ', ' order by attnum), bool_or(attidentity <> '' or attgenerated <> '')
+                from pg_attribute where attrelid = to_regclass($1) and attnum > 0 and not attisdropped", Pg);
+            cmd.Parameters.Add(P(target));
+            using var r = cmd.ExecuteReader();
+            if (r.Read() && !r.IsDBNull(1) && r.GetBoolean(1))
+            {
+                r.Close();
+                using var cmd2 = new NpgsqlCommand(@"select string_agg(quote_ident(attname), ', ' order by attnum)
+                    from pg_attribute where attrelid = to_regclass($1) and attnum > 0 and not attisdropped and attidentity = '' and attgenerated = ''", Pg);
+                cmd2.Parameters.Add(P(target));
+                cols = " (" + cmd2.ExecuteScalar() + ")";
+            }
+        }
         if (spec.InsertSource is ExecuteInsertSource exs)
         {
             // INSERT INTO t EXEC proc: the procedure's first result set becomes the rows
@@ -482,9 +499,9 @@ public sealed partial class Session
         return found;
     }
 
-    void Update(UpdateSpecification u, Frame f)
+    void Update(UpdateSpecification u, Frame f, TSqlStatement root, WithCtesAndXmlNamespaces with)
     {
-        var (tr, ps) = Tr(u, f);
+        var (tr, ps) = Tr(root, f);
         var sets = string.Join(", ", u.SetClauses.Select(c => c switch
         {
             AssignmentSetClause a when a.Column != null && a.Variable == null =>
@@ -508,12 +525,13 @@ public sealed partial class Session
             sql = $"UPDATE {target} SET {sets}" + (where != null ? $" WHERE {where}" : "");
             if (u.TopRowFilter != null) sql = $"UPDATE {target} SET {sets} WHERE ctid IN (SELECT ctid FROM {target}{(where != null ? " WHERE " + where : "")} LIMIT {tr.Emit(u.TopRowFilter.Expression)})";
         }
+        if (with != null) sql = tr.Emit(with) + " " + sql;
         Query(sql, ps, f, 0xC5, tr);
     }
 
-    void Delete(DeleteSpecification d, Frame f)
+    void Delete(DeleteSpecification d, Frame f, TSqlStatement root, WithCtesAndXmlNamespaces with)
     {
-        var (tr, ps) = Tr(d, f);
+        var (tr, ps) = Tr(root, f);
         var where = d.WhereClause != null ? tr.Emit(d.WhereClause.SearchCondition) : null;
         var targetName = (d.Target as NamedTableReference)?.SchemaObject;
         string sql;
@@ -531,6 +549,7 @@ public sealed partial class Session
             sql = $"DELETE FROM {target}" + (where != null ? $" WHERE {where}" : "");
             if (d.TopRowFilter != null) sql = $"DELETE FROM {target} WHERE ctid IN (SELECT ctid FROM {target}{(where != null ? " WHERE " + where : "")} LIMIT {tr.Emit(d.TopRowFilter.Expression)})";
         }
+        if (with != null) sql = tr.Emit(with) + " " + sql;
         Query(sql, ps, f, 0xC4, tr);
     }
 
@@ -571,12 +590,21 @@ public sealed partial class Session
         {
             var f = new Frame { Depth = depth };
             var sql = TdsWriter.ToText(args.ElementAtOrDefault(0).val ?? "");
-            Declare(f, args.Count > 1 ? args[1].val as string : null);
+            var decl = Declare(f, args.Count > 1 ? args[1].val as string : null);
+            var bound = new List<(Var inner, Var outer)>();
+            int k = 0;
             foreach (var a in args.Skip(2))
-                if (a.name != null && f.Vars.TryGetValue(a.name, out var v)) Assign(v, a.val);
+            {
+                Var v = null;
+                if (a.name != null) f.Vars.TryGetValue(a.name, out v);
+                else if (k < decl.Count) v = f.Vars[decl[k].VariableName.Value];
+                k++;
+                if (v == null) continue;
+                Assign(v, a.val);
+                if (a.output && a.outVar != null) bound.Add((v, a.outVar));
+            }
             RunScript(sql, f);
-            foreach (var a in args.Skip(2))
-                if (a.output && a.outVar != null && f.Vars.TryGetValue(a.name, out var v)) Assign(a.outVar, v.Value);
+            foreach (var (inner, outer) in bound) Assign(outer, inner.Value);
             return 0;
         }
         if (pname == "sp_rename" || pname == "sp_addextendedproperty" || pname == "sp_reset_connection") return 0;

@@ -33,7 +33,8 @@ start_pg() {
 start_tds() {
   if answers "$port"; then return; fi
   if [ ! -f "$dll" ] || [ -n "$(find "$here" -name '*.cs' -newer "$dll" -not -path '*/obj*' 2>/dev/null)" ]; then
-    (cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly >/dev/null)
+    local out
+    out=$(cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly 2>&1) || { echo "$out" >&2; exit 1; }
   fi
   nohup env ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" dotnet "$dll" "$port" >"$run/tds.log" 2>&1 &
   echo $! >"$run/tds.pid"
