@@ -125,18 +125,6 @@ namespace CrystalDecisions.Windows.Forms
         public ToolPanelViewType ToolPanelView { get; set; } = ToolPanelViewType.GroupTree;
         public int ToolPanelWidth { get; set; } = 200;
 
-        public bool ShowPrintButton
-        {
-            get { return printButton.Visible; }
-            set { printButton.Visible = value; }
-        }
-
-        public bool ShowExportButton
-        {
-            get { return exportButton.Visible; }
-            set { exportButton.Visible = value; }
-        }
-
         /// <summary>Asks for a printer and page range, then prints the report there.</summary>
         public void PrintReport()
         {

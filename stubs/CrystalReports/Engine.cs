@@ -124,16 +124,6 @@ namespace CrystalDecisions.CrystalReports.Engine
             ReportContent.Of(this, null).Write(formatType, fileName);
         }
 
-        /// <summary>Writes the report as ExportOptions say: to DiskFileDestinationOptions.DiskFileName.</summary>
-        public virtual void Export(ExportOptions options)
-        {
-            if (options == null) throw new ArgumentNullException(nameof(options));
-            var disk = options.ExportDestinationOptions as DiskFileDestinationOptions;
-            if (options.ExportDestinationType != ExportDestinationType.DiskFile || disk == null || string.IsNullOrEmpty(disk.DiskFileName))
-                throw new InvalidOperationException("Only an export to a file on disk is possible here.");
-            ExportToDisk(options.ExportFormatType, disk.DiskFileName);
-        }
-
         /// <summary>Lets go of the data source.</summary>
         public virtual void Close()
         {
@@ -231,24 +221,13 @@ namespace CrystalDecisions.CrystalReports.Engine
         }
 
         public string Name { get; }
-
-        /// <summary>The field as a formula names it.</summary>
-        public abstract string FormulaName { get; }
     }
 
     /// <summary>A column of one of the report's tables.</summary>
     public class DatabaseFieldDefinition : FieldDefinition
     {
-        internal DatabaseFieldDefinition(string tableName, string name) : base(name)
+        internal DatabaseFieldDefinition(string name) : base(name)
         {
-            TableName = tableName;
-        }
-
-        public string TableName { get; }
-
-        public override string FormulaName
-        {
-            get { return "{" + TableName + "." + Name + "}"; }
         }
     }
 
@@ -259,16 +238,6 @@ namespace CrystalDecisions.CrystalReports.Engine
         {
         }
 
-        public string ParameterFieldName
-        {
-            get { return Name; }
-        }
-
-        public override string FormulaName
-        {
-            get { return "{?" + Name + "}"; }
-        }
-
         internal object Value { get; set; }
     }
 
@@ -277,34 +246,15 @@ namespace CrystalDecisions.CrystalReports.Engine
     {
         private readonly List<ParameterFieldDefinition> items = new List<ParameterFieldDefinition>();
 
-        public int Count
-        {
-            get { return items.Count; }
-        }
-
+        /// <summary>The parameter at that place, in the order the values were first given.</summary>
         public ParameterFieldDefinition this[int index]
         {
             get { return items[index]; }
         }
 
-        public ParameterFieldDefinition this[string fieldName]
-        {
-            get
-            {
-                var found = Find(fieldName);
-                if (found == null) throw new ArgumentException("The report has no parameter named '" + fieldName + "'.", nameof(fieldName));
-                return found;
-            }
-        }
-
-        internal ParameterFieldDefinition Find(string name)
-        {
-            return items.FirstOrDefault(p => string.Equals(p.Name, name, StringComparison.OrdinalIgnoreCase));
-        }
-
         internal ParameterFieldDefinition GetOrAdd(string name)
         {
-            var found = Find(name);
+            var found = items.FirstOrDefault(p => string.Equals(p.Name, name, StringComparison.OrdinalIgnoreCase));
             if (found == null)
             {
                 found = new ParameterFieldDefinition(name);
@@ -340,11 +290,6 @@ namespace CrystalDecisions.CrystalReports.Engine
     {
         private readonly List<SortField> items = new List<SortField>();
 
-        public int Count
-        {
-            get { return items.Count; }
-        }
-
         public SortField this[int index]
         {
             get
@@ -374,9 +319,9 @@ namespace CrystalDecisions.CrystalReports.Engine
 
     /// <summary>
     /// The report's tables: those of its data source. A table asked for before the data source is
-    /// set stands for the one that will be set.
+    /// set stands for the one that will be set at that place.
     /// </summary>
-    public class Tables : IEnumerable
+    public class Tables
     {
         private readonly ReportDocument report;
         private readonly List<Table> items = new List<Table>();
@@ -384,11 +329,6 @@ namespace CrystalDecisions.CrystalReports.Engine
         internal Tables(ReportDocument report)
         {
             this.report = report;
-        }
-
-        public int Count
-        {
-            get { return report.Tables.Count; }
         }
 
         public Table this[int index]
@@ -399,21 +339,6 @@ namespace CrystalDecisions.CrystalReports.Engine
                 while (items.Count <= index) items.Add(new Table(report, items.Count));
                 return items[index];
             }
-        }
-
-        public Table this[string tableName]
-        {
-            get
-            {
-                for (int i = 0; i < report.Tables.Count; i++)
-                    if (string.Equals(report.Tables[i].TableName, tableName, StringComparison.OrdinalIgnoreCase)) return this[i];
-                throw new ArgumentException("The report has no table named '" + tableName + "'.", nameof(tableName));
-            }
-        }
-
-        public IEnumerator GetEnumerator()
-        {
-            for (int i = 0; i < report.Tables.Count; i++) yield return this[i];
         }
     }
 
@@ -436,37 +361,17 @@ namespace CrystalDecisions.CrystalReports.Engine
             get { return index < report.Tables.Count ? report.Tables[index] : null; }
         }
 
-        public string Name
-        {
-            get { return DataTable?.TableName ?? "Table" + (index + 1); }
-        }
-
         public DatabaseFieldDefinitions Fields { get; }
     }
 
     /// <summary>The columns of one table.</summary>
-    public class DatabaseFieldDefinitions : IEnumerable
+    public class DatabaseFieldDefinitions
     {
         private readonly Table table;
 
         internal DatabaseFieldDefinitions(Table table)
         {
             this.table = table;
-        }
-
-        public int Count
-        {
-            get { return table.DataTable?.Columns.Count ?? 0; }
-        }
-
-        public DatabaseFieldDefinition this[int index]
-        {
-            get
-            {
-                var dt = table.DataTable;
-                if (dt == null || index < 0 || index >= dt.Columns.Count) throw new ArgumentOutOfRangeException(nameof(index));
-                return new DatabaseFieldDefinition(table.Name, dt.Columns[index].ColumnName);
-            }
         }
 
         /// <summary>
@@ -478,15 +383,10 @@ namespace CrystalDecisions.CrystalReports.Engine
             get
             {
                 var dt = table.DataTable;
-                if (dt == null) return new DatabaseFieldDefinition(table.Name, fieldName);
+                if (dt == null) return new DatabaseFieldDefinition(fieldName);
                 var column = dt.Columns[fieldName];
-                return column == null ? null : new DatabaseFieldDefinition(table.Name, column.ColumnName);
+                return column == null ? null : new DatabaseFieldDefinition(column.ColumnName);
             }
-        }
-
-        public IEnumerator GetEnumerator()
-        {
-            for (int i = 0; i < Count; i++) yield return this[i];
         }
     }
 
@@ -503,96 +403,43 @@ namespace CrystalDecisions.CrystalReports.Engine
     /// A report's sections, which its typed class reaches by place. A layout would hold them; here
     /// a section is made when it is first asked for.
     /// </summary>
-    public class Sections : IEnumerable
+    public class Sections
     {
         private readonly List<Section> items = new List<Section>();
-
-        public int Count
-        {
-            get { return items.Count; }
-        }
 
         public Section this[int index]
         {
             get
             {
                 if (index < 0) throw new ArgumentOutOfRangeException(nameof(index));
-                while (items.Count <= index) items.Add(new Section("Section" + (items.Count + 1)));
+                while (items.Count <= index) items.Add(new Section());
                 return items[index];
             }
         }
-
-        public Section this[string sectionName]
-        {
-            get
-            {
-                var found = items.FirstOrDefault(s => string.Equals(s.Name, sectionName, StringComparison.OrdinalIgnoreCase));
-                if (found == null) throw new ArgumentException("The report has no section named '" + sectionName + "'.", nameof(sectionName));
-                return found;
-            }
-        }
-
-        public IEnumerator GetEnumerator()
-        {
-            return items.GetEnumerator();
-        }
     }
 
+    /// <summary>A band of the layout (header, details, footer); nothing is drawn from it here.</summary>
     public class Section
     {
-        internal Section(string name)
+        internal Section()
         {
-            Name = name;
         }
-
-        public string Name { get; }
-
-        public ReportObjects ReportObjects { get; } = new ReportObjects();
     }
 
     /// <summary>
     /// Objects drawn by a layout (boxes, texts). No layout stands here, so a report holds none and
     /// asking for one by name fails as it does for a name the layout lacks.
     /// </summary>
-    public class ReportObjects : IEnumerable
+    public class ReportObjects
     {
-        private readonly List<ReportObject> items = new List<ReportObject>();
-
-        public int Count
-        {
-            get { return items.Count; }
-        }
-
-        public ReportObject this[int index]
-        {
-            get { return items[index]; }
-        }
-
         public ReportObject this[string name]
         {
-            get
-            {
-                var found = items.FirstOrDefault(o => string.Equals(o.Name, name, StringComparison.OrdinalIgnoreCase));
-                if (found == null) throw new ArgumentException("The report has no object named '" + name + "'.", nameof(name));
-                return found;
-            }
-        }
-
-        public IEnumerator GetEnumerator()
-        {
-            return items.GetEnumerator();
+            get { throw new ArgumentException("The report has no object named '" + name + "'.", nameof(name)); }
         }
     }
 
-    public class ReportObject
+    public abstract class ReportObject
     {
-        protected ReportObject(string name)
-        {
-            Name = name;
-        }
-
-        public string Name { get; }
-
         public ObjectFormat ObjectFormat { get; } = new ObjectFormat();
     }
 
@@ -601,12 +448,8 @@ namespace CrystalDecisions.CrystalReports.Engine
         public bool EnableSuppress { get; set; }
     }
 
-    public class BoxObject : ReportObject
+    public abstract class BoxObject : ReportObject
     {
-        internal BoxObject(string name) : base(name)
-        {
-        }
-
-        public Color FillColor { get; set; } = Color.Transparent;
+        public Color FillColor { get; set; }
     }
 }

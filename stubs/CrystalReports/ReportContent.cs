@@ -181,7 +181,7 @@ namespace CrystalDecisions
                     lines.AddRange(Cells().Select(c => string.Join("\t", c.Select(Tab))));
                     break;
                 default:
-                    // Text, and PDF as plain text: there is no PDF writer here.
+                    // The whole report as text.
                     lines.AddRange(HeadLines());
                     lines.Add("");
                     lines.Add(string.Join("\t", Headers().Select(Tab)));

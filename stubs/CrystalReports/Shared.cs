@@ -1,8 +1,5 @@
 // Stands in for Crystal Reports' CrystalDecisions.Shared: the print, export and parameter types
 // that the report forms and the report classes name. No report engine stands behind them.
-using System;
-using System.Drawing;
-
 namespace CrystalDecisions.Shared
 {
     /// <summary>Paper sizes a report's print options name.</summary>
@@ -60,29 +57,11 @@ namespace CrystalDecisions.Shared
         TabSeperatedText = 9,
         /// <summary>Comma separated rows under a header line.</summary>
         CharacterSeparatedValues = 10,
-        /// <summary>Written as plain text by this stand-in (no PDF renderer here).</summary>
-        PortableDocFormat = 5,
     }
 
-    /// <summary>Where an export goes; only files on disk are known here.</summary>
-    public enum ExportDestinationType
-    {
-        NoDestination = 0,
-        DiskFile = 1,
-    }
-
-    /// <summary>The file an export to disk writes.</summary>
-    public class DiskFileDestinationOptions
-    {
-        public string DiskFileName { get; set; }
-    }
-
-    /// <summary>What ReportDocument.Export writes, and where.</summary>
+    /// <summary>Named by the report classes' toolbox bitmap attribute.</summary>
     public class ExportOptions
     {
-        public ExportFormatType ExportFormatType { get; set; } = ExportFormatType.Text;
-        public ExportDestinationType ExportDestinationType { get; set; } = ExportDestinationType.DiskFile;
-        public object ExportDestinationOptions { get; set; }
     }
 
     /// <summary>A request that a cached report source is asked a cache key for.</summary>
