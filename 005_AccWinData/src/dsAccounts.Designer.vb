@@ -2062,6 +2062,7 @@ Partial Public Class dsAccounts
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("AccID", GetType(Long))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.AddColumn("Address", GetType(String))
             Me.AddColumn("Description", GetType(String))
@@ -2073,6 +2074,12 @@ Partial Public Class dsAccounts
             Me.AddColumn("Tel2", GetType(String))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property AccIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("AccID")
+            End Get
+        End Property
 
         Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
             Get
@@ -2132,8 +2139,8 @@ Partial Public Class dsAccounts
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccPersonInfoRow(ByVal Address As String, ByVal Description As String, ByVal Fax As String, ByVal FinancialCode As String, ByVal Mobile As String, ByVal Name As String, ByVal Tel1 As String, ByVal Tel2 As String) As AccPersonInfoRow
-            Return Me.AddRowValues(Nothing, Address, Description, Fax, FinancialCode, Mobile, Name, Tel1, Tel2)
+        Public Overloads Function AddAccPersonInfoRow(ByVal AccID As Long, ByVal Address As String, ByVal Description As String, ByVal Fax As String, ByVal FinancialCode As String, ByVal Mobile As String, ByVal Name As String, ByVal Tel1 As String, ByVal Tel2 As String) As AccPersonInfoRow
+            Return Me.AddRowValues(AccID, Nothing, Address, Description, Fax, FinancialCode, Mobile, Name, Tel1, Tel2)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccPersonInfoRow
@@ -2162,6 +2169,15 @@ Partial Public Class dsAccounts
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property AccID() As Long
+            Get
+                Return Me.GetValue(Of Long)("AccID")
+            End Get
+            Set(ByVal value As Long)
+                Me("AccID") = value
+            End Set
+        End Property
 
         Public Property ID() As Long
             Get
@@ -2243,6 +2259,14 @@ Partial Public Class dsAccounts
                 Me("Tel2") = value
             End Set
         End Property
+
+        Public Function IsAccIDNull() As Boolean
+            Return Me.IsNull("AccID")
+        End Function
+
+        Public Sub SetAccIDNull()
+            Me("AccID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsIDNull() As Boolean
             Return Me.IsNull("ID")

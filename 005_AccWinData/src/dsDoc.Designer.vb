@@ -992,7 +992,7 @@ Partial Public Class dsDoc
             Me.AddColumn("CashDocItemID", GetType(Long))
             Me.AddColumn("CashItemRelationID", GetType(Integer))
             Me.AddColumn("ChequeDate", GetType(Date))
-            Me.AddColumn("ChequeNo", GetType(String))
+            Me.AddColumn("ChequeNo", GetType(Decimal))
             Me.AddColumn("ChequeValue", GetType(Decimal))
             Me.AddColumn("CreditControlID", GetType(Long))
             Me.AddColumn("CreditDetailID1", GetType(Long))
@@ -1168,7 +1168,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccChequeInRow(ByVal BankBranch As String, ByVal BankName As String, ByVal CashDate As Date, ByVal CashDocItemID As Long, ByVal CashItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeNo As String, ByVal ChequeValue As Decimal, ByVal CreditControlID As Long, ByVal CreditDetailID1 As Long, ByVal CreditDetailID2 As Long, ByVal CreditTotalID As Long, ByVal DebitControlID As Long, ByVal DebitDetailID1 As Long, ByVal DebitDetailID2 As Long, ByVal DebitTotalID As Long, ByVal Description As String, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal ReturnDocItemID As Long, ByVal ReturnItemRelationID As Integer, ByVal Status As Integer, ByVal UpdateDate As Date, ByVal Updater As Long) As AccChequeInRow
+        Public Overloads Function AddAccChequeInRow(ByVal BankBranch As String, ByVal BankName As String, ByVal CashDate As Date, ByVal CashDocItemID As Long, ByVal CashItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeNo As Decimal, ByVal ChequeValue As Decimal, ByVal CreditControlID As Long, ByVal CreditDetailID1 As Long, ByVal CreditDetailID2 As Long, ByVal CreditTotalID As Long, ByVal DebitControlID As Long, ByVal DebitDetailID1 As Long, ByVal DebitDetailID2 As Long, ByVal DebitTotalID As Long, ByVal Description As String, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal ReturnDocItemID As Long, ByVal ReturnItemRelationID As Integer, ByVal Status As Integer, ByVal UpdateDate As Date, ByVal Updater As Long) As AccChequeInRow
             Return Me.AddRowValues(BankBranch, BankName, CashDate, CashDocItemID, CashItemRelationID, ChequeDate, ChequeNo, ChequeValue, CreditControlID, CreditDetailID1, CreditDetailID2, CreditTotalID, DebitControlID, DebitDetailID1, DebitDetailID2, DebitTotalID, Description, DocItemID, DocItemRelationID, Nothing, ReturnDocItemID, ReturnItemRelationID, Status, UpdateDate, Updater)
         End Function
 
@@ -1253,11 +1253,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property ChequeNo() As String
+        Public Property ChequeNo() As Decimal
             Get
-                Return Me.GetValue(Of String)("ChequeNo")
+                Return Me.GetValue(Of Decimal)("ChequeNo")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me("ChequeNo") = value
             End Set
         End Property
@@ -1660,9 +1660,16 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("ChequeInID", GetType(Long))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property ChequeInIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ChequeInID")
+            End Get
+        End Property
 
         Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
             Get
@@ -1674,8 +1681,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccChequeInCreditRow() As AccChequeInCreditRow
-            Return Me.AddRowValues(Nothing)
+        Public Overloads Function AddAccChequeInCreditRow(ByVal ChequeInID As Long) As AccChequeInCreditRow
+            Return Me.AddRowValues(ChequeInID, Nothing)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccChequeInCreditRow
@@ -1705,6 +1712,15 @@ Partial Public Class dsDoc
             MyBase.New(rb)
         End Sub
 
+        Public Property ChequeInID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ChequeInID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ChequeInID") = value
+            End Set
+        End Property
+
         Public Property ID() As Long
             Get
                 Return Me.GetValue(Of Long)("ID")
@@ -1713,6 +1729,14 @@ Partial Public Class dsDoc
                 Me("ID") = value
             End Set
         End Property
+
+        Public Function IsChequeInIDNull() As Boolean
+            Return Me.IsNull("ChequeInID")
+        End Function
+
+        Public Sub SetChequeInIDNull()
+            Me("ChequeInID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsIDNull() As Boolean
             Return Me.IsNull("ID")
@@ -2398,7 +2422,7 @@ Partial Public Class dsDoc
             Me.AddColumn("CashDocItemRelationID", GetType(Integer))
             Me.AddColumn("ChequeDate", GetType(Date))
             Me.AddColumn("ChequeInfoID", GetType(Long))
-            Me.AddColumn("ChequeNo", GetType(String))
+            Me.AddColumn("ChequeNo", GetType(Decimal))
             Me.AddColumn("ChequeOutID", GetType(Long))
             Me.AddColumn("ChequeValue", GetType(Decimal))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
@@ -2498,7 +2522,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccChequeOutItemInfoRow(ByVal CashDate As Date, ByVal CashDocItemID As Long, ByVal CashDocItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeInfoID As Long, ByVal ChequeNo As String, ByVal ChequeOutID As Long, ByVal ChequeValue As Decimal, ByVal ReturnDocItemID As Long, ByVal ReturnItemRelationID As Integer, ByVal Status As Integer, ByVal UpdateDate As Date, ByVal Updater As Long) As AccChequeOutItemInfoRow
+        Public Overloads Function AddAccChequeOutItemInfoRow(ByVal CashDate As Date, ByVal CashDocItemID As Long, ByVal CashDocItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeInfoID As Long, ByVal ChequeNo As Decimal, ByVal ChequeOutID As Long, ByVal ChequeValue As Decimal, ByVal ReturnDocItemID As Long, ByVal ReturnItemRelationID As Integer, ByVal Status As Integer, ByVal UpdateDate As Date, ByVal Updater As Long) As AccChequeOutItemInfoRow
             Return Me.AddRowValues(CashDate, CashDocItemID, CashDocItemRelationID, ChequeDate, ChequeInfoID, ChequeNo, ChequeOutID, ChequeValue, Nothing, ReturnDocItemID, ReturnItemRelationID, Status, UpdateDate, Updater)
         End Function
 
@@ -2574,11 +2598,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property ChequeNo() As String
+        Public Property ChequeNo() As Decimal
             Get
-                Return Me.GetValue(Of String)("ChequeNo")
+                Return Me.GetValue(Of Decimal)("ChequeNo")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me("ChequeNo") = value
             End Set
         End Property
@@ -3949,14 +3973,21 @@ Partial Public Class dsDoc
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("DocItemID", GetType(Long))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("FactorNo", GetType(Integer))
             Me.AddColumn("Time", GetType(Integer))
             Me.AddColumn("TimeType", GetType(Integer))
-            Me.AddColumn("TruckNo", GetType(Integer))
+            Me.AddColumn("TruckNo", GetType(String))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property DocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DocItemID")
+            End Get
+        End Property
 
         Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
             Get
@@ -3998,8 +4029,8 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSelAndBuyForm1Row(ByVal Description As String, ByVal FactorNo As Integer, ByVal Time As Integer, ByVal TimeType As Integer, ByVal TruckNo As Integer) As AccSelAndBuyForm1Row
-            Return Me.AddRowValues(Nothing, Description, FactorNo, Time, TimeType, TruckNo)
+        Public Overloads Function AddAccSelAndBuyForm1Row(ByVal DocItemID As Long, ByVal Description As String, ByVal FactorNo As Integer, ByVal Time As Integer, ByVal TimeType As Integer, ByVal TruckNo As String) As AccSelAndBuyForm1Row
+            Return Me.AddRowValues(DocItemID, Nothing, Description, FactorNo, Time, TimeType, TruckNo)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccSelAndBuyForm1Row
@@ -4028,6 +4059,15 @@ Partial Public Class dsDoc
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property DocItemID() As Long
+            Get
+                Return Me.GetValue(Of Long)("DocItemID")
+            End Get
+            Set(ByVal value As Long)
+                Me("DocItemID") = value
+            End Set
+        End Property
 
         Public Property ID() As Long
             Get
@@ -4074,14 +4114,22 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property TruckNo() As Integer
+        Public Property TruckNo() As String
             Get
-                Return Me.GetValue(Of Integer)("TruckNo")
+                Return Me.GetValue(Of String)("TruckNo")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("TruckNo") = value
             End Set
         End Property
+
+        Public Function IsDocItemIDNull() As Boolean
+            Return Me.IsNull("DocItemID")
+        End Function
+
+        Public Sub SetDocItemIDNull()
+            Me("DocItemID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsIDNull() As Boolean
             Return Me.IsNull("ID")
@@ -4157,13 +4205,13 @@ Partial Public Class dsDoc
             Me.AddColumn("BPeygiri", GetType(String))
             Me.AddColumn("BuyPrice", GetType(Decimal))
             Me.AddColumn("BuyPrice2", GetType(Decimal))
-            Me.AddColumn("BuyTime", GetType(Decimal))
+            Me.AddColumn("BuyTime", GetType(Integer))
             Me.AddColumn("BuyType", GetType(Integer))
             Me.AddColumn("BuyerControlID", GetType(Long))
-            Me.AddColumn("BuyerCostCenter", GetType(Decimal))
+            Me.AddColumn("BuyerCostCenter", GetType(Integer))
             Me.AddColumn("BuyerDetailID1", GetType(Long))
             Me.AddColumn("BuyerDetailID2", GetType(Long))
-            Me.AddColumn("BuyerProject", GetType(Decimal))
+            Me.AddColumn("BuyerProject", GetType(Integer))
             Me.AddColumn("BuyerTotalID", GetType(Long))
             Me.AddColumn("City", GetType(String))
             Me.AddColumn("ControlA", GetType(Decimal))
@@ -4189,13 +4237,13 @@ Partial Public Class dsDoc
             Me.AddColumn("RequestUnit", GetType(String))
             Me.AddColumn("SellPrice", GetType(Decimal))
             Me.AddColumn("SellPrice2", GetType(Decimal))
-            Me.AddColumn("SellTime", GetType(Decimal))
+            Me.AddColumn("SellTime", GetType(Integer))
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("SellerControlID", GetType(Long))
-            Me.AddColumn("SellerCostCenter", GetType(Decimal))
+            Me.AddColumn("SellerCostCenter", GetType(Integer))
             Me.AddColumn("SellerDetailID1", GetType(Long))
             Me.AddColumn("SellerDetailID2", GetType(Long))
-            Me.AddColumn("SellerProject", GetType(Decimal))
+            Me.AddColumn("SellerProject", GetType(Integer))
             Me.AddColumn("SellerTotalID", GetType(Long))
             Me.AddColumn("Source", GetType(String))
             Me.AddColumn("Tel", GetType(String))
@@ -4513,7 +4561,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorRow(ByVal AddDescriptionToDoc As Boolean, ByVal Address As String, ByVal AvarezBuyer As Decimal, ByVal AvarezSeller As Decimal, ByVal BPeygiri As String, ByVal BuyPrice As Decimal, ByVal BuyPrice2 As Decimal, ByVal BuyTime As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerCostCenter As Decimal, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerProject As Decimal, ByVal BuyerTotalID As Long, ByVal City As String, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal ControlC As Decimal, ByVal ControlD As Decimal, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocItemRelationID As Integer, ByVal Flags As Integer, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal ProfitType As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellPrice2 As Decimal, ByVal SellTime As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerCostCenter As Decimal, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerProject As Decimal, ByVal SellerTotalID As Long, ByVal Source As String, ByVal Tel As String, ByVal Type As Integer) As AccSellFactorRow
+        Public Overloads Function AddAccSellFactorRow(ByVal AddDescriptionToDoc As Boolean, ByVal Address As String, ByVal AvarezBuyer As Decimal, ByVal AvarezSeller As Decimal, ByVal BPeygiri As String, ByVal BuyPrice As Decimal, ByVal BuyPrice2 As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerCostCenter As Integer, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerProject As Integer, ByVal BuyerTotalID As Long, ByVal City As String, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal ControlC As Decimal, ByVal ControlD As Decimal, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocItemRelationID As Integer, ByVal Flags As Integer, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal ProfitType As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellPrice2 As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerCostCenter As Integer, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerProject As Integer, ByVal SellerTotalID As Long, ByVal Source As String, ByVal Tel As String, ByVal Type As Integer) As AccSellFactorRow
             Return Me.AddRowValues(Nothing, AddDescriptionToDoc, Address, AvarezBuyer, AvarezSeller, BPeygiri, BuyPrice, BuyPrice2, BuyTime, BuyType, BuyerControlID, BuyerCostCenter, BuyerDetailID1, BuyerDetailID2, BuyerProject, BuyerTotalID, City, ControlA, ControlB, ControlC, ControlD, Description, DestCode, Destination, DocItemRelationID, Flags, MelliCode, Number, OrderControlID, OrderDate, OrderDetailID1, OrderDetailID2, OrderTotalID, PostalCode, ProfitType, Request, RequestText, RequestUnit, SellPrice, SellPrice2, SellTime, SellType, SellerControlID, SellerCostCenter, SellerDetailID1, SellerDetailID2, SellerProject, SellerTotalID, Source, Tel, Type)
         End Function
 
@@ -4616,11 +4664,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property BuyTime() As Decimal
+        Public Property BuyTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("BuyTime")
+                Return Me.GetValue(Of Integer)("BuyTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("BuyTime") = value
             End Set
         End Property
@@ -4643,11 +4691,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property BuyerCostCenter() As Decimal
+        Public Property BuyerCostCenter() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("BuyerCostCenter")
+                Return Me.GetValue(Of Integer)("BuyerCostCenter")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("BuyerCostCenter") = value
             End Set
         End Property
@@ -4670,11 +4718,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property BuyerProject() As Decimal
+        Public Property BuyerProject() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("BuyerProject")
+                Return Me.GetValue(Of Integer)("BuyerProject")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("BuyerProject") = value
             End Set
         End Property
@@ -4904,11 +4952,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property SellTime() As Decimal
+        Public Property SellTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellTime")
+                Return Me.GetValue(Of Integer)("SellTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellTime") = value
             End Set
         End Property
@@ -4931,11 +4979,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property SellerCostCenter() As Decimal
+        Public Property SellerCostCenter() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellerCostCenter")
+                Return Me.GetValue(Of Integer)("SellerCostCenter")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellerCostCenter") = value
             End Set
         End Property
@@ -4958,11 +5006,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property SellerProject() As Decimal
+        Public Property SellerProject() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellerProject")
+                Return Me.GetValue(Of Integer)("SellerProject")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellerProject") = value
             End Set
         End Property
@@ -6812,7 +6860,7 @@ Partial Public Class dsDoc
             Me.AddColumn("HamlTotalID", GetType(Long))
             Me.AddColumn("Pack", GetType(Integer))
             Me.AddColumn("TruckName", GetType(String))
-            Me.AddColumn("TruckNo", GetType(Integer))
+            Me.AddColumn("TruckNo", GetType(String))
             Me.AddColumn("TruckTel", GetType(String))
             Me.AddColumn("Weigh", GetType(Decimal))
             Me.AddColumn("Date", GetType(Date))
@@ -6968,7 +7016,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorTrucksRow(ByVal SellFactorID As Long, ByVal DocItemID As Long, ByVal BSK As String, ByVal BarName As String, ByVal BarnameSerial As String, ByVal ChaperControlID As Long, ByVal ChaperDetailID1 As Long, ByVal ChaperDetailID2 As Long, ByVal ChaperPrice As Decimal, ByVal ChaperTotalID As Long, ByVal DocHeaderID As Long, ByVal DocItemRelationID As Integer, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlPrice As Decimal, ByVal HamlTotalID As Long, ByVal Pack As Integer, ByVal TruckName As String, ByVal TruckNo As Integer, ByVal TruckTel As String, ByVal Weigh As Decimal, ByVal _Date As Date) As AccSellFactorTrucksRow
+        Public Overloads Function AddAccSellFactorTrucksRow(ByVal SellFactorID As Long, ByVal DocItemID As Long, ByVal BSK As String, ByVal BarName As String, ByVal BarnameSerial As String, ByVal ChaperControlID As Long, ByVal ChaperDetailID1 As Long, ByVal ChaperDetailID2 As Long, ByVal ChaperPrice As Decimal, ByVal ChaperTotalID As Long, ByVal DocHeaderID As Long, ByVal DocItemRelationID As Integer, ByVal HamlControlID As Long, ByVal HamlDetailID1 As Long, ByVal HamlDetailID2 As Long, ByVal HamlPrice As Decimal, ByVal HamlTotalID As Long, ByVal Pack As Integer, ByVal TruckName As String, ByVal TruckNo As String, ByVal TruckTel As String, ByVal Weigh As Decimal, ByVal _Date As Date) As AccSellFactorTrucksRow
             Return Me.AddRowValues(SellFactorID, DocItemID, BSK, BarName, BarnameSerial, ChaperControlID, ChaperDetailID1, ChaperDetailID2, ChaperPrice, ChaperTotalID, DocHeaderID, DocItemRelationID, HamlControlID, HamlDetailID1, HamlDetailID2, HamlPrice, HamlTotalID, Pack, TruckName, TruckNo, TruckTel, Weigh, _Date, Nothing)
         End Function
 
@@ -7170,11 +7218,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property TruckNo() As Integer
+        Public Property TruckNo() As String
             Get
-                Return Me.GetValue(Of Integer)("TruckNo")
+                Return Me.GetValue(Of String)("TruckNo")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("TruckNo") = value
             End Set
         End Property
@@ -7896,7 +7944,7 @@ Partial Public Class dsDoc
         Protected Overrides Sub InitClass()
             Me.AddColumn("HamlDocItemID", GetType(Long))
             Me.AddColumn("TakhfifDocItemID", GetType(Long))
-            Me.AddColumn("CostCenter", GetType(Decimal))
+            Me.AddColumn("CostCenter", GetType(Integer))
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("Flags", GetType(Integer))
             Me.AddColumn("HamlAndOther", GetType(Decimal))
@@ -7915,7 +7963,7 @@ Partial Public Class dsDoc
             Me.AddColumn("PersonDetailID1", GetType(Long))
             Me.AddColumn("PersonDetailID2", GetType(Long))
             Me.AddColumn("PersonTotalID", GetType(Long))
-            Me.AddColumn("Project", GetType(Decimal))
+            Me.AddColumn("Project", GetType(Integer))
             Me.AddColumn("Takhfif", GetType(Decimal))
             Me.AddColumn("WarehouseID", GetType(Long))
             Me.AddColumn("Date", GetType(Date))
@@ -8076,7 +8124,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouseRow(ByVal HamlDocItemID As Long, ByVal TakhfifDocItemID As Long, ByVal CostCenter As Decimal, ByVal Description As String, ByVal Flags As Integer, ByVal HamlAndOther As Decimal, ByVal HamlDocCreditControlID As Long, ByVal HamlDocCreditDetailID1 As Long, ByVal HamlDocCreditDetailID2 As Long, ByVal HamlDocCreditTotalID As Long, ByVal HamlDocDebitControlID As Long, ByVal HamlDocDebitDetailID1 As Long, ByVal HamlDocDebitDetailID2 As Long, ByVal HamlDocDebitTotalID As Long, ByVal InOROut As Integer, ByVal Number As Integer, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Decimal, ByVal Takhfif As Decimal, ByVal WarehouseID As Long, ByVal _Date As Date) As AccWarehouseRow
+        Public Overloads Function AddAccWarehouseRow(ByVal HamlDocItemID As Long, ByVal TakhfifDocItemID As Long, ByVal CostCenter As Integer, ByVal Description As String, ByVal Flags As Integer, ByVal HamlAndOther As Decimal, ByVal HamlDocCreditControlID As Long, ByVal HamlDocCreditDetailID1 As Long, ByVal HamlDocCreditDetailID2 As Long, ByVal HamlDocCreditTotalID As Long, ByVal HamlDocDebitControlID As Long, ByVal HamlDocDebitDetailID1 As Long, ByVal HamlDocDebitDetailID2 As Long, ByVal HamlDocDebitTotalID As Long, ByVal InOROut As Integer, ByVal Number As Integer, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Integer, ByVal Takhfif As Decimal, ByVal WarehouseID As Long, ByVal _Date As Date) As AccWarehouseRow
             Return Me.AddRowValues(HamlDocItemID, TakhfifDocItemID, CostCenter, Description, Flags, HamlAndOther, HamlDocCreditControlID, HamlDocCreditDetailID1, HamlDocCreditDetailID2, HamlDocCreditTotalID, HamlDocDebitControlID, HamlDocDebitDetailID1, HamlDocDebitDetailID2, HamlDocDebitTotalID, Nothing, InOROut, Number, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTotalID, Project, Takhfif, WarehouseID, _Date)
         End Function
 
@@ -8125,11 +8173,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property CostCenter() As Decimal
+        Public Property CostCenter() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("CostCenter")
+                Return Me.GetValue(Of Integer)("CostCenter")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("CostCenter") = value
             End Set
         End Property
@@ -8296,11 +8344,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property Project() As Decimal
+        Public Property Project() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("Project")
+                Return Me.GetValue(Of Integer)("Project")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("Project") = value
             End Set
         End Property
@@ -8667,8 +8715,8 @@ Partial Public Class dsDoc
             Me.AddColumn("RequestUnit", GetType(String))
             Me.AddColumn("SFBarbari", GetType(String))
             Me.AddColumn("SFKeshti", GetType(String))
-            Me.AddColumn("SFMabda", GetType(Decimal))
-            Me.AddColumn("SFMojavez", GetType(Decimal))
+            Me.AddColumn("SFMabda", GetType(String))
+            Me.AddColumn("SFMojavez", GetType(String))
             Me.AddColumn("Takhfif", GetType(Decimal))
             Me.AddColumn("Time", GetType(Integer))
             Me.AddColumn("TotalPrice", GetType(Decimal))
@@ -8813,7 +8861,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouseDetailsRow(ByVal Description As String, ByVal DocItemID As Long, ByVal ExpDate As Date, ByVal Haml As Decimal, ByVal NetPrice As Decimal, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PrdDate As Date, ByVal Request As Decimal, ByVal RequestUnit As String, ByVal SFBarbari As String, ByVal SFKeshti As String, ByVal SFMabda As Decimal, ByVal SFMojavez As Decimal, ByVal Takhfif As Decimal, ByVal Time As Integer, ByVal TotalPrice As Decimal, ByVal Value2 As Decimal, ByVal WarehouseID As Long) As AccWarehouseDetailsRow
+        Public Overloads Function AddAccWarehouseDetailsRow(ByVal Description As String, ByVal DocItemID As Long, ByVal ExpDate As Date, ByVal Haml As Decimal, ByVal NetPrice As Decimal, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PrdDate As Date, ByVal Request As Decimal, ByVal RequestUnit As String, ByVal SFBarbari As String, ByVal SFKeshti As String, ByVal SFMabda As String, ByVal SFMojavez As String, ByVal Takhfif As Decimal, ByVal Time As Integer, ByVal TotalPrice As Decimal, ByVal Value2 As Decimal, ByVal WarehouseID As Long) As AccWarehouseDetailsRow
             Return Me.AddRowValues(Description, DocItemID, ExpDate, Haml, Nothing, NetPrice, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, PrdDate, Request, RequestUnit, SFBarbari, SFKeshti, SFMabda, SFMojavez, Takhfif, Time, TotalPrice, Value2, WarehouseID)
         End Function
 
@@ -8979,20 +9027,20 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property SFMabda() As Decimal
+        Public Property SFMabda() As String
             Get
-                Return Me.GetValue(Of Decimal)("SFMabda")
+                Return Me.GetValue(Of String)("SFMabda")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me("SFMabda") = value
             End Set
         End Property
 
-        Public Property SFMojavez() As Decimal
+        Public Property SFMojavez() As String
             Get
-                Return Me.GetValue(Of Decimal)("SFMojavez")
+                Return Me.GetValue(Of String)("SFMojavez")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me("SFMojavez") = value
             End Set
         End Property
@@ -10049,7 +10097,7 @@ Partial Public Class dsDoc
             Me.AddColumn("UnitName", GetType(String))
             Me.AddColumn("OrderCode", GetType(String))
             Me.AddColumn("Unit2Name", GetType(String))
-            Me.AddColumn("UsedDocNumber", GetType(Decimal))
+            Me.AddColumn("UsedDocNumber", GetType(Integer))
         End Sub
 
         Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
@@ -10098,7 +10146,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As Decimal) As ViwAccWarehouseDetailsRow
+        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As Integer) As ViwAccWarehouseDetailsRow
             Return Me.AddRowValues(ID, NetPrice, OrderTitle, UnitName, OrderCode, Unit2Name, UsedDocNumber)
         End Function
 
@@ -10179,11 +10227,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property UsedDocNumber() As Decimal
+        Public Property UsedDocNumber() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("UsedDocNumber")
+                Return Me.GetValue(Of Integer)("UsedDocNumber")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("UsedDocNumber") = value
             End Set
         End Property

@@ -572,6 +572,7 @@ Partial Public Class dsFactor
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("Avarez", GetType(Decimal))
             Me.AddColumn("AvarezIsPercent", GetType(Boolean))
             Me.AddColumn("AvarezRial", GetType(Decimal))
@@ -581,7 +582,7 @@ Partial Public Class dsFactor
             Me.AddColumn("Discont", GetType(Decimal))
             Me.AddColumn("DiscontIsPercent", GetType(Boolean))
             Me.AddColumn("DiscontRial", GetType(Decimal))
-            Me.AddColumn("FromWarehouse", GetType(Decimal))
+            Me.AddColumn("FromWarehouse", GetType(Boolean))
             Me.AddColumn("Haml", GetType(Decimal))
             Me.AddColumn("HamlIsPercent", GetType(Boolean))
             Me.AddColumn("HamlRial", GetType(Decimal))
@@ -591,7 +592,7 @@ Partial Public Class dsFactor
             Me.AddColumn("Number", GetType(Integer))
             Me.AddColumn("OrderID", GetType(Long))
             Me.AddColumn("PaiedPrice", GetType(Decimal))
-            Me.AddColumn("PayTime", GetType(Decimal))
+            Me.AddColumn("PayTime", GetType(Integer))
             Me.AddColumn("PayType", GetType(Integer))
             Me.AddColumn("PersonAddress", GetType(String))
             Me.AddColumn("PersonCodePosti", GetType(String))
@@ -611,7 +612,7 @@ Partial Public Class dsFactor
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("SellTypeName", GetType(String))
             Me.AddColumn("TaxIns", GetType(Decimal))
-            Me.AddColumn("TaxUID", GetType(Long))
+            Me.AddColumn("TaxUID", GetType(Global.System.Guid))
             Me.AddColumn("Taxid", GetType(String))
             Me.AddColumn("TotalPrice", GetType(Decimal))
             Me.AddColumn("Type", GetType(Integer))
@@ -623,9 +624,15 @@ Partial Public Class dsFactor
             Me.AddColumn("VizitorTotalID", GetType(Long))
             Me.AddColumn("WarehouseID", GetType(Long))
             Me.AddColumn("Date", GetType(Date))
-            Me.AddColumn("DocGenerated", GetType(Decimal))
+            Me.AddColumn("DocGenerated", GetType(Boolean))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
 
         Public ReadOnly Property AvarezColumn() As Global.System.Data.DataColumn
             Get
@@ -943,8 +950,8 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccFactorRow(ByVal Avarez As Decimal, ByVal AvarezIsPercent As Boolean, ByVal AvarezRial As Decimal, ByVal BuyerCredit As Decimal, ByVal DatePer As String, ByVal Description As String, ByVal Discont As Decimal, ByVal DiscontIsPercent As Boolean, ByVal DiscontRial As Decimal, ByVal FromWarehouse As Decimal, ByVal Haml As Decimal, ByVal HamlIsPercent As Boolean, ByVal HamlRial As Decimal, ByVal IrID As Long, ByVal Irtaxid As String, ByVal Number As Integer, ByVal OrderID As Long, ByVal PaiedPrice As Decimal, ByVal PayTime As Decimal, ByVal PayType As Integer, ByVal PersonAddress As String, ByVal PersonCodePosti As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonEmail As String, ByVal PersonFax As String, ByVal PersonFinancialCode As String, ByVal PersonName As String, ByVal PersonSabt As String, ByVal PersonShenase As String, ByVal PersonTel As String, ByVal PersonTotalID As Long, ByVal PersonWeb As String, ByVal PrePayment As Decimal, ByVal SellType As Integer, ByVal SellTypeName As String, ByVal TaxIns As Decimal, ByVal TaxUID As Long, ByVal Taxid As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal UserNumber As Integer, ByVal VizitorControlID As Long, ByVal VizitorDetailID1 As Long, ByVal VizitorDetailID2 As Long, ByVal VizitorName As String, ByVal VizitorTotalID As Long, ByVal WarehouseID As Long, ByVal _Date As Date, ByVal DocGenerated As Decimal) As AccFactorRow
-            Return Me.AddRowValues(Avarez, AvarezIsPercent, AvarezRial, BuyerCredit, DatePer, Description, Discont, DiscontIsPercent, DiscontRial, FromWarehouse, Haml, HamlIsPercent, HamlRial, Nothing, IrID, Irtaxid, Number, OrderID, PaiedPrice, PayTime, PayType, PersonAddress, PersonCodePosti, PersonControlID, PersonDetailID1, PersonDetailID2, PersonEmail, PersonFax, PersonFinancialCode, PersonName, PersonSabt, PersonShenase, PersonTel, PersonTotalID, PersonWeb, PrePayment, SellType, SellTypeName, TaxIns, TaxUID, Taxid, TotalPrice, Type, UserNumber, VizitorControlID, VizitorDetailID1, VizitorDetailID2, VizitorName, VizitorTotalID, WarehouseID, _Date, DocGenerated)
+        Public Overloads Function AddAccFactorRow(ByVal Selected As Boolean, ByVal Avarez As Decimal, ByVal AvarezIsPercent As Boolean, ByVal AvarezRial As Decimal, ByVal BuyerCredit As Decimal, ByVal DatePer As String, ByVal Description As String, ByVal Discont As Decimal, ByVal DiscontIsPercent As Boolean, ByVal DiscontRial As Decimal, ByVal FromWarehouse As Boolean, ByVal Haml As Decimal, ByVal HamlIsPercent As Boolean, ByVal HamlRial As Decimal, ByVal IrID As Long, ByVal Irtaxid As String, ByVal Number As Integer, ByVal OrderID As Long, ByVal PaiedPrice As Decimal, ByVal PayTime As Integer, ByVal PayType As Integer, ByVal PersonAddress As String, ByVal PersonCodePosti As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonEmail As String, ByVal PersonFax As String, ByVal PersonFinancialCode As String, ByVal PersonName As String, ByVal PersonSabt As String, ByVal PersonShenase As String, ByVal PersonTel As String, ByVal PersonTotalID As Long, ByVal PersonWeb As String, ByVal PrePayment As Decimal, ByVal SellType As Integer, ByVal SellTypeName As String, ByVal TaxIns As Decimal, ByVal TaxUID As Global.System.Guid, ByVal Taxid As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal UserNumber As Integer, ByVal VizitorControlID As Long, ByVal VizitorDetailID1 As Long, ByVal VizitorDetailID2 As Long, ByVal VizitorName As String, ByVal VizitorTotalID As Long, ByVal WarehouseID As Long, ByVal _Date As Date, ByVal DocGenerated As Boolean) As AccFactorRow
+            Return Me.AddRowValues(Selected, Avarez, AvarezIsPercent, AvarezRial, BuyerCredit, DatePer, Description, Discont, DiscontIsPercent, DiscontRial, FromWarehouse, Haml, HamlIsPercent, HamlRial, Nothing, IrID, Irtaxid, Number, OrderID, PaiedPrice, PayTime, PayType, PersonAddress, PersonCodePosti, PersonControlID, PersonDetailID1, PersonDetailID2, PersonEmail, PersonFax, PersonFinancialCode, PersonName, PersonSabt, PersonShenase, PersonTel, PersonTotalID, PersonWeb, PrePayment, SellType, SellTypeName, TaxIns, TaxUID, Taxid, TotalPrice, Type, UserNumber, VizitorControlID, VizitorDetailID1, VizitorDetailID2, VizitorName, VizitorTotalID, WarehouseID, _Date, DocGenerated)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccFactorRow
@@ -973,6 +980,15 @@ Partial Public Class dsFactor
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
 
         Public Property Avarez() As Decimal
             Get
@@ -1055,11 +1071,11 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property FromWarehouse() As Decimal
+        Public Property FromWarehouse() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("FromWarehouse")
+                Return Me.GetValue(Of Boolean)("FromWarehouse")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("FromWarehouse") = value
             End Set
         End Property
@@ -1145,11 +1161,11 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property PayTime() As Decimal
+        Public Property PayTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("PayTime")
+                Return Me.GetValue(Of Integer)("PayTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("PayTime") = value
             End Set
         End Property
@@ -1325,11 +1341,11 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property TaxUID() As Long
+        Public Property TaxUID() As Global.System.Guid
             Get
-                Return Me.GetValue(Of Long)("TaxUID")
+                Return Me.GetValue(Of Global.System.Guid)("TaxUID")
             End Get
-            Set(ByVal value As Long)
+            Set(ByVal value As Global.System.Guid)
                 Me("TaxUID") = value
             End Set
         End Property
@@ -1433,14 +1449,22 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property DocGenerated() As Decimal
+        Public Property DocGenerated() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("DocGenerated")
+                Return Me.GetValue(Of Boolean)("DocGenerated")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("DocGenerated") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsAvarezNull() As Boolean
             Return Me.IsNull("Avarez")
@@ -2409,7 +2433,7 @@ Partial Public Class dsFactor
             Me.AddColumn("UnitName", GetType(String))
             Me.AddColumn("Value2", GetType(Decimal))
             Me.AddColumn("Width", GetType(Decimal))
-            Me.AddColumn("ZowjInUnit", GetType(String))
+            Me.AddColumn("ZowjInUnit", GetType(Decimal))
             Me.AddColumn("ZowjKol", GetType(Decimal))
         End Sub
 
@@ -2573,7 +2597,7 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccFactorDetailRow(ByVal FactorID As Long, ByVal Avarez As Decimal, ByVal Discont As Decimal, ByVal DiscontTotal As Decimal, ByVal GrandTotal As Decimal, ByVal Heigh As Decimal, ByVal ID As Long, ByVal Lenght As Decimal, ByVal Maliat As Decimal, ByVal MaliatAvarez As Decimal, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SumInFactor As Decimal, ByVal TotalPrice As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal Width As Decimal, ByVal ZowjInUnit As String, ByVal ZowjKol As Decimal) As ViwAccFactorDetailRow
+        Public Overloads Function AddViwAccFactorDetailRow(ByVal FactorID As Long, ByVal Avarez As Decimal, ByVal Discont As Decimal, ByVal DiscontTotal As Decimal, ByVal GrandTotal As Decimal, ByVal Heigh As Decimal, ByVal ID As Long, ByVal Lenght As Decimal, ByVal Maliat As Decimal, ByVal MaliatAvarez As Decimal, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SumInFactor As Decimal, ByVal TotalPrice As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal Width As Decimal, ByVal ZowjInUnit As Decimal, ByVal ZowjKol As Decimal) As ViwAccFactorDetailRow
             Return Me.AddRowValues(FactorID, Avarez, Discont, DiscontTotal, GrandTotal, Heigh, ID, Lenght, Maliat, MaliatAvarez, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, Request, SumInFactor, TotalPrice, Unit2Name, UnitName, Value2, Width, ZowjInUnit, ZowjKol)
         End Function
 
@@ -2816,11 +2840,11 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property ZowjInUnit() As String
+        Public Property ZowjInUnit() As Decimal
             Get
-                Return Me.GetValue(Of String)("ZowjInUnit")
+                Return Me.GetValue(Of Decimal)("ZowjInUnit")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me("ZowjInUnit") = value
             End Set
         End Property

@@ -533,11 +533,11 @@ Partial Public Class dsReports
             Me.AddColumn("CashItemRelationID", GetType(Integer))
             Me.AddColumn("ChequeDate", GetType(Date))
             Me.AddColumn("ChequeDatePer", GetType(String))
-            Me.AddColumn("ChequeNo", GetType(String))
+            Me.AddColumn("ChequeNo", GetType(Decimal))
             Me.AddColumn("ChequeValue", GetType(Decimal))
             Me.AddColumn("ControlCode", GetType(String))
             Me.AddColumn("ControlTitle", GetType(String))
-            Me.AddColumn("CostCenter", GetType(Decimal))
+            Me.AddColumn("CostCenter", GetType(Integer))
             Me.AddColumn("CreditControlID", GetType(Long))
             Me.AddColumn("CreditDetailID1", GetType(Long))
             Me.AddColumn("CreditDetailID2", GetType(Long))
@@ -562,7 +562,7 @@ Partial Public Class dsReports
             Me.AddColumn("PersonDetailID1", GetType(Long))
             Me.AddColumn("PersonDetailID2", GetType(Long))
             Me.AddColumn("PersonTotalID", GetType(Long))
-            Me.AddColumn("Project", GetType(Decimal))
+            Me.AddColumn("Project", GetType(Integer))
             Me.AddColumn("ReturnDocHeaderID", GetType(Long))
             Me.AddColumn("ReturnDocItemID", GetType(Long))
             Me.AddColumn("ReturnNumber", GetType(Integer))
@@ -575,8 +575,8 @@ Partial Public Class dsReports
             Me.AddColumn("UpdateDatePer", GetType(String))
             Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("UpdaterName", GetType(String))
-            Me.AddColumn("AccFrom", GetType(Decimal))
-            Me.AddColumn("AccTo", GetType(Decimal))
+            Me.AddColumn("AccFrom", GetType(String))
+            Me.AddColumn("AccTo", GetType(String))
             Me.AddColumn("ControlID", GetType(Long))
             Me.AddColumn("DetailID1", GetType(Long))
             Me.AddColumn("DetailID2", GetType(Long))
@@ -935,7 +935,7 @@ Partial Public Class dsReports
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccChequeReportRow(ByVal BankBranch As String, ByVal BankName As String, ByVal CashDate As Date, ByVal CashDocHeaderID As Long, ByVal CashDocItemID As Long, ByVal CashDocNumber As Integer, ByVal CashItemDescription As String, ByVal CashItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeDatePer As String, ByVal ChequeNo As String, ByVal ChequeValue As Decimal, ByVal ControlCode As String, ByVal ControlTitle As String, ByVal CostCenter As Decimal, ByVal CreditControlID As Long, ByVal CreditDetailID1 As Long, ByVal CreditDetailID2 As Long, ByVal CreditTotalID As Long, ByVal DebitControlID As Long, ByVal DebitDetailID1 As Long, ByVal DebitDetailID2 As Long, ByVal DebitTotalID As Long, ByVal Description As String, ByVal Detail1Code As String, ByVal Detail1Title As String, ByVal Detail2Code As String, ByVal Detail2Title As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal DocNumber As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemDescription As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Decimal, ByVal ReturnDocHeaderID As Long, ByVal ReturnDocItemID As Long, ByVal ReturnNumber As Integer, ByVal Selected As Boolean, ByVal Status As Integer, ByVal TotalCode As String, ByVal TotalTitle As String, ByVal Type As Integer, ByVal UpdateDate As Date, ByVal UpdateDatePer As String, ByVal Updater As Long, ByVal UpdaterName As String, ByVal AccFrom As Decimal, ByVal AccTo As Decimal, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal TotalID As Long) As AccChequeReportRow
+        Public Overloads Function AddAccChequeReportRow(ByVal BankBranch As String, ByVal BankName As String, ByVal CashDate As Date, ByVal CashDocHeaderID As Long, ByVal CashDocItemID As Long, ByVal CashDocNumber As Integer, ByVal CashItemDescription As String, ByVal CashItemRelationID As Integer, ByVal ChequeDate As Date, ByVal ChequeDatePer As String, ByVal ChequeNo As Decimal, ByVal ChequeValue As Decimal, ByVal ControlCode As String, ByVal ControlTitle As String, ByVal CostCenter As Integer, ByVal CreditControlID As Long, ByVal CreditDetailID1 As Long, ByVal CreditDetailID2 As Long, ByVal CreditTotalID As Long, ByVal DebitControlID As Long, ByVal DebitDetailID1 As Long, ByVal DebitDetailID2 As Long, ByVal DebitTotalID As Long, ByVal Description As String, ByVal Detail1Code As String, ByVal Detail1Title As String, ByVal Detail2Code As String, ByVal Detail2Title As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal DocNumber As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemDescription As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTotalID As Long, ByVal Project As Integer, ByVal ReturnDocHeaderID As Long, ByVal ReturnDocItemID As Long, ByVal ReturnNumber As Integer, ByVal Selected As Boolean, ByVal Status As Integer, ByVal TotalCode As String, ByVal TotalTitle As String, ByVal Type As Integer, ByVal UpdateDate As Date, ByVal UpdateDatePer As String, ByVal Updater As Long, ByVal UpdaterName As String, ByVal AccFrom As String, ByVal AccTo As String, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal TotalID As Long) As AccChequeReportRow
             Return Me.AddRowValues(BankBranch, BankName, CashDate, CashDocHeaderID, CashDocItemID, CashDocNumber, CashItemDescription, CashItemRelationID, ChequeDate, ChequeDatePer, ChequeNo, ChequeValue, ControlCode, ControlTitle, CostCenter, CreditControlID, CreditDetailID1, CreditDetailID2, CreditTotalID, DebitControlID, DebitDetailID1, DebitDetailID2, DebitTotalID, Description, Detail1Code, Detail1Title, Detail2Code, Detail2Title, DocHeaderID, DocItemID, DocItemRelationID, DocNumber, ForeColor, ID, ItemDescription, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTotalID, Project, ReturnDocHeaderID, ReturnDocItemID, ReturnNumber, Selected, Status, TotalCode, TotalTitle, Type, UpdateDate, UpdateDatePer, Updater, UpdaterName, AccFrom, AccTo, ControlID, DetailID1, DetailID2, TotalID)
         End Function
 
@@ -1052,11 +1052,11 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property ChequeNo() As String
+        Public Property ChequeNo() As Decimal
             Get
-                Return Me.GetValue(Of String)("ChequeNo")
+                Return Me.GetValue(Of Decimal)("ChequeNo")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Decimal)
                 Me("ChequeNo") = value
             End Set
         End Property
@@ -1088,11 +1088,11 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property CostCenter() As Decimal
+        Public Property CostCenter() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("CostCenter")
+                Return Me.GetValue(Of Integer)("CostCenter")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("CostCenter") = value
             End Set
         End Property
@@ -1313,11 +1313,11 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property Project() As Decimal
+        Public Property Project() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("Project")
+                Return Me.GetValue(Of Integer)("Project")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("Project") = value
             End Set
         End Property
@@ -1430,20 +1430,20 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property AccFrom() As Decimal
+        Public Property AccFrom() As String
             Get
-                Return Me.GetValue(Of Decimal)("AccFrom")
+                Return Me.GetValue(Of String)("AccFrom")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me("AccFrom") = value
             End Set
         End Property
 
-        Public Property AccTo() As Decimal
+        Public Property AccTo() As String
             Get
-                Return Me.GetValue(Of Decimal)("AccTo")
+                Return Me.GetValue(Of String)("AccTo")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me("AccTo") = value
             End Set
         End Property

@@ -351,12 +351,40 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Description", GetType(String))
+            Me.AddColumn("Number", GetType(Integer))
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("ShowOrder", GetType(Integer))
             Me.AddColumn("Credit", GetType(Decimal))
             Me.AddColumn("Debit", GetType(Decimal))
             Me.AddColumn("ForeColor", GetType(Integer))
             Me.AddColumn("ID", GetType(Long))
             Me.AddColumn("ItemID", GetType(Long))
         End Sub
+
+        Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Description")
+            End Get
+        End Property
+
+        Public ReadOnly Property NumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Number")
+            End Get
+        End Property
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property ShowOrderColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ShowOrder")
+            End Get
+        End Property
 
         Public ReadOnly Property CreditColumn() As Global.System.Data.DataColumn
             Get
@@ -392,8 +420,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccDocsRow(ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemID As Long) As AccDocsRow
-            Return Me.AddRowValues(Credit, Debit, ForeColor, ID, ItemID)
+        Public Overloads Function AddAccDocsRow(ByVal Description As String, ByVal Number As Integer, ByVal Selected As Boolean, ByVal ShowOrder As Integer, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemID As Long) As AccDocsRow
+            Return Me.AddRowValues(Description, Number, Selected, ShowOrder, Credit, Debit, ForeColor, ID, ItemID)
         End Function
 
         Public Function NewAccDocsRow() As AccDocsRow
@@ -418,6 +446,42 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Description() As String
+            Get
+                Return Me.GetValue(Of String)("Description")
+            End Get
+            Set(ByVal value As String)
+                Me("Description") = value
+            End Set
+        End Property
+
+        Public Property Number() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("Number")
+            End Get
+            Set(ByVal value As Integer)
+                Me("Number") = value
+            End Set
+        End Property
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property ShowOrder() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("ShowOrder")
+            End Get
+            Set(ByVal value As Integer)
+                Me("ShowOrder") = value
+            End Set
+        End Property
 
         Public Property Credit() As Decimal
             Get
@@ -463,6 +527,38 @@ Partial Public Class dsReports2
                 Me("ItemID") = value
             End Set
         End Property
+
+        Public Function IsDescriptionNull() As Boolean
+            Return Me.IsNull("Description")
+        End Function
+
+        Public Sub SetDescriptionNull()
+            Me("Description") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsNumberNull() As Boolean
+            Return Me.IsNull("Number")
+        End Function
+
+        Public Sub SetNumberNull()
+            Me("Number") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsShowOrderNull() As Boolean
+            Return Me.IsNull("ShowOrder")
+        End Function
+
+        Public Sub SetShowOrderNull()
+            Me("ShowOrder") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsCreditNull() As Boolean
             Return Me.IsNull("Credit")
@@ -693,6 +789,7 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("AccCode", GetType(String))
             Me.AddColumn("ForeColor", GetType(Integer))
             Me.AddColumn("Mean", GetType(Decimal))
@@ -711,6 +808,12 @@ Partial Public Class dsReports2
             Me.AddColumn("ShowCode", GetType(String))
             Me.AddColumn("WarehouseAddress", GetType(String))
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
 
         Public ReadOnly Property AccCodeColumn() As Global.System.Data.DataColumn
             Get
@@ -818,8 +921,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouse8ColBalanceRow(ByVal AccCode As String, ByVal ForeColor As Integer, ByVal Mean As Decimal, ByVal RequestFirst As Decimal, ByVal RequestFirstRial As Decimal, ByVal RequestFirstRial2 As Decimal, ByVal RequestIn As Decimal, ByVal RequestInRial As Decimal, ByVal RequestInRial2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOutRial As Decimal, ByVal RequestOutRial2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRemRial As Decimal, ByVal RialRemRequest As Decimal, ByVal ShowCode As String, ByVal WarehouseAddress As String) As AccWarehouse8ColBalanceRow
-            Return Me.AddRowValues(AccCode, ForeColor, Mean, RequestFirst, RequestFirstRial, RequestFirstRial2, RequestIn, RequestInRial, RequestInRial2, RequestOut, RequestOutRial, RequestOutRial2, RequestRem, RequestRemRial, RialRemRequest, ShowCode, WarehouseAddress)
+        Public Overloads Function AddAccWarehouse8ColBalanceRow(ByVal Selected As Boolean, ByVal AccCode As String, ByVal ForeColor As Integer, ByVal Mean As Decimal, ByVal RequestFirst As Decimal, ByVal RequestFirstRial As Decimal, ByVal RequestFirstRial2 As Decimal, ByVal RequestIn As Decimal, ByVal RequestInRial As Decimal, ByVal RequestInRial2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOutRial As Decimal, ByVal RequestOutRial2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRemRial As Decimal, ByVal RialRemRequest As Decimal, ByVal ShowCode As String, ByVal WarehouseAddress As String) As AccWarehouse8ColBalanceRow
+            Return Me.AddRowValues(Selected, AccCode, ForeColor, Mean, RequestFirst, RequestFirstRial, RequestFirstRial2, RequestIn, RequestInRial, RequestInRial2, RequestOut, RequestOutRial, RequestOutRial2, RequestRem, RequestRemRial, RialRemRequest, ShowCode, WarehouseAddress)
         End Function
 
         Public Function NewAccWarehouse8ColBalanceRow() As AccWarehouse8ColBalanceRow
@@ -844,6 +947,15 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
 
         Public Property AccCode() As String
             Get
@@ -997,6 +1109,14 @@ Partial Public Class dsReports2
                 Me("WarehouseAddress") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsAccCodeNull() As Boolean
             Return Me.IsNull("AccCode")
@@ -1685,11 +1805,11 @@ Partial Public Class dsReports2
         Protected Overrides Sub InitClass()
             Me.AddColumn("Address", GetType(String))
             Me.AddColumn("AddressOrig", GetType(String))
-            Me.AddColumn("BKharidId", GetType(Long))
+            Me.AddColumn("BKharidId", GetType(String))
             Me.AddColumn("BPeygiri", GetType(String))
             Me.AddColumn("BTakhsis", GetType(String))
             Me.AddColumn("BuyPrice", GetType(Decimal))
-            Me.AddColumn("BuyTime", GetType(Decimal))
+            Me.AddColumn("BuyTime", GetType(Integer))
             Me.AddColumn("BuyType", GetType(Integer))
             Me.AddColumn("BuyerCode", GetType(String))
             Me.AddColumn("BuyerControlID", GetType(Long))
@@ -1725,7 +1845,7 @@ Partial Public Class dsReports2
             Me.AddColumn("RequestTrucksUnit", GetType(String))
             Me.AddColumn("RequestUnit", GetType(String))
             Me.AddColumn("SellPrice", GetType(Decimal))
-            Me.AddColumn("SellTime", GetType(Decimal))
+            Me.AddColumn("SellTime", GetType(Integer))
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("SellerCode", GetType(String))
             Me.AddColumn("SellerControlID", GetType(Long))
@@ -1737,8 +1857,8 @@ Partial Public Class dsReports2
             Me.AddColumn("ShomHavaleh", GetType(Integer))
             Me.AddColumn("Source", GetType(String))
             Me.AddColumn("Tel", GetType(String))
-            Me.AddColumn("Trailer", GetType(Integer))
-            Me.AddColumn("TruckNo", GetType(Integer))
+            Me.AddColumn("Trailer", GetType(Boolean))
+            Me.AddColumn("TruckNo", GetType(String))
             Me.AddColumn("TrucksWeight", GetType(Decimal))
             Me.AddColumn("Type", GetType(Integer))
             Me.AddColumn("UnitName", GetType(String))
@@ -2102,7 +2222,7 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As Long, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Decimal, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellTime As Decimal, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As Date, ByVal ShomHavaleh As Integer, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Integer, ByVal TruckNo As Integer, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
+        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As String, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As Date, ByVal ShomHavaleh As Integer, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Boolean, ByVal TruckNo As String, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
             Return Me.AddRowValues(Address, AddressOrig, BKharidId, BPeygiri, BTakhsis, BuyPrice, BuyTime, BuyType, BuyerCode, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerName, BuyerTotalID, City, CodeOstan, CodeShar, CompanyCode, Description, DestCode, Destination, DocNumber, FinancialCode, HamlCode, ID, MelliCode, Number, OrderCode, OrderControlID, OrderDate, OrderDatePer, OrderDetailID1, OrderDetailID2, OrderName, OrderTotalID, PostalCode, PrintCount, Request, RequestText, RequestTrucksUnit, RequestUnit, SellPrice, SellTime, SellType, SellerCode, SellerControlID, SellerDetailID1, SellerDetailID2, SellerName, SellerTotalID, SendDate, ShomHavaleh, Source, Tel, Trailer, TruckNo, TrucksWeight, Type, UnitName)
         End Function
 
@@ -2147,11 +2267,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property BKharidId() As Long
+        Public Property BKharidId() As String
             Get
-                Return Me.GetValue(Of Long)("BKharidId")
+                Return Me.GetValue(Of String)("BKharidId")
             End Get
-            Set(ByVal value As Long)
+            Set(ByVal value As String)
                 Me("BKharidId") = value
             End Set
         End Property
@@ -2183,11 +2303,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property BuyTime() As Decimal
+        Public Property BuyTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("BuyTime")
+                Return Me.GetValue(Of Integer)("BuyTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("BuyTime") = value
             End Set
         End Property
@@ -2507,11 +2627,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property SellTime() As Decimal
+        Public Property SellTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellTime")
+                Return Me.GetValue(Of Integer)("SellTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellTime") = value
             End Set
         End Property
@@ -2615,20 +2735,20 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property Trailer() As Integer
+        Public Property Trailer() As Boolean
             Get
-                Return Me.GetValue(Of Integer)("Trailer")
+                Return Me.GetValue(Of Boolean)("Trailer")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As Boolean)
                 Me("Trailer") = value
             End Set
         End Property
 
-        Public Property TruckNo() As Integer
+        Public Property TruckNo() As String
             Get
-                Return Me.GetValue(Of Integer)("TruckNo")
+                Return Me.GetValue(Of String)("TruckNo")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("TruckNo") = value
             End Set
         End Property
@@ -3150,6 +3270,7 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("IsInOrOut", GetType(Integer))
             Me.AddColumn("BackColor", GetType(Integer))
             Me.AddColumn("Code", GetType(String))
             Me.AddColumn("Decrease", GetType(Decimal))
@@ -3189,13 +3310,19 @@ Partial Public Class dsReports2
             Me.AddColumn("VDatePer", GetType(String))
             Me.AddColumn("VRequest", GetType(Decimal))
             Me.AddColumn("VUpdater", GetType(Long))
-            Me.AddColumn("VUpdatername", GetType(Decimal))
+            Me.AddColumn("VUpdatername", GetType(String))
             Me.AddColumn("WarehouseID", GetType(Long))
-            Me.AddColumn("WarehouseIDTo", GetType(Decimal))
+            Me.AddColumn("WarehouseIDTo", GetType(Long))
             Me.AddColumn("WarehouseName", GetType(String))
             Me.AddColumn("WarehouseNo", GetType(Integer))
             Me.AddColumn("Date", GetType(Date))
         End Sub
+
+        Public ReadOnly Property IsInOrOutColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("IsInOrOut")
+            End Get
+        End Property
 
         Public ReadOnly Property BackColorColumn() As Global.System.Data.DataColumn
             Get
@@ -3471,8 +3598,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseRow(ByVal BackColor As Integer, ByVal Code As String, ByVal Decrease As Decimal, ByVal Description As String, ByVal DetailDescription As String, ByVal DetailHaml As Decimal, ByVal DetailTakhfif As Decimal, ByVal DocItemID As Long, ByVal ErrorText As String, ByVal FactorID As Long, ByVal FactorNum As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal InOrOut As Integer, ByVal NetPrice As Decimal, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTitle As String, ByVal PersonTotalID As Long, ByVal Request As Decimal, ByVal RequestIn As Decimal, ByVal RequestIn2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOut2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRem2 As Decimal, ByVal Selected As Boolean, ByVal Takhfif As Decimal, ByVal TotalPrice As Decimal, ByVal VDatePer As String, ByVal VRequest As Decimal, ByVal VUpdater As Long, ByVal VUpdatername As Decimal, ByVal WarehouseID As Long, ByVal WarehouseIDTo As Decimal, ByVal WarehouseName As String, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccWarehouseRow
-            Return Me.AddRowValues(BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, WarehouseName, WarehouseNo, _Date)
+        Public Overloads Function AddViwAccWarehouseRow(ByVal IsInOrOut As Integer, ByVal BackColor As Integer, ByVal Code As String, ByVal Decrease As Decimal, ByVal Description As String, ByVal DetailDescription As String, ByVal DetailHaml As Decimal, ByVal DetailTakhfif As Decimal, ByVal DocItemID As Long, ByVal ErrorText As String, ByVal FactorID As Long, ByVal FactorNum As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal InOrOut As Integer, ByVal NetPrice As Decimal, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTitle As String, ByVal PersonTotalID As Long, ByVal Request As Decimal, ByVal RequestIn As Decimal, ByVal RequestIn2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOut2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRem2 As Decimal, ByVal Selected As Boolean, ByVal Takhfif As Decimal, ByVal TotalPrice As Decimal, ByVal VDatePer As String, ByVal VRequest As Decimal, ByVal VUpdater As Long, ByVal VUpdatername As String, ByVal WarehouseID As Long, ByVal WarehouseIDTo As Long, ByVal WarehouseName As String, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccWarehouseRow
+            Return Me.AddRowValues(IsInOrOut, BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, WarehouseName, WarehouseNo, _Date)
         End Function
 
         Public Function NewViwAccWarehouseRow() As ViwAccWarehouseRow
@@ -3497,6 +3624,15 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property IsInOrOut() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("IsInOrOut")
+            End Get
+            Set(ByVal value As Integer)
+                Me("IsInOrOut") = value
+            End Set
+        End Property
 
         Public Property BackColor() As Integer
             Get
@@ -3849,11 +3985,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property VUpdatername() As Decimal
+        Public Property VUpdatername() As String
             Get
-                Return Me.GetValue(Of Decimal)("VUpdatername")
+                Return Me.GetValue(Of String)("VUpdatername")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As String)
                 Me("VUpdatername") = value
             End Set
         End Property
@@ -3867,11 +4003,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property WarehouseIDTo() As Decimal
+        Public Property WarehouseIDTo() As Long
             Get
-                Return Me.GetValue(Of Decimal)("WarehouseIDTo")
+                Return Me.GetValue(Of Long)("WarehouseIDTo")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Long)
                 Me("WarehouseIDTo") = value
             End Set
         End Property
@@ -3902,6 +4038,14 @@ Partial Public Class dsReports2
                 Me("Date") = value
             End Set
         End Property
+
+        Public Function IsIsInOrOutNull() As Boolean
+            Return Me.IsNull("IsInOrOut")
+        End Function
+
+        Public Sub SetIsInOrOutNull()
+            Me("IsInOrOut") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBackColorNull() As Boolean
             Return Me.IsNull("BackColor")
@@ -5322,7 +5466,10 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("BuyTime", GetType(Decimal))
+            Me.AddColumn("DocItemID", GetType(Long))
+            Me.AddColumn("TrucksDocHeaderID", GetType(Long))
+            Me.AddColumn("TrucksDocItemID", GetType(Long))
+            Me.AddColumn("BuyTime", GetType(Integer))
             Me.AddColumn("BuyType", GetType(Integer))
             Me.AddColumn("BuyerControlID", GetType(Long))
             Me.AddColumn("BuyerDetailID1", GetType(Long))
@@ -5331,15 +5478,33 @@ Partial Public Class dsReports2
             Me.AddColumn("Flags", GetType(Integer))
             Me.AddColumn("ReportDate", GetType(Date))
             Me.AddColumn("Selected", GetType(Boolean))
-            Me.AddColumn("SellTime", GetType(Decimal))
+            Me.AddColumn("SellTime", GetType(Integer))
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("SellerControlID", GetType(Long))
             Me.AddColumn("SellerDetailID1", GetType(Long))
             Me.AddColumn("SellerDetailID2", GetType(Long))
             Me.AddColumn("SellerTotalID", GetType(Long))
-            Me.AddColumn("TruckNo", GetType(Integer))
+            Me.AddColumn("TruckNo", GetType(String))
             Me.AddColumn("TrucksID", GetType(Long))
         End Sub
+
+        Public ReadOnly Property DocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DocItemID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TrucksDocHeaderIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TrucksDocHeaderID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TrucksDocItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TrucksDocItemID")
+            End Get
+        End Property
 
         Public ReadOnly Property BuyTimeColumn() As Global.System.Data.DataColumn
             Get
@@ -5447,8 +5612,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwSellFactorDetailRow(ByVal BuyTime As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal Flags As Integer, ByVal ReportDate As Date, ByVal Selected As Boolean, ByVal SellTime As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal TruckNo As Integer, ByVal TrucksID As Long) As ViwSellFactorDetailRow
-            Return Me.AddRowValues(BuyTime, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, Flags, ReportDate, Selected, SellTime, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, TruckNo, TrucksID)
+        Public Overloads Function AddViwSellFactorDetailRow(ByVal DocItemID As Long, ByVal TrucksDocHeaderID As Long, ByVal TrucksDocItemID As Long, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal Flags As Integer, ByVal ReportDate As Date, ByVal Selected As Boolean, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal TruckNo As String, ByVal TrucksID As Long) As ViwSellFactorDetailRow
+            Return Me.AddRowValues(DocItemID, TrucksDocHeaderID, TrucksDocItemID, BuyTime, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, Flags, ReportDate, Selected, SellTime, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, TruckNo, TrucksID)
         End Function
 
         Public Function NewViwSellFactorDetailRow() As ViwSellFactorDetailRow
@@ -5474,11 +5639,38 @@ Partial Public Class dsReports2
             MyBase.New(rb)
         End Sub
 
-        Public Property BuyTime() As Decimal
+        Public Property DocItemID() As Long
             Get
-                Return Me.GetValue(Of Decimal)("BuyTime")
+                Return Me.GetValue(Of Long)("DocItemID")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Long)
+                Me("DocItemID") = value
+            End Set
+        End Property
+
+        Public Property TrucksDocHeaderID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TrucksDocHeaderID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TrucksDocHeaderID") = value
+            End Set
+        End Property
+
+        Public Property TrucksDocItemID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TrucksDocItemID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TrucksDocItemID") = value
+            End Set
+        End Property
+
+        Public Property BuyTime() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("BuyTime")
+            End Get
+            Set(ByVal value As Integer)
                 Me("BuyTime") = value
             End Set
         End Property
@@ -5555,11 +5747,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property SellTime() As Decimal
+        Public Property SellTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellTime")
+                Return Me.GetValue(Of Integer)("SellTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellTime") = value
             End Set
         End Property
@@ -5609,11 +5801,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property TruckNo() As Integer
+        Public Property TruckNo() As String
             Get
-                Return Me.GetValue(Of Integer)("TruckNo")
+                Return Me.GetValue(Of String)("TruckNo")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("TruckNo") = value
             End Set
         End Property
@@ -5626,6 +5818,30 @@ Partial Public Class dsReports2
                 Me("TrucksID") = value
             End Set
         End Property
+
+        Public Function IsDocItemIDNull() As Boolean
+            Return Me.IsNull("DocItemID")
+        End Function
+
+        Public Sub SetDocItemIDNull()
+            Me("DocItemID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTrucksDocHeaderIDNull() As Boolean
+            Return Me.IsNull("TrucksDocHeaderID")
+        End Function
+
+        Public Sub SetTrucksDocHeaderIDNull()
+            Me("TrucksDocHeaderID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTrucksDocItemIDNull() As Boolean
+            Return Me.IsNull("TrucksDocItemID")
+        End Function
+
+        Public Sub SetTrucksDocItemIDNull()
+            Me("TrucksDocItemID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBuyTimeNull() As Boolean
             Return Me.IsNull("BuyTime")

@@ -3228,7 +3228,7 @@ Partial Public Class dsTemp
             Me.AddColumn("OrderDate", GetType(Date))
             Me.AddColumn("Request", GetType(Decimal))
             Me.AddColumn("UnDocumentedTrucks", GetType(Decimal))
-            Me.AddColumn("BuyTime", GetType(Decimal))
+            Me.AddColumn("BuyTime", GetType(Integer))
         End Sub
 
         Public ReadOnly Property BuyPriceColumn() As Global.System.Data.DataColumn
@@ -3289,7 +3289,7 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddSellFactorBuyValuesRow(ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal UnDocumentedTrucks As Decimal, ByVal BuyTime As Decimal) As SellFactorBuyValuesRow
+        Public Overloads Function AddSellFactorBuyValuesRow(ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal UnDocumentedTrucks As Decimal, ByVal BuyTime As Integer) As SellFactorBuyValuesRow
             Return Me.AddRowValues(BuyPrice, BuyType, ControlA, ControlB, DocumentedTrucks, OrderDate, Request, UnDocumentedTrucks, BuyTime)
         End Function
 
@@ -3388,11 +3388,11 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property BuyTime() As Decimal
+        Public Property BuyTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("BuyTime")
+                Return Me.GetValue(Of Integer)("BuyTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("BuyTime") = value
             End Set
         End Property
@@ -3495,7 +3495,7 @@ Partial Public Class dsTemp
             Me.AddColumn("SellPrice", GetType(Decimal))
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("UnDocumentedTrucks", GetType(Decimal))
-            Me.AddColumn("SellTime", GetType(Decimal))
+            Me.AddColumn("SellTime", GetType(Integer))
         End Sub
 
         Public ReadOnly Property ControlAColumn() As Global.System.Data.DataColumn
@@ -3556,7 +3556,7 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddSellFactorSellValuesRow(ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal UnDocumentedTrucks As Decimal, ByVal SellTime As Decimal) As SellFactorSellValuesRow
+        Public Overloads Function AddSellFactorSellValuesRow(ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal UnDocumentedTrucks As Decimal, ByVal SellTime As Integer) As SellFactorSellValuesRow
             Return Me.AddRowValues(ControlA, ControlB, DocumentedTrucks, OrderDate, Request, SellPrice, SellType, UnDocumentedTrucks, SellTime)
         End Function
 
@@ -3655,11 +3655,11 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property SellTime() As Decimal
+        Public Property SellTime() As Integer
             Get
-                Return Me.GetValue(Of Decimal)("SellTime")
+                Return Me.GetValue(Of Integer)("SellTime")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Integer)
                 Me("SellTime") = value
             End Set
         End Property
