@@ -264,7 +264,8 @@ GO
 
 -- One row per warehouse line with its form: ID = the line, WarehouseID = the form's ID,
 -- WarehouseNo = the warehouse number, FormType = InOrOut; RequestIn / RequestOut split the
--- quantity by the form's direction (dbo.WareIsInput).
+-- quantity by the form's direction (dbo.WareIsInput). Names are case-insensitive, so this is also
+-- the ViwAccWarehouse that dsReports2 names.
 CREATE VIEW dbo.ViwAccWareHouse
 AS
 SELECT w.InOROut AS InOrOut, w.InOROut AS FormType, w.Number, w.UserNumber, w.[Date],
@@ -296,12 +297,6 @@ FROM dbo.AccWarehouseDetails AS d
      LEFT OUTER JOIN dbo.SmallLists AS u2 ON u2.ID = d.Unit2 AND d.Unit2 <> 0
      LEFT OUTER JOIN dbo.AccDocHeader AS h ON h.ID = d.DocHeaderID AND d.DocHeaderID <> 0
 WHERE d.ID <> 0 AND w.ID <> 0
-GO
-
--- The same view under the spelling dsReports2 uses.
-CREATE VIEW dbo.ViwAccWarehouse
-AS
-SELECT * FROM dbo.ViwAccWareHouse
 GO
 
 -- Stock-take rows with the goods' names.
