@@ -70,13 +70,6 @@ namespace CrystalDecisions.CrystalReports.Engine
             get { return GetType().Name; }
         }
 
-        public virtual void SetDataSource(DataSet dataSet)
-        {
-            if (dataSet == null) throw new ArgumentNullException(nameof(dataSet));
-            tables.Clear();
-            tables.AddRange(dataSet.Tables.Cast<DataTable>());
-        }
-
         public virtual void SetDataSource(DataTable dataTable)
         {
             if (dataTable == null) throw new ArgumentNullException(nameof(dataTable));
@@ -91,9 +84,12 @@ namespace CrystalDecisions.CrystalReports.Engine
         public virtual void SetDataSource(object dataSource)
         {
             if (dataSource == null) throw new ArgumentNullException(nameof(dataSource));
-            if (dataSource is DataSet ds) SetDataSource(ds);
-            else if (dataSource is DataTable dt) SetDataSource(dt);
-            else if (dataSource is DataView dv) SetDataSource(dv.ToTable(dv.Table.TableName));
+            if (dataSource is DataTable dt) SetDataSource(dt);
+            else if (dataSource is DataSet ds)
+            {
+                tables.Clear();
+                tables.AddRange(ds.Tables.Cast<DataTable>());
+            }
             else if (dataSource is IEnumerable items)
             {
                 tables.Clear();
