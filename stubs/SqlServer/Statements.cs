@@ -357,7 +357,17 @@ public sealed partial class Session
                 w.Done(DoneStatus(true), 0xC1, rowCount, DoneToken(f));
                 return;
             }
-            Query(tr.Emit(s), ps, f, 0xC1, tr, Expected(s.QueryExpression));
+            var sql = tr.Emit(s);
+            if (tr.ReadPast && qs != null && qs.GroupByClause == null && !qs.SelectElements.OfType<SelectScalarExpression>().Any(e => e.Expression is FunctionCall))
+            {
+                // READPAST: skip the rows another transaction holds; the share locks taken to find them are let go at once
+                bool sp = tranCount > 0;
+                if (sp) Exec("savepoint tds_readpast");
+                try { Query(sql + " FOR SHARE SKIP LOCKED", ps, f, 0xC1, tr, Expected(s.QueryExpression)); }
+                finally { if (sp) Exec("rollback to savepoint tds_readpast"); }
+                return;
+            }
+            Query(sql, ps, f, 0xC1, tr, Expected(s.QueryExpression));
             return;
         }
         // SELECT @a = x, @b = y FROM ...: the variables take the values row by row (the last row's stay)

@@ -13,6 +13,8 @@ public sealed class Translator : TSqlFragmentVisitor
     readonly Session s;
     /// <summary>Lower-case name to the spelling the query uses, for result column names.</summary>
     public readonly Dictionary<string, string> Names = new(StringComparer.OrdinalIgnoreCase);
+    /// <summary>A table is read WITH (READPAST): rows another transaction has locked are skipped.</summary>
+    public bool ReadPast;
 
     /// <param name="variable">What a @variable becomes: a $n parameter or a PL/pgSQL name.</param>
     public Translator(Session session, TSqlFragment root, Func<string, string> variable)
@@ -146,6 +148,7 @@ public sealed class Translator : TSqlFragmentVisitor
         switch (node)
         {
             case NamedTableReference t:
+                if (t.TableHints.Any(h => h.HintKind == TableHintKind.ReadPast)) ReadPast = true;
                 Add(t, () => Name(t.SchemaObject) + (t.Alias != null ? " AS " + Q(t.Alias.Value) : ""));
                 break;
             case VariableTableReference vt:
