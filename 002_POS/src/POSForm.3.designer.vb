@@ -647,7 +647,7 @@ Partial Class POSForm
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acPerson.BackColor = System.Drawing.SystemColors.Control
         Me.acPerson.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Numerical
+        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acPerson.CommType = AccWin.AccTools.AccTypes.CommitteeType1.UnionCommitee
         Me.acPerson.Location = New System.Drawing.Point(4, 10)
         Me.acPerson.Name = "acPerson"
@@ -879,7 +879,7 @@ Partial Class POSForm
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acOrder.BackColor = System.Drawing.SystemColors.Control
         Me.acOrder.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acOrder.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Numerical
+        Me.acOrder.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acOrder.CommType = AccWin.AccTools.AccTypes.CommitteeType1.UnionCommitee
         Me.acOrder.Location = New System.Drawing.Point(4, 76)
         Me.acOrder.Name = "acOrder"

@@ -320,7 +320,7 @@ Partial Public Class POSForm
         Dim Sort As String = ""
 
         Select Case Type
-            Case AccTypes.CodeTypes.Nothing
+            Case AccTypes.CodeTypes.None
                 Return Nothing
             Case AccTypes.CodeTypes.BarCode
                 Sort = "BarCode"

@@ -161,15 +161,15 @@ Partial Public Class POSForm
 
         Dim OrderCode As String = txtOrderCode.Text.Substring(0, SharedData.AppConfig.POS.CodeLen)
         Dim OrderRow As AccWinData.dsAccounts.AccListRow = Nothing
-        If SharedData.AppConfig.POS.UseCode = AccTypes.CodeTypes.Automation Then
-            OrderRow = SharedData.FindAccListRow("%" & OrderCode, AccTypes.AccType.pos)
+        If SharedData.AppConfig.POS.UseCode = AccTypes.CodeTypes.None Then
+            OrderRow = SharedData.FindAccListRow("%" & OrderCode, AccTypes.AccType.Warehouse)
             If OrderRow Is Nothing Then
                 ' Falls back to the whole text as the code. Because OrderCode then equals the box
                 ' text, the quantity step is skipped and the quantity stays 1.
                 OrderCode = txtOrderCode.Text
-                OrderRow = SharedData.FindAccListRow("%" & OrderCode, AccTypes.AccType.pos)
+                OrderRow = SharedData.FindAccListRow("%" & OrderCode, AccTypes.AccType.Warehouse)
             End If
-            If OrderRow Is Nothing Then OrderRow = FindAccByCode(AccTypes.CodeTypes.Level3Code, OrderCode)
+            If OrderRow Is Nothing Then OrderRow = FindAccByCode(AccTypes.CodeTypes.AccCode, OrderCode)
         Else
             OrderRow = FindAccByCode(SharedData.AppConfig.POS.UseCode, OrderCode)
             If OrderRow Is Nothing Then

@@ -83,7 +83,7 @@ Partial Public Class POSPrint
                     Continue For
                 End If
                 Select Case SharedData.AppConfig.POS.PrintCodeType
-                    Case AccTypes.CodeTypes.Barcode
+                    Case AccTypes.CodeTypes.BarCode
                         If prdRow.IsBarCodeNull = False Then
                             row.OrderCode = prdRow.BarCode
                         End If

@@ -236,7 +236,7 @@ Partial Class POSReportPanel
         Me.acOrder.BackColor = System.Drawing.SystemColors.Control
         Me.acOrder.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.acOrder.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
-        Me.acOrder.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Daryafti
+        Me.acOrder.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.acOrder.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
         Me.acOrder.ForeColor = System.Drawing.SystemColors.ControlText
         Me.acOrder.Location = New System.Drawing.Point(13, 177)

@@ -492,7 +492,7 @@ Partial Class BalanceCostCenterPanel
         Me.acAccount.SelectedRow = Nothing
         Me.acAccount.SelectionLevel = 0
         Me.acAccount.SelectLeaf = False
-        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.All
+        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acAccount.ShowList = True
         Me.acAccount.ShowRemainder = False
         Me.acAccount.ShowSellectType = False

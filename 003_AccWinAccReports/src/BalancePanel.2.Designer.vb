@@ -503,8 +503,8 @@ Partial Class BalancePanel
         Me.acAccount.AutohideButtons = False
         Me.acAccount.BackColor = System.Drawing.SystemColors.Window
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Regular
-        Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AllCommitte
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
+        Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing
         Me.acAccount.Detail2IDs = Nothing
@@ -520,7 +520,7 @@ Partial Class BalancePanel
         Me.acAccount.SelectedRow = Nothing
         Me.acAccount.SelectionLevel = 0
         Me.acAccount.SelectLeaf = False
-        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.AllAcc
+        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acAccount.ShowList = True
         Me.acAccount.ShowRemainder = False
         Me.acAccount.ShowSellectType = False
@@ -806,8 +806,8 @@ Partial Class BalancePanel
         Me.acProjectTo.AutohideButtons = False
         Me.acProjectTo.BackColor = System.Drawing.Color.Transparent
         Me.acProjectTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acProjectTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Regular
-        Me.acProjectTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AllCommitte
+        Me.acProjectTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
+        Me.acProjectTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
         Me.acProjectTo.ControlIDs = Nothing
         Me.acProjectTo.Detail1IDs = Nothing
         Me.acProjectTo.Detail2IDs = Nothing
@@ -823,7 +823,7 @@ Partial Class BalancePanel
         Me.acProjectTo.SelectedRow = Nothing
         Me.acProjectTo.SelectionLevel = 13
         Me.acProjectTo.SelectLeaf = False
-        Me.acProjectTo.SellectType = AccWin.AccTools.AccTypes.AccSellectType.AllAcc
+        Me.acProjectTo.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acProjectTo.ShowList = True
         Me.acProjectTo.ShowRemainder = False
         Me.acProjectTo.ShowSellectType = False
@@ -862,8 +862,8 @@ Partial Class BalancePanel
         Me.acProjectFrom.AutohideButtons = False
         Me.acProjectFrom.BackColor = System.Drawing.Color.Transparent
         Me.acProjectFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acProjectFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Regular
-        Me.acProjectFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AllCommitte
+        Me.acProjectFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
+        Me.acProjectFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
         Me.acProjectFrom.ControlIDs = Nothing
         Me.acProjectFrom.Detail1IDs = Nothing
         Me.acProjectFrom.Detail2IDs = Nothing
@@ -879,7 +879,7 @@ Partial Class BalancePanel
         Me.acProjectFrom.SelectedRow = Nothing
         Me.acProjectFrom.SelectionLevel = 13
         Me.acProjectFrom.SelectLeaf = False
-        Me.acProjectFrom.SellectType = AccWin.AccTools.AccTypes.AccSellectType.AllAcc
+        Me.acProjectFrom.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acProjectFrom.ShowList = True
         Me.acProjectFrom.ShowRemainder = False
         Me.acProjectFrom.ShowSellectType = False
@@ -918,8 +918,8 @@ Partial Class BalancePanel
         Me.acCostCenterTo.AutohideButtons = False
         Me.acCostCenterTo.BackColor = System.Drawing.Color.Transparent
         Me.acCostCenterTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acCostCenterTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Regular
-        Me.acCostCenterTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AllCommitte
+        Me.acCostCenterTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
+        Me.acCostCenterTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
         Me.acCostCenterTo.ControlIDs = Nothing
         Me.acCostCenterTo.Detail1IDs = Nothing
         Me.acCostCenterTo.Detail2IDs = Nothing
@@ -935,7 +935,7 @@ Partial Class BalancePanel
         Me.acCostCenterTo.SelectedRow = Nothing
         Me.acCostCenterTo.SelectionLevel = 13
         Me.acCostCenterTo.SelectLeaf = False
-        Me.acCostCenterTo.SellectType = AccWin.AccTools.AccTypes.AccSellectType.AllAcc
+        Me.acCostCenterTo.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acCostCenterTo.ShowList = True
         Me.acCostCenterTo.ShowRemainder = False
         Me.acCostCenterTo.ShowSellectType = False
@@ -974,8 +974,8 @@ Partial Class BalancePanel
         Me.acCostCenterFrom.AutohideButtons = False
         Me.acCostCenterFrom.BackColor = System.Drawing.Color.Transparent
         Me.acCostCenterFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acCostCenterFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Regular
-        Me.acCostCenterFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AllCommitte
+        Me.acCostCenterFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
+        Me.acCostCenterFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
         Me.acCostCenterFrom.ControlIDs = Nothing
         Me.acCostCenterFrom.Detail1IDs = Nothing
         Me.acCostCenterFrom.Detail2IDs = Nothing
@@ -991,7 +991,7 @@ Partial Class BalancePanel
         Me.acCostCenterFrom.SelectedRow = Nothing
         Me.acCostCenterFrom.SelectionLevel = 13
         Me.acCostCenterFrom.SelectLeaf = False
-        Me.acCostCenterFrom.SellectType = AccWin.AccTools.AccTypes.AccSellectType.AllAcc
+        Me.acCostCenterFrom.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Both
         Me.acCostCenterFrom.ShowList = True
         Me.acCostCenterFrom.ShowRemainder = False
         Me.acCostCenterFrom.ShowSellectType = False

@@ -61,17 +61,17 @@ Partial Public Class BalancePanel
                 ' A total balance covers every account, so no account is picked.
                 acAccount.Enabled = False
                 acAccount.SelectionLevel = 0
-            Case AccTypes.BookType.Moein
+            Case AccTypes.BookType.Control
                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2097152L) > 0
                 btnShow.Enabled = (PublicValues.CurUser.Access.Reports And 1048576L) > 0
                 Text = "تهیه تراز معین"
                 acAccount.SelectionLevel = 1
-            Case AccTypes.BookType.Tafsili1
+            Case AccTypes.BookType.Detail1
                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8388608L) > 0
                 btnShow.Enabled = (PublicValues.CurUser.Access.Reports And 4194304L) > 0
                 Text = "تهیه تراز تفصیلی"
                 acAccount.SelectionLevel = 2
-            Case AccTypes.BookType.Tafsili2
+            Case AccTypes.BookType.Detail2
                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 33554432L) > 0
                 btnShow.Enabled = (PublicValues.CurUser.Access.Reports And 16777216L) > 0
                 Text = "تهیه تراز تفصیلی در تفصیلی"

@@ -103,17 +103,17 @@ Partial Public Class BalancePanel
             ' The general ledger shows the account name and code with no prefix. The other levels
             ' label the parent account.
             Select Case type
-                Case BookType.Kol
+                Case BookType.Total
                     Title = "تـــراز دفتـــر كـــــــــل"
-                Case BookType.Moin
+                Case BookType.Control
                     AccTitle = "نـام حساب كــل:" & AccTitle
                     AccCode = "كـد حساب كــل:" & AccCode
                     Title = "تـــراز دفتـــر مـعـیـــــن"
-                Case BookType.Tafsili
+                Case BookType.Detail1
                     AccTitle = "نـام حساب معین:" & AccTitle
                     AccCode = "كـد حساب معین:" & AccCode
                     Title = "تـــراز دفتـــر تفصیلـــی"
-                Case BookType.TafsiliTafsili
+                Case BookType.Detail2
                     AccTitle = "نـام حساب تفصیلی:" & AccTitle
                     AccCode = "كـد حساب تفصیلی:" & AccCode
                     Title = "تـراز دفتـر تفصیلی در تفصیلی"
@@ -211,12 +211,12 @@ Partial Public Class BalancePanel
                 ' A general-ledger report, or one for a single chosen account, needs one query.
                 ' Every other level with no account chosen is built below, one parent account at a
                 ' time.
-                If (_Type = BookType.Kol) OrElse (acAccount.SelectedRow IsNot Nothing) Then
+                If (_Type = BookType.Total) OrElse (acAccount.SelectedRow IsNot Nothing) Then
                     Select Case _Type
-                        Case BookType.Kol
+                        Case BookType.Total
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                             daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
-                        Case BookType.Moin
+                        Case BookType.Control
                             daBalanceReport.SelectCommand.Parameters("@TotalID").Value = acAccount.SelectedRow("TotalID")
                             ' Two invisible characters are removed from the shown code before it
                             ' goes into @ParentCode.
@@ -224,7 +224,7 @@ Partial Public Class BalancePanel
                             daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = acAccount.SelectedRow("TotalID")
                             daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = acAccount.SelectedRow("Code").Replace("‪", "").Replace("‫", "")
 
-                        Case BookType.Tafsili
+                        Case BookType.Detail1
                             daBalanceReport.SelectCommand.Parameters("@TotalID").Value = acAccount.SelectedRow("TotalID")
                             daBalanceReport.SelectCommand.Parameters("@ControlID").Value = acAccount.SelectedRow("ControlID")
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = acAccount.SelectedRow("Code").Replace("‪", "").Replace("‫", "")
@@ -232,7 +232,7 @@ Partial Public Class BalancePanel
                             daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = acAccount.SelectedRow("ControlID")
                             daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = acAccount.SelectedRow("Code").Replace("‪", "").Replace("‫", "")
 
-                        Case BookType.TafsiliTafsili
+                        Case BookType.Detail2
                             daBalanceReport.SelectCommand.Parameters("@TotalID").Value = acAccount.SelectedRow("TotalID")
                             daBalanceReport.SelectCommand.Parameters("@ControlID").Value = acAccount.SelectedRow("ControlID")
                             daBalanceReport.SelectCommand.Parameters("@DetailID").Value = acAccount.SelectedRow("DetailID1")
@@ -269,7 +269,7 @@ Partial Public Class BalancePanel
                     Dim ReportCount As Int16 = 0
 
                     Select Case _Type
-                        Case BookType.Moin
+                        Case BookType.Control
                             dt1III.Clear()
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                             daBalanceReport.SelectCommand.Parameters("@ControlID").Value = 0
@@ -368,7 +368,7 @@ Partial Public Class BalancePanel
                                 End If
                             Next
 
-                        Case BookType.Tafsili
+                        Case BookType.Detail1
                             dt1.Clear()
                             dt1III.Clear()
                             dt1III.Clear()
@@ -528,7 +528,7 @@ Partial Public Class BalancePanel
 
                                 End If
                             Next
-                        Case BookType.TafsiliTafsili
+                        Case BookType.Detail2
                             ' Level 4: total, control and detail accounts give headers at levels 1
                             ' to 3, and leaf rows land at level 4.
                             Level = 4
@@ -826,7 +826,7 @@ Partial Public Class BalancePanel
                     For Each MydrRow As dsReports.AccBalanceReportRow In dt1
                         ' Truncate drops the fraction toward zero: 10.71 gives 10 and -10.71 gives
                         ' -10.
-                        If AppConfig.Company.RialDecimalBalance = AccConfigurationValues.CompanyInfo.DecimalCutType.Real Then 'Math.Truncate(10.71) = 10
+                        If AppConfig.Company.RialDecimalBalance = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then 'Math.Truncate(10.71) = 10
                             MydrRow.Debit = Math.Truncate(MydrRow.Debit)
                             MydrRow.Credit = Math.Truncate(MydrRow.Credit)
                             MydrRow.FirstCredit = Math.Truncate(MydrRow.FirstCredit)

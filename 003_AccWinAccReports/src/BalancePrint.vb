@@ -61,7 +61,7 @@ Public Class BalancePrint
 
         ' Orientation and size come from Options.Paper alone, not from Is6Col. Landscape gives
         ' landscape A4, zero gives portrait A4, and any other value gives portrait A3.
-        If Options.Paper = AccWin.AccTools.PrinterOptions.PaperType.Landscape Then
+        If Options.Paper = AccWin.AccTools.PrinterOptions.PaperType.A4Landscape Then
             CrystalReport.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
             CrystalReport.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
         ElseIf CBool(Options.Paper) = False Then
@@ -214,7 +214,7 @@ Public Class BalancePrint
         CrystalReport.SetParameterValue("SignFontSize", AccToolsSettings.FontOfSignsInReports.Size)
 
         ' Amounts show two decimals unless the company setting is None, which gives zero decimals.
-        CrystalReport.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.None, 0, 2))
+        CrystalReport.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.NoDecimal, 0, 2))
         CrystalReport.SetParameterValue("MultiLine", CType(Options.cbMultiLine.Checked, Boolean))
 
         ' The parameter is always given a value, so Nothing becomes an empty string.

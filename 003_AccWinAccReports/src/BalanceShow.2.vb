@@ -62,13 +62,13 @@ Partial Public Class BalanceShow
             ' Each book type is tied to its own report right. For a type not listed here, btnPrint
             ' keeps its previous state.
             Select Case _BalanceForm.type
-                Case AccTypes.BookType.General
+                Case AccTypes.BookType.Total
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And AccessLevelValues.GeneralReports) > 0
-                Case AccTypes.BookType.SubAccounts
+                Case AccTypes.BookType.Control
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And AccessLevelValues.SubAccountsReports) > 0
-                Case AccTypes.BookType.Tafsili
+                Case AccTypes.BookType.Detail1
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And AccessLevelValues.AccountsReports) > 0
-                Case AccTypes.BookType.Accounts
+                Case AccTypes.BookType.Detail2
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And AccessLevelValues.AccountsReports2_3) > 0
             End Select
             btnSelect.Enabled = True

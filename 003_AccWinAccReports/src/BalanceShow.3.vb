@@ -74,21 +74,21 @@ Partial Public Class BalanceShow
             End If
             Dim CurrentAccountRow As dsAccounts.AccListRow
             Select Case .type
-                Case AccTypes.BookType.BalanceKol
+                Case AccTypes.BookType.Total
                     ' Each report level tests its own single bit of the user's Reports mask: 2^19,
                     ' 2^21, 2^23 and 2^25. Printing is enabled only when that bit is set.
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 524288L) > 0
                     lblTitle.Text = "تـــراز دفتـــر كـــــــــل"
                     lblAccType.Text = "حساب:"
-                Case AccTypes.BookType.BalanceMoein
+                Case AccTypes.BookType.Control
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2097152L) > 0
                     lblTitle.Text = "تـــراز دفتـــر مـعـیـــــن"
                     lblAccType.Text = "حساب كل:"
-                Case AccTypes.BookType.BalanceTafsili
+                Case AccTypes.BookType.Detail1
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8388608L) > 0
                     lblTitle.Text = "تـــراز دفتـــر تفصیــــلی"
                     lblAccType.Text = "حساب معین:"
-                Case AccTypes.BookType.BalanceTafsili2
+                Case AccTypes.BookType.Detail2
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 33554432L) > 0
                     lblTitle.Text = "تـــراز دفتــر تفصیلی در تفصیلی"
                     lblAccType.Text = "حساب تفصیلی:"
@@ -225,12 +225,12 @@ Partial Public Class BalanceShow
                         ' The top level needs no account. At the other levels, a chosen account
                         ' means one query run under it. With no account chosen, the Else branch
                         ' walks the whole account list and adds a header row for each parent.
-                        If .type = AccTypes.BookType.BalanceKol OrElse CurrentAccountRow IsNot Nothing Then
+                        If .type = AccTypes.BookType.Total OrElse CurrentAccountRow IsNot Nothing Then
                             Select Case .type
-                                Case AccTypes.BookType.BalanceKol
+                                Case AccTypes.BookType.Total
                                     daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                                     daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
-                                Case AccTypes.BookType.BalanceMoein
+                                Case AccTypes.BookType.Control
                                     ' Each level narrows the query by one more ID: TotalID here,
                                     ' TotalID and ControlID for BalanceTafsili, and additionally
                                     ' DetailID1 as @DetailID for BalanceTafsili2.
@@ -240,7 +240,7 @@ Partial Public Class BalanceShow
                                     'InitialBalance
                                     daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = CurrentAccountRow("TotalID")
                                     daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = CurrentAccountRow("Code")
-                                Case AccTypes.BookType.BalanceTafsili
+                                Case AccTypes.BookType.Detail1
                                     daBalanceReport.SelectCommand.Parameters("@TotalID").Value = CurrentAccountRow("TotalID")
                                     daBalanceReport.SelectCommand.Parameters("@ControlID").Value = CurrentAccountRow("ControlID")
                                     daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = CurrentAccountRow("Code")
@@ -249,7 +249,7 @@ Partial Public Class BalanceShow
                                     daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = CurrentAccountRow("TotalID")
                                     daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = CurrentAccountRow("ControlID")
                                     daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = CurrentAccountRow("Code")
-                                Case AccTypes.BookType.BalanceTafsili2
+                                Case AccTypes.BookType.Detail2
                                     daBalanceReport.SelectCommand.Parameters("@TotalID").Value = CurrentAccountRow("TotalID")
                                     daBalanceReport.SelectCommand.Parameters("@ControlID").Value = CurrentAccountRow("ControlID")
                                     daBalanceReport.SelectCommand.Parameters("@DetailID").Value = CurrentAccountRow("DetailID1")
@@ -291,7 +291,7 @@ Partial Public Class BalanceShow
                             End If
                         Else
                             Select Case .type
-                                Case AccTypes.BookType.BalanceMoein
+                                Case AccTypes.BookType.Control
                                     ' dtTemp is a staging table. A first query with an empty
                                     ' ParentCode and TotalID 0 fills it, and its rows only feed
                                     ' the header rows added in the loop below.
@@ -378,7 +378,7 @@ Partial Public Class BalanceShow
                                             End If
                                         End If
                                     Next
-                                Case AccTypes.BookType.BalanceTafsili
+                                Case AccTypes.BookType.Detail1
                                     ' Here dtTemp collects rows from the empty-ParentCode query
                                     ' plus one query per top-level account. Those rows later
                                     ' supply the totals for the level-2 and level-3 headers.
@@ -512,7 +512,7 @@ Partial Public Class BalanceShow
                                             End If
                                         End If
                                     Next
-                                Case AccTypes.BookType.BalanceTafsili2
+                                Case AccTypes.BookType.Detail2
                                     For Each ParentAcc As dsAccounts.AccListRow In tempData.AccList
                                         ' Only accounts with DetailID1 > 0 and DetailID2 = 0 head
                                         ' a group. For each one, a level-4 header with AccID 0 is

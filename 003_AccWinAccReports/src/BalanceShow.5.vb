@@ -754,9 +754,9 @@ Partial Public Class BalanceShow
         ' matching: Debit 10.6, Credit 5.2 and RemDebit 5.4 become 11, 5 and 5. Truncate cuts
         ' toward zero, so -2.7 becomes -2. Math.Round rounds halves to even, so 2.5 becomes 2 and
         ' 3.5 becomes 4.
-        If SharedData.AppConfig.Company.RialDecimalBalance <> AccConfigurationValues.CompanyInfo.DecimalCutType.rdcNoChange Then
+        If SharedData.AppConfig.Company.RialDecimalBalance <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
             For Each RR As dsReports.AccBalanceReportRow In dsMain.AccBalanceReport
-                If SharedData.AppConfig.Company.RialDecimalBalance = AccConfigurationValues.CompanyInfo.DecimalCutType.rdcFloor Then
+                If SharedData.AppConfig.Company.RialDecimalBalance = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                     RR.Debit = Math.Truncate(RR.Debit)
                     RR.Credit = Math.Truncate(RR.Credit)
                     RR.FirstCredit = Math.Truncate(RR.FirstCredit)

@@ -305,12 +305,12 @@ Partial Public Class BalanceShow
                         ' Each drill-down moves one level lower: TotalGroup to GroupSub, GroupSub
                         ' to ReportAcc, ReportAcc to SubsidiaryAcc.
                         Select Case .type
-                            Case AccTools.AccTypes.BookType.TotalGroup : frmPanel.type = AccTools.AccTypes.BookType.GroupSub
-                            Case AccTools.AccTypes.BookType.GroupSub : frmPanel.type = AccTools.AccTypes.BookType.ReportAcc
-                            Case AccTools.AccTypes.BookType.ReportAcc : frmPanel.type = AccTools.AccTypes.BookType.SubsidiaryAcc
+                            Case AccTools.AccTypes.BookType.Total : frmPanel.type = AccTools.AccTypes.BookType.Control
+                            Case AccTools.AccTypes.BookType.Control : frmPanel.type = AccTools.AccTypes.BookType.Detail1
+                            Case AccTools.AccTypes.BookType.Detail1 : frmPanel.type = AccTools.AccTypes.BookType.Detail2
                             ' SubsidiaryAcc is the lowest level, so no type is assigned and the
                             ' new panel keeps its own.
-                            Case AccTools.AccTypes.BookType.SubsidiaryAcc ' اگر تفصیلی بود نباید درجه پایین تر داشته باشد
+                            Case AccTools.AccTypes.BookType.Detail2 ' اگر تفصیلی بود نباید درجه پایین تر داشته باشد
                         End Select
                     End With
 

@@ -518,7 +518,7 @@ Partial Class ChequePanel
         Me.acAccount.AutohideButtons = False
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acAccount.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acAccount.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing
@@ -564,7 +564,7 @@ Partial Class ChequePanel
         Me.acReciver.AutohideButtons = False
         Me.acReciver.BackColor = System.Drawing.SystemColors.Control
         Me.acReciver.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acReciver.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acReciver.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acReciver.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acReciver.ControlIDs = Nothing
         Me.acReciver.Detail1IDs = Nothing
@@ -751,7 +751,7 @@ Partial Class ChequePanel
         Me.acProjectTo.AutohideButtons = False
         Me.acProjectTo.BackColor = System.Drawing.Color.Transparent
         Me.acProjectTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acProjectTo.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acProjectTo.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acProjectTo.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acProjectTo.ControlIDs = Nothing
         Me.acProjectTo.Detail1IDs = Nothing
@@ -807,7 +807,7 @@ Partial Class ChequePanel
         Me.acProjectFrom.AutohideButtons = False
         Me.acProjectFrom.BackColor = System.Drawing.Color.Transparent
         Me.acProjectFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acProjectFrom.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acProjectFrom.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acProjectFrom.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acProjectFrom.ControlIDs = Nothing
         Me.acProjectFrom.Detail1IDs = Nothing
@@ -863,7 +863,7 @@ Partial Class ChequePanel
         Me.acCostCenterTo.AutohideButtons = False
         Me.acCostCenterTo.BackColor = System.Drawing.Color.Transparent
         Me.acCostCenterTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acCostCenterTo.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acCostCenterTo.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acCostCenterTo.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acCostCenterTo.ControlIDs = Nothing
         Me.acCostCenterTo.Detail1IDs = Nothing
@@ -919,7 +919,7 @@ Partial Class ChequePanel
         Me.acCostCenterFrom.AutohideButtons = False
         Me.acCostCenterFrom.BackColor = System.Drawing.Color.Transparent
         Me.acCostCenterFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acCostCenterFrom.CodeType = AccTools.AccTypes.CodeTypes.Normal
+        Me.acCostCenterFrom.CodeType = AccTools.AccTypes.CodeTypes.AccCode
         Me.acCostCenterFrom.CommType = AccTools.AccTypes.CommitteeType1.None
         Me.acCostCenterFrom.ControlIDs = Nothing
         Me.acCostCenterFrom.Detail1IDs = Nothing

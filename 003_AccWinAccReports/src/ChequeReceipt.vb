@@ -118,7 +118,7 @@ Public Class ChequeReceipt
         If Not UnCashed Then
             Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111)")
         Else
-            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.Receipt)
+            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.UnCashed)
         End If
     End Function
 
@@ -126,7 +126,7 @@ Public Class ChequeReceipt
         If Not UnCashed Then
             Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111)")
         Else
-            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.Receipt)
+            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.UnCashed)
         End If
     End Function
 
@@ -351,7 +351,7 @@ Public Class ChequeReceipt
                 End If
             Else
                 Dim Filt As String = "Status=" & CInt(Status)
-                If Status = ChequeStatus.Receipt Then Filt = "(" & Filt & " OR Status=" & CInt(ChequeStatus.Bounced) & ")"
+                If Status = ChequeStatus.UnCashed Then Filt = "(" & Filt & " OR Status=" & CInt(ChequeStatus.Fraudulent) & ")"
                 If Filter.Trim = "" Then
                     Cmd.CommandText = "SELECT * FROM AccChequeReceipt WITH(NOLOCK) WHERE " & Filt
                     ds.AccChequeReceipt.Load(Cmd.ExecuteReader, LoadOption.OverwriteChanges)

@@ -96,7 +96,7 @@ Public Class ChequeWeightedMeanPrint
 		rptDoc.SetParameterValue("Banner", "سیستم مكانیزه مالی Tel:(0000)0000000 www.vendor.example")
 		rptDoc.SetParameterValue("IsShamsi", SharedData.AppConfig.Company.TarikhShamsi)
 		' The List setting shows no decimals; every other setting shows two.
-		rptDoc.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.List, 0, 2))
+		rptDoc.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.NoDecimal, 0, 2))
 
 		If Options.cbUseAlternate.Checked = False Then
 			' Layouts without these boxes throw here; the error is ignored and the report still

@@ -359,7 +359,7 @@ Public Class DailyCredit
                 frm = New LedgerPanel
                 AddHandler frm.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                 With frm
-                    .Type = BookType.Kol
+                    .Type = BookType.Total
                     .acAccount.SetSelected(SharedData.AppConfig.Company.TotalAccountCash)
                     ' Only the cumulative first row is dated before From. For that row, the ledger
                     ' starts from a fixed early date so it covers everything up to that row's
@@ -396,7 +396,7 @@ Public Class DailyCredit
                 frm = New LedgerPanel
                 AddHandler frm.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                 With frm
-                    .Type = BookType.Kol
+                    .Type = BookType.Total
                     .acAccount.SetSelected(SharedData.AppConfig.Company.TotalAccountBank)
                     If drow.LatDate < CType(txtDateFrom.DateValue.GeorgianString("/"), Date) Then
                         .txtDateFrom.DateValue = New PersianDate(1347, 1, 4)
@@ -451,7 +451,7 @@ Public Class DailyCredit
                 frm = New LedgerPanel
                 AddHandler frm.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                 With frm
-                    .Type = BookType.Kol
+                    .Type = BookType.Total
                     .acAccount.Enabled = False
                     If drow.LatDate < CType(txtDateFrom.DateValue.GeorgianString("/"), Date) Then
                         .txtEndDateFrom.DateValue = New PersianDate(1347, 1, 4)

@@ -295,7 +295,7 @@ Public Class DailyReport
                         Dim panel As New LedgerPanel
                         AddHandler panel.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                         With panel
-                            .Type = AccTools.AccTypes.BookType.Aam
+                            .Type = AccTools.AccTypes.BookType.Total
                             .acAccount.SetSelected(SharedData.AppConfig.Company.TotalAccountCash)
                             ' A row dated before the chosen date is the cumulative first row. For
                             ' it, the ledger starts at a fixed early date so it spans the same
@@ -334,7 +334,7 @@ Public Class DailyReport
                         Dim panel As New LedgerPanel
                         AddHandler panel.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                         With panel
-                            .Type = AccTools.AccTypes.BookType.Aam
+                            .Type = AccTools.AccTypes.BookType.Total
                             .acAccount.SetSelected(SharedData.AppConfig.Company.TotalAccountBank)
                             If Row.LatDate < CType(txtDateFrom.DateValue.GeorgianString("/"), Date) Then
                                 .txtDateFrom.DateValue = New FenletorLib.PersianDate(1347, 1, 4)
@@ -389,7 +389,7 @@ Public Class DailyReport
                         Dim panel As New LedgerPanel
                         AddHandler panel.ShowDocument, AddressOf frmLedgerShow_ShowDocument
                         With panel
-                            .Type = AccTools.AccTypes.BookType.Aam
+                            .Type = AccTools.AccTypes.BookType.Total
                             ' The account is disabled because this ledger is filtered by end date
                             ' rather than by a chosen account.
                             .acAccount.Enabled = False

@@ -478,7 +478,7 @@ Partial Class DebitCreditPersons2
         Me.acPerson.AccType = 23
         Me.acPerson.BackColor = System.Drawing.SystemColors.Control
         Me.acPerson.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Total
+        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
         Me.acPerson.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.acPerson.ControlIDs = Nothing
         Me.acPerson.Detail1IDs = Nothing

@@ -33,13 +33,13 @@ Public Class DebitCreditPersons2
             ' The deepest nonzero level decides the ledger type. If all four levels are zero, the
             ' previous Type is kept.
             If .DetailID2 > 0 Then
-                frmLedgerPanel.Type = AccTools.AccTypes.BookType.People
+                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Detail2
             ElseIf .DetailID1 > 0 Then
-                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Tafsili
+                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Detail1
             ElseIf .ControlID > 0 Then
-                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Moin
+                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Control
             ElseIf .TotalID > 0 Then
-                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Kol
+                frmLedgerPanel.Type = AccTools.AccTypes.BookType.Total
             End If
 
         End With

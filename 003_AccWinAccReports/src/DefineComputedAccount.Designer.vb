@@ -274,7 +274,7 @@ Partial Class DefineComputedAccount
         Me.ac01.BackColor = System.Drawing.SystemColors.Control
         Me.ac01.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac01.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac01.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac01.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac01.ControlIDs = Nothing
         Me.ac01.Detail1IDs = Nothing
         Me.ac01.Detail2IDs = Nothing
@@ -388,7 +388,7 @@ Partial Class DefineComputedAccount
         Me.ac02.BackColor = System.Drawing.SystemColors.Control
         Me.ac02.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac02.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac02.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac02.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac02.ControlIDs = Nothing
         Me.ac02.Detail1IDs = Nothing
         Me.ac02.Detail2IDs = Nothing
@@ -499,7 +499,7 @@ Partial Class DefineComputedAccount
         Me.ac14.BackColor = System.Drawing.SystemColors.Control
         Me.ac14.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac14.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac14.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac14.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac14.ControlIDs = Nothing
         Me.ac14.Detail1IDs = Nothing
         Me.ac14.Detail2IDs = Nothing
@@ -586,7 +586,7 @@ Partial Class DefineComputedAccount
         Me.ac13.BackColor = System.Drawing.SystemColors.Control
         Me.ac13.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac13.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac13.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac13.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac13.ControlIDs = Nothing
         Me.ac13.Detail1IDs = Nothing
         Me.ac13.Detail2IDs = Nothing
@@ -673,7 +673,7 @@ Partial Class DefineComputedAccount
         Me.ac12.BackColor = System.Drawing.SystemColors.Control
         Me.ac12.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac12.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac12.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac12.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac12.ControlIDs = Nothing
         Me.ac12.Detail1IDs = Nothing
         Me.ac12.Detail2IDs = Nothing
@@ -760,7 +760,7 @@ Partial Class DefineComputedAccount
         Me.ac11.BackColor = System.Drawing.SystemColors.Control
         Me.ac11.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac11.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac11.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac11.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac11.ControlIDs = Nothing
         Me.ac11.Detail1IDs = Nothing
         Me.ac11.Detail2IDs = Nothing
@@ -847,7 +847,7 @@ Partial Class DefineComputedAccount
         Me.ac10.BackColor = System.Drawing.SystemColors.Control
         Me.ac10.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac10.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac10.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac10.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac10.ControlIDs = Nothing
         Me.ac10.Detail1IDs = Nothing
         Me.ac10.Detail2IDs = Nothing
@@ -934,7 +934,7 @@ Partial Class DefineComputedAccount
         Me.ac09.BackColor = System.Drawing.SystemColors.Control
         Me.ac09.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac09.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac09.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac09.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac09.ControlIDs = Nothing
         Me.ac09.Detail1IDs = Nothing
         Me.ac09.Detail2IDs = Nothing
@@ -1021,7 +1021,7 @@ Partial Class DefineComputedAccount
         Me.ac08.BackColor = System.Drawing.SystemColors.Control
         Me.ac08.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac08.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac08.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac08.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac08.ControlIDs = Nothing
         Me.ac08.Detail1IDs = Nothing
         Me.ac08.Detail2IDs = Nothing
@@ -1108,7 +1108,7 @@ Partial Class DefineComputedAccount
         Me.ac07.BackColor = System.Drawing.SystemColors.Control
         Me.ac07.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac07.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac07.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac07.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac07.ControlIDs = Nothing
         Me.ac07.Detail1IDs = Nothing
         Me.ac07.Detail2IDs = Nothing
@@ -1195,7 +1195,7 @@ Partial Class DefineComputedAccount
         Me.ac06.BackColor = System.Drawing.SystemColors.Control
         Me.ac06.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac06.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac06.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac06.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac06.ControlIDs = Nothing
         Me.ac06.Detail1IDs = Nothing
         Me.ac06.Detail2IDs = Nothing
@@ -1282,7 +1282,7 @@ Partial Class DefineComputedAccount
         Me.ac05.BackColor = System.Drawing.SystemColors.Control
         Me.ac05.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac05.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac05.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac05.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac05.ControlIDs = Nothing
         Me.ac05.Detail1IDs = Nothing
         Me.ac05.Detail2IDs = Nothing
@@ -1369,7 +1369,7 @@ Partial Class DefineComputedAccount
         Me.ac04.BackColor = System.Drawing.SystemColors.Control
         Me.ac04.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac04.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac04.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac04.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac04.ControlIDs = Nothing
         Me.ac04.Detail1IDs = Nothing
         Me.ac04.Detail2IDs = Nothing
@@ -1456,7 +1456,7 @@ Partial Class DefineComputedAccount
         Me.ac03.BackColor = System.Drawing.SystemColors.Control
         Me.ac03.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ac03.CodeType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
-        Me.ac03.CommType = AccWin.AccTools.AccTypes.CommitteeType1.NotSet
+        Me.ac03.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.ac03.ControlIDs = Nothing
         Me.ac03.Detail1IDs = Nothing
         Me.ac03.Detail2IDs = Nothing

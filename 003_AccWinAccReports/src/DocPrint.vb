@@ -21,13 +21,13 @@ Public Class DocPrint : Inherits BaseForm
             crxa = New rptDocumentAlterio
         Else
             If SharedData.AppConfig.DefDocument.PrintCodeColumn Then
-                If Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Then
+                If Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
                     crxa = New rptDocumentCode
                 Else
                     crxa = New rptDocumentLandscapeCode
                 End If
             Else
-                If Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Then
+                If Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
                     crxa = New rptDocument
                 Else
                     crxa = New rptDocumentLandscape
@@ -52,10 +52,10 @@ Public Class DocPrint : Inherits BaseForm
 
         crxa.SetDataSource(dt)
         crxa.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
-        If (Options.Paper = AccTools.PrinterOptions.PaperType.Horizental And Not My.Computer.Keyboard.CtrlKeyDown) Then 'Landscape
+        If (Options.Paper = AccTools.PrinterOptions.PaperType.A4Landscape And Not My.Computer.Keyboard.CtrlKeyDown) Then 'Landscape
             crxa.PrintOptions.PaperOrientation = PaperOrientation.Landscape
             crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-        ElseIf Options.Paper = AccTools.PrinterOptions.PaperType.Vertical Or My.Computer.Keyboard.CtrlKeyDown Then 'Potrait
+        ElseIf Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Or My.Computer.Keyboard.CtrlKeyDown Then 'Potrait
             crxa.PrintOptions.PaperOrientation = PaperOrientation.Portrait
             crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
         Else

@@ -311,7 +311,7 @@ Partial Public Class DocsShow
         ' This runs after the totals were computed, so the total labels reflect the loaded
         ' amounts, not the cut ones. Amounts are truncated or rounded to whole units according
         ' to the company setting.
-        If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.DecimalShow Then
+        If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
             For Each Doc3 As dsReports2.AccDocsRow In dsMain.AccDocs
                 Select Case SharedData.AppConfig.Company.RialDecimalLedger
                     Case AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate

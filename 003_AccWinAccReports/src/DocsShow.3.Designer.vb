@@ -524,7 +524,7 @@ Partial Class DocsShow
         Me.acDetail2.AutohideButtons = False
         Me.acDetail2.BackColor = System.Drawing.SystemColors.Control
         Me.acDetail2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acDetail2.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AutoCode
+        Me.acDetail2.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acDetail2.CommType = CType(0, AccWin.AccTools.AccTypes.CommitteeType1)
         Me.acDetail2.ControlIDs = Nothing
         Me.acDetail2.Detail1IDs = Nothing
@@ -566,7 +566,7 @@ Partial Class DocsShow
         Me.acDetail1.AutohideButtons = False
         Me.acDetail1.BackColor = System.Drawing.SystemColors.Control
         Me.acDetail1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acDetail1.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AutoCode
+        Me.acDetail1.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acDetail1.CommType = CType(0, AccWin.AccTools.AccTypes.CommitteeType1)
         Me.acDetail1.ControlIDs = Nothing
         Me.acDetail1.Detail1IDs = Nothing
@@ -623,7 +623,7 @@ Partial Class DocsShow
         Me.acControl.AutohideButtons = False
         Me.acControl.BackColor = System.Drawing.SystemColors.Control
         Me.acControl.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acControl.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AutoCode
+        Me.acControl.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acControl.CommType = CType(0, AccWin.AccTools.AccTypes.CommitteeType1)
         Me.acControl.ControlIDs = Nothing
         Me.acControl.Detail1IDs = Nothing
@@ -721,7 +721,7 @@ Partial Class DocsShow
         Me.acTotal.AutohideButtons = False
         Me.acTotal.BackColor = System.Drawing.SystemColors.Control
         Me.acTotal.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acTotal.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AutoCode
+        Me.acTotal.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acTotal.CommType = CType(0, AccWin.AccTools.AccTypes.CommitteeType1)
         Me.acTotal.ControlIDs = Nothing
         Me.acTotal.Detail1IDs = Nothing

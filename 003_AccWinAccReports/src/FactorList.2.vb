@@ -143,7 +143,7 @@ Partial Public Class FactorList
         Select Case _Type
             Case AccTypes.FactorType.فروش_اقساطی
                 dgcFromWarehouse.HeaderText = "از حواله"
-            Case AccTypes.FactorType.بازگشت_از_فروش
+            Case AccTypes.FactorType.ReturnFactor
                 dgcFromWarehouse.HeaderText = "فاكتور"
             Case AccTypes.FactorType.برگشت_از_فروش_اقساطی
                 dgcFromWarehouse.HeaderText = "از حواله"

@@ -164,7 +164,7 @@ Partial Public Class FactorList
             Dim frmPrintFactor As New FactorPrint
             ' The last-but-one argument is True only when the sender is btnPrintFactors. The
             ' preview button passes False here.
-            frmPrintFactor.ShowDialog(dsPrintFactor.AccFactor.FindByID(rwSelected.ID), False, FactorType.Factor, sender Is btnPrintFactors, 1)
+            frmPrintFactor.ShowDialog(dsPrintFactor.AccFactor.FindByID(rwSelected.ID), False, FactorType.Sell, sender Is btnPrintFactors, 1)
         Next
     End Sub
 

@@ -143,21 +143,21 @@ Partial Public Class FactorPrint
             ' Three order types share one label. A type not listed leaves Des empty, and only "
             ' A5" may be appended.
             Select Case MainRow.Type
-                Case FactorType.فاکتور_فروش
+                Case FactorType.Sell
                     Des = "فرمت فاكتور فروش"
                 Case FactorType.سایرفروش‌ها
                     Des = "فرمت فاكتور سایر فروش‌ها"
-                Case FactorType.برگشت_از_فروش
+                Case FactorType.ReturnFactor
                     Des = "فرمت برگشت از فروش"
-                Case FactorType.پیش_فاکتور_فروش
+                Case FactorType.Pish
                     Des = "فرمت پیش فاكتور"
                 Case AccTypes.FactorType.سفارش_بازاریاب
                     Des = "فرمت فاکتور سفارشات"
                 Case AccTypes.FactorType.سفارش_فروش
                     Des = "فرمت فاکتور سفارشات"
-                Case AccTypes.FactorType.فاکتور_موقت_فروش
+                Case AccTypes.FactorType.FakeFactor
                     Des = "فرمت فاکتور سفارشات"
-                Case AccTypes.FactorType.فاکتور_خرید
+                Case AccTypes.FactorType.Buy
                     Des = "فرمت فاکتور خرید"
 
             End Select

@@ -19,7 +19,7 @@ Partial Public Class FactorPrint
     ''' Type is loaded as a sample. With no row and IsDefine clear, or when no invoice of that type
     ''' exists, it returns Cancel without showing the form.
     ''' </summary>
-    Public Overloads Function ShowDialog(ByVal FactorRow As dsFactor.AccFactorRow, ByVal IsDefine As Boolean, Optional ByVal Type As AccTools.AccTypes.FactorType = AccTools.AccTypes.FactorType.فروش, Optional ByVal AutoPrint As Boolean = False, Optional ByVal Number As Integer = 1) As DialogResult
+    Public Overloads Function ShowDialog(ByVal FactorRow As dsFactor.AccFactorRow, ByVal IsDefine As Boolean, Optional ByVal Type As AccTools.AccTypes.FactorType = AccTools.AccTypes.FactorType.Sell, Optional ByVal AutoPrint As Boolean = False, Optional ByVal Number As Integer = 1) As DialogResult
         IsAutoPrint = AutoPrint
         Me.cbPageNumber.Items.Clear()
         Me.cbPageNumber.Items.Add("صفحه 1")
@@ -40,15 +40,15 @@ Partial Public Class FactorPrint
                 Using frm As New Factor
                     id = frm.GetFirstID(Type)
                     If id = 0 Then
-                        If Type = AccTools.AccTypes.FactorType.فروش Then
+                        If Type = AccTools.AccTypes.FactorType.Sell Then
                             FenletorLib.AzMsgBox.Show("جهت نمایش نمونه فاكتور فروش، از اولین فاكتور موجود استفاده می‌شود." & vbNewLine & "لذا باید حداقل یك «فاكتور» ذخیره كرده باشید. ", "عدم وجود اطلاعات كافی")
                         ElseIf Type = AccTools.AccTypes.FactorType.سایر_فروش Then
                             FenletorLib.AzMsgBox.Show("جهت نمایش نمونه فاكتور فروش، از اولین فاكتور سایر فروش‌ها موجود استفاده می‌شود." & vbNewLine & "لذا باید حداقل یك «فاكتور» ذخیره كرده باشید. ", "عدم وجود اطلاعات كافی")
-                        ElseIf Type = AccTools.AccTypes.FactorType.برگشت_از_فروش Then
+                        ElseIf Type = AccTools.AccTypes.FactorType.ReturnFactor Then
                             FenletorLib.AzMsgBox.Show("جهت نمایش نمونه برگشت از فروش، از اولین برگشت از فروش موجود استفاده می‌شود." & vbNewLine & "لذا باید حداقل یك «برگشت از فروش» ذخیره كرده باشید. ", "عدم وجود اطلاعات كافی")
-                        ElseIf Type = AccTools.AccTypes.FactorType.پیش_فاكتور_فروش Then
+                        ElseIf Type = AccTools.AccTypes.FactorType.Pish Then
                             FenletorLib.AzMsgBox.Show("جهت نمایش نمونه پیش فاكتور، از اولین پیش فاكتور موجود استفاده می‌شود." & vbNewLine & "لذا باید حداقل یك «پیش فاكتور» ذخیره كرده باشید. ", "عدم وجود اطلاعات كافی")
-                        ElseIf Type = AccTools.AccTypes.FactorType.فاكتور_خرید Then
+                        ElseIf Type = AccTools.AccTypes.FactorType.Buy Then
                             FenletorLib.AzMsgBox.Show("جهت نمایش نمونه پیش فاكتور، از اولین فاكتور خرید موجود استفاده می‌شود." & vbNewLine & "لذا باید حداقل یك «پیش فاكتور» ذخیره كرده باشید. ", "عدم وجود اطلاعات كافی")
                         End If
                         Return DialogResult.Cancel
@@ -142,7 +142,7 @@ J:      DefineType = Type
     ''' invoice must go through the other overload. Only the first row is prepared here, and
     ''' MultiFactorIndex starts at 0.
     ''' </summary>
-    Public Overloads Function ShowDialog(ByVal FactorRows() As dsFactor.AccFactorRow, Optional ByVal Type As AccTools.AccTypes.FactorType = AccTools.AccTypes.FactorType.فروش, Optional ByVal AutoPrint As Boolean = False, Optional ByVal Number As Integer = 1) As DialogResult
+    Public Overloads Function ShowDialog(ByVal FactorRows() As dsFactor.AccFactorRow, Optional ByVal Type As AccTools.AccTypes.FactorType = AccTools.AccTypes.FactorType.Sell, Optional ByVal AutoPrint As Boolean = False, Optional ByVal Number As Integer = 1) As DialogResult
         If FactorRows Is Nothing Then Return DialogResult.Cancel
         If FactorRows.Length <= 1 Then Return DialogResult.Cancel
 

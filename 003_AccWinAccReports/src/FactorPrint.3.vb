@@ -219,7 +219,7 @@ Partial Public Class FactorPrint
                     Else
                         ' WHL gives width, length and height 8 each and narrows Description from
                         ' 76 to 46.
-                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.WHL Then
+                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                             ActiveFactor.WidthWidth = 8
                             ActiveFactor.LenghtWidth = 8
                             ActiveFactor.HeighWidth = 8
@@ -419,7 +419,7 @@ Partial Public Class FactorPrint
                         ActiveFactor.DescriptionWidth = 42
 
                     Else
-                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.WHL Then
+                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                             ActiveFactor.WidthWidth = 7
                             ActiveFactor.LenghtWidth = 6
                             ActiveFactor.HeighWidth = 7
@@ -604,7 +604,7 @@ Partial Public Class FactorPrint
                         ActiveFactor.DescriptionWidth = 60
 
                     Else
-                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.WHL Then
+                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                             ActiveFactor.WidthWidth = 10
                             ActiveFactor.LenghtWidth = 9
                             ActiveFactor.HeighWidth = 11

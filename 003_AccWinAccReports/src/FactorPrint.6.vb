@@ -68,12 +68,12 @@ Partial Public Class FactorPrint
             ' Widths of columns that the current selling type or tax mode does not use are set to
             ' 0 on ActiveFactor itself. Every X offset and column line that adds them then
             ' collapses those columns.
-            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Dimention Then
+            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Tol Then
                 .WidthWidth = 0
                 .LenghtWidth = 0
                 .HeighWidth = 0
             End If
-            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Number Then
+            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Unit Then
                 .ZowjKolWidth = 0
                 .ZowjInUnitLineWidth = 0
             End If
@@ -637,7 +637,7 @@ Partial Public Class FactorPrint
                             mRec.Width = .NetPriceWidth
                             ' These steps move across the price and unit columns without drawing,
                             ' so the quantity total lands under the quantity column.
-                            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Number Then
+                            If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Unit Then
                                 mRec.X = mRec.Right
                                 mRec.Width = .UnitWidth
                             Else
@@ -705,7 +705,7 @@ Partial Public Class FactorPrint
                 If Not DrawText(gr, False, .DetailDigitFont, mRec,
                     DetRow.NetPrice.ToString("#,#0.##;(#,#0.##)")) Then Exit Sub
                 StrFormat.Alignment = StringAlignment.Center
-                If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Number Then
+                If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Unit Then
                     mRec.X = mRec.Right
                     mRec.Width = .UnitWidth
                     CounterDisplay = CounterDisplay - .UnitWidth
@@ -736,7 +736,7 @@ Partial Public Class FactorPrint
                             mRec.Height = .ItemHeight
                         End If
                     End If
-                    If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Dimention Then
+                    If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                         mRec.X = mRec.Right
                         mRec.Width = .WidthWidth
                         CounterDisplay = CounterDisplay - .WidthWidth
@@ -1205,14 +1205,14 @@ Partial Public Class FactorPrint
                 DrawLine(gr, (IsScreen AndAlso ActiveItem = ActiveItems.NetPriceLine),
                                 mRec.Right, .DetailLoc.Top,
                                 mRec.Right, .DetailLoc.Bottom)
-                If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Number Then
+                If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Unit Then
                     mRec.X = mRec.Right
                     mRec.Width = .UnitWidth
                     DrawLine(gr, (IsScreen AndAlso ActiveItem = ActiveItems.UnitLine),
                                     mRec.Right, .DetailLoc.Top,
                                     mRec.Right, .DetailLoc.Bottom)
 
-                    If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Dimention Then
+                    If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                         ' The dimension columns share one caption on the upper half of the title,
                         ' and their separators start at its middle.
                         mRec.Height = .DetailTitleHeight / 2
@@ -1463,7 +1463,7 @@ Partial Public Class FactorPrint
                     W = W - .NetPriceWidth
                     If Not DrawText(gr, False, .DetailTitleFont,
                         mRec, "مبلغ واحد" & valueStr) Then Exit Sub
-                    If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Number Then
+                    If SharedData.AppConfig.Factor.SellingType <> AccConfigurationValues.SellingTypes.Unit Then
                         mRec.X = mRec.Right
                         mRec.Width = .UnitWidth
                         W = W - .UnitWidth
@@ -1484,7 +1484,7 @@ Partial Public Class FactorPrint
                         ' The unit title uses the full height, while the dimension group caption
                         ' uses the upper half. The height is restored after the columns.
                         mRec.Height = mRec.Height / 2
-                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Dimention Then
+                        If SharedData.AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol Then
                             mRec.X = mRec.Right
                             mRec.Width = .WidthWidth + .LenghtWidth + .HeighWidth
                             W = W - (.WidthWidth + .LenghtWidth + .HeighWidth)

@@ -304,7 +304,7 @@ Partial Public Class FactorPrint
                                     .NetPriceWidth, CurrentPrintPoint) Then
                 ActiveItem = ActiveItems.NetPriceLine
 
-            ElseIf Not AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.One AndAlso
+            ElseIf Not AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.ZowjKol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -314,7 +314,7 @@ Partial Public Class FactorPrint
                 ' The unit column border is only tested when SellingType is not One.
                 ActiveItem = ActiveItems.UnitLine
 
-            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.One AndAlso
+            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.ZowjKol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -322,11 +322,11 @@ Partial Public Class FactorPrint
                                     .NetPriceWidth +
                                     .UnitWidth +
                                     .ZowjKolWidth, CurrentPrintPoint) Then
-                ' With SellingTypes.One, the ZowjKol and ZowjInUnit borders follow TotalPrice,
+                ' With SellingTypes.ZowjKol, the ZowjKol and ZowjInUnit borders follow TotalPrice,
                 ' NetPrice and Unit widths in that order.
                 ActiveItem = ActiveItems.ZowjKolLine
 
-            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.One AndAlso
+            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.ZowjKol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -337,7 +337,7 @@ Partial Public Class FactorPrint
                                     .ZowjInUnitLineWidth, CurrentPrintPoint) Then
                 ActiveItem = ActiveItems.ZowjInUnitLine
 
-            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Two AndAlso
+            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -345,11 +345,11 @@ Partial Public Class FactorPrint
                                     .NetPriceWidth +
                                      .UnitWidth +
                                     .WidthWidth, CurrentPrintPoint) Then
-                ' With SellingTypes.Two, the Width, Lenght and Heigh borders follow the unit
+                ' With SellingTypes.Tol, the Width, Lenght and Heigh borders follow the unit
                 ' column in that order.
                 ActiveItem = ActiveItems.WidthLine
 
-            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Two AndAlso
+            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -360,7 +360,7 @@ Partial Public Class FactorPrint
                                     .LenghtWidth, CurrentPrintPoint) Then
                 ActiveItem = ActiveItems.LenghtLine
 
-            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Two AndAlso
+            ElseIf AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol AndAlso
                     VertLineContains(.DetailLoc.Top, .DetailLoc.Bottom,
                                     .DetailLoc.Left +
                                     IIf(ShowNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) +
@@ -378,8 +378,8 @@ Partial Public Class FactorPrint
                                     .TotalPriceWidth +
                                     .NetPriceWidth +
                                     .UnitWidth +
-                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.One, .ZowjKolWidth + .ZowjInUnitLineWidth - .UnitWidth, 0) +
-                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Two, .WidthWidth + .LenghtWidth + .HeighWidth, 0) +
+                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.ZowjKol, .ZowjKolWidth + .ZowjInUnitLineWidth - .UnitWidth, 0) +
+                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol, .WidthWidth + .LenghtWidth + .HeighWidth, 0) +
                                     .ValueWidth,
                                     CurrentPrintPoint) Then
                 ' The offset depends on SellingType. For One, subtracting UnitWidth cancels the
@@ -393,8 +393,8 @@ Partial Public Class FactorPrint
                                       .TotalPriceWidth +
                                     .NetPriceWidth +
                                     .UnitWidth +
-                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.One, .ZowjKolWidth + .ZowjInUnitLineWidth - .UnitWidth, 0) +
-                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Two, .WidthWidth + .LenghtWidth + .HeighWidth, 0) +
+                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.ZowjKol, .ZowjKolWidth + .ZowjInUnitLineWidth - .UnitWidth, 0) +
+                                    IIf(AppConfig.Factor.SellingType = AccConfigurationValues.SellingTypes.Tol, .WidthWidth + .LenghtWidth + .HeighWidth, 0) +
                                      .ValueWidth +
                                     .DescriptionWidth,
                                      CurrentPrintPoint) Then

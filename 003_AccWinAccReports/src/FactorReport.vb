@@ -58,7 +58,7 @@ Public Class FactorReport
 				If lblTitle.Text.EndsWith("(") = False Then
 					lblTitle.Text &= " و "
 				End If
-				lblTitle.Text &= Common.FactorFormName(AccTypes.FactorType.Factor, 1)
+				lblTitle.Text &= Common.FactorFormName(AccTypes.FactorType.Sell, 1)
 			End If
 			If PanelForm.cbUsePishes.Checked Then
 				If lblTitle.Text.EndsWith("(") = False Then

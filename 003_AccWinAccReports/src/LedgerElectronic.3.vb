@@ -104,7 +104,7 @@ Partial Public Class LedgerElectronic
       ' The cut is applied after the totals are read from SQL, so the labels keep their decimals
       ' while the rows show cut values. Math.Round on Decimal rounds half to even: 2.5 becomes 2
       ' and 3.5 becomes 4.
-      If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoCut Then
+      If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
          For Each Good In Me.dsMain.AccDocumentGoods
             If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                Good.Debit = Math.Truncate(Good.Debit)
@@ -254,9 +254,9 @@ Partial Public Class LedgerElectronic
          .gbSortOn.Enabled = True
          Select Case AccToolsSettings.ReportPaperOrient
             Case 1
-               .Paper = PrinterOptions.PaperType.Portrait
+               .Paper = PrinterOptions.PaperType.A4Portrait
             Case 2
-               .Paper = PrinterOptions.PaperType.Landscape
+               .Paper = PrinterOptions.PaperType.A4Landscape
             Case 3
                .Paper = PrinterOptions.PaperType.Auto
          End Select
@@ -268,7 +268,7 @@ Partial Public Class LedgerElectronic
          printer.MultiLine = False
          ' When the row count is fixed below 20, landscape overrides the paper orientation chosen
          ' above.
-         If SharedData.AppConfig.Global.LedgerDailyRows < 20 Then printer.Paper = PrinterOptions.PaperType.Landscape
+         If SharedData.AppConfig.Global.LedgerDailyRows < 20 Then printer.Paper = PrinterOptions.PaperType.A4Landscape
       End If
 
       ' Alternate row colouring is switched off whenever rows are numbered per page, and the note

@@ -297,7 +297,7 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
                 ' becomes 1234.57.
                 Debit = Math.Round(Debit, 0)
                 Credit = Math.Round(Credit, 0)
-            ElseIf AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.WithDecimal Then
+            ElseIf AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.TwoDecimal Then
                 Debit = Math.Round(Debit, 2)
                 Credit = Math.Round(Credit, 2)
             End If

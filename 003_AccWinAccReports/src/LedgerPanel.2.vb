@@ -158,7 +158,7 @@ Partial Public Class LedgerPanel
     Me.acAccountTo.AutohideButtons = False
     Me.acAccountTo.BackColor = System.Drawing.SystemColors.Control
     Me.acAccountTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acAccountTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acAccountTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acAccountTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acAccountTo.ControlIDs = Nothing
     Me.acAccountTo.Detail1IDs = Nothing
@@ -213,7 +213,7 @@ Partial Public Class LedgerPanel
     Me.acAccount.AutohideButtons = False
     Me.acAccount.BackColor = System.Drawing.SystemColors.Control
     Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acAccount.ControlIDs = Nothing
     Me.acAccount.Detail1IDs = Nothing
@@ -277,7 +277,7 @@ Partial Public Class LedgerPanel
     Me.acGoodsType.AutohideButtons = False
     Me.acGoodsType.BackColor = System.Drawing.SystemColors.Control
     Me.acGoodsType.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acGoodsType.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acGoodsType.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acGoodsType.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acGoodsType.ControlIDs = Nothing
     Me.acGoodsType.Detail1IDs = Nothing
@@ -1211,7 +1211,7 @@ Partial Public Class LedgerPanel
     Me.acProjectTo.AutohideButtons = False
     Me.acProjectTo.BackColor = System.Drawing.Color.Transparent
     Me.acProjectTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acProjectTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acProjectTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acProjectTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acProjectTo.ControlIDs = Nothing
     Me.acProjectTo.Detail1IDs = Nothing
@@ -1266,7 +1266,7 @@ Partial Public Class LedgerPanel
     Me.acProjectFrom.AutohideButtons = False
     Me.acProjectFrom.BackColor = System.Drawing.Color.Transparent
     Me.acProjectFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acProjectFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acProjectFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acProjectFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acProjectFrom.ControlIDs = Nothing
     Me.acProjectFrom.Detail1IDs = Nothing
@@ -1321,7 +1321,7 @@ Partial Public Class LedgerPanel
     Me.acCostCenterTo.AutohideButtons = False
     Me.acCostCenterTo.BackColor = System.Drawing.Color.Transparent
     Me.acCostCenterTo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acCostCenterTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acCostCenterTo.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acCostCenterTo.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acCostCenterTo.ControlIDs = Nothing
     Me.acCostCenterTo.Detail1IDs = Nothing
@@ -1376,7 +1376,7 @@ Partial Public Class LedgerPanel
     Me.acCostCenterFrom.AutohideButtons = False
     Me.acCostCenterFrom.BackColor = System.Drawing.Color.Transparent
     Me.acCostCenterFrom.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.acCostCenterFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Code
+    Me.acCostCenterFrom.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
     Me.acCostCenterFrom.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Both
     Me.acCostCenterFrom.ControlIDs = Nothing
     Me.acCostCenterFrom.Detail1IDs = Nothing

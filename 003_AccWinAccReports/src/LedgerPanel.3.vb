@@ -64,32 +64,32 @@ Partial Public Class LedgerPanel
         Me.acGoodsType.Visible = True
         Me.gbType.Visible = True
         Select Case _Type
-            Case AccTools.AccTypes.BookType.Ledger
+            Case AccTools.AccTypes.BookType.Total
                 btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 2L) > 0
                 btnShow.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 1L) > 0
                 Me.Text = "  تهیه دفتر كل"
                 acAccount.SelectionLevel = 1
                 acAccountTo.SelectionLevel = 1
-            Case AccTools.AccTypes.BookType.Moyeen
+            Case AccTools.AccTypes.BookType.Control
                 btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 8L) > 0
                 btnShow.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 4L) > 0
                 Me.Text = "  تهیه دفتر معین"
                 acAccount.SelectionLevel = 2
                 acAccountTo.SelectionLevel = 2
-            Case AccTools.AccTypes.BookType.Table
+            Case AccTools.AccTypes.BookType.Detail1
                 btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 32L) > 0
                 btnShow.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 16L) > 0
                 Me.Text = "  تهیه دفتر تفصیلی"
                 acAccount.SelectionLevel = 3
                 acAccountTo.SelectionLevel = 3
 
-            Case AccTools.AccTypes.BookType.MoinTable
+            Case AccTools.AccTypes.BookType.Detail2
                 btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 128L) > 0
                 btnShow.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 64L) > 0
                 Me.Text = "  تهیه دفتر تفصیلی در تفصیلی"
                 acAccount.SelectionLevel = 4
                 acAccountTo.SelectionLevel = 4
-            Case AccTools.AccTypes.BookType.Newspaper
+            Case AccTools.AccTypes.BookType.Journal
                 btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 512L) > 0
                 btnShow.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 256L) > 0
                 Me.Text = "  تهیه دفتر روزنامه"
@@ -153,15 +153,15 @@ Partial Public Class LedgerPanel
             ' compared as text.
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter = " Code >= '" & acAccount.SelectedRow("Code") & "' AND Code <= '" & acAccountTo.SelectedRow("Code") & "'"
             Select Case Type
-                Case AccTools.AccTypes.BookType.Ledger
+                Case AccTools.AccTypes.BookType.Total
                     ' The level is recognised by which ID columns are zero. For example, a Moyeen
                     ' row has ControlID>0 and DetailID1=0.
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND ControlID=0 "
-                Case AccTools.AccTypes.BookType.Moyeen
+                Case AccTools.AccTypes.BookType.Control
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND ControlID>0 AND DetailID1=0"
-                Case AccTools.AccTypes.BookType.Table
+                Case AccTools.AccTypes.BookType.Detail1
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND DetailID1>0 AND DetailID2=0"
-                Case AccTools.AccTypes.BookType.MoinTable
+                Case AccTools.AccTypes.BookType.Detail2
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND DetailID2>0"
             End Select
             ' If no account falls in the range, the call falls through to the single-account
@@ -184,7 +184,7 @@ Partial Public Class LedgerPanel
         End If
 
         Select Case Type
-            Case AccTools.AccTypes.BookType.Ledger
+            Case AccTools.AccTypes.BookType.Total
                 ' In the normal type the row's own level IDs are matched. In the other type the
                 ' row's ID is compared with the column of this book's level.
                 If rbTypeNormal.Checked Then
@@ -217,7 +217,7 @@ Partial Public Class LedgerPanel
                     End If
                 End If
 
-            Case AccTools.AccTypes.BookType.Moyeen
+            Case AccTools.AccTypes.BookType.Control
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         Filter1 &= " AND (1=0"
@@ -246,7 +246,7 @@ Partial Public Class LedgerPanel
                     End If
                 End If
 
-            Case AccTools.AccTypes.BookType.Table
+            Case AccTools.AccTypes.BookType.Detail1
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         Filter1 &= " AND (1=0"
@@ -276,7 +276,7 @@ Partial Public Class LedgerPanel
                     End If
                 End If
 
-            Case AccTools.AccTypes.BookType.MoinTable
+            Case AccTools.AccTypes.BookType.Detail2
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         Filter1 &= " AND (1=0"
@@ -306,7 +306,7 @@ Partial Public Class LedgerPanel
                     End If
                 End If
 
-            Case AccTools.AccTypes.BookType.Newspaper
+            Case AccTools.AccTypes.BookType.Journal
                 Filter1 &= " AND ID>0 "
         End Select
         ' In the first subquery, the goods-type levels that are zero are left out, so a

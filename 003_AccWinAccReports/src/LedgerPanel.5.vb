@@ -28,13 +28,13 @@ Partial Public Class LedgerPanel
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.Sort = "Code"
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter = " Code >= '" & Me.acAccount.SelectedRow.Item("Code") & "' AND Code <= '" & Me.acAccountTo.SelectedRow.Item("Code") & "'"
             Select Case Type
-                Case AccTools.AccTypes.BookType.eTotal
+                Case AccTools.AccTypes.BookType.Total
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND ControlID=0 "
-                Case AccTools.AccTypes.BookType.eControl
+                Case AccTools.AccTypes.BookType.Control
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND ControlID>0 AND DetailID1=0"
-                Case AccTools.AccTypes.BookType.eDetail1
+                Case AccTools.AccTypes.BookType.Detail1
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND DetailID1>0 AND DetailID2=0"
-                Case AccTools.AccTypes.BookType.eDetail2
+                Case AccTools.AccTypes.BookType.Detail2
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND DetailID2>0"
             End Select
             ' An empty range leaves UseDetail False, so the call falls through to the
@@ -58,7 +58,7 @@ Partial Public Class LedgerPanel
             UseRow = Me.acAccount.SelectedRow
         End If
         Select Case Type
-            Case AccTools.AccTypes.BookType.eTotal
+            Case AccTools.AccTypes.BookType.Total
                 If rbTypeNormal.Checked Then
                     ' With more than one account chosen in AccForm, its controls decide the filter
                     ' and UseRow is ignored.
@@ -100,7 +100,7 @@ Partial Public Class LedgerPanel
                         If UseRow IsNot Nothing Then FilterFull &= " AND TotalID=" & UseRow("ID")
                     End If
                 End If
-            Case AccTools.AccTypes.BookType.eControl
+            Case AccTools.AccTypes.BookType.Control
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         FilterFull &= " AND (1=0"
@@ -134,7 +134,7 @@ Partial Public Class LedgerPanel
                         If UseRow IsNot Nothing Then FilterFull &= " AND ControlID=" & UseRow("ID")
                     End If
                 End If
-            Case AccTools.AccTypes.BookType.eDetail1
+            Case AccTools.AccTypes.BookType.Detail1
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         FilterFull &= " AND (1=0"
@@ -168,7 +168,7 @@ Partial Public Class LedgerPanel
                         If UseRow IsNot Nothing Then FilterFull &= " AND DetailID1=" & UseRow("ID")
                     End If
                 End If
-            Case AccTools.AccTypes.BookType.eDetail2
+            Case AccTools.AccTypes.BookType.Detail2
                 If rbTypeNormal.Checked Then
                     If AccForm.Count > 1 Then
                         FilterFull &= " AND (1=0"
@@ -203,7 +203,7 @@ Partial Public Class LedgerPanel
                     End If
                 End If
             ' Voucher items get no account condition.
-            Case AccTools.AccTypes.BookType.eVoucherItem
+            Case AccTools.AccTypes.BookType.Journal
                 FilterFull &= " AND ID>0 "
         End Select
 

@@ -123,7 +123,7 @@ Partial Public Class LedgerPanel
 
                         If Me.rbBrief.Checked Then
                             Dim descr As String
-                            If Type <> AccTypes.BookType.GeneralJournal Then
+                            If Type <> AccTypes.BookType.Journal Then
                                 descr = "به شرح مندرج در دفتر روزنامه"
                             Else
                                 descr = "به شــرح سنـد"
@@ -146,7 +146,7 @@ Partial Public Class LedgerPanel
                                 End If
                                 ' The fixed description is added only when the setting for the
                                 ' current book type (journal or ledger) allows it.
-                                If Type = AccTypes.BookType.GeneralJournal Then
+                                If Type = AccTypes.BookType.Journal Then
                                     If SharedData.AppConfig.Global.ShowConstDescInJournal Then
                                         title &= " - " & descr
                                     End If
@@ -172,7 +172,7 @@ Partial Public Class LedgerPanel
                             End While
                         Else
                             'اضافه کردن توضیحات بیشتر
-                            If Type = AccTypes.BookType.GeneralJournal Then
+                            If Type = AccTypes.BookType.Journal Then
                                 For Each dr As dsReports.AccDocumentGoodsRow In dataTempMain
                                     Dim acRow As dsAccounts.AccListRow
                                     ' The description is rebuilt from the full account path of the

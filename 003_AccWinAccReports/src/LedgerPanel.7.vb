@@ -21,9 +21,9 @@ Partial Public Class LedgerPanel
             ' default.
             Select Case AccToolsSettings.ReportPaperOrient
                 Case 1
-                    .Paper = AccTools.PrinterOptions.PaperType.Portrait
+                    .Paper = AccTools.PrinterOptions.PaperType.A4Portrait
                 Case 2
-                    .Paper = AccTools.PrinterOptions.PaperType.Landscape
+                    .Paper = AccTools.PrinterOptions.PaperType.A4Landscape
                 Case 3
                     .Paper = AccTools.PrinterOptions.PaperType.Custom
             End Select
@@ -38,7 +38,7 @@ Partial Public Class LedgerPanel
             Dim FixRows As Boolean = False
             ' The journal has its own fixed-rows setting, and all other books share one.
             Select Case Me.Type
-                Case AccTypes.BookType.DailyLedger
+                Case AccTypes.BookType.Journal
                     FixRows = SharedData.AppConfig.Global.LedgerDailyRowsFixed
                 Case Else
                     FixRows = SharedData.AppConfig.Global.LedgerRowsFixed
@@ -48,7 +48,7 @@ Partial Public Class LedgerPanel
                 .MultiLine = False
                 ' Fixed rows with fewer than 20 journal rows per page override the orientation
                 ' chosen from the settings above.
-                If SharedData.AppConfig.Global.LedgerDailyRows < 20 Then .Paper = AccTools.PrinterOptions.PaperType.Landscape
+                If SharedData.AppConfig.Global.LedgerDailyRows < 20 Then .Paper = AccTools.PrinterOptions.PaperType.A4Landscape
             End If
 
             If SharedData.AppConfig.Global.BookShowRowInPage AndAlso .UseAlternate Then .Note = "توجه: انتخاب همزمان «استفاده از زمینه متفاوت برای سطرهای زوج و فرد» و «نمایش ردیف در صفحه» مشکلاتی دارد. لذا گزینه مذکور از انتخاب خارج شده است."
@@ -66,15 +66,15 @@ Partial Public Class LedgerPanel
             Dim ValueFilter As String = ""
 
             Select Case Me.Type
-                Case AccTypes.BookType.GrandLedger
+                Case AccTypes.BookType.Total
                     Title = "دفتــــــــر كـــــــــل"
-                Case AccTypes.BookType.GuardianLedger
+                Case AccTypes.BookType.Control
                     Title = "دفتــــــــر مـعـیـــــن"
-                Case AccTypes.BookType.DetailedLedger
+                Case AccTypes.BookType.Detail1
                     Title = "دفتــــــــر تفصیــــلی"
-                Case AccTypes.BookType.DetailedSubLedger
+                Case AccTypes.BookType.Detail2
                     Title = "دفتــر تفصیلی در تفصیلی"
-                Case AccTypes.BookType.DailyLedger
+                Case AccTypes.BookType.Journal
                     Title = "دفتــــــــر روزنــامه"
             End Select
 
@@ -200,7 +200,7 @@ Partial Public Class LedgerPanel
                                 ' setting applies to it.
                                 TempDesc = Language.StandardText("(" & x.Code.Trim & ") ", False, SharedData.AppConfig.Global.ChangeDigitShapes) & x.Title
                             End If
-                            If Me.Type = AccTypes.BookType.DailyLedger Then
+                            If Me.Type = AccTypes.BookType.Journal Then
                                 If SharedData.AppConfig.Global.ShowConstDescInJournal Then TempDesc &= " - " & txt
                             Else
                                 If SharedData.AppConfig.Global.ShowConstDescInLedgers Then TempDesc &= " - " & txt
@@ -222,7 +222,7 @@ Partial Public Class LedgerPanel
                     Else 'Detailed
                         ' In the detailed journal, each line with a total account is prefixed with
                         ' its code, with the separator shown as "-".
-                        If Me.Type = AccTypes.BookType.DailyLedger Then
+                        If Me.Type = AccTypes.BookType.Journal Then
                             For Each rw As dsReports.AccDocumentGoodsRow In LedgerData
                                 If rw.TotalID > 0 Then
                                     Dim x As dsAccounts.AccListRow = SharedData.FindAccListRow(rw.TotalID, rw.ControlID, rw.DetailID1, rw.DetailID2, True, False)
@@ -282,7 +282,7 @@ Partial Public Class LedgerPanel
                         ' rows group by account before voucher order.
                         LedgerData.DefaultView.Sort = "[TotalCode], [ControlCode], [DetailCode1], [DetailCode], " & LedgerData.DefaultView.Sort
                     Else
-                        If Me.Type = AccTypes.BookType.DailyLedger Then
+                        If Me.Type = AccTypes.BookType.Journal Then
                             ' In combined mode the journal replaces the sort entirely and orders
                             ' by voucher number and then total code.
                             LedgerData.DefaultView.Sort = "[Number], [TotalCode], [ShowOrder], [ItemID]"
@@ -454,22 +454,22 @@ Partial Public Class LedgerPanel
                 Me.acAccount.SetSelected(0, 0, 0, 0)
                 Me.acAccountTo.SetSelected(0, 0, 0, 0)
                 Select Case Me._Type
-                    Case AccTypes.BookType.GrandLedger
+                    Case AccTypes.BookType.Total
                         Me.acAccount.SelectionLevel = 1
                         Me.acAccountTo.SelectionLevel = 1
-                    Case AccTypes.BookType.GuardianLedger
+                    Case AccTypes.BookType.Control
                         Me.acAccount.SelectionLevel = 2
                         Me.acAccountTo.SelectionLevel = 2
-                    Case AccTypes.BookType.DetailedLedger
+                    Case AccTypes.BookType.Detail1
                         Me.acAccount.SelectionLevel = 3
                         Me.acAccountTo.SelectionLevel = 3
-                    Case AccTypes.BookType.DetailedSubLedger
+                    Case AccTypes.BookType.Detail2
                         Me.acAccount.SelectionLevel = 4
                         Me.acAccountTo.SelectionLevel = 4
                 End Select
             End If
-            Me.acAccount.Enabled = (Me._Type <> AccTypes.BookType.DailyLedger)
-            Me.acAccountTo.Enabled = (Me._Type <> AccTypes.BookType.DailyLedger)
+            Me.acAccount.Enabled = (Me._Type <> AccTypes.BookType.Journal)
+            Me.acAccountTo.Enabled = (Me._Type <> AccTypes.BookType.Journal)
         Else 'UnCombind - Combined
             Select Case Me.acAccount.SelectionLevel
                 Case Is < 10
@@ -479,23 +479,23 @@ Partial Public Class LedgerPanel
                     End If
                     ' Combined and uncombined levels are the normal level plus 10.
                     Select Case Me._Type
-                        Case AccTypes.BookType.GrandLedger
+                        Case AccTypes.BookType.Total
                             Me.acAccount.SelectionLevel = 11
                             Me.acAccountTo.SelectionLevel = 11
-                        Case AccTypes.BookType.GuardianLedger
+                        Case AccTypes.BookType.Control
                             Me.acAccount.SelectionLevel = 12
                             Me.acAccountTo.SelectionLevel = 12
-                        Case AccTypes.BookType.DetailedLedger
+                        Case AccTypes.BookType.Detail1
                             Me.acAccount.SelectionLevel = 13
                             Me.acAccountTo.SelectionLevel = 13
-                        Case AccTypes.BookType.DetailedSubLedger
+                        Case AccTypes.BookType.Detail2
                             Me.acAccount.SelectionLevel = 14
                             Me.acAccountTo.SelectionLevel = 14
                     End Select
                     ' The single-account pickers stay enabled only while at most one account is
                     ' listed in AccForm. They are never enabled for the journal.
-                    Me.acAccount.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.DailyLedger
-                    Me.acAccountTo.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.DailyLedger
+                    Me.acAccount.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.Journal
+                    Me.acAccountTo.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.Journal
             End Select
         End If
     End Sub
@@ -523,7 +523,7 @@ Partial Public Class LedgerPanel
         Me.AccForm.Show(acAccount, "انتخاب حساب")
         ' The picker state is rechecked after the multi-account dialog, since the number of listed
         ' accounts may have changed.
-        Me.acAccount.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.DailyLedger
+        Me.acAccount.Enabled = (AccForm.Count <= 1) AndAlso Me._Type <> AccTypes.BookType.Journal
     End Sub
 
     Private Sub acAccountTo_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles acAccountTo.Validated
@@ -532,15 +532,15 @@ Partial Public Class LedgerPanel
         Me.btnMoreAccount.Enabled = Me.acAccountTo.SelectedRow Is Nothing
         Me.AccForm.Clear()
         Select Case Me._Type
-            Case AccTypes.BookType.GrandLedger
+            Case AccTypes.BookType.Total
                 Me.btnShow.Enabled = Me.acAccountTo.SelectedRow Is Nothing AndAlso (PublicValues.CurUser.Access.Reports And dsUsers.AccessReports.GrandLedger) > 0
-            Case AccTypes.BookType.GuardianLedger
+            Case AccTypes.BookType.Control
                 Me.btnShow.Enabled = Me.acAccountTo.SelectedRow Is Nothing AndAlso (PublicValues.CurUser.Access.Reports And dsUsers.AccessReports.GuardianLedger) > 0
-            Case AccTypes.BookType.DetailedLedger
+            Case AccTypes.BookType.Detail1
                 Me.btnShow.Enabled = Me.acAccountTo.SelectedRow Is Nothing AndAlso (PublicValues.CurUser.Access.Reports And dsUsers.AccessReports.DetailedLedger) > 0
-            Case AccTypes.BookType.DetailedSubLedger
+            Case AccTypes.BookType.Detail2
                 Me.btnShow.Enabled = Me.acAccountTo.SelectedRow Is Nothing AndAlso (PublicValues.CurUser.Access.Reports And dsUsers.AccessReports.DetailedSubLedger) > 0
-            Case AccTypes.BookType.DailyLedger
+            Case AccTypes.BookType.Journal
                 Me.btnShow.Enabled = Me.acAccountTo.SelectedRow Is Nothing AndAlso (PublicValues.CurUser.Access.Reports And dsUsers.AccessReports.DailyLedger) > 0
         End Select
 

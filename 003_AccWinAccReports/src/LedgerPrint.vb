@@ -40,7 +40,7 @@ Public Class LedgerPrint
         End If
 
         Dim CrysRpt As ReportClass
-        If _Options.Paper = AccTools.PrinterOptions.PaperType.PortraitA4 Then
+        If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
             If GroupByCode Then
                 If ShowEndDate Then
                     CrysRpt = New rptBooks4ColPortraitGroup
@@ -68,7 +68,7 @@ Public Class LedgerPrint
             Else
                 CrysRpt = New rptBooks3ColLandscape
             End If
-            If _Options.Paper = AccTools.PrinterOptions.PaperType.LandscapeA4 Then
+            If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Landscape Then
                 CrysRpt.PrintOptions.PaperSize = PaperSize.PaperA4
                 CrysRpt.PrintOptions.PaperOrientation = PaperOrientation.Landscape
             Else
@@ -189,7 +189,7 @@ Public Class LedgerPrint
         CrysRpt.SetParameterValue("Description", Description)
         CrysRpt.SetParameterValue("IsShamsi", AppConfig.Company.TarikhShamsi)
         ' 0 decimals when amounts show in the sub-unit, otherwise 2.
-        CrysRpt.SetParameterValue("RialDecimal", IIf(AppConfig.Company.RialDecimal = CompanyInfo.DecimalShowType.SubUnit, 0, 2))
+        CrysRpt.SetParameterValue("RialDecimal", IIf(AppConfig.Company.RialDecimal = CompanyInfo.DecimalShowType.NoDecimal, 0, 2))
 
         If AppConfig.Global.BookDateSeparatorType = GlobalValue.DateSeparatorType.SingleLine OrElse AppConfig.Global.BookDocSeparatorType = GlobalValue.DateSeparatorType.SingleLine Then
             ' Sums are turned off whenever either separator is single-line. This writes back to

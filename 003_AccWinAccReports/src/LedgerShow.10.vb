@@ -479,7 +479,7 @@ Partial Public Class LedgerShow
                 LastFirstDebitSum += row.DebitPrev
                 LastFirstCreditSum += row.CreditPrev
 
-                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.TotalBook AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
+                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Total AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
                     If rowP IsNot Nothing Then
                         If dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum] DESC") = False Then
                             ' With an ascending FactorNum sort, both rows turn red when the
@@ -523,12 +523,12 @@ Partial Public Class LedgerShow
             End If
             ' Math.Round on Decimal rounds half to even, so 2.5 becomes 2 and 3.5 becomes 4.
             ' Settings other than Int and C2 leave the sums unrounded.
-            If SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.Int Then
+            If SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.NoDecimal Then
                 LastDebitSum = Math.Round(LastDebitSum, 0)
                 LastCreditSum = Math.Round(LastCreditSum, 0)
                 LastFirstDebitSum = Math.Round(LastFirstDebitSum, 0)
                 LastFirstCreditSum = Math.Round(LastFirstCreditSum, 0)
-            ElseIf SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.C2 Then
+            ElseIf SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.TwoDecimal Then
                 LastDebitSum = Math.Round(LastDebitSum, 2)
                 LastCreditSum = Math.Round(LastCreditSum, 2)
                 LastFirstDebitSum = Math.Round(LastFirstDebitSum, 2)

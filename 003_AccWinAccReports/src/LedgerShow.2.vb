@@ -47,18 +47,18 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
             ' News system access.
             cbShowSellfactor.Visible = _LedgerForm IsNot Nothing OrElse Not SharedData.HasSystemAccess(SharedData.SystemAccessType.News)
             btnShowSellfactor.Visible = _LedgerForm IsNot Nothing OrElse Not SharedData.HasSystemAccess(SharedData.SystemAccessType.News)
-            btnGoods.Enabled = Not _LedgerForm Is Nothing AndAlso _LedgerForm.Type <> AccTypes.BookType.Inventory
+            btnGoods.Enabled = Not _LedgerForm Is Nothing AndAlso _LedgerForm.Type <> AccTypes.BookType.Journal
             If _LedgerForm IsNot Nothing Then
                 Select Case _LedgerForm.Type
-                    Case AccTypes.BookType.Bills
+                    Case AccTypes.BookType.Total
                         ' Each book type checks its own bit of the Reports mask. Book types not
                         ' listed leave btnPrint's enabled state as it was.
                         btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2L) > 0
-                    Case AccTypes.BookType.CashBank
+                    Case AccTypes.BookType.Control
                         btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8L) > 0
-                    Case AccTypes.BookType.Cost
+                    Case AccTypes.BookType.Detail1
                         btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 32L) > 0
-                    Case AccTypes.BookType.Income
+                    Case AccTypes.BookType.Detail2
                         btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 128L) > 0
                 End Select
             ElseIf _SearchForm IsNot Nothing Then
@@ -161,7 +161,7 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
                 ' Gap marking is used only for inventory ledgers with factor numbers shown whose
                 ' primary sort key is FactorNum. Every other view marks zero-balance points
                 ' instead.
-                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Inventory AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then  'اگر مرتب سازی بر اساس شماره فاکتور فروش باشد سطر قرمز خواهد شد
+                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Journal AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then  'اگر مرتب سازی بر اساس شماره فاکتور فروش باشد سطر قرمز خواهد شد
                     If PrevDR IsNot Nothing Then
                         If Not dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum] DESC") Then  'اگر مرتب سازی صعودی است
                             ' Ascending: 101 followed by 103 marks both rows. 101 then 101, or 101
@@ -210,7 +210,7 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
             With DirectCast(dsMain.AccDocumentGoods.DefaultView(I).Row, AccWinData.dsReports.AccDocumentGoodsRow)
                 Deb += .Debit
                 Cre += .Credit
-                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Inventory AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
+                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Journal AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
                     If PrevDR IsNot Nothing Then
                         If Not dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum] DESC") Then
                             If Not PrevDR.IsFactorNumNull AndAlso PrevDR.FactorNum <> 0 AndAlso PrevDR.FactorNum <> .FactorNum - 1 AndAlso PrevDR.FactorNum <> .FactorNum Then

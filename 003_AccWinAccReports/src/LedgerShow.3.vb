@@ -31,7 +31,7 @@ Partial Public Class LedgerShow
                     dsoAcc.AccList.DefaultView.Sort = "Code"
                     dsoAcc.AccList.DefaultView.RowFilter = " Code >= '" & .acAccount.SelectedRow("Code") & "' AND Code <= '" & .acAccountTo.SelectedRow("Code") & "'"
                     Select Case .Type
-                        Case AccTypes.BookType.Book
+                        Case AccTypes.BookType.Total
                             dsoAcc.AccList.DefaultView.RowFilter &= " AND ControlID=0 "
                         Case AccTypes.BookType.Control
                             dsoAcc.AccList.DefaultView.RowFilter &= " AND ControlID>0 AND DetailID1=0"
@@ -68,7 +68,7 @@ Partial Public Class LedgerShow
                 End If
             End If
             Select Case .Type
-                Case AccTypes.BookType.Book
+                Case AccTypes.BookType.Total
                     If .rbTypeNormal.Checked Then
                         ' With more than one selector on the form, the filter is built from every
                         ' selected account and UseRow is not used.
@@ -211,7 +211,7 @@ Partial Public Class LedgerShow
                         End If
                     End If
                 ' Document books add no account condition.
-                Case AccTypes.BookType.Document
+                Case AccTypes.BookType.Journal
                     Filter1 &= " AND ID>0 "
             End Select
             ' A level of 0 is treated as unset in the first subquery. The second subquery matches

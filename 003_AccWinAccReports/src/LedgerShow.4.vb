@@ -130,7 +130,7 @@ Partial Public Class LedgerShow
 
                         If f.rbBrief.Checked Then
                             Dim strDesc As String
-                            If _LedgerForm.Type <> AccTools.AccTypes.BookType.JournalBook Then
+                            If _LedgerForm.Type <> AccTools.AccTypes.BookType.Journal Then
                                 strDesc = "به شرح مندرج در دفتر روزنامه"
                             Else
                                 strDesc = "به شــرح سنـد"
@@ -154,7 +154,7 @@ Partial Public Class LedgerShow
                                     rowGoods.TotalCode = acTotal.Code
                                     rowGoods.AccTitle = acTotal.Title.Trim
                                 End If
-                                If f.Type = AccTools.AccTypes.BookType.JournalBook Then
+                                If f.Type = AccTools.AccTypes.BookType.Journal Then
                                     If AccTools.SharedData.AppConfig.Global.ShowConstDescInJournal Then
                                         sAccString &= " - " & strDesc
                                     End If
@@ -179,7 +179,7 @@ Partial Public Class LedgerShow
                                 If rowGoods.Debit > 0 Then lblDebitItem.Value += 1
                                 rowGoods.Description = sAccString
                             Loop
-                        ElseIf _LedgerForm.Type = AccTools.AccTypes.BookType.JournalBook Then
+                        ElseIf _LedgerForm.Type = AccTools.AccTypes.BookType.Journal Then
                             For Each rowGoods In dsMain.AccDocumentGoods
                                 Dim row = AccTools.SharedData.FindAccListRow(rowGoods.TotalID, rowGoods.ControlID, rowGoods.DetailID1, rowGoods.DetailID2, True, False)
                                 If AccTools.SharedData.AppConfig.Global.ShowDocDescInJournal Then
@@ -261,7 +261,7 @@ Partial Public Class LedgerShow
                         Next
                     End If
 
-                    If f.Type <> AccTools.AccTypes.BookType.JournalBook Then
+                    If f.Type <> AccTools.AccTypes.BookType.Journal Then
                         If f.AccForm.Count > 1 Then
                             lblAccount.Text = ""
                             lblCode.Text = ""
@@ -291,16 +291,16 @@ Partial Public Class LedgerShow
                         Label3.Visible = True
                         Label7.Visible = True
                         Select Case f.Type
-                            Case AccTools.AccTypes.BookType.GeneralBook
+                            Case AccTools.AccTypes.BookType.Total
                                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2) > 0
                                 lblTitle.Text = "دفتــــــــر كـــــــــل"
-                            Case AccTools.AccTypes.BookType.OptionalSubBook
+                            Case AccTools.AccTypes.BookType.Control
                                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8) > 0
                                 lblTitle.Text = "دفتــــــــر مـعـیـــــن"
-                            Case AccTools.AccTypes.BookType.SubBook1
+                            Case AccTools.AccTypes.BookType.Detail1
                                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 32) > 0
                                 lblTitle.Text = "دفتــــــــر تفصیــــلی"
-                            Case AccTools.AccTypes.BookType.SubBook2
+                            Case AccTools.AccTypes.BookType.Detail2
                                 btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 128) > 0
                                 lblTitle.Text = "دفتــر تفصیلی در تفصیلی"
                         End Select
@@ -402,7 +402,7 @@ Partial Public Class LedgerShow
                         ' Uncombined mode puts the account codes ahead of whatever date or number
                         ' sort was chosen above.
                         dsMain.AccDocumentGoods.DefaultView.Sort = "[TotalCode], [ControlCode], [DetailCode1], [DetailCode2], " & dsMain.AccDocumentGoods.DefaultView.Sort
-                    ElseIf _LedgerForm.Type = AccTools.AccTypes.BookType.JournalBook Then
+                    ElseIf _LedgerForm.Type = AccTools.AccTypes.BookType.Journal Then
                         ' For the journal, this sort replaces the one chosen above.
                         If _ShowFactorNum Then
                             dsMain.AccDocumentGoods.DefaultView.Sort = "[FactorNum], [DocDate], [Number], [IsDebit] DESC, [TotalCode], [ShowOrder], [ItemID]"

@@ -323,16 +323,16 @@ Partial Public Class LedgerShow
                         Label7.Visible = True
 
                         Select Case .Type
-                            Case AccTools.AccTypes.BookType.Ledger
+                            Case AccTools.AccTypes.BookType.Total
                                 btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 2L) > 0
                                 lblTitle.Text = "دفتــــــــر كـــــــــل"
-                            Case AccTools.AccTypes.BookType.Managment
+                            Case AccTools.AccTypes.BookType.Control
                                 btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 8L) > 0
                                 lblTitle.Text = "دفتــــــــر مـعـیـــــن"
-                            Case AccTools.AccTypes.BookType.Detailed
+                            Case AccTools.AccTypes.BookType.Detail1
                                 btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 32L) > 0
                                 lblTitle.Text = "دفتــــــــر تفصیــــلی"
-                            Case AccTools.AccTypes.BookType.DetailedDetailed
+                            Case AccTools.AccTypes.BookType.Detail2
                                 btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 128L) > 0
                                 lblTitle.Text = "دفتــر تفصیلی در تفصیلی"
                         End Select
@@ -986,9 +986,9 @@ Partial Public Class LedgerShow
                     ' labels keep the unrounded values and may differ from the sum of the
                     ' shown rows. Truncate turns 1250.75 into 1250. Math.Round uses banker's
                     ' rounding here, so 1250.5 becomes 1250 and 1251.5 becomes 1252.
-                    If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.InDatabase Then
+                    If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
                         For Each Row As dsReports.AccDocumentGoodsRow In dsMain.AccDocumentGoods
-                            If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Cutting Then
+                            If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                                 Row.Debit = Math.Truncate(Row.Debit)
                                 Row.Credit = Math.Truncate(Row.Credit)
                             Else
@@ -1108,9 +1108,9 @@ Partial Public Class LedgerShow
                     dsMain.AccDocumentGoods.DefaultView.Sort = "[DocDate], [Number], [ShowOrder], [ItemID]"
                 End If
 
-                If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.InDatabase Then
+                If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
                     For Each Row As dsReports.AccDocumentGoodsRow In dsMain.AccDocumentGoods
-                        If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Cutting Then
+                        If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                             Row.Debit = Math.Truncate(Row.Debit)
                             Row.Credit = Math.Truncate(Row.Credit)
                         Else
@@ -1193,9 +1193,9 @@ Partial Public Class LedgerShow
                     dsMain.AccDocumentGoods.DefaultView.Sort = "[DocDate], [Number], [ShowOrder], [ItemID]"
                 End If
 
-                If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.InDatabase Then
+                If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
                     For Each Row As dsReports.AccDocumentGoodsRow In dsMain.AccDocumentGoods
-                        If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Cutting Then
+                        If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                             Row.Debit = Math.Truncate(Row.Debit)
                             Row.Credit = Math.Truncate(Row.Credit)
                         Else
@@ -1238,9 +1238,9 @@ Partial Public Class LedgerShow
                 Next
             Next
             dsMain.AccDocumentGoods.DefaultView.RowFilter = "Selected"
-            If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.InDatabase Then
+            If SharedData.AppConfig.Company.RialDecimalLedger <> AccConfigurationValues.CompanyInfo.DecimalCutType.NoChange Then
                 For Each Row As dsReports.AccDocumentGoodsRow In dsMain.AccDocumentGoods
-                    If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Cutting Then
+                    If SharedData.AppConfig.Company.RialDecimalLedger = AccConfigurationValues.CompanyInfo.DecimalCutType.Truncate Then
                         Row.Debit = Math.Truncate(Row.Debit)
                         Row.Credit = Math.Truncate(Row.Credit)
                     Else

@@ -202,9 +202,9 @@ Partial Public Class LedgerShow
                                         TotalID(i) = CLng(acControl.SelectedRow("ID"))
                                     Case AccTypes.BookType.Control
                                         ControlID(i) = CLng(acControl.SelectedRow("ID"))
-                                    Case AccTypes.BookType.Detailed
+                                    Case AccTypes.BookType.Detail1
                                         DetailID1(i) = CLng(acControl.SelectedRow("ID"))
-                                    Case AccTypes.BookType.DetailedinDetailed
+                                    Case AccTypes.BookType.Detail2
                                         DetailID2(i) = CLng(acControl.SelectedRow("ID"))
                                 End Select
 
@@ -224,9 +224,9 @@ Partial Public Class LedgerShow
                             TotalID(0) = CLng(_LedgerForm.acAccount.SelectedRow("ID"))
                         Case AccTypes.BookType.Control
                             ControlID(0) = CLng(_LedgerForm.acAccount.SelectedRow("ID"))
-                        Case AccTypes.BookType.Detailed
+                        Case AccTypes.BookType.Detail1
                             DetailID1(0) = CLng(_LedgerForm.acAccount.SelectedRow("ID"))
-                        Case AccTypes.BookType.DetailedinDetailed
+                        Case AccTypes.BookType.Detail2
                             DetailID2(0) = CLng(_LedgerForm.acAccount.SelectedRow("ID"))
                     End Select
                 End If
@@ -254,9 +254,9 @@ Partial Public Class LedgerShow
             ' Values other than 1, 2 or 3 keep the dialog's default paper.
             Select Case AccToolsSettings.ReportPaperOrient
                 Case 1
-                    .Paper = PrinterOptions.PaperType.A4
+                    .Paper = PrinterOptions.PaperType.A4Portrait
                 Case 2
-                    .Paper = PrinterOptions.PaperType.A5
+                    .Paper = PrinterOptions.PaperType.A5Portrait
                 Case 3
                     .Paper = PrinterOptions.PaperType.A6
             End Select
@@ -271,7 +271,7 @@ Partial Public Class LedgerShow
             Dim DailyRowsFixed As Boolean = False
             ' The daily book uses its own fixed-rows setting; all other book types share
             ' LedgerRowsFixed.
-            If _LedgerForm IsNot Nothing AndAlso _LedgerForm.Type = AccTypes.BookType.Daily Then
+            If _LedgerForm IsNot Nothing AndAlso _LedgerForm.Type = AccTypes.BookType.Journal Then
                 DailyRowsFixed = SharedData.AppConfig.Global.LedgerDailyRowsFixed
             Else
                 DailyRowsFixed = SharedData.AppConfig.Global.LedgerRowsFixed
@@ -281,7 +281,7 @@ Partial Public Class LedgerShow
             If DailyRowsFixed Then
                 .MultiLine = False
                 If SharedData.AppConfig.Global.LedgerDailyRows < 20 Then
-                    .Paper = PrinterOptions.PaperType.A5
+                    .Paper = PrinterOptions.PaperType.A5Portrait
                 End If
             End If
             ' When row numbers per page are on, alternate row shading is switched off, and the
@@ -351,7 +351,7 @@ Partial Public Class LedgerShow
                                         StrAccCode &= .acAccount.SelectedRow("Code")
                                     End If
                                 End If
-                            Case AccTypes.BookType.Detailed
+                            Case AccTypes.BookType.Detail1
                                 StrTitle = "دفتــــــــر تفصیــــلی"
                                 If .AccForm.Count > 1 Then
                                     StrAccTitle = ""
@@ -374,7 +374,7 @@ Partial Public Class LedgerShow
                                         StrAccCode &= .acAccount.SelectedRow("Code")
                                     End If
                                 End If
-                            Case AccTypes.BookType.DetailedinDetailed
+                            Case AccTypes.BookType.Detail2
                                 StrTitle = "دفتــر تفصیلی در تفصیلی"
                                 If .AccForm.Count > 1 Then
                                     StrAccTitle = ""
@@ -397,7 +397,7 @@ Partial Public Class LedgerShow
                                         StrAccCode &= .acAccount.SelectedRow("Code")
                                     End If
                                 End If
-                            Case AccTypes.BookType.Daily
+                            Case AccTypes.BookType.Journal
                                 StrTitle = "دفتــــــــر روزنــامه"
                         End Select
 

@@ -201,7 +201,7 @@ Public Class LedgerUsanceBillPrint
         rpt.SetParameterValue("IsShamsi", SharedData.AppConfig.Company.TarikhShamsi)
 
         ' ----------------------------------- Rial Decimal
-        rpt.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.zero, 0, 2))
+        rpt.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccTools.AccConfigurationValues.CompanyInfo.DecimalShowType.NoDecimal, 0, 2))
 
         ' ----------------------------------- Not Show Sum
         rpt.SetParameterValue("NotPrintSum", SharedData.AppConfig.Global.BookNotPrintSum)

@@ -304,8 +304,8 @@ Public Class PayaInOut
                 End If
             Else
                 SqlWhere = "Status=" & Status
-                If Status = AccTypes.ChequeStatus.TaeedNashode Then
-                    SqlWhere = "(" & SqlWhere & " OR Status=" & AccTypes.ChequeStatus.VosolShode & ")"
+                If Status = AccTypes.ChequeStatus.UnCashed Then
+                    SqlWhere = "(" & SqlWhere & " OR Status=" & AccTypes.ChequeStatus.Cashed & ")"
                 End If
                 If Filter.Trim = "" Then
                     Com.CommandText = "SELECT * FROM ViwPayainoutList WITH(NOLOCK) WHERE " & SqlWhere

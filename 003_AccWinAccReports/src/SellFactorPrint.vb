@@ -49,10 +49,10 @@ Public Class SellFactorPrint
             End If
         End If
 
-        If Options.Paper = PrinterOptions.PaperType.A4V Then
+        If Options.Paper = PrinterOptions.PaperType.A4Portrait Then
             MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-        ElseIf Options.Paper = PrinterOptions.PaperType.A5H Then
+        ElseIf Options.Paper = PrinterOptions.PaperType.A5Landscape Then
             MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA3
             MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
         Else

@@ -20,7 +20,7 @@ Public Class WareCountListPrint
         Dim rc As ReportClass
         ' Type picks the full or simple layout only for A4 portrait. Every other paper uses the
         ' landscape layout, and A3 is set to portrait.
-        If Options.Paper = PrinterOptions.PaperType.A4 Then
+        If Options.Paper = PrinterOptions.PaperType.A4Portrait Then
             If Type = 0 Then
                 rc = New AccWin.AccReports.rptWareCountA4Portrait
             Else
@@ -30,7 +30,7 @@ Public Class WareCountListPrint
             rc.PrintOptions.PaperOrientation = PaperOrientation.Portrait
         Else
             rc = New AccWin.AccReports.rptWareCountA4Landscape
-            If Options.Paper = PrinterOptions.PaperType.A4_Landscape Then
+            If Options.Paper = PrinterOptions.PaperType.A4Landscape Then
                 rc.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 rc.PrintOptions.PaperOrientation = PaperOrientation.Landscape
             Else

@@ -87,7 +87,7 @@ Partial Class WareCountPanel
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.All
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing

@@ -15,8 +15,8 @@ Public Class WareCountPanel
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim opt As New PrinterOptions()
-        opt.SetEnablePaper(PrinterOptions.PaperType.A4, True)
-        opt.SetEnablePaper(PrinterOptions.PaperType.A5, True)
+        opt.SetEnablePaper(PrinterOptions.PaperType.A4Portrait, True)
+        opt.SetEnablePaper(PrinterOptions.PaperType.A5Portrait, True)
         opt.cbUseAlternate.Enabled = True
         opt.cbMultiLine.Enabled = True
         opt.rbA4Portrait.IsChecked = True

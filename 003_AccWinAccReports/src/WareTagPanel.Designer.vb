@@ -97,7 +97,7 @@ Partial Class WareTagPanel
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Total
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
         Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.AccountInvoiceBuySell
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing

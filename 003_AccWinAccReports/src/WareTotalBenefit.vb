@@ -515,11 +515,11 @@ Public Class WareTotalBenefit
                             ' The ledger type follows the deepest nonzero level of the selected
                             ' account.
                             If .DetailID2 > 0 Then
-                                frmLedgerPanel.Type = BookType.TafsiliTafsili
+                                frmLedgerPanel.Type = BookType.Detail2
                             ElseIf .DetailID1 > 0 Then
-                                frmLedgerPanel.Type = BookType.TafsiliControl
+                                frmLedgerPanel.Type = BookType.Detail1
                             ElseIf .ControlID > 0 Then
-                                frmLedgerPanel.Type = BookType.ControlTotal
+                                frmLedgerPanel.Type = BookType.Control
                             ElseIf .TotalID > 0 Then
                                 frmLedgerPanel.Type = BookType.Total
                             End If

@@ -49,7 +49,7 @@ Partial Public Class Warehouse
                     ' Otherwise FixedOutAccount is used, then the person.
                     If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
                         Dim asll As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
-                        asll = Common.GetCorespondAcc(Common.AccountType.Sale, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        asll = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
                         If asll Is Nothing Then
                             arcr.TotalID = tr.OrderTotalID
                             arcr.ControlID = tr.OrderControlID
@@ -143,7 +143,7 @@ Partial Public Class Warehouse
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala Then
                     If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
                         aro1 = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
-                        aro1 = Common.GetCorespondAcc(Common.AccountType.Sale, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        aro1 = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
                         If aro1 Is Nothing Then
                             arcr.TotalID = tr.OrderTotalID
                             arcr.ControlID = tr.OrderControlID

@@ -74,7 +74,7 @@ Partial Public Class Warehouse
             ' found above; if neither lookup finds a row, the order's own account fields are
             ' used.
             If SharedData.AppConfig.Warehouse.UseTotalBuyForDoc Then _
-                Row1 = Common.GetCorespondAcc(Common.AccountType.BuyTotal, WareDetRow.OrderTotalID, WareDetRow.OrderControlID, WareDetRow.OrderDetailID1, WareDetRow.OrderDetailID2)
+                Row1 = Common.GetCorespondAcc(Common.AccountType.Buy, WareDetRow.OrderTotalID, WareDetRow.OrderControlID, WareDetRow.OrderDetailID1, WareDetRow.OrderDetailID2)
             If Row1 Is Nothing Then
                 DocItemRow.TotalID = WareDetRow.OrderTotalID
                 DocItemRow.ControlID = WareDetRow.OrderControlID

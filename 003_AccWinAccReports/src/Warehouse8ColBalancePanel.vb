@@ -113,7 +113,7 @@ Public Class Warehouse8ColBalancePanel
     Public Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim po As New PrinterOptions
         po.SetEnablePaper(PrinterOptions.PaperType.A4Portrait, True)
-        po.SetEnablePaper(PrinterOptions.PaperType.A5, False)
+        po.SetEnablePaper(PrinterOptions.PaperType.A5Portrait, False)
         po.SetEnablePaper(PrinterOptions.PaperType.A4Landscape, True)
         po.rbA4Landscape.IsChecked = True
         po.cbUseAlternate.Enabled = True

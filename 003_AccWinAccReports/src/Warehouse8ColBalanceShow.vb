@@ -690,8 +690,8 @@ Public Class Warehouse8ColBalanceShow
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If grdMain.IsAnySelected Then
             Dim PrintDialog1 As New PrinterOptions
-            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4_LANDSCAPE, True)
-            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4_PORTRAIT, False)
+            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4Landscape, True)
+            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4Portrait, False)
             PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.Letter_LANDSCAPE, True)
             PrintDialog1.rbA4Landscape.IsChecked = True
             PrintDialog1.cbUseAlternate.Enabled = True

@@ -569,13 +569,13 @@
         'acAccount
         '
         Me.acAccount.AccTotal = Nothing
-        Me.acAccount.AccType = AccWin.AccTools.AccTypes.CodeTypes.Warehouse
+        Me.acAccount.AccType = AccWin.AccTools.AccTypes.CodeTypes.InventoryCode
         Me.acAccount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acAccount.AutohideButtons = False
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Account
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
         Me.acAccount.CommType = CType(0, AccWin.AccTools.AccTypes.CommitteeType1)
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing

@@ -28,7 +28,7 @@ Public Class WarehouseInOutPrint
         Dim Rpt As ReportClass
         ' Only A4 portrait is supported. Any other paper shows a notice and returns before the
         ' report gets data or the form is shown.
-        If _Options.Paper = AccTools.PrinterOptions.PaperType.A4 Then
+        If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
                 Rpt = New rptWarehouseInOutA4Portrait
                 Rpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
         Else

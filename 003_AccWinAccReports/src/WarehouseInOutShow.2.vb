@@ -316,7 +316,7 @@ Partial Public Class WarehouseInOutShow
             .rbA4Portrait.IsChecked = True
             .gbPrintRegion.Enabled = True
             .SetEnablePaper(PrinterOptions.PaperType.A4Landscape, False)
-            .SetEnablePaper(PrinterOptions.PaperType.A5, False)
+            .SetEnablePaper(PrinterOptions.PaperType.A5Portrait, False)
             .cbUseAlternate.Enabled = True
             .cbMultiLine.Enabled = True
             .gbSortOn.Enabled = True

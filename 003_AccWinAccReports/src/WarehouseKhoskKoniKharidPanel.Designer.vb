@@ -381,7 +381,7 @@ Partial Class WarehouseKhoskKoniKharidPanel
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.ControlCode
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
         Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.[Public]
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing
@@ -448,7 +448,7 @@ Partial Class WarehouseKhoskKoniKharidPanel
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acPerson.BackColor = System.Drawing.SystemColors.Control
         Me.acPerson.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.ControlCode
+        Me.acPerson.CodeType = AccWin.AccTools.AccTypes.CodeTypes.AccCode
         Me.acPerson.CommType = AccWin.AccTools.AccTypes.CommitteeType1.[Public]
         Me.acPerson.ControlIDs = Nothing
         Me.acPerson.Detail1IDs = Nothing

@@ -96,8 +96,8 @@ Public Class WarehouseKhoskKoniKharidPanel
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim po As New PrinterOptions
-        po.SetEnablePaper(PrinterOptions.PaperType.A4Paper, True)
-        po.SetEnablePaper(PrinterOptions.PaperType.A4Land, True)
+        po.SetEnablePaper(PrinterOptions.PaperType.A4Portrait, True)
+        po.SetEnablePaper(PrinterOptions.PaperType.A4Landscape, True)
         po.cbUseAlternate.Enabled = True
         po.cbMultiLine.Enabled = True
 

@@ -22,7 +22,7 @@ Public Class WarehouseKhoskKoniKharidPrint
         _Options = Options
 
         Dim rptDoc As CrystalDecisions.CrystalReports.Engine.ReportClass = New rptWarehouseA4KhoskKoniKharid
-        If _Options.Paper = AccTools.PrinterOptions.PaperType.A4 Then
+        If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
             rptDoc.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             rptDoc.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
         Else

@@ -98,8 +98,8 @@ Public Class WarehouseKhoskKoniPanel
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         Dim frm As New AccWin.AccTools.PrinterOptions
-        frm.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4, True)
-        frm.SetEnablePaper(AccTools.PrinterOptions.PaperType.A5, True)
+        frm.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Portrait, True)
+        frm.SetEnablePaper(AccTools.PrinterOptions.PaperType.A5Portrait, True)
         frm.cbUseAlternate.Enabled = True
         frm.cbMultiLine.Enabled = True
 

@@ -45,7 +45,7 @@ Public Class WarehouseKhoskKoniPrint
         ' below differ.
         Dim rptDocument As CrystalDecisions.CrystalReports.Engine.ReportClass = New rptWarehouseA4KhoskKoni
 
-        If _Options.Paper = PrinterOptions.PaperType.A4 Then
+        If _Options.Paper = PrinterOptions.PaperType.A4Portrait Then
             'Firstly I set the paper size to A4.
             rptDocument.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             'Then I set the orientation to Landscape

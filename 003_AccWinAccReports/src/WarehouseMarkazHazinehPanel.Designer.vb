@@ -341,8 +341,8 @@ Partial Class WarehouseMarkazHazinehPanel
         Me.acAccount.AutohideButtons = False
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.Defualt
-        Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.Defualt
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
+        Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.None
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing
         Me.acAccount.Detail2IDs = Nothing
@@ -357,7 +357,7 @@ Partial Class WarehouseMarkazHazinehPanel
         Me.acAccount.SelectedRow = Nothing
         Me.acAccount.SelectionLevel = 0
         Me.acAccount.SelectLeaf = False
-        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.Defualt
+        Me.acAccount.SellectType = AccWin.AccTools.AccTypes.AccSellectType.None
         Me.acAccount.ShowList = True
         Me.acAccount.ShowRemainder = False
         Me.acAccount.ShowSellectType = False

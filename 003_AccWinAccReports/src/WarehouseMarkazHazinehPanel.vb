@@ -125,8 +125,8 @@ Public Class WarehouseMarkazHazinehPanel
         Dim DlgPrintOptions As New AccTools.PrinterOptions()
 
         ' Both A4 layouts are disabled in the print options dialog.
-        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Horizontal, False)
-        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Vertical, False)
+        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Landscape, False)
+        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Portrait, False)
         DlgPrintOptions.cbUseAlternate.Enabled = True
         DlgPrintOptions.cbMultiLine.Enabled = True
 

@@ -36,7 +36,7 @@ Public Class WarehousePrint
                 CRD.PrintOptions.PaperOrientation = PaperOrientation.Portrait
             End If
         Else
-            If _Options.Paper = AccTools.PrinterOptions.PaperType.A4 Then
+            If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
                 ' CountOnly picks the layout without amounts, and only on A4 portrait paper.
                 If CountOnly Then
                     CRD = CType(New rptWarehouseA4PortraitNoRiall, ReportClass)

@@ -259,7 +259,7 @@ Partial Public Class WarehouseShow
             .gbPrintRegion.Enabled = True
 
             .SetEnablePaper(PrinterOptions.PaperType.A4Landscape, True)
-            .SetEnablePaper(PrinterOptions.PaperType.A4, False)
+            .SetEnablePaper(PrinterOptions.PaperType.A4Portrait, False)
             .SetEnablePaper(PrinterOptions.PaperType.A4Portrait, True)
 
             .cbUseAlternate.Enabled = True
