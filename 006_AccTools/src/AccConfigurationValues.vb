@@ -51,11 +51,10 @@ Public Class AccConfigurationValues
     ''' <summary>How the goods of an invoice are measured.</summary>
     Public Enum SellingTypes
         Unit = 0
-        Two = 1
-        kg = 2
-        Tol = 3
-        ZowjKol = 4
-        Meters = 5
+        ZowjKol = 1
+        Tol = 2
+        kg = 3
+        Meters = 4
     End Enum
 
     ''' <summary>Kind of a unit conversion row.</summary>
@@ -386,7 +385,7 @@ Public Class AccConfigurationValues
         Public HundredDiscont As Boolean
         Public UseCode As AccTypes.CodeTypes = AccTypes.CodeTypes.AccCode
         Public PrintCode As Boolean
-        Public PrintCodeType As AccTypes.CodeTypes = AccTypes.CodeTypes.AccCode
+        Public PrintCodeType As AccTypes.CodeTypes = AccTypes.CodeTypes.None
         Public PrintPayAsRial As Boolean = True
         Public PrintPayAsType As Boolean
         Public PrintPayLetterAsRial As Boolean = True

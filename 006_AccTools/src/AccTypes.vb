@@ -78,15 +78,18 @@ Public Class AccTypes
         Fraudulent = 4
         Substituted = 5
         Assigned = 6
+        Deposit = 7
+        Removed = 8
     End Enum
 
     ''' <summary>Which code an account picker or a goods list shows and takes.</summary>
     Public Enum CodeTypes
-        AccCode = 0
-        BarCode = 1
-        IranCode = 2
-        StandardCode = 3
-        InventoryCode = 4
+        None = 0
+        AccCode = 1
+        BarCode = 2
+        IranCode = 3
+        StandardCode = 4
+        InventoryCode = 5
     End Enum
 
     ''' <summary>Which committee (account group) an account picker is limited to.</summary>
@@ -114,6 +117,17 @@ Public Class AccTypes
         CostCenterProject = 22
         People = 23
     End Enum
+
+    ''' <summary>Kind of a goods account (AccList.Type): goods kept in the warehouse, or a service.</summary>
+    Public Enum DocumentReturn
+        Line = 4
+        Service = 5
+    End Enum
+
+    ''' <summary>The warehouse form kinds that bring goods in (AccWarehouse.InOrOut, also plus 1000), as an SQL list.</summary>
+    Public Const WareTypeInputs As String = "(0,2,4,6,7,9,13,120,1000,1002,1004,1006,1007,1009,1013,1120)"
+    ''' <summary>WareTypeInputs as text values, with the quotes doubled for use inside an SQL string.</summary>
+    Public Const WareStrTypeInputs As String = "(''0'',''2'',''4'',''6'',''7'',''9'',''13'',''120'',''1000'',''1002'',''1004'',''1006'',''1007'',''1009'',''1013'',''1120'')"
 
     ''' <summary>How many characters an account picker's code takes before it looks the code up.</summary>
     Public Enum TextLength

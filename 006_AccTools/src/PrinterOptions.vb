@@ -20,33 +20,33 @@ Public Class PrinterOptions
         A5Landscape = 5
     End Enum
 
-    Friend WithEvents gbPaperType As RadGroupBox
-    Friend WithEvents rbA4Portrait As RadRadioButton
-    Friend WithEvents rbA4Landscape As RadRadioButton
-    Friend WithEvents rbA3Portrait As RadRadioButton
-    Friend WithEvents rbA3Landscape As RadRadioButton
-    Friend WithEvents rbA5Portrait As RadRadioButton
-    Friend WithEvents rbA5Landscape As RadRadioButton
-    Friend WithEvents gbPrintRegion As RadGroupBox
-    Friend WithEvents rbPrintAll As RadRadioButton
-    Friend WithEvents rbPrintSelected As RadRadioButton
-    Friend WithEvents rbPrintUnselected As RadRadioButton
-    Friend WithEvents gbSortOn As RadGroupBox
-    Friend WithEvents rbSortAsDefault As RadRadioButton
-    Friend WithEvents rbSortAsGrid As RadRadioButton
-    Friend WithEvents gbPrinter As RadGroupBox
-    Friend WithEvents rbPrintOn As RadRadioButton
-    Friend WithEvents rbPrintPreview As RadRadioButton
-    Friend WithEvents cbPrinterList As ComboBox
-    Friend WithEvents rbPageAll As RadRadioButton
-    Friend WithEvents rbPageSelected As RadRadioButton
-    Friend WithEvents txtPageFrom As NumericUpDown
-    Friend WithEvents txtPageTo As NumericUpDown
-    Friend WithEvents cbUseAlternate As RadCheckBox
-    Friend WithEvents cbMultiLine As RadCheckBox
-    Friend WithEvents cbPrintDate As RadCheckBox
-    Friend WithEvents btnOk As RadButton
-    Friend WithEvents btnCancel As RadButton
+    Public WithEvents gbPaperType As RadGroupBox
+    Public WithEvents rbA4Portrait As RadRadioButton
+    Public WithEvents rbA4Landscape As RadRadioButton
+    Public WithEvents rbA3Portrait As RadRadioButton
+    Public WithEvents rbA3Landscape As RadRadioButton
+    Public WithEvents rbA5Portrait As RadRadioButton
+    Public WithEvents rbA5Landscape As RadRadioButton
+    Public WithEvents gbPrintRegion As RadGroupBox
+    Public WithEvents rbPrintAll As RadRadioButton
+    Public WithEvents rbPrintSelected As RadRadioButton
+    Public WithEvents rbPrintUnselected As RadRadioButton
+    Public WithEvents gbSortOn As RadGroupBox
+    Public WithEvents rbSortAsDefault As RadRadioButton
+    Public WithEvents rbSortAsGrid As RadRadioButton
+    Public WithEvents gbPrinter As RadGroupBox
+    Public WithEvents rbPrintOn As RadRadioButton
+    Public WithEvents rbPrintPreview As RadRadioButton
+    Public WithEvents cbPrinterList As ComboBox
+    Public WithEvents rbPageAll As RadRadioButton
+    Public WithEvents rbPageSelected As RadRadioButton
+    Public WithEvents txtPageFrom As NumericUpDown
+    Public WithEvents txtPageTo As NumericUpDown
+    Public WithEvents cbUseAlternate As RadCheckBox
+    Public WithEvents cbMultiLine As RadCheckBox
+    Public WithEvents cbPrintDate As RadCheckBox
+    Public WithEvents btnOk As RadButton
+    Public WithEvents btnCancel As RadButton
 
     Public Sub New()
         MyBase.New()

@@ -66,6 +66,27 @@ Public Module PublicValues
         Return List
     End Function
 
+    ''' <summary>
+    ''' How many levels of second details stand under a detail (AccDetailDetail of the chart of
+    ''' accounts, DetailID1 over DetailID2): 1 for a detail with none. A detail that comes back
+    ''' under itself gives 100 or more.
+    ''' </summary>
+    Public Function FindMaxDetailDepth(ByVal DetailID As Long) As Integer
+        Return DetailDepth(DetailID, 1)
+    End Function
+
+    Private Function DetailDepth(ByVal DetailID As Long, ByVal Level As Integer) As Integer
+        If Level >= 100 Then Return Level
+        Dim Deepest As Integer = Level
+        For Each r As DataRow In SharedData.dsoAccounts.AccDetailDetail.Rows
+            If r.RowState <> DataRowState.Deleted AndAlso CLng(r("DetailID1")) = DetailID Then
+                Deepest = Math.Max(Deepest, DetailDepth(CLng(r("DetailID2")), Level + 1))
+                If Deepest >= 100 Then Return Deepest
+            End If
+        Next
+        Return Deepest
+    End Function
+
     ''' <summary>The signed-in user.</summary>
     Public Class UserInfo
         Public ID As Integer
