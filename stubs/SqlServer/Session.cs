@@ -447,10 +447,27 @@ public sealed partial class Session : IDisposable
             if (map.TryGetValue(name, out var p)) return p;
             if (!frame.Vars.TryGetValue(name, out var v)) throw new SqlError(137, $"Must declare the scalar variable \"{name}\".", 15);
             ps.Add(Bind(v));
-            var pg = v.Pg.StartsWith("public.") ? "int4" : v.Pg;
+            var pg = v.Pg.StartsWith("public.") ? "int4::" + v.Pg : v.Pg;
             return map[name] = $"${ps.Count}::{pg}";
         });
         return (tr, ps);
+    }
+
+    static readonly ConcurrentDictionary<string, string[]> signatures = new();
+    public static void ForgetSignatures() => signatures.Clear();
+
+    /// <summary>The parameter types of a user function (in the current database, or the one named), to cast its arguments to.</summary>
+    public string[] Signature(string db, string name)
+    {
+        var schema = (db ?? Database).ToLowerInvariant();
+        var key = schema + "." + name.ToLowerInvariant();
+        if (signatures.TryGetValue(key, out var sig)) return sig;
+        using var cmd = new NpgsqlCommand(@"select array(select format_type(t, null) from unnest(p.proargtypes) t)
+            from pg_proc p join pg_namespace n on n.oid = p.pronamespace where n.nspname = $1 and p.proname = lower($2) limit 1", Pg);
+        cmd.Parameters.Add(P(schema)); cmd.Parameters.Add(P(name));
+        sig = cmd.ExecuteScalar() as string[];
+        if (sig != null) signatures[key] = sig;
+        return sig;
     }
 
     /// <summary>The value of @@name inside a query.</summary>

@@ -201,7 +201,10 @@ public sealed partial class Session
                     if (drop is DropProcedureStatement)
                         Exec("delete from public.tds_procs where schema = lower($1) and name = lower($2)", P(o.DatabaseIdentifier?.Value ?? Database), P(o.BaseIdentifier.Value));
                     else if (drop is DropFunctionStatement)
+                    {
                         Exec($"drop function if exists {name} cascade");
+                        ForgetSignatures();
+                    }
                     else if (drop is DropViewStatement)
                         Exec($"drop view {(drop.IsIfExists ? "if exists " : "")}{name} cascade");
                     else if (drop is DropTableStatement)
@@ -661,6 +664,7 @@ public sealed partial class Session
     // ---------- functions ----------
     void CreateFunction(FunctionStatementBody fn, Frame f)
     {
+        ForgetSignatures();
         var (tr, _) = Tr(fn, f);
         var name = tr.Name(fn.Name);
         var pars = string.Join(", ", fn.Parameters.Select(p => Translator.Q(p.VariableName.Value) + " " + Translator.PgType(p.DataType)));

@@ -259,8 +259,12 @@ public sealed class Translator : TSqlFragmentVisitor
         {
             // dbo.F(x) or [db].dbo.F(x): a user function
             var parts = (f.CallTarget as MultiPartIdentifierCallTarget)?.MultiPartIdentifier.Identifiers;
-            var prefix = parts != null && parts.Count == 2 ? Q(parts[0].Value) + "." : "";
-            return prefix + Q(name) + "(" + Args(f) + ")";
+            var db = parts != null && parts.Count == 2 ? parts[0].Value : null;
+            var prefix = db != null ? Q(db) + "." : "";
+            // the arguments take the types of the function's parameters, as SQL Server converts them
+            var sig = s.Signature(db, name);
+            var args = f.Parameters.Select((p, i) => sig != null && i < sig.Length ? $"({Emit(p)})::{(sig[i] is "tbit" or "ttinyint" ? "public." + sig[i] : sig[i])}" : Emit(p));
+            return prefix + Q(name) + "(" + string.Join(", ", args) + ")";
         }
         string P(int i) => Emit(f.Parameters[i]);
         string Part(int i) => Unquote(toks[f.Parameters[i].FirstTokenIndex].Text).Trim('\'').ToLowerInvariant();
