@@ -365,10 +365,17 @@ Partial Public Class dsApplication
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.AddColumn("Title", GetType(String))
             Me.AddColumn("OrderBy", GetType(Integer))
             Me.AddColumn("Value", GetType(Decimal))
         End Sub
+
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ID")
+            End Get
+        End Property
 
         Public ReadOnly Property TitleColumn() As Global.System.Data.DataColumn
             Get
@@ -393,7 +400,7 @@ Partial Public Class dsApplication
         End Sub
 
         Public Overloads Function AddTitleVaueRow(ByVal Title As String, ByVal OrderBy As Integer, ByVal Value As Decimal) As TitleVaueRow
-            Return Me.AddRowValues(Title, OrderBy, Value)
+            Return Me.AddRowValues(Nothing, Title, OrderBy, Value)
         End Function
 
         Public Function NewTitleVaueRow() As TitleVaueRow
@@ -418,6 +425,15 @@ Partial Public Class dsApplication
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property ID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ID") = value
+            End Set
+        End Property
 
         Public Property Title() As String
             Get
@@ -445,6 +461,14 @@ Partial Public Class dsApplication
                 Me("Value") = value
             End Set
         End Property
+
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull("ID")
+        End Function
+
+        Public Sub SetIDNull()
+            Me("ID") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsTitleNull() As Boolean
             Return Me.IsNull("Title")

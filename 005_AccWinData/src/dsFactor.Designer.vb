@@ -572,6 +572,9 @@ Partial Public Class dsFactor
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("WareOutID", GetType(Long))
+            Me.AddColumn("Paid", GetType(Decimal))
+            Me.AddColumn("IsPermanent", GetType(Boolean))
             Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("Avarez", GetType(Decimal))
             Me.AddColumn("AvarezIsPercent", GetType(Boolean))
@@ -627,6 +630,24 @@ Partial Public Class dsFactor
             Me.AddColumn("DocGenerated", GetType(Boolean))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property WareOutIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("WareOutID")
+            End Get
+        End Property
+
+        Public ReadOnly Property PaidColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Paid")
+            End Get
+        End Property
+
+        Public ReadOnly Property IsPermanentColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("IsPermanent")
+            End Get
+        End Property
 
         Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
             Get
@@ -950,8 +971,8 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccFactorRow(ByVal Selected As Boolean, ByVal Avarez As Decimal, ByVal AvarezIsPercent As Boolean, ByVal AvarezRial As Decimal, ByVal BuyerCredit As Decimal, ByVal DatePer As String, ByVal Description As String, ByVal Discont As Decimal, ByVal DiscontIsPercent As Boolean, ByVal DiscontRial As Decimal, ByVal FromWarehouse As Boolean, ByVal Haml As Decimal, ByVal HamlIsPercent As Boolean, ByVal HamlRial As Decimal, ByVal IrID As Long, ByVal Irtaxid As String, ByVal Number As Integer, ByVal OrderID As Long, ByVal PaiedPrice As Decimal, ByVal PayTime As Integer, ByVal PayType As Integer, ByVal PersonAddress As String, ByVal PersonCodePosti As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonEmail As String, ByVal PersonFax As String, ByVal PersonFinancialCode As String, ByVal PersonName As String, ByVal PersonSabt As String, ByVal PersonShenase As String, ByVal PersonTel As String, ByVal PersonTotalID As Long, ByVal PersonWeb As String, ByVal PrePayment As Decimal, ByVal SellType As Integer, ByVal SellTypeName As String, ByVal TaxIns As Decimal, ByVal TaxUID As Global.System.Guid, ByVal Taxid As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal UserNumber As Integer, ByVal VizitorControlID As Long, ByVal VizitorDetailID1 As Long, ByVal VizitorDetailID2 As Long, ByVal VizitorName As String, ByVal VizitorTotalID As Long, ByVal WarehouseID As Long, ByVal _Date As Date, ByVal DocGenerated As Boolean) As AccFactorRow
-            Return Me.AddRowValues(Selected, Avarez, AvarezIsPercent, AvarezRial, BuyerCredit, DatePer, Description, Discont, DiscontIsPercent, DiscontRial, FromWarehouse, Haml, HamlIsPercent, HamlRial, Nothing, IrID, Irtaxid, Number, OrderID, PaiedPrice, PayTime, PayType, PersonAddress, PersonCodePosti, PersonControlID, PersonDetailID1, PersonDetailID2, PersonEmail, PersonFax, PersonFinancialCode, PersonName, PersonSabt, PersonShenase, PersonTel, PersonTotalID, PersonWeb, PrePayment, SellType, SellTypeName, TaxIns, TaxUID, Taxid, TotalPrice, Type, UserNumber, VizitorControlID, VizitorDetailID1, VizitorDetailID2, VizitorName, VizitorTotalID, WarehouseID, _Date, DocGenerated)
+        Public Overloads Function AddAccFactorRow(ByVal WareOutID As Long, ByVal Paid As Decimal, ByVal IsPermanent As Boolean, ByVal Selected As Boolean, ByVal Avarez As Decimal, ByVal AvarezIsPercent As Boolean, ByVal AvarezRial As Decimal, ByVal BuyerCredit As Decimal, ByVal DatePer As String, ByVal Description As String, ByVal Discont As Decimal, ByVal DiscontIsPercent As Boolean, ByVal DiscontRial As Decimal, ByVal FromWarehouse As Boolean, ByVal Haml As Decimal, ByVal HamlIsPercent As Boolean, ByVal HamlRial As Decimal, ByVal IrID As Long, ByVal Irtaxid As String, ByVal Number As Integer, ByVal OrderID As Long, ByVal PaiedPrice As Decimal, ByVal PayTime As Integer, ByVal PayType As Integer, ByVal PersonAddress As String, ByVal PersonCodePosti As String, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonEmail As String, ByVal PersonFax As String, ByVal PersonFinancialCode As String, ByVal PersonName As String, ByVal PersonSabt As String, ByVal PersonShenase As String, ByVal PersonTel As String, ByVal PersonTotalID As Long, ByVal PersonWeb As String, ByVal PrePayment As Decimal, ByVal SellType As Integer, ByVal SellTypeName As String, ByVal TaxIns As Decimal, ByVal TaxUID As Global.System.Guid, ByVal Taxid As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal UserNumber As Integer, ByVal VizitorControlID As Long, ByVal VizitorDetailID1 As Long, ByVal VizitorDetailID2 As Long, ByVal VizitorName As String, ByVal VizitorTotalID As Long, ByVal WarehouseID As Long, ByVal _Date As Date, ByVal DocGenerated As Boolean) As AccFactorRow
+            Return Me.AddRowValues(WareOutID, Paid, IsPermanent, Selected, Avarez, AvarezIsPercent, AvarezRial, BuyerCredit, DatePer, Description, Discont, DiscontIsPercent, DiscontRial, FromWarehouse, Haml, HamlIsPercent, HamlRial, Nothing, IrID, Irtaxid, Number, OrderID, PaiedPrice, PayTime, PayType, PersonAddress, PersonCodePosti, PersonControlID, PersonDetailID1, PersonDetailID2, PersonEmail, PersonFax, PersonFinancialCode, PersonName, PersonSabt, PersonShenase, PersonTel, PersonTotalID, PersonWeb, PrePayment, SellType, SellTypeName, TaxIns, TaxUID, Taxid, TotalPrice, Type, UserNumber, VizitorControlID, VizitorDetailID1, VizitorDetailID2, VizitorName, VizitorTotalID, WarehouseID, _Date, DocGenerated)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccFactorRow
@@ -980,6 +1001,33 @@ Partial Public Class dsFactor
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property WareOutID() As Long
+            Get
+                Return Me.GetValue(Of Long)("WareOutID")
+            End Get
+            Set(ByVal value As Long)
+                Me("WareOutID") = value
+            End Set
+        End Property
+
+        Public Property Paid() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Paid")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Paid") = value
+            End Set
+        End Property
+
+        Public Property IsPermanent() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("IsPermanent")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("IsPermanent") = value
+            End Set
+        End Property
 
         Public Property Selected() As Boolean
             Get
@@ -1457,6 +1505,30 @@ Partial Public Class dsFactor
                 Me("DocGenerated") = value
             End Set
         End Property
+
+        Public Function IsWareOutIDNull() As Boolean
+            Return Me.IsNull("WareOutID")
+        End Function
+
+        Public Sub SetWareOutIDNull()
+            Me("WareOutID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPaidNull() As Boolean
+            Return Me.IsNull("Paid")
+        End Function
+
+        Public Sub SetPaidNull()
+            Me("Paid") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsIsPermanentNull() As Boolean
+            Return Me.IsNull("IsPermanent")
+        End Function
+
+        Public Sub SetIsPermanentNull()
+            Me("IsPermanent") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsSelectedNull() As Boolean
             Return Me.IsNull("Selected")
@@ -3102,6 +3174,12 @@ Partial Public Class dsFactor
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("Number", GetType(Integer))
+            Me.AddColumn("PayType", GetType(Integer))
+            Me.AddColumn("Description", GetType(String))
+            Me.AddColumn("UserNumber", GetType(Integer))
+            Me.AddColumn("OrderNumber", GetType(Integer))
             Me.AddColumn("AccRem", GetType(Decimal))
             Me.AddColumn("Avarez", GetType(Decimal))
             Me.AddColumn("AvarezRial", GetType(Decimal))
@@ -3148,6 +3226,42 @@ Partial Public Class dsFactor
             Me.AddColumn("WarehouseNo", GetType(Integer))
             Me.AddColumn("Date", GetType(Date))
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property NumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Number")
+            End Get
+        End Property
+
+        Public ReadOnly Property PayTypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("PayType")
+            End Get
+        End Property
+
+        Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Description")
+            End Get
+        End Property
+
+        Public ReadOnly Property UserNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("UserNumber")
+            End Get
+        End Property
+
+        Public ReadOnly Property OrderNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OrderNumber")
+            End Get
+        End Property
 
         Public ReadOnly Property AccRemColumn() As Global.System.Data.DataColumn
             Get
@@ -3423,8 +3537,8 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccFactorFactorDetailRow(ByVal AccRem As Decimal, ByVal Avarez As Decimal, ByVal AvarezRial As Decimal, ByVal DatePer As String, ByVal Discont As Decimal, ByVal DiscontRial As Decimal, ByVal DocDate As Date, ByVal DocDatePer As String, ByVal DocNum As Integer, ByVal FactorID As Long, ByVal FormType As Integer, ByVal Haml As Decimal, ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderDocDate As Date, ByVal OrderDocDatePer As String, ByVal OrderDocNumber As Integer, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PaiedPrice As Decimal, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonName As String, ByVal PersonTotalID As Long, ByVal Profit As Decimal, ByVal Request As Decimal, ByVal RequestUnit As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal Unit2 As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal WareFee As Decimal, ByVal WareOutID As Long, ByVal WareRem As Decimal, ByVal WareRemTotal As Decimal, ByVal WareTotal As Decimal, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccFactorFactorDetailRow
-            Return Me.AddRowValues(AccRem, Avarez, AvarezRial, DatePer, Discont, DiscontRial, DocDate, DocDatePer, DocNum, FactorID, FormType, Haml, ID, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderDocDate, OrderDocDatePer, OrderDocNumber, OrderName, OrderTotalID, PaiedPrice, PersonControlID, PersonDetailID1, PersonDetailID2, PersonName, PersonTotalID, Profit, Request, RequestUnit, TotalPrice, Type, Unit2, Unit2Name, UnitName, Value2, WareFee, WareOutID, WareRem, WareRemTotal, WareTotal, WarehouseNo, _Date)
+        Public Overloads Function AddViwAccFactorFactorDetailRow(ByVal Selected As Boolean, ByVal Number As Integer, ByVal PayType As Integer, ByVal Description As String, ByVal UserNumber As Integer, ByVal OrderNumber As Integer, ByVal AccRem As Decimal, ByVal Avarez As Decimal, ByVal AvarezRial As Decimal, ByVal DatePer As String, ByVal Discont As Decimal, ByVal DiscontRial As Decimal, ByVal DocDate As Date, ByVal DocDatePer As String, ByVal DocNum As Integer, ByVal FactorID As Long, ByVal FormType As Integer, ByVal Haml As Decimal, ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderDocDate As Date, ByVal OrderDocDatePer As String, ByVal OrderDocNumber As Integer, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PaiedPrice As Decimal, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonName As String, ByVal PersonTotalID As Long, ByVal Profit As Decimal, ByVal Request As Decimal, ByVal RequestUnit As String, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal Unit2 As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal WareFee As Decimal, ByVal WareOutID As Long, ByVal WareRem As Decimal, ByVal WareRemTotal As Decimal, ByVal WareTotal As Decimal, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccFactorFactorDetailRow
+            Return Me.AddRowValues(Selected, Number, PayType, Description, UserNumber, OrderNumber, AccRem, Avarez, AvarezRial, DatePer, Discont, DiscontRial, DocDate, DocDatePer, DocNum, FactorID, FormType, Haml, ID, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderDocDate, OrderDocDatePer, OrderDocNumber, OrderName, OrderTotalID, PaiedPrice, PersonControlID, PersonDetailID1, PersonDetailID2, PersonName, PersonTotalID, Profit, Request, RequestUnit, TotalPrice, Type, Unit2, Unit2Name, UnitName, Value2, WareFee, WareOutID, WareRem, WareRemTotal, WareTotal, WarehouseNo, _Date)
         End Function
 
         Public Function NewViwAccFactorFactorDetailRow() As ViwAccFactorFactorDetailRow
@@ -3449,6 +3563,60 @@ Partial Public Class dsFactor
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property Number() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("Number")
+            End Get
+            Set(ByVal value As Integer)
+                Me("Number") = value
+            End Set
+        End Property
+
+        Public Property PayType() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("PayType")
+            End Get
+            Set(ByVal value As Integer)
+                Me("PayType") = value
+            End Set
+        End Property
+
+        Public Property Description() As String
+            Get
+                Return Me.GetValue(Of String)("Description")
+            End Get
+            Set(ByVal value As String)
+                Me("Description") = value
+            End Set
+        End Property
+
+        Public Property UserNumber() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("UserNumber")
+            End Get
+            Set(ByVal value As Integer)
+                Me("UserNumber") = value
+            End Set
+        End Property
+
+        Public Property OrderNumber() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("OrderNumber")
+            End Get
+            Set(ByVal value As Integer)
+                Me("OrderNumber") = value
+            End Set
+        End Property
 
         Public Property AccRem() As Decimal
             Get
@@ -3854,6 +4022,54 @@ Partial Public Class dsFactor
                 Me("Date") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsNumberNull() As Boolean
+            Return Me.IsNull("Number")
+        End Function
+
+        Public Sub SetNumberNull()
+            Me("Number") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPayTypeNull() As Boolean
+            Return Me.IsNull("PayType")
+        End Function
+
+        Public Sub SetPayTypeNull()
+            Me("PayType") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDescriptionNull() As Boolean
+            Return Me.IsNull("Description")
+        End Function
+
+        Public Sub SetDescriptionNull()
+            Me("Description") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsUserNumberNull() As Boolean
+            Return Me.IsNull("UserNumber")
+        End Function
+
+        Public Sub SetUserNumberNull()
+            Me("UserNumber") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOrderNumberNull() As Boolean
+            Return Me.IsNull("OrderNumber")
+        End Function
+
+        Public Sub SetOrderNumberNull()
+            Me("OrderNumber") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsAccRemNull() As Boolean
             Return Me.IsNull("AccRem")

@@ -16,6 +16,7 @@ Partial Public Class dsReports2
     End Sub
 
     Protected Overrides Sub InitClass()
+        Me.Tables.Add(New ViwAccWarehouseRem2DataTable())
         Me.Tables.Add(New ViwAccWarehouseDetailsDataTable())
         Me.Tables.Add(New ViwAccWarehouseSumAccountDataTable())
         Me.Tables.Add(New WareCountDataTable())
@@ -32,6 +33,14 @@ Partial Public Class dsReports2
         Me.Tables.Add(New ViwSellFactorDetailBitDataTable())
         Me.Tables.Add(New ViwWareCountDataTable())
     End Sub
+
+    <Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property ViwAccWarehouseRem2() As ViwAccWarehouseRem2DataTable
+        Get
+            Return CType(Me.Tables("ViwAccWarehouseRem2"), ViwAccWarehouseRem2DataTable)
+        End Get
+    End Property
 
     <Global.System.ComponentModel.Browsable(false),  _
      Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
@@ -152,6 +161,345 @@ Partial Public Class dsReports2
             Return CType(Me.Tables("ViwWareCount"), ViwWareCountDataTable)
         End Get
     End Property
+
+    '''<summary>
+    '''The table ViwAccWarehouseRem2.
+    '''</summary>
+    <Global.System.Serializable()>  _
+    Partial Public Class ViwAccWarehouseRem2DataTable
+        Inherits AccDataTable(Of ViwAccWarehouseRem2Row)
+
+        Public Sub New()
+            MyBase.New("ViwAccWarehouseRem2")
+        End Sub
+
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+        End Sub
+
+        Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("WarehouseName", GetType(String))
+            Me.AddColumn("OrderTitle", GetType(String))
+            Me.AddColumn("Request", GetType(Decimal))
+            Me.AddColumn("DeliveryValue", GetType(Decimal))
+            Me.AddColumn("RequestRem", GetType(Decimal))
+            Me.AddColumn("RequestIn", GetType(Decimal))
+            Me.AddColumn("RequestOut", GetType(Decimal))
+            Me.AddColumn("WareRem", GetType(Decimal))
+            Me.AddColumn("TotalDiff", GetType(Decimal))
+            Me.AddColumn("DeliveryRem", GetType(Decimal))
+            Me.AddColumn("Diff", GetType(Decimal))
+        End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property WarehouseNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("WarehouseName")
+            End Get
+        End Property
+
+        Public ReadOnly Property OrderTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OrderTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Request")
+            End Get
+        End Property
+
+        Public ReadOnly Property DeliveryValueColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DeliveryValue")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestRemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestRem")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestInColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestIn")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestOutColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestOut")
+            End Get
+        End Property
+
+        Public ReadOnly Property WareRemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("WareRem")
+            End Get
+        End Property
+
+        Public ReadOnly Property TotalDiffColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TotalDiff")
+            End Get
+        End Property
+
+        Public ReadOnly Property DeliveryRemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DeliveryRem")
+            End Get
+        End Property
+
+        Public ReadOnly Property DiffColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Diff")
+            End Get
+        End Property
+
+        Public Overloads Sub AddViwAccWarehouseRem2Row(ByVal row As ViwAccWarehouseRem2Row)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overloads Function AddViwAccWarehouseRem2Row(ByVal Selected As Boolean, ByVal WarehouseName As String, ByVal OrderTitle As String, ByVal Request As Decimal, ByVal DeliveryValue As Decimal, ByVal RequestRem As Decimal, ByVal RequestIn As Decimal, ByVal RequestOut As Decimal, ByVal WareRem As Decimal, ByVal TotalDiff As Decimal, ByVal DeliveryRem As Decimal, ByVal Diff As Decimal) As ViwAccWarehouseRem2Row
+            Return Me.AddRowValues(Selected, WarehouseName, OrderTitle, Request, DeliveryValue, RequestRem, RequestIn, RequestOut, WareRem, TotalDiff, DeliveryRem, Diff)
+        End Function
+
+        Public Function NewViwAccWarehouseRem2Row() As ViwAccWarehouseRem2Row
+            Return CType(Me.NewRow, ViwAccWarehouseRem2Row)
+        End Function
+
+        Public Sub RemoveViwAccWarehouseRem2Row(ByVal row As ViwAccWarehouseRem2Row)
+            Me.Rows.Remove(row)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ViwAccWarehouseRem2Row(builder)
+        End Function
+    End Class
+
+    '''<summary>
+    '''A row of ViwAccWarehouseRem2.
+    '''</summary>
+    Partial Public Class ViwAccWarehouseRem2Row
+        Inherits AccDataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property WarehouseName() As String
+            Get
+                Return Me.GetValue(Of String)("WarehouseName")
+            End Get
+            Set(ByVal value As String)
+                Me("WarehouseName") = value
+            End Set
+        End Property
+
+        Public Property OrderTitle() As String
+            Get
+                Return Me.GetValue(Of String)("OrderTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("OrderTitle") = value
+            End Set
+        End Property
+
+        Public Property Request() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Request")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Request") = value
+            End Set
+        End Property
+
+        Public Property DeliveryValue() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("DeliveryValue")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("DeliveryValue") = value
+            End Set
+        End Property
+
+        Public Property RequestRem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestRem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestRem") = value
+            End Set
+        End Property
+
+        Public Property RequestIn() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestIn")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestIn") = value
+            End Set
+        End Property
+
+        Public Property RequestOut() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestOut")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestOut") = value
+            End Set
+        End Property
+
+        Public Property WareRem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("WareRem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("WareRem") = value
+            End Set
+        End Property
+
+        Public Property TotalDiff() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("TotalDiff")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("TotalDiff") = value
+            End Set
+        End Property
+
+        Public Property DeliveryRem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("DeliveryRem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("DeliveryRem") = value
+            End Set
+        End Property
+
+        Public Property Diff() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Diff")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Diff") = value
+            End Set
+        End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsWarehouseNameNull() As Boolean
+            Return Me.IsNull("WarehouseName")
+        End Function
+
+        Public Sub SetWarehouseNameNull()
+            Me("WarehouseName") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOrderTitleNull() As Boolean
+            Return Me.IsNull("OrderTitle")
+        End Function
+
+        Public Sub SetOrderTitleNull()
+            Me("OrderTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestNull() As Boolean
+            Return Me.IsNull("Request")
+        End Function
+
+        Public Sub SetRequestNull()
+            Me("Request") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDeliveryValueNull() As Boolean
+            Return Me.IsNull("DeliveryValue")
+        End Function
+
+        Public Sub SetDeliveryValueNull()
+            Me("DeliveryValue") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestRemNull() As Boolean
+            Return Me.IsNull("RequestRem")
+        End Function
+
+        Public Sub SetRequestRemNull()
+            Me("RequestRem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestInNull() As Boolean
+            Return Me.IsNull("RequestIn")
+        End Function
+
+        Public Sub SetRequestInNull()
+            Me("RequestIn") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestOutNull() As Boolean
+            Return Me.IsNull("RequestOut")
+        End Function
+
+        Public Sub SetRequestOutNull()
+            Me("RequestOut") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsWareRemNull() As Boolean
+            Return Me.IsNull("WareRem")
+        End Function
+
+        Public Sub SetWareRemNull()
+            Me("WareRem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTotalDiffNull() As Boolean
+            Return Me.IsNull("TotalDiff")
+        End Function
+
+        Public Sub SetTotalDiffNull()
+            Me("TotalDiff") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDeliveryRemNull() As Boolean
+            Return Me.IsNull("DeliveryRem")
+        End Function
+
+        Public Sub SetDeliveryRemNull()
+            Me("DeliveryRem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDiffNull() As Boolean
+            Return Me.IsNull("Diff")
+        End Function
+
+        Public Sub SetDiffNull()
+            Me("Diff") = Global.System.Convert.DBNull
+        End Sub
+
+    End Class
 
     '''<summary>
     '''The table ViwAccWarehouseDetails.
@@ -351,6 +699,26 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("DocDatePer", GetType(String))
+            Me.AddColumn("UserNumber", GetType(Integer))
+            Me.AddColumn("DocType", GetType(Integer))
+            Me.AddColumn("Code1", GetType(String))
+            Me.AddColumn("Code2", GetType(String))
+            Me.AddColumn("gCode", GetType(String))
+            Me.AddColumn("gTitle", GetType(String))
+            Me.AddColumn("tCode", GetType(String))
+            Me.AddColumn("tTitle", GetType(String))
+            Me.AddColumn("cCode", GetType(String))
+            Me.AddColumn("cTitle", GetType(String))
+            Me.AddColumn("d1Code", GetType(String))
+            Me.AddColumn("d1Title", GetType(String))
+            Me.AddColumn("d2Code", GetType(String))
+            Me.AddColumn("d2Title", GetType(String))
+            Me.AddColumn("Rem", GetType(Decimal))
+            Me.AddColumn("ccCode", GetType(String))
+            Me.AddColumn("ccTitle", GetType(String))
+            Me.AddColumn("prCode", GetType(String))
+            Me.AddColumn("prTitle", GetType(String))
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("Number", GetType(Integer))
             Me.AddColumn("Selected", GetType(Boolean))
@@ -361,6 +729,126 @@ Partial Public Class dsReports2
             Me.AddColumn("ID", GetType(Long))
             Me.AddColumn("ItemID", GetType(Long))
         End Sub
+
+        Public ReadOnly Property DocDatePerColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DocDatePer")
+            End Get
+        End Property
+
+        Public ReadOnly Property UserNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("UserNumber")
+            End Get
+        End Property
+
+        Public ReadOnly Property DocTypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DocType")
+            End Get
+        End Property
+
+        Public ReadOnly Property Code1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Code1")
+            End Get
+        End Property
+
+        Public ReadOnly Property Code2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Code2")
+            End Get
+        End Property
+
+        Public ReadOnly Property gCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("gCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property gTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("gTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property tCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("tCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property tTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("tTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property cCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("cCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property cTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("cTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property d1CodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("d1Code")
+            End Get
+        End Property
+
+        Public ReadOnly Property d1TitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("d1Title")
+            End Get
+        End Property
+
+        Public ReadOnly Property d2CodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("d2Code")
+            End Get
+        End Property
+
+        Public ReadOnly Property d2TitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("d2Title")
+            End Get
+        End Property
+
+        Public ReadOnly Property _RemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Rem")
+            End Get
+        End Property
+
+        Public ReadOnly Property ccCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ccCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property ccTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ccTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property prCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("prCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property prTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("prTitle")
+            End Get
+        End Property
 
         Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
             Get
@@ -420,8 +908,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccDocsRow(ByVal Description As String, ByVal Number As Integer, ByVal Selected As Boolean, ByVal ShowOrder As Integer, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemID As Long) As AccDocsRow
-            Return Me.AddRowValues(Description, Number, Selected, ShowOrder, Credit, Debit, ForeColor, ID, ItemID)
+        Public Overloads Function AddAccDocsRow(ByVal DocDatePer As String, ByVal UserNumber As Integer, ByVal DocType As Integer, ByVal Code1 As String, ByVal Code2 As String, ByVal gCode As String, ByVal gTitle As String, ByVal tCode As String, ByVal tTitle As String, ByVal cCode As String, ByVal cTitle As String, ByVal d1Code As String, ByVal d1Title As String, ByVal d2Code As String, ByVal d2Title As String, ByVal _Rem As Decimal, ByVal ccCode As String, ByVal ccTitle As String, ByVal prCode As String, ByVal prTitle As String, ByVal Description As String, ByVal Number As Integer, ByVal Selected As Boolean, ByVal ShowOrder As Integer, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal ForeColor As Integer, ByVal ID As Long, ByVal ItemID As Long) As AccDocsRow
+            Return Me.AddRowValues(DocDatePer, UserNumber, DocType, Code1, Code2, gCode, gTitle, tCode, tTitle, cCode, cTitle, d1Code, d1Title, d2Code, d2Title, _Rem, ccCode, ccTitle, prCode, prTitle, Description, Number, Selected, ShowOrder, Credit, Debit, ForeColor, ID, ItemID)
         End Function
 
         Public Function NewAccDocsRow() As AccDocsRow
@@ -446,6 +934,186 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property DocDatePer() As String
+            Get
+                Return Me.GetValue(Of String)("DocDatePer")
+            End Get
+            Set(ByVal value As String)
+                Me("DocDatePer") = value
+            End Set
+        End Property
+
+        Public Property UserNumber() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("UserNumber")
+            End Get
+            Set(ByVal value As Integer)
+                Me("UserNumber") = value
+            End Set
+        End Property
+
+        Public Property DocType() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("DocType")
+            End Get
+            Set(ByVal value As Integer)
+                Me("DocType") = value
+            End Set
+        End Property
+
+        Public Property Code1() As String
+            Get
+                Return Me.GetValue(Of String)("Code1")
+            End Get
+            Set(ByVal value As String)
+                Me("Code1") = value
+            End Set
+        End Property
+
+        Public Property Code2() As String
+            Get
+                Return Me.GetValue(Of String)("Code2")
+            End Get
+            Set(ByVal value As String)
+                Me("Code2") = value
+            End Set
+        End Property
+
+        Public Property gCode() As String
+            Get
+                Return Me.GetValue(Of String)("gCode")
+            End Get
+            Set(ByVal value As String)
+                Me("gCode") = value
+            End Set
+        End Property
+
+        Public Property gTitle() As String
+            Get
+                Return Me.GetValue(Of String)("gTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("gTitle") = value
+            End Set
+        End Property
+
+        Public Property tCode() As String
+            Get
+                Return Me.GetValue(Of String)("tCode")
+            End Get
+            Set(ByVal value As String)
+                Me("tCode") = value
+            End Set
+        End Property
+
+        Public Property tTitle() As String
+            Get
+                Return Me.GetValue(Of String)("tTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("tTitle") = value
+            End Set
+        End Property
+
+        Public Property cCode() As String
+            Get
+                Return Me.GetValue(Of String)("cCode")
+            End Get
+            Set(ByVal value As String)
+                Me("cCode") = value
+            End Set
+        End Property
+
+        Public Property cTitle() As String
+            Get
+                Return Me.GetValue(Of String)("cTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("cTitle") = value
+            End Set
+        End Property
+
+        Public Property d1Code() As String
+            Get
+                Return Me.GetValue(Of String)("d1Code")
+            End Get
+            Set(ByVal value As String)
+                Me("d1Code") = value
+            End Set
+        End Property
+
+        Public Property d1Title() As String
+            Get
+                Return Me.GetValue(Of String)("d1Title")
+            End Get
+            Set(ByVal value As String)
+                Me("d1Title") = value
+            End Set
+        End Property
+
+        Public Property d2Code() As String
+            Get
+                Return Me.GetValue(Of String)("d2Code")
+            End Get
+            Set(ByVal value As String)
+                Me("d2Code") = value
+            End Set
+        End Property
+
+        Public Property d2Title() As String
+            Get
+                Return Me.GetValue(Of String)("d2Title")
+            End Get
+            Set(ByVal value As String)
+                Me("d2Title") = value
+            End Set
+        End Property
+
+        Public Property _Rem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Rem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Rem") = value
+            End Set
+        End Property
+
+        Public Property ccCode() As String
+            Get
+                Return Me.GetValue(Of String)("ccCode")
+            End Get
+            Set(ByVal value As String)
+                Me("ccCode") = value
+            End Set
+        End Property
+
+        Public Property ccTitle() As String
+            Get
+                Return Me.GetValue(Of String)("ccTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("ccTitle") = value
+            End Set
+        End Property
+
+        Public Property prCode() As String
+            Get
+                Return Me.GetValue(Of String)("prCode")
+            End Get
+            Set(ByVal value As String)
+                Me("prCode") = value
+            End Set
+        End Property
+
+        Public Property prTitle() As String
+            Get
+                Return Me.GetValue(Of String)("prTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("prTitle") = value
+            End Set
+        End Property
 
         Public Property Description() As String
             Get
@@ -527,6 +1195,166 @@ Partial Public Class dsReports2
                 Me("ItemID") = value
             End Set
         End Property
+
+        Public Function IsDocDatePerNull() As Boolean
+            Return Me.IsNull("DocDatePer")
+        End Function
+
+        Public Sub SetDocDatePerNull()
+            Me("DocDatePer") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsUserNumberNull() As Boolean
+            Return Me.IsNull("UserNumber")
+        End Function
+
+        Public Sub SetUserNumberNull()
+            Me("UserNumber") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDocTypeNull() As Boolean
+            Return Me.IsNull("DocType")
+        End Function
+
+        Public Sub SetDocTypeNull()
+            Me("DocType") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsCode1Null() As Boolean
+            Return Me.IsNull("Code1")
+        End Function
+
+        Public Sub SetCode1Null()
+            Me("Code1") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsCode2Null() As Boolean
+            Return Me.IsNull("Code2")
+        End Function
+
+        Public Sub SetCode2Null()
+            Me("Code2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsgCodeNull() As Boolean
+            Return Me.IsNull("gCode")
+        End Function
+
+        Public Sub SetgCodeNull()
+            Me("gCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsgTitleNull() As Boolean
+            Return Me.IsNull("gTitle")
+        End Function
+
+        Public Sub SetgTitleNull()
+            Me("gTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IstCodeNull() As Boolean
+            Return Me.IsNull("tCode")
+        End Function
+
+        Public Sub SettCodeNull()
+            Me("tCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IstTitleNull() As Boolean
+            Return Me.IsNull("tTitle")
+        End Function
+
+        Public Sub SettTitleNull()
+            Me("tTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IscCodeNull() As Boolean
+            Return Me.IsNull("cCode")
+        End Function
+
+        Public Sub SetcCodeNull()
+            Me("cCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IscTitleNull() As Boolean
+            Return Me.IsNull("cTitle")
+        End Function
+
+        Public Sub SetcTitleNull()
+            Me("cTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Isd1CodeNull() As Boolean
+            Return Me.IsNull("d1Code")
+        End Function
+
+        Public Sub Setd1CodeNull()
+            Me("d1Code") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Isd1TitleNull() As Boolean
+            Return Me.IsNull("d1Title")
+        End Function
+
+        Public Sub Setd1TitleNull()
+            Me("d1Title") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Isd2CodeNull() As Boolean
+            Return Me.IsNull("d2Code")
+        End Function
+
+        Public Sub Setd2CodeNull()
+            Me("d2Code") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Isd2TitleNull() As Boolean
+            Return Me.IsNull("d2Title")
+        End Function
+
+        Public Sub Setd2TitleNull()
+            Me("d2Title") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Is_RemNull() As Boolean
+            Return Me.IsNull("Rem")
+        End Function
+
+        Public Sub Set_RemNull()
+            Me("Rem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsccCodeNull() As Boolean
+            Return Me.IsNull("ccCode")
+        End Function
+
+        Public Sub SetccCodeNull()
+            Me("ccCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsccTitleNull() As Boolean
+            Return Me.IsNull("ccTitle")
+        End Function
+
+        Public Sub SetccTitleNull()
+            Me("ccTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsprCodeNull() As Boolean
+            Return Me.IsNull("prCode")
+        End Function
+
+        Public Sub SetprCodeNull()
+            Me("prCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsprTitleNull() As Boolean
+            Return Me.IsNull("prTitle")
+        End Function
+
+        Public Sub SetprTitleNull()
+            Me("prTitle") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsDescriptionNull() As Boolean
             Return Me.IsNull("Description")
@@ -618,12 +1446,26 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("BuyPrice", GetType(Decimal))
             Me.AddColumn("BuyType", GetType(Integer))
             Me.AddColumn("BuyTypeName", GetType(String))
             Me.AddColumn("DiffBuyPrice", GetType(Decimal))
             Me.AddColumn("Diffrence", GetType(Decimal))
             Me.AddColumn("Number", GetType(Integer))
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property BuyPriceColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("BuyPrice")
+            End Get
+        End Property
 
         Public ReadOnly Property BuyTypeColumn() As Global.System.Data.DataColumn
             Get
@@ -659,8 +1501,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorSummaryRow(ByVal BuyType As Integer, ByVal BuyTypeName As String, ByVal DiffBuyPrice As Decimal, ByVal Diffrence As Decimal, ByVal Number As Integer) As AccSellFactorSummaryRow
-            Return Me.AddRowValues(BuyType, BuyTypeName, DiffBuyPrice, Diffrence, Number)
+        Public Overloads Function AddAccSellFactorSummaryRow(ByVal Selected As Boolean, ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal BuyTypeName As String, ByVal DiffBuyPrice As Decimal, ByVal Diffrence As Decimal, ByVal Number As Integer) As AccSellFactorSummaryRow
+            Return Me.AddRowValues(Selected, BuyPrice, BuyType, BuyTypeName, DiffBuyPrice, Diffrence, Number)
         End Function
 
         Public Function NewAccSellFactorSummaryRow() As AccSellFactorSummaryRow
@@ -685,6 +1527,24 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property BuyPrice() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("BuyPrice")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("BuyPrice") = value
+            End Set
+        End Property
 
         Public Property BuyType() As Integer
             Get
@@ -730,6 +1590,22 @@ Partial Public Class dsReports2
                 Me("Number") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsBuyPriceNull() As Boolean
+            Return Me.IsNull("BuyPrice")
+        End Function
+
+        Public Sub SetBuyPriceNull()
+            Me("BuyPrice") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBuyTypeNull() As Boolean
             Return Me.IsNull("BuyType")
@@ -789,6 +1665,7 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Title", GetType(String))
             Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("AccCode", GetType(String))
             Me.AddColumn("ForeColor", GetType(Integer))
@@ -808,6 +1685,12 @@ Partial Public Class dsReports2
             Me.AddColumn("ShowCode", GetType(String))
             Me.AddColumn("WarehouseAddress", GetType(String))
         End Sub
+
+        Public ReadOnly Property TitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Title")
+            End Get
+        End Property
 
         Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
             Get
@@ -921,8 +1804,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouse8ColBalanceRow(ByVal Selected As Boolean, ByVal AccCode As String, ByVal ForeColor As Integer, ByVal Mean As Decimal, ByVal RequestFirst As Decimal, ByVal RequestFirstRial As Decimal, ByVal RequestFirstRial2 As Decimal, ByVal RequestIn As Decimal, ByVal RequestInRial As Decimal, ByVal RequestInRial2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOutRial As Decimal, ByVal RequestOutRial2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRemRial As Decimal, ByVal RialRemRequest As Decimal, ByVal ShowCode As String, ByVal WarehouseAddress As String) As AccWarehouse8ColBalanceRow
-            Return Me.AddRowValues(Selected, AccCode, ForeColor, Mean, RequestFirst, RequestFirstRial, RequestFirstRial2, RequestIn, RequestInRial, RequestInRial2, RequestOut, RequestOutRial, RequestOutRial2, RequestRem, RequestRemRial, RialRemRequest, ShowCode, WarehouseAddress)
+        Public Overloads Function AddAccWarehouse8ColBalanceRow(ByVal Title As String, ByVal Selected As Boolean, ByVal AccCode As String, ByVal ForeColor As Integer, ByVal Mean As Decimal, ByVal RequestFirst As Decimal, ByVal RequestFirstRial As Decimal, ByVal RequestFirstRial2 As Decimal, ByVal RequestIn As Decimal, ByVal RequestInRial As Decimal, ByVal RequestInRial2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOutRial As Decimal, ByVal RequestOutRial2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRemRial As Decimal, ByVal RialRemRequest As Decimal, ByVal ShowCode As String, ByVal WarehouseAddress As String) As AccWarehouse8ColBalanceRow
+            Return Me.AddRowValues(Title, Selected, AccCode, ForeColor, Mean, RequestFirst, RequestFirstRial, RequestFirstRial2, RequestIn, RequestInRial, RequestInRial2, RequestOut, RequestOutRial, RequestOutRial2, RequestRem, RequestRemRial, RialRemRequest, ShowCode, WarehouseAddress)
         End Function
 
         Public Function NewAccWarehouse8ColBalanceRow() As AccWarehouse8ColBalanceRow
@@ -947,6 +1830,15 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Title() As String
+            Get
+                Return Me.GetValue(Of String)("Title")
+            End Get
+            Set(ByVal value As String)
+                Me("Title") = value
+            End Set
+        End Property
 
         Public Property Selected() As Boolean
             Get
@@ -1109,6 +2001,14 @@ Partial Public Class dsReports2
                 Me("WarehouseAddress") = value
             End Set
         End Property
+
+        Public Function IsTitleNull() As Boolean
+            Return Me.IsNull("Title")
+        End Function
+
+        Public Sub SetTitleNull()
+            Me("Title") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsSelectedNull() As Boolean
             Return Me.IsNull("Selected")
@@ -3270,6 +4170,12 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("DatePer", GetType(String))
+            Me.AddColumn("OtherTitle", GetType(String))
+            Me.AddColumn("FactorFee", GetType(Decimal))
+            Me.AddColumn("FactorProfit", GetType(Decimal))
+            Me.AddColumn("DetailUserNumber", GetType(Integer))
+            Me.AddColumn("RequestPayeh", GetType(Decimal))
             Me.AddColumn("IsInOrOut", GetType(Integer))
             Me.AddColumn("BackColor", GetType(Integer))
             Me.AddColumn("Code", GetType(String))
@@ -3317,6 +4223,42 @@ Partial Public Class dsReports2
             Me.AddColumn("WarehouseNo", GetType(Integer))
             Me.AddColumn("Date", GetType(Date))
         End Sub
+
+        Public ReadOnly Property DatePerColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DatePer")
+            End Get
+        End Property
+
+        Public ReadOnly Property OtherTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OtherTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property FactorFeeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("FactorFee")
+            End Get
+        End Property
+
+        Public ReadOnly Property FactorProfitColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("FactorProfit")
+            End Get
+        End Property
+
+        Public ReadOnly Property DetailUserNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DetailUserNumber")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestPayehColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestPayeh")
+            End Get
+        End Property
 
         Public ReadOnly Property IsInOrOutColumn() As Global.System.Data.DataColumn
             Get
@@ -3598,8 +4540,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseRow(ByVal IsInOrOut As Integer, ByVal BackColor As Integer, ByVal Code As String, ByVal Decrease As Decimal, ByVal Description As String, ByVal DetailDescription As String, ByVal DetailHaml As Decimal, ByVal DetailTakhfif As Decimal, ByVal DocItemID As Long, ByVal ErrorText As String, ByVal FactorID As Long, ByVal FactorNum As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal InOrOut As Integer, ByVal NetPrice As Decimal, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTitle As String, ByVal PersonTotalID As Long, ByVal Request As Decimal, ByVal RequestIn As Decimal, ByVal RequestIn2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOut2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRem2 As Decimal, ByVal Selected As Boolean, ByVal Takhfif As Decimal, ByVal TotalPrice As Decimal, ByVal VDatePer As String, ByVal VRequest As Decimal, ByVal VUpdater As Long, ByVal VUpdatername As String, ByVal WarehouseID As Long, ByVal WarehouseIDTo As Long, ByVal WarehouseName As String, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccWarehouseRow
-            Return Me.AddRowValues(IsInOrOut, BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, WarehouseName, WarehouseNo, _Date)
+        Public Overloads Function AddViwAccWarehouseRow(ByVal DatePer As String, ByVal OtherTitle As String, ByVal FactorFee As Decimal, ByVal FactorProfit As Decimal, ByVal DetailUserNumber As Integer, ByVal RequestPayeh As Decimal, ByVal IsInOrOut As Integer, ByVal BackColor As Integer, ByVal Code As String, ByVal Decrease As Decimal, ByVal Description As String, ByVal DetailDescription As String, ByVal DetailHaml As Decimal, ByVal DetailTakhfif As Decimal, ByVal DocItemID As Long, ByVal ErrorText As String, ByVal FactorID As Long, ByVal FactorNum As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal InOrOut As Integer, ByVal NetPrice As Decimal, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTitle As String, ByVal PersonTotalID As Long, ByVal Request As Decimal, ByVal RequestIn As Decimal, ByVal RequestIn2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOut2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRem2 As Decimal, ByVal Selected As Boolean, ByVal Takhfif As Decimal, ByVal TotalPrice As Decimal, ByVal VDatePer As String, ByVal VRequest As Decimal, ByVal VUpdater As Long, ByVal VUpdatername As String, ByVal WarehouseID As Long, ByVal WarehouseIDTo As Long, ByVal WarehouseName As String, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccWarehouseRow
+            Return Me.AddRowValues(DatePer, OtherTitle, FactorFee, FactorProfit, DetailUserNumber, RequestPayeh, IsInOrOut, BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, WarehouseName, WarehouseNo, _Date)
         End Function
 
         Public Function NewViwAccWarehouseRow() As ViwAccWarehouseRow
@@ -3624,6 +4566,60 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property DatePer() As String
+            Get
+                Return Me.GetValue(Of String)("DatePer")
+            End Get
+            Set(ByVal value As String)
+                Me("DatePer") = value
+            End Set
+        End Property
+
+        Public Property OtherTitle() As String
+            Get
+                Return Me.GetValue(Of String)("OtherTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("OtherTitle") = value
+            End Set
+        End Property
+
+        Public Property FactorFee() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("FactorFee")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("FactorFee") = value
+            End Set
+        End Property
+
+        Public Property FactorProfit() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("FactorProfit")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("FactorProfit") = value
+            End Set
+        End Property
+
+        Public Property DetailUserNumber() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("DetailUserNumber")
+            End Get
+            Set(ByVal value As Integer)
+                Me("DetailUserNumber") = value
+            End Set
+        End Property
+
+        Public Property RequestPayeh() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestPayeh")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestPayeh") = value
+            End Set
+        End Property
 
         Public Property IsInOrOut() As Integer
             Get
@@ -4038,6 +5034,54 @@ Partial Public Class dsReports2
                 Me("Date") = value
             End Set
         End Property
+
+        Public Function IsDatePerNull() As Boolean
+            Return Me.IsNull("DatePer")
+        End Function
+
+        Public Sub SetDatePerNull()
+            Me("DatePer") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOtherTitleNull() As Boolean
+            Return Me.IsNull("OtherTitle")
+        End Function
+
+        Public Sub SetOtherTitleNull()
+            Me("OtherTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsFactorFeeNull() As Boolean
+            Return Me.IsNull("FactorFee")
+        End Function
+
+        Public Sub SetFactorFeeNull()
+            Me("FactorFee") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsFactorProfitNull() As Boolean
+            Return Me.IsNull("FactorProfit")
+        End Function
+
+        Public Sub SetFactorProfitNull()
+            Me("FactorProfit") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDetailUserNumberNull() As Boolean
+            Return Me.IsNull("DetailUserNumber")
+        End Function
+
+        Public Sub SetDetailUserNumberNull()
+            Me("DetailUserNumber") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestPayehNull() As Boolean
+            Return Me.IsNull("RequestPayeh")
+        End Function
+
+        Public Sub SetRequestPayehNull()
+            Me("RequestPayeh") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsIsInOrOutNull() As Boolean
             Return Me.IsNull("IsInOrOut")
@@ -4644,6 +5688,14 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("Request", GetType(Decimal))
+            Me.AddColumn("DeliveryValue", GetType(Decimal))
+            Me.AddColumn("RequestIn", GetType(Decimal))
+            Me.AddColumn("RequestOut", GetType(Decimal))
+            Me.AddColumn("WareRem", GetType(Decimal))
+            Me.AddColumn("DeliveryRem", GetType(Decimal))
+            Me.AddColumn("Diff", GetType(Decimal))
             Me.AddColumn("BackColor", GetType(Integer))
             Me.AddColumn("ForeColor", GetType(Integer))
             Me.AddColumn("OrderControlID", GetType(Long))
@@ -4656,6 +5708,54 @@ Partial Public Class dsReports2
             Me.AddColumn("WarehouseName", GetType(String))
             Me.AddColumn("WarehouseNo", GetType(Integer))
         End Sub
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Request")
+            End Get
+        End Property
+
+        Public ReadOnly Property DeliveryValueColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DeliveryValue")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestInColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestIn")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestOutColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RequestOut")
+            End Get
+        End Property
+
+        Public ReadOnly Property WareRemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("WareRem")
+            End Get
+        End Property
+
+        Public ReadOnly Property DeliveryRemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DeliveryRem")
+            End Get
+        End Property
+
+        Public ReadOnly Property DiffColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Diff")
+            End Get
+        End Property
 
         Public ReadOnly Property BackColorColumn() As Global.System.Data.DataColumn
             Get
@@ -4727,8 +5827,8 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseRemRow(ByVal BackColor As Integer, ByVal ForeColor As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal RequestRem As Decimal, ByVal TotalDiff As Decimal, ByVal WarehouseName As String, ByVal WarehouseNo As Integer) As ViwAccWarehouseRemRow
-            Return Me.AddRowValues(BackColor, ForeColor, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, RequestRem, TotalDiff, WarehouseName, WarehouseNo)
+        Public Overloads Function AddViwAccWarehouseRemRow(ByVal Selected As Boolean, ByVal Request As Decimal, ByVal DeliveryValue As Decimal, ByVal RequestIn As Decimal, ByVal RequestOut As Decimal, ByVal WareRem As Decimal, ByVal DeliveryRem As Decimal, ByVal Diff As Decimal, ByVal BackColor As Integer, ByVal ForeColor As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal RequestRem As Decimal, ByVal TotalDiff As Decimal, ByVal WarehouseName As String, ByVal WarehouseNo As Integer) As ViwAccWarehouseRemRow
+            Return Me.AddRowValues(Selected, Request, DeliveryValue, RequestIn, RequestOut, WareRem, DeliveryRem, Diff, BackColor, ForeColor, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, RequestRem, TotalDiff, WarehouseName, WarehouseNo)
         End Function
 
         Public Function NewViwAccWarehouseRemRow() As ViwAccWarehouseRemRow
@@ -4753,6 +5853,78 @@ Partial Public Class dsReports2
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
+        Public Property Request() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Request")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Request") = value
+            End Set
+        End Property
+
+        Public Property DeliveryValue() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("DeliveryValue")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("DeliveryValue") = value
+            End Set
+        End Property
+
+        Public Property RequestIn() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestIn")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestIn") = value
+            End Set
+        End Property
+
+        Public Property RequestOut() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("RequestOut")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("RequestOut") = value
+            End Set
+        End Property
+
+        Public Property WareRem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("WareRem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("WareRem") = value
+            End Set
+        End Property
+
+        Public Property DeliveryRem() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("DeliveryRem")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("DeliveryRem") = value
+            End Set
+        End Property
+
+        Public Property Diff() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Diff")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Diff") = value
+            End Set
+        End Property
 
         Public Property BackColor() As Integer
             Get
@@ -4852,6 +6024,70 @@ Partial Public Class dsReports2
                 Me("WarehouseNo") = value
             End Set
         End Property
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestNull() As Boolean
+            Return Me.IsNull("Request")
+        End Function
+
+        Public Sub SetRequestNull()
+            Me("Request") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDeliveryValueNull() As Boolean
+            Return Me.IsNull("DeliveryValue")
+        End Function
+
+        Public Sub SetDeliveryValueNull()
+            Me("DeliveryValue") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestInNull() As Boolean
+            Return Me.IsNull("RequestIn")
+        End Function
+
+        Public Sub SetRequestInNull()
+            Me("RequestIn") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestOutNull() As Boolean
+            Return Me.IsNull("RequestOut")
+        End Function
+
+        Public Sub SetRequestOutNull()
+            Me("RequestOut") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsWareRemNull() As Boolean
+            Return Me.IsNull("WareRem")
+        End Function
+
+        Public Sub SetWareRemNull()
+            Me("WareRem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDeliveryRemNull() As Boolean
+            Return Me.IsNull("DeliveryRem")
+        End Function
+
+        Public Sub SetDeliveryRemNull()
+            Me("DeliveryRem") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDiffNull() As Boolean
+            Return Me.IsNull("Diff")
+        End Function
+
+        Public Sub SetDiffNull()
+            Me("Diff") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBackColorNull() As Boolean
             Return Me.IsNull("BackColor")

@@ -16,6 +16,9 @@ Partial Public Class dsTemp
     End Sub
 
     Protected Overrides Sub InitClass()
+        Me.Tables.Add(New TitleValueDataTable())
+        Me.Tables.Add(New DailyInOutDataTable())
+        Me.Tables.Add(New DailyReportDataTable())
         Me.Tables.Add(New ForChequeSelectDataTable())
         Me.Tables.Add(New FactorSelectDataTable())
         Me.Tables.Add(New AccWareProductTreeDataTable())
@@ -31,7 +34,33 @@ Partial Public Class dsTemp
         Me.Tables.Add(New WareInValuesDataTable())
         Me.Tables.Add(New WareOutValuesDataTable())
         Me.Tables.Add(New WareTotalBenefitDataTable())
+        Me.AddRelation("DailyInOut", "DailyReport", "ID", "DailyInOut", "ReportID")
+        Me.AddRelation("TitleValue", "DailyReport", "ID", "TitleValue", "ReportID")
     End Sub
+
+    <Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property TitleValue() As TitleValueDataTable
+        Get
+            Return CType(Me.Tables("TitleValue"), TitleValueDataTable)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property DailyInOut() As DailyInOutDataTable
+        Get
+            Return CType(Me.Tables("DailyInOut"), DailyInOutDataTable)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property DailyReport() As DailyReportDataTable
+        Get
+            Return CType(Me.Tables("DailyReport"), DailyReportDataTable)
+        End Get
+    End Property
 
     <Global.System.ComponentModel.Browsable(false),  _
      Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
@@ -152,6 +181,569 @@ Partial Public Class dsTemp
             Return CType(Me.Tables("WareTotalBenefit"), WareTotalBenefitDataTable)
         End Get
     End Property
+
+    '''<summary>
+    '''The table TitleValue.
+    '''</summary>
+    <Global.System.Serializable()>  _
+    Partial Public Class TitleValueDataTable
+        Inherits AccDataTable(Of TitleValueRow)
+
+        Public Sub New()
+            MyBase.New("TitleValue")
+        End Sub
+
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+        End Sub
+
+        Protected Overrides Sub InitClass()
+            Me.AddColumn("ReportID", GetType(Long))
+            Me.AddColumn("Title", GetType(String))
+            Me.AddColumn("Value", GetType(Decimal))
+            Me.AddColumn("TotalID", GetType(Long))
+            Me.AddColumn("ControlID", GetType(Long))
+            Me.AddColumn("DetailID1", GetType(Long))
+            Me.AddColumn("DetailID2", GetType(Long))
+            Me.AddColumn("Description", GetType(String))
+        End Sub
+
+        Public ReadOnly Property ReportIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ReportID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Title")
+            End Get
+        End Property
+
+        Public ReadOnly Property ValueColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Value")
+            End Get
+        End Property
+
+        Public ReadOnly Property TotalIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TotalID")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlID")
+            End Get
+        End Property
+
+        Public ReadOnly Property DetailID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DetailID1")
+            End Get
+        End Property
+
+        Public ReadOnly Property DetailID2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DetailID2")
+            End Get
+        End Property
+
+        Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Description")
+            End Get
+        End Property
+
+        Public Overloads Sub AddTitleValueRow(ByVal row As TitleValueRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overloads Function AddTitleValueRow(ByVal ReportID As Long, ByVal Title As String, ByVal Value As Decimal, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Description As String) As TitleValueRow
+            Return Me.AddRowValues(ReportID, Title, Value, TotalID, ControlID, DetailID1, DetailID2, Description)
+        End Function
+
+        Public Function NewTitleValueRow() As TitleValueRow
+            Return CType(Me.NewRow, TitleValueRow)
+        End Function
+
+        Public Sub RemoveTitleValueRow(ByVal row As TitleValueRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New TitleValueRow(builder)
+        End Function
+    End Class
+
+    '''<summary>
+    '''A row of TitleValue.
+    '''</summary>
+    Partial Public Class TitleValueRow
+        Inherits AccDataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property ReportID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ReportID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ReportID") = value
+            End Set
+        End Property
+
+        Public Property Title() As String
+            Get
+                Return Me.GetValue(Of String)("Title")
+            End Get
+            Set(ByVal value As String)
+                Me("Title") = value
+            End Set
+        End Property
+
+        Public Property Value() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Value")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Value") = value
+            End Set
+        End Property
+
+        Public Property TotalID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TotalID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TotalID") = value
+            End Set
+        End Property
+
+        Public Property ControlID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ControlID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ControlID") = value
+            End Set
+        End Property
+
+        Public Property DetailID1() As Long
+            Get
+                Return Me.GetValue(Of Long)("DetailID1")
+            End Get
+            Set(ByVal value As Long)
+                Me("DetailID1") = value
+            End Set
+        End Property
+
+        Public Property DetailID2() As Long
+            Get
+                Return Me.GetValue(Of Long)("DetailID2")
+            End Get
+            Set(ByVal value As Long)
+                Me("DetailID2") = value
+            End Set
+        End Property
+
+        Public Property Description() As String
+            Get
+                Return Me.GetValue(Of String)("Description")
+            End Get
+            Set(ByVal value As String)
+                Me("Description") = value
+            End Set
+        End Property
+
+        Public Function IsReportIDNull() As Boolean
+            Return Me.IsNull("ReportID")
+        End Function
+
+        Public Sub SetReportIDNull()
+            Me("ReportID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTitleNull() As Boolean
+            Return Me.IsNull("Title")
+        End Function
+
+        Public Sub SetTitleNull()
+            Me("Title") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsValueNull() As Boolean
+            Return Me.IsNull("Value")
+        End Function
+
+        Public Sub SetValueNull()
+            Me("Value") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTotalIDNull() As Boolean
+            Return Me.IsNull("TotalID")
+        End Function
+
+        Public Sub SetTotalIDNull()
+            Me("TotalID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlIDNull() As Boolean
+            Return Me.IsNull("ControlID")
+        End Function
+
+        Public Sub SetControlIDNull()
+            Me("ControlID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDetailID1Null() As Boolean
+            Return Me.IsNull("DetailID1")
+        End Function
+
+        Public Sub SetDetailID1Null()
+            Me("DetailID1") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDetailID2Null() As Boolean
+            Return Me.IsNull("DetailID2")
+        End Function
+
+        Public Sub SetDetailID2Null()
+            Me("DetailID2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDescriptionNull() As Boolean
+            Return Me.IsNull("Description")
+        End Function
+
+        Public Sub SetDescriptionNull()
+            Me("Description") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Property DailyReportRow() As DailyReportRow
+            Get
+                Return Me.GetParent(Of DailyReportRow)("TitleValue")
+            End Get
+            Set(ByVal value As DailyReportRow)
+                Me.SetParent(value, "TitleValue")
+            End Set
+        End Property
+
+    End Class
+
+    '''<summary>
+    '''The table DailyInOut.
+    '''</summary>
+    <Global.System.Serializable()>  _
+    Partial Public Class DailyInOutDataTable
+        Inherits AccDataTable(Of DailyInOutRow)
+
+        Public Sub New()
+            MyBase.New("DailyInOut")
+        End Sub
+
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+        End Sub
+
+        Protected Overrides Sub InitClass()
+            Me.AddColumn("ReportID", GetType(Long))
+            Me.AddColumn("In", GetType(Decimal))
+            Me.AddColumn("BankIn", GetType(Decimal))
+            Me.AddColumn("From", GetType(String))
+            Me.AddColumn("Out", GetType(Decimal))
+            Me.AddColumn("BankOut", GetType(Decimal))
+            Me.AddColumn("To", GetType(String))
+        End Sub
+
+        Public ReadOnly Property ReportIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ReportID")
+            End Get
+        End Property
+
+        Public ReadOnly Property _InColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("In")
+            End Get
+        End Property
+
+        Public ReadOnly Property BankInColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("BankIn")
+            End Get
+        End Property
+
+        Public ReadOnly Property FromColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("From")
+            End Get
+        End Property
+
+        Public ReadOnly Property OutColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Out")
+            End Get
+        End Property
+
+        Public ReadOnly Property BankOutColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("BankOut")
+            End Get
+        End Property
+
+        Public ReadOnly Property _ToColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("To")
+            End Get
+        End Property
+
+        Public Overloads Sub AddDailyInOutRow(ByVal row As DailyInOutRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overloads Function AddDailyInOutRow(ByVal ReportID As Long, ByVal _In As Decimal, ByVal BankIn As Decimal, ByVal From As String, ByVal Out As Decimal, ByVal BankOut As Decimal, ByVal _To As String) As DailyInOutRow
+            Return Me.AddRowValues(ReportID, _In, BankIn, From, Out, BankOut, _To)
+        End Function
+
+        Public Function NewDailyInOutRow() As DailyInOutRow
+            Return CType(Me.NewRow, DailyInOutRow)
+        End Function
+
+        Public Sub RemoveDailyInOutRow(ByVal row As DailyInOutRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New DailyInOutRow(builder)
+        End Function
+    End Class
+
+    '''<summary>
+    '''A row of DailyInOut.
+    '''</summary>
+    Partial Public Class DailyInOutRow
+        Inherits AccDataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property ReportID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ReportID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ReportID") = value
+            End Set
+        End Property
+
+        Public Property _In() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("In")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("In") = value
+            End Set
+        End Property
+
+        Public Property BankIn() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("BankIn")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("BankIn") = value
+            End Set
+        End Property
+
+        Public Property From() As String
+            Get
+                Return Me.GetValue(Of String)("From")
+            End Get
+            Set(ByVal value As String)
+                Me("From") = value
+            End Set
+        End Property
+
+        Public Property Out() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Out")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Out") = value
+            End Set
+        End Property
+
+        Public Property BankOut() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("BankOut")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("BankOut") = value
+            End Set
+        End Property
+
+        Public Property _To() As String
+            Get
+                Return Me.GetValue(Of String)("To")
+            End Get
+            Set(ByVal value As String)
+                Me("To") = value
+            End Set
+        End Property
+
+        Public Function IsReportIDNull() As Boolean
+            Return Me.IsNull("ReportID")
+        End Function
+
+        Public Sub SetReportIDNull()
+            Me("ReportID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Is_InNull() As Boolean
+            Return Me.IsNull("In")
+        End Function
+
+        Public Sub Set_InNull()
+            Me("In") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsBankInNull() As Boolean
+            Return Me.IsNull("BankIn")
+        End Function
+
+        Public Sub SetBankInNull()
+            Me("BankIn") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsFromNull() As Boolean
+            Return Me.IsNull("From")
+        End Function
+
+        Public Sub SetFromNull()
+            Me("From") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOutNull() As Boolean
+            Return Me.IsNull("Out")
+        End Function
+
+        Public Sub SetOutNull()
+            Me("Out") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsBankOutNull() As Boolean
+            Return Me.IsNull("BankOut")
+        End Function
+
+        Public Sub SetBankOutNull()
+            Me("BankOut") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function Is_ToNull() As Boolean
+            Return Me.IsNull("To")
+        End Function
+
+        Public Sub Set_ToNull()
+            Me("To") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Property DailyReportRow() As DailyReportRow
+            Get
+                Return Me.GetParent(Of DailyReportRow)("DailyInOut")
+            End Get
+            Set(ByVal value As DailyReportRow)
+                Me.SetParent(value, "DailyInOut")
+            End Set
+        End Property
+
+    End Class
+
+    '''<summary>
+    '''The table DailyReport.
+    '''</summary>
+    <Global.System.Serializable()>  _
+    Partial Public Class DailyReportDataTable
+        Inherits AccDataTable(Of DailyReportRow)
+
+        Public Sub New()
+            MyBase.New("DailyReport")
+        End Sub
+
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+        End Sub
+
+        Protected Overrides Sub InitClass()
+            Me.AddColumn("ID", GetType(Long))
+        End Sub
+
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ID")
+            End Get
+        End Property
+
+        Public Overloads Sub AddDailyReportRow(ByVal row As DailyReportRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overloads Function AddDailyReportRow(ByVal ID As Long) As DailyReportRow
+            Return Me.AddRowValues(ID)
+        End Function
+
+        Public Function NewDailyReportRow() As DailyReportRow
+            Return CType(Me.NewRow, DailyReportRow)
+        End Function
+
+        Public Sub RemoveDailyReportRow(ByVal row As DailyReportRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New DailyReportRow(builder)
+        End Function
+    End Class
+
+    '''<summary>
+    '''A row of DailyReport.
+    '''</summary>
+    Partial Public Class DailyReportRow
+        Inherits AccDataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property ID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ID") = value
+            End Set
+        End Property
+
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull("ID")
+        End Function
+
+        Public Sub SetIDNull()
+            Me("ID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function GetDailyInOutRows() As DailyInOutRow()
+            Return Me.GetChildren(Of DailyInOutRow)("DailyInOut")
+        End Function
+
+        Public Function GetTitleValueRows() As TitleValueRow()
+            Return Me.GetChildren(Of TitleValueRow)("TitleValue")
+        End Function
+
+    End Class
 
     '''<summary>
     '''The table ForChequeSelect.
@@ -1580,24 +2172,27 @@ Partial Public Class dsTemp
 
         Protected Overrides Sub InitClass()
             Me.AddColumn("Date", GetType(Date))
-            Me.AddColumn("DatePer", GetType(String))
+            Me.AddColumn("PerDate", GetType(String))
             Me.AddColumn("Description", GetType(String))
-            Me.AddColumn("Remainder", GetType(Decimal))
-            Me.AddColumn("RemainderSum", GetType(Decimal))
+            Me.AddColumn("Cash", GetType(Decimal))
+            Me.AddColumn("Bank", GetType(Decimal))
+            Me.AddColumn("Incoms", GetType(Decimal))
+            Me.AddColumn("Outcoms", GetType(Decimal))
+            Me.AddColumn("OtherIncoms", GetType(Decimal))
+            Me.AddColumn("OtherOutcoms", GetType(Decimal))
             Me.AddColumn("Sales", GetType(Decimal))
             Me.AddColumn("Buys", GetType(Decimal))
+            Me.AddColumn("PishDaryaft", GetType(Decimal))
+            Me.AddColumn("PishPardakht", GetType(Decimal))
+            Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("ChequeIn", GetType(Decimal))
             Me.AddColumn("ChequeOut", GetType(Decimal))
             Me.AddColumn("ChequeCash", GetType(Decimal))
-            Me.AddColumn("PishDaryaft", GetType(Decimal))
-            Me.AddColumn("PishPardakht", GetType(Decimal))
-            Me.AddColumn("Other", GetType(Decimal))
-            Me.AddColumn("Selected", GetType(Boolean))
+            Me.AddColumn("Remainder", GetType(Decimal))
+            Me.AddColumn("RemainderSum", GetType(Decimal))
             Me.AddColumn("ChequeInCount", GetType(Integer))
             Me.AddColumn("ChequeOutCount", GetType(Integer))
             Me.AddColumn("ChequeCashCount", GetType(Integer))
-            Me.AddColumn("Days", GetType(Integer))
-            Me.AddColumn("Count", GetType(Integer))
             Me.AddColumn("LatDate", GetType(Date))
         End Sub
 
@@ -1607,9 +2202,9 @@ Partial Public Class dsTemp
             End Get
         End Property
 
-        Public ReadOnly Property DatePerColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property PerDateColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("DatePer")
+                Return Me.Columns("PerDate")
             End Get
         End Property
 
@@ -1619,15 +2214,39 @@ Partial Public Class dsTemp
             End Get
         End Property
 
-        Public ReadOnly Property RemainderColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property CashColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("Remainder")
+                Return Me.Columns("Cash")
             End Get
         End Property
 
-        Public ReadOnly Property RemainderSumColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property BankColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("RemainderSum")
+                Return Me.Columns("Bank")
+            End Get
+        End Property
+
+        Public ReadOnly Property IncomsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Incoms")
+            End Get
+        End Property
+
+        Public ReadOnly Property OutcomsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Outcoms")
+            End Get
+        End Property
+
+        Public ReadOnly Property OtherIncomsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OtherIncoms")
+            End Get
+        End Property
+
+        Public ReadOnly Property OtherOutcomsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OtherOutcoms")
             End Get
         End Property
 
@@ -1640,6 +2259,24 @@ Partial Public Class dsTemp
         Public ReadOnly Property BuysColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.Columns("Buys")
+            End Get
+        End Property
+
+        Public ReadOnly Property PishDaryaftColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("PishDaryaft")
+            End Get
+        End Property
+
+        Public ReadOnly Property PishPardakhtColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("PishPardakht")
+            End Get
+        End Property
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
             End Get
         End Property
 
@@ -1661,27 +2298,15 @@ Partial Public Class dsTemp
             End Get
         End Property
 
-        Public ReadOnly Property PishDaryaftColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property RemainderColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("PishDaryaft")
+                Return Me.Columns("Remainder")
             End Get
         End Property
 
-        Public ReadOnly Property PishPardakhtColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property RemainderSumColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("PishPardakht")
-            End Get
-        End Property
-
-        Public ReadOnly Property OtherColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("Other")
-            End Get
-        End Property
-
-        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("Selected")
+                Return Me.Columns("RemainderSum")
             End Get
         End Property
 
@@ -1703,18 +2328,6 @@ Partial Public Class dsTemp
             End Get
         End Property
 
-        Public ReadOnly Property DaysColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("Days")
-            End Get
-        End Property
-
-        Public ReadOnly Property CountColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("Count")
-            End Get
-        End Property
-
         Public ReadOnly Property LatDateColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.Columns("LatDate")
@@ -1725,8 +2338,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddDailyCreditRow(ByVal _Date As Date, ByVal DatePer As String, ByVal Description As String, ByVal Remainder As Decimal, ByVal RemainderSum As Decimal, ByVal Sales As Decimal, ByVal Buys As Decimal, ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal ChequeCash As Decimal, ByVal PishDaryaft As Decimal, ByVal PishPardakht As Decimal, ByVal Other As Decimal, ByVal Selected As Boolean, ByVal ChequeInCount As Integer, ByVal ChequeOutCount As Integer, ByVal ChequeCashCount As Integer, ByVal Days As Integer, ByVal Count As Integer) As DailyCreditRow
-            Return Me.AddRowValues(_Date, DatePer, Description, Remainder, RemainderSum, Sales, Buys, ChequeIn, ChequeOut, ChequeCash, PishDaryaft, PishPardakht, Other, Selected, ChequeInCount, ChequeOutCount, ChequeCashCount, Days, Count, Nothing)
+        Public Overloads Function AddDailyCreditRow(ByVal _Date As Date, ByVal PerDate As String, ByVal Description As String, ByVal Cash As Decimal, ByVal Bank As Decimal, ByVal Incoms As Decimal, ByVal Outcoms As Decimal, ByVal OtherIncoms As Decimal, ByVal OtherOutcoms As Decimal, ByVal Sales As Decimal, ByVal Buys As Decimal, ByVal PishDaryaft As Decimal, ByVal PishPardakht As Decimal, ByVal Selected As Boolean, ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal ChequeCash As Decimal, ByVal Remainder As Decimal, ByVal RemainderSum As Decimal) As DailyCreditRow
+            Return Me.AddRowValues(_Date, PerDate, Description, Cash, Bank, Incoms, Outcoms, OtherIncoms, OtherOutcoms, Sales, Buys, PishDaryaft, PishPardakht, Selected, ChequeIn, ChequeOut, ChequeCash, Remainder, RemainderSum, Nothing, Nothing, Nothing, Nothing)
         End Function
 
         Public Function NewDailyCreditRow() As DailyCreditRow
@@ -1761,12 +2374,12 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property DatePer() As String
+        Public Property PerDate() As String
             Get
-                Return Me.GetValue(Of String)("DatePer")
+                Return Me.GetValue(Of String)("PerDate")
             End Get
             Set(ByVal value As String)
-                Me("DatePer") = value
+                Me("PerDate") = value
             End Set
         End Property
 
@@ -1779,21 +2392,57 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property Remainder() As Decimal
+        Public Property Cash() As Decimal
             Get
-                Return Me.GetValue(Of Decimal)("Remainder")
+                Return Me.GetValue(Of Decimal)("Cash")
             End Get
             Set(ByVal value As Decimal)
-                Me("Remainder") = value
+                Me("Cash") = value
             End Set
         End Property
 
-        Public Property RemainderSum() As Decimal
+        Public Property Bank() As Decimal
             Get
-                Return Me.GetValue(Of Decimal)("RemainderSum")
+                Return Me.GetValue(Of Decimal)("Bank")
             End Get
             Set(ByVal value As Decimal)
-                Me("RemainderSum") = value
+                Me("Bank") = value
+            End Set
+        End Property
+
+        Public Property Incoms() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Incoms")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Incoms") = value
+            End Set
+        End Property
+
+        Public Property Outcoms() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Outcoms")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Outcoms") = value
+            End Set
+        End Property
+
+        Public Property OtherIncoms() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("OtherIncoms")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("OtherIncoms") = value
+            End Set
+        End Property
+
+        Public Property OtherOutcoms() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("OtherOutcoms")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("OtherOutcoms") = value
             End Set
         End Property
 
@@ -1812,6 +2461,33 @@ Partial Public Class dsTemp
             End Get
             Set(ByVal value As Decimal)
                 Me("Buys") = value
+            End Set
+        End Property
+
+        Public Property PishDaryaft() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("PishDaryaft")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("PishDaryaft") = value
+            End Set
+        End Property
+
+        Public Property PishPardakht() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("PishPardakht")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("PishPardakht") = value
+            End Set
+        End Property
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
             End Set
         End Property
 
@@ -1842,39 +2518,21 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property PishDaryaft() As Decimal
+        Public Property Remainder() As Decimal
             Get
-                Return Me.GetValue(Of Decimal)("PishDaryaft")
+                Return Me.GetValue(Of Decimal)("Remainder")
             End Get
             Set(ByVal value As Decimal)
-                Me("PishDaryaft") = value
+                Me("Remainder") = value
             End Set
         End Property
 
-        Public Property PishPardakht() As Decimal
+        Public Property RemainderSum() As Decimal
             Get
-                Return Me.GetValue(Of Decimal)("PishPardakht")
+                Return Me.GetValue(Of Decimal)("RemainderSum")
             End Get
             Set(ByVal value As Decimal)
-                Me("PishPardakht") = value
-            End Set
-        End Property
-
-        Public Property Other() As Decimal
-            Get
-                Return Me.GetValue(Of Decimal)("Other")
-            End Get
-            Set(ByVal value As Decimal)
-                Me("Other") = value
-            End Set
-        End Property
-
-        Public Property Selected() As Boolean
-            Get
-                Return Me.GetValue(Of Boolean)("Selected")
-            End Get
-            Set(ByVal value As Boolean)
-                Me("Selected") = value
+                Me("RemainderSum") = value
             End Set
         End Property
 
@@ -1905,24 +2563,6 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property Days() As Integer
-            Get
-                Return Me.GetValue(Of Integer)("Days")
-            End Get
-            Set(ByVal value As Integer)
-                Me("Days") = value
-            End Set
-        End Property
-
-        Public Property Count() As Integer
-            Get
-                Return Me.GetValue(Of Integer)("Count")
-            End Get
-            Set(ByVal value As Integer)
-                Me("Count") = value
-            End Set
-        End Property
-
         Public Property LatDate() As Date
             Get
                 Return Me.GetValue(Of Date)("LatDate")
@@ -1940,12 +2580,12 @@ Partial Public Class dsTemp
             Me("Date") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsDatePerNull() As Boolean
-            Return Me.IsNull("DatePer")
+        Public Function IsPerDateNull() As Boolean
+            Return Me.IsNull("PerDate")
         End Function
 
-        Public Sub SetDatePerNull()
-            Me("DatePer") = Global.System.Convert.DBNull
+        Public Sub SetPerDateNull()
+            Me("PerDate") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsDescriptionNull() As Boolean
@@ -1956,20 +2596,52 @@ Partial Public Class dsTemp
             Me("Description") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsRemainderNull() As Boolean
-            Return Me.IsNull("Remainder")
+        Public Function IsCashNull() As Boolean
+            Return Me.IsNull("Cash")
         End Function
 
-        Public Sub SetRemainderNull()
-            Me("Remainder") = Global.System.Convert.DBNull
+        Public Sub SetCashNull()
+            Me("Cash") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsRemainderSumNull() As Boolean
-            Return Me.IsNull("RemainderSum")
+        Public Function IsBankNull() As Boolean
+            Return Me.IsNull("Bank")
         End Function
 
-        Public Sub SetRemainderSumNull()
-            Me("RemainderSum") = Global.System.Convert.DBNull
+        Public Sub SetBankNull()
+            Me("Bank") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsIncomsNull() As Boolean
+            Return Me.IsNull("Incoms")
+        End Function
+
+        Public Sub SetIncomsNull()
+            Me("Incoms") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOutcomsNull() As Boolean
+            Return Me.IsNull("Outcoms")
+        End Function
+
+        Public Sub SetOutcomsNull()
+            Me("Outcoms") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOtherIncomsNull() As Boolean
+            Return Me.IsNull("OtherIncoms")
+        End Function
+
+        Public Sub SetOtherIncomsNull()
+            Me("OtherIncoms") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsOtherOutcomsNull() As Boolean
+            Return Me.IsNull("OtherOutcoms")
+        End Function
+
+        Public Sub SetOtherOutcomsNull()
+            Me("OtherOutcoms") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsSalesNull() As Boolean
@@ -1986,6 +2658,30 @@ Partial Public Class dsTemp
 
         Public Sub SetBuysNull()
             Me("Buys") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPishDaryaftNull() As Boolean
+            Return Me.IsNull("PishDaryaft")
+        End Function
+
+        Public Sub SetPishDaryaftNull()
+            Me("PishDaryaft") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPishPardakhtNull() As Boolean
+            Return Me.IsNull("PishPardakht")
+        End Function
+
+        Public Sub SetPishPardakhtNull()
+            Me("PishPardakht") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsChequeInNull() As Boolean
@@ -2012,36 +2708,20 @@ Partial Public Class dsTemp
             Me("ChequeCash") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsPishDaryaftNull() As Boolean
-            Return Me.IsNull("PishDaryaft")
+        Public Function IsRemainderNull() As Boolean
+            Return Me.IsNull("Remainder")
         End Function
 
-        Public Sub SetPishDaryaftNull()
-            Me("PishDaryaft") = Global.System.Convert.DBNull
+        Public Sub SetRemainderNull()
+            Me("Remainder") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsPishPardakhtNull() As Boolean
-            Return Me.IsNull("PishPardakht")
+        Public Function IsRemainderSumNull() As Boolean
+            Return Me.IsNull("RemainderSum")
         End Function
 
-        Public Sub SetPishPardakhtNull()
-            Me("PishPardakht") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsOtherNull() As Boolean
-            Return Me.IsNull("Other")
-        End Function
-
-        Public Sub SetOtherNull()
-            Me("Other") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsSelectedNull() As Boolean
-            Return Me.IsNull("Selected")
-        End Function
-
-        Public Sub SetSelectedNull()
-            Me("Selected") = Global.System.Convert.DBNull
+        Public Sub SetRemainderSumNull()
+            Me("RemainderSum") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsChequeInCountNull() As Boolean
@@ -2066,22 +2746,6 @@ Partial Public Class dsTemp
 
         Public Sub SetChequeCashCountNull()
             Me("ChequeCashCount") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsDaysNull() As Boolean
-            Return Me.IsNull("Days")
-        End Function
-
-        Public Sub SetDaysNull()
-            Me("Days") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsCountNull() As Boolean
-            Return Me.IsNull("Count")
-        End Function
-
-        Public Sub SetCountNull()
-            Me("Count") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsLatDateNull() As Boolean
@@ -2401,6 +3065,8 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("TotalSarresid", GetType(Decimal))
+            Me.AddColumn("Description", GetType(String))
             Me.AddColumn("ChequeIn", GetType(Decimal))
             Me.AddColumn("ChequeOut", GetType(Decimal))
             Me.AddColumn("Code", GetType(String))
@@ -2434,6 +3100,18 @@ Partial Public Class dsTemp
             Me.AddColumn("TitleNoSpace", GetType(String))
             Me.AddColumn("TotalID", GetType(Long))
         End Sub
+
+        Public ReadOnly Property TotalSarresidColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TotalSarresid")
+            End Get
+        End Property
+
+        Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Description")
+            End Get
+        End Property
 
         Public ReadOnly Property ChequeInColumn() As Global.System.Data.DataColumn
             Get
@@ -2631,8 +3309,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddDebitCreditPersonsRow(ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal Debit As Decimal, ByVal DebitNow As Decimal, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal FactorModdat As Decimal, ByVal Flags As Integer, ByVal OrderBuyHavaleh As Decimal, ByVal OrderBuyMah As Decimal, ByVal OrderBuyNaghdi As Decimal, ByVal OrderBuyNamoshakhas As Decimal, ByVal OrderBuyRouz As Decimal, ByVal OrderBuyVarizi As Decimal, ByVal OrderBuyVaznPool As Decimal, ByVal OrderSellHavaleh As Decimal, ByVal OrderSellMah As Decimal, ByVal OrderSellNaghdi As Decimal, ByVal OrderSellNamoshakhas As Decimal, ByVal OrderSellRouz As Decimal, ByVal OrderSellVarizi As Decimal, ByVal OrderSellVaznPool As Decimal, ByVal Selected As Boolean, ByVal SumFactor As Decimal, ByVal SumPishPardakhtCredit As Decimal, ByVal SumPishPardakhtDebit As Decimal, ByVal Tel As String, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalID As Long) As DebitCreditPersonsRow
-            Return Me.AddRowValues(ChequeIn, ChequeOut, Code, ControlID, Debit, DebitNow, DetailID1, DetailID2, FactorModdat, Flags, OrderBuyHavaleh, OrderBuyMah, OrderBuyNaghdi, OrderBuyNamoshakhas, OrderBuyRouz, OrderBuyVarizi, OrderBuyVaznPool, OrderSellHavaleh, OrderSellMah, OrderSellNaghdi, OrderSellNamoshakhas, OrderSellRouz, OrderSellVarizi, OrderSellVaznPool, Selected, SumFactor, SumPishPardakhtCredit, SumPishPardakhtDebit, Tel, Title, TitleNoSpace, TotalID)
+        Public Overloads Function AddDebitCreditPersonsRow(ByVal TotalSarresid As Decimal, ByVal Description As String, ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal Debit As Decimal, ByVal DebitNow As Decimal, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal FactorModdat As Decimal, ByVal Flags As Integer, ByVal OrderBuyHavaleh As Decimal, ByVal OrderBuyMah As Decimal, ByVal OrderBuyNaghdi As Decimal, ByVal OrderBuyNamoshakhas As Decimal, ByVal OrderBuyRouz As Decimal, ByVal OrderBuyVarizi As Decimal, ByVal OrderBuyVaznPool As Decimal, ByVal OrderSellHavaleh As Decimal, ByVal OrderSellMah As Decimal, ByVal OrderSellNaghdi As Decimal, ByVal OrderSellNamoshakhas As Decimal, ByVal OrderSellRouz As Decimal, ByVal OrderSellVarizi As Decimal, ByVal OrderSellVaznPool As Decimal, ByVal Selected As Boolean, ByVal SumFactor As Decimal, ByVal SumPishPardakhtCredit As Decimal, ByVal SumPishPardakhtDebit As Decimal, ByVal Tel As String, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalID As Long) As DebitCreditPersonsRow
+            Return Me.AddRowValues(TotalSarresid, Description, ChequeIn, ChequeOut, Code, ControlID, Debit, DebitNow, DetailID1, DetailID2, FactorModdat, Flags, OrderBuyHavaleh, OrderBuyMah, OrderBuyNaghdi, OrderBuyNamoshakhas, OrderBuyRouz, OrderBuyVarizi, OrderBuyVaznPool, OrderSellHavaleh, OrderSellMah, OrderSellNaghdi, OrderSellNamoshakhas, OrderSellRouz, OrderSellVarizi, OrderSellVaznPool, Selected, SumFactor, SumPishPardakhtCredit, SumPishPardakhtDebit, Tel, Title, TitleNoSpace, TotalID)
         End Function
 
         Public Function NewDebitCreditPersonsRow() As DebitCreditPersonsRow
@@ -2657,6 +3335,24 @@ Partial Public Class dsTemp
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property TotalSarresid() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("TotalSarresid")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("TotalSarresid") = value
+            End Set
+        End Property
+
+        Public Property Description() As String
+            Get
+                Return Me.GetValue(Of String)("Description")
+            End Get
+            Set(ByVal value As String)
+                Me("Description") = value
+            End Set
+        End Property
 
         Public Property ChequeIn() As Decimal
             Get
@@ -2945,6 +3641,22 @@ Partial Public Class dsTemp
                 Me("TotalID") = value
             End Set
         End Property
+
+        Public Function IsTotalSarresidNull() As Boolean
+            Return Me.IsNull("TotalSarresid")
+        End Function
+
+        Public Sub SetTotalSarresidNull()
+            Me("TotalSarresid") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDescriptionNull() As Boolean
+            Return Me.IsNull("Description")
+        End Function
+
+        Public Sub SetDescriptionNull()
+            Me("Description") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsChequeInNull() As Boolean
             Return Me.IsNull("ChequeIn")
@@ -3754,15 +4466,16 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("Type", GetType(Integer))
+            Me.AddColumn("Num", GetType(Integer))
             Me.AddColumn("Value", GetType(Decimal))
-            Me.AddColumn("Remain", GetType(Decimal))
-            Me.AddColumn("DatePer", GetType(String))
+            Me.AddColumn("Usance", GetType(Decimal))
+            Me.AddColumn("PerDate", GetType(String))
+            Me.AddColumn("Sum", GetType(Decimal), Expression:="Value+Usance")
         End Sub
 
-        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property NumColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("Type")
+                Return Me.Columns("Num")
             End Get
         End Property
 
@@ -3772,15 +4485,21 @@ Partial Public Class dsTemp
             End Get
         End Property
 
-        Public ReadOnly Property RemainColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property UsanceColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("Remain")
+                Return Me.Columns("Usance")
             End Get
         End Property
 
-        Public ReadOnly Property DatePerColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property PerDateColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.Columns("DatePer")
+                Return Me.Columns("PerDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property SumColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Sum")
             End Get
         End Property
 
@@ -3788,8 +4507,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddUsanceRow(ByVal Type As Integer, ByVal Value As Decimal, ByVal Remain As Decimal, ByVal DatePer As String) As UsanceRow
-            Return Me.AddRowValues(Type, Value, Remain, DatePer)
+        Public Overloads Function AddUsanceRow(ByVal Num As Integer, ByVal Value As Decimal, ByVal Usance As Decimal, ByVal PerDate As String) As UsanceRow
+            Return Me.AddRowValues(Num, Value, Usance, PerDate, Nothing)
         End Function
 
         Public Function NewUsanceRow() As UsanceRow
@@ -3815,12 +4534,12 @@ Partial Public Class dsTemp
             MyBase.New(rb)
         End Sub
 
-        Public Property Type() As Integer
+        Public Property Num() As Integer
             Get
-                Return Me.GetValue(Of Integer)("Type")
+                Return Me.GetValue(Of Integer)("Num")
             End Get
             Set(ByVal value As Integer)
-                Me("Type") = value
+                Me("Num") = value
             End Set
         End Property
 
@@ -3833,30 +4552,39 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property Remain() As Decimal
+        Public Property Usance() As Decimal
             Get
-                Return Me.GetValue(Of Decimal)("Remain")
+                Return Me.GetValue(Of Decimal)("Usance")
             End Get
             Set(ByVal value As Decimal)
-                Me("Remain") = value
+                Me("Usance") = value
             End Set
         End Property
 
-        Public Property DatePer() As String
+        Public Property PerDate() As String
             Get
-                Return Me.GetValue(Of String)("DatePer")
+                Return Me.GetValue(Of String)("PerDate")
             End Get
             Set(ByVal value As String)
-                Me("DatePer") = value
+                Me("PerDate") = value
             End Set
         End Property
 
-        Public Function IsTypeNull() As Boolean
-            Return Me.IsNull("Type")
+        Public Property Sum() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Sum")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Sum") = value
+            End Set
+        End Property
+
+        Public Function IsNumNull() As Boolean
+            Return Me.IsNull("Num")
         End Function
 
-        Public Sub SetTypeNull()
-            Me("Type") = Global.System.Convert.DBNull
+        Public Sub SetNumNull()
+            Me("Num") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsValueNull() As Boolean
@@ -3867,20 +4595,28 @@ Partial Public Class dsTemp
             Me("Value") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsRemainNull() As Boolean
-            Return Me.IsNull("Remain")
+        Public Function IsUsanceNull() As Boolean
+            Return Me.IsNull("Usance")
         End Function
 
-        Public Sub SetRemainNull()
-            Me("Remain") = Global.System.Convert.DBNull
+        Public Sub SetUsanceNull()
+            Me("Usance") = Global.System.Convert.DBNull
         End Sub
 
-        Public Function IsDatePerNull() As Boolean
-            Return Me.IsNull("DatePer")
+        Public Function IsPerDateNull() As Boolean
+            Return Me.IsNull("PerDate")
         End Function
 
-        Public Sub SetDatePerNull()
-            Me("DatePer") = Global.System.Convert.DBNull
+        Public Sub SetPerDateNull()
+            Me("PerDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsSumNull() As Boolean
+            Return Me.IsNull("Sum")
+        End Function
+
+        Public Sub SetSumNull()
+            Me("Sum") = Global.System.Convert.DBNull
         End Sub
 
     End Class
@@ -4099,6 +4835,7 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("UnitBenefit", GetType(Decimal))
             Me.AddColumn("AccRem", GetType(Decimal))
             Me.AddColumn("Code", GetType(String))
             Me.AddColumn("ControlID", GetType(Long))
@@ -4117,6 +4854,12 @@ Partial Public Class dsTemp
             Me.AddColumn("TotalID", GetType(Long))
             Me.AddColumn("TotalPrice", GetType(Decimal))
         End Sub
+
+        Public ReadOnly Property UnitBenefitColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("UnitBenefit")
+            End Get
+        End Property
 
         Public ReadOnly Property AccRemColumn() As Global.System.Data.DataColumn
             Get
@@ -4224,8 +4967,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddWareTotalBenefitRow(ByVal AccRem As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Flags As Integer, ByVal InCount As Decimal, ByVal NetPrice As Decimal, ByVal OutCount As Decimal, ByVal Selected As Boolean, ByVal SellNetPrice As Decimal, ByVal SellTotalPrice As Decimal, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalBenefit As Decimal, ByVal TotalID As Long, ByVal TotalPrice As Decimal) As WareTotalBenefitRow
-            Return Me.AddRowValues(AccRem, Code, ControlID, DetailID1, DetailID2, Flags, InCount, NetPrice, OutCount, Selected, SellNetPrice, SellTotalPrice, Title, TitleNoSpace, TotalBenefit, TotalID, TotalPrice)
+        Public Overloads Function AddWareTotalBenefitRow(ByVal UnitBenefit As Decimal, ByVal AccRem As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Flags As Integer, ByVal InCount As Decimal, ByVal NetPrice As Decimal, ByVal OutCount As Decimal, ByVal Selected As Boolean, ByVal SellNetPrice As Decimal, ByVal SellTotalPrice As Decimal, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalBenefit As Decimal, ByVal TotalID As Long, ByVal TotalPrice As Decimal) As WareTotalBenefitRow
+            Return Me.AddRowValues(UnitBenefit, AccRem, Code, ControlID, DetailID1, DetailID2, Flags, InCount, NetPrice, OutCount, Selected, SellNetPrice, SellTotalPrice, Title, TitleNoSpace, TotalBenefit, TotalID, TotalPrice)
         End Function
 
         Public Function NewWareTotalBenefitRow() As WareTotalBenefitRow
@@ -4250,6 +4993,15 @@ Partial Public Class dsTemp
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property UnitBenefit() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("UnitBenefit")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("UnitBenefit") = value
+            End Set
+        End Property
 
         Public Property AccRem() As Decimal
             Get
@@ -4403,6 +5155,14 @@ Partial Public Class dsTemp
                 Me("TotalPrice") = value
             End Set
         End Property
+
+        Public Function IsUnitBenefitNull() As Boolean
+            Return Me.IsNull("UnitBenefit")
+        End Function
+
+        Public Sub SetUnitBenefitNull()
+            Me("UnitBenefit") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsAccRemNull() As Boolean
             Return Me.IsNull("AccRem")
