@@ -491,13 +491,17 @@ public sealed partial class Session : IDisposable
         if (e is NullLiteral) return null;
         if (e is VariableReference vr && f.Vars.TryGetValue(vr.Name, out var vv)) return vv.Value;
         var (tr, ps) = Tr(e, f);
-        return Rows("SELECT " + tr.Emit(e), ps, out _).FirstOrDefault()?[0];
+        int saved = rowCount;
+        try { return Rows("SELECT " + tr.Emit(e), ps, out _).FirstOrDefault()?[0]; }
+        finally { rowCount = saved; }
     }
 
     bool Test(BooleanExpression b, Frame f)
     {
         var (tr, ps) = Tr(b, f);
+        int saved = rowCount;
         var r = Rows("SELECT CASE WHEN " + tr.Emit(b) + " THEN 1 ELSE 0 END", ps, out _);
+        rowCount = saved;
         return Convert.ToInt32(r[0][0]) == 1;
     }
 

@@ -66,6 +66,7 @@ public sealed partial class Session
                         val = Rows($"SELECT ${ps.Count}::{(v.Pg.StartsWith("public.") ? "int4" : v.Pg)} {op} ({tr.Emit(sv.Expression)})", ps, out _)[0][0];
                     }
                     Assign(v, val);
+                    rowCount = 1;
                     break;
                 }
             case SelectStatement s:
