@@ -230,7 +230,7 @@ Partial Class POSReportPanel
         '
         'acOrder
         '
-        Me.acOrder.AccType = AccWin.AccTools.AccTypes.AccountType.Kala
+        Me.acOrder.AccType = AccWin.AccTools.AccTypes.AccType.Warehouse
         Me.acOrder.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.acOrder.BackColor = System.Drawing.SystemColors.Control

@@ -475,7 +475,7 @@ Partial Class BalanceCostCenterPanel
         Me.acAccount.AutohideButtons = False
         Me.acAccount.BackColor = System.Drawing.SystemColors.Control
         Me.acAccount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.[Public]
+        Me.acAccount.CodeType = AccWin.AccTools.AccTypes.CodeTypes.None
         Me.acAccount.CommType = AccWin.AccTools.AccTypes.CommitteeType1.[Public]
         Me.acAccount.ControlIDs = Nothing
         Me.acAccount.Detail1IDs = Nothing

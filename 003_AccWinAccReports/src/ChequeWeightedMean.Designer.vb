@@ -30,7 +30,7 @@ Partial Class ChequeWeightedMean
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.txtBuyer = New System.Windows.Forms.TextBox()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.txtBaseDate = New AccWin.AccTools.AccDate(Me.components)
+        Me.txtBaseDate = New AccWin.AccTools.AccDateFull()
         Me.lblFrom = New System.Windows.Forms.Label()
         Me.pnlMain = New System.Windows.Forms.Panel()
         Me.pnlSelectionSum = New System.Windows.Forms.Panel()
@@ -189,7 +189,7 @@ Partial Class ChequeWeightedMean
         Me.txtBaseDate.Mask = "00/00/0000"
         Me.txtBaseDate.Name = "txtBaseDate"
         Me.txtBaseDate.ReadOnly = True
-        Me.txtBaseDate.Shamsi = False
+        Me.txtBaseDate.IsShamsi = False
         Me.txtBaseDate.Size = New System.Drawing.Size(266, 31)
         Me.txtBaseDate.TabIndex = 3
         Me.txtBaseDate.Text = "84118"
@@ -783,7 +783,7 @@ Partial Class ChequeWeightedMean
     Friend WithEvents lblSelCount As FenletorLib.AccRialLabel
     Friend WithEvents lblValueSum As FenletorLib.AccRialLabel
     Friend WithEvents txtBuyer As System.Windows.Forms.TextBox
-    Friend WithEvents txtBaseDate As AccWin.AccTools.AccDate
+    Friend WithEvents txtBaseDate As AccWin.AccTools.AccDateFull
     Friend WithEvents lblResult As System.Windows.Forms.Label
     Friend WithEvents Label As System.Windows.Forms.Label
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip

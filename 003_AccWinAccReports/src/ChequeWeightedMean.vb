@@ -42,7 +42,7 @@ Public Class ChequeWeightedMean
         dsMain.AccChequeWeightedMean.Clear()
         ' Passing Nothing leaves the table empty.
         If dt IsNot Nothing Then dsMain.Merge(dt)
-        txtBaseDate.Shamsi = SharedData.AppConfig.Company.TarikhShamsi
+        txtBaseDate.IsShamsi = SharedData.AppConfig.Company.TarikhShamsi
         txtBaseDate.DateValue = New PersianDate(Now.Date)
         Recompute()
         MyBase.Show()
@@ -53,7 +53,7 @@ Public Class ChequeWeightedMean
         Me.Cursor = Cursors.WaitCursor
         dsMain.AccChequeWeightedMean.Clear()
         txtBuyer.Text = ""
-        txtBaseDate.Shamsi = SharedData.AppConfig.Company.TarikhShamsi
+        txtBaseDate.IsShamsi = SharedData.AppConfig.Company.TarikhShamsi
         txtBaseDate.DateValue = New PersianDate(Now.Date)
         Dim dDiff As Integer
         ' Only rows marked Selected are copied when UseSelected is set.
@@ -76,7 +76,7 @@ Public Class ChequeWeightedMean
 
     Private Sub Recompute()
         Me.Cursor = Cursors.WaitCursor
-        If txtBaseDate.Shamsi Then
+        If txtBaseDate.IsShamsi Then
             txtBaseDate.Mask = "0000/00/00"
         Else
             txtBaseDate.Mask = "00/00/0000"
@@ -143,7 +143,7 @@ Public Class ChequeWeightedMean
     Private Sub Cheque_Load(sender As Object, e As EventArgs) Handles Me.Load
         If DesignMode Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
-        txtBaseDate.Shamsi = SharedData.AppConfig.Company.TarikhShamsi
+        txtBaseDate.IsShamsi = SharedData.AppConfig.Company.TarikhShamsi
 
         Dim NumberFormat As String = Common.NumberFormat
         WeightedValueDataGridViewTextBoxColumn.DefaultCellStyle.Format = NumberFormat
@@ -458,7 +458,7 @@ Public Class ChequeWeightedMean
 
     Private Sub ChequeWeightedMean_Enter(sender As Object, e As EventArgs) Handles Me.Enter
         ' The date mode is read again from the company settings each time the form gains focus.
-        txtBaseDate.Shamsi = SharedData.AppConfig.Company.TarikhShamsi
+        txtBaseDate.IsShamsi = SharedData.AppConfig.Company.TarikhShamsi
     End Sub
 
     Private Sub ChequeWeightedMean_Activated(sender As Object, e As EventArgs) Handles Me.Activated
