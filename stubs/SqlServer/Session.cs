@@ -127,7 +127,7 @@ public sealed partial class Session : IDisposable
         catch (NpgsqlException e) { throw new SqlError(50000, e.Message); }
     }
 
-    static SqlError ToSqlError(PostgresException e)
+    SqlError ToSqlError(PostgresException e)
     {
         int n = e.SqlState switch
         {
@@ -147,11 +147,11 @@ public sealed partial class Session : IDisposable
         return new SqlError(n, msg);
     }
 
-    static string Quoted(string m)
+    string Quoted(string m)
     {
         var x = System.Text.RegularExpressions.Regex.Match(m, "\"([^\"]+)\"");
         var n = x.Success ? x.Groups[1].Value : m;
-        return names.TryGetValue(n, out var orig) ? orig : n;
+        return current != null && current.Spelling.TryGetValue(n, out var sp) ? sp : names.TryGetValue(n, out var orig) ? orig : n;
     }
 
     // ---------- requests ----------
@@ -442,7 +442,8 @@ public sealed partial class Session : IDisposable
     {
         var ps = new List<NpgsqlParameter>();
         var map = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-        var tr = new Translator(this, f, name =>
+        Translator tr = null;
+        tr = current = new Translator(this, f, name =>
         {
             if (map.TryGetValue(name, out var p)) return p;
             if (!frame.Vars.TryGetValue(name, out var v)) throw new SqlError(137, $"Must declare the scalar variable \"{name}\".", 15);
@@ -453,6 +454,7 @@ public sealed partial class Session : IDisposable
         return (tr, ps);
     }
 
+    Translator current;
     static readonly ConcurrentDictionary<string, string[]> signatures = new();
     public static void ForgetSignatures() => signatures.Clear();
 

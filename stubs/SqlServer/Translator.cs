@@ -73,11 +73,19 @@ public sealed class Translator : TSqlFragmentVisitor
         return sb.ToString();
     }
 
+    /// <summary>Lower-case name to the spelling the statement uses (for error messages).</summary>
+    public readonly Dictionary<string, string> Spelling = new();
+
+    string Ident(string name)
+    {
+        Spelling.TryAdd(name.ToLowerInvariant(), name);
+        return Q(name);
+    }
+
     string Token(TSqlParserToken t) => t.TokenType switch
     {
-        TSqlTokenType.Identifier when t.Text.StartsWith('#') => Q(t.Text),
-        TSqlTokenType.Identifier => Q(t.Text),
-        TSqlTokenType.QuotedIdentifier => Q(Unquote(t.Text)),
+        TSqlTokenType.Identifier => Ident(t.Text),
+        TSqlTokenType.QuotedIdentifier => Ident(Unquote(t.Text)),
         TSqlTokenType.UnicodeStringLiteral => t.Text[1..],
         TSqlTokenType.AsciiStringLiteral => t.Text,
         TSqlTokenType.Variable => variable(t.Text),
@@ -95,6 +103,7 @@ public sealed class Translator : TSqlFragmentVisitor
     public string Name(SchemaObjectName n)
     {
         var b = n.BaseIdentifier.Value;
+        Spelling.TryAdd(b.ToLowerInvariant(), b);
         var schema = n.SchemaIdentifier?.Value;
         var db = n.DatabaseIdentifier?.Value;
         if (b.StartsWith('#')) return Q(b);
