@@ -580,7 +580,7 @@ Partial Public Class dsChicken
             Me.AddColumn("DocHeaderID", GetType(Long))
             Me.AddColumn("DocItemID", GetType(Long))
             Me.AddColumn("DocItemRelationID", GetType(Integer))
-            Me.AddColumn("EachBox", GetType(Integer))
+            Me.AddColumn("EachBox", GetType(Decimal))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.AddColumn("Morghdari", GetType(String))
             Me.AddColumn("Number", GetType(Integer))
@@ -590,7 +590,7 @@ Partial Public Class dsChicken
             Me.AddColumn("OrderTotalID", GetType(Long))
             Me.AddColumn("Request", GetType(Decimal))
             Me.AddColumn("SellDays", GetType(Integer))
-            Me.AddColumn("SellPayTime", GetType(Integer))
+            Me.AddColumn("SellPayTime", GetType(Date))
             Me.AddColumn("SellPrice", GetType(Decimal))
             Me.AddColumn("SellType", GetType(Integer))
             Me.AddColumn("SellerControlID", GetType(Long))
@@ -818,7 +818,7 @@ Partial Public Class dsChicken
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddChickenRow(ByVal Box As Integer, ByVal BuyDays As Integer, ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal City As String, ByVal Description As String, ByVal Destination As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal EachBox As Integer, ByVal Morghdari As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SellDays As Integer, ByVal SellPayTime As Integer, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal Source As String, ByVal TruckNo As String, ByVal TruckRunner As String, ByVal Zayeat As Decimal) As ChickenRow
+        Public Overloads Function AddChickenRow(ByVal Box As Integer, ByVal BuyDays As Integer, ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal City As String, ByVal Description As String, ByVal Destination As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal EachBox As Decimal, ByVal Morghdari As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SellDays As Integer, ByVal SellPayTime As Date, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal Source As String, ByVal TruckNo As String, ByVal TruckRunner As String, ByVal Zayeat As Decimal) As ChickenRow
             Return Me.AddRowValues(Box, BuyDays, BuyPrice, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, City, Description, Destination, DocHeaderID, DocItemID, DocItemRelationID, EachBox, Nothing, Morghdari, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, Request, SellDays, SellPayTime, SellPrice, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, Source, TruckNo, TruckRunner, Zayeat)
         End Function
 
@@ -975,11 +975,11 @@ Partial Public Class dsChicken
             End Set
         End Property
 
-        Public Property EachBox() As Integer
+        Public Property EachBox() As Decimal
             Get
-                Return Me.GetValue(Of Integer)("EachBox")
+                Return Me.GetValue(Of Decimal)("EachBox")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As Decimal)
                 Me("EachBox") = value
             End Set
         End Property
@@ -1065,11 +1065,11 @@ Partial Public Class dsChicken
             End Set
         End Property
 
-        Public Property SellPayTime() As Integer
+        Public Property SellPayTime() As Date
             Get
-                Return Me.GetValue(Of Integer)("SellPayTime")
+                Return Me.GetValue(Of Date)("SellPayTime")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As Date)
                 Me("SellPayTime") = value
             End Set
         End Property

@@ -1770,8 +1770,8 @@ Partial Public Class dsDoc
             Me.AddColumn("DetailID2", GetType(Long))
             Me.AddColumn("ID", GetType(Long), Identity:=True)
             Me.AddColumn("IsComplete", GetType(Boolean))
-            Me.AddColumn("NoFrom", GetType(Decimal))
-            Me.AddColumn("NoTo", GetType(Decimal))
+            Me.AddColumn("NoFrom", GetType(Long))
+            Me.AddColumn("NoTo", GetType(Long))
             Me.AddColumn("Title", GetType(String))
             Me.AddColumn("TotalID", GetType(Long))
             Me.SetKey("ID")
@@ -1841,7 +1841,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccChequeInfoRow(ByVal ControlID As Long, ByVal Description As String, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal IsComplete As Boolean, ByVal NoFrom As Decimal, ByVal NoTo As Decimal, ByVal Title As String, ByVal TotalID As Long) As AccChequeInfoRow
+        Public Overloads Function AddAccChequeInfoRow(ByVal ControlID As Long, ByVal Description As String, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal IsComplete As Boolean, ByVal NoFrom As Long, ByVal NoTo As Long, ByVal Title As String, ByVal TotalID As Long) As AccChequeInfoRow
             Return Me.AddRowValues(ControlID, Description, DetailID1, DetailID2, Nothing, IsComplete, NoFrom, NoTo, Title, TotalID)
         End Function
 
@@ -1926,20 +1926,20 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property NoFrom() As Decimal
+        Public Property NoFrom() As Long
             Get
-                Return Me.GetValue(Of Decimal)("NoFrom")
+                Return Me.GetValue(Of Long)("NoFrom")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Long)
                 Me("NoFrom") = value
             End Set
         End Property
 
-        Public Property NoTo() As Decimal
+        Public Property NoTo() As Long
             Get
-                Return Me.GetValue(Of Decimal)("NoTo")
+                Return Me.GetValue(Of Long)("NoTo")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Long)
                 Me("NoTo") = value
             End Set
         End Property
@@ -3407,7 +3407,7 @@ Partial Public Class dsDoc
             Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("RelationTable", GetType(Integer))
             Me.AddColumn("RelationTableID", GetType(Long))
-            Me.AddColumn("Confirmed", GetType(Boolean))
+            Me.AddColumn("Confirmed", GetType(Long))
             Me.AddColumn("Flags", GetType(Integer))
             Me.AddColumn("FormData", GetType(String))
             Me.AddColumn("CostCenter", GetType(Integer))
@@ -3539,7 +3539,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccDocItemRow(ByVal parentAccDocHeaderRowByFK_AccDocHeader_AccDocItem As AccDocHeaderRow, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal RelationTable As Integer, ByVal RelationTableID As Long, ByVal Confirmed As Boolean, ByVal Flags As Integer, ByVal FormData As String, ByVal CostCenter As Integer, ByVal Project As Integer) As AccDocItemRow
+        Public Overloads Function AddAccDocItemRow(ByVal parentAccDocHeaderRowByFK_AccDocHeader_AccDocItem As AccDocHeaderRow, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal RelationTable As Integer, ByVal RelationTableID As Long, ByVal Confirmed As Long, ByVal Flags As Integer, ByVal FormData As String, ByVal CostCenter As Integer, ByVal Project As Integer) As AccDocItemRow
             Return Me.AddRowValues(Nothing, Me.ParentValue(parentAccDocHeaderRowByFK_AccDocHeader_AccDocItem, "FK_AccDocHeader_AccDocItem"), TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, RelationTable, RelationTableID, Confirmed, Flags, FormData, CostCenter, Project)
         End Function
 
@@ -3705,11 +3705,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property Confirmed() As Boolean
+        Public Property Confirmed() As Long
             Get
-                Return Me.GetValue(Of Boolean)("Confirmed")
+                Return Me.GetValue(Of Long)("Confirmed")
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Long)
                 Me("Confirmed") = value
             End Set
         End Property
@@ -4214,10 +4214,10 @@ Partial Public Class dsDoc
             Me.AddColumn("BuyerProject", GetType(Integer))
             Me.AddColumn("BuyerTotalID", GetType(Long))
             Me.AddColumn("City", GetType(String))
-            Me.AddColumn("ControlA", GetType(Decimal))
-            Me.AddColumn("ControlB", GetType(Decimal))
-            Me.AddColumn("ControlC", GetType(Decimal))
-            Me.AddColumn("ControlD", GetType(Decimal))
+            Me.AddColumn("ControlA", GetType(Boolean))
+            Me.AddColumn("ControlB", GetType(Boolean))
+            Me.AddColumn("ControlC", GetType(Boolean))
+            Me.AddColumn("ControlD", GetType(Boolean))
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("DestCode", GetType(String))
             Me.AddColumn("Destination", GetType(String))
@@ -4234,7 +4234,7 @@ Partial Public Class dsDoc
             Me.AddColumn("ProfitType", GetType(Integer))
             Me.AddColumn("Request", GetType(Decimal))
             Me.AddColumn("RequestText", GetType(String))
-            Me.AddColumn("RequestUnit", GetType(String))
+            Me.AddColumn("RequestUnit", GetType(Long))
             Me.AddColumn("SellPrice", GetType(Decimal))
             Me.AddColumn("SellPrice2", GetType(Decimal))
             Me.AddColumn("SellTime", GetType(Integer))
@@ -4561,7 +4561,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccSellFactorRow(ByVal AddDescriptionToDoc As Boolean, ByVal Address As String, ByVal AvarezBuyer As Decimal, ByVal AvarezSeller As Decimal, ByVal BPeygiri As String, ByVal BuyPrice As Decimal, ByVal BuyPrice2 As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerCostCenter As Integer, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerProject As Integer, ByVal BuyerTotalID As Long, ByVal City As String, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal ControlC As Decimal, ByVal ControlD As Decimal, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocItemRelationID As Integer, ByVal Flags As Integer, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal ProfitType As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellPrice2 As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerCostCenter As Integer, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerProject As Integer, ByVal SellerTotalID As Long, ByVal Source As String, ByVal Tel As String, ByVal Type As Integer) As AccSellFactorRow
+        Public Overloads Function AddAccSellFactorRow(ByVal AddDescriptionToDoc As Boolean, ByVal Address As String, ByVal AvarezBuyer As Decimal, ByVal AvarezSeller As Decimal, ByVal BPeygiri As String, ByVal BuyPrice As Decimal, ByVal BuyPrice2 As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerCostCenter As Integer, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerProject As Integer, ByVal BuyerTotalID As Long, ByVal City As String, ByVal ControlA As Boolean, ByVal ControlB As Boolean, ByVal ControlC As Boolean, ByVal ControlD As Boolean, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocItemRelationID As Integer, ByVal Flags As Integer, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal ProfitType As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestUnit As Long, ByVal SellPrice As Decimal, ByVal SellPrice2 As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerCostCenter As Integer, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerProject As Integer, ByVal SellerTotalID As Long, ByVal Source As String, ByVal Tel As String, ByVal Type As Integer) As AccSellFactorRow
             Return Me.AddRowValues(Nothing, AddDescriptionToDoc, Address, AvarezBuyer, AvarezSeller, BPeygiri, BuyPrice, BuyPrice2, BuyTime, BuyType, BuyerControlID, BuyerCostCenter, BuyerDetailID1, BuyerDetailID2, BuyerProject, BuyerTotalID, City, ControlA, ControlB, ControlC, ControlD, Description, DestCode, Destination, DocItemRelationID, Flags, MelliCode, Number, OrderControlID, OrderDate, OrderDetailID1, OrderDetailID2, OrderTotalID, PostalCode, ProfitType, Request, RequestText, RequestUnit, SellPrice, SellPrice2, SellTime, SellType, SellerControlID, SellerCostCenter, SellerDetailID1, SellerDetailID2, SellerProject, SellerTotalID, Source, Tel, Type)
         End Function
 
@@ -4745,38 +4745,38 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property ControlA() As Decimal
+        Public Property ControlA() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlA")
+                Return Me.GetValue(Of Boolean)("ControlA")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlA") = value
             End Set
         End Property
 
-        Public Property ControlB() As Decimal
+        Public Property ControlB() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlB")
+                Return Me.GetValue(Of Boolean)("ControlB")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlB") = value
             End Set
         End Property
 
-        Public Property ControlC() As Decimal
+        Public Property ControlC() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlC")
+                Return Me.GetValue(Of Boolean)("ControlC")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlC") = value
             End Set
         End Property
 
-        Public Property ControlD() As Decimal
+        Public Property ControlD() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlD")
+                Return Me.GetValue(Of Boolean)("ControlD")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlD") = value
             End Set
         End Property
@@ -4925,11 +4925,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property RequestUnit() As String
+        Public Property RequestUnit() As Long
             Get
-                Return Me.GetValue(Of String)("RequestUnit")
+                Return Me.GetValue(Of Long)("RequestUnit")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Long)
                 Me("RequestUnit") = value
             End Set
         End Property
@@ -8712,7 +8712,7 @@ Partial Public Class dsDoc
             Me.AddColumn("OrderTotalID", GetType(Long))
             Me.AddColumn("PrdDate", GetType(Date))
             Me.AddColumn("Request", GetType(Decimal))
-            Me.AddColumn("RequestUnit", GetType(String))
+            Me.AddColumn("RequestUnit", GetType(Long))
             Me.AddColumn("SFBarbari", GetType(String))
             Me.AddColumn("SFKeshti", GetType(String))
             Me.AddColumn("SFMabda", GetType(String))
@@ -8861,7 +8861,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccWarehouseDetailsRow(ByVal Description As String, ByVal DocItemID As Long, ByVal ExpDate As Date, ByVal Haml As Decimal, ByVal NetPrice As Decimal, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PrdDate As Date, ByVal Request As Decimal, ByVal RequestUnit As String, ByVal SFBarbari As String, ByVal SFKeshti As String, ByVal SFMabda As String, ByVal SFMojavez As String, ByVal Takhfif As Decimal, ByVal Time As Integer, ByVal TotalPrice As Decimal, ByVal Value2 As Decimal, ByVal WarehouseID As Long) As AccWarehouseDetailsRow
+        Public Overloads Function AddAccWarehouseDetailsRow(ByVal Description As String, ByVal DocItemID As Long, ByVal ExpDate As Date, ByVal Haml As Decimal, ByVal NetPrice As Decimal, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal PrdDate As Date, ByVal Request As Decimal, ByVal RequestUnit As Long, ByVal SFBarbari As String, ByVal SFKeshti As String, ByVal SFMabda As String, ByVal SFMojavez As String, ByVal Takhfif As Decimal, ByVal Time As Integer, ByVal TotalPrice As Decimal, ByVal Value2 As Decimal, ByVal WarehouseID As Long) As AccWarehouseDetailsRow
             Return Me.AddRowValues(Description, DocItemID, ExpDate, Haml, Nothing, NetPrice, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, PrdDate, Request, RequestUnit, SFBarbari, SFKeshti, SFMabda, SFMojavez, Takhfif, Time, TotalPrice, Value2, WarehouseID)
         End Function
 
@@ -9000,11 +9000,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property RequestUnit() As String
+        Public Property RequestUnit() As Long
             Get
-                Return Me.GetValue(Of String)("RequestUnit")
+                Return Me.GetValue(Of Long)("RequestUnit")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Long)
                 Me("RequestUnit") = value
             End Set
         End Property

@@ -58,7 +58,7 @@ Partial Public Class dsLogs
             Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("RelationTable", GetType(Integer))
             Me.AddColumn("RelationTableID", GetType(Long))
-            Me.AddColumn("Confirmed", GetType(Boolean))
+            Me.AddColumn("Confirmed", GetType(Long))
             Me.AddColumn("Flags", GetType(Integer))
             Me.AddColumn("FormData", GetType(String))
             Me.AddColumn("CostCenter", GetType(Integer))
@@ -190,7 +190,7 @@ Partial Public Class dsLogs
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddDocItemRow(ByVal HeaderID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal RelationTable As Integer, ByVal RelationTableID As Long, ByVal Confirmed As Boolean, ByVal Flags As Integer, ByVal FormData As String, ByVal CostCenter As Integer, ByVal Project As Integer) As DocItemRow
+        Public Overloads Function AddDocItemRow(ByVal HeaderID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal RelationTable As Integer, ByVal RelationTableID As Long, ByVal Confirmed As Long, ByVal Flags As Integer, ByVal FormData As String, ByVal CostCenter As Integer, ByVal Project As Integer) As DocItemRow
             Return Me.AddRowValues(Nothing, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, RelationTable, RelationTableID, Confirmed, Flags, FormData, CostCenter, Project)
         End Function
 
@@ -356,11 +356,11 @@ Partial Public Class dsLogs
             End Set
         End Property
 
-        Public Property Confirmed() As Boolean
+        Public Property Confirmed() As Long
             Get
-                Return Me.GetValue(Of Boolean)("Confirmed")
+                Return Me.GetValue(Of Long)("Confirmed")
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Long)
                 Me("Confirmed") = value
             End Set
         End Property

@@ -2314,7 +2314,7 @@ Partial Public Class dsReports
             Me.AddColumn("RelationID", GetType(Integer))
             Me.AddColumn("ShowOrder", GetType(Integer))
             Me.AddColumn("FactorNum", GetType(Integer))
-            Me.AddColumn("Confirmed", GetType(Boolean))
+            Me.AddColumn("Confirmed", GetType(Long))
             Me.AddColumn("IsDebit", GetType(Boolean))
             Me.AddColumn("SysName", GetType(String))
             Me.AddColumn("Code", GetType(String))
@@ -2614,7 +2614,7 @@ Partial Public Class dsReports
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccDocumentGoodsRow(ByVal ID As Long, ByVal Number As Integer, ByVal UserNumber As Integer, ByVal DocDate As Date, ByVal Flags As Integer, ByVal IsPermanent As Boolean, ByVal ItemID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal EndDate As Date, ByVal EndDatePer As String, ByVal DocDatePer As String, ByVal TotalCode As String, ByVal ControlCode As String, ByVal DetailCode1 As String, ByVal DetailCode2 As String, ByVal AccTitle As String, ByVal BackColor As Integer, ByVal ForeColor As Integer, ByVal Selected As Boolean, ByVal RelationID As Integer, ByVal ShowOrder As Integer, ByVal FactorNum As Integer, ByVal Confirmed As Boolean, ByVal IsDebit As Boolean, ByVal SysName As String, ByVal Code As String, ByVal CreditPrev As Decimal, ByVal DebitPrev As Decimal, ByVal CostCenter As Integer, ByVal Project As Integer, ByVal Detail2Title As String, ByVal TempNumber As Integer, ByVal TempDate As Date, ByVal Detail1Title As String, ByVal ControlTitle As String, ByVal TotalTitle As String, ByVal Remain As Decimal, ByVal ItemIDs As String, ByVal CreditMil As Decimal, ByVal DebitMil As Decimal) As AccDocumentGoodsRow
+        Public Overloads Function AddAccDocumentGoodsRow(ByVal ID As Long, ByVal Number As Integer, ByVal UserNumber As Integer, ByVal DocDate As Date, ByVal Flags As Integer, ByVal IsPermanent As Boolean, ByVal ItemID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal EndDate As Date, ByVal EndDatePer As String, ByVal DocDatePer As String, ByVal TotalCode As String, ByVal ControlCode As String, ByVal DetailCode1 As String, ByVal DetailCode2 As String, ByVal AccTitle As String, ByVal BackColor As Integer, ByVal ForeColor As Integer, ByVal Selected As Boolean, ByVal RelationID As Integer, ByVal ShowOrder As Integer, ByVal FactorNum As Integer, ByVal Confirmed As Long, ByVal IsDebit As Boolean, ByVal SysName As String, ByVal Code As String, ByVal CreditPrev As Decimal, ByVal DebitPrev As Decimal, ByVal CostCenter As Integer, ByVal Project As Integer, ByVal Detail2Title As String, ByVal TempNumber As Integer, ByVal TempDate As Date, ByVal Detail1Title As String, ByVal ControlTitle As String, ByVal TotalTitle As String, ByVal Remain As Decimal, ByVal ItemIDs As String, ByVal CreditMil As Decimal, ByVal DebitMil As Decimal) As AccDocumentGoodsRow
             Return Me.AddRowValues(ID, Number, UserNumber, DocDate, Flags, IsPermanent, ItemID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, EndDate, EndDatePer, DocDatePer, TotalCode, ControlCode, DetailCode1, DetailCode2, AccTitle, BackColor, ForeColor, Selected, RelationID, ShowOrder, FactorNum, Confirmed, IsDebit, SysName, Code, CreditPrev, DebitPrev, CostCenter, Project, Detail2Title, TempNumber, TempDate, Detail1Title, ControlTitle, TotalTitle, Remain, ItemIDs, CreditMil, DebitMil)
         End Function
 
@@ -2893,11 +2893,11 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property Confirmed() As Boolean
+        Public Property Confirmed() As Long
             Get
-                Return Me.GetValue(Of Boolean)("Confirmed")
+                Return Me.GetValue(Of Long)("Confirmed")
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Long)
                 Me("Confirmed") = value
             End Set
         End Property
@@ -3511,7 +3511,7 @@ Partial Public Class dsReports
             Me.AddColumn("UpdateDate", GetType(Date))
             Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("DocDatePer", GetType(String))
-            Me.AddColumn("Confirmed", GetType(Boolean))
+            Me.AddColumn("Confirmed", GetType(Long))
             Me.AddColumn("AccountCode", GetType(String))
             Me.AddColumn("AccountName", GetType(String))
             Me.AddColumn("DocDescription", GetType(String))
@@ -3694,7 +3694,7 @@ Partial Public Class dsReports
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwDocumentRow(ByVal Number As Integer, ByVal UserNumber As Integer, ByVal DocDate As Date, ByVal DocValue As Decimal, ByVal Flags As Integer, ByVal IsPermanent As Boolean, ByVal HeaderID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal DocDatePer As String, ByVal Confirmed As Boolean, ByVal AccountCode As String, ByVal AccountName As String, ByVal DocDescription As String, ByVal IsTotal As Boolean, ByVal IsDebit As Boolean, ByVal UpdaterPerson As String, ByVal PrinterPerson As String, ByVal IsLast As Boolean) As ViwDocumentRow
+        Public Overloads Function AddViwDocumentRow(ByVal Number As Integer, ByVal UserNumber As Integer, ByVal DocDate As Date, ByVal DocValue As Decimal, ByVal Flags As Integer, ByVal IsPermanent As Boolean, ByVal HeaderID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal DocDatePer As String, ByVal Confirmed As Long, ByVal AccountCode As String, ByVal AccountName As String, ByVal DocDescription As String, ByVal IsTotal As Boolean, ByVal IsDebit As Boolean, ByVal UpdaterPerson As String, ByVal PrinterPerson As String, ByVal IsLast As Boolean) As ViwDocumentRow
             Return Me.AddRowValues(Number, UserNumber, DocDate, DocValue, Flags, IsPermanent, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, DocDatePer, Confirmed, AccountCode, AccountName, DocDescription, IsTotal, IsDebit, UpdaterPerson, PrinterPerson, IsLast)
         End Function
 
@@ -3892,11 +3892,11 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property Confirmed() As Boolean
+        Public Property Confirmed() As Long
             Get
-                Return Me.GetValue(Of Boolean)("Confirmed")
+                Return Me.GetValue(Of Long)("Confirmed")
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Long)
                 Me("Confirmed") = value
             End Set
         End Property

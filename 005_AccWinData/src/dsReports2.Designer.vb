@@ -2743,7 +2743,7 @@ Partial Public Class dsReports2
             Me.AddColumn("Request", GetType(Decimal))
             Me.AddColumn("RequestText", GetType(String))
             Me.AddColumn("RequestTrucksUnit", GetType(String))
-            Me.AddColumn("RequestUnit", GetType(String))
+            Me.AddColumn("RequestUnit", GetType(Long))
             Me.AddColumn("SellPrice", GetType(Decimal))
             Me.AddColumn("SellTime", GetType(Integer))
             Me.AddColumn("SellType", GetType(Integer))
@@ -3122,7 +3122,7 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As String, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As String, ByVal SellPrice As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As Date, ByVal ShomHavaleh As Integer, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Boolean, ByVal TruckNo As String, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
+        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As String, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As Long, ByVal SellPrice As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As Date, ByVal ShomHavaleh As Integer, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Boolean, ByVal TruckNo As String, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
             Return Me.AddRowValues(Address, AddressOrig, BKharidId, BPeygiri, BTakhsis, BuyPrice, BuyTime, BuyType, BuyerCode, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerName, BuyerTotalID, City, CodeOstan, CodeShar, CompanyCode, Description, DestCode, Destination, DocNumber, FinancialCode, HamlCode, ID, MelliCode, Number, OrderCode, OrderControlID, OrderDate, OrderDatePer, OrderDetailID1, OrderDetailID2, OrderName, OrderTotalID, PostalCode, PrintCount, Request, RequestText, RequestTrucksUnit, RequestUnit, SellPrice, SellTime, SellType, SellerCode, SellerControlID, SellerDetailID1, SellerDetailID2, SellerName, SellerTotalID, SendDate, ShomHavaleh, Source, Tel, Trailer, TruckNo, TrucksWeight, Type, UnitName)
         End Function
 
@@ -3509,11 +3509,11 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property RequestUnit() As String
+        Public Property RequestUnit() As Long
             Get
-                Return Me.GetValue(Of String)("RequestUnit")
+                Return Me.GetValue(Of Long)("RequestUnit")
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Long)
                 Me("RequestUnit") = value
             End Set
         End Property

@@ -3934,8 +3934,8 @@ Partial Public Class dsTemp
         Protected Overrides Sub InitClass()
             Me.AddColumn("BuyPrice", GetType(Decimal))
             Me.AddColumn("BuyType", GetType(Integer))
-            Me.AddColumn("ControlA", GetType(Decimal))
-            Me.AddColumn("ControlB", GetType(Decimal))
+            Me.AddColumn("ControlA", GetType(Boolean))
+            Me.AddColumn("ControlB", GetType(Boolean))
             Me.AddColumn("DocumentedTrucks", GetType(Decimal))
             Me.AddColumn("OrderDate", GetType(Date))
             Me.AddColumn("Request", GetType(Decimal))
@@ -4001,7 +4001,7 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddSellFactorBuyValuesRow(ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal UnDocumentedTrucks As Decimal, ByVal BuyTime As Integer) As SellFactorBuyValuesRow
+        Public Overloads Function AddSellFactorBuyValuesRow(ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal ControlA As Boolean, ByVal ControlB As Boolean, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal UnDocumentedTrucks As Decimal, ByVal BuyTime As Integer) As SellFactorBuyValuesRow
             Return Me.AddRowValues(BuyPrice, BuyType, ControlA, ControlB, DocumentedTrucks, OrderDate, Request, UnDocumentedTrucks, BuyTime)
         End Function
 
@@ -4046,20 +4046,20 @@ Partial Public Class dsTemp
             End Set
         End Property
 
-        Public Property ControlA() As Decimal
+        Public Property ControlA() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlA")
+                Return Me.GetValue(Of Boolean)("ControlA")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlA") = value
             End Set
         End Property
 
-        Public Property ControlB() As Decimal
+        Public Property ControlB() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlB")
+                Return Me.GetValue(Of Boolean)("ControlB")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlB") = value
             End Set
         End Property
@@ -4199,8 +4199,8 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("ControlA", GetType(Decimal))
-            Me.AddColumn("ControlB", GetType(Decimal))
+            Me.AddColumn("ControlA", GetType(Boolean))
+            Me.AddColumn("ControlB", GetType(Boolean))
             Me.AddColumn("DocumentedTrucks", GetType(Decimal))
             Me.AddColumn("OrderDate", GetType(Date))
             Me.AddColumn("Request", GetType(Decimal))
@@ -4268,7 +4268,7 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddSellFactorSellValuesRow(ByVal ControlA As Decimal, ByVal ControlB As Decimal, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal UnDocumentedTrucks As Decimal, ByVal SellTime As Integer) As SellFactorSellValuesRow
+        Public Overloads Function AddSellFactorSellValuesRow(ByVal ControlA As Boolean, ByVal ControlB As Boolean, ByVal DocumentedTrucks As Decimal, ByVal OrderDate As Date, ByVal Request As Decimal, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal UnDocumentedTrucks As Decimal, ByVal SellTime As Integer) As SellFactorSellValuesRow
             Return Me.AddRowValues(ControlA, ControlB, DocumentedTrucks, OrderDate, Request, SellPrice, SellType, UnDocumentedTrucks, SellTime)
         End Function
 
@@ -4295,20 +4295,20 @@ Partial Public Class dsTemp
             MyBase.New(rb)
         End Sub
 
-        Public Property ControlA() As Decimal
+        Public Property ControlA() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlA")
+                Return Me.GetValue(Of Boolean)("ControlA")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlA") = value
             End Set
         End Property
 
-        Public Property ControlB() As Decimal
+        Public Property ControlB() As Boolean
             Get
-                Return Me.GetValue(Of Decimal)("ControlB")
+                Return Me.GetValue(Of Boolean)("ControlB")
             End Get
-            Set(ByVal value As Decimal)
+            Set(ByVal value As Boolean)
                 Me("ControlB") = value
             End Set
         End Property
