@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Data.SqlClient
 
 ''' <summary>
 ''' What every typed table of the library shares: the typed rows by index, the row count,
