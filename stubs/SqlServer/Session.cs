@@ -502,7 +502,7 @@ public sealed partial class Session : IDisposable
     {
         var (tr, ps) = Tr(b, f);
         int saved = rowCount;
-        var r = Rows("SELECT CASE WHEN " + tr.Emit(b) + " THEN 1 ELSE 0 END", ps, out _);
+        var r = Rows("SELECT CASE WHEN " + tr.EmitCondition(b) + " THEN 1 ELSE 0 END", ps, out _);
         rowCount = saved;
         return Convert.ToInt32(r[0][0]) == 1;
     }

@@ -513,6 +513,16 @@ public sealed partial class Session
         return found;
     }
 
+    /// <summary>For UPDATE/DELETE .. FROM: the real target table, and the FROM clause (with the target in it) and the target's name there.</summary>
+    (string table, (string sql, string alias) from) FromQuery(FromClause fc, SchemaObjectName target, Translator tr)
+    {
+        var name = target.BaseIdentifier.Value;
+        var real = target.SchemaIdentifier == null && target.DatabaseIdentifier == null ? FindTarget(fc, name) : null;
+        var from = string.Join(", ", fc.TableReferences.Select(tr.Emit));
+        if (real == null) return (tr.Name(target), (tr.Name(target) + ", " + from, tr.Name(target)));
+        return (tr.Name(real.SchemaObject), (from, Translator.Q(real.Alias?.Value ?? real.SchemaObject.BaseIdentifier.Value)));
+    }
+
     void Update(UpdateSpecification u, Frame f, TSqlStatement root, WithCtesAndXmlNamespaces with)
     {
         var (tr, ps) = Tr(root, f);
@@ -527,11 +537,13 @@ public sealed partial class Session
         var targetName = (u.Target as NamedTableReference)?.SchemaObject;
         if (u.FromClause != null && targetName != null)
         {
-            var alias = targetName.BaseIdentifier.Value;
-            var real = targetName.SchemaIdentifier == null ? FindTarget(u.FromClause, alias) : null;
-            var table = tr.Name(real?.SchemaObject ?? targetName);
-            var aliasQ = Translator.Q(real?.Alias?.Value ?? real?.SchemaObject.BaseIdentifier.Value ?? alias);
-            sql = $"UPDATE {table} AS tds_u SET {sets} FROM {string.Join(", ", u.FromClause.TableReferences.Select(tr.Emit))} WHERE tds_u.ctid = {aliasQ}.ctid" + (where != null ? $" AND ({where})" : "");
+            // UPDATE t SET .. FROM <joins> WHERE ..: the FROM clause is read as a query of its own, which gives each
+            // target row (by ctid) its new values; names in it resolve as in SQL Server
+            var (table, from) = FromQuery(u.FromClause, targetName, tr);
+            var cs = u.SetClauses.Cast<AssignmentSetClause>().ToList();
+            var values = string.Join(", ", cs.Select((c, i) => (c.AssignmentKind == AssignmentKind.Equals ? "" : tr.Emit(c.Column) + (c.AssignmentKind == AssignmentKind.AddEquals ? " + " : " - ")) + $"({tr.Emit(c.NewValue)}) AS v{i}"));
+            var assigns = string.Join(", ", cs.Select((c, i) => Translator.Q(c.Column.MultiPartIdentifier.Identifiers[^1].Value) + $" = tds_q.v{i}"));
+            sql = $"UPDATE {table} AS tds_u SET {assigns} FROM (SELECT {from.alias}.ctid AS tds_ctid, {values} FROM {from.sql}{(where != null ? " WHERE " + where : "")}) AS tds_q WHERE tds_u.ctid = tds_q.tds_ctid";
         }
         else
         {
@@ -551,11 +563,8 @@ public sealed partial class Session
         string sql;
         if (d.FromClause != null && targetName != null)
         {
-            var alias = targetName.BaseIdentifier.Value;
-            var real = targetName.SchemaIdentifier == null ? FindTarget(d.FromClause, alias) : null;
-            var table = tr.Name(real?.SchemaObject ?? targetName);
-            var aliasQ = Translator.Q(real?.Alias?.Value ?? real?.SchemaObject.BaseIdentifier.Value ?? alias);
-            sql = $"DELETE FROM {table} AS tds_d USING {string.Join(", ", d.FromClause.TableReferences.Select(tr.Emit))} WHERE tds_d.ctid = {aliasQ}.ctid" + (where != null ? $" AND ({where})" : "");
+            var (table, from) = FromQuery(d.FromClause, targetName, tr);
+            sql = $"DELETE FROM {table} AS tds_d USING (SELECT {from.alias}.ctid AS tds_ctid FROM {from.sql}{(where != null ? " WHERE " + where : "")}) AS tds_q WHERE tds_d.ctid = tds_q.tds_ctid";
         }
         else
         {
@@ -716,12 +725,12 @@ public sealed partial class Session
                     sb.AppendLine($"{Translator.Q(sv.Variable.Name)} := " + (sv.AssignmentKind == AssignmentKind.Equals ? "" : Translator.Q(sv.Variable.Name) + (sv.AssignmentKind == AssignmentKind.AddEquals ? " + " : " - ")) + $"({tr.Emit(sv.Expression)});");
                     break;
                 case IfStatement i:
-                    sb.AppendLine($"if {tr.Emit(i.Predicate)} then").Append(PlStatements(new[] { i.ThenStatement }, tr, decls));
+                    sb.AppendLine($"if {tr.EmitCondition(i.Predicate)} then").Append(PlStatements(new[] { i.ThenStatement }, tr, decls));
                     if (i.ElseStatement != null) sb.AppendLine("else").Append(PlStatements(new[] { i.ElseStatement }, tr, decls));
                     sb.AppendLine("end if;");
                     break;
                 case WhileStatement wh:
-                    sb.AppendLine($"while {tr.Emit(wh.Predicate)} loop").Append(PlStatements(new[] { wh.Statement }, tr, decls)).AppendLine("end loop;");
+                    sb.AppendLine($"while {tr.EmitCondition(wh.Predicate)} loop").Append(PlStatements(new[] { wh.Statement }, tr, decls)).AppendLine("end loop;");
                     break;
                 case BreakStatement: sb.AppendLine("exit;"); break;
                 case ContinueStatement: sb.AppendLine("continue;"); break;

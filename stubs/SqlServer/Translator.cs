@@ -44,6 +44,14 @@ public sealed class Translator : TSqlFragmentVisitor
         l.Insert(0, (f.LastTokenIndex, f, () => text));
     }
 
+    /// <summary>A condition on its own (IF, WHILE): an EXISTS predicate's keyword lies before its first token.</summary>
+    public string EmitCondition(BooleanExpression b)
+    {
+        var text = Emit(b);
+        if (b is ExistsPredicate && toks[b.FirstTokenIndex].TokenType != TSqlTokenType.Exists) text = "EXISTS " + text;
+        return text;
+    }
+
     public string Emit(TSqlFragment f) => f == null ? "" : Emit(f.FirstTokenIndex, f.LastTokenIndex);
 
     /// <summary>The PostgreSQL text for tokens a..b; overrides apply except the one for 'self' (the caller itself).</summary>
@@ -204,9 +212,6 @@ public sealed class Translator : TSqlFragmentVisitor
                 break;
             case VariableReference v:
                 Add(v, () => variable(v.Name));
-                break;
-            case ExistsPredicate ep:
-                Add(ep, () => "EXISTS (" + Emit(ep.Subquery.QueryExpression) + ")");
                 break;
             case IIfCall iif:
                 Add(iif, () => $"(CASE WHEN {Emit(iif.Predicate)} THEN {Emit(iif.ThenExpression)} ELSE {Emit(iif.ElseExpression)} END)");
