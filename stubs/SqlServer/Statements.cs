@@ -517,9 +517,9 @@ public sealed partial class Session
     (string table, (string sql, string alias) from) FromQuery(FromClause fc, SchemaObjectName target, Translator tr)
     {
         var name = target.BaseIdentifier.Value;
-        var real = target.SchemaIdentifier == null && target.DatabaseIdentifier == null ? FindTarget(fc, name) : null;
+        var real = target.DatabaseIdentifier == null ? FindTarget(fc, name) : null;
         var from = string.Join(", ", fc.TableReferences.Select(tr.Emit));
-        if (real == null) return (tr.Name(target), (tr.Name(target) + ", " + from, tr.Name(target)));
+        if (real == null) return (tr.Name(target), (tr.Name(target) + ", " + from, Translator.Q(name)));
         return (tr.Name(real.SchemaObject), (from, Translator.Q(real.Alias?.Value ?? real.SchemaObject.BaseIdentifier.Value)));
     }
 

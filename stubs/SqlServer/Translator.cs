@@ -207,6 +207,14 @@ public sealed class Translator : TSqlFragmentVisitor
                     Names.TryAdd(id, id);
                 }
                 break;
+            case ColumnReferenceExpression cr when cr.MultiPartIdentifier != null && cr.MultiPartIdentifier.Count >= 3:
+                // dbo.T.Col or [db].dbo.T.Col: the column of table T
+                Add(cr, () =>
+                {
+                    var ids = cr.MultiPartIdentifier.Identifiers;
+                    return (ids.Count == 4 ? Q(ids[0].Value) + "." : "") + Q(ids[^2].Value) + "." + Q(ids[^1].Value);
+                });
+                break;
             case GlobalVariableExpression g:
                 Add(g, () => s.Global(g.Name));
                 break;
