@@ -258,7 +258,7 @@ Partial Public Class LedgerElectronic
             Case 2
                .Paper = PrinterOptions.PaperType.A4Landscape
             Case 3
-               .Paper = PrinterOptions.PaperType.Auto
+               .Paper = PrinterOptions.PaperType.Custom
          End Select
       End With
       ' The print region defaults to the selection only while the selection sum panel is visible.

@@ -692,7 +692,7 @@ Public Class Warehouse8ColBalanceShow
             Dim PrintDialog1 As New PrinterOptions
             PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4Landscape, True)
             PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.A4Portrait, False)
-            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.Letter_LANDSCAPE, True)
+            PrintDialog1.SetEnablePaper(PrinterOptions.PaperType.LetterLandscape, True)
             PrintDialog1.rbA4Landscape.IsChecked = True
             PrintDialog1.cbUseAlternate.Enabled = True
             PrintDialog1.cbMultiLine.Enabled = True

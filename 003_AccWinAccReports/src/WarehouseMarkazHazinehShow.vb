@@ -442,8 +442,8 @@ Public Class WarehouseMarkazHazinehShow
         With fPrnt
             .rbA4Portrait.IsChecked = True
             .gbPrintRegion.Enabled = True
-            .SetEnablePaper(PrinterOptions.PaperType.E4, False)
-            .SetEnablePaper(PrinterOptions.PaperType.E4_5, False)
+            .SetEnablePaper(PrinterOptions.PaperType.A4Portrait, False)
+            .SetEnablePaper(PrinterOptions.PaperType.A5Portrait, False)
             .cbUseAlternate.Enabled = True
             .cbMultiLine.Enabled = True
             .gbSortOn.Enabled = True
