@@ -163,7 +163,13 @@ Public Class AccConfigurationValues
         Public UnitMultiply As Decimal = 1
         Public OrderDecimals As Integer = 0
         Public AllSameUnit As Boolean
+        ''' <summary>The second (weighed) document of an order is decided automatically: by value (ValueFrom..ValueTo), by percent (PercentFrom..PercentTo), as Conditions says (1 value, 2 percent, 3 both).</summary>
+        Public Automatic As Boolean
+        Public Conditions As Integer
+        Public ValueFrom As Decimal
         Public ValueTo As Decimal
+        Public PercentFrom As Decimal
+        Public PercentTo As Decimal
         Public CreateCostCenter As Boolean
         Public CCBuyerDoc As Integer
         Public CCSellerDoc As Integer
@@ -269,6 +275,10 @@ Public Class AccConfigurationValues
         Public FactorGheiRasmiName As String = "فاکتور غیر رسمی"
         Public PishFactorName As String = "پیش فاکتور"
         Public KharidName As String = "فاکتور خرید"
+        ''' <summary>The texts printed under the invoice, the pro forma and the return.</summary>
+        Public FactorDiscription As String = ""
+        Public PishDiscription As String = ""
+        Public ReturnDiscription As String = ""
         Public TitleText As String = ""
         Public FactorRightText As String = ""
         Public ValueText As String = "مقدار"
@@ -383,6 +393,15 @@ Public Class AccConfigurationValues
         Public FixedDecimal As Boolean
         Public HundredValue As Integer = 0
         Public HundredDiscont As Boolean
+        ''' <summary>The discount and the levy (percent) of a sale.</summary>
+        Public POSDiscont As Decimal
+        Public AvarezPercent As Decimal
+        ''' <summary>The columns of the receipt.</summary>
+        Public PrintTitle As Boolean = True
+        Public PrintRequest As Boolean = True
+        Public PrintUnit As Boolean = True
+        Public PrintNetPrice As Boolean = True
+        Public PrintTotalPrice As Boolean = True
         Public UseCode As AccTypes.CodeTypes = AccTypes.CodeTypes.AccCode
         Public PrintCode As Boolean
         Public PrintCodeType As AccTypes.CodeTypes = AccTypes.CodeTypes.None
@@ -440,6 +459,10 @@ Public Class AccConfigurationValues
         Public MohasebehStandard As Decimal?
         Public TotalInText As String = ""
         Public TotalOutText As String = ""
+        ''' <summary>The signatures under a printed warehouse form.</summary>
+        Public SignName1 As String = ""
+        Public SignName2 As String = ""
+        Public SignName3 As String = ""
         Public DetailInText As String = ""
         Public DetailOutText As String = ""
 

@@ -63,9 +63,19 @@ Public Class AccDateFull
         End Set
     End Property
 
+    ''' <summary>The mask's year has two digits ("00/00/00").</summary>
     Private ReadOnly Property WithoutCentury As Boolean
         Get
-            Return txtDate.Mask.Split("/"c)(0).Length < 4
+            Dim p() As String = txtDate.Mask.Split("/"c)
+            Return p(0).Length < 4 AndAlso p(p.Length - 1).Length < 4
+        End Get
+    End Property
+
+    ''' <summary>The mask puts the day first ("00/00/0000").</summary>
+    Private ReadOnly Property DayFirst As Boolean
+        Get
+            Dim p() As String = txtDate.Mask.Split("/"c)
+            Return p(0).Length < 4 AndAlso p(p.Length - 1).Length = 4
         End Get
     End Property
 
@@ -131,14 +141,14 @@ Public Class AccDateFull
     End Sub
 
     Private Sub ShowDate()
-        txtDate.Text = _Date.Value(_IsShamsi, False, WithoutCentury, "/")
+        txtDate.Text = _Date.Value(_IsShamsi, DayFirst, WithoutCentury, "/")
     End Sub
 
     ''' <summary>Takes the typed text as the date; False (and the date kept) when it is no date.</summary>
     Private Function ReadText() As Boolean
         If Not txtDate.MaskCompleted Then Return False
         Dim d As New PersianDate(_Date.GeorgianValue)
-        d.Value(_IsShamsi, False, WithoutCentury, "/") = txtDate.Text
+        d.Value(_IsShamsi, DayFirst, WithoutCentury, "/") = txtDate.Text
         If d.ErrorValue <> 0 Then Return False
         _Date = d
         Return True

@@ -18,6 +18,10 @@ Public Class PrinterOptions
         A3Landscape = 3
         A5Portrait = 4
         A5Landscape = 5
+        LetterPotrait = 6
+        LetterLandscape = 7
+        ''' <summary>As the report lays itself out.</summary>
+        Custom = 8
     End Enum
 
     Public WithEvents gbPaperType As RadGroupBox
@@ -27,6 +31,9 @@ Public Class PrinterOptions
     Public WithEvents rbA3Landscape As RadRadioButton
     Public WithEvents rbA5Portrait As RadRadioButton
     Public WithEvents rbA5Landscape As RadRadioButton
+    Public WithEvents rbLetterPotrait As RadRadioButton
+    Public WithEvents rbLetterLandscape As RadRadioButton
+    Public WithEvents rbCustom As RadRadioButton
     Public WithEvents gbPrintRegion As RadGroupBox
     Public WithEvents rbPrintAll As RadRadioButton
     Public WithEvents rbPrintSelected As RadRadioButton
@@ -36,7 +43,7 @@ Public Class PrinterOptions
     Public WithEvents rbSortAsGrid As RadRadioButton
     Public WithEvents gbPrinter As RadGroupBox
     Public WithEvents rbPrintOn As RadRadioButton
-    Public WithEvents rbPrintPreview As RadRadioButton
+    Public WithEvents rbPreview As RadRadioButton
     Public WithEvents cbPrinterList As ComboBox
     Public WithEvents rbPageAll As RadRadioButton
     Public WithEvents rbPageSelected As RadRadioButton
@@ -47,6 +54,7 @@ Public Class PrinterOptions
     Public WithEvents cbPrintDate As RadCheckBox
     Public WithEvents btnOk As RadButton
     Public WithEvents btnCancel As RadButton
+    Public WithEvents lblNote As Label
 
     Public Sub New()
         MyBase.New()
@@ -67,6 +75,9 @@ Public Class PrinterOptions
         Me.rbA3Landscape = New RadRadioButton()
         Me.rbA5Portrait = New RadRadioButton()
         Me.rbA5Landscape = New RadRadioButton()
+        Me.rbLetterPotrait = New RadRadioButton()
+        Me.rbLetterLandscape = New RadRadioButton()
+        Me.rbCustom = New RadRadioButton()
         Me.gbPrintRegion = New RadGroupBox()
         Me.rbPrintAll = New RadRadioButton()
         Me.rbPrintSelected = New RadRadioButton()
@@ -76,7 +87,7 @@ Public Class PrinterOptions
         Me.rbSortAsGrid = New RadRadioButton()
         Me.gbPrinter = New RadGroupBox()
         Me.rbPrintOn = New RadRadioButton()
-        Me.rbPrintPreview = New RadRadioButton()
+        Me.rbPreview = New RadRadioButton()
         Me.cbPrinterList = New ComboBox()
         Me.rbPageAll = New RadRadioButton()
         Me.rbPageSelected = New RadRadioButton()
@@ -87,6 +98,7 @@ Public Class PrinterOptions
         Me.cbPrintDate = New RadCheckBox()
         Me.btnOk = New RadButton()
         Me.btnCancel = New RadButton()
+        Me.lblNote = New Label()
         Me.SuspendLayout()
         '
         'gbPaperType
@@ -94,18 +106,22 @@ Public Class PrinterOptions
         Me.gbPaperType.Text = "نوع کاغذ"
         Me.gbPaperType.Location = New Point(250, 8)
         Me.gbPaperType.Size = New Size(230, 120)
+        Me.gbPaperType.Height = 144
         AddRadio(Me.gbPaperType, Me.rbA4Portrait, "A4 عمودی", 0, 0)
         AddRadio(Me.gbPaperType, Me.rbA4Landscape, "A4 افقی", 0, 1)
         AddRadio(Me.gbPaperType, Me.rbA3Portrait, "A3 عمودی", 0, 2)
         AddRadio(Me.gbPaperType, Me.rbA3Landscape, "A3 افقی", 1, 2)
         AddRadio(Me.gbPaperType, Me.rbA5Portrait, "A5 عمودی", 1, 0)
         AddRadio(Me.gbPaperType, Me.rbA5Landscape, "A5 افقی", 1, 1)
+        AddRadio(Me.gbPaperType, Me.rbLetterPotrait, "Letter عمودی", 0, 3)
+        AddRadio(Me.gbPaperType, Me.rbLetterLandscape, "Letter افقی", 1, 3)
+        AddRadio(Me.gbPaperType, Me.rbCustom, "خودکار", 0, 4)
         Me.rbA4Portrait.IsChecked = True
         '
         'gbPrintRegion
         '
         Me.gbPrintRegion.Text = "ردیف‌ها"
-        Me.gbPrintRegion.Location = New Point(250, 134)
+        Me.gbPrintRegion.Location = New Point(250, 158)
         Me.gbPrintRegion.Size = New Size(230, 100)
         AddRadio(Me.gbPrintRegion, Me.rbPrintAll, "همه ردیف‌ها", 0, 0)
         AddRadio(Me.gbPrintRegion, Me.rbPrintSelected, "ردیف‌های انتخاب شده", 0, 1)
@@ -115,7 +131,7 @@ Public Class PrinterOptions
         'gbSortOn
         '
         Me.gbSortOn.Text = "ترتیب"
-        Me.gbSortOn.Location = New Point(250, 240)
+        Me.gbSortOn.Location = New Point(250, 264)
         Me.gbSortOn.Size = New Size(230, 75)
         AddRadio(Me.gbSortOn, Me.rbSortAsDefault, "ترتیب گزارش", 0, 0)
         AddRadio(Me.gbSortOn, Me.rbSortAsGrid, "ترتیب لیست", 0, 1)
@@ -126,9 +142,9 @@ Public Class PrinterOptions
         Me.gbPrinter.Text = "چاپگر"
         Me.gbPrinter.Location = New Point(8, 8)
         Me.gbPrinter.Size = New Size(236, 226)
-        AddRadio(Me.gbPrinter, Me.rbPrintPreview, "پیش نمایش", 0, 0)
+        AddRadio(Me.gbPrinter, Me.rbPreview, "پیش نمایش", 0, 0)
         AddRadio(Me.gbPrinter, Me.rbPrintOn, "چاپ روی", 0, 1)
-        Me.rbPrintPreview.IsChecked = True
+        Me.rbPreview.IsChecked = True
         Me.cbPrinterList.DropDownStyle = ComboBoxStyle.DropDownList
         Me.cbPrinterList.Location = New Point(10, 84)
         Me.cbPrinterList.Size = New Size(216, 24)
@@ -157,17 +173,19 @@ Public Class PrinterOptions
         '
         Me.btnOk.Text = "تأیید"
         Me.btnOk.DialogResult = DialogResult.OK
-        Me.btnOk.Location = New Point(300, 325) : Me.btnOk.Size = New Size(85, 28)
+        Me.btnOk.Location = New Point(300, 385) : Me.btnOk.Size = New Size(85, 28)
         Me.btnCancel.Text = "انصراف"
         Me.btnCancel.DialogResult = DialogResult.Cancel
-        Me.btnCancel.Location = New Point(395, 325) : Me.btnCancel.Size = New Size(85, 28)
+        Me.btnCancel.Location = New Point(395, 385) : Me.btnCancel.Size = New Size(85, 28)
+        Me.lblNote.Location = New Point(8, 345) : Me.lblNote.Size = New Size(472, 36)
+        Me.lblNote.ForeColor = Color.Maroon
         '
         'PrinterOptions
         '
         Me.AcceptButton = Me.btnOk
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New Size(490, 362)
-        Me.Controls.AddRange(New Control() {Me.gbPaperType, Me.gbPrintRegion, Me.gbSortOn, Me.gbPrinter, Me.cbUseAlternate, Me.cbMultiLine, Me.cbPrintDate, Me.btnOk, Me.btnCancel})
+        Me.ClientSize = New Size(490, 422)
+        Me.Controls.AddRange(New Control() {Me.gbPaperType, Me.gbPrintRegion, Me.gbSortOn, Me.gbPrinter, Me.cbUseAlternate, Me.cbMultiLine, Me.cbPrintDate, Me.lblNote, Me.btnOk, Me.btnCancel})
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -192,6 +210,9 @@ Public Class PrinterOptions
             Case PaperType.A3Landscape : Return rbA3Landscape
             Case PaperType.A5Portrait : Return rbA5Portrait
             Case PaperType.A5Landscape : Return rbA5Landscape
+            Case PaperType.LetterPotrait : Return rbLetterPotrait
+            Case PaperType.LetterLandscape : Return rbLetterLandscape
+            Case PaperType.Custom : Return rbCustom
             Case Else : Return rbA4Portrait
         End Select
     End Function
@@ -220,6 +241,39 @@ Public Class PrinterOptions
             Next
         End If
     End Sub
+
+    ''' <summary>Rows of several lines (cbMultiLine).</summary>
+    <Browsable(False)>
+    Public Property MultiLine As Boolean
+        Get
+            Return cbMultiLine.Checked
+        End Get
+        Set(ByVal value As Boolean)
+            cbMultiLine.Checked = value
+        End Set
+    End Property
+
+    ''' <summary>Alternate rows in another colour (cbUseAlternate).</summary>
+    <Browsable(False)>
+    Public Property UseAlternate As Boolean
+        Get
+            Return cbUseAlternate.Checked
+        End Get
+        Set(ByVal value As Boolean)
+            cbUseAlternate.Checked = value
+        End Set
+    End Property
+
+    ''' <summary>A note shown on the dialog.</summary>
+    <Browsable(False)>
+    Public Property Note As String
+        Get
+            Return lblNote.Text
+        End Get
+        Set(ByVal value As String)
+            lblNote.Text = value
+        End Set
+    End Property
 
     ''' <summary>The pages are printed on a printer (not shown first).</summary>
     Public ReadOnly Property PrintOnPrinter As Boolean

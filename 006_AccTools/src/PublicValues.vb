@@ -32,6 +32,17 @@ Public Module PublicValues
         Return New SqlConnection(csb.ConnectionString)
     End Function
 
+    ''' <summary>The databases the program works on.</summary>
+    Public Enum BaseType
+        ''' <summary>The company's database on this computer (the one in use).</summary>
+        AccComputerDB = 0
+    End Enum
+
+    ''' <summary>A new, closed connection to one of the program's databases.</summary>
+    Public Function GetConnection(ByVal Base As BaseType) As SqlConnection
+        Return GetConnection(240)
+    End Function
+
     ''' <summary>A new, closed connection to another database of the same server (another year of the company).</summary>
     Public Function GetConnection(ByVal DataBaseName As String, Optional ByVal Timeout As Integer = 240) As SqlConnection
         Dim csb As New SqlConnectionStringBuilder(ConnectionString)
