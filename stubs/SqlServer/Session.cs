@@ -136,9 +136,9 @@ public sealed partial class Session : IDisposable
         };
         var msg = n switch
         {
-            2627 => $"Violation of PRIMARY KEY or UNIQUE KEY constraint '{e.ConstraintName}'. Cannot insert duplicate key in object '{e.TableName}'. {e.Detail}",
+            2627 => $"Violation of PRIMARY KEY or UNIQUE KEY constraint '{e.ConstraintName}'. Cannot insert duplicate key in object 'dbo.{Orig(e.TableName)}'. {e.Detail}",
             547 => $"The statement conflicted with the FOREIGN KEY constraint \"{e.ConstraintName}\". {e.Detail}",
-            515 => $"Cannot insert the value NULL into column '{e.ColumnName}', table '{e.TableName}'; column does not allow nulls.",
+            515 => $"Cannot insert the value NULL into column '{Orig(e.ColumnName)}', table '{Database}.dbo.{Orig(e.TableName)}'; column does not allow nulls. INSERT fails.",
             208 => $"Invalid object name '{Quoted(e.MessageText)}'.",
             207 => $"Invalid column name '{Quoted(e.MessageText)}'.",
             8134 => "Divide by zero error encountered.",
@@ -146,6 +146,8 @@ public sealed partial class Session : IDisposable
         };
         return new SqlError(n, msg);
     }
+
+    static string Orig(string n) => n != null && names.TryGetValue(n, out var o) ? o : n;
 
     string Quoted(string m)
     {
@@ -176,24 +178,31 @@ public sealed partial class Session : IDisposable
         finally { browse = false; }
     }
 
-    void Request(Action a)
+    /// <summary>Runs one client request; inside a transaction a failed request is undone alone, as SQL Server undoes a failed statement.</summary>
+    bool Request(Action a)
     {
         bool sp = tranCount > 0;
         if (sp) Exec("savepoint tds_request");
-        try { a(); }
+        try
+        {
+            a();
+            if (sp && tranCount > 0) { try { Exec("release savepoint tds_request"); } catch (SqlError) { } }
+            return true;
+        }
         catch (SqlError e)
         {
             if (sp) { try { Exec("rollback to savepoint tds_request"); } catch { } }
             else if (tranCount > 0) { try { Exec("rollback"); } catch { } tranCount = 0; w.TranChange(10, tranId); }
             SendError(e);
         }
-        catch (ReturnSignal) { }
+        catch (ReturnSignal) { return true; }
         catch (Exception e) when (e is not IOException)
         {
             Log.Write("internal: " + e);
             if (sp) { try { Exec("rollback to savepoint tds_request"); } catch { } }
             SendError(new SqlError(50000, e.Message));
         }
+        return false;
     }
 
     void SendError(SqlError e)
@@ -243,7 +252,7 @@ public sealed partial class Session : IDisposable
         rpc = true;
         int status = 0;
         var outs = new List<(int ord, RpcParam p, Var v)>();
-        Request(() =>
+        var ok = Request(() =>
         {
             var lname = name.ToLowerInvariant();
             if (lname is "sp_executesql" or "sp_prepexec" or "sp_prepare" or "sp_execute")
@@ -286,7 +295,7 @@ public sealed partial class Session : IDisposable
             }
             status = CallProc(ParseName(name), args, 1);
         });
-        if (rpc)
+        if (ok)
         {
             w.ReturnStatus(status);
             int ord = 0;
