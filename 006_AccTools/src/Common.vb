@@ -11,8 +11,11 @@ End Enum
 ''' <summary>The helpers the program's forms share: codes, lists, accounts, amounts and errors.</summary>
 Public Module Common
 
-    ''' <summary>What joins the codes of an account's levels in its full code (AccList.Code).</summary>
-    Public Const CodeSeparator As String = "-"
+    ''' <summary>
+    ''' What joins the codes of an account's levels in its full code (AccList.Code): a dash kept
+    ''' between left-to-right and right-to-left marks, so that "10", "02" read "10-02" in Persian text.
+    ''' </summary>
+    Public ReadOnly CodeSeparator As String = ChrW(&H202A) & "-" & ChrW(&H202B)
 
     ''' <summary>The account that answers to an account: its parent, or the same goods under the goods, sell or buy total.</summary>
     Public Enum AccountType
@@ -129,7 +132,7 @@ Public Module Common
 
     ''' <summary>A full code written so that it keeps its order inside right-to-left text.</summary>
     Public Function MakeCodeJoinable(ByVal Code As String) As String
-        Return ChrW(&H202A) & If(Code, "").Trim & ChrW(&H202C)
+        Return ChrW(&H202A) & If(Code, "").Trim.Replace(CodeSeparator, "-") & ChrW(&H202C)
     End Function
 
     ''' <summary>The parts of a text joined in the reverse order, e.g. "24/09/1404" gives "1404/09/24".</summary>
