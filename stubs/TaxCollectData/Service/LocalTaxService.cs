@@ -4,7 +4,12 @@
 // what it keeps. Its state lives in memory and, so that another run of the program finds it, in JSON files
 // in a folder: the TAXSERVICE_DIR environment variable, else the TaxServiceFolder application setting, else
 // %TEMP%/taxservice. invoices.json holds what was sent; registry.json (made empty when missing) holds the
-// fiscal memories, taxpayers and goods/services catalogue that the look-ups answer from.
+// fiscal memories, taxpayers and goods/services catalogue that the look-ups answer from:
+//   { "FiscalMemories": [ { "FiscalId", "EconomicCode", "NameTrade", "FiscalStatus": 1 (Active) or 0 } ],
+//     "Taxpayers": [ { "EconomicCode", "NationalId", "NameTrade", "TaxpayerStatus", "TaxpayerType",
+//                      "PostalcodeTaxpayer", "AddressTaxpayer" } ],
+//     "ServiceStuff": [ { "Id" (13 digits), "Description", "Vat" } ] }
+// When ServiceStuff lists any entry, an invoice line's Sstid must be one of them.
 using System;
 using System.Collections.Generic;
 using System.Configuration;
