@@ -406,7 +406,7 @@ Public Class ChequeOut
           Dim dr As dsReports.AccChequeReportRow = CType(dt.DefaultView.Item(i).Row, dsReports.AccChequeReportRow)
           With dr
             Row = SharedData.FindAccListRow(.DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, True, False)
-            If Row Is Nothing OrElse Row.Type <> dsAccounts.AccListRow.AccType.Checking Then dr.Delete() Else i += 1
+            If Row Is Nothing OrElse Row.Type <> AccTypes.AccType.Checking Then dr.Delete() Else i += 1
           End With
         End While
         i = 0
