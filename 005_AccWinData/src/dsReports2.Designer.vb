@@ -30,7 +30,6 @@ Partial Public Class dsReports2
         Me.Tables.Add(New ViwAccWarehouseRemDataTable())
         Me.Tables.Add(New ViwSellAndBuyForm1DocumentDataTable())
         Me.Tables.Add(New ViwSellFactorDetailDataTable())
-        Me.Tables.Add(New ViwSellFactorDetailBitDataTable())
         Me.Tables.Add(New ViwWareCountDataTable())
     End Sub
 
@@ -143,14 +142,6 @@ Partial Public Class dsReports2
     Public ReadOnly Property ViwSellFactorDetail() As ViwSellFactorDetailDataTable
         Get
             Return CType(Me.Tables("ViwSellFactorDetail"), ViwSellFactorDetailDataTable)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(false),  _
-     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
-    Public ReadOnly Property ViwSellFactorDetailBit() As ViwSellFactorDetailBitDataTable
-        Get
-            Return CType(Me.Tables("ViwSellFactorDetailBit"), ViwSellFactorDetailBitDataTable)
         End Get
     End Property
 
@@ -7213,57 +7204,6 @@ Partial Public Class dsReports2
 
         Public Sub SetTrucksIDNull()
             Me("TrucksID") = Global.System.Convert.DBNull
-        End Sub
-
-    End Class
-
-    '''<summary>
-    '''The table ViwSellFactorDetailBit.
-    '''</summary>
-    <Global.System.Serializable()>  _
-    Partial Public Class ViwSellFactorDetailBitDataTable
-        Inherits AccDataTable(Of ViwSellFactorDetailBitRow)
-
-        Public Sub New()
-            MyBase.New("ViwSellFactorDetailBit")
-        End Sub
-
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-        End Sub
-
-        Protected Overrides Sub InitClass()
-        End Sub
-
-        Public Overloads Sub AddViwSellFactorDetailBitRow(ByVal row As ViwSellFactorDetailBitRow)
-            Me.Rows.Add(row)
-        End Sub
-
-        Public Overloads Function AddViwSellFactorDetailBitRow() As ViwSellFactorDetailBitRow
-            Return Me.AddRowValues()
-        End Function
-
-        Public Function NewViwSellFactorDetailBitRow() As ViwSellFactorDetailBitRow
-            Return CType(Me.NewRow, ViwSellFactorDetailBitRow)
-        End Function
-
-        Public Sub RemoveViwSellFactorDetailBitRow(ByVal row As ViwSellFactorDetailBitRow)
-            Me.Rows.Remove(row)
-        End Sub
-
-        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
-            Return New ViwSellFactorDetailBitRow(builder)
-        End Function
-    End Class
-
-    '''<summary>
-    '''A row of ViwSellFactorDetailBit.
-    '''</summary>
-    Partial Public Class ViwSellFactorDetailBitRow
-        Inherits AccDataRow
-
-        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
-            MyBase.New(rb)
         End Sub
 
     End Class
