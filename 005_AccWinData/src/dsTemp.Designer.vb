@@ -21,7 +21,6 @@ Partial Public Class dsTemp
         Me.Tables.Add(New DailyReportDataTable())
         Me.Tables.Add(New ForChequeSelectDataTable())
         Me.Tables.Add(New FactorSelectDataTable())
-        Me.Tables.Add(New AccWareProductTreeDataTable())
         Me.Tables.Add(New AnbarSelectDataTable())
         Me.Tables.Add(New ChequeInValuesDataTable())
         Me.Tables.Add(New ChequeOutValuesDataTable())
@@ -75,14 +74,6 @@ Partial Public Class dsTemp
     Public ReadOnly Property FactorSelect() As FactorSelectDataTable
         Get
             Return CType(Me.Tables("FactorSelect"), FactorSelectDataTable)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(false),  _
-     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
-    Public ReadOnly Property AccWareProductTree() As AccWareProductTreeDataTable
-        Get
-            Return CType(Me.Tables("AccWareProductTree"), AccWareProductTreeDataTable)
         End Get
     End Property
 
@@ -1275,57 +1266,6 @@ Partial Public Class dsTemp
 
         Public Sub SetDestCodeNull()
             Me("DestCode") = Global.System.Convert.DBNull
-        End Sub
-
-    End Class
-
-    '''<summary>
-    '''The table AccWareProductTree.
-    '''</summary>
-    <Global.System.Serializable()>  _
-    Partial Public Class AccWareProductTreeDataTable
-        Inherits AccDataTable(Of AccWareProductTreeRow)
-
-        Public Sub New()
-            MyBase.New("AccWareProductTree")
-        End Sub
-
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-        End Sub
-
-        Protected Overrides Sub InitClass()
-        End Sub
-
-        Public Overloads Sub AddAccWareProductTreeRow(ByVal row As AccWareProductTreeRow)
-            Me.Rows.Add(row)
-        End Sub
-
-        Public Overloads Function AddAccWareProductTreeRow() As AccWareProductTreeRow
-            Return Me.AddRowValues()
-        End Function
-
-        Public Function NewAccWareProductTreeRow() As AccWareProductTreeRow
-            Return CType(Me.NewRow, AccWareProductTreeRow)
-        End Function
-
-        Public Sub RemoveAccWareProductTreeRow(ByVal row As AccWareProductTreeRow)
-            Me.Rows.Remove(row)
-        End Sub
-
-        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
-            Return New AccWareProductTreeRow(builder)
-        End Function
-    End Class
-
-    '''<summary>
-    '''A row of AccWareProductTree.
-    '''</summary>
-    Partial Public Class AccWareProductTreeRow
-        Inherits AccDataRow
-
-        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
-            MyBase.New(rb)
         End Sub
 
     End Class
