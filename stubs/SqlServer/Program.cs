@@ -42,7 +42,12 @@ if (args.Length > 0 && args[0] == "--load")
 
 int port = args.Length > 0 ? int.Parse(args[0]) : 14330;
 var listener = new TcpListener(IPAddress.Loopback, port);
-listener.Start();
+try { listener.Start(); }
+catch (SocketException e)
+{
+    Log.Write($"cannot listen on 127.0.0.1:{port}: {e.Message}");
+    return 2;
+}
 Log.Write($"SQL Server stand-in listening on 127.0.0.1:{port}");
 while (true)
 {
@@ -50,3 +55,4 @@ while (true)
     client.NoDelay = true;
     new Thread(() => new TdsConnection(client).Run()) { IsBackground = true }.Start();
 }
+return 0;

@@ -48,6 +48,7 @@ public sealed partial class Session : IDisposable
     bool noCount, fmtOnly, rpc, browse;
     int rowCount, fetchStatus = -1;
     public int LastErrorNumber; public string LastErrorMessage;
+    public bool InTransaction => tranCount > 0;
     /// <summary>Called with each error sent (the loader prints them).</summary>
     public Action<string> OnError;
 

@@ -325,6 +325,9 @@ public sealed class Translator : TSqlFragmentVisitor
             case "error_message": return "'" + (s.LastErrorMessage ?? "").Replace("'", "''") + "'";
             case "error_number": return s.LastErrorNumber.ToString();
             case "error_severity": return "16";
+            case "error_line": return "1";
+            case "error_procedure": return "NULL";
+            case "xact_state": return s.InTransaction ? "1" : "0";
             case "error_state": return "1";
             case "concat": return "concat(" + Args(f) + ")";
             case "format": return $"({P(0)})::text";

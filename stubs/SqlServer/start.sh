@@ -36,10 +36,10 @@ start_tds() {
     local out
     out=$(cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly 2>&1) || { echo "$out" >&2; exit 1; }
   fi
-  nohup env ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" dotnet "$dll" "$port" >"$run/tds.log" 2>&1 &
-  echo $! >"$run/tds.pid"
+  nohup env ACC_PG="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=postgres" dotnet "$dll" "$port" >"$run/tds-$port.log" 2>&1 &
+  echo $! >"$run/tds-$port.pid"
   for _ in $(seq 1 100); do answers "$port" && return; sleep 0.2; done
-  echo "SqlServer stand-in did not start; see $run/tds.log" >&2; exit 1
+  echo "SqlServer stand-in did not start; see $run/tds-$port.log" >&2; exit 1
 }
 
 # Loads database/schema/*.sql then database/sample/*.sql into each company database that is missing or whose
@@ -78,7 +78,12 @@ case "${1:-start}" in
     load_db
     echo "$port";;
   stop)
-    if [ -f "$run/tds.pid" ]; then kill "$(cat "$run/tds.pid")" 2>/dev/null || true; rm -f "$run/tds.pid"; fi
+    if [ -f "$run/tds-$port.pid" ]; then
+      pid=$(cat "$run/tds-$port.pid")
+      kill "$pid" 2>/dev/null || true
+      for _ in $(seq 1 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+      rm -f "$run/tds-$port.pid"
+    fi
     if [ -f "$pgdata/PG_VERSION" ] && as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
       as_pg "$pgbin/pg_ctl" -D "$pgdata" -w -m fast stop >/dev/null
     fi;;
