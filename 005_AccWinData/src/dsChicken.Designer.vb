@@ -566,6 +566,28 @@ Partial Public Class dsChicken
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("OrderDate", GetType(Date))
+            Me.AddColumn("TruckTotalID", GetType(Long))
+            Me.AddColumn("TruckControlID", GetType(Long))
+            Me.AddColumn("TruckDetailID1", GetType(Long))
+            Me.AddColumn("TruckDetailID2", GetType(Long))
+            Me.AddColumn("BuyPayTime", GetType(Date))
+            Me.AddColumn("TruckDate", GetType(Date))
+            Me.AddColumn("MelliCode", GetType(String))
+            Me.AddColumn("Address", GetType(String))
+            Me.AddColumn("ControlA", GetType(Boolean))
+            Me.AddColumn("ControlB", GetType(Boolean))
+            Me.AddColumn("ControlC", GetType(Boolean))
+            Me.AddColumn("ControlD", GetType(Boolean))
+            Me.AddColumn("Flags", GetType(Integer))
+            Me.AddColumn("PrintCount", GetType(Integer))
+            Me.AddColumn("ReportDate", GetType(Date))
+            Me.AddColumn("SendDate", GetType(Date))
+            Me.AddColumn("CancelDate", GetType(Date))
+            Me.AddColumn("InsertDate", GetType(Date))
+            Me.AddColumn("Inserter", GetType(Long))
+            Me.AddColumn("UpdateDate", GetType(Date))
+            Me.AddColumn("Updater", GetType(Long))
             Me.AddColumn("Box", GetType(Integer))
             Me.AddColumn("BuyDays", GetType(Integer))
             Me.AddColumn("BuyPrice", GetType(Decimal))
@@ -603,6 +625,138 @@ Partial Public Class dsChicken
             Me.AddColumn("Zayeat", GetType(Decimal))
             Me.SetKey("ID")
         End Sub
+
+        Public ReadOnly Property OrderDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("OrderDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property TruckTotalIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TruckTotalID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TruckControlIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TruckControlID")
+            End Get
+        End Property
+
+        Public ReadOnly Property TruckDetailID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TruckDetailID1")
+            End Get
+        End Property
+
+        Public ReadOnly Property TruckDetailID2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TruckDetailID2")
+            End Get
+        End Property
+
+        Public ReadOnly Property BuyPayTimeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("BuyPayTime")
+            End Get
+        End Property
+
+        Public ReadOnly Property TruckDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TruckDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property MelliCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("MelliCode")
+            End Get
+        End Property
+
+        Public ReadOnly Property AddressColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Address")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlA")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlB")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlC")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlD")
+            End Get
+        End Property
+
+        Public ReadOnly Property FlagsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Flags")
+            End Get
+        End Property
+
+        Public ReadOnly Property PrintCountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("PrintCount")
+            End Get
+        End Property
+
+        Public ReadOnly Property ReportDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ReportDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property SendDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("SendDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property CancelDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("CancelDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property InsertDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("InsertDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property InserterColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Inserter")
+            End Get
+        End Property
+
+        Public ReadOnly Property UpdateDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("UpdateDate")
+            End Get
+        End Property
+
+        Public ReadOnly Property UpdaterColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Updater")
+            End Get
+        End Property
 
         Public ReadOnly Property BoxColumn() As Global.System.Data.DataColumn
             Get
@@ -818,8 +972,8 @@ Partial Public Class dsChicken
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddChickenRow(ByVal Box As Integer, ByVal BuyDays As Integer, ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal City As String, ByVal Description As String, ByVal Destination As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal EachBox As Decimal, ByVal Morghdari As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SellDays As Integer, ByVal SellPayTime As Date, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal Source As String, ByVal TruckNo As String, ByVal TruckRunner As String, ByVal Zayeat As Decimal) As ChickenRow
-            Return Me.AddRowValues(Box, BuyDays, BuyPrice, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, City, Description, Destination, DocHeaderID, DocItemID, DocItemRelationID, EachBox, Nothing, Morghdari, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, Request, SellDays, SellPayTime, SellPrice, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, Source, TruckNo, TruckRunner, Zayeat)
+        Public Overloads Function AddChickenRow(ByVal OrderDate As Date, ByVal TruckTotalID As Long, ByVal TruckControlID As Long, ByVal TruckDetailID1 As Long, ByVal TruckDetailID2 As Long, ByVal BuyPayTime As Date, ByVal TruckDate As Date, ByVal MelliCode As String, ByVal Address As String, ByVal ControlA As Boolean, ByVal ControlB As Boolean, ByVal ControlC As Boolean, ByVal ControlD As Boolean, ByVal Flags As Integer, ByVal PrintCount As Integer, ByVal ReportDate As Date, ByVal SendDate As Date, ByVal CancelDate As Date, ByVal InsertDate As Date, ByVal Inserter As Long, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal Box As Integer, ByVal BuyDays As Integer, ByVal BuyPrice As Decimal, ByVal BuyType As Integer, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerTotalID As Long, ByVal City As String, ByVal Description As String, ByVal Destination As String, ByVal DocHeaderID As Long, ByVal DocItemID As Long, ByVal DocItemRelationID As Integer, ByVal EachBox As Decimal, ByVal Morghdari As String, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTotalID As Long, ByVal Request As Decimal, ByVal SellDays As Integer, ByVal SellPayTime As Date, ByVal SellPrice As Decimal, ByVal SellType As Integer, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerTotalID As Long, ByVal Source As String, ByVal TruckNo As String, ByVal TruckRunner As String, ByVal Zayeat As Decimal) As ChickenRow
+            Return Me.AddRowValues(OrderDate, TruckTotalID, TruckControlID, TruckDetailID1, TruckDetailID2, BuyPayTime, TruckDate, MelliCode, Address, ControlA, ControlB, ControlC, ControlD, Flags, PrintCount, ReportDate, SendDate, CancelDate, InsertDate, Inserter, UpdateDate, Updater, Box, BuyDays, BuyPrice, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, City, Description, Destination, DocHeaderID, DocItemID, DocItemRelationID, EachBox, Nothing, Morghdari, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, Request, SellDays, SellPayTime, SellPrice, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, Source, TruckNo, TruckRunner, Zayeat)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As ChickenRow
@@ -848,6 +1002,204 @@ Partial Public Class dsChicken
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property OrderDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("OrderDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("OrderDate") = value
+            End Set
+        End Property
+
+        Public Property TruckTotalID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TruckTotalID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TruckTotalID") = value
+            End Set
+        End Property
+
+        Public Property TruckControlID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TruckControlID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TruckControlID") = value
+            End Set
+        End Property
+
+        Public Property TruckDetailID1() As Long
+            Get
+                Return Me.GetValue(Of Long)("TruckDetailID1")
+            End Get
+            Set(ByVal value As Long)
+                Me("TruckDetailID1") = value
+            End Set
+        End Property
+
+        Public Property TruckDetailID2() As Long
+            Get
+                Return Me.GetValue(Of Long)("TruckDetailID2")
+            End Get
+            Set(ByVal value As Long)
+                Me("TruckDetailID2") = value
+            End Set
+        End Property
+
+        Public Property BuyPayTime() As Date
+            Get
+                Return Me.GetValue(Of Date)("BuyPayTime")
+            End Get
+            Set(ByVal value As Date)
+                Me("BuyPayTime") = value
+            End Set
+        End Property
+
+        Public Property TruckDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("TruckDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("TruckDate") = value
+            End Set
+        End Property
+
+        Public Property MelliCode() As String
+            Get
+                Return Me.GetValue(Of String)("MelliCode")
+            End Get
+            Set(ByVal value As String)
+                Me("MelliCode") = value
+            End Set
+        End Property
+
+        Public Property Address() As String
+            Get
+                Return Me.GetValue(Of String)("Address")
+            End Get
+            Set(ByVal value As String)
+                Me("Address") = value
+            End Set
+        End Property
+
+        Public Property ControlA() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("ControlA")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ControlA") = value
+            End Set
+        End Property
+
+        Public Property ControlB() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("ControlB")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ControlB") = value
+            End Set
+        End Property
+
+        Public Property ControlC() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("ControlC")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ControlC") = value
+            End Set
+        End Property
+
+        Public Property ControlD() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("ControlD")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("ControlD") = value
+            End Set
+        End Property
+
+        Public Property Flags() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("Flags")
+            End Get
+            Set(ByVal value As Integer)
+                Me("Flags") = value
+            End Set
+        End Property
+
+        Public Property PrintCount() As Integer
+            Get
+                Return Me.GetValue(Of Integer)("PrintCount")
+            End Get
+            Set(ByVal value As Integer)
+                Me("PrintCount") = value
+            End Set
+        End Property
+
+        Public Property ReportDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("ReportDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("ReportDate") = value
+            End Set
+        End Property
+
+        Public Property SendDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("SendDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("SendDate") = value
+            End Set
+        End Property
+
+        Public Property CancelDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("CancelDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("CancelDate") = value
+            End Set
+        End Property
+
+        Public Property InsertDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("InsertDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("InsertDate") = value
+            End Set
+        End Property
+
+        Public Property Inserter() As Long
+            Get
+                Return Me.GetValue(Of Long)("Inserter")
+            End Get
+            Set(ByVal value As Long)
+                Me("Inserter") = value
+            End Set
+        End Property
+
+        Public Property UpdateDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("UpdateDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("UpdateDate") = value
+            End Set
+        End Property
+
+        Public Property Updater() As Long
+            Get
+                Return Me.GetValue(Of Long)("Updater")
+            End Get
+            Set(ByVal value As Long)
+                Me("Updater") = value
+            End Set
+        End Property
 
         Public Property Box() As Integer
             Get
@@ -1163,6 +1515,182 @@ Partial Public Class dsChicken
                 Me("Zayeat") = value
             End Set
         End Property
+
+        Public Function IsOrderDateNull() As Boolean
+            Return Me.IsNull("OrderDate")
+        End Function
+
+        Public Sub SetOrderDateNull()
+            Me("OrderDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTruckTotalIDNull() As Boolean
+            Return Me.IsNull("TruckTotalID")
+        End Function
+
+        Public Sub SetTruckTotalIDNull()
+            Me("TruckTotalID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTruckControlIDNull() As Boolean
+            Return Me.IsNull("TruckControlID")
+        End Function
+
+        Public Sub SetTruckControlIDNull()
+            Me("TruckControlID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTruckDetailID1Null() As Boolean
+            Return Me.IsNull("TruckDetailID1")
+        End Function
+
+        Public Sub SetTruckDetailID1Null()
+            Me("TruckDetailID1") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTruckDetailID2Null() As Boolean
+            Return Me.IsNull("TruckDetailID2")
+        End Function
+
+        Public Sub SetTruckDetailID2Null()
+            Me("TruckDetailID2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsBuyPayTimeNull() As Boolean
+            Return Me.IsNull("BuyPayTime")
+        End Function
+
+        Public Sub SetBuyPayTimeNull()
+            Me("BuyPayTime") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsTruckDateNull() As Boolean
+            Return Me.IsNull("TruckDate")
+        End Function
+
+        Public Sub SetTruckDateNull()
+            Me("TruckDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsMelliCodeNull() As Boolean
+            Return Me.IsNull("MelliCode")
+        End Function
+
+        Public Sub SetMelliCodeNull()
+            Me("MelliCode") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsAddressNull() As Boolean
+            Return Me.IsNull("Address")
+        End Function
+
+        Public Sub SetAddressNull()
+            Me("Address") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlANull() As Boolean
+            Return Me.IsNull("ControlA")
+        End Function
+
+        Public Sub SetControlANull()
+            Me("ControlA") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlBNull() As Boolean
+            Return Me.IsNull("ControlB")
+        End Function
+
+        Public Sub SetControlBNull()
+            Me("ControlB") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlCNull() As Boolean
+            Return Me.IsNull("ControlC")
+        End Function
+
+        Public Sub SetControlCNull()
+            Me("ControlC") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlDNull() As Boolean
+            Return Me.IsNull("ControlD")
+        End Function
+
+        Public Sub SetControlDNull()
+            Me("ControlD") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsFlagsNull() As Boolean
+            Return Me.IsNull("Flags")
+        End Function
+
+        Public Sub SetFlagsNull()
+            Me("Flags") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPrintCountNull() As Boolean
+            Return Me.IsNull("PrintCount")
+        End Function
+
+        Public Sub SetPrintCountNull()
+            Me("PrintCount") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsReportDateNull() As Boolean
+            Return Me.IsNull("ReportDate")
+        End Function
+
+        Public Sub SetReportDateNull()
+            Me("ReportDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsSendDateNull() As Boolean
+            Return Me.IsNull("SendDate")
+        End Function
+
+        Public Sub SetSendDateNull()
+            Me("SendDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsCancelDateNull() As Boolean
+            Return Me.IsNull("CancelDate")
+        End Function
+
+        Public Sub SetCancelDateNull()
+            Me("CancelDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsInsertDateNull() As Boolean
+            Return Me.IsNull("InsertDate")
+        End Function
+
+        Public Sub SetInsertDateNull()
+            Me("InsertDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsInserterNull() As Boolean
+            Return Me.IsNull("Inserter")
+        End Function
+
+        Public Sub SetInserterNull()
+            Me("Inserter") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsUpdateDateNull() As Boolean
+            Return Me.IsNull("UpdateDate")
+        End Function
+
+        Public Sub SetUpdateDateNull()
+            Me("UpdateDate") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsUpdaterNull() As Boolean
+            Return Me.IsNull("Updater")
+        End Function
+
+        Public Sub SetUpdaterNull()
+            Me("Updater") = Global.System.Convert.DBNull
+        End Sub
 
         Public Function IsBoxNull() As Boolean
             Return Me.IsNull("Box")
@@ -1560,7 +2088,7 @@ Namespace dsChickenTableAdapters
         Inherits AccTableAdapter
 
         Public Sub New()
-            MyBase.New("Chicken", "SELECT Box, BuyDays, BuyPrice, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, City, Description, Destination, DocHeaderID, DocItemID, DocItemRelationID, EachBox, ID, Morghdari, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, Request, SellDays, SellPayTime, SellPrice, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, Source, TruckNo, TruckRunner, Zayeat FROM Chicken")
+            MyBase.New("Chicken", "SELECT OrderDate, TruckTotalID, TruckControlID, TruckDetailID1, TruckDetailID2, BuyPayTime, TruckDate, MelliCode, Address, ControlA, ControlB, ControlC, ControlD, Flags, PrintCount, ReportDate, SendDate, CancelDate, InsertDate, Inserter, UpdateDate, Updater, Box, BuyDays, BuyPrice, BuyType, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerTotalID, City, Description, Destination, DocHeaderID, DocItemID, DocItemRelationID, EachBox, ID, Morghdari, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTotalID, Request, SellDays, SellPayTime, SellPrice, SellType, SellerControlID, SellerDetailID1, SellerDetailID2, SellerTotalID, Source, TruckNo, TruckRunner, Zayeat FROM Chicken")
         End Sub
 
         Protected Overrides Sub InitUpdateCommands()
