@@ -42,7 +42,7 @@ namespace TaxCollectData.Library.Business
 
         public HttpResponse<AsyncResponseModel> SendInvoices(List<InvoiceDto> invoices)
         {
-            return new HttpResponse<AsyncResponseModel>(200, _service.ReceiveInvoices(_token, invoices ?? new List<InvoiceDto>()));
+            return new HttpResponse<AsyncResponseModel>(_service.ReceiveInvoices(_token, invoices ?? new List<InvoiceDto>()));
         }
 
         public List<InquiryResultModel> InquiryByUidAndFiscalId(List<UidAndFiscalId> uidAndFiscalIds)

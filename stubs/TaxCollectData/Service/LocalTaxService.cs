@@ -32,10 +32,7 @@ namespace TaxCollectData.Library.Service
     {
         public TaxServiceException(string code, string message) : base($"{message} ({code})")
         {
-            Code = code;
         }
-
-        public string Code { get; }
     }
 
     internal sealed class LocalTaxService

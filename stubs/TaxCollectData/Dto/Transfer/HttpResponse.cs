@@ -3,13 +3,10 @@ namespace TaxCollectData.Library.Dto.Transfer
 {
     public class HttpResponse<T>
     {
-        public HttpResponse(int status, T body)
+        public HttpResponse(T body)
         {
-            Status = status;
             Body = body;
         }
-
-        public int Status { get; }
 
         public T Body { get; }
     }
