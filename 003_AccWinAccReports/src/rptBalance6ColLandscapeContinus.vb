@@ -1,0 +1,37 @@
+''' <summary>
+''' The six-column balance layout (always landscape), printed by BalancePrint when the balance is
+''' printed continuously. No layout file stands here: the class names its
+''' rptBalance6ColLandscapeContinus.rpt resource.
+''' </summary>
+Public Class rptBalance6ColLandscapeContinus
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptBalance6ColLandscapeContinus.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptBalance6ColLandscapeContinus.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,37 @@
+''' <summary>
+''' The ledger book layout on A4 portrait paper with at most 28 rows a page, printed by LedgerPrint
+''' when the ledger rows are fixed. No layout file stands here: the class names its
+''' rptBooks3ColPoertraillt28Row.rpt resource.
+''' </summary>
+Public Class rptBooks3ColPoertraillt28Row
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptBooks3ColPoertraillt28Row.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptBooks3ColPoertraillt28Row.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,37 @@
+''' <summary>
+''' The invoice summary layout on landscape paper with the second unit, printed by
+''' FactorSummaryReportPrint when invoices use two units. No layout file stands here: the class
+''' names its rptFactorSummaryReportA4Landscape2.rpt resource.
+''' </summary>
+Public Class rptFactorSummaryReportA4Landscape2
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptFactorSummaryReportA4Landscape2.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptFactorSummaryReportA4Landscape2.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,36 @@
+''' <summary>
+''' The sales invoices list layout, printed by SellFactorPrint when the report is not detailed. No
+''' layout file stands here: the class names its rptSellFactor.rpt resource.
+''' </summary>
+Public Class rptSellFactor
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptSellFactor.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptSellFactor.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,36 @@
+''' <summary>
+''' The simple goods count layout on A4 portrait paper, printed by WareCountListPrint. No layout
+''' file stands here: the class names its rptWareCountSimpleA4Portraint.rpt resource.
+''' </summary>
+Public Class rptWareCountSimpleA4Portraint
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptWareCountSimpleA4Portraint.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptWareCountSimpleA4Portraint.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

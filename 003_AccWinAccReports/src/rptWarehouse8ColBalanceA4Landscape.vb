@@ -1,0 +1,37 @@
+''' <summary>
+''' The eight-column warehouse balance layout on landscape paper, printed by
+''' Warehouse8ColBalancePrint. No layout file stands here: the class names its
+''' rptWarehouse8ColBalanceA4Landscape.rpt resource.
+''' </summary>
+Public Class rptWarehouse8ColBalanceA4Landscape
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptWarehouse8ColBalanceA4Landscape.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptWarehouse8ColBalanceA4Landscape.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,36 @@
+''' <summary>
+''' The second goods ledger layout on landscape or A3 paper, printed by WarehousePrint for print
+''' type 2. No layout file stands here: the class names its rptWarehouseA4Landscape2.rpt resource.
+''' </summary>
+Public Class rptWarehouseA4Landscape2
+    Inherits Global.CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Assignments are ignored. The value must equal the embedded file name exactly.
+            Return "rptWarehouseA4Landscape2.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "AccWin.AccReports.rptWarehouseA4Landscape2.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class
