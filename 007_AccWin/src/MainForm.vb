@@ -22,5 +22,15 @@ Public Class MainForm
 
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lblCompany.Text = My.Settings.DBName
+        AddJobsBalance()
+        AddJobsLedger()
+        AddJobsDocuments()
+        AddJobsCheques()
+        AddJobsFactors()
+        AddJobsSellFactor()
+        AddJobsWarehouse()
+        AddJobsWarehouseReports()
+        AddJobsPOS()
+        AddJobsTools()
     End Sub
 End Class
