@@ -521,6 +521,16 @@ Namespace My
                 Me("WareShowF9Checked") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,14330;Initial Catalog=""AccWin 1405"";User ID=sa;Password=AccWin")>  _
+        Public ReadOnly Property dordevel_dan_2015ConnectionString() As String
+            Get
+                Return CType(Me("dordevel_dan_2015ConnectionString"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
