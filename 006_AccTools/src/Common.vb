@@ -8,6 +8,11 @@ Public Enum AccCreditType
     Credit = 1
 End Enum
 
+''' <summary>A group of the program's forms.</summary>
+Public Enum Group
+    Warehouse = 1
+End Enum
+
 ''' <summary>The helpers the program's forms share: codes, lists, accounts, amounts and errors.</summary>
 Public Module Common
 
@@ -261,6 +266,12 @@ Public Module Common
             If Val(s.Trim) = WarehouseNo Then Return True
         Next
         Return False
+    End Function
+    ''' <summary>The user's list of warehouses names a warehouse (an empty list names none).</summary>
+    Public Function HasWarehouseAccessEx(ByVal WarehouseNo As Integer) As Boolean
+        Dim List As String = If(PublicValues.CurUser.Access.Warehouses, "").Trim
+        If List = "" Then Return False
+        Return HasWarehouseAccess(WarehouseNo)
     End Function
 #End Region
 

@@ -95,6 +95,8 @@ Public Module SharedData
                     User.Title = CStr(rd("Title")).Trim
                     If Not IsDBNull(rd("Access")) Then ReadAccess(User.Access, CStr(rd("Access")))
                     PublicValues.CurUser = User
+                    Threading.Thread.CurrentPrincipal = New System.Security.Principal.GenericPrincipal(New AccIIdentity(User), Nothing)
+                    AppDomain.CurrentDomain.SetThreadPrincipal(Threading.Thread.CurrentPrincipal)
                     Return True
                 End Using
             Finally
