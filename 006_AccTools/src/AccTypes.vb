@@ -63,9 +63,9 @@ Public Class AccTypes
         ResidTolidKala = 9
         BargashtBeTolid = 10
         ForoshKala = 11
-        EntghalBeAnbar = 12
+        EntghalAzAnbar = 12
         BargashtAzForoshKala = 13
-        EntghalAzAnbar = 120
+        EntghalBeAnbar = 120
     End Enum
 
     ''' <summary>State of a cheque (Status column of the cheque tables); All selects every state.</summary>
