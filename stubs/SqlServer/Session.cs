@@ -460,7 +460,7 @@ public sealed partial class Session : IDisposable
             ps.Add(Bind(v));
             var pg = v.Pg.StartsWith("public.") ? "int4::" + v.Pg : v.Pg;
             return map[name] = $"${ps.Count}::{pg}";
-        });
+        }, frame.Vars.ContainsKey);
         return (tr, ps);
     }
 

@@ -272,6 +272,7 @@ public sealed partial class Session
         }
     }
 
+    static readonly HashSet<string> GlobalNames = new(StringComparer.OrdinalIgnoreCase) { "@@ROWCOUNT", "@@IDENTITY", "@@TRANCOUNT", "@@ERROR", "@@FETCH_STATUS", "@@SPID", "@@VERSION", "@@SERVERNAME" };
     readonly HashSet<string> savepoints = new(StringComparer.OrdinalIgnoreCase);
 
     void Remember(IEnumerable<string> ids)
@@ -679,7 +680,8 @@ public sealed partial class Session
         var name = tr.Name(fn.Name);
         var pars = string.Join(", ", fn.Parameters.Select(p => Translator.Q(p.VariableName.Value) + " " + Translator.PgType(p.DataType)));
         string pl(string v) => Translator.Q(v);
-        var ftr = new Translator(this, fn, pl);
+        var locals = new HashSet<string>(fn.Parameters.Select(p => p.VariableName.Value), StringComparer.OrdinalIgnoreCase);
+        var ftr = new Translator(this, fn, pl, n => locals.Contains(n) || n.StartsWith("@@") && !GlobalNames.Contains(n));
         Exec($"drop function if exists {name} cascade");
         if (fn.ReturnType is ScalarFunctionReturnType sr)
         {

@@ -17,8 +17,11 @@ public sealed class Translator : TSqlFragmentVisitor
     public bool ReadPast;
 
     /// <param name="variable">What a @variable becomes: a $n parameter or a PL/pgSQL name.</param>
-    public Translator(Session session, TSqlFragment root, Func<string, string> variable)
+    readonly Func<string, bool> isLocal;
+
+    public Translator(Session session, TSqlFragment root, Func<string, string> variable, Func<string, bool> isLocal = null)
     {
+        this.isLocal = isLocal;
         s = session;
         toks = root.ScriptTokenStream;
         this.variable = variable;
@@ -216,10 +219,16 @@ public sealed class Translator : TSqlFragmentVisitor
                 });
                 break;
             case GlobalVariableExpression g:
-                Add(g, () => s.Global(g.Name));
+                // a local variable may be named @@x too
+                Add(g, () => isLocal != null && isLocal(g.Name) ? variable(g.Name) : s.Global(g.Name));
                 break;
             case VariableReference v:
                 Add(v, () => variable(v.Name));
+                break;
+            case OverClause oc:
+                // PARTITION is no keyword to the tokenizer
+                Add(oc, () => "OVER (" + (oc.Partitions.Count > 0 ? "PARTITION BY " + string.Join(", ", oc.Partitions.Select(Emit)) + " " : "")
+                    + (oc.OrderByClause != null ? Emit(oc.OrderByClause) : "") + (oc.WindowFrameClause != null ? " " + Emit(oc.WindowFrameClause) : "") + ")");
                 break;
             case IIfCall iif:
                 Add(iif, () => $"(CASE WHEN {Emit(iif.Predicate)} THEN {Emit(iif.ThenExpression)} ELSE {Emit(iif.ElseExpression)} END)");
