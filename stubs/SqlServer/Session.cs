@@ -20,7 +20,7 @@ sealed class ContinueSignal : Exception { }
 
 public sealed class Var
 {
-    public string Name, Pg; public Kind Kind; public int Len; public object Value;
+    public string Name, Pg; public Kind Kind; public int Len, Scale = -1; public object Value;
 }
 
 sealed class Frame
@@ -372,6 +372,9 @@ public sealed partial class Session : IDisposable
         var v = new Var { Name = name, Pg = pg, Kind = KindOf(pg) };
         var ps = (t as ParameterizedDataTypeReference)?.Parameters;
         if (v.Kind == Kind.NVarChar && ps != null && ps.Count > 0 && int.TryParse(ps[0].Value, out var len)) v.Len = len;
+        // decimal variables keep their scale (Len holds it), money four places
+        var m = System.Text.RegularExpressions.Regex.Match(pg, @"^numeric\(\d+,(\d+)\)$");
+        if (m.Success) v.Scale = int.Parse(m.Groups[1].Value);
         return v;
     }
 
@@ -395,7 +398,7 @@ public sealed partial class Session : IDisposable
         return st.Parameters.ToList();
     }
 
-    static object Coerce(Kind k, int len, object v)
+    static object Coerce(Kind k, int len, object v, int scale = -1)
     {
         if (v == null || v is DBNull) return null;
         try
@@ -407,7 +410,9 @@ public sealed partial class Session : IDisposable
                 case Kind.SmallInt: return Convert.ToInt16(v is string s2 ? decimal.Parse(s2, CultureInfo.InvariantCulture) : v is bool b2 ? (b2 ? 1 : 0) : v);
                 case Kind.Int: return Convert.ToInt32(v is string s3 ? decimal.Parse(s3, CultureInfo.InvariantCulture) : v is bool b3 ? (b3 ? 1 : 0) : v is decimal d3 ? decimal.Truncate(d3) : v);
                 case Kind.BigInt: return Convert.ToInt64(v is string s4 ? decimal.Parse(s4, CultureInfo.InvariantCulture) : v is bool b4 ? (b4 ? 1 : 0) : v is decimal d4 ? decimal.Truncate(d4) : v);
-                case Kind.Decimal: case Kind.Money: return Convert.ToDecimal(v is string s5 ? decimal.Parse(s5, CultureInfo.InvariantCulture) : v);
+                case Kind.Decimal: case Kind.Money:
+                    var dv = Convert.ToDecimal(v is string s5 ? decimal.Parse(s5, CultureInfo.InvariantCulture) : v is bool b5 ? (b5 ? 1 : 0) : v);
+                    return scale >= 0 ? Math.Round(dv, scale, MidpointRounding.AwayFromZero) : dv;
                 case Kind.Float: return Convert.ToDouble(v, CultureInfo.InvariantCulture);
                 case Kind.Real: return Convert.ToSingle(v, CultureInfo.InvariantCulture);
                 case Kind.DateTime: case Kind.SmallDateTime: case Kind.Date: return TdsWriter.ToDateTime(v);
@@ -424,7 +429,7 @@ public sealed partial class Session : IDisposable
         }
     }
 
-    static void Assign(Var v, object value) => v.Value = Coerce(v.Kind, v.Len, value);
+    static void Assign(Var v, object value) => v.Value = Coerce(v.Kind, v.Len, value, v.Scale);
 
     static NpgsqlParameter Bind(Var v)
     {

@@ -309,6 +309,8 @@ public sealed class Translator : TSqlFragmentVisitor
             case "left": case "right": return $"{name}(({P(0)})::text, ({P(1)})::int)";
             case "substring": return $"substr(({P(0)})::text, ({P(1)})::int, ({P(2)})::int)";
             case "charindex": return $"public.charindex(({P(0)})::text, ({P(1)})::text{(f.Parameters.Count > 2 ? ", (" + P(2) + ")::int" : "")})";
+            case "char": case "nchar": return $"chr(({P(0)})::int)";
+            case "ascii": case "unicode": return $"ascii(({P(0)})::text)";
             case "replicate": return $"repeat(({P(0)})::text, ({P(1)})::int)";
             case "space": return $"repeat(' ', ({P(0)})::int)";
             case "str": return $"public.tsql_str(({P(0)})::float8{(f.Parameters.Count > 1 ? ", (" + P(1) + ")::int" : "")}{(f.Parameters.Count > 2 ? ", (" + P(2) + ")::int" : "")})";
