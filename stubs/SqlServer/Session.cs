@@ -58,7 +58,10 @@ public sealed partial class Session : IDisposable
         using var c = source.OpenConnection();
         lock (setupGate)
         {
-            using (var cmd = new NpgsqlCommand(Setup.Sql, c)) cmd.ExecuteNonQuery();
+            // another stand-in on the same PostgreSQL may be setting up at the same moment: try again
+            for (int attempt = 1; ; attempt++)
+                try { using var cmd = new NpgsqlCommand(Setup.Sql, c); cmd.ExecuteNonQuery(); break; }
+                catch (PostgresException) when (attempt < 5) { Thread.Sleep(300 * attempt); }
             using var r = new NpgsqlCommand("select lname, name from public.tds_names", c).ExecuteReader();
             while (r.Read()) names[r.GetString(0)] = r.GetString(1);
         }

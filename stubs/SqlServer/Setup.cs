@@ -79,6 +79,19 @@ do $$ declare t text; op text; s text; begin
   end loop;
 end $$;
 
+-- CAST/CONVERT to an integer type cuts the fraction off, as SQL Server does (PostgreSQL rounds)
+do $$ declare t text; a text; begin
+  foreach t in array array['int2', 'int4', 'int8'] loop
+    foreach a in array array['numeric', 'float8'] loop
+      execute format('create or replace function public.tsql_%s(%s) returns %s as ''select trunc($1)::%s'' language sql immutable', t, a, t, t);
+    end loop;
+    execute format('create or replace function public.tsql_%s(text) returns %s as ''select trunc(btrim($1)::numeric)::%s'' language sql immutable', t, t, t);
+    foreach a in array array['int4', 'int8'] loop
+      execute format('create or replace function public.tsql_%s(%s) returns %s as ''select $1::%s'' language sql immutable', t, a, t, t);
+    end loop;
+  end loop;
+end $$;
+
 create or replace function public.getdate() returns timestamp as $$
   select (date_trunc('second', t) + round((extract(microseconds from t)::numeric % 1000000) * 0.0003) / 0.3 * interval '1 millisecond')::timestamp(3)
   from (select localtimestamp as t) x $$ language sql stable;

@@ -276,6 +276,8 @@ public sealed class Translator : TSqlFragmentVisitor
             return $"public.tsql_convert_datetime(({arg})::text, {style})::{pg}";
         if (style != null && name is "varchar" or "nvarchar" or "char" or "nchar")
             return $"(CASE WHEN pg_typeof({arg}) IN ('timestamp'::regtype, 'date'::regtype) THEN public.tsql_convert_text(({arg})::text::timestamp, {style}) ELSE ({arg})::text END)::{pg}";
+        if (pg is "int2" or "int4" or "int8") return $"public.tsql_{pg}({arg})";
+        if (pg == "public.ttinyint") return $"public.tsql_int4({arg})::public.ttinyint";
         return $"({arg})::{pg}";
     }
 
