@@ -8,9 +8,9 @@ SET IDENTITY_INSERT dbo.AccChequeIn ON
 INSERT INTO dbo.AccChequeIn (ID, Number, ChequeNo, ChequeDate, ChequeValue, BankName, BankBranch, AccountNo, Description, Status,
                              DebitTotalID, DebitControlID, DebitDetailID1, DebitDetailID2, CreditTotalID, CreditControlID, CreditDetailID1, CreditDetailID2,
                              DocItemID, DocItemRelationID, CashDocItemID, CashItemRelationID, CashDate, UpdateDate, Updater) VALUES
- (1, 1, N'123456', CONVERT(datetime, '2026/07/06', 111), 15000000, N'ملی', N'شعبه مرکزی اصفهان', N'0101234567', N'چک علی رضایی بابت فاکتور 1', 1,
+ (1, 1, 123456, CONVERT(datetime, '2026/07/06', 111), 15000000, N'ملی', N'شعبه مرکزی اصفهان', N'0101234567', N'چک علی رضایی بابت فاکتور 1', 1,
   1, 4, 3, 0, 1, 3, 3, 0, 9, 1, 15, 1, CONVERT(datetime, '2026/07/06', 111), CONVERT(datetime, '2026/07/06', 111), 1),
- (2, 2, N'654321', CONVERT(datetime, '2026/12/22', 111), 20000000, N'صادرات', N'شعبه آزادی', N'0207654321', N'چک حسن کریمی بابت سفارش 1', 0,
+ (2, 2, 654321, CONVERT(datetime, '2026/12/22', 111), 20000000, N'صادرات', N'شعبه آزادی', N'0207654321', N'چک حسن کریمی بابت سفارش 1', 0,
   1, 4, 5, 0, 1, 3, 5, 0, 21, 1, 0, 0, NULL, CONVERT(datetime, '2026/08/23', 111), 1)
 SET IDENTITY_INSERT dbo.AccChequeIn OFF
 GO
@@ -53,5 +53,5 @@ SET IDENTITY_INSERT dbo.AccChequeReceipt OFF
 GO
 
 INSERT INTO dbo.AccChequeReceiptItem (ChequeReceiptID, ChequeInID, ChequeNo, ChequeDate, ChequeValue, BankName, Description) VALUES
- (1, 1, N'123456', CONVERT(datetime, '2026/07/06', 111), 15000000, N'ملی', N'علی رضایی')
+ (1, 1, 123456, CONVERT(datetime, '2026/07/06', 111), 15000000, N'ملی', N'علی رضایی')
 GO

@@ -8,19 +8,19 @@
 SET IDENTITY_INSERT dbo.AccSellFactor ON
 INSERT INTO dbo.AccSellFactor (ID, Number, [Type], OrderDate, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2,
                                BuyerTotalID, BuyerControlID, BuyerDetailID1, BuyerDetailID2, SellerTotalID, SellerControlID, SellerDetailID1, SellerDetailID2,
-                               Request, RequestUnit, SellPrice, BuyPrice, SellType, BuyType, SellTime, BuyTime, ControlA, ControlB, ControlC, ControlD,
+                               Request, RequestUnit, RequestText, SellPrice, BuyPrice, SellType, BuyType, SellTime, BuyTime, ControlA, ControlB, ControlC, ControlD,
                                Source, Destination, City, Address, Tel, PostalCode, MelliCode, FinancialCode, DestCode, Cottage, Description,
                                CancelDate, DocItemID, InsertDate, Inserter, UpdateDate, Updater) VALUES
  (1, 1, 0, CONVERT(datetime, '2026/07/11', 111), 1, 5, 6, 0, 1, 3, 5, 0, 2, 6, 4, 0,
-  2, 3, 46000, 40000, 1, 1, 30, 30, 1, 0, 0, 0,
+  2, 3, N'2 تن', 46000, 40000, 1, 1, 30, 30, 1, 0, 0, 0,
   N'بندر امام', N'تهران', N'تهران', N'تهران، خیابان آزادی، پلاک ۱۰', N'021-44556677', N'1234567890', N'0012345678', N'411111111111', N'T-21', N'12345', N'سفارش برنج',
   NULL, 0, CONVERT(datetime, '2026/07/11', 111), 1, CONVERT(datetime, '2026/07/11', 111), 1),
  (2, 2, 0, CONVERT(datetime, '2026/08/23', 111), 1, 5, 6, 0, 1, 3, 3, 0, 2, 6, 4, 0,
-  1, 3, 47000, 41000, 1, 1, 30, 30, 1, 0, 0, 0,
+  1, 3, N'1 تن', 47000, 41000, 1, 1, 30, 30, 1, 0, 0, 0,
   N'بندر امام', N'اصفهان', N'اصفهان', N'اصفهان، خیابان چهارباغ', N'031-32223344', N'9876543210', N'0098765432', N'', N'E-31', N'12345', N'سفارش برنج',
   NULL, 0, CONVERT(datetime, '2026/08/23', 111), 1, CONVERT(datetime, '2026/08/23', 111), 1),
  (3, 3, 0, CONVERT(datetime, '2026/09/01', 111), 1, 5, 7, 0, 1, 3, 3, 0, 2, 6, 4, 0,
-  1, 3, 62000, 55000, 1, 1, 0, 0, 0, 0, 0, 1,
+  1, 3, N'1 تن', 62000, 55000, 1, 1, 0, 0, 0, 0, 0, 1,
   N'تهران', N'اصفهان', N'اصفهان', N'اصفهان، خیابان چهارباغ', N'031-32223344', N'9876543210', N'0098765432', N'', N'E-31', NULL, N'سفارش روغن - لغو شده',
   CONVERT(datetime, '2026/09/02', 111), 0, CONVERT(datetime, '2026/09/01', 111), 1, CONVERT(datetime, '2026/09/02', 111), 1)
 SET IDENTITY_INSERT dbo.AccSellFactor OFF

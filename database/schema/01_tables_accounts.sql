@@ -5,24 +5,24 @@
 -- ("WHERE ID=0 OR ..."); AccAddZeroRows (procedure) writes them again when missing.
 
 CREATE TABLE dbo.AccTotal (
-    ID            int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID            bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Code          nvarchar(20)  NOT NULL DEFAULT (''),
     Title         nvarchar(200) NOT NULL DEFAULT (''),
     [Type]        smallint      NOT NULL DEFAULT (0),
     CreditType    smallint      NOT NULL DEFAULT (0),
     Description   nvarchar(500) NULL,
-    CommitteRef   int           NOT NULL DEFAULT (0),
+    CommitteRef   bigint           NOT NULL DEFAULT (0),
     Credit        decimal(18,2) NOT NULL DEFAULT (0),
     Debit         decimal(18,2) NOT NULL DEFAULT (0),
     UpdateDate    datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater       int           NOT NULL DEFAULT (0),
+    Updater       bigint           NOT NULL DEFAULT (0),
     AttachPath    nvarchar(500) NULL,
     TitleNoSpace  nvarchar(200) NULL
 )
 GO
 
 CREATE TABLE dbo.AccControl (
-    ID            int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID            bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Code          nvarchar(20)  NOT NULL DEFAULT (''),
     Title         nvarchar(200) NOT NULL DEFAULT (''),
     [Type]        smallint      NOT NULL DEFAULT (0),
@@ -31,7 +31,7 @@ CREATE TABLE dbo.AccControl (
     Credit        decimal(18,2) NOT NULL DEFAULT (0),
     Debit         decimal(18,2) NOT NULL DEFAULT (0),
     UpdateDate    datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater       int           NOT NULL DEFAULT (0),
+    Updater       bigint           NOT NULL DEFAULT (0),
     Active        bit           NOT NULL DEFAULT (1),
     AttachPath    nvarchar(500) NULL,
     TitleNoSpace  nvarchar(200) NULL
@@ -39,7 +39,7 @@ CREATE TABLE dbo.AccControl (
 GO
 
 CREATE TABLE dbo.AccDetail (
-    ID            int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID            bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Code          nvarchar(20)  NOT NULL DEFAULT (''),
     Title         nvarchar(200) NOT NULL DEFAULT (''),
     [Type]        smallint      NOT NULL DEFAULT (0),
@@ -48,7 +48,7 @@ CREATE TABLE dbo.AccDetail (
     Credit        decimal(18,2) NOT NULL DEFAULT (0),
     Debit         decimal(18,2) NOT NULL DEFAULT (0),
     UpdateDate    datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater       int           NOT NULL DEFAULT (0),
+    Updater       bigint           NOT NULL DEFAULT (0),
     Active        bit           NOT NULL DEFAULT (1),
     AttachPath    nvarchar(500) NULL,
     TitleNoSpace  nvarchar(200) NULL
@@ -58,43 +58,43 @@ GO
 -- Links between the levels: which controls stand under a total, which details under a
 -- control, and which second-level details under a first-level detail.
 CREATE TABLE dbo.AccTotalControl (
-    ID         int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    TotalID    int NOT NULL DEFAULT (0),
-    ControlID  int NOT NULL DEFAULT (0)
+    ID         bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TotalID    bigint NOT NULL DEFAULT (0),
+    ControlID  bigint NOT NULL DEFAULT (0)
 )
 GO
 
 CREATE TABLE dbo.AccControlDetail (
-    ID             int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ControlID  int NOT NULL DEFAULT (0),
-    DetailID   int NOT NULL DEFAULT (0)
+    ID             bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ControlID  bigint NOT NULL DEFAULT (0),
+    DetailID   bigint NOT NULL DEFAULT (0)
 )
 GO
 
 CREATE TABLE dbo.AccDetailDetail (
-    ID         int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DetailID1  int NOT NULL DEFAULT (0),
-    DetailID2  int NOT NULL DEFAULT (0)
+    ID         bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DetailID1  bigint NOT NULL DEFAULT (0),
+    DetailID2  bigint NOT NULL DEFAULT (0)
 )
 GO
 
 -- Committees (account groups that a total account refers to through CommitteRef).
 CREATE TABLE dbo.AccCommittee (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Code        nvarchar(20)  NOT NULL DEFAULT (''),
     Title       nvarchar(200) NOT NULL DEFAULT (''),
     [Type]      smallint      NOT NULL DEFAULT (0),
     Description nvarchar(500) NULL,
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0)
+    Updater     bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Extra information of a person account (Type = account level, AccID = that level's ID).
 CREATE TABLE dbo.AccPersonInfo (
-    ID            int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID            bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Type]        smallint      NOT NULL DEFAULT (0),
-    AccID         int           NOT NULL DEFAULT (0),
+    AccID         bigint           NOT NULL DEFAULT (0),
     Name          nvarchar(100) NULL,
     Family        nvarchar(100) NULL,
     FatherName    nvarchar(100) NULL,
@@ -111,26 +111,26 @@ CREATE TABLE dbo.AccPersonInfo (
     Description   nvarchar(1000) NULL,
     CreditLimit   decimal(18,2) NOT NULL DEFAULT (0),
     UpdateDate    datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater       int           NOT NULL DEFAULT (0)
+    Updater       bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Goods information of an account (Type 255 / -1 = by its four IDs, else by level and AccID).
 CREATE TABLE dbo.AccWarehouseInfo (
-    ID                 int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID                 bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Type]             smallint      NOT NULL DEFAULT (-1),
-    AccID              int           NOT NULL DEFAULT (0),
+    AccID              bigint           NOT NULL DEFAULT (0),
     Price              decimal(18,2) NULL DEFAULT (0),
-    Unit               int           NULL DEFAULT (0),
+    Unit               bigint           NULL DEFAULT (0),
     Description        nvarchar(500) NULL,
     MinimumIn          decimal(18,3) NULL DEFAULT (0),
     UpdateDate         datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater            int           NOT NULL DEFAULT (0),
+    Updater            bigint           NOT NULL DEFAULT (0),
     OrderPoint         decimal(18,3) NULL DEFAULT (0),
-    TotalID            int           NOT NULL DEFAULT (0),
-    ControlID          int           NOT NULL DEFAULT (0),
-    DetailID1          int           NOT NULL DEFAULT (0),
-    DetailID2          int           NOT NULL DEFAULT (0),
+    TotalID            bigint           NOT NULL DEFAULT (0),
+    ControlID          bigint           NOT NULL DEFAULT (0),
+    DetailID1          bigint           NOT NULL DEFAULT (0),
+    DetailID2          bigint           NOT NULL DEFAULT (0),
     Avarez             decimal(18,2) NULL DEFAULT (0),
     BarCode            nvarchar(50)  NULL,
     IranCode           nvarchar(50)  NULL,
@@ -140,11 +140,16 @@ CREATE TABLE dbo.AccWarehouseInfo (
     Oft                decimal(18,3) NOT NULL DEFAULT (0),
     RotubatPayeh       decimal(18,3) NOT NULL DEFAULT (0),
     RotubatFasli       decimal(18,3) NOT NULL DEFAULT (0),
-    MohasebehStandard  decimal(18,3) NOT NULL DEFAULT (0),
+    MohasebehStandard  int NOT NULL DEFAULT (0),
     IsService          bit           NOT NULL DEFAULT (0),
-    Pakaging           nvarchar(100) NULL,
+    Inactive           bit           NOT NULL DEFAULT (0),
+    Name               nvarchar(200) NULL,
+    ZowjInUnit         decimal(18,3) NOT NULL DEFAULT (0),
+    ZowjKol            decimal(18,3) NOT NULL DEFAULT (0),
+    Weigh              decimal(18,3) NOT NULL DEFAULT (0),
+    Pakaging           decimal(18,3) NULL,
     Code               nvarchar(50)  NULL,
-    UnitSecondary      int           NULL DEFAULT (0),
+    UnitSecondary      bigint           NULL DEFAULT (0),
     Unit2Rate          decimal(18,6) NOT NULL DEFAULT (0),
     Maliat             decimal(18,3) NOT NULL DEFAULT (0),
     Weight             decimal(18,3) NOT NULL DEFAULT (0),
@@ -159,40 +164,42 @@ GO
 
 -- Goods tree: a main item made of parts (Value of each part), per warehouse.
 CREATE TABLE dbo.AccWareProductTree (
-    ID             int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    MainTotalID    int NOT NULL DEFAULT (0),
-    MainControlID  int NOT NULL DEFAULT (0),
-    MainDetailID1  int NOT NULL DEFAULT (0),
-    MainDetailID2  int NOT NULL DEFAULT (0),
-    TotalID        int NOT NULL DEFAULT (0),
-    ControlID      int NOT NULL DEFAULT (0),
-    DetailID1      int NOT NULL DEFAULT (0),
-    DetailID2      int NOT NULL DEFAULT (0),
+    ID             bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    MainTotalID    bigint NOT NULL DEFAULT (0),
+    MainControlID  bigint NOT NULL DEFAULT (0),
+    MainDetailID1  bigint NOT NULL DEFAULT (0),
+    MainDetailID2  bigint NOT NULL DEFAULT (0),
+    TotalID        bigint NOT NULL DEFAULT (0),
+    ControlID      bigint NOT NULL DEFAULT (0),
+    DetailID1      bigint NOT NULL DEFAULT (0),
+    DetailID2      bigint NOT NULL DEFAULT (0),
     Value          decimal(18,3) NOT NULL DEFAULT (0),
     [Type]         smallint NOT NULL DEFAULT (0),
     WarehouseNo    int NOT NULL DEFAULT (0),
     UpdateDate     datetime NOT NULL DEFAULT (GETDATE()),
-    Updater        int NOT NULL DEFAULT (0)
+    Updater        bigint NOT NULL DEFAULT (0)
 )
 GO
 
 -- Small lists: units (Type 1), special balance formulas (10), print layouts
 -- (50 receipt, 60 drawer slip, 70 goods list, 80 sales list, 90 cash list, ...).
 CREATE TABLE dbo.SmallLists (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Type]      int            NOT NULL DEFAULT (0),
     Title       nvarchar(200)  NOT NULL DEFAULT (''),
     Value       int            NOT NULL DEFAULT (0),
+    OrderBy     int            NOT NULL DEFAULT (0),
     Description nvarchar(max)  NULL
 )
 GO
 
 -- National cards of persons (buyer's national id lookups).
 CREATE TABLE dbo.MelliCards (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     MelliCode   nvarchar(20)  NOT NULL DEFAULT (''),
     Name        nvarchar(100) NULL,
     Family      nvarchar(100) NULL,
+    NameNoSpace nvarchar(200) NULL,
     FatherName  nvarchar(100) NULL,
     BirthDate   nvarchar(20)  NULL,
     Address     nvarchar(500) NULL,
@@ -201,6 +208,6 @@ CREATE TABLE dbo.MelliCards (
     City        nvarchar(100) NULL,
     Description nvarchar(500) NULL,
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0)
+    Updater     bigint           NOT NULL DEFAULT (0)
 )
 GO

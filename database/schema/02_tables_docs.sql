@@ -4,7 +4,7 @@
 -- Dates are datetime (Gregorian); Persian text comes from dbo.FARSI_DATE2.
 
 CREATE TABLE dbo.AccDocHeader (
-    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Number       int           NOT NULL DEFAULT (0),
     UserNumber   int           NOT NULL DEFAULT (0),
     DocDate      datetime      NOT NULL DEFAULT (GETDATE()),
@@ -13,7 +13,7 @@ CREATE TABLE dbo.AccDocHeader (
     Flags        int           NOT NULL DEFAULT (1),
     IsPermanent  bit           NOT NULL DEFAULT (0),
     UpdateDate   datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater      int           NOT NULL DEFAULT (0),
+    Updater      bigint           NOT NULL DEFAULT (0),
     DocDatePer   nvarchar(10)  NULL
 )
 GO
@@ -23,22 +23,23 @@ GO
 -- name the row that produced them (1, 2, 21 sales order trucks; 9 warehouse line; 12, 13 invoice
 -- line; ...). FormData holds the cash / Paya transfer record ("Cash<type>;field;field;...").
 CREATE TABLE dbo.AccDocItem (
-    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    HeaderID         int           NOT NULL DEFAULT (0),
-    TotalID          int           NOT NULL DEFAULT (0),
-    ControlID        int           NOT NULL DEFAULT (0),
-    DetailID1        int           NOT NULL DEFAULT (0),
-    DetailID2        int           NOT NULL DEFAULT (0),
+    ID               bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    HeaderID         bigint           NOT NULL DEFAULT (0),
+    TotalID          bigint           NOT NULL DEFAULT (0),
+    ControlID        bigint           NOT NULL DEFAULT (0),
+    DetailID1        bigint           NOT NULL DEFAULT (0),
+    DetailID2        bigint           NOT NULL DEFAULT (0),
     Credit           decimal(18,2) NOT NULL DEFAULT (0),
     Debit            decimal(18,2) NOT NULL DEFAULT (0),
     Description      nvarchar(1000) NULL,
     ShowOrder        int           NOT NULL DEFAULT (0),
     RelationID       int           NOT NULL DEFAULT (0),
     UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater          int           NOT NULL DEFAULT (0),
+    Updater          bigint           NOT NULL DEFAULT (0),
     RelationTable    int           NOT NULL DEFAULT (0),
-    RelationTableID  int           NOT NULL DEFAULT (0),
+    RelationTableID  bigint           NOT NULL DEFAULT (0),
     Confirmed        bigint        NOT NULL DEFAULT (0),
+    Flags            int           NOT NULL DEFAULT (0),
     DocItemRelationID int          NOT NULL DEFAULT (0),
     FormData         nvarchar(1000) NOT NULL DEFAULT (''),
     CostCenter       int           NOT NULL DEFAULT (0),
@@ -47,35 +48,35 @@ CREATE TABLE dbo.AccDocItem (
 GO
 
 CREATE TABLE dbo.AccDocAttach (
-    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DocHeaderID  int            NOT NULL DEFAULT (0),
+    ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DocHeaderID  bigint            NOT NULL DEFAULT (0),
     FileName     nvarchar(500)  NULL,
     Description  nvarchar(500)  NULL,
     Data         varbinary(max) NULL,
     UpdateDate   datetime       NOT NULL DEFAULT (GETDATE()),
-    Updater      int            NOT NULL DEFAULT (0)
+    Updater      bigint            NOT NULL DEFAULT (0)
 )
 GO
 
 -- What a voucher line pays for (a warehouse receipt, an invoice, ...).
 CREATE TABLE dbo.AccPaiedFor (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DocItemID   int           NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DocItemID   bigint           NOT NULL DEFAULT (0),
     ForType     int           NOT NULL DEFAULT (0),
-    ForID       int           NOT NULL DEFAULT (0),
+    ForID       bigint           NOT NULL DEFAULT (0),
     Value       decimal(18,2) NOT NULL DEFAULT (0),
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0)
+    Updater     bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Sales and purchase form 1: goods quantities written beside a voucher line.
 CREATE TABLE dbo.AccSelAndBuyForm1 (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    TotalID     int           NOT NULL DEFAULT (0),
-    ControlID   int           NOT NULL DEFAULT (0),
-    DetailID1   int           NOT NULL DEFAULT (0),
-    DetailID2   int           NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TotalID     bigint           NOT NULL DEFAULT (0),
+    ControlID   bigint           NOT NULL DEFAULT (0),
+    DetailID1   bigint           NOT NULL DEFAULT (0),
+    DetailID2   bigint           NOT NULL DEFAULT (0),
     Value       decimal(18,3) NOT NULL DEFAULT (0),
     Unit        int           NOT NULL DEFAULT (0),
     Price       decimal(18,2) NOT NULL DEFAULT (0),
@@ -85,9 +86,9 @@ CREATE TABLE dbo.AccSelAndBuyForm1 (
     Address     nvarchar(500) NULL,
     Description nvarchar(500) NULL,
     IsAdvanced  bit           NOT NULL DEFAULT (0),
-    DocItemID   int           NOT NULL DEFAULT (0),
+    DocItemID   bigint           NOT NULL DEFAULT (0),
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0),
+    Updater     bigint           NOT NULL DEFAULT (0),
     FactorNo    int           NOT NULL DEFAULT (0),
     WarehouseNo int           NOT NULL DEFAULT (0),
     Value2      decimal(18,3) NOT NULL DEFAULT (0),
@@ -97,23 +98,24 @@ GO
 
 -- Users. Password holds the stored password text the program writes (SecChangedPass).
 CREATE TABLE dbo.SecUser (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     UserName    nvarchar(50)  NOT NULL DEFAULT (''),
     Name        nvarchar(100) NOT NULL DEFAULT (''),
+    Family      nvarchar(100) NULL,
     Title       nvarchar(100) NOT NULL DEFAULT (''),
     Password    nvarchar(200) NULL,
     Access      nvarchar(max) NULL,
     Status      int           NOT NULL DEFAULT (0),
     IsAdmin     bit           NOT NULL DEFAULT (0),
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0)
+    Updater     bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Program log (SecLog.SaveLog).
 CREATE TABLE dbo.SecLog (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    UserID      int            NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID      bigint            NOT NULL DEFAULT (0),
     LogDate     datetime       NOT NULL DEFAULT (GETDATE()),
     Computer    nvarchar(100)  NULL,
     Description nvarchar(max)  NULL
@@ -122,38 +124,38 @@ GO
 
 -- Calendar notes of the users (azCalendar, azCalendarNote).
 CREATE TABLE dbo.UserNotes (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    UserID      int            NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UserID      bigint            NOT NULL DEFAULT (0),
     NoteDate    datetime       NOT NULL DEFAULT (GETDATE()),
     Subject     nvarchar(200)  NULL,
     Description nvarchar(max)  NULL,
     Status      int            NOT NULL DEFAULT (0),
     InsertDate  datetime       NOT NULL DEFAULT (GETDATE()),
-    Inserter    int            NOT NULL DEFAULT (0)
+    Inserter    bigint            NOT NULL DEFAULT (0)
 )
 GO
 
 -- Live-hen records (مرغ زنده): an order with its buyer, seller and truck.
 CREATE TABLE dbo.Chicken (
-    ID                int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID                bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Number            int           NOT NULL DEFAULT (0),
     OrderDate         datetime      NOT NULL DEFAULT (GETDATE()),
-    OrderTotalID      int           NOT NULL DEFAULT (0),
-    OrderControlID    int           NOT NULL DEFAULT (0),
-    OrderDetailID1    int           NOT NULL DEFAULT (0),
-    OrderDetailID2    int           NOT NULL DEFAULT (0),
-    SellerTotalID     int           NOT NULL DEFAULT (0),
-    SellerControlID   int           NOT NULL DEFAULT (0),
-    SellerDetailID1   int           NOT NULL DEFAULT (0),
-    SellerDetailID2   int           NOT NULL DEFAULT (0),
-    BuyerTotalID      int           NOT NULL DEFAULT (0),
-    BuyerControlID    int           NOT NULL DEFAULT (0),
-    BuyerDetailID1    int           NOT NULL DEFAULT (0),
-    BuyerDetailID2    int           NOT NULL DEFAULT (0),
-    TruckTotalID      int           NOT NULL DEFAULT (0),
-    TruckControlID    int           NOT NULL DEFAULT (0),
-    TruckDetailID1    int           NOT NULL DEFAULT (0),
-    TruckDetailID2    int           NOT NULL DEFAULT (0),
+    OrderTotalID      bigint           NOT NULL DEFAULT (0),
+    OrderControlID    bigint           NOT NULL DEFAULT (0),
+    OrderDetailID1    bigint           NOT NULL DEFAULT (0),
+    OrderDetailID2    bigint           NOT NULL DEFAULT (0),
+    SellerTotalID     bigint           NOT NULL DEFAULT (0),
+    SellerControlID   bigint           NOT NULL DEFAULT (0),
+    SellerDetailID1   bigint           NOT NULL DEFAULT (0),
+    SellerDetailID2   bigint           NOT NULL DEFAULT (0),
+    BuyerTotalID      bigint           NOT NULL DEFAULT (0),
+    BuyerControlID    bigint           NOT NULL DEFAULT (0),
+    BuyerDetailID1    bigint           NOT NULL DEFAULT (0),
+    BuyerDetailID2    bigint           NOT NULL DEFAULT (0),
+    TruckTotalID      bigint           NOT NULL DEFAULT (0),
+    TruckControlID    bigint           NOT NULL DEFAULT (0),
+    TruckDetailID1    bigint           NOT NULL DEFAULT (0),
+    TruckDetailID2    bigint           NOT NULL DEFAULT (0),
     Request           decimal(18,3) NOT NULL DEFAULT (0),
     Box               int           NOT NULL DEFAULT (0),
     EachBox           decimal(18,3) NOT NULL DEFAULT (0),
@@ -172,6 +174,8 @@ CREATE TABLE dbo.Chicken (
     MelliCode         nvarchar(20)  NULL,
     Address           nvarchar(500) NULL,
     Destination       nvarchar(200) NULL,
+    Source            nvarchar(200) NULL,
+    TruckRunner       nvarchar(200) NULL,
     City              nvarchar(100) NULL,
     Description       nvarchar(1000) NULL,
     ControlA          bit           NOT NULL DEFAULT (0),
@@ -183,20 +187,20 @@ CREATE TABLE dbo.Chicken (
     ReportDate        datetime      NULL,
     SendDate          datetime      NULL,
     CancelDate        datetime      NULL,
-    DocHeaderID       int           NOT NULL DEFAULT (0),
-    DocItemID         int           NOT NULL DEFAULT (0),
+    DocHeaderID       bigint           NOT NULL DEFAULT (0),
+    DocItemID         bigint           NOT NULL DEFAULT (0),
     DocItemRelationID int           NOT NULL DEFAULT (0),
     InsertDate        datetime      NOT NULL DEFAULT (GETDATE()),
-    Inserter          int           NOT NULL DEFAULT (0),
+    Inserter          bigint           NOT NULL DEFAULT (0),
     UpdateDate        datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater           int           NOT NULL DEFAULT (0)
+    Updater           bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Helper table of CreateBreifByDateNumbers: each voucher's number and date mapped to the
 -- first number and date of its run of @DAYS days (brief-by-date ledgers).
 CREATE TABLE dbo.TempBreifByDate (
-    HeaderID    int      NOT NULL PRIMARY KEY,
+    HeaderID    bigint      NOT NULL PRIMARY KEY,
     TempNumber  int      NOT NULL DEFAULT (0),
     TempDate    datetime NULL
 )

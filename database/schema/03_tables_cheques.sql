@@ -6,9 +6,9 @@
 
 -- Received cheques.
 CREATE TABLE dbo.AccChequeIn (
-    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID                   bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Number               int           NOT NULL DEFAULT (0),
-    ChequeNo             nvarchar(50)  NOT NULL DEFAULT (''),
+    ChequeNo             decimal(18,0) NOT NULL DEFAULT (0),
     ChequeDate           datetime      NOT NULL DEFAULT (GETDATE()),
     ChequeValue          decimal(18,2) NOT NULL DEFAULT (0),
     BankName             nvarchar(100) NULL,
@@ -17,39 +17,39 @@ CREATE TABLE dbo.AccChequeIn (
     SerialNo             nvarchar(50)  NULL,
     Description          nvarchar(1000) NULL,
     Status               int           NOT NULL DEFAULT (0),
-    DebitTotalID         int           NOT NULL DEFAULT (0),
-    DebitControlID       int           NOT NULL DEFAULT (0),
-    DebitDetailID1       int           NOT NULL DEFAULT (0),
-    DebitDetailID2       int           NOT NULL DEFAULT (0),
-    CreditTotalID        int           NOT NULL DEFAULT (0),
-    CreditControlID      int           NOT NULL DEFAULT (0),
-    CreditDetailID1      int           NOT NULL DEFAULT (0),
-    CreditDetailID2      int           NOT NULL DEFAULT (0),
-    DocItemID            int           NOT NULL DEFAULT (0),
+    DebitTotalID         bigint           NOT NULL DEFAULT (0),
+    DebitControlID       bigint           NOT NULL DEFAULT (0),
+    DebitDetailID1       bigint           NOT NULL DEFAULT (0),
+    DebitDetailID2       bigint           NOT NULL DEFAULT (0),
+    CreditTotalID        bigint           NOT NULL DEFAULT (0),
+    CreditControlID      bigint           NOT NULL DEFAULT (0),
+    CreditDetailID1      bigint           NOT NULL DEFAULT (0),
+    CreditDetailID2      bigint           NOT NULL DEFAULT (0),
+    DocItemID            bigint           NOT NULL DEFAULT (0),
     DocItemRelationID    int           NOT NULL DEFAULT (0),
-    CashDocItemID        int           NOT NULL DEFAULT (0),
+    CashDocItemID        bigint           NOT NULL DEFAULT (0),
     CashItemRelationID   int           NOT NULL DEFAULT (0),
     CashDate             datetime      NULL,
-    ReturnDocItemID      int           NOT NULL DEFAULT (0),
+    ReturnDocItemID      bigint           NOT NULL DEFAULT (0),
     ReturnItemRelationID int           NOT NULL DEFAULT (0),
     ReturnDate           datetime      NULL,
     ForType              int           NOT NULL DEFAULT (0),
-    ForID                int           NOT NULL DEFAULT (0),
+    ForID                bigint           NOT NULL DEFAULT (0),
     CostCenter           int           NOT NULL DEFAULT (0),
     Project              int           NOT NULL DEFAULT (0),
     UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater              int           NOT NULL DEFAULT (0)
+    Updater              bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- The accounts a received cheque is credited to (one cheque may settle several persons).
 CREATE TABLE dbo.AccChequeInCredit (
-    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeInID   int           NOT NULL DEFAULT (0),
-    TotalID      int           NOT NULL DEFAULT (0),
-    ControlID    int           NOT NULL DEFAULT (0),
-    DetailID1    int           NOT NULL DEFAULT (0),
-    DetailID2    int           NOT NULL DEFAULT (0),
+    ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeInID   bigint           NOT NULL DEFAULT (0),
+    TotalID      bigint           NOT NULL DEFAULT (0),
+    ControlID    bigint           NOT NULL DEFAULT (0),
+    DetailID1    bigint           NOT NULL DEFAULT (0),
+    DetailID2    bigint           NOT NULL DEFAULT (0),
     ChequeValue  decimal(18,2) NOT NULL DEFAULT (0),
     Description  nvarchar(500) NULL,
     CostCenter   int           NOT NULL DEFAULT (0),
@@ -59,8 +59,8 @@ GO
 
 -- The owners (signers) of a received cheque.
 CREATE TABLE dbo.AccChequeInOwner (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeInID  int           NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeInID  bigint           NOT NULL DEFAULT (0),
     OwnerName   nvarchar(200) NULL,
     MelliCode   nvarchar(20)  NULL,
     AccountNo   nvarchar(50)  NULL,
@@ -71,72 +71,78 @@ GO
 
 -- Cheque books of the bank accounts (numbers NoFrom..NoTo).
 CREATE TABLE dbo.AccChequeInfo (
-    ID          int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    TotalID     int           NOT NULL DEFAULT (0),
-    ControlID   int           NOT NULL DEFAULT (0),
-    DetailID1   int           NOT NULL DEFAULT (0),
-    DetailID2   int           NOT NULL DEFAULT (0),
+    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TotalID     bigint           NOT NULL DEFAULT (0),
+    ControlID   bigint           NOT NULL DEFAULT (0),
+    DetailID1   bigint           NOT NULL DEFAULT (0),
+    DetailID2   bigint           NOT NULL DEFAULT (0),
     Title       nvarchar(200) NULL,
     Serial      nvarchar(50)  NULL,
     NoFrom      bigint        NOT NULL DEFAULT (0),
     NoTo        bigint        NOT NULL DEFAULT (0),
     Status      int           NOT NULL DEFAULT (0),
     ForeColor   int           NOT NULL DEFAULT (0),
+    IsComplete  bit           NOT NULL DEFAULT (0),
     Description nvarchar(500) NULL,
     UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     int           NOT NULL DEFAULT (0)
+    Updater     bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Issued cheques: the payment (one voucher line) ...
 CREATE TABLE dbo.AccChequeOut (
-    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID                   bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Number               int           NOT NULL DEFAULT (0),
     Description          nvarchar(1000) NULL,
-    CreditTotalID        int           NOT NULL DEFAULT (0),
-    CreditControlID      int           NOT NULL DEFAULT (0),
-    CreditDetailID1      int           NOT NULL DEFAULT (0),
-    CreditDetailID2      int           NOT NULL DEFAULT (0),
-    DocItemID            int           NULL DEFAULT (0),
+    CreditTotalID        bigint           NOT NULL DEFAULT (0),
+    CreditControlID      bigint           NOT NULL DEFAULT (0),
+    CreditDetailID1      bigint           NOT NULL DEFAULT (0),
+    CreditDetailID2      bigint           NOT NULL DEFAULT (0),
+    DebitTotalID         bigint        NOT NULL DEFAULT (0),
+    DebitControlID       bigint        NOT NULL DEFAULT (0),
+    DebitDetailID1       bigint        NOT NULL DEFAULT (0),
+    DebitDetailID2       bigint        NOT NULL DEFAULT (0),
+    DocItemID            bigint           NULL DEFAULT (0),
     DocItemRelationID    int           NOT NULL DEFAULT (0),
-    CashDocItemID        int           NULL DEFAULT (0),
-    ReturnDocItemID      int           NULL DEFAULT (0),
+    CashDocItemID        bigint           NULL DEFAULT (0),
+    ReturnDocItemID      bigint           NULL DEFAULT (0),
     UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater              int           NOT NULL DEFAULT (0)
+    Updater              bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- ... its cheques (from a cheque book) ...
 CREATE TABLE dbo.AccChequeOutItemInfo (
-    ID                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeOutID          int           NOT NULL DEFAULT (0),
-    ChequeInfoID         int           NOT NULL DEFAULT (0),
-    ChequeNo             bigint        NOT NULL DEFAULT (0),
+    ID                   bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeOutID          bigint           NOT NULL DEFAULT (0),
+    ChequeInfoID         bigint           NOT NULL DEFAULT (0),
+    ChequeNo             decimal(18,0)        NOT NULL DEFAULT (0),
     ChequeDate           datetime      NOT NULL DEFAULT (GETDATE()),
     ChequeValue          decimal(18,2) NOT NULL DEFAULT (0),
     Status               int           NOT NULL DEFAULT (0),
     Description          nvarchar(1000) NULL,
-    CashDocItemID        int           NULL DEFAULT (0),
+    CashDocItemID        bigint           NULL DEFAULT (0),
     CashItemRelationID   int           NOT NULL DEFAULT (0),
+    CashDocItemRelationID int          NOT NULL DEFAULT (0),
     CashDate             datetime      NULL,
-    ReturnDocItemID      int           NULL DEFAULT (0),
+    ReturnDocItemID      bigint           NULL DEFAULT (0),
     ReturnItemRelationID int           NOT NULL DEFAULT (0),
     ForType              int           NOT NULL DEFAULT (0),
-    ForID                int           NOT NULL DEFAULT (0),
+    ForID                bigint           NOT NULL DEFAULT (0),
     Flags                int           NOT NULL DEFAULT (0),
     UpdateDate           datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater              int           NOT NULL DEFAULT (0)
+    Updater              bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- ... and the accounts it is debited to.
 CREATE TABLE dbo.AccChequeOutDebit (
-    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeOutID  int           NOT NULL DEFAULT (0),
-    TotalID      int           NOT NULL DEFAULT (0),
-    ControlID    int           NOT NULL DEFAULT (0),
-    DetailID1    int           NOT NULL DEFAULT (0),
-    DetailID2    int           NOT NULL DEFAULT (0),
+    ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeOutID  bigint           NOT NULL DEFAULT (0),
+    TotalID      bigint           NOT NULL DEFAULT (0),
+    ControlID    bigint           NOT NULL DEFAULT (0),
+    DetailID1    bigint           NOT NULL DEFAULT (0),
+    DetailID2    bigint           NOT NULL DEFAULT (0),
     ChequeValue  decimal(18,2) NOT NULL DEFAULT (0),
     Description  nvarchar(500) NULL,
     CostCenter   int           NOT NULL DEFAULT (0),
@@ -147,51 +153,51 @@ GO
 -- Cheques written in a voucher line without the cheque forms (چک آزاد).
 -- CashDocItemID: 1 = a received cheque, 0 = an issued one (ViewChequeFreeReport filters on it).
 CREATE TABLE dbo.AccChequeFree (
-    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeNo         bigint        NOT NULL DEFAULT (0),
+    ID               bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeNo         decimal(18,0)        NOT NULL DEFAULT (0),
     ChequeDate       datetime      NOT NULL DEFAULT (GETDATE()),
     ChequeValue      decimal(18,2) NOT NULL DEFAULT (0),
     BankName         nvarchar(100) NULL,
     Description      nvarchar(1000) NULL,
     Status           int           NOT NULL DEFAULT (0),
-    DocItemID        int           NOT NULL DEFAULT (0),
-    CashDocItemID    int           NOT NULL DEFAULT (0),
-    DebitTotalID     int           NOT NULL DEFAULT (0),
-    DebitControlID   int           NOT NULL DEFAULT (0),
-    DebitDetailID1   int           NOT NULL DEFAULT (0),
-    DebitDetailID2   int           NOT NULL DEFAULT (0),
-    CreditTotalID    int           NOT NULL DEFAULT (0),
-    CreditControlID  int           NOT NULL DEFAULT (0),
-    CreditDetailID1  int           NOT NULL DEFAULT (0),
-    CreditDetailID2  int           NOT NULL DEFAULT (0),
+    DocItemID        bigint           NOT NULL DEFAULT (0),
+    CashDocItemID    bigint           NOT NULL DEFAULT (0),
+    DebitTotalID     bigint           NOT NULL DEFAULT (0),
+    DebitControlID   bigint           NOT NULL DEFAULT (0),
+    DebitDetailID1   bigint           NOT NULL DEFAULT (0),
+    DebitDetailID2   bigint           NOT NULL DEFAULT (0),
+    CreditTotalID    bigint           NOT NULL DEFAULT (0),
+    CreditControlID  bigint           NOT NULL DEFAULT (0),
+    CreditDetailID1  bigint           NOT NULL DEFAULT (0),
+    CreditDetailID2  bigint           NOT NULL DEFAULT (0),
     UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater          int           NOT NULL DEFAULT (0)
+    Updater          bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Bank deposit slips of received cheques (رسید بانک).
 CREATE TABLE dbo.AccChequeReceipt (
-    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID               bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Numbr            int           NOT NULL DEFAULT (0),
     ChequeDate       datetime      NOT NULL DEFAULT (GETDATE()),
     Description      nvarchar(1000) NULL,
     Status           int           NOT NULL DEFAULT (0),
-    BankTotalID      int           NOT NULL DEFAULT (0),
-    BankControlID    int           NOT NULL DEFAULT (0),
-    BankDetailID1    int           NOT NULL DEFAULT (0),
-    BankDetailID2    int           NOT NULL DEFAULT (0),
-    DocItemID        int           NOT NULL DEFAULT (0),
-    CashDocItemID    int           NOT NULL DEFAULT (0),
+    BankTotalID      bigint           NOT NULL DEFAULT (0),
+    BankControlID    bigint           NOT NULL DEFAULT (0),
+    BankDetailID1    bigint           NOT NULL DEFAULT (0),
+    BankDetailID2    bigint           NOT NULL DEFAULT (0),
+    DocItemID        bigint           NOT NULL DEFAULT (0),
+    CashDocItemID    bigint           NOT NULL DEFAULT (0),
     UpdateDate       datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater          int           NOT NULL DEFAULT (0)
+    Updater          bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 CREATE TABLE dbo.AccChequeReceiptItem (
-    ID               int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ChequeReceiptID  int           NOT NULL DEFAULT (0),
-    ChequeInID       int           NOT NULL DEFAULT (0),
-    ChequeNo         nvarchar(50)  NULL,
+    ID               bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ChequeReceiptID  bigint           NOT NULL DEFAULT (0),
+    ChequeInID       bigint           NOT NULL DEFAULT (0),
+    ChequeNo         decimal(18,0)  NULL,
     ChequeDate       datetime      NULL,
     ChequeValue      decimal(18,2) NOT NULL DEFAULT (0),
     BankName         nvarchar(100) NULL,

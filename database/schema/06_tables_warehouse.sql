@@ -5,39 +5,39 @@
 -- warehouse NUMBER; AccWarehouseDetails.WarehouseID is the header's ID.
 
 CREATE TABLE dbo.AccWarehouse (
-    ID                     int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID                     bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     InOROut                int           NOT NULL DEFAULT (0),
     Number                 int           NOT NULL DEFAULT (0),
     UserNumber             int           NOT NULL DEFAULT (0),
     [Date]                 datetime      NOT NULL DEFAULT (GETDATE()),
-    WarehouseID            int           NOT NULL DEFAULT (1),
-    WarehouseIDTo          int           NOT NULL DEFAULT (0),
-    PersonTotalID          int           NOT NULL DEFAULT (0),
-    PersonControlID        int           NOT NULL DEFAULT (0),
-    PersonDetailID1        int           NOT NULL DEFAULT (0),
-    PersonDetailID2        int           NOT NULL DEFAULT (0),
+    WarehouseID            bigint           NOT NULL DEFAULT (1),
+    WarehouseIDTo          bigint           NOT NULL DEFAULT (0),
+    PersonTotalID          bigint           NOT NULL DEFAULT (0),
+    PersonControlID        bigint           NOT NULL DEFAULT (0),
+    PersonDetailID1        bigint           NOT NULL DEFAULT (0),
+    PersonDetailID2        bigint           NOT NULL DEFAULT (0),
     Description            nvarchar(1000) NULL,
     FromForm               int           NOT NULL DEFAULT (0),
-    FormID                 int           NOT NULL DEFAULT (0),
+    FormID                 bigint           NOT NULL DEFAULT (0),
     Flags                  int           NOT NULL DEFAULT (0),
     Takhfif                decimal(18,2) NOT NULL DEFAULT (0),
     HamlAndOther           decimal(18,2) NOT NULL DEFAULT (0),
-    TakhfifDocHeaderID     int           NOT NULL DEFAULT (0),
-    TakhfifDocItemID       int           NOT NULL DEFAULT (0),
-    HamlDocHeaderID        int           NOT NULL DEFAULT (0),
-    HamlDocItemID          int           NOT NULL DEFAULT (0),
-    HamlDocDebitTotalID    int           NULL DEFAULT (0),
-    HamlDocDebitControlID  int           NOT NULL DEFAULT (0),
-    HamlDocDebitDetailID1  int           NOT NULL DEFAULT (0),
-    HamlDocDebitDetailID2  int           NOT NULL DEFAULT (0),
-    HamlDocCreditTotalID   int           NULL DEFAULT (0),
-    HamlDocCreditControlID int           NOT NULL DEFAULT (0),
-    HamlDocCreditDetailID1 int           NOT NULL DEFAULT (0),
-    HamlDocCreditDetailID2 int           NOT NULL DEFAULT (0),
+    TakhfifDocHeaderID     bigint           NOT NULL DEFAULT (0),
+    TakhfifDocItemID       bigint           NOT NULL DEFAULT (0),
+    HamlDocHeaderID        bigint           NOT NULL DEFAULT (0),
+    HamlDocItemID          bigint           NOT NULL DEFAULT (0),
+    HamlDocDebitTotalID    bigint           NULL DEFAULT (0),
+    HamlDocDebitControlID  bigint           NOT NULL DEFAULT (0),
+    HamlDocDebitDetailID1  bigint           NOT NULL DEFAULT (0),
+    HamlDocDebitDetailID2  bigint           NOT NULL DEFAULT (0),
+    HamlDocCreditTotalID   bigint           NULL DEFAULT (0),
+    HamlDocCreditControlID bigint           NOT NULL DEFAULT (0),
+    HamlDocCreditDetailID1 bigint           NOT NULL DEFAULT (0),
+    HamlDocCreditDetailID2 bigint           NOT NULL DEFAULT (0),
     CostCenter             int           NOT NULL DEFAULT (0),
     Project                int           NOT NULL DEFAULT (0),
     UpdateDate             datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater                int           NOT NULL DEFAULT (0)
+    Updater                bigint           NOT NULL DEFAULT (0)
 )
 GO
 
@@ -46,18 +46,18 @@ GO
 -- the verification (تایید) of the quantity. The SF* columns are the sales permit details of an
 -- issue that sales orders are filled from.
 CREATE TABLE dbo.AccWarehouseDetails (
-    ID              int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    WarehouseID     int           NOT NULL DEFAULT (0),
-    OrderTotalID    int           NOT NULL DEFAULT (0),
-    OrderControlID  int           NOT NULL DEFAULT (0),
-    OrderDetailID1  int           NOT NULL DEFAULT (0),
-    OrderDetailID2  int           NOT NULL DEFAULT (0),
-    OtherTotalID    int           NOT NULL DEFAULT (0),
-    OtherControlID  int           NOT NULL DEFAULT (0),
-    OtherDetailID1  int           NOT NULL DEFAULT (0),
-    OtherDetailID2  int           NOT NULL DEFAULT (0),
+    ID              bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    WarehouseID     bigint           NOT NULL DEFAULT (0),
+    OrderTotalID    bigint           NOT NULL DEFAULT (0),
+    OrderControlID  bigint           NOT NULL DEFAULT (0),
+    OrderDetailID1  bigint           NOT NULL DEFAULT (0),
+    OrderDetailID2  bigint           NOT NULL DEFAULT (0),
+    OtherTotalID    bigint           NOT NULL DEFAULT (0),
+    OtherControlID  bigint           NOT NULL DEFAULT (0),
+    OtherDetailID1  bigint           NOT NULL DEFAULT (0),
+    OtherDetailID2  bigint           NOT NULL DEFAULT (0),
     Request         decimal(18,3) NOT NULL DEFAULT (0),
-    RequestUnit     int           NOT NULL DEFAULT (0),
+    RequestUnit     bigint           NOT NULL DEFAULT (0),
     RequestText     nvarchar(100) NULL,
     NetPrice        decimal(18,2) NOT NULL DEFAULT (0),
     TotalPrice      decimal(18,2) NOT NULL DEFAULT (0),
@@ -67,7 +67,7 @@ CREATE TABLE dbo.AccWarehouseDetails (
     Takhfif         decimal(18,2) NOT NULL DEFAULT (0),
     VRequest        decimal(18,3) NULL,
     VDate           datetime      NULL,
-    VUpdater        int           NULL,
+    VUpdater        bigint           NULL,
     Description     nvarchar(1000) NULL,
     [Time]          int           NOT NULL DEFAULT (0),
     [Date]          datetime      NULL,
@@ -104,21 +104,21 @@ CREATE TABLE dbo.AccWarehouseDetails (
     Barbari         nvarchar(100) NULL,
     BankName        nvarchar(100) NULL,
     BankBranch      nvarchar(100) NULL,
-    FactorID        int           NOT NULL DEFAULT (0),
+    FactorID        bigint           NOT NULL DEFAULT (0),
     ShowOrder       int           NOT NULL DEFAULT (0),
-    DocHeaderID     int           NOT NULL DEFAULT (0),
-    DocItemID       int           NOT NULL DEFAULT (0),
+    DocHeaderID     bigint           NOT NULL DEFAULT (0),
+    DocItemID       bigint           NOT NULL DEFAULT (0),
     CostCenter      int           NOT NULL DEFAULT (0),
     Project         int           NOT NULL DEFAULT (0),
     UpdateDate      datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater         int           NOT NULL DEFAULT (0)
+    Updater         bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Deliveries against a receipt line by serial number range (Flags = 0: open).
 CREATE TABLE dbo.AccWarehouseDelivery (
-    ID             int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    WareDetailsID  int           NOT NULL DEFAULT (0),
+    ID             bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    WareDetailsID  bigint           NOT NULL DEFAULT (0),
     VSerialFrom    nvarchar(50)  NULL,
     VSerialTo      nvarchar(50)  NULL,
     Request        decimal(18,3) NOT NULL DEFAULT (0),
@@ -126,18 +126,18 @@ CREATE TABLE dbo.AccWarehouseDelivery (
     Description    nvarchar(500) NULL,
     Flags          int           NOT NULL DEFAULT (0),
     UpdateDate     datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater        int           NOT NULL DEFAULT (0)
+    Updater        bigint           NOT NULL DEFAULT (0)
 )
 GO
 
 -- Stock-take counts per item and warehouse (three counts and the stock the program computed).
 CREATE TABLE dbo.WareCount (
-    ID           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     WarehouseID  int           NOT NULL DEFAULT (0),
-    TotalID      int           NOT NULL DEFAULT (0),
-    ControlID    int           NOT NULL DEFAULT (0),
-    DetailID1    int           NOT NULL DEFAULT (0),
-    DetailID2    int           NOT NULL DEFAULT (0),
+    TotalID      bigint           NOT NULL DEFAULT (0),
+    ControlID    bigint           NOT NULL DEFAULT (0),
+    DetailID1    bigint           NOT NULL DEFAULT (0),
+    DetailID2    bigint           NOT NULL DEFAULT (0),
     Unit         int           NOT NULL DEFAULT (0),
     Count1       decimal(18,3) NULL,
     Count2       decimal(18,3) NULL,
@@ -146,6 +146,6 @@ CREATE TABLE dbo.WareCount (
     [Date]       datetime      NOT NULL DEFAULT (GETDATE()),
     Description  nvarchar(500) NOT NULL DEFAULT (''),
     UpdateDate   datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater      int           NOT NULL DEFAULT (0)
+    Updater      bigint           NOT NULL DEFAULT (0)
 )
 GO
