@@ -282,6 +282,7 @@ public sealed partial class Session : IDisposable
                     if (!string.IsNullOrEmpty(p.Name)) f.Vars.TryGetValue(p.Name, out v);
                     else if (k - first < declared.Count) v = f.Vars[declared[k - first].VariableName.Value];
                     if (v == null) continue;
+                    if (p.Default) throw new SqlError(8178, $"The parameterized query '({decl})' expects the parameter '{p.Name}', which was not supplied.");
                     Assign(v, p.Value);
                     if (p.Output) outs.Add((k, p, v));
                 }
@@ -289,9 +290,8 @@ public sealed partial class Session : IDisposable
                 return;
             }
             if (lname is "sp_unprepare" or "sp_reset_connection") return;
-            var callFrame = new Frame();
             var args = new List<(string name, object val, bool output, Var outVar)>();
-            foreach (var p in ps)
+            foreach (var p in ps.Where(p => !p.Default))
             {
                 Var ov = null;
                 if (p.Output) { ov = NewVar(p.Name, p.Type); ov.Value = p.Value; outs.Add((outs.Count, p, ov)); }

@@ -602,12 +602,12 @@ public sealed partial class Session
             if (p.IsOutput && p.ParameterValue is VariableReference vr) f.Vars.TryGetValue(vr.Name, out ov);
             args.Add((p.Variable?.Name, Eval(p.ParameterValue, f), p.IsOutput, ov));
         }
-        var status = CallProc(name, args, f.Depth + 1, f);
+        var status = CallProc(name, args, f.Depth + 1);
         if (spec.Variable != null) Assign(f.Vars[spec.Variable.Name], status);
     }
 
     /// <summary>Runs a stored procedure (or sp_executesql) with its arguments; output arguments are written back.</summary>
-    int CallProc(SchemaObjectName name, List<(string name, object val, bool output, Var outVar)> args, int depth, Frame caller = null)
+    int CallProc(SchemaObjectName name, List<(string name, object val, bool output, Var outVar)> args, int depth)
     {
         var pname = name.BaseIdentifier.Value.ToLowerInvariant();
         if (pname == "sp_executesql")
@@ -654,7 +654,7 @@ public sealed partial class Session
             else if (pos < declared.Count) v = declared[pos].v;
             else throw new SqlError(8144, $"Procedure or function {name.BaseIdentifier.Value} has too many arguments specified.");
             pos++;
-            if (a.val != null || a.name != null) Assign(v, a.val);
+            Assign(v, a.val);
             if (a.output && a.outVar != null) outs.Add((a.outVar, v));
         }
         foreach (var (p, v) in declared)

@@ -26,7 +26,7 @@ public sealed class Col
 public sealed class RpcParam
 {
     public string Name = "";
-    public bool Output;
+    public bool Output, Default;
     public Col Type = new();
     public object Value;
 }
@@ -281,7 +281,6 @@ public sealed class TdsWriter
         stream.Flush();
     }
 
-    public void Raw(byte[] payload) { buf.Write(payload); }
     public void RawFlush(byte[] payload)
     {
         var head = new byte[8];
@@ -540,7 +539,9 @@ public sealed class TdsConnection
             while (!r.Eof && d[r.Pos] != 0x80 && d[r.Pos] != 0xFF)
             {
                 var p = new RpcParam { Name = r.BVarChar() };
-                p.Output = (r.B() & 1) != 0;
+                int status = r.B();
+                p.Output = (status & 1) != 0;
+                p.Default = (status & 2) != 0;
                 (p.Type, p.Value) = r.TypedValue();
                 ps.Add(p);
             }
