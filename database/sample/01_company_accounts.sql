@@ -7,7 +7,7 @@
 --     1-05 موجودی کالا (001 برنج هاشمی, 002 روغن نباتی)
 --   2 بدهی‌های جاری: 2-01 حساب‌های پرداختنی (the three persons), 2-02 اسناد پرداختنی (002 شرکت پارس تجارت)
 --   3 حقوق صاحبان سهام: 3-01 سرمایه
---   4 درآمدها: 4-01 فروش کالا (the two goods)
+--   4 درآمدها: 4-01 فروش کالا (the two goods), 4-02 تخفیفات فروش, 4-03 درآمدهای متفرقه; 3-02 برداشت
 --   5 هزینه‌ها: 5-01 خرید کالا (the two goods), 5-02 هزینه‌های عمومی (cost centers 001, 002 and project 003)
 
 -- Configuration rows (AccConfigurationValues: Section, Name, Value; accounts as "TotalID,ControlID,DetailID1,DetailID2").
@@ -53,7 +53,15 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'POS', N'POSDiscription', N'فروش فروشگاهی'),
  (N'POS', N'SellerName', N'شرکت نمونه بازرگانی'),
  (N'POS', N'Note1', N'از خرید شما سپاسگزاریم'),
- (N'POS', N'CashAccount', N'1,1,1,0')
+ (N'POS', N'CodeLen', N'13'),
+ (N'POS', N'CashAccount', N'1,1,1,0'),
+ (N'POS', N'SellAccount', N'4,9,6,0'),
+ (N'POS', N'BankPOSAccount', N'1,2,2,0'),
+ (N'POS', N'BankAccount', N'1,2,2,0'),
+ (N'POS', N'DiscontAccount', N'4,12,0,0'),
+ (N'POS', N'AddAccount', N'4,13,0,0'),
+ (N'POS', N'OutAccount', N'3,14,0,0'),
+ (N'POS', N'MissedAccount', N'5,11,0,0')
 GO
 
 -- The user (SecUser.Access: "Name=Value" pairs; -1 sets every right).
@@ -103,7 +111,10 @@ INSERT INTO dbo.AccControl (ID, Code, Title, [Type], CreditType, Active, TitleNo
  (8, N'01', N'سرمایه', 0, 1, 1, N'سرمایه'),
  (9, N'01', N'فروش کالا', 0, 1, 1, N'فروشکالا'),
  (10, N'01', N'خرید کالا', 0, 0, 1, N'خریدکالا'),
- (11, N'02', N'هزینه‌های عمومی', 0, 0, 1, N'هزینه‌هایعمومی')
+ (11, N'02', N'هزینه‌های عمومی', 0, 0, 1, N'هزینه‌هایعمومی'),
+ (12, N'02', N'تخفیفات فروش', 0, 0, 1, N'تخفیفاتفروش'),
+ (13, N'03', N'درآمدهای متفرقه', 0, 1, 1, N'درآمدهایمتفرقه'),
+ (14, N'02', N'برداشت', 0, 0, 1, N'برداشت')
 SET IDENTITY_INSERT dbo.AccControl OFF
 GO
 
@@ -124,7 +135,7 @@ SET IDENTITY_INSERT dbo.AccDetail OFF
 GO
 
 INSERT INTO dbo.AccTotalControl (TotalID, ControlID) VALUES
- (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (4, 9), (5, 10), (5, 11)
+ (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (3, 14), (4, 9), (4, 12), (4, 13), (5, 10), (5, 11)
 GO
 
 INSERT INTO dbo.AccControlDetail (ControlID, DetailID) VALUES
@@ -138,8 +149,11 @@ INSERT INTO dbo.AccPersonInfo ([Type], AccID, Name, Family, MelliCode, Financial
  (2, 5, N'حسن', N'کریمی', N'0012345678', N'411111111111', N'1234567890', N'021-44556677', N'09123333333', N'تهران', N'تهران، خیابان آزادی، پلاک ۱۰', N'')
 GO
 
--- Goods information (Type -1: by the goods' four IDs).
+-- Goods information, as the goods' own row (Type -1: by the four IDs) and as the row of their
+-- level (Type 2 = first-level detail, AccID = the detail's ID) that the POS looks up.
 INSERT INTO dbo.AccWarehouseInfo ([Type], AccID, Price, Unit, Description, TotalID, ControlID, DetailID1, DetailID2, BarCode, IranCode, PriceSell, WareAddress, OrderPoint) VALUES
  (-1, 0, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, N'6260000000011', N'2710000001', 45000, N'قفسه الف', 500),
- (-1, 0, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', 62000, N'قفسه ب', 100)
+ (-1, 0, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', 62000, N'قفسه ب', 100),
+ (2, 6, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, N'6260000000011', N'2710000001', 48000, N'قفسه الف', 500),
+ (2, 7, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', 65000, N'قفسه ب', 100)
 GO
