@@ -948,7 +948,7 @@ Public Class Chicken
                 .ShowOrder = 0
                 .UpdateDate = Now
                 .Updater = 0
-                .RelationTable = ArticleTypes.Chicken
+                .RelationTable = Document.RelatedObjectType.Chikcen
                 .RelationTableID = aRow.ID
             End With
             D.AddAccDocItemRow(Item)
@@ -966,7 +966,7 @@ Public Class Chicken
                 .ShowOrder = 0
                 .UpdateDate = Now
                 .Updater = 0
-                .RelationTable = ArticleTypes.Chicken
+                .RelationTable = Document.RelatedObjectType.Chikcen
                 .RelationTableID = aRow.ID
             End With
             D.AddAccDocItemRow(Item)
@@ -985,7 +985,7 @@ Public Class Chicken
                 .ShowOrder = 0
                 .UpdateDate = Now
                 .Updater = 0
-                .RelationTable = ArticleTypes.Chicken
+                .RelationTable = Document.RelatedObjectType.Chikcen
                 .RelationTableID = aRow.ID
             End With
             D.AddAccDocItemRow(Item)
@@ -1003,7 +1003,7 @@ Public Class Chicken
                 .ShowOrder = 0
                 .UpdateDate = Now
                 .Updater = 0
-                .RelationTable = ArticleTypes.Chicken
+                .RelationTable = Document.RelatedObjectType.Chikcen
                 .RelationTableID = aRow.ID
             End With
             D.AddAccDocItemRow(Item)

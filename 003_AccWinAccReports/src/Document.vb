@@ -7,6 +7,7 @@ Partial Public Class Document
 
     Private Shared RelationTableNames() As String = New String() {"", "سفارشات", "خودرو سفارشات", "دریافت چک", "وصول چک دریافتی", "عودت چک دریافتی", "پرداخت چک", "وصول چک پرداختی", "عودت چک پرداختی", "رسید/حواله انبار", "رسید/حواله انبار - تفصیلی", "چک با فرمت قدیم", "صورتحساب فروش", "صورتحساب فروش - تفصیلی", "دستگاه پوز", "دستگاه پوز = تفصیلی", "تخفیف انبار", "هزینه حمل انبار", "مرغ زنده", "دریافت/پرداخت نقدی", "", "", "", ""}
 
+#If False Then
     Public Enum RelatedObjectType
         None
         SellOrder
@@ -29,6 +30,7 @@ Partial Public Class Document
         LiveHen
         CashExchange
     End Enum
+#End If
 
 #Region " Tables "
 

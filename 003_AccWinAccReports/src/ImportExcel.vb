@@ -22,9 +22,9 @@ Public Class ImportExcel
         od.Title = "انتخاب فايل برای دریافت"
         od.DefaultExt = "xls"
         od.Filter = "Excel 2003(*.xls)|*.xls|Excel 2007(*.xlsx)|*.xlsx"
-        Language.Keyboard = Language.Keyboards.Farsi
+        Language.Keyboard = Language.Keyboards.FarsiKB
         Dim dlgResult As System.Windows.Forms.DialogResult = od.ShowDialog()
-        Language.Keyboard = Language.Keyboards.English
+        Language.Keyboard = Language.Keyboards.EnglishKB
         If dlgResult <> System.Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
