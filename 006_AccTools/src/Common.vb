@@ -66,6 +66,27 @@ Public Module Common
         Return "(" & String.Join(",", IDs) & ")"
     End Function
 
+    ''' <summary>As GetIDList, for the rows that meet a row filter.</summary>
+    Public Function GetIDListByFilter(ByVal Table As DataTable, ByVal Filter As String, Optional ByVal Column As String = "ID") As String
+        Dim IDs As New List(Of String)
+        For Each r As DataRow In Table.Select(Filter)
+            If IsDBNull(r(Column)) Then Continue For
+            Dim s As String = Convert.ToString(r(Column), Globalization.CultureInfo.InvariantCulture)
+            If Not IDs.Contains(s) Then IDs.Add(s)
+        Next
+        If IDs.Count = 0 Then Return "(0)"
+        Return "(" & String.Join(",", IDs) & ")"
+    End Function
+
+    ''' <summary>The title of a unit (SmallLists of type Unit) by its ID; "" for none. The units are read once into SharedData.dsoApp.</summary>
+    Public Function GetUnitName(ByVal UnitID As Long) As String
+        Dim Units As DataTable = SharedData.dsoApp.SmallLists
+        If Units.Select("Type=" & CInt(AccTypes.SmallListTypes.Unit)).Length = 0 Then Units.Merge(GetSmallList(AccTypes.SmallListTypes.Unit))
+        Dim Found() As DataRow = Units.Select("Type=" & CInt(AccTypes.SmallListTypes.Unit) & " AND ID=" & UnitID)
+        If Found.Length = 0 OrElse Found(0).IsNull("Title") Then Return ""
+        Return CStr(Found(0)("Title")).Trim
+    End Function
+
     ''' <summary>Deletes a row (an added row leaves its table).</summary>
     Public Sub DeleteRow(ByVal Row As DataRow)
         If Row Is Nothing OrElse Row.RowState = DataRowState.Deleted OrElse Row.RowState = DataRowState.Detached Then Return

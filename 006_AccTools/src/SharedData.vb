@@ -388,6 +388,30 @@ Public Module SharedData
         Next
     End Sub
 
+    ''' <summary>The debit and credit of an account (with every account under it) in all the vouchers; 0 in a level takes every account of it.</summary>
+    Public Sub FindAccValue(ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByRef Debit As Decimal, ByRef Credit As Decimal)
+        Debit = 0 : Credit = 0
+        Using cn As SqlConnection = PublicValues.GetConnection(240), com As New SqlCommand("", cn)
+            Dim Sql As String = "SELECT ISNULL(SUM(Debit), 0), ISNULL(SUM(Credit), 0) FROM AccDocItem WITH(NOLOCK) WHERE 1=1"
+            Dim IDs() As Long = {TotalID, ControlID, DetailID1, DetailID2}
+            Dim Names() As String = {"TotalID", "ControlID", "DetailID1", "DetailID2"}
+            For i As Integer = 0 To 3
+                If IDs(i) <> 0 Then
+                    Sql &= " AND " & Names(i) & " = @" & Names(i)
+                    com.Parameters.AddWithValue("@" & Names(i), IDs(i))
+                End If
+            Next
+            com.CommandText = Sql
+            cn.Open()
+            Using rd As SqlDataReader = com.ExecuteReader
+                If rd.Read Then
+                    Debit = rd.GetDecimal(0)
+                    Credit = rd.GetDecimal(1)
+                End If
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The debit and credit of an account (by its code; with every account under it) in the
     ''' vouchers of a period, of a cost center and a project when they are not 0. IncludeNotes also
