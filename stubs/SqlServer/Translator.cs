@@ -39,6 +39,7 @@ public sealed class Translator : TSqlFragmentVisitor
     }
 
     readonly HashSet<TSqlFragment> active = new();
+    readonly HashSet<TSqlFragment> inUnion = new();
 
     /// <summary>Puts fixed text in place of a fragment (ahead of any other override of it).</summary>
     public void Replace(TSqlFragment f, string text)
@@ -190,10 +191,16 @@ public sealed class Translator : TSqlFragmentVisitor
                     {
                         var body = Emit(q.FirstTokenIndex, top.FirstTokenIndex - 1) + " " + Emit(top.LastTokenIndex + 1, q.LastTokenIndex);
                         if (top.Percent) return body;
-                        return body + " LIMIT " + Emit(top.Expression);
+                        body += " LIMIT " + Emit(top.Expression);
+                        // a branch of a UNION takes its LIMIT inside parentheses
+                        return inUnion.Contains(q) ? "(" + body + ")" : body;
                     });
                     break;
                 }
+            case BinaryQueryExpression bq:
+                inUnion.Add(bq.FirstQueryExpression);
+                inUnion.Add(bq.SecondQueryExpression);
+                break;
             case ExpressionWithSortOrder e:
                 Add(e, () => Emit(e.Expression) + (e.SortOrder == SortOrder.Descending ? " DESC NULLS LAST" : " ASC NULLS FIRST"));
                 break;
