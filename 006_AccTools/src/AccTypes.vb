@@ -109,13 +109,15 @@ Public Class AccTypes
         Both = 3
     End Enum
 
-    ''' <summary>Kind of an account row (AccList.Type); Undefined takes every kind.</summary>
+    ''' <summary>Kind of an account row (AccList.Type, from the Type of its level's table); Undefined takes every kind.</summary>
     Public Enum AccType
         Undefined = -1
         Warehouse = 4
         CostCenterCostCenter = 21
         CostCenterProject = 22
         People = 23
+        ''' <summary>A bank's checking account (cheques are drawn on it).</summary>
+        Checking = 24
     End Enum
 
     ''' <summary>Kind of a goods account (AccList.Type): goods kept in the warehouse, or a service.</summary>
