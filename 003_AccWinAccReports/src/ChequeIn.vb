@@ -430,7 +430,7 @@ Public Class ChequeIn
                     With CType(tblChequeIn.DefaultView(i).Row, AccWinData.dsReports.AccChequeReportRow)
                         AccList = SharedData.FindAccListRow(.DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, True, False)
                     End With
-                    If AccList IsNot Nothing AndAlso AccList.Type = AccTypes.AccountTypes.تفصیلی1 Then
+                    If AccList IsNot Nothing AndAlso AccList.Type = AccTypes.AccType.Checking Then
                         i += 1
                     Else
                         CType(tblChequeIn.DefaultView(i).Row, AccWinData.dsReports.AccChequeReportRow).Delete()
