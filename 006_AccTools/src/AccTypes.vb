@@ -80,6 +80,9 @@ Public Class AccTypes
         Assigned = 6
         Deposit = 7
         Removed = 8
+        ''' <summary>A cash record in error, and one kept for later (cash in and out).</summary>
+        [ERROR] = 9
+        TEMP = 10
     End Enum
 
     ''' <summary>Which code an account picker or a goods list shows and takes.</summary>
