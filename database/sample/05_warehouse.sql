@@ -41,6 +41,6 @@ INSERT INTO dbo.WareCount (WarehouseID, TotalID, ControlID, DetailID1, DetailID2
 GO
 
 -- A product tree row: the goods 1-05-002 take 0.5 of 1-05-001 as a part.
-INSERT INTO dbo.AccWareProductTree (MainTotalID, MainControlID, MainDetailID1, MainDetailID2, TotalID, ControlID, DetailID1, DetailID2, Value, [Type], WarehouseNo, Updater) VALUES
- (1, 5, 7, 0, 1, 5, 6, 0, 0.5, 0, 1, 1)
+INSERT INTO dbo.AccWareProductTree (MainTotalID, MainControlID, MainDetailID1, MainDetailID2, MainUnit, TotalID, ControlID, DetailID1, DetailID2, Unit, Value, [Type], WarehouseNo, Updater) VALUES
+ (1, 5, 7, 0, 1, 1, 5, 6, 0, 1, 0.5, 0, 1, 1)
 GO

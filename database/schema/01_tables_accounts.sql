@@ -162,20 +162,23 @@ CREATE TABLE dbo.AccWarehouseInfo (
 )
 GO
 
--- Goods tree: a main item made of parts (Value of each part), per warehouse.
+-- Goods tree: a main item (in MainUnit) made of parts (Value of each part, in Unit), per warehouse;
+-- the columns and their order as dsTempReport's AccWareProductTreeTableAdapter has them.
 CREATE TABLE dbo.AccWareProductTree (
     ID             bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    WarehouseNo    int NOT NULL DEFAULT (0),
     MainTotalID    bigint NOT NULL DEFAULT (0),
     MainControlID  bigint NOT NULL DEFAULT (0),
     MainDetailID1  bigint NOT NULL DEFAULT (0),
     MainDetailID2  bigint NOT NULL DEFAULT (0),
+    [Type]         int NOT NULL DEFAULT (0),
+    MainUnit       bigint NOT NULL DEFAULT (0),
+    Value          decimal(18,3) NOT NULL DEFAULT (0),
+    Unit           bigint NOT NULL DEFAULT (0),
     TotalID        bigint NOT NULL DEFAULT (0),
     ControlID      bigint NOT NULL DEFAULT (0),
     DetailID1      bigint NOT NULL DEFAULT (0),
     DetailID2      bigint NOT NULL DEFAULT (0),
-    Value          decimal(18,3) NOT NULL DEFAULT (0),
-    [Type]         smallint NOT NULL DEFAULT (0),
-    WarehouseNo    int NOT NULL DEFAULT (0),
     UpdateDate     datetime NOT NULL DEFAULT (GETDATE()),
     Updater        bigint NOT NULL DEFAULT (0)
 )

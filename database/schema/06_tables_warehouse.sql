@@ -26,6 +26,7 @@ CREATE TABLE dbo.AccWarehouse (
     TakhfifDocItemID       bigint           NOT NULL DEFAULT (0),
     HamlDocHeaderID        bigint           NOT NULL DEFAULT (0),
     HamlDocItemID          bigint           NOT NULL DEFAULT (0),
+    DocItemID              bigint        NOT NULL DEFAULT (0),
     HamlDocDebitTotalID    bigint           NULL DEFAULT (0),
     HamlDocDebitControlID  bigint           NOT NULL DEFAULT (0),
     HamlDocDebitDetailID1  bigint           NOT NULL DEFAULT (0),
