@@ -28,12 +28,6 @@ Public Class PersianDate
         SetPersian(Year, Month, Day)
     End Sub
 
-    ''' <summary>A Persian date as text: "yyyy/MM/dd" or "yy/MM/dd", with "/" or "-", Persian or standard digits.</summary>
-    Public Sub New(ByVal PersianText As String)
-        _Value = Date.Today
-        Value(True, False, False, "/") = PersianText
-    End Sub
-
     Private Sub SetPersian(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer)
         _Error = 0
         If y < 100 AndAlso y >= 0 Then y += If(y < 50, 1400, 1300)
