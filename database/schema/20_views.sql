@@ -61,7 +61,7 @@ SELECT h.Number, h.UserNumber, h.DocDate, h.DocValue, h.Description AS Expr, h.F
        dbo.AccCode(i.TotalID, i.ControlID, i.DetailID1, i.DetailID2) AS AccountCode,
        COALESCE(d2.Title, d1.Title, c.Title, t.Title, N'') AS AccountName,
        CAST(CASE WHEN i.Debit > 0 THEN 1 ELSE 0 END AS bit) AS IsDebit,
-       i.CostCenter, i.Project
+       i.CostCenter, i.Project, i.Confirmed
 FROM dbo.AccDocItem AS i
      INNER JOIN dbo.AccDocHeader AS h ON h.ID = i.HeaderID
      LEFT OUTER JOIN dbo.AccTotal AS t ON t.ID = i.TotalID
@@ -236,7 +236,9 @@ SELECT f.[Type], f.[Type] AS FormType, f.Number, f.UserNumber, f.[Date], dbo.FAR
        fd.Description, fd.WarehouseNo, f.PayType, f.Paid, f.PaiedPrice, f.IsPermanent, f.SellType,
        f.VizitorTotalID, f.VizitorControlID, f.VizitorDetailID1, f.VizitorDetailID2,
        f.CostCenter, f.Project, f.WareOutID, f.WarehouseID,
-       h.Number AS DocNum, h.DocDate, dbo.FARSI_DATE2(h.DocDate) AS DocDatePer
+       h.Number AS DocNum, h.DocDate, dbo.FARSI_DATE2(h.DocDate) AS DocDatePer,
+       CAST(0 AS bit) AS Selected, o.Number AS OrderNumber,
+       oh.Number AS OrderDocNumber, oh.DocDate AS OrderDocDate, dbo.FARSI_DATE2(oh.DocDate) AS OrderDocDatePer
 FROM dbo.AccFactorDetail AS fd
      INNER JOIN dbo.AccFactor AS f ON f.ID = fd.FactorID
      INNER JOIN (SELECT FactorID, SUM(TotalPrice) AS SumPrice FROM dbo.AccFactorDetail GROUP BY FactorID) AS s ON s.FactorID = fd.FactorID
@@ -244,6 +246,9 @@ FROM dbo.AccFactorDetail AS fd
      LEFT OUTER JOIN dbo.SmallLists AS u2 ON u2.ID = fd.Unit2 AND fd.Unit2 <> 0
      LEFT OUTER JOIN dbo.AccDocItem AS di ON di.ID = fd.DocItemID AND fd.DocItemID <> 0
      LEFT OUTER JOIN dbo.AccDocHeader AS h ON h.ID = di.HeaderID
+     LEFT OUTER JOIN dbo.AccSellFactor AS o ON o.ID = f.OrderID AND f.OrderID <> 0
+     LEFT OUTER JOIN dbo.AccDocItem AS odi ON odi.ID = o.DocItemID AND o.DocItemID <> 0
+     LEFT OUTER JOIN dbo.AccDocHeader AS oh ON oh.ID = odi.HeaderID
 WHERE fd.ID <> 0 AND f.ID <> 0
 GO
 
@@ -256,10 +261,11 @@ AS
 SELECT d.*,
        dbo.AccTitle(d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2) AS OrderTitle,
        dbo.AccCode(d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2) AS OrderCode,
-       u1.Title AS UnitName, u2.Title AS Unit2Name
+       u1.Title AS UnitName, u2.Title AS Unit2Name, h.Number AS UsedDocNumber
 FROM dbo.AccWarehouseDetails AS d
      LEFT OUTER JOIN dbo.SmallLists AS u1 ON u1.ID = d.RequestUnit AND d.RequestUnit <> 0
      LEFT OUTER JOIN dbo.SmallLists AS u2 ON u2.ID = d.Unit2 AND d.Unit2 <> 0
+     LEFT OUTER JOIN dbo.AccDocHeader AS h ON h.ID = d.DocHeaderID AND d.DocHeaderID <> 0
 GO
 
 -- One row per warehouse line with its form: ID = the line, WarehouseID = the form's ID,
@@ -290,9 +296,11 @@ SELECT w.InOROut AS InOrOut, w.InOROut AS FormType, w.Number, w.UserNumber, w.[D
        w.FromForm, w.FormID, d.SerialFrom, d.SerialTo,
        d.VRequest, d.VDate, dbo.FARSI_DATE2(d.VDate) AS VDatePer, d.VUpdater,
        d.Description AS DetailDescription, ISNULL(d.Haml, 0) AS DetailHaml, d.Takhfif AS DetailTakhfif,
-       w.Takhfif, w.HamlAndOther, d.ShowOrder, w.CostCenter, w.Project
+       w.Takhfif, w.HamlAndOther, d.ShowOrder, w.CostCenter, w.Project,
+       dbo.WareIsInput(w.InOROut) AS IsInOrOut, w.UserNumber AS DetailUserNumber, f.Number AS FactorNum
 FROM dbo.AccWarehouseDetails AS d
      INNER JOIN dbo.AccWarehouse AS w ON w.ID = d.WarehouseID
+     LEFT OUTER JOIN dbo.AccFactor AS f ON f.ID = d.FactorID AND d.FactorID <> 0
      LEFT OUTER JOIN dbo.SmallLists AS u1 ON u1.ID = d.RequestUnit AND d.RequestUnit <> 0
      LEFT OUTER JOIN dbo.SmallLists AS u2 ON u2.ID = d.Unit2 AND d.Unit2 <> 0
      LEFT OUTER JOIN dbo.AccDocHeader AS h ON h.ID = d.DocHeaderID AND d.DocHeaderID <> 0
@@ -307,9 +315,13 @@ SELECT wc.ID, wc.TotalID, wc.ControlID, wc.DetailID1, wc.DetailID2, wc.Unit,
        dbo.AccTitle(wc.TotalID, wc.ControlID, wc.DetailID1, wc.DetailID2) AS Title,
        wc.[Date], wc.UpdateDate, wc.Updater, dbo.FARSI_DATE2(wc.[Date]) AS DatePer, wc.Description,
        dbo.AccCode(wc.TotalID, wc.ControlID, wc.DetailID1, wc.DetailID2) AS Code,
-       u.Title AS UnitName
+       u.Title AS UnitName, wc.[Date] AS CountDate, wi.BarCode, wi.Price, wi.PriceSell
 FROM dbo.WareCount AS wc
      LEFT OUTER JOIN dbo.SmallLists AS u ON u.ID = wc.Unit AND wc.Unit <> 0
+     LEFT OUTER JOIN (SELECT TotalID, ControlID, DetailID1, DetailID2, MAX(BarCode) AS BarCode, MAX(Price) AS Price, MAX(PriceSell) AS PriceSell
+                        FROM dbo.AccWarehouseInfo WHERE [Type] = -1 OR [Type] = 255
+                       GROUP BY TotalID, ControlID, DetailID1, DetailID2) AS wi
+          ON wi.TotalID = wc.TotalID AND wi.ControlID = wc.ControlID AND wi.DetailID1 = wc.DetailID1 AND wi.DetailID2 = wc.DetailID2
 GO
 
 -- Delivery status of goods with serial numbers, per warehouse and item:
@@ -323,7 +335,7 @@ SELECT m.WarehouseNo, m.OrderTotalID, m.OrderControlID, m.OrderDetailID1, m.Orde
        m.Request, m.DeliveryValue, m.Request - m.DeliveryValue AS RequestRem,
        m.RequestIn, m.RequestOut, m.RequestIn - m.RequestOut AS WareRem,
        (m.Request - m.DeliveryValue) - (m.RequestIn - m.RequestOut) AS TotalDiff,
-       m.DeliveryRem, (m.Request - m.DeliveryValue) - m.DeliveryRem AS Diff
+       m.DeliveryRem, (m.Request - m.DeliveryValue) - m.DeliveryRem AS Diff, CAST(0 AS bit) AS Selected
 FROM (SELECT w.WarehouseID AS WarehouseNo, d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2,
              SUM(CASE WHEN dbo.WareIsInput(w.InOROut) = 1 AND ISNULL(d.SerialFrom, N'') <> N'' THEN d.Request ELSE 0 END) AS Request,
              SUM(ISNULL(dv.Done, 0)) AS DeliveryValue,
@@ -348,7 +360,7 @@ SELECT m.WarehouseNo, m.OrderTotalID, m.OrderControlID, m.OrderDetailID1, m.Orde
        m.RequestIn AS Request, m.DeliveryValue, m.RequestIn - m.DeliveryValue AS RequestRem,
        m.RequestIn, m.RequestOut, m.RequestIn - m.RequestOut AS WareRem,
        (m.RequestIn - m.DeliveryValue) - (m.RequestIn - m.RequestOut) AS TotalDiff,
-       m.DeliveryRem, (m.RequestIn - m.DeliveryValue) - m.DeliveryRem AS Diff
+       m.DeliveryRem, (m.RequestIn - m.DeliveryValue) - m.DeliveryRem AS Diff, CAST(0 AS bit) AS Selected
 FROM (SELECT w.WarehouseID AS WarehouseNo, d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2,
              SUM(ISNULL(dv.Done, 0)) AS DeliveryValue,
              SUM(ISNULL(dv.OpenValue, 0)) AS DeliveryRem,
@@ -431,9 +443,11 @@ SELECT tr.ID, tr.SellFactorID, tr.HamlTotalID, tr.HamlControlID, tr.HamlDetailID
        tr.TruckTel, tr.Inserter, ui.Title AS InserterName, tr.Updater, uu.Title AS UpdaterName,
        sf.Canceler, uc.Title AS CancelerName,
        dbo.AccTitle(ISNULL(tr.HamlTotalID, 0), tr.HamlControlID, tr.HamlDetailID1, tr.HamlDetailID2)
-           + CASE WHEN ISNULL(tr.TruckName, N'') = N'' THEN N'' ELSE N' / ' + tr.TruckName END AS _Haml_Driver
+           + CASE WHEN ISNULL(tr.TruckName, N'') = N'' THEN N'' ELSE N' / ' + tr.TruckName END AS _Haml_Driver,
+       u.Title AS UnitName
 FROM dbo.AccSellFactorTrucks AS tr
      LEFT OUTER JOIN dbo.AccSellFactor AS sf ON sf.ID = tr.SellFactorID
+     LEFT OUTER JOIN dbo.SmallLists AS u ON u.ID = sf.RequestUnit AND sf.RequestUnit <> 0
      LEFT OUTER JOIN dbo.SecUser AS ui ON ui.ID = tr.Inserter
      LEFT OUTER JOIN dbo.SecUser AS uu ON uu.ID = tr.Updater
      LEFT OUTER JOIN dbo.SecUser AS uc ON uc.ID = sf.Canceler AND sf.Canceler <> 0
@@ -536,7 +550,7 @@ SELECT sf.ID, sf.Number, sf.OrderDate, dbo.FARSI_DATE2(sf.OrderDate) AS OrderDat
        sf.Address, sf.Tel, sf.MelliCode, sf.PostalCode, sf.Description,
        tr.ID AS TrucksID, tr.TruckNo, tr.TruckName, tr.TruckTel, tr.[Date] AS TruckDate,
        dbo.FARSI_DATE2(tr.[Date]) AS TruckDatePer, tr.Weigh, tr.Pack, tr.BarName, tr.BarnameSerial,
-       tr.Flags, tr.ReportDate, tr.DocItemID, tr.DocHeaderID,
+       tr.Flags, tr.ReportDate, tr.DocItemID, tr.DocHeaderID, tr.DocItemID AS TrucksDocItemID, tr.DocHeaderID AS TrucksDocHeaderID,
        dbo.AccTitle(ISNULL(tr.HamlTotalID, 0), tr.HamlControlID, tr.HamlDetailID1, tr.HamlDetailID2) AS HamlName,
        CAST(0 AS bit) AS Selected
 FROM dbo.AccSellFactorTrucks AS tr
