@@ -187,8 +187,8 @@ Public Module Common
 
     ''' <summary>
     ''' The account that answers to an account: Father its parent (the lowest level cleared); Goods,
-    ''' Sell and Buy the account with the same codes under the goods, sell or buy (final) total of
-    ''' the warehouse settings. Nothing when there is none.
+    ''' Sell and Buy the account with the same codes under the goods, sell or buy (final) account of
+    ''' the warehouse settings, for an account under one of them. Nothing when there is none.
     ''' </summary>
     Public Function GetCorespondAcc(ByVal Type As AccountType, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long) As dsAccounts.AccListRow
         If Type = AccountType.Father Then
@@ -199,18 +199,23 @@ Public Module Common
         End If
         Dim Own As dsAccounts.AccListRow = SharedData.FindAccListRow(TotalID, ControlID, DetailID1, DetailID2)
         If Own Is Nothing Then Return Nothing
-        Dim Other As AccConfigurationValues.Account
-        Select Case Type
-            Case AccountType.Goods : Other = SharedData.AppConfig.Warehouse.TotalAccountGoods
-            Case AccountType.Sell : Other = SharedData.AppConfig.Warehouse.TotalAccountSell
-            Case Else : Other = SharedData.AppConfig.Warehouse.TotalAccountFinal
-        End Select
-        If Other.TotalID = 0 Then Return Nothing
-        Dim OtherTotal As dsAccounts.AccListRow = SharedData.FindAccListRow(Other.TotalID, 0, 0, 0)
-        If OtherTotal Is Nothing Then Return Nothing
-        Dim p() As String = CodeParts(CStr(Own("Code")))
-        p(0) = CStr(OtherTotal("Code")).Trim
-        Return SharedData.FindAccListRow(String.Join(CodeSeparator, p), False)
+        Dim OwnCode As String = CStr(Own("Code")).Trim
+        With SharedData.AppConfig.Warehouse
+            Dim Roots() As AccConfigurationValues.Account = {.TotalAccountGoods, .TotalAccountSell, .TotalAccountFinal}
+            Dim Target As AccConfigurationValues.Account = If(Type = AccountType.Goods, .TotalAccountGoods, If(Type = AccountType.Sell, .TotalAccountSell, .TotalAccountFinal))
+            Dim TargetRow As dsAccounts.AccListRow = If(Target.IsEmpty, Nothing, SharedData.FindAccListRow(Target))
+            If TargetRow Is Nothing Then Return Nothing
+            For Each Root As AccConfigurationValues.Account In Roots
+                If Root.IsEmpty Then Continue For
+                Dim RootRow As dsAccounts.AccListRow = SharedData.FindAccListRow(Root)
+                If RootRow Is Nothing Then Continue For
+                Dim RootCode As String = CStr(RootRow("Code")).Trim
+                If OwnCode = RootCode OrElse OwnCode.StartsWith(RootCode & CodeSeparator) Then
+                    Return SharedData.FindAccListRow(CStr(TargetRow("Code")).Trim & OwnCode.Substring(RootCode.Length), False)
+                End If
+            Next
+        End With
+        Return Nothing
     End Function
 
     ''' <summary>

@@ -153,13 +153,19 @@ Public Module SharedData
             Dim Cols As List(Of String) = Nothing
             If DbColumns.TryGetValue(Table, Cols) Then Return Cols
             Cols = New List(Of String)
-            Using com As New SqlCommand("SELECT TOP 0 * FROM " & Table, Connection, Transaction)
-                Using rd As SqlDataReader = com.ExecuteReader
-                    For i As Integer = 0 To rd.FieldCount - 1
-                        Cols.Add(rd.GetName(i))
-                    Next
+            Dim WasClosed As Boolean = Connection.State = ConnectionState.Closed
+            If WasClosed Then Connection.Open()
+            Try
+                Using com As New SqlCommand("SELECT TOP 0 * FROM " & Table, Connection, Transaction)
+                    Using rd As SqlDataReader = com.ExecuteReader
+                        For i As Integer = 0 To rd.FieldCount - 1
+                            Cols.Add(rd.GetName(i))
+                        Next
+                    End Using
                 End Using
-            End Using
+            Finally
+                If WasClosed Then Connection.Close()
+            End Try
             DbColumns(Table) = Cols
             Return Cols
         End SyncLock
@@ -186,7 +192,7 @@ Public Module SharedData
                 Dim Names As New List(Of String), Values As New List(Of String)
                 For Each c As DataColumn In Cols
                     If c Is Key Then Continue For
-                    If Row.IsNull(c) AndAlso Not c.AllowDBNull Then Continue For
+                    If Row.IsNull(c) Then Continue For
                     Names.Add("[" & c.ColumnName & "]")
                     Values.Add("@p" & Values.Count)
                     com.Parameters.AddWithValue("@p" & (Values.Count - 1), Row(c))
