@@ -103,7 +103,6 @@ Public Module SharedData
                     If Not IsDBNull(rd("Access")) Then ReadAccess(User.Access, CStr(rd("Access")))
                     PublicValues.CurUser = User
                     Threading.Thread.CurrentPrincipal = New System.Security.Principal.GenericPrincipal(New AccIIdentity(User), Nothing)
-                    AppDomain.CurrentDomain.SetThreadPrincipal(Threading.Thread.CurrentPrincipal)
                     Return True
                 End Using
             Finally
