@@ -172,7 +172,7 @@ Public Class ChequeErrors
                         ' A cheque should have either 2 voucher lines, for issue only, or 4
                         ' lines, for issue plus a cash or return entry.
                         If CommonItems.Length <> 2 AndAlso CommonItems.Length <> 4 Then ErrText &= "- تعداد نادرست (" & CommonItems.Length & ") بند وجود دارد"
-                        CommonCheques = dsoDoc.AccChequeOut.Select("DocItemID in " & GetIDs(CommonItems), , DataViewRowState.CurrentRows)
+                        CommonCheques = dsoDoc.AccChequeOut.Select("DocItemID in " & GetIDs(CommonItems), "", DataViewRowState.CurrentRows)
                         If CommonCheques.Length <> 1 Then
                             If CommonCheques.Length <= 0 Then
                                 ErrText &= "- اطلاعات اصلي وجود ندارد"
@@ -182,7 +182,7 @@ Public Class ChequeErrors
                         End If
                         ' Infos are matched both on the cheque and on the amount found above.
                         ' If no cheque was found, the list is "(-1)" and nothing matches.
-                        CommonInfos = dsoDoc.AccChequeOutItemInfo.Select("ChequeOutID in " & GetIDs(CommonCheques) & " AND ChequeValue=" & SumValue, , DataViewRowState.CurrentRows)
+                        CommonInfos = dsoDoc.AccChequeOutItemInfo.Select("ChequeOutID in " & GetIDs(CommonCheques) & " AND ChequeValue=" & SumValue, "", DataViewRowState.CurrentRows)
                         If CommonInfos.Length <> 1 Then
                             If CommonInfos.Length <= 0 Then
                                 ErrText &= "- اطلاعات فرعي وجود ندارد"
@@ -193,7 +193,7 @@ Public Class ChequeErrors
                             ' This is only assigned in this branch. The check at 964 requires
                             ' CommonInfos.Length = 1, so the value read at 965 always comes
                             ' from the current cheque number.
-                            CommonCashedInfos = dsoDoc.AccChequeOutItemInfo.Select("CashDocItemID in " & GetIDs(CommonItems), , DataViewRowState.CurrentRows)
+                            CommonCashedInfos = dsoDoc.AccChequeOutItemInfo.Select("CashDocItemID in " & GetIDs(CommonItems), "", DataViewRowState.CurrentRows)
                             If CommonInfos(0).Status = 1 Then
                                 If CommonCashedInfos.Length <> 1 Then
                                     If CommonCashedInfos.Length <= 0 Then
@@ -303,7 +303,7 @@ Public Class ChequeErrors
             Next
             ' This must run after the whole loop so that every status correction made above is
             ' saved in one call.
-            DataObj.Save(dsoDoc)
+            DataObj.Save(dsoDoc, False)
 
             For Each _AccChequeInfoRow As AccWinData.dsReports.AccChequeReportRow In dsMain.AccChequeReport
                 If _AccChequeInfoRow.Status = 1 Then

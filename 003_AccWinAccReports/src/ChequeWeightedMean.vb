@@ -233,7 +233,7 @@ Public Class ChequeWeightedMean
             If OP.rbSortAsDefault.IsChecked Then
                 dsMain.AccChequeWeightedMean.DefaultView.Sort = "ChequeDate, ChequeNo"
             End If
-            cwmp.ShowReport(dsMain.AccChequeWeightedMean, txtBuyer.Text, txtBaseDate.DateValue.Value(SharedData.AppConfig.Company.TarikhShamsi, False, Not SharedData.AppConfig.Company.TarikhBaGharn), ReportOutput.Screen, Me.MdiParent, OP)
+            cwmp.ShowReport(dsMain.AccChequeWeightedMean, txtBuyer.Text, txtBaseDate.DateValue.Value(SharedData.AppConfig.Company.TarikhShamsi, False, Not SharedData.AppConfig.Company.TarikhBaGharn), OP, Me.MdiParent)
         End If
     End Sub
 

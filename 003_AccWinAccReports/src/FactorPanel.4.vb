@@ -7,6 +7,7 @@ Imports FenletorLib.AzTools
 Partial Public Class FactorPanel
     Inherits AccWin.AccTools.BaseForm
 
+#If False Then
     Public Property [Type]() As AccWin.AccTools.AccTypes.FactorReportType
         Get
             Return _Type
@@ -15,6 +16,7 @@ Partial Public Class FactorPanel
             _Type = value
         End Set
     End Property
+#End If
 
     Private Sub FactorPanel_ShowDocument(ByVal sender As Object, ByVal e As FactorList.ShowFactorEvent)
         RaiseEvent ShowFactor(sender, e)

@@ -145,7 +145,7 @@ Partial Public Class FactorPrint
             Select Case MainRow.Type
                 Case FactorType.Sell
                     Des = "فرمت فاكتور فروش"
-                Case FactorType.سایرفروش‌ها
+                Case FactorType.سایر_فروش
                     Des = "فرمت فاكتور سایر فروش‌ها"
                 Case FactorType.ReturnFactor
                     Des = "فرمت برگشت از فروش"

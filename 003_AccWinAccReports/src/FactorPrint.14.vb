@@ -47,7 +47,7 @@ Partial Public Class FactorPrint
         ' nothing selected still ends the drag.
         MouseDownStart.X = 0
         MouseDownStart.Y = 0
-        If DesignMode OrElse ActiveItem = ActiveItems.Nothing Then
+        If DesignMode OrElse ActiveItem = ActiveItems.None Then
             Return
         End If
         Select Case ActiveItem

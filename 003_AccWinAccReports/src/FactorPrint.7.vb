@@ -65,7 +65,7 @@ Partial Public Class FactorPrint
     Return True
   End Function
 
-  Public Function DrawText(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Container As Rectangle) As Boolean
+  Public Function DrawText(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Optional Container As Rectangle = Nothing) As Boolean
     Text = Text.Trim
     dt = dt + 1
     ' Zero or negative sizes are raised to 5 by 3 so the item still gets a box to draw into.

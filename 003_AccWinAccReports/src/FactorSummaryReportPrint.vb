@@ -25,7 +25,7 @@ Public Class FactorSummaryReportPrint
         If PrintType = 1 Then
             If Options.rbA4Portrait.IsChecked = True Then
                 rpt = New rptFactorSummaryReportA4
-                rpt.PrintOptions.PaperSize = PaperSize.PaperA4
+                rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 rpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
             Else
                 ' With Use2Unit on, the landscape summary uses its two-unit layout.
@@ -42,7 +42,7 @@ Public Class FactorSummaryReportPrint
         Else
             If Options.rbA4Portrait.IsChecked = True Then
                 rpt = New rptFactorSummaryAddressA4
-                rpt.PrintOptions.PaperSize = PaperSize.PaperA4
+                rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 rpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
             Else
                 rpt = New rptFactorSummaryAddressA4LandScape
