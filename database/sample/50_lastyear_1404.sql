@@ -102,3 +102,13 @@ INSERT INTO dbo.AccSellFactorTrucks (ID, SellFactorID, [Date], TruckNo, TruckNam
  (1, 1, CONVERT(datetime, '2025/11/10', 111), N'44ج555-44', N'کریم نوری', 3000, 60, N'B-050', N'S9', CONVERT(datetime, '2025/11/10', 111), 1, CONVERT(datetime, '2025/11/10', 111), 1)
 SET IDENTITY_INSERT dbo.AccSellFactorTrucks OFF
 GO
+
+-- The zero rows carry the first day of 1404.
+UPDATE dbo.AccDocHeader SET DocDate = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.AccChequeIn SET ChequeDate = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.AccChequeOutItemInfo SET ChequeDate = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.AccChequeReceipt SET ChequeDate = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.AccFactor SET [Date] = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.AccWarehouse SET [Date] = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+UPDATE dbo.POSMain SET [Date] = CONVERT(datetime, '2025/03/21', 111) WHERE ID = 0
+GO

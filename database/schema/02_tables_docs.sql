@@ -112,16 +112,6 @@ CREATE TABLE dbo.SecUser (
 )
 GO
 
--- Program log (SecLog.SaveLog).
-CREATE TABLE dbo.SecLog (
-    ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    UserID      bigint            NOT NULL DEFAULT (0),
-    LogDate     datetime       NOT NULL DEFAULT (GETDATE()),
-    Computer    nvarchar(100)  NULL,
-    Description nvarchar(max)  NULL
-)
-GO
-
 -- Calendar notes of the users (azCalendar, azCalendarNote).
 CREATE TABLE dbo.UserNotes (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
