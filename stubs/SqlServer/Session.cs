@@ -38,6 +38,7 @@ public sealed partial class Session : IDisposable
     static readonly ConcurrentDictionary<string, string> names = new(StringComparer.OrdinalIgnoreCase);
     static readonly ConcurrentDictionary<string, TSqlFragment> parsed = new();
     static long nextTran = 1;
+    static readonly object NotSupplied = new();
     readonly List<(string decl, string sql)> prepared = new();
 
     readonly TdsWriter w;
@@ -83,7 +84,7 @@ public sealed partial class Session : IDisposable
         var name = Scalar("select name from public.tds_databases where lower(name) = lower($1)", P(db)) as string
             ?? throw new SqlError(911, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
         Database = name;
-        Exec($"set search_path = {Translator.Q(name)}, public");
+        Exec($"set search_path = {Translator.Q(name)}, public, pg_catalog");
         return name;
     }
 
@@ -136,7 +137,7 @@ public sealed partial class Session : IDisposable
         int n = e.SqlState switch
         {
             "23505" => 2627, "23503" => 547, "23502" => 515, "42P01" => 208, "42703" => 207, "22012" => 8134,
-            "42601" => 102, "22P02" => 245, "42883" => 4121, "22001" => 8152, "42P07" => 2714, "40P01" => 1205, "57014" => 3617, _ => 50000
+            "42601" => 102, "22P02" => 245, "22003" => 8115, "42883" => 4121, "22001" => 8152, "42P07" => 2714, "40P01" => 1205, "57014" => 3617, _ => 50000
         };
         var msg = n switch
         {
@@ -146,6 +147,7 @@ public sealed partial class Session : IDisposable
             208 => $"Invalid object name '{Quoted(e.MessageText)}'.",
             207 => $"Invalid column name '{Quoted(e.MessageText)}'.",
             8134 => "Divide by zero error encountered.",
+            8115 => "Arithmetic overflow error: " + e.MessageText,
             _ => e.MessageText
         };
         return new SqlError(n, msg);
@@ -291,11 +293,12 @@ public sealed partial class Session : IDisposable
             }
             if (lname is "sp_unprepare" or "sp_reset_connection") return;
             var args = new List<(string name, object val, bool output, Var outVar)>();
-            foreach (var p in ps.Where(p => !p.Default))
+            foreach (var p in ps)
             {
                 Var ov = null;
                 if (p.Output) { ov = NewVar(p.Name, p.Type); ov.Value = p.Value; outs.Add((outs.Count, p, ov)); }
-                args.Add((p.Name, p.Value, p.Output, ov));
+                // a parameter sent as "default" takes the procedure's default value
+                args.Add((p.Name, p.Default ? NotSupplied : p.Value, p.Output, ov));
             }
             status = CallProc(ParseName(name), args, 1);
         });

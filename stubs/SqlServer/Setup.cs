@@ -79,6 +79,13 @@ do $$ declare t text; op text; s text; begin
   end loop;
 end $$;
 
+-- SUM of int is int in SQL Server (the session's search_path puts public before pg_catalog)
+do $$ begin
+  if not exists (select 1 from pg_proc p join pg_namespace n on n.oid = p.pronamespace where n.nspname = 'public' and p.proname = 'sum') then
+    create aggregate public.sum(int4) (sfunc = int4pl, stype = int4);
+  end if;
+end $$;
+
 -- CAST/CONVERT to an integer type cuts the fraction off, as SQL Server does (PostgreSQL rounds)
 do $$ declare t text; a text; begin
   foreach t in array array['int2', 'int4', 'int8'] loop

@@ -658,7 +658,12 @@ public sealed partial class Session
             else if (pos < declared.Count) v = declared[pos].v;
             else throw new SqlError(8144, $"Procedure or function {name.BaseIdentifier.Value} has too many arguments specified.");
             pos++;
-            Assign(v, a.val);
+            if (a.val == NotSupplied)
+            {
+                if (declared.First(d => d.v == v).p.Value == null)
+                    throw new SqlError(201, $"Procedure or function '{name.BaseIdentifier.Value}' expects parameter '{v.Name}', which was not supplied.");
+            }
+            else Assign(v, a.val);
             if (a.output && a.outVar != null) outs.Add((a.outVar, v));
         }
         foreach (var (p, v) in declared)

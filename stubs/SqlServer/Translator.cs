@@ -197,6 +197,11 @@ public sealed class Translator : TSqlFragmentVisitor
                     });
                     break;
                 }
+            case WithCtesAndXmlNamespaces wc when wc.CommonTableExpressions.Any(c => Enumerable.Range(c.QueryExpression.FirstTokenIndex, c.QueryExpression.LastTokenIndex - c.QueryExpression.FirstTokenIndex + 1)
+                    .Any(i => toks[i].TokenType is TSqlTokenType.Identifier or TSqlTokenType.QuotedIdentifier && Unquote(toks[i].Text).Equals(c.ExpressionName.Value, StringComparison.OrdinalIgnoreCase))):
+                // a CTE that reads itself is recursive
+                Add(wc, () => "WITH RECURSIVE " + string.Join(", ", wc.CommonTableExpressions.Select(Emit)));
+                break;
             case BinaryQueryExpression bq:
                 inUnion.Add(bq.FirstQueryExpression);
                 inUnion.Add(bq.SecondQueryExpression);
