@@ -355,7 +355,8 @@ Public Module Common
         Dim n As Match = Regex.Match(Text, "شماره\s*:?\s*(\d+)")
         Dim d As Match = Regex.Match(Text, "(\d{2,4})\s*/\s*(\d{1,2})\s*/\s*(\d{1,2})")
         If Not n.Success OrElse Not d.Success Then Return False
-        Dim pd As New FenletorLib.PersianDate(d.Groups(1).Value & "/" & d.Groups(2).Value & "/" & d.Groups(3).Value)
+        Dim pd As New FenletorLib.PersianDate()
+        pd.Value() = d.Groups(1).Value & "/" & d.Groups(2).Value & "/" & d.Groups(3).Value
         If pd.ErrorValue <> 0 Then Return False
         If Not Long.TryParse(n.Groups(1).Value, ChequeNumber) Then Return False
         ChequeDate = pd
