@@ -30,7 +30,7 @@ GO
 -- RelationTable: 2 truck of an order, 3 received cheque, 4 its cashing, 6 issued cheque,
 -- 12 / 13 invoice / invoice line. FormData: the cash (line 14) and Paya (line 26) records.
 SET IDENTITY_INSERT dbo.AccDocItem ON
-INSERT INTO dbo.AccDocItem (ID, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, RelationTable, RelationTableID, Confirmed, DocItemRelationID, FormData, CostCenter, Project) VALUES
+INSERT INTO dbo.AccDocItem (ID, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, RelationTable, RelationTableID, Confirmed, Flags, FormData, CostCenter, Project) VALUES
  (1, 1, 1, 1, 1, 0, 0, 50000000, N'موجودی اول دوره صندوق', 1, 1, CONVERT(datetime, '2026/03/21', 111), 1, 0, 0, 0, 0, N'', 0, 0),
  (2, 1, 1, 2, 2, 0, 0, 200000000, N'موجودی اول دوره بانک ملت', 2, 1, CONVERT(datetime, '2026/03/21', 111), 1, 0, 0, 0, 0, N'', 0, 0),
  (3, 1, 1, 5, 6, 0, 0, 30000000, N'موجودی اول دوره برنج 1000 کیلوگرم', 3, 1, CONVERT(datetime, '2026/03/21', 111), 1, 0, 0, 0, 0, N'', 0, 0),

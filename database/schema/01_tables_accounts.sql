@@ -81,19 +81,19 @@ GO
 -- Committees (account groups that a total account refers to through CommitteRef).
 CREATE TABLE dbo.AccCommittee (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    Code        nvarchar(20)  NOT NULL DEFAULT (''),
+    Code        nvarchar(20)  NULL DEFAULT (''),
     Title       nvarchar(200) NOT NULL DEFAULT (''),
-    [Type]      smallint      NOT NULL DEFAULT (0),
+    [Type]      smallint      NULL DEFAULT (0),
     Description nvarchar(500) NULL,
-    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     bigint           NOT NULL DEFAULT (0)
+    UpdateDate  datetime      NULL DEFAULT (GETDATE()),
+    Updater     bigint           NULL DEFAULT (0)
 )
 GO
 
 -- Extra information of a person account (Type = account level, AccID = that level's ID).
 CREATE TABLE dbo.AccPersonInfo (
     ID            bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Type]        smallint      NOT NULL DEFAULT (0),
+    [Type]        smallint      NULL DEFAULT (0),
     AccID         bigint           NOT NULL DEFAULT (0),
     Name          nvarchar(100) NULL,
     Family        nvarchar(100) NULL,
@@ -109,9 +109,9 @@ CREATE TABLE dbo.AccPersonInfo (
     City          nvarchar(100) NULL,
     Address       nvarchar(500) NULL,
     Description   nvarchar(1000) NULL,
-    CreditLimit   decimal(18,2) NOT NULL DEFAULT (0),
-    UpdateDate    datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater       bigint           NOT NULL DEFAULT (0)
+    CreditLimit   decimal(18,2) NULL DEFAULT (0),
+    UpdateDate    datetime      NULL DEFAULT (GETDATE()),
+    Updater       bigint           NULL DEFAULT (0)
 )
 GO
 
@@ -141,7 +141,7 @@ CREATE TABLE dbo.AccWarehouseInfo (
     RotubatPayeh       decimal(18,3) NOT NULL DEFAULT (0),
     RotubatFasli       decimal(18,3) NOT NULL DEFAULT (0),
     MohasebehStandard  int NOT NULL DEFAULT (0),
-    IsService          bit           NOT NULL DEFAULT (0),
+    IsService          bit           NULL DEFAULT (0),
     Inactive           bit           NOT NULL DEFAULT (0),
     Name               nvarchar(200) NULL,
     ZowjInUnit         decimal(18,3) NOT NULL DEFAULT (0),
@@ -150,15 +150,15 @@ CREATE TABLE dbo.AccWarehouseInfo (
     Pakaging           decimal(18,3) NULL,
     Code               nvarchar(50)  NULL,
     UnitSecondary      bigint           NULL DEFAULT (0),
-    Unit2Rate          decimal(18,6) NOT NULL DEFAULT (0),
+    Unit2Rate          decimal(18,6) NULL DEFAULT (0),
     Maliat             decimal(18,3) NOT NULL DEFAULT (0),
-    Weight             decimal(18,3) NOT NULL DEFAULT (0),
+    Weight             decimal(18,3) NULL DEFAULT (0),
     Lenght             decimal(18,3) NOT NULL DEFAULT (0),
     Width              decimal(18,3) NOT NULL DEFAULT (0),
     Heigh              decimal(18,3) NOT NULL DEFAULT (0),
-    PriceBuy2          decimal(18,2) NOT NULL DEFAULT (0),
-    PriceSell2         decimal(18,2) NOT NULL DEFAULT (0),
-    Flags              int           NOT NULL DEFAULT (0)
+    PriceBuy2          decimal(18,2) NULL DEFAULT (0),
+    PriceSell2         decimal(18,2) NULL DEFAULT (0),
+    Flags              int           NULL DEFAULT (0)
 )
 GO
 
@@ -190,7 +190,7 @@ CREATE TABLE dbo.SmallLists (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Type]      int            NOT NULL DEFAULT (0),
     Title       nvarchar(200)  NOT NULL DEFAULT (''),
-    Value       int            NOT NULL DEFAULT (0),
+    Value       int            NULL DEFAULT (0),
     OrderBy     int            NOT NULL DEFAULT (0),
     Description nvarchar(max)  NULL
 )
@@ -199,7 +199,7 @@ GO
 -- National cards of persons (buyer's national id lookups).
 CREATE TABLE dbo.MelliCards (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    MelliCode   nvarchar(20)  NOT NULL DEFAULT (''),
+    MelliCode   nvarchar(20)  NULL DEFAULT (''),
     Name        nvarchar(100) NULL,
     Family      nvarchar(100) NULL,
     NameNoSpace nvarchar(200) NULL,
@@ -210,7 +210,7 @@ CREATE TABLE dbo.MelliCards (
     Tel         nvarchar(50)  NULL,
     City        nvarchar(100) NULL,
     Description nvarchar(500) NULL,
-    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     bigint           NOT NULL DEFAULT (0)
+    UpdateDate  datetime      NULL DEFAULT (GETDATE()),
+    Updater     bigint           NULL DEFAULT (0)
 )
 GO

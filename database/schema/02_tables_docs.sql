@@ -40,8 +40,7 @@ CREATE TABLE dbo.AccDocItem (
     RelationTableID  bigint           NOT NULL DEFAULT (0),
     Confirmed        bigint        NOT NULL DEFAULT (0),
     Flags            int           NOT NULL DEFAULT (0),
-    DocItemRelationID int          NOT NULL DEFAULT (0),
-    FormData         nvarchar(1000) NOT NULL DEFAULT (''),
+    FormData         nvarchar(1000) NULL DEFAULT (''),
     CostCenter       int           NOT NULL DEFAULT (0),
     Project          int           NOT NULL DEFAULT (0)
 )
@@ -49,50 +48,50 @@ GO
 
 CREATE TABLE dbo.AccDocAttach (
     ID           bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DocHeaderID  bigint            NOT NULL DEFAULT (0),
+    DocHeaderID  bigint            NULL DEFAULT (0),
     FileName     nvarchar(500)  NULL,
     Description  nvarchar(500)  NULL,
     Data         varbinary(max) NULL,
-    UpdateDate   datetime       NOT NULL DEFAULT (GETDATE()),
-    Updater      bigint            NOT NULL DEFAULT (0)
+    UpdateDate   datetime       NULL DEFAULT (GETDATE()),
+    Updater      bigint            NULL DEFAULT (0)
 )
 GO
 
 -- What a voucher line pays for (a warehouse receipt, an invoice, ...).
 CREATE TABLE dbo.AccPaiedFor (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DocItemID   bigint           NOT NULL DEFAULT (0),
-    ForType     int           NOT NULL DEFAULT (0),
-    ForID       bigint           NOT NULL DEFAULT (0),
-    Value       decimal(18,2) NOT NULL DEFAULT (0),
-    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     bigint           NOT NULL DEFAULT (0)
+    DocItemID   bigint           NULL DEFAULT (0),
+    ForType     int           NULL DEFAULT (0),
+    ForID       bigint           NULL DEFAULT (0),
+    Value       decimal(18,2) NULL DEFAULT (0),
+    UpdateDate  datetime      NULL DEFAULT (GETDATE()),
+    Updater     bigint           NULL DEFAULT (0)
 )
 GO
 
 -- Sales and purchase form 1: goods quantities written beside a voucher line.
 CREATE TABLE dbo.AccSelAndBuyForm1 (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    TotalID     bigint           NOT NULL DEFAULT (0),
-    ControlID   bigint           NOT NULL DEFAULT (0),
-    DetailID1   bigint           NOT NULL DEFAULT (0),
-    DetailID2   bigint           NOT NULL DEFAULT (0),
-    Value       decimal(18,3) NOT NULL DEFAULT (0),
-    Unit        int           NOT NULL DEFAULT (0),
-    Price       decimal(18,2) NOT NULL DEFAULT (0),
+    TotalID     bigint           NULL DEFAULT (0),
+    ControlID   bigint           NULL DEFAULT (0),
+    DetailID1   bigint           NULL DEFAULT (0),
+    DetailID2   bigint           NULL DEFAULT (0),
+    Value       decimal(18,3) NULL DEFAULT (0),
+    Unit        int           NULL DEFAULT (0),
+    Price       decimal(18,2) NULL DEFAULT (0),
     TimeType    smallint      NOT NULL DEFAULT (0),
     [Time]      int           NOT NULL DEFAULT (0),
     TruckNo     nvarchar(50)  NULL,
     Address     nvarchar(500) NULL,
     Description nvarchar(500) NULL,
-    IsAdvanced  bit           NOT NULL DEFAULT (0),
+    IsAdvanced  bit           NULL DEFAULT (0),
     DocItemID   bigint           NOT NULL DEFAULT (0),
-    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     bigint           NOT NULL DEFAULT (0),
+    UpdateDate  datetime      NULL DEFAULT (GETDATE()),
+    Updater     bigint           NULL DEFAULT (0),
     FactorNo    int           NOT NULL DEFAULT (0),
-    WarehouseNo int           NOT NULL DEFAULT (0),
-    Value2      decimal(18,3) NOT NULL DEFAULT (0),
-    Unit2       int           NOT NULL DEFAULT (0)
+    WarehouseNo int           NULL DEFAULT (0),
+    Value2      decimal(18,3) NULL DEFAULT (0),
+    Unit2       int           NULL DEFAULT (0)
 )
 GO
 
@@ -102,13 +101,13 @@ CREATE TABLE dbo.SecUser (
     UserName    nvarchar(50)  NOT NULL DEFAULT (''),
     Name        nvarchar(100) NOT NULL DEFAULT (''),
     Family      nvarchar(100) NULL,
-    Title       nvarchar(100) NOT NULL DEFAULT (''),
+    Title       nvarchar(100) NULL DEFAULT (''),
     Password    nvarchar(200) NULL,
     Access      nvarchar(max) NULL,
-    Status      int           NOT NULL DEFAULT (0),
-    IsAdmin     bit           NOT NULL DEFAULT (0),
-    UpdateDate  datetime      NOT NULL DEFAULT (GETDATE()),
-    Updater     bigint           NOT NULL DEFAULT (0)
+    Status      int           NULL DEFAULT (0),
+    IsAdmin     bit           NULL DEFAULT (0),
+    UpdateDate  datetime      NULL DEFAULT (GETDATE()),
+    Updater     bigint           NULL DEFAULT (0)
 )
 GO
 

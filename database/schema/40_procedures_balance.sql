@@ -124,9 +124,10 @@ END
 GO
 
 -- The trial balance of a level. With @SellFactorSellBuyType (a condition on the orders, alias O)
--- the live orders that no voucher records yet (ControlD = 0, DocItemID = 0) and that meet it are
--- added: the buyer is debited and the seller credited with the ordered quantity at the order's
--- sale and purchase prices.
+-- the live orders (ControlD = 0) that meet it add what no voucher records yet: the ordered
+-- quantity (Request x the company's SellFactor.UnitMultiply) less the weight of the trucks
+-- already in vouchers, debited to the buyer at the sale price and credited to the seller at the
+-- purchase price.
 CREATE PROCEDURE dbo.AccBalanceReport
     @UseInitial bit = 1, @UseFinal bit = 1, @UsePermanent bit = 1, @UseNote bit = 1, @ByDate bit = NULL,
     @StartNum bigint = 0, @EndNum bigint = 0, @StartDate datetime = NULL, @EndDate datetime = NULL,
@@ -135,19 +136,23 @@ CREATE PROCEDURE dbo.AccBalanceReport
 AS
 BEGIN
     SET NOCOUNT ON
-    DECLARE @Where nvarchar(4000), @Extra nvarchar(4000), @OrderDate nvarchar(200)
+    DECLARE @Where nvarchar(4000), @Extra nvarchar(4000), @Orders nvarchar(4000), @Multiply nvarchar(40)
     SET @Where = dbo.AccDocsWhere(@UseInitial, @UseFinal, @UsePermanent, @UseNote, @ByDate, @CostCenterFilter, @ProjectFilter)
     SET @Extra = N''
     IF LTRIM(RTRIM(ISNULL(@SellFactorSellBuyType, N''))) <> N''
     BEGIN
-        SET @OrderDate = N''
-        IF @ByDate = 1 SET @OrderDate = N' AND O.OrderDate >= @StartDate AND O.OrderDate <= @EndDate'
-        SET @Extra = N'SELECT O.BuyerTotalID, O.BuyerControlID, O.BuyerDetailID1, O.BuyerDetailID2, O.Request * O.SellPrice, 0 '
-                   + N'FROM dbo.AccSellFactor AS O WHERE O.ID <> 0 AND O.ControlD = 0 AND O.DocItemID = 0 AND O.BuyerTotalID <> 0' + @OrderDate
-                   + N' AND (' + @SellFactorSellBuyType + N') '
-                   + N'UNION ALL SELECT O.SellerTotalID, O.SellerControlID, O.SellerDetailID1, O.SellerDetailID2, 0, O.Request * O.BuyPrice '
-                   + N'FROM dbo.AccSellFactor AS O WHERE O.ID <> 0 AND O.ControlD = 0 AND O.DocItemID = 0 AND O.SellerTotalID <> 0' + @OrderDate
-                   + N' AND (' + @SellFactorSellBuyType + N')'
+        SET @Multiply = N'1'
+        SELECT @Multiply = LTRIM(RTRIM(Value)) FROM dbo.AccConfig WHERE Section = N'Company' AND Name = N'SellFactor.UnitMultiply'
+        IF ISNUMERIC(@Multiply) = 0 SET @Multiply = N'1'
+        SET @Orders = N'(SELECT O.*, O.Request * ' + @Multiply + N' - ISNULL((SELECT SUM(T.Weigh) FROM dbo.AccSellFactorTrucks AS T '
+                    + N'WHERE T.SellFactorID = O.ID AND ISNULL(T.DocItemID, 0) <> 0), 0) AS OpenWeight FROM dbo.AccSellFactor AS O '
+                    + N'WHERE O.ID <> 0 AND O.ControlD = 0 AND (' + @SellFactorSellBuyType + N')'
+        IF @ByDate = 1 SET @Orders = @Orders + N' AND O.OrderDate >= @StartDate AND O.OrderDate <= @EndDate'
+        SET @Orders = @Orders + N') AS O'
+        SET @Extra = N'SELECT O.BuyerTotalID, O.BuyerControlID, O.BuyerDetailID1, O.BuyerDetailID2, O.OpenWeight * O.SellPrice, 0 FROM ' + @Orders
+                   + N' WHERE O.OpenWeight > 0 AND O.BuyerTotalID <> 0 '
+                   + N'UNION ALL SELECT O.SellerTotalID, O.SellerControlID, O.SellerDetailID1, O.SellerDetailID2, 0, O.OpenWeight * O.BuyPrice FROM ' + @Orders
+                   + N' WHERE O.OpenWeight > 0 AND O.SellerTotalID <> 0'
     END
     EXEC dbo.AccBalanceLevel @Where, @Extra, @ByDate, @StartNum, @EndNum, @StartDate, @EndDate,
                              @TotalID, @ControlID, @DetailID, @ParentCode
