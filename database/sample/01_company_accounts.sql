@@ -53,9 +53,10 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'POS', N'POSDiscription', N'فروش فروشگاهی'),
  (N'POS', N'SellerName', N'شرکت نمونه بازرگانی'),
  (N'POS', N'Note1', N'از خرید شما سپاسگزاریم'),
- (N'POS', N'CodeLen', N'13'),
+ (N'POS', N'UseCode', N'4'),
+ (N'POS', N'CodeLen', N'4'),
  (N'POS', N'CashAccount', N'1,1,1,0'),
- (N'POS', N'SellAccount', N'4,9,6,0'),
+ (N'POS', N'SellAccount', N'4,9,0,0'),
  (N'POS', N'BankPOSAccount', N'1,2,2,0'),
  (N'POS', N'BankAccount', N'1,2,2,0'),
  (N'POS', N'DiscontAccount', N'4,12,0,0'),
@@ -150,10 +151,11 @@ INSERT INTO dbo.AccPersonInfo ([Type], AccID, Name, Family, MelliCode, Financial
 GO
 
 -- Goods information, as the goods' own row (Type -1: by the four IDs) and as the row of their
--- level (Type 2 = first-level detail, AccID = the detail's ID) that the POS looks up.
-INSERT INTO dbo.AccWarehouseInfo ([Type], AccID, Price, Unit, Description, TotalID, ControlID, DetailID1, DetailID2, BarCode, IranCode, PriceSell, WareAddress, OrderPoint) VALUES
- (-1, 0, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, N'6260000000011', N'2710000001', 45000, N'قفسه الف', 500),
- (-1, 0, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', 62000, N'قفسه ب', 100),
- (2, 6, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, N'6260000000011', N'2710000001', 48000, N'قفسه الف', 500),
- (2, 7, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', 65000, N'قفسه ب', 100)
+-- level (Type 2 = first-level detail, AccID = the detail's ID) that the POS looks up by its
+-- standard code (POS.UseCode 4, CodeLen 4: "10015" = 5 kg of 1001).
+INSERT INTO dbo.AccWarehouseInfo ([Type], AccID, Price, Unit, Description, TotalID, ControlID, DetailID1, DetailID2, BarCode, IranCode, StandardCode, PriceSell, WareAddress, OrderPoint) VALUES
+ (-1, 0, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, N'6260000000011', N'2710000001', NULL, 45000, N'قفسه الف', 500),
+ (-1, 0, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, N'6260000000028', N'2710000002', NULL, 62000, N'قفسه ب', 100),
+ (2, 6, 32000, 1, N'برنج هاشمی درجه یک', 1, 5, 6, 0, NULL, NULL, N'1001', 45000, N'قفسه الف', 500),
+ (2, 7, 55000, 1, N'روغن نباتی ۱۶ کیلویی', 1, 5, 7, 0, NULL, NULL, N'1002', 62000, N'قفسه ب', 100)
 GO
