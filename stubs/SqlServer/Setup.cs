@@ -70,6 +70,13 @@ do $$ declare t text; op text; s text; begin
       end if;
     end loop;
   end loop;
+  -- LIKE on a number compares its text
+  foreach t in array array['int4', 'int8', 'numeric'] loop
+    if not exists (select 1 from pg_operator where oprname = '~~' and oprleft = t::regtype and oprright = 'text'::regtype) then
+      execute format('create function public.tds_like_%s(%s, text) returns bool as ''select $1::text like $2'' language sql immutable', t, t);
+      execute format('create operator public.~~ (leftarg = %s, rightarg = text, function = public.tds_like_%s)', t, t);
+    end if;
+  end loop;
   foreach s in array array['text', 'varchar'] loop
     foreach t in array array['int2', 'int4', 'int8', 'numeric', 'float8', 'timestamp', 'date'] loop
       if not exists (select 1 from pg_cast where castsource = s::regtype and casttarget = t::regtype) then
