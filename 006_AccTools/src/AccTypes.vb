@@ -153,8 +153,8 @@ Public Class AccTypes
         Unit = 1
     End Enum
 
-    ''' <summary>An invoice kind that is saved as it stands (tax copies, numbered 1000 and up, are not).</summary>
+    ''' <summary>An invoice of this kind can be saved: one of the kinds above (also plus 1000, its other copy).</summary>
     Public Shared Function SaveableFactorType(ByVal Type As FactorType) As Boolean
-        Return Type >= 0 AndAlso Type < 1000
+        Return Type >= 0 AndAlso [Enum].IsDefined(GetType(FactorType), CInt(Type) Mod 1000)
     End Function
 End Class
