@@ -415,6 +415,13 @@ Public Class ChequeErrors
     Private frmSearch As New ChequeSearch
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         With frmSearch
+            If .ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim Found As Integer = .FindNext(dsMain.AccChequeReport.DefaultView, grdMain.CurrentRowIndex)
+            If Found < 0 Then
+                FenletorLib.AzMsgBox.Show("چکی با این مشخصات یافت نشد.", "جستجو")
+            Else
+                grdMain.CurrentCell = grdMain.Rows(Found).Cells(grdMain.FirstColumn)
+            End If
         End With
     End Sub
 

@@ -467,6 +467,13 @@ Public Class ChequeInErrors
     End Sub
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         With frmSearch
+            If .ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim Found As Integer = .FindNext(dsMain.AccChequeReport.DefaultView, grdMain.CurrentRowIndex)
+            If Found < 0 Then
+                FenletorLib.AzMsgBox.Show("چکی با این مشخصات یافت نشد.", "جستجو")
+            Else
+                grdMain.CurrentCell = grdMain.Rows(Found).Cells(grdMain.FirstColumn)
+            End If
         End With
     End Sub
     Private Sub btnGoods_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

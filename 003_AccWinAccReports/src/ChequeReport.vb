@@ -159,7 +159,7 @@ Public NotInheritable Class ChequeReport
         Dim cmd As SqlCommand = NewCommand(Conn, Panel)
         cmd.Parameters.AddWithValue("@Kind", Kind & ";%")
         Dim Rows As New DataTable
-        cmd.CommandText = "SELECT i.ID, i.HeaderID, h.Number, h.Date, i.TotalID, i.ControlID, i.DetailID1, i.DetailID2, i.Debit, i.Credit, i.Description, i.RelationID, i.FormData, i.CostCenter, i.Project, i.UpdateDate, i.Updater " &
+        cmd.CommandText = "SELECT i.ID, i.HeaderID, h.Number, h.DocDate, i.TotalID, i.ControlID, i.DetailID1, i.DetailID2, i.Debit, i.Credit, i.Description, i.RelationID, i.FormData, i.CostCenter, i.Project, i.UpdateDate, i.Updater " &
             "FROM AccDocItem i WITH(NOLOCK) INNER JOIN AccDocHeader h WITH(NOLOCK) ON h.ID=i.HeaderID " &
             "WHERE i.FormData LIKE @Kind" & CostCenterFilter(cmd, Panel, "i.")
         Rows.Load(cmd.ExecuteReader)
@@ -167,8 +167,9 @@ Public NotInheritable Class ChequeReport
         Dim PersonRow As DataRow = Panel.acReciver.SelectedRow
         For Each Item As DataRow In Rows.Rows
             Dim Data() As String = CStr(Item("FormData")).Split(";"c)
-            Dim ItemDate As New PersianDate(FormDataItem(Data, 1))
-            Dim DateValue As Date = If(ItemDate.ErrorValue = 0, ItemDate.GeorgianValue, CDate(Item("Date")))
+            ' The transfer's own date (yyyy/MM/dd), or the voucher's when it holds none.
+            Dim DateValue As Date
+            If Not Date.TryParseExact(FormDataItem(Data, 1), "yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, DateValue) Then DateValue = CDate(Item("DocDate"))
             If DateValue.Date < Panel.txtDateFrom.GeorgianValue.Date OrElse DateValue.Date > Panel.txtDateTo.GeorgianValue.Date Then Continue For
             Dim Status As Integer = CInt(Val(FormDataItem(Data, 3)))
             If Panel.rbShowCashed.IsChecked AndAlso Status <> AccTypes.ChequeStatus.Cashed Then Continue For
