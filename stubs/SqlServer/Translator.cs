@@ -16,9 +16,10 @@ public sealed class Translator : TSqlFragmentVisitor
     /// <summary>A table is read WITH (READPAST): rows another transaction has locked are skipped.</summary>
     public bool ReadPast;
 
-    /// <param name="variable">What a @variable becomes: a $n parameter or a PL/pgSQL name.</param>
     readonly Func<string, bool> isLocal;
 
+    /// <param name="variable">What a @variable becomes: a $n parameter or a PL/pgSQL name.</param>
+    /// <param name="isLocal">Whether a @@name is a local variable.</param>
     public Translator(Session session, TSqlFragment root, Func<string, string> variable, Func<string, bool> isLocal = null)
     {
         this.isLocal = isLocal;
@@ -58,8 +59,8 @@ public sealed class Translator : TSqlFragmentVisitor
 
     public string Emit(TSqlFragment f) => f == null ? "" : Emit(f.FirstTokenIndex, f.LastTokenIndex);
 
-    /// <summary>The PostgreSQL text for tokens a..b; overrides apply except the one for 'self' (the caller itself).</summary>
-    public string Emit(int a, int b, TSqlFragment self = null)
+    /// <summary>The PostgreSQL text for tokens a..b; an override applies to a node inside the range, except while that node's own override runs.</summary>
+    public string Emit(int a, int b)
     {
         var sb = new StringBuilder();
         for (int i = a; i <= b && i < toks.Count; i++)
@@ -72,7 +73,6 @@ public sealed class Translator : TSqlFragmentVisitor
                         best = o;
                 if (best.gen != null)
                 {
-                    // an override on exactly the range being emitted is the caller itself: take the next smaller one
                     active.Add(best.node);
                     try { sb.Append(' ').Append(best.gen()).Append(' '); }
                     finally { active.Remove(best.node); }
