@@ -139,7 +139,7 @@ Public Class ChequeErrors
         If Not DesignMode Then
             Cursor = Cursors.WaitCursor
 
-            DataObj.Fill(dsoDoc, AccTypes.ChequeStatus.All)
+            DataObj.Fill(dsoDoc, AccTypes.ChequeStatus.All, "", True)
 
             Dim SearchStr As String, ErrText As String
             Dim CommonItems() As AccWinData.dsDoc.AccDocItemRow
@@ -308,9 +308,9 @@ Public Class ChequeErrors
             For Each _AccChequeInfoRow As AccWinData.dsReports.AccChequeReportRow In dsMain.AccChequeReport
                 If _AccChequeInfoRow.Status = 1 Then
                     _AccChequeInfoRow.ForeColor = ListSelectionColor1.ToArgb
-                    lblNoCashed.Value += 1
-                Else
                     lblCashed.Value += 1
+                Else
+                    lblNoCashed.Value += 1
                 End If
                 If _AccChequeInfoRow.Status = 1 Then SumAllCashed += _AccChequeInfoRow.ChequeValue Else SumAllUnCashed += _AccChequeInfoRow.ChequeValue
             Next

@@ -352,7 +352,7 @@ Public Class ChequeOut
         Com.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) WHERE Description Like '%چك%'"
         ds.AccDocItem.Load(Com.ExecuteReader, Data.LoadOption.OverwriteChanges)
       End If
-      If Status = ChequeStatus.Removed Then
+      If Status = ChequeStatus.Removed OrElse Status = ChequeStatus.All Then
         If Filter.Trim = "" Then
           Com.CommandText = "SELECT * FROM AccChequeOut WITH(NOLOCK)"
           ds.AccChequeOut.Load(Com.ExecuteReader, Data.LoadOption.OverwriteChanges)
