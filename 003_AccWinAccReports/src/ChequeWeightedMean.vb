@@ -95,6 +95,7 @@ Public Class ChequeWeightedMean
             ' while rows are only partly updated.
             Application.DoEvents()
             r.DayToBase = DateDiff(DateInterval.Day, r.ChequeDate.Date, txtBaseDate.DateValue.GeorgianValue.Date)
+            If Not r.IsChequeValueNull Then r.WeightedValue = r.DayToBase * r.ChequeValue
 
             If Not SelectedOnly OrElse r.Selected Then
                 If Not r.IsChequeValueNull Then
