@@ -275,14 +275,14 @@ public sealed partial class Session
     static readonly HashSet<string> GlobalNames = new(StringComparer.OrdinalIgnoreCase) { "@@ROWCOUNT", "@@IDENTITY", "@@TRANCOUNT", "@@ERROR", "@@FETCH_STATUS", "@@SPID", "@@VERSION", "@@SERVERNAME" };
     readonly HashSet<string> savepoints = new(StringComparer.OrdinalIgnoreCase);
 
+    /// <summary>Keeps the spelling of new names (the first definition wins: tables come before the views that rename their columns).</summary>
     void Remember(IEnumerable<string> ids)
     {
         foreach (var id in ids)
         {
-            if (string.IsNullOrEmpty(id) || id == id.ToLowerInvariant()) continue;
-            if (names.TryGetValue(id, out var old) && old == id) continue;
+            if (string.IsNullOrEmpty(id) || id == id.ToLowerInvariant() || names.ContainsKey(id)) continue;
             names[id] = id;
-            Exec("insert into public.tds_names values (lower($1), $1) on conflict (lname) do update set name = excluded.name", P(id));
+            Exec("insert into public.tds_names values (lower($1), $1) on conflict (lname) do nothing", P(id));
         }
     }
 
