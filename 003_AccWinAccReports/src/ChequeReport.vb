@@ -128,26 +128,28 @@ Public NotInheritable Class ChequeReport
         AddRows(ds, cmd, Document.HeaderType.eDebitCheque)
     End Sub
 
-    ''' <summary>Issued cheques: paid from the bank (AccChequeOut.Credit*) to the person (Debit*).</summary>
+    ''' <summary>Issued cheques: paid from the bank (AccChequeOut.Credit*) to the person it is debited to (its first AccChequeOutDebit row).</summary>
     Private Shared Sub FillChequeOut(ByVal ds As dsReports, ByVal Panel As ChequePanel, ByVal Conn As SqlConnection)
         Dim cmd As SqlCommand = NewCommand(Conn, Panel)
         cmd.CommandText = "SELECT ii.ID, ii.ChequeNo, ii.ChequeDate, ii.ChequeValue, b.Title AS BankName, b.Serial AS BankBranch, ii.Description, ii.Status, " &
-            "o.DebitTotalID, o.DebitControlID, o.DebitDetailID1, o.DebitDetailID2, o.CreditTotalID, o.CreditControlID, o.CreditDetailID1, o.CreditDetailID2, " &
+            "d.TotalID AS DebitTotalID, d.ControlID AS DebitControlID, d.DetailID1 AS DebitDetailID1, d.DetailID2 AS DebitDetailID2, o.CreditTotalID, o.CreditControlID, o.CreditDetailID1, o.CreditDetailID2, " &
             "o.CreditTotalID AS TotalID, o.CreditControlID AS ControlID, o.CreditDetailID1 AS DetailID1, o.CreditDetailID2 AS DetailID2, " &
-            "o.DebitTotalID AS PersonTotalID, o.DebitControlID AS PersonControlID, o.DebitDetailID1 AS PersonDetailID1, o.DebitDetailID2 AS PersonDetailID2, " &
+            "d.TotalID AS PersonTotalID, d.ControlID AS PersonControlID, d.DetailID1 AS PersonDetailID1, d.DetailID2 AS PersonDetailID2, d.CostCenter, d.Project, " &
             "o.DocItemID, o.DocItemRelationID, ii.CashDocItemID, ii.CashItemRelationID, ii.CashDate, ii.ReturnDocItemID, ii.UpdateDate, ii.Updater, " &
             "h.ID AS DocHeaderID, h.Number AS DocNumber, i.Description AS ItemDescription, " &
             "ch.ID AS CashDocHeaderID, ch.Number AS CashDocNumber, ci.Description AS CashItemDescription, " &
             "rh.ID AS ReturnDocHeaderID, rh.Number AS ReturnNumber " &
             "FROM AccChequeOutItemInfo ii WITH(NOLOCK) INNER JOIN AccChequeOut o WITH(NOLOCK) ON o.ID=ii.ChequeOutID " &
             "LEFT OUTER JOIN AccChequeInfo b WITH(NOLOCK) ON b.ID=ii.ChequeInfoID " &
+            "LEFT OUTER JOIN AccChequeOutDebit d WITH(NOLOCK) ON d.ID=(SELECT MIN(x.ID) FROM AccChequeOutDebit x WITH(NOLOCK) WHERE x.ChequeOutID=o.ID) " &
             "LEFT OUTER JOIN AccDocItem i WITH(NOLOCK) ON i.ID=o.DocItemID AND o.DocItemID<>0 LEFT OUTER JOIN AccDocHeader h WITH(NOLOCK) ON h.ID=i.HeaderID " &
             "LEFT OUTER JOIN AccDocItem ci WITH(NOLOCK) ON ci.ID=ii.CashDocItemID AND ii.CashDocItemID<>0 LEFT OUTER JOIN AccDocHeader ch WITH(NOLOCK) ON ch.ID=ci.HeaderID " &
             "LEFT OUTER JOIN AccDocItem ri WITH(NOLOCK) ON ri.ID=ii.ReturnDocItemID AND ii.ReturnDocItemID<>0 LEFT OUTER JOIN AccDocHeader rh WITH(NOLOCK) ON rh.ID=ri.HeaderID " &
             "WHERE ii.ID>0 AND ii.ChequeDate>=@DateFrom AND ii.ChequeDate<@DateTo" &
             StatusFilter(Panel, "ii.Status") &
             AccountFilter(cmd, "o.Credit", Panel.acAccount.SelectedRow) &
-            AccountFilter(cmd, "o.Debit", Panel.acReciver.SelectedRow)
+            AccountFilter(cmd, "d.", Panel.acReciver.SelectedRow) &
+            CostCenterFilter(cmd, Panel, "d.")
         AddRows(ds, cmd, Document.HeaderType.eCreditCheque)
     End Sub
 
