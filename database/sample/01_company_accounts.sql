@@ -37,7 +37,7 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'Company', N'SellFactor.UnitMultiply', N'1000'),
  (N'Company', N'SellFactor.OrderLoadPrevYear', N'True'),
  (N'Global', N'DefaultUnit', N'1'),
- (N'Global', N'ChangeDigitShapes', N'True'),
+ (N'Global', N'ChangeDigitShapes', N'False'),
  (N'Factor', N'WarehouseNo', N'1'),
  (N'Factor', N'EditByListDays', N'365'),
  (N'Warehouse', N'MaxWarehouseCount', N'2'),
