@@ -30,9 +30,24 @@ start_pg() {
   fi
 }
 
+stop_tds() {
+  [ -f "$run/tds-$port.pid" ] || return 0
+  local pid
+  pid=$(cat "$run/tds-$port.pid")
+  kill "$pid" 2>/dev/null || true
+  for _ in $(seq 1 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+  rm -f "$run/tds-$port.pid"
+}
+
 start_tds() {
-  if answers "$port"; then return; fi
-  if [ ! -f "$dll" ] || [ -n "$(find "$here" -name '*.cs' -newer "$dll" -not -path '*/obj*' 2>/dev/null)" ]; then
+  local stale=
+  if [ ! -f "$dll" ] || [ -n "$(find "$here" \( -name '*.cs' -o -name '*.csproj' \) -newer "$dll" -not -path '*/obj*' 2>/dev/null)" ]; then stale=1; fi
+  if answers "$port"; then
+    # a stand-in this script started from older sources is restarted; any other one is left as it is
+    [ -n "$stale" ] && [ -f "$run/tds-$port.pid" ] || return 0
+    stop_tds
+  fi
+  if [ -n "$stale" ]; then
     local out
     out=$(cd "$repo" && AccBuildTag= dotnet build "$here/SqlServer.csproj" -nologo -v q -clp:ErrorsOnly 2>&1) || { echo "$out" >&2; exit 1; }
   fi
@@ -78,12 +93,7 @@ case "${1:-start}" in
     load_db
     echo "$port";;
   stop)
-    if [ -f "$run/tds-$port.pid" ]; then
-      pid=$(cat "$run/tds-$port.pid")
-      kill "$pid" 2>/dev/null || true
-      for _ in $(seq 1 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
-      rm -f "$run/tds-$port.pid"
-    fi
+    stop_tds
     if [ -f "$pgdata/PG_VERSION" ] && as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
       as_pg "$pgbin/pg_ctl" -D "$pgdata" -w -m fast stop >/dev/null
     fi;;
