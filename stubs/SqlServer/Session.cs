@@ -242,7 +242,7 @@ public sealed partial class Session : IDisposable
         var frag = p.Parse(new StringReader(text), out var errors);
         if (errors.Count > 0)
             throw new SqlError(102, $"Incorrect syntax near line {errors[0].Line}: {errors[0].Message}", 15);
-        if (parsed.Count > 5000) parsed.Clear();
+        if (parsed.Count > 2000) parsed.Clear();
         return frag;
     });
 

@@ -26,7 +26,7 @@ start_pg() {
   [ "$(id -u)" = 0 ] && chown postgres: "$run"
   if ! as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
     as_pg "$pgbin/pg_ctl" -D "$pgdata" -w -l "$run/postgres.log" \
-      -o "-c listen_addresses=127.0.0.1 -p $pgport -k $run -c fsync=off -c synchronous_commit=off -c full_page_writes=off" start >/dev/null
+      -o "-c listen_addresses=127.0.0.1 -p $pgport -k $run -c fsync=off -c synchronous_commit=off -c full_page_writes=off -c max_connections=300" start >/dev/null
   fi
 }
 
