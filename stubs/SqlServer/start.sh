@@ -21,7 +21,9 @@ start_pg() {
   if [ ! -f "$pgdata/PG_VERSION" ]; then
     mkdir -p "$pgdata"
     [ "$(id -u)" = 0 ] && chown postgres: "$pgdata" "$run"
-    as_pg "$pgbin/initdb" -D "$pgdata" -U postgres -A trust -E UTF8 --locale=C.UTF-8 >/dev/null
+    # text sorts in Persian order, as under a Persian SQL Server collation (plain C order where ICU is missing)
+    as_pg "$pgbin/initdb" -D "$pgdata" -U postgres -A trust -E UTF8 --locale=C.UTF-8 --locale-provider=icu --icu-locale=fa-IR >/dev/null 2>&1 ||
+      { rm -rf "${pgdata:?}"/*; as_pg "$pgbin/initdb" -D "$pgdata" -U postgres -A trust -E UTF8 --locale=C.UTF-8 >/dev/null; }
   fi
   [ "$(id -u)" = 0 ] && chown postgres: "$run"
   if ! as_pg "$pgbin/pg_ctl" -D "$pgdata" status >/dev/null 2>&1; then
