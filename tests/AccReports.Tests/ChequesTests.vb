@@ -1,0 +1,160 @@
+Imports System.Reflection
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+
+''' <summary>
+''' The sample company ("AccWin 1405" on the SQL Server stand-in) opened once for the cheque tests,
+''' signed in as its admin user.
+''' </summary>
+Public Class ChequesCompany
+    Public Sub New()
+        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
+        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
+        SharedData.LoadConfiguration()
+        SharedData.SetCurrentUser("admin")
+    End Sub
+
+    ''' <summary>A designer control (a Friend member) of a form of 003.</summary>
+    Public Shared Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Form.GetType().GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(Form), T)
+        Return CType(Form.GetType().GetField(Name, Flags).GetValue(Form), T)
+    End Function
+End Class
+
+''' <summary>
+''' The cheque jobs (issue 15) on the sample: received cheques 123456 (15,000,000, cashed) and
+''' 654321 (20,000,000, in hand), issued cheque 7001 (40,000,000) and the cash and Paya transfers.
+''' </summary>
+Public Class ChequesTests
+    Implements IClassFixture(Of ChequesCompany)
+
+    ''' <summary>The rows the cheque report gives for the kinds of a panel (all dates).</summary>
+    Private Shared Function Report(ByVal ChequeIn As Boolean, ByVal ChequeOut As Boolean, ByVal CashIn As Boolean, ByVal CashOut As Boolean,
+                                   ByVal PayaIn As Boolean, ByVal PayaOut As Boolean, Optional ByVal Status As String = "rbShowAll") As dsReports.AccChequeReportDataTable
+        Using Panel As New ChequePanel
+            Panel.Show(ChequeIn, ChequeOut, CashIn, CashOut, PayaIn, PayaOut)
+            ChequesCompany.Control(Of Telerik.WinControls.UI.RadRadioButton)(Panel, Status).IsChecked = True
+            Dim ds As New dsReports
+            ChequeReport.FillData(ds, Panel)
+            Return ds.AccChequeReport
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ReceivedChequesAreListedWithTheirStatus()
+        Dim Rows = Report(True, False, False, False, False, False)
+        Assert.Equal(2, Rows.Count)
+        Dim Cashed = Rows.Select("ChequeNo=123456")(0)
+        Dim InHand = Rows.Select("ChequeNo=654321")(0)
+        Assert.Equal(1, CInt(Cashed("Status")))
+        Assert.Equal(15000000D, CDec(Cashed("ChequeValue")))
+        Assert.Equal(0, CInt(InHand("Status")))
+        Assert.Equal(20000000D, CDec(InHand("ChequeValue")))
+        Assert.Equal(CInt(Document.HeaderType.eDebitCheque), CInt(InHand("Type")))
+    End Sub
+
+    <Fact>
+    Public Sub StatusChoiceKeepsOnlyThoseCheques()
+        Dim UnCashed = Report(True, False, False, False, False, False, "rbShowUnCashed")
+        Assert.Equal(1, UnCashed.Count)
+        Assert.Equal(654321D, UnCashed(0).ChequeNo)
+        Dim Cashed = Report(True, False, False, False, False, False, "rbShowCashed")
+        Assert.Equal(1, Cashed.Count)
+        Assert.Equal(123456D, Cashed(0).ChequeNo)
+        Assert.Equal(0, Report(True, False, False, False, False, False, "rbShowReturned").Count)
+    End Sub
+
+    <Fact>
+    Public Sub IssuedChequeNamesTheBankAndThePayee()
+        Dim Rows = Report(False, True, False, False, False, False)
+        Assert.Equal(1, Rows.Count)
+        Assert.Equal(7001D, Rows(0).ChequeNo)
+        Assert.Equal(40000000D, Rows(0).ChequeValue)
+        ' Paid from the Mellat account (2-7-4) to Pars Tejarat (2-6-4).
+        Assert.Equal(7L, Rows(0).ControlID)
+        Assert.Equal(6L, Rows(0).PersonControlID)
+        Assert.Equal(4L, Rows(0).PersonDetailID1)
+    End Sub
+
+    <Fact>
+    Public Sub CashAndPayaTransfersComeFromTheirVoucherLines()
+        Dim Cash = Report(False, False, True, True, False, False)
+        Assert.Equal(1, Cash.Count)
+        Assert.Equal(3000000D, Cash(0).ChequeValue)
+        Assert.Equal(CInt(Document.HeaderType.eCreditCash), Cash(0).Type)
+        Dim Paya = Report(False, False, False, False, True, True)
+        Assert.Equal(1, Paya.Count)
+        Assert.Equal(5000000D, Paya(0).ChequeValue)
+        Assert.Equal("PY-778899", Paya(0).AccTo)
+    End Sub
+
+    <Fact>
+    Public Sub WeightedMeanDateOfTwoChequesIsTheValueWeightedMeanOfTheirDates()
+        Dim ds As New dsReports
+        ds.AccChequeReport.Merge(Report(True, False, False, False, False, False))
+        Using Form As New ChequeWeightedMean
+            Form.Show(ds, False)
+            Dim BaseDate As Date = ChequesCompany.Control(Of AccDateFull)(Form, "txtBaseDate").GeorgianValue.Date
+            ' (15 x 2026/07/06 + 20 x 2026/12/22) / 35 = 2026/07/06 + 20 x 169 / 35 days.
+            Dim Expected As Date = New Date(2026, 7, 6).AddDays(20 * 169 / 35)
+            Assert.InRange(Math.Abs((BaseDate - Expected.Date).TotalDays), 0, 1)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FaultyIssuedChequesAreFound()
+        Using Form As New ChequeErrors
+            Form.Show()
+            Dim Found As String = ChequesCompany.Control(Of TextBox)(Form, "TextBox2").Text
+            Assert.Contains("7001", Found)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FaultyReceivedChequesListOnlyChequesWithErrors()
+        Using Form As New ChequeInErrors
+            Form.Show()
+            Dim Rows = ChequesCompany.Control(Of dsReports)(Form, "dsMain").AccChequeReport
+            For Each Row As dsReports.AccChequeReportRow In Rows
+                Assert.Contains("-", Row.Description)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchFindsTheNextChequeInTheNumberRange()
+        Dim Rows = Report(True, False, False, False, False, False)
+        Rows.DefaultView.Sort = "ChequeNo"
+        Using Search As New ChequeSearch
+            ChequesCompany.Control(Of CheckBox)(Search, "cbByNumber").Checked = True
+            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumFrom").Maximum = 999999999
+            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumTo").Maximum = 999999999
+            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumFrom").Value = 600000
+            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumTo").Value = 700000
+            Assert.Equal(1, Search.FindNext(Rows.DefaultView, -1))
+            ' Searching on from the found row finds nothing more.
+            Assert.Equal(-1, Search.FindNext(Rows.DefaultView, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChequeDataClassesReadTheSampleCheques()
+        Using Cheques As New ChequeIn
+            Assert.Equal(New Date(2026, 7, 6), Cheques.GetFirstDate.Date)
+            Assert.Equal(New Date(2026, 12, 22), Cheques.GetLastDate.Date)
+            Dim ds As New dsDoc
+            Cheques.Fill(ds, AccTypes.ChequeStatus.All)
+            Assert.Equal(2, ds.AccChequeIn.Select("ID>0").Length)
+        End Using
+        Using Cheques As New ChequeOut
+            Dim ds As New dsDoc
+            Cheques.Fill(ds, AccTypes.ChequeStatus.All)
+            Assert.Equal(1, ds.AccChequeOutItemInfo.Select("ID>0").Length)
+            Assert.Equal(1, ds.AccChequeOutDebit.Select("ID>0").Length)
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,89 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+
+''' <summary>
+''' The invoice jobs (issue 16) on the sample: purchase 1 (66,000,000), sales 1 (22,500,000) and
+''' sales 2 (9,400,000 + 3,100,000 less a discount of 500,000).
+''' </summary>
+Public Class FactorsTests
+    Implements IClassFixture(Of ChequesCompany)
+
+    ''' <summary>The invoice list of a kind, all dates.</summary>
+    Private Shared Function List(ByVal Type As AccTypes.FactorType) As FactorList
+        Dim Form As New FactorList
+        Form.Show(Type)
+        ChequesCompany.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbShowAll").Checked = True
+        Return Form
+    End Function
+
+    <Fact>
+    Public Sub SalesListTotalsAreTheSumsOfTheirLines()
+        Using Form As FactorList = List(AccTypes.FactorType.Sell)
+            Dim Rows = Form.dsoMain.AccFactor
+            Assert.Equal(2, Rows.Count)
+            Assert.Equal(22500000D, Rows.FindByID(2).TotalPrice)
+            Assert.Equal(12500000D, Rows.FindByID(3).TotalPrice)
+            Assert.Equal(500000D, Rows.FindByID(3).Discont)
+            Assert.Equal(35000000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
+            ' Paid = lines - discount: 22,500,000 + 12,000,000.
+            Assert.Equal(34500000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumPaied").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseListHoldsOnlyPurchases()
+        Using Form As FactorList = List(AccTypes.FactorType.Buy)
+            Assert.Equal(1, Form.dsoMain.AccFactor.Count)
+            Assert.Equal(66000000D, Form.dsoMain.AccFactor(0).TotalPrice)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesReportListsTheSalesLines()
+        Using Panel As New FactorPanel
+            Panel.Show(AccTypes.FactorReportType.Factor)
+            Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+            Panel.FillDataTable(Lines)
+            Assert.Equal(3, Lines.Count)
+            Assert.Equal(35000000D, CDec(Lines.Compute("SUM(TotalPrice)", "")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SummaryByGoodsAddsUpEachGoods()
+        Using Panel As New FactorPanel
+            Panel.Show(AccTypes.FactorReportType.Factor)
+            ChequesCompany.Control(Of RadioButton)(Panel, "rbGroupByOrder").Checked = True
+            Dim ds As New dsFactor
+            Panel.FillSummaryDataTable(ds.ViwAccFactorSummary)
+            Assert.Equal(2, ds.ViwAccFactorSummary.Count)
+            Dim Rice = ds.ViwAccFactorSummary.Select("OrderDetailID1=6")(0)
+            Assert.Equal(700D, CDec(Rice("Request")))
+            Assert.Equal(31900000D, CDec(Rice("BaseTotalPrice")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FactorGivesTheRangeOfItsKind()
+        Dim Data As New Factor
+        Assert.Equal("2", Data.GetLastNumber(AccTypes.FactorType.Sell).Trim)
+        Assert.Equal(New Date(2026, 4, 30), Data.GetFirstDate(AccTypes.FactorType.Sell).Date)
+        Assert.Equal(New Date(2026, 9, 6), Data.GetLastDate(AccTypes.FactorType.Sell).Date)
+    End Sub
+
+    <Fact>
+    Public Sub RenumberingMovesTheNumbersAndBack()
+        Dim Data As New Factor
+        Try
+            Data.RearrangeFactorNumbers(AccTypes.FactorType.Sell, 10, 1, 2)
+            Assert.Equal(10, Data.GetNumberByID(2))
+            Assert.Equal(11, Data.GetNumberByID(3))
+        Finally
+            Data.RearrangeFactorNumbers(AccTypes.FactorType.Sell, 1, 10, 11)
+        End Try
+        Assert.Equal(1, Data.GetNumberByID(2))
+        Assert.Equal(2, Data.GetNumberByID(3))
+    End Sub
+End Class
