@@ -136,15 +136,14 @@ CREATE PROCEDURE dbo.AccBalanceReport
 AS
 BEGIN
     SET NOCOUNT ON
-    DECLARE @Where nvarchar(4000), @Extra nvarchar(4000), @Orders nvarchar(4000), @Multiply nvarchar(40)
+    DECLARE @Where nvarchar(4000), @Extra nvarchar(4000), @Orders nvarchar(4000)
     SET @Where = dbo.AccDocsWhere(@UseInitial, @UseFinal, @UsePermanent, @UseNote, @ByDate, @CostCenterFilter, @ProjectFilter)
     SET @Extra = N''
     IF LTRIM(RTRIM(ISNULL(@SellFactorSellBuyType, N''))) <> N''
     BEGIN
-        SET @Multiply = N'1'
-        SELECT @Multiply = LTRIM(RTRIM(Value)) FROM dbo.AccConfig WHERE Section = N'Company' AND Name = N'SellFactor.UnitMultiply'
-        IF ISNUMERIC(@Multiply) = 0 SET @Multiply = N'1'
-        SET @Orders = N'(SELECT O.*, O.Request * ' + @Multiply + N' - ISNULL((SELECT SUM(T.Weigh) FROM dbo.AccSellFactorTrucks AS T '
+        SET @Orders = N'(SELECT O.*, O.Request * ISNULL((SELECT TOP 1 CASE WHEN ISNUMERIC(C.Value) = 1 THEN CAST(C.Value AS decimal(18,6)) END FROM dbo.AccConfig AS C '
+                    + N'WHERE C.Section = N''Company'' AND C.Name = N''SellFactor.UnitMultiply''), 1)'
+                    + N' - ISNULL((SELECT SUM(T.Weigh) FROM dbo.AccSellFactorTrucks AS T '
                     + N'WHERE T.SellFactorID = O.ID AND ISNULL(T.DocItemID, 0) <> 0), 0) AS OpenWeight FROM dbo.AccSellFactor AS O '
                     + N'WHERE O.ID <> 0 AND O.ControlD = 0 AND (' + @SellFactorSellBuyType + N')'
         IF @ByDate = 1 SET @Orders = @Orders + N' AND O.OrderDate >= @StartDate AND O.OrderDate <= @EndDate'
