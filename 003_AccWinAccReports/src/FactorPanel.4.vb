@@ -59,7 +59,7 @@ Partial Public Class FactorPanel
                 AndAlso txtNumbers.Text.Trim = "" Then
                 ' A commodity report with no item is refused outright. Holding Shift bypasses the
                 ' refusal and falls through to the yes/no prompt below.
-                If Me.Type = AccTools.AccTypes.FactorReportType.Commodity And Not My.Computer.Keyboard.ShiftKeyDown Then
+                If Me.Type = AccTools.AccTypes.FactorReportType.Kala And Not My.Computer.Keyboard.ShiftKeyDown Then
                     FenletorLib.AzMsgBox.Show("در <GRN>گزارش کالا</GRN> باید کالا مشخص شود.", "توجه نمایید", MessageBoxButtons.OK)
                     Exit Sub
                 End If

@@ -117,7 +117,7 @@ Public Class FactorReport
             grdMain.DataMember = ""
             AfterLoad()
 
-            If type = AccTypes.FactorReportType.WareList Then
+            If type = AccTypes.FactorReportType.Kala Then
                 ShowWareInfo()
             End If
             ' Bound only after the rows are filled, so the grid never shows them half computed.

@@ -493,7 +493,7 @@ Public Class WareTotalBenefit
                             Try
                                 Dim table As New AccWinData.dsFactor.ViwAccFactorFactorDetailDataTable
                                 frmFactorPanel.FillDataTable(table)
-                                frmFactorShow.Show(table, AccTypes.FactorReportType.Sell, frmFactorPanel, False)
+                                frmFactorShow.Show(table, AccTypes.FactorReportType.Factor, frmFactorPanel, False)
                             Finally
                                 dsoAccounts.AccList.DefaultView.RowFilter = Filter
                             End Try
