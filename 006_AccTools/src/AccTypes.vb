@@ -25,12 +25,36 @@ Public Class AccTypes
         AmaniOrder = 6
     End Enum
 
-    ''' <summary>Grouping of the invoice report.</summary>
+    ''' <summary>The invoice reports (goods, invoices and purchases, with their returns and pro formas, by goods, person or invoice), and the groupings of their print (Person, PersonOrder, OrderPerson).</summary>
     Public Enum FactorReportType
-        Person = 0
-        PersonOrder = 1
-        OrderPerson = 2
-        WareList = 3
+        Kala = 0
+        KalaInput_Order = 1
+        Kala_Bargasht = 2
+        Kala_Pish = 3
+        KalaInput_Person = 4
+        Kala_Bargasht_Person = 5
+        Kala_Pish_Person = 6
+        KalaInput_Person_Factor = 7
+        Kala_Bargasht_Person_Factor = 8
+        Kala_Pish_Person_Factor = 9
+        Factor = 10
+        FactorReturn = 11
+        PishFactor = 12
+        KharidFactors = 13
+        KharidFactorsListedByPerson = 14
+        KharidFactorsItemsPerPerson = 15
+        Kharid = 16
+        KharidFactorsItemsPerPersonTafsily = 17
+        KharidFactorsItemsPerRiz = 18
+        KharidFactorsItems = 19
+        BargashtKharidFactorsItems = 20
+        KharidFactorsItemsPerPersonBargasht = 21
+        KharidFactorsItemsPerPersonTafsilyBargasht = 22
+        KharidFactorsItemsPerRizBargasht = 23
+        KharidFactorsBargasht = 24
+        Person = 100
+        PersonOrder = 101
+        OrderPerson = 102
     End Enum
 
     ''' <summary>Layout of the sell-factor (order) report.</summary>
