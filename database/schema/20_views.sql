@@ -152,6 +152,24 @@ FROM dbo.AccChequeFree AS f
 WHERE f.ID <> 0
 GO
 
+-- Received cheques with the numbers of the vouchers that recorded and cashed them (the cheque
+-- error forms' table mapping).
+CREATE VIEW dbo.ViewChequeInReport
+AS
+SELECT c.ID, c.DebitTotalID, c.DebitControlID, c.DebitDetailID1, c.DebitDetailID2,
+       c.CreditTotalID, c.CreditControlID, c.CreditDetailID1, c.CreditDetailID2,
+       h.Number AS DocNumber, c.DocItemRelationID, c.BankName, c.BankBranch, c.ChequeNo, c.ChequeDate, c.ChequeValue,
+       c.Description, CAST(CASE WHEN c.Status = 1 THEN 1 ELSE 0 END AS bit) AS Cashed, c.CashDate,
+       ch.Number AS CashDocNumber, c.CashItemRelationID, c.UpdateDate, c.Updater,
+       dbo.FARSI_DATE2(c.ChequeDate) AS ChequeDatePer, CAST(0 AS bit) AS Selected
+FROM dbo.AccChequeIn AS c
+     LEFT OUTER JOIN dbo.AccDocItem AS i ON i.ID = c.DocItemID AND c.DocItemID <> 0
+     LEFT OUTER JOIN dbo.AccDocHeader AS h ON h.ID = i.HeaderID
+     LEFT OUTER JOIN dbo.AccDocItem AS ci ON ci.ID = c.CashDocItemID AND c.CashDocItemID <> 0
+     LEFT OUTER JOIN dbo.AccDocHeader AS ch ON ch.ID = ci.HeaderID
+WHERE c.ID <> 0
+GO
+
 -- Sums of the voucher lines per account (SharedData.daAccValuesInDocs reads the same).
 CREATE VIEW dbo.AccValuesInDocs
 AS
