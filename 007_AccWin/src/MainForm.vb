@@ -22,6 +22,7 @@ Public Class MainForm
 
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lblCompany.Text = My.Settings.DBName
+#If ACCPENDING Then
         AddJobsBalance()
         AddJobsLedger()
         AddJobsDocuments()
@@ -32,5 +33,6 @@ Public Class MainForm
         AddJobsWarehouseReports()
         AddJobsPOS()
         AddJobsTools()
+#End If
     End Sub
 End Class
