@@ -105,11 +105,11 @@ Partial Class FactorPanel
         Me.Panel7.SuspendLayout()
         Me.pnlCostCenter.SuspendLayout()
         Me.pnlProject.SuspendLayout()
+        Me.Panel1.SuspendLayout()
         Me.GroupBox.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.Panel6.SuspendLayout()
         Me.gbGrouping.SuspendLayout()
-        Me.Panel1.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.Panel5.SuspendLayout()
         Me.pnlKeys.SuspendLayout()
@@ -138,9 +138,10 @@ Partial Class FactorPanel
         Me.grdRegion.Controls.Add(Me.cbByUserNumber)
         Me.grdRegion.Controls.Add(Me.Label11)
         Me.grdRegion.Controls.Add(Me.txtNumbers)
-        Me.grdRegion.Location = New System.Drawing.Point(8, 4)
+        Me.grdRegion.Dock = System.Windows.Forms.DockStyle.Top
+        Me.grdRegion.Location = New System.Drawing.Point(0, 0)
         Me.grdRegion.Name = "grdRegion"
-        Me.grdRegion.Size = New System.Drawing.Size(584, 112)
+        Me.grdRegion.Size = New System.Drawing.Size(600, 100)
         Me.grdRegion.TabIndex = 1
         Me.grdRegion.Text = "محدوده"
         Me.grdRegion.TabStop = False
@@ -320,9 +321,10 @@ Partial Class FactorPanel
         Me.Panel.Controls.Add(Me.Label15)
         Me.Panel.Controls.Add(Me.txtDescription)
         Me.Panel.Controls.Add(Me.Panel7)
-        Me.Panel.Location = New System.Drawing.Point(8, 120)
+        Me.Panel.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel.Location = New System.Drawing.Point(0, 100)
         Me.Panel.Name = "Panel"
-        Me.Panel.Size = New System.Drawing.Size(584, 160)
+        Me.Panel.Size = New System.Drawing.Size(600, 150)
         Me.Panel.TabIndex = 21
         '
         'Label13
@@ -424,9 +426,9 @@ Partial Class FactorPanel
         Me.Panel7.Controls.Add(Me.Label5)
         Me.Panel7.Controls.Add(Me.txtWarehouse)
         Me.Panel7.Controls.Add(Me.Label7)
-        Me.Panel7.Location = New System.Drawing.Point(4, 124)
+        Me.Panel7.Location = New System.Drawing.Point(4, 122)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(580, 30)
+        Me.Panel7.Size = New System.Drawing.Size(580, 28)
         Me.Panel7.TabIndex = 33
         '
         'Label5
@@ -459,9 +461,10 @@ Partial Class FactorPanel
         Me.pnlCostCenter.Controls.Add(Me.lblCostCenter)
         Me.pnlCostCenter.Controls.Add(Me.acCostCenter)
         Me.pnlCostCenter.Controls.Add(Me.cbCostCenter)
-        Me.pnlCostCenter.Location = New System.Drawing.Point(8, 284)
+        Me.pnlCostCenter.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlCostCenter.Location = New System.Drawing.Point(0, 250)
         Me.pnlCostCenter.Name = "pnlCostCenter"
-        Me.pnlCostCenter.Size = New System.Drawing.Size(584, 30)
+        Me.pnlCostCenter.Size = New System.Drawing.Size(600, 28)
         Me.pnlCostCenter.TabIndex = 37
         '
         'lblCostCenter
@@ -495,9 +498,10 @@ Partial Class FactorPanel
         Me.pnlProject.Controls.Add(Me.lblProject)
         Me.pnlProject.Controls.Add(Me.acProject)
         Me.pnlProject.Controls.Add(Me.cbProject)
-        Me.pnlProject.Location = New System.Drawing.Point(8, 316)
+        Me.pnlProject.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlProject.Location = New System.Drawing.Point(0, 278)
         Me.pnlProject.Name = "pnlProject"
-        Me.pnlProject.Size = New System.Drawing.Size(584, 30)
+        Me.pnlProject.Size = New System.Drawing.Size(600, 28)
         Me.pnlProject.TabIndex = 41
         '
         'lblProject
@@ -526,6 +530,16 @@ Partial Class FactorPanel
         Me.cbProject.Text = "دارای پروژه"
         Me.cbProject.UseVisualStyleBackColor = True
         '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.GroupBox)
+        Me.Panel1.Controls.Add(Me.GroupBox1)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel1.Location = New System.Drawing.Point(0, 306)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(600, 84)
+        Me.Panel1.TabIndex = 45
+        '
         'GroupBox
         '
         Me.GroupBox.Controls.Add(Me.cbUseFactors)
@@ -533,10 +547,10 @@ Partial Class FactorPanel
         Me.GroupBox.Controls.Add(Me.cbUseReturns)
         Me.GroupBox.Controls.Add(Me.cbUsePishes)
         Me.GroupBox.Controls.Add(Me.cbUseKharid)
-        Me.GroupBox.Location = New System.Drawing.Point(300, 348)
+        Me.GroupBox.Location = New System.Drawing.Point(300, 0)
         Me.GroupBox.Name = "GroupBox"
-        Me.GroupBox.Size = New System.Drawing.Size(292, 82)
-        Me.GroupBox.TabIndex = 45
+        Me.GroupBox.Size = New System.Drawing.Size(292, 84)
+        Me.GroupBox.TabIndex = 46
         Me.GroupBox.Text = "انواع"
         Me.GroupBox.TabStop = False
         '
@@ -546,7 +560,7 @@ Partial Class FactorPanel
         Me.cbUseFactors.Location = New System.Drawing.Point(150, 18)
         Me.cbUseFactors.Name = "cbUseFactors"
         Me.cbUseFactors.Size = New System.Drawing.Size(135, 22)
-        Me.cbUseFactors.TabIndex = 46
+        Me.cbUseFactors.TabIndex = 47
         Me.cbUseFactors.Text = "فاکتور فروش"
         Me.cbUseFactors.UseVisualStyleBackColor = True
         '
@@ -555,7 +569,7 @@ Partial Class FactorPanel
         Me.cbUseGheirRasmi.Location = New System.Drawing.Point(8, 18)
         Me.cbUseGheirRasmi.Name = "cbUseGheirRasmi"
         Me.cbUseGheirRasmi.Size = New System.Drawing.Size(135, 22)
-        Me.cbUseGheirRasmi.TabIndex = 47
+        Me.cbUseGheirRasmi.TabIndex = 48
         Me.cbUseGheirRasmi.Text = "فاکتور غیررسمی"
         Me.cbUseGheirRasmi.UseVisualStyleBackColor = True
         '
@@ -564,7 +578,7 @@ Partial Class FactorPanel
         Me.cbUseReturns.Location = New System.Drawing.Point(150, 40)
         Me.cbUseReturns.Name = "cbUseReturns"
         Me.cbUseReturns.Size = New System.Drawing.Size(135, 22)
-        Me.cbUseReturns.TabIndex = 48
+        Me.cbUseReturns.TabIndex = 49
         Me.cbUseReturns.Text = "برگشت از فروش"
         Me.cbUseReturns.UseVisualStyleBackColor = True
         '
@@ -573,7 +587,7 @@ Partial Class FactorPanel
         Me.cbUsePishes.Location = New System.Drawing.Point(8, 40)
         Me.cbUsePishes.Name = "cbUsePishes"
         Me.cbUsePishes.Size = New System.Drawing.Size(135, 22)
-        Me.cbUsePishes.TabIndex = 49
+        Me.cbUsePishes.TabIndex = 50
         Me.cbUsePishes.Text = "پیش فاکتور"
         Me.cbUsePishes.UseVisualStyleBackColor = True
         '
@@ -582,7 +596,7 @@ Partial Class FactorPanel
         Me.cbUseKharid.Location = New System.Drawing.Point(150, 60)
         Me.cbUseKharid.Name = "cbUseKharid"
         Me.cbUseKharid.Size = New System.Drawing.Size(135, 22)
-        Me.cbUseKharid.TabIndex = 50
+        Me.cbUseKharid.TabIndex = 51
         Me.cbUseKharid.Text = "خرید"
         Me.cbUseKharid.UseVisualStyleBackColor = True
         '
@@ -592,10 +606,10 @@ Partial Class FactorPanel
         Me.GroupBox1.Controls.Add(Me.cbUseAvarez)
         Me.GroupBox1.Controls.Add(Me.cbUseHaml)
         Me.GroupBox1.Controls.Add(Me.cbUseOther)
-        Me.GroupBox1.Location = New System.Drawing.Point(8, 348)
+        Me.GroupBox1.Location = New System.Drawing.Point(8, 0)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(288, 82)
-        Me.GroupBox1.TabIndex = 51
+        Me.GroupBox1.Size = New System.Drawing.Size(288, 84)
+        Me.GroupBox1.TabIndex = 52
         Me.GroupBox1.Text = "اقلام"
         Me.GroupBox1.TabStop = False
         '
@@ -605,7 +619,7 @@ Partial Class FactorPanel
         Me.cbUseDiscont.Location = New System.Drawing.Point(150, 18)
         Me.cbUseDiscont.Name = "cbUseDiscont"
         Me.cbUseDiscont.Size = New System.Drawing.Size(130, 22)
-        Me.cbUseDiscont.TabIndex = 52
+        Me.cbUseDiscont.TabIndex = 53
         Me.cbUseDiscont.Text = "تخفیف"
         Me.cbUseDiscont.UseVisualStyleBackColor = True
         '
@@ -615,7 +629,7 @@ Partial Class FactorPanel
         Me.cbUseAvarez.Location = New System.Drawing.Point(8, 18)
         Me.cbUseAvarez.Name = "cbUseAvarez"
         Me.cbUseAvarez.Size = New System.Drawing.Size(130, 22)
-        Me.cbUseAvarez.TabIndex = 53
+        Me.cbUseAvarez.TabIndex = 54
         Me.cbUseAvarez.Text = "مالیات و عوارض"
         Me.cbUseAvarez.UseVisualStyleBackColor = True
         '
@@ -625,7 +639,7 @@ Partial Class FactorPanel
         Me.cbUseHaml.Location = New System.Drawing.Point(150, 40)
         Me.cbUseHaml.Name = "cbUseHaml"
         Me.cbUseHaml.Size = New System.Drawing.Size(130, 22)
-        Me.cbUseHaml.TabIndex = 54
+        Me.cbUseHaml.TabIndex = 55
         Me.cbUseHaml.Text = "حمل"
         Me.cbUseHaml.UseVisualStyleBackColor = True
         '
@@ -635,7 +649,7 @@ Partial Class FactorPanel
         Me.cbUseOther.Location = New System.Drawing.Point(8, 40)
         Me.cbUseOther.Name = "cbUseOther"
         Me.cbUseOther.Size = New System.Drawing.Size(130, 22)
-        Me.cbUseOther.TabIndex = 55
+        Me.cbUseOther.TabIndex = 56
         Me.cbUseOther.Text = "سایر"
         Me.cbUseOther.UseVisualStyleBackColor = True
         '
@@ -654,138 +668,139 @@ Partial Class FactorPanel
         Me.Panel6.Controls.Add(Me.cbIran)
         Me.Panel6.Controls.Add(Me.cbExport)
         Me.Panel6.Controls.Add(Me.cbForigin)
-        Me.Panel6.Location = New System.Drawing.Point(8, 432)
+        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel6.Location = New System.Drawing.Point(0, 390)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(584, 80)
-        Me.Panel6.TabIndex = 56
+        Me.Panel6.Size = New System.Drawing.Size(600, 74)
+        Me.Panel6.TabIndex = 57
         '
         'cbPaid
         '
         Me.cbPaid.Checked = True
-        Me.cbPaid.Location = New System.Drawing.Point(468, 2)
+        Me.cbPaid.Location = New System.Drawing.Point(482, 2)
         Me.cbPaid.Name = "cbPaid"
-        Me.cbPaid.Size = New System.Drawing.Size(112, 22)
-        Me.cbPaid.TabIndex = 57
+        Me.cbPaid.Size = New System.Drawing.Size(114, 22)
+        Me.cbPaid.TabIndex = 58
         Me.cbPaid.Text = "دریافت شده"
         Me.cbPaid.UseVisualStyleBackColor = True
         '
         'cbNoPaid
         '
         Me.cbNoPaid.Checked = True
-        Me.cbNoPaid.Location = New System.Drawing.Point(352, 2)
+        Me.cbNoPaid.Location = New System.Drawing.Point(364, 2)
         Me.cbNoPaid.Name = "cbNoPaid"
-        Me.cbNoPaid.Size = New System.Drawing.Size(112, 22)
-        Me.cbNoPaid.TabIndex = 58
+        Me.cbNoPaid.Size = New System.Drawing.Size(114, 22)
+        Me.cbNoPaid.TabIndex = 59
         Me.cbNoPaid.Text = "دریافت نشده"
         Me.cbNoPaid.UseVisualStyleBackColor = True
         '
         'cbDocumented
         '
         Me.cbDocumented.Checked = True
-        Me.cbDocumented.Location = New System.Drawing.Point(236, 2)
+        Me.cbDocumented.Location = New System.Drawing.Point(246, 2)
         Me.cbDocumented.Name = "cbDocumented"
-        Me.cbDocumented.Size = New System.Drawing.Size(112, 22)
-        Me.cbDocumented.TabIndex = 59
+        Me.cbDocumented.Size = New System.Drawing.Size(114, 22)
+        Me.cbDocumented.TabIndex = 60
         Me.cbDocumented.Text = "سند دار"
         Me.cbDocumented.UseVisualStyleBackColor = True
         '
         'cbUnDocumented
         '
         Me.cbUnDocumented.Checked = True
-        Me.cbUnDocumented.Location = New System.Drawing.Point(120, 2)
+        Me.cbUnDocumented.Location = New System.Drawing.Point(128, 2)
         Me.cbUnDocumented.Name = "cbUnDocumented"
-        Me.cbUnDocumented.Size = New System.Drawing.Size(112, 22)
-        Me.cbUnDocumented.TabIndex = 60
+        Me.cbUnDocumented.Size = New System.Drawing.Size(114, 22)
+        Me.cbUnDocumented.TabIndex = 61
         Me.cbUnDocumented.Text = "بدون سند"
         Me.cbUnDocumented.UseVisualStyleBackColor = True
         '
         'cbWarehoused
         '
         Me.cbWarehoused.Checked = True
-        Me.cbWarehoused.Location = New System.Drawing.Point(4, 2)
+        Me.cbWarehoused.Location = New System.Drawing.Point(10, 2)
         Me.cbWarehoused.Name = "cbWarehoused"
-        Me.cbWarehoused.Size = New System.Drawing.Size(112, 22)
-        Me.cbWarehoused.TabIndex = 61
+        Me.cbWarehoused.Size = New System.Drawing.Size(114, 22)
+        Me.cbWarehoused.TabIndex = 62
         Me.cbWarehoused.Text = "حواله دار"
         Me.cbWarehoused.UseVisualStyleBackColor = True
         '
         'cbUnWarehoused
         '
         Me.cbUnWarehoused.Checked = True
-        Me.cbUnWarehoused.Location = New System.Drawing.Point(468, 27)
+        Me.cbUnWarehoused.Location = New System.Drawing.Point(482, 26)
         Me.cbUnWarehoused.Name = "cbUnWarehoused"
-        Me.cbUnWarehoused.Size = New System.Drawing.Size(112, 22)
-        Me.cbUnWarehoused.TabIndex = 62
+        Me.cbUnWarehoused.Size = New System.Drawing.Size(114, 22)
+        Me.cbUnWarehoused.TabIndex = 63
         Me.cbUnWarehoused.Text = "بدون حواله"
         Me.cbUnWarehoused.UseVisualStyleBackColor = True
         '
         'cbIsPermanent
         '
         Me.cbIsPermanent.Checked = True
-        Me.cbIsPermanent.Location = New System.Drawing.Point(352, 27)
+        Me.cbIsPermanent.Location = New System.Drawing.Point(364, 26)
         Me.cbIsPermanent.Name = "cbIsPermanent"
-        Me.cbIsPermanent.Size = New System.Drawing.Size(112, 22)
-        Me.cbIsPermanent.TabIndex = 63
+        Me.cbIsPermanent.Size = New System.Drawing.Size(114, 22)
+        Me.cbIsPermanent.TabIndex = 64
         Me.cbIsPermanent.Text = "قطعی"
         Me.cbIsPermanent.UseVisualStyleBackColor = True
         '
         'cbNotIsPermanent
         '
         Me.cbNotIsPermanent.Checked = True
-        Me.cbNotIsPermanent.Location = New System.Drawing.Point(236, 27)
+        Me.cbNotIsPermanent.Location = New System.Drawing.Point(246, 26)
         Me.cbNotIsPermanent.Name = "cbNotIsPermanent"
-        Me.cbNotIsPermanent.Size = New System.Drawing.Size(112, 22)
-        Me.cbNotIsPermanent.TabIndex = 64
+        Me.cbNotIsPermanent.Size = New System.Drawing.Size(114, 22)
+        Me.cbNotIsPermanent.TabIndex = 65
         Me.cbNotIsPermanent.Text = "غیرقطعی"
         Me.cbNotIsPermanent.UseVisualStyleBackColor = True
         '
         'cbNaghdi
         '
         Me.cbNaghdi.Checked = True
-        Me.cbNaghdi.Location = New System.Drawing.Point(120, 27)
+        Me.cbNaghdi.Location = New System.Drawing.Point(128, 26)
         Me.cbNaghdi.Name = "cbNaghdi"
-        Me.cbNaghdi.Size = New System.Drawing.Size(112, 22)
-        Me.cbNaghdi.TabIndex = 65
+        Me.cbNaghdi.Size = New System.Drawing.Size(114, 22)
+        Me.cbNaghdi.TabIndex = 66
         Me.cbNaghdi.Text = "نقدی"
         Me.cbNaghdi.UseVisualStyleBackColor = True
         '
         'cbNonNaghdi
         '
         Me.cbNonNaghdi.Checked = True
-        Me.cbNonNaghdi.Location = New System.Drawing.Point(4, 27)
+        Me.cbNonNaghdi.Location = New System.Drawing.Point(10, 26)
         Me.cbNonNaghdi.Name = "cbNonNaghdi"
-        Me.cbNonNaghdi.Size = New System.Drawing.Size(112, 22)
-        Me.cbNonNaghdi.TabIndex = 66
+        Me.cbNonNaghdi.Size = New System.Drawing.Size(114, 22)
+        Me.cbNonNaghdi.TabIndex = 67
         Me.cbNonNaghdi.Text = "غیرنقدی"
         Me.cbNonNaghdi.UseVisualStyleBackColor = True
         '
         'cbIran
         '
         Me.cbIran.Checked = True
-        Me.cbIran.Location = New System.Drawing.Point(468, 52)
+        Me.cbIran.Location = New System.Drawing.Point(482, 50)
         Me.cbIran.Name = "cbIran"
-        Me.cbIran.Size = New System.Drawing.Size(112, 22)
-        Me.cbIran.TabIndex = 67
+        Me.cbIran.Size = New System.Drawing.Size(114, 22)
+        Me.cbIran.TabIndex = 68
         Me.cbIran.Text = "فروش دا&خلی"
         Me.cbIran.UseVisualStyleBackColor = True
         '
         'cbExport
         '
         Me.cbExport.Checked = True
-        Me.cbExport.Location = New System.Drawing.Point(352, 52)
+        Me.cbExport.Location = New System.Drawing.Point(364, 50)
         Me.cbExport.Name = "cbExport"
-        Me.cbExport.Size = New System.Drawing.Size(112, 22)
-        Me.cbExport.TabIndex = 68
+        Me.cbExport.Size = New System.Drawing.Size(114, 22)
+        Me.cbExport.TabIndex = 69
         Me.cbExport.Text = "فروش &صادراتی"
         Me.cbExport.UseVisualStyleBackColor = True
         '
         'cbForigin
         '
         Me.cbForigin.Checked = True
-        Me.cbForigin.Location = New System.Drawing.Point(236, 52)
+        Me.cbForigin.Location = New System.Drawing.Point(246, 50)
         Me.cbForigin.Name = "cbForigin"
-        Me.cbForigin.Size = New System.Drawing.Size(112, 22)
-        Me.cbForigin.TabIndex = 69
+        Me.cbForigin.Size = New System.Drawing.Size(114, 22)
+        Me.cbForigin.TabIndex = 70
         Me.cbForigin.Text = "ارزی"
         Me.cbForigin.UseVisualStyleBackColor = True
         '
@@ -794,14 +809,14 @@ Partial Class FactorPanel
         Me.gbGrouping.Controls.Add(Me.rbGroupByOrder)
         Me.gbGrouping.Controls.Add(Me.rbGroupByPerson)
         Me.gbGrouping.Controls.Add(Me.rbGroupByPersonOrder)
-        Me.gbGrouping.Controls.Add(Me.Panel1)
         Me.gbGrouping.Controls.Add(Me.cbSummary)
         Me.gbGrouping.Controls.Add(Me.Panel3)
         Me.gbGrouping.Controls.Add(Me.Panel5)
-        Me.gbGrouping.Location = New System.Drawing.Point(8, 514)
+        Me.gbGrouping.Dock = System.Windows.Forms.DockStyle.Top
+        Me.gbGrouping.Location = New System.Drawing.Point(0, 464)
         Me.gbGrouping.Name = "gbGrouping"
-        Me.gbGrouping.Size = New System.Drawing.Size(584, 84)
-        Me.gbGrouping.TabIndex = 70
+        Me.gbGrouping.Size = New System.Drawing.Size(600, 76)
+        Me.gbGrouping.TabIndex = 71
         Me.gbGrouping.Text = "گروه بندی"
         Me.gbGrouping.TabStop = False
         '
@@ -811,7 +826,7 @@ Partial Class FactorPanel
         Me.rbGroupByOrder.Location = New System.Drawing.Point(440, 18)
         Me.rbGroupByOrder.Name = "rbGroupByOrder"
         Me.rbGroupByOrder.Size = New System.Drawing.Size(140, 22)
-        Me.rbGroupByOrder.TabIndex = 71
+        Me.rbGroupByOrder.TabIndex = 72
         Me.rbGroupByOrder.Text = "بر اساس كالا"
         Me.rbGroupByOrder.UseVisualStyleBackColor = True
         '
@@ -820,7 +835,7 @@ Partial Class FactorPanel
         Me.rbGroupByPerson.Location = New System.Drawing.Point(290, 18)
         Me.rbGroupByPerson.Name = "rbGroupByPerson"
         Me.rbGroupByPerson.Size = New System.Drawing.Size(140, 22)
-        Me.rbGroupByPerson.TabIndex = 72
+        Me.rbGroupByPerson.TabIndex = 73
         Me.rbGroupByPerson.Text = "بر اساس شخص"
         Me.rbGroupByPerson.UseVisualStyleBackColor = True
         '
@@ -829,17 +844,9 @@ Partial Class FactorPanel
         Me.rbGroupByPersonOrder.Location = New System.Drawing.Point(140, 18)
         Me.rbGroupByPersonOrder.Name = "rbGroupByPersonOrder"
         Me.rbGroupByPersonOrder.Size = New System.Drawing.Size(140, 22)
-        Me.rbGroupByPersonOrder.TabIndex = 73
+        Me.rbGroupByPersonOrder.TabIndex = 74
         Me.rbGroupByPersonOrder.Text = "تفصیلی (شخص و کالا)"
         Me.rbGroupByPersonOrder.UseVisualStyleBackColor = True
-        '
-        'Panel1
-        '
-        Me.Panel1.Controls.Add(Me.cbUseUnit2)
-        Me.Panel1.Location = New System.Drawing.Point(4, 16)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(130, 26)
-        Me.Panel1.TabIndex = 74
         '
         'cbUseUnit2
         '
@@ -852,7 +859,7 @@ Partial Class FactorPanel
         '
         'cbSummary
         '
-        Me.cbSummary.Location = New System.Drawing.Point(440, 46)
+        Me.cbSummary.Location = New System.Drawing.Point(440, 44)
         Me.cbSummary.Name = "cbSummary"
         Me.cbSummary.Size = New System.Drawing.Size(140, 22)
         Me.cbSummary.TabIndex = 76
@@ -863,7 +870,7 @@ Partial Class FactorPanel
         '
         Me.Panel3.Controls.Add(Me.Label12)
         Me.Panel3.Controls.Add(Me.cbGroupBy)
-        Me.Panel3.Location = New System.Drawing.Point(140, 44)
+        Me.Panel3.Location = New System.Drawing.Point(140, 42)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(295, 30)
         Me.Panel3.TabIndex = 77
@@ -889,17 +896,18 @@ Partial Class FactorPanel
         '
         'Panel5
         '
+        Me.Panel5.Controls.Add(Me.cbUseUnit2)
         Me.Panel5.Controls.Add(Me.cbShowAccRem)
-        Me.Panel5.Location = New System.Drawing.Point(4, 44)
+        Me.Panel5.Location = New System.Drawing.Point(4, 14)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(130, 30)
+        Me.Panel5.Size = New System.Drawing.Size(130, 56)
         Me.Panel5.TabIndex = 80
         '
         'cbShowAccRem
         '
-        Me.cbShowAccRem.Location = New System.Drawing.Point(4, 4)
+        Me.cbShowAccRem.Location = New System.Drawing.Point(4, 28)
         Me.cbShowAccRem.Name = "cbShowAccRem"
-        Me.cbShowAccRem.Size = New System.Drawing.Size(120, 22)
+        Me.cbShowAccRem.Size = New System.Drawing.Size(124, 22)
         Me.cbShowAccRem.TabIndex = 81
         Me.cbShowAccRem.Text = "نمایش مانده حساب"
         Me.cbShowAccRem.UseVisualStyleBackColor = True
@@ -965,22 +973,22 @@ Partial Class FactorPanel
         '
         Me.AcceptButton = Me.btnShow
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(600, 645)
+        Me.ClientSize = New System.Drawing.Size(600, 584)
         Me.ContextMenu = Me.cmMain
-        Me.Controls.Add(Me.grdRegion)
-        Me.Controls.Add(Me.Panel)
-        Me.Controls.Add(Me.pnlCostCenter)
-        Me.Controls.Add(Me.pnlProject)
-        Me.Controls.Add(Me.GroupBox)
-        Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.Panel6)
-        Me.Controls.Add(Me.gbGrouping)
         Me.Controls.Add(Me.pnlKeys)
+        Me.Controls.Add(Me.gbGrouping)
+        Me.Controls.Add(Me.Panel6)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.pnlProject)
+        Me.Controls.Add(Me.pnlCostCenter)
+        Me.Controls.Add(Me.Panel)
+        Me.Controls.Add(Me.grdRegion)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "FactorPanel"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.RightToLeftLayout = True
         Me.Text = "تهیه گزارش فروش"
         CType(Me.txtDocFrom, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtDocTo, System.ComponentModel.ISupportInitialize).EndInit()
@@ -990,11 +998,11 @@ Partial Class FactorPanel
         Me.Panel7.ResumeLayout(False)
         Me.pnlCostCenter.ResumeLayout(False)
         Me.pnlProject.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
         Me.GroupBox.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.Panel6.ResumeLayout(False)
         Me.gbGrouping.ResumeLayout(False)
-        Me.Panel1.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
         Me.Panel5.ResumeLayout(False)
         Me.pnlKeys.ResumeLayout(False)
