@@ -95,7 +95,7 @@ CREATE TABLE dbo.AccSelAndBuyForm1 (
 )
 GO
 
--- Users. Password holds the stored password text the program writes (SecChangedPass).
+-- Users. Password and HashSalt hold what the change-password dialog gives (the password's hash and its salt).
 CREATE TABLE dbo.SecUser (
     ID          bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     UserName    nvarchar(50)  NOT NULL DEFAULT (''),
@@ -103,6 +103,7 @@ CREATE TABLE dbo.SecUser (
     Family      nvarchar(100) NULL,
     Title       nvarchar(100) NULL DEFAULT (''),
     Password    nvarchar(200) NULL,
+    HashSalt    nvarchar(100) NULL,
     Access      nvarchar(max) NULL,
     Status      int           NULL DEFAULT (0),
     IsAdmin     bit           NULL DEFAULT (0),

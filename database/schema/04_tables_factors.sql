@@ -1,6 +1,7 @@
 -- Purchase and sales invoices (فاکتور) and the tax office log.
--- AccFactor.Type: the program's FactorType (0 sales, 1 purchase, 2 sales return, 3 purchase
--- return, 4 pro-forma, ...); Type + 1000 marks the unofficial series of the same kind.
+-- AccFactor.Type: the program's FactorType (0 sales, 1 purchase, 2 sales return, 3 purchase return,
+-- 4 pro-forma, 5 unofficial, ...); the lists take Type and Type + 1000 together.
+-- TaxUID / UID: the tax office's ids of the invoice; the zero GUID until it is sent.
 -- Discont / Avarez / Haml are the invoice-level discount, duty and freight (an amount, or a
 -- percent when *IsPercent = 1); the lines hold their own Discont / Avarez / Maliat amounts.
 
@@ -75,8 +76,8 @@ CREATE TABLE dbo.AccFactor (
     Morghdari           nvarchar(200) NULL,
     Taxid               nvarchar(50)  NULL,
     Irtaxid             nvarchar(50)  NULL,
-    TaxUID              uniqueidentifier NULL,
-    UID                 uniqueidentifier NULL,
+    TaxUID              uniqueidentifier NOT NULL DEFAULT ('00000000-0000-0000-0000-000000000000'),
+    UID                 uniqueidentifier NOT NULL DEFAULT ('00000000-0000-0000-0000-000000000000'),
     TaxIns              decimal(18,0)           NOT NULL DEFAULT (0),
     IrID                bigint           NOT NULL DEFAULT (0),
     UpdateDate          datetime      NULL DEFAULT (GETDATE()),

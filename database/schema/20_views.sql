@@ -50,18 +50,19 @@ AS
 SELECT * FROM dbo.AccDocumentGoods
 GO
 
--- Voucher lines for printing vouchers.
+-- Voucher lines for printing vouchers: exactly the columns of dsReports.ViwDocument (DocPrintPanel
+-- copies a filled row's ItemArray into a typed row).
 CREATE VIEW dbo.ViwDocument
 AS
 SELECT h.Number, h.UserNumber, h.DocDate, h.DocValue, h.Description AS Expr, h.Flags, h.IsPermanent,
        i.ID, i.HeaderID, i.TotalID, i.ControlID, i.DetailID1, i.DetailID2, i.Credit, i.Debit,
        i.Description, i.ShowOrder, i.RelationID, i.UpdateDate, i.Updater,
-       dbo.FARSI_DATE2(h.DocDate) AS DocDatePer, CAST(0 AS bit) AS Selected, h.Updater AS Expr2,
+       dbo.FARSI_DATE2(h.DocDate) AS DocDatePer, CAST(0 AS bit) AS Selected,
        h.Description AS DocDescription,
        dbo.AccCode(i.TotalID, i.ControlID, i.DetailID1, i.DetailID2) AS AccountCode,
        COALESCE(d2.Title, d1.Title, c.Title, t.Title, N'') AS AccountName,
        CAST(CASE WHEN i.Debit > 0 THEN 1 ELSE 0 END AS bit) AS IsDebit,
-       i.CostCenter, i.Project, i.Confirmed
+       i.Confirmed
 FROM dbo.AccDocItem AS i
      INNER JOIN dbo.AccDocHeader AS h ON h.ID = i.HeaderID
      LEFT OUTER JOIN dbo.AccTotal AS t ON t.ID = i.TotalID
@@ -229,12 +230,15 @@ FROM dbo.AccFactor AS f
 WHERE f.ID <> 0
 GO
 
--- Invoice lines with their invoice (the invoice reports). Discont / Avarez / Haml with
+-- Invoice lines with their invoice (the invoice reports). [Type] is the report's kind code (FactorPanel's
+-- boxes: 0 pro-forma, 1 sales invoice, 2 sales return, 4 unofficial, 8 purchase; 16 + the kind for the
+-- others), FormType the invoice's own kind. Discont / Avarez / Haml with
 -- *IsPercent are the invoice's; DetailDiscontDivided is the invoice's discount amount shared over
 -- its lines by value; DetailDiscont / DetailAvarez / DetailMaliat are the line's own amounts.
 CREATE VIEW dbo.ViwAccFactorFactorDetail
 AS
-SELECT f.[Type], f.[Type] AS FormType, f.Number, f.UserNumber, f.[Date], dbo.FARSI_DATE2(f.[Date]) AS DatePer,
+SELECT CASE f.[Type] WHEN 0 THEN 1 WHEN 1 THEN 8 WHEN 2 THEN 2 WHEN 4 THEN 0 WHEN 5 THEN 4 ELSE 16 + f.[Type] END AS [Type],
+       f.[Type] AS FormType, f.Number, f.UserNumber, f.[Date], dbo.FARSI_DATE2(f.[Date]) AS DatePer,
        fd.FactorID, fd.ID,
        f.PersonTotalID, f.PersonControlID, f.PersonDetailID1, f.PersonDetailID2,
        COALESCE(f.PersonName, dbo.AccTitle(f.PersonTotalID, f.PersonControlID, f.PersonDetailID1, f.PersonDetailID2)) AS PersonName,
