@@ -378,52 +378,6 @@ Public Class AccConfigurationValues
         Public DisplayColors09 As New DisplayColor
     End Class
 
-    Public Class POSValue
-        Public POSName As String = ""
-        Public POSDiscription As String = ""
-        Public POSLogoFile As String = ""
-        Public SellerName As String = ""
-        Public Note1 As String = ""
-        Public Note2 As String = ""
-        Public Note3 As String = ""
-        Public NoteEnd As String = ""
-        Public CodeLen As Integer = 13
-        Public ValueLen As Integer = 0
-        Public FixedLen As Integer = 0
-        Public FixedDecimal As Boolean
-        Public HundredValue As Integer = 0
-        Public HundredDiscont As Boolean
-        ''' <summary>The discount and the levy (percent) of a sale.</summary>
-        Public POSDiscont As Decimal
-        Public AvarezPercent As Decimal
-        ''' <summary>The columns of the receipt.</summary>
-        Public PrintTitle As Boolean = True
-        Public PrintRequest As Boolean = True
-        Public PrintUnit As Boolean = True
-        Public PrintNetPrice As Boolean = True
-        Public PrintTotalPrice As Boolean = True
-        Public UseCode As AccTypes.CodeTypes = AccTypes.CodeTypes.AccCode
-        Public PrintCode As Boolean
-        Public PrintCodeType As AccTypes.CodeTypes = AccTypes.CodeTypes.None
-        Public PrintPayAsRial As Boolean = True
-        Public PrintPayAsType As Boolean
-        Public PrintPayLetterAsRial As Boolean = True
-        Public PrintPayLetterAsType As Boolean
-        Public ShowPayAsRial As Boolean = True
-        Public ShowPayLetterAsRial As Boolean = True
-        Public PrintPayableInRectangle As Boolean
-        Public PrintPayableInAlphabetRectangle As Boolean
-        Public DocGeneration As WarehouseDocGenerationTypes = WarehouseDocGenerationTypes.Brief
-        Public CashAccount As Account
-        Public SellAccount As Account
-        Public OutAccount As Account
-        Public MissedAccount As Account
-        Public BankAccount As Account
-        Public BankPOSAccount As Account
-        Public AddAccount As Account
-        Public DiscontAccount As Account
-        Public AvarezAccount As Account
-    End Class
 
     Public Class WarehouseValue
         Public Decimals As Integer = 0
@@ -509,7 +463,7 @@ Public Class AccConfigurationValues
     Public [Global] As New GlobalValue
     Public Factor As New FactorValue
     Public SellAndBuy As New SellAndBuyValue
-    Public POS As New POSValue
+    Public POS As New ConfigurablePrint
     Public Warehouse As New WarehouseValue
     Public DefDocument As New DefDocumentValue
     Public Visuals As New VisualsValue
@@ -678,4 +632,52 @@ Public Class AccConfigurationValues
         Return ""
     End Function
 #End Region
+End Class
+
+''' <summary>The point of sale's settings, with the layout of its printed receipt.</summary>
+Public Class ConfigurablePrint
+    Public POSName As String = ""
+    Public POSDiscription As String = ""
+    Public POSLogoFile As String = ""
+    Public SellerName As String = ""
+    Public Note1 As String = ""
+    Public Note2 As String = ""
+    Public Note3 As String = ""
+    Public NoteEnd As String = ""
+    Public CodeLen As Integer = 13
+    Public ValueLen As Integer = 0
+    Public FixedLen As Integer = 0
+    Public FixedDecimal As Boolean
+    Public HundredValue As Integer = 0
+    Public HundredDiscont As Boolean
+    ''' <summary>The discount and the levy (percent) of a sale.</summary>
+    Public POSDiscont As Decimal
+    Public AvarezPercent As Decimal
+    ''' <summary>The columns of the receipt.</summary>
+    Public PrintTitle As Boolean = True
+    Public PrintRequest As Boolean = True
+    Public PrintUnit As Boolean = True
+    Public PrintNetPrice As Boolean = True
+    Public PrintTotalPrice As Boolean = True
+    Public UseCode As AccTypes.CodeTypes = AccTypes.CodeTypes.AccCode
+    Public PrintCode As Boolean
+    Public PrintCodeType As AccTypes.CodeTypes = AccTypes.CodeTypes.None
+    Public PrintPayAsRial As Boolean = True
+    Public PrintPayAsType As Boolean
+    Public PrintPayLetterAsRial As Boolean = True
+    Public PrintPayLetterAsType As Boolean
+    Public ShowPayAsRial As Boolean = True
+    Public ShowPayLetterAsRial As Boolean = True
+    Public PrintPayableInRectangle As Boolean
+    Public PrintPayableInAlphabetRectangle As Boolean
+    Public DocGeneration As AccConfigurationValues.WarehouseDocGenerationTypes = AccConfigurationValues.WarehouseDocGenerationTypes.Brief
+    Public CashAccount As AccConfigurationValues.Account
+    Public SellAccount As AccConfigurationValues.Account
+    Public OutAccount As AccConfigurationValues.Account
+    Public MissedAccount As AccConfigurationValues.Account
+    Public BankAccount As AccConfigurationValues.Account
+    Public BankPOSAccount As AccConfigurationValues.Account
+    Public AddAccount As AccConfigurationValues.Account
+    Public DiscontAccount As AccConfigurationValues.Account
+    Public AvarezAccount As AccConfigurationValues.Account
 End Class

@@ -182,3 +182,13 @@ Public Class AccTypes
         Return Type >= 0 AndAlso [Enum].IsDefined(GetType(FactorType), CInt(Type) Mod 1000)
     End Function
 End Class
+
+''' <summary>The levels of the chart of accounts, as the account information tables keep them (Type of AccWarehouseInfo and AccPersonInfo: the level whose table holds AccID).</summary>
+Public Class AccLevels
+    Public Enum Level
+        Total = 0
+        Control = 1
+        Detail1 = 2
+        Detail2 = 3
+    End Enum
+End Class

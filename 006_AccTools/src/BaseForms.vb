@@ -12,10 +12,29 @@ Public Class BaseForm
         BaseFormSetup(Me)
     End Sub
 
+    ''' <summary>Enter moves to the next control (as Tab does), except on buttons and in boxes of several lines.</summary>
+    <System.ComponentModel.DefaultValue(False)>
+    Public Property UseStandardNavigation As Boolean
+
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.F1 AndAlso ShowHelpFile(Me) Then e.Handled = True
+        If Not e.Handled AndAlso UseStandardNavigation AndAlso e.KeyData = Keys.Enter AndAlso EnterMovesOn(ActiveControl) Then
+            SelectNextControl(ActiveControl, True, True, True, True)
+            e.Handled = True
+            e.SuppressKeyPress = True
+        End If
         MyBase.OnKeyDown(e)
     End Sub
+
+    ''' <summary>Enter in this control moves on: not on a button, a list or a box of several lines.</summary>
+    Friend Shared Function EnterMovesOn(ByVal c As Control) As Boolean
+        While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+            c = CType(c, ContainerControl).ActiveControl
+        End While
+        If c Is Nothing OrElse TypeOf c Is ButtonBase OrElse TypeOf c Is DataGridView Then Return False
+        If TypeOf c Is TextBoxBase AndAlso CType(c, TextBoxBase).Multiline Then Return False
+        Return True
+    End Function
 
     ''' <summary>The form settings all the program's forms share.</summary>
     Friend Shared Sub BaseFormSetup(ByVal f As Form)

@@ -239,16 +239,16 @@ Public Module Common
         Return AccCreditType.Debit
     End Function
 
-    ''' <summary>The level (1 total .. 4 second detail) and own ID of an account row.</summary>
+    ''' <summary>The level of an account row as the information tables keep it (AccLevels: total 0, control 1, detail 2, for the details of both levels, AccDetail) and its own ID.</summary>
     Private Sub LevelAndID(ByVal Row As DataRow, ByRef Level As Integer, ByRef ID As Long)
         Dim Names() As String = {"TotalID", "ControlID", "DetailID1", "DetailID2"}
         For i As Integer = 3 To 0 Step -1
             If CLng(Row(Names(i))) <> 0 Then
-                Level = i + 1 : ID = CLng(Row(Names(i)))
+                Level = Math.Min(i, AccLevels.Level.Detail1) : ID = CLng(Row(Names(i)))
                 Return
             End If
         Next
-        Level = 0 : ID = 0
+        Level = -1 : ID = 0
     End Sub
 
     ''' <summary>The person information of an account (AccPersonInfo of its level and ID); Nothing when there is none.</summary>

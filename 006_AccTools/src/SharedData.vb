@@ -294,16 +294,26 @@ Public Module SharedData
         Return Nothing
     End Function
 
-    ''' <summary>The AccList rows under an account: 0 in a level takes every account of that level.</summary>
-    Public Function FindAccListRows(ByVal TotalID As Long, Optional ByVal ControlID As Long = 0, Optional ByVal DetailID1 As Long = 0, Optional ByVal DetailID2 As Long = 0) As dsAccounts.AccListRow()
+    ''' <summary>
+    ''' The AccList rows under an account: 0 in a level takes every account of that level. With
+    ''' OwnLevelOnly only the rows of the lowest level given (none below it) are taken.
+    ''' </summary>
+    Public Function FindAccListRows(ByVal TotalID As Long, Optional ByVal ControlID As Long = 0, Optional ByVal DetailID1 As Long = 0, Optional ByVal DetailID2 As Long = 0, Optional ByVal OwnLevelOnly As Boolean = False) As dsAccounts.AccListRow()
+        Dim IDs() As Long = {TotalID, ControlID, DetailID1, DetailID2}
+        Dim Names() As String = {"TotalID", "ControlID", "DetailID1", "DetailID2"}
+        Dim Lowest As Integer = -1
+        For i As Integer = 0 To 3
+            If IDs(i) <> 0 Then Lowest = i
+        Next
         Dim Found As New List(Of dsAccounts.AccListRow)
         For Each r As dsAccounts.AccListRow In dsoAccounts.AccList.Rows
             If r.RowState = DataRowState.Deleted Then Continue For
-            If TotalID <> 0 AndAlso CLng(r("TotalID")) <> TotalID Then Continue For
-            If ControlID <> 0 AndAlso CLng(r("ControlID")) <> ControlID Then Continue For
-            If DetailID1 <> 0 AndAlso CLng(r("DetailID1")) <> DetailID1 Then Continue For
-            If DetailID2 <> 0 AndAlso CLng(r("DetailID2")) <> DetailID2 Then Continue For
-            Found.Add(r)
+            Dim Match As Boolean = True
+            For i As Integer = 0 To 3
+                Dim v As Long = CLng(r(Names(i)))
+                If (IDs(i) <> 0 AndAlso v <> IDs(i)) OrElse (OwnLevelOnly AndAlso i > Lowest AndAlso v <> 0) Then Match = False : Exit For
+            Next
+            If Match Then Found.Add(r)
         Next
         Return Found.ToArray
     End Function
