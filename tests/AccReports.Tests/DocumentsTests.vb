@@ -1,0 +1,463 @@
+Imports System.Reflection
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The sample company ("AccWin 1405" on the SQL Server stand-in) opened once for the voucher
+''' tests, signed in as its admin user. The sample holds vouchers 1 to 12 of 1405 (9 a note).
+''' </summary>
+Public Class DocumentsCompany
+    Public Sub New()
+        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
+        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
+        SharedData.LoadConfiguration()
+        SharedData.SetCurrentUser("admin")
+    End Sub
+
+    ''' <summary>A designer member (a Friend control or component) of a form of 003.</summary>
+    Public Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Form.GetType().GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(Form), T)
+        Return CType(Form.GetType().GetField(Name, Flags).GetValue(Form), T)
+    End Function
+
+    ''' <summary>Runs a job that opens modal windows, closing each message box it shows; gives their texts.</summary>
+    Public Shared Function CloseMessages(ByVal Job As Action) As List(Of String)
+        Dim Texts As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 200}
+        AddHandler Closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                    If f.Modal AndAlso f.GetType.FullName.Contains("AzMsgBox") Then
+                        Texts.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        Closer.Start()
+        Try
+            Job()
+        Finally
+            Closer.Stop()
+            Closer.Dispose()
+        End Try
+        Return Texts
+    End Function
+End Class
+
+''' <summary>
+''' The voucher jobs that only read (issue 14): range helpers, the voucher-line browser, the line
+''' popup, the cash and Paya lists, the password and calendar dialogs and the timed message.
+''' </summary>
+Public Class DocumentsTests
+    Implements IClassFixture(Of DocumentsCompany)
+
+    <Fact>
+    Public Sub RangeHelpersGiveTheFirstVoucher()
+        Using Doc As New Document
+            Assert.Equal(1L, Doc.GetFirstNumber)
+            Assert.Equal(New Date(2026, 3, 21), Doc.GetFirstDate.Date)
+            Assert.True(Doc.GetLastNumber >= 12)
+            Assert.True(Doc.GetCount("") >= 12)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FillByIDLoadsTheVoucherWithItsCheque()
+        Dim ds As New dsDoc
+        Using Doc As New Document
+            Doc.FillByID(4, ds, False, True, False, True)
+        End Using
+        Dim Header = ds.AccDocHeader.FindByID(4)
+        Assert.NotNull(Header)
+        Assert.Equal(2, Header.GetAccDocItemRows.Length)
+        Assert.Equal(123456D, ds.AccChequeIn.Select("ID>0").Cast(Of dsDoc.AccChequeInRow).First.ChequeNo)
+    End Sub
+
+    <Fact>
+    Public Sub RelatedObjectOfAChequeLineIsTheReceivedCheque()
+        Dim ObjectID As Long
+        Using Doc As New Document
+            Assert.Equal(Document.RelatedObjectType.ChequeIn, Doc.FindRelatedObject(9, ObjectID))
+        End Using
+        Assert.Equal(1L, ObjectID)
+    End Sub
+
+    <Fact>
+    Public Sub DocsShowListsTheLinesOfTheChosenVouchers()
+        Using Form As New DocsShow
+            Form.Show(4)
+            Application.DoEvents()
+            Dim Lines = DocumentsCompany.Member(Of dsReports2)(Form, "dsMain").AccDocs
+            Assert.Equal(2, Lines.Count)
+            Assert.Equal(15000000D, CDec(Lines.Compute("SUM(Debit)", "")))
+            Assert.Equal(15000000D, CDec(Lines.Compute("SUM(Credit)", "")))
+            Assert.True(Lines.All(Function(r) r.Number = 4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocsShowAllVouchersBalance()
+        Using Form As New DocsShow
+            Form.Show(0)
+            Application.DoEvents()
+            DocumentsCompany.Member(Of Telerik.WinControls.UI.RadButton)(Form, "btnReload").PerformClick()
+            Dim Lines = DocumentsCompany.Member(Of dsReports2)(Form, "dsMain").AccDocs
+            Assert.True(Lines.Count >= 26)
+            Assert.Equal(CDec(Lines.Compute("SUM(Debit)", "")), CDec(Lines.Compute("SUM(Credit)", "")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShowDocItemShowsTheLine()
+        Using Form As New ShowDocItem
+            DocumentsCompany.CloseMessages(Sub()
+                                              Dim t As New Timer With {.Interval = 300}
+                                              AddHandler t.Tick, Sub() Form.Close()
+                                              t.Start()
+                                              Form.ShowDialog(9L)
+                                              t.Dispose()
+                                          End Sub)
+            Dim Item = DocumentsCompany.Member(Of ucDocItems)(Form, "DocItem")
+            Assert.Equal(15000000D, Item.ValueDebit)
+            Assert.Equal(0D, Item.ValueCredit)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CashListHoldsTheCashPayment()
+        Dim ds As New dsDoc
+        Using Cash As New CashInOut
+            Cash.Fill(ds)
+            Assert.Equal(New Date(2026, 5, 31), Cash.GetFirstDate.Date)
+            Assert.Equal(2L, Cash.GetNewNumber(2))
+        End Using
+        Assert.Equal(1, ds.viwCashInOutList.Count)
+        Assert.Equal(3000000D, CDec(ds.viwCashInOutList(0)("Value")))
+    End Sub
+
+    <Fact>
+    Public Sub PayaListHoldsTheTransfer()
+        Dim ds As New dsDoc
+        Using Paya As New PayaInOut
+            Paya.Fill(ds)
+            Assert.Equal(New Date(2026, 9, 6), Paya.GetLastDate.Date)
+        End Using
+        Assert.Equal(1, ds.viwPayaInOutList.Count)
+        Assert.Equal(5000000D, CDec(ds.viwPayaInOutList(0)("Value")))
+        Assert.Equal("PY-778899", CStr(ds.viwPayaInOutList(0)("Reference")))
+    End Sub
+
+    <Fact>
+    Public Sub LiveHenOrdersAreListed()
+        Dim ds As New dsChicken
+        Using Orders As New Chicken
+            Orders.Fill(ds, "ID>0")
+            Assert.Equal(ds.Chicken.Count, Orders.GetCount("ID>0"))
+        End Using
+        Assert.True(ds.Chicken.Count >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub ChangedPasswordIsHashedWithTheSalt()
+        Using Form As New SecChangedPass
+            Form.Show()
+            DocumentsCompany.Member(Of TextBox)(Form, "txtCurPass").Text = "admin"
+            DocumentsCompany.Member(Of TextBox)(Form, "txtPassword").Text = "new-pass"
+            DocumentsCompany.Member(Of TextBox)(Form, "txtRepeat").Text = "new-pass"
+            DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick()
+            Dim Salt As String = Form.HashSalt
+            Assert.False(String.IsNullOrEmpty(Salt))
+            Assert.Equal(Security.EncryptPassword("new-pass", Salt), Form.HashedPassword)
+            Assert.Equal(Security.EncryptPassword("admin", Salt), Form.OldPassword)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DifferentRepeatKeepsThePasswordDialogOpen()
+        Using Form As New SecChangedPass
+            Form.Show()
+            DocumentsCompany.Member(Of TextBox)(Form, "txtPassword").Text = "one"
+            DocumentsCompany.Member(Of TextBox)(Form, "txtRepeat").Text = "two"
+            Dim Messages = DocumentsCompany.CloseMessages(Sub() DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick())
+            Assert.Equal(DialogResult.None, Form.DialogResult)
+            Assert.Null(Form.HashedPassword)
+            Assert.Single(Messages)
+        End Using
+    End Sub
+
+    ''' <summary>A calendar data set with two notes of the current user on one day.</summary>
+    Private Shared Function CalendarWithNotes(ByVal Day As Date) As dsCalendar
+        Dim ds As New dsCalendar
+        ds.Users.AddUsersRow(PublicValues.CurUser.ID, "مدیر")
+        ds.Notes.AddNotesRow(PublicValues.CurUser.ID, Day, "جلسه", "شرح جلسه", 0, Day, PublicValues.CurUser.ID)
+        ds.Notes.AddNotesRow(PublicValues.CurUser.ID, Day, "تماس", "", 0, Day, PublicValues.CurUser.ID)
+        ds.Notes.AddNotesRow(PublicValues.CurUser.ID, Day.AddDays(1), "فردا", "", 0, Day, PublicValues.CurUser.ID)
+        ds.AcceptChanges()
+        Return ds
+    End Function
+
+    <Fact>
+    Public Sub CalendarViewShowsTheNotesOfTheDayAndMarksThemDone()
+        Dim Day As New Date(2026, 9, 6)
+        Dim ds = CalendarWithNotes(Day)
+        Using Form As New azCalendarView With {.CalendarData = ds, .Date = New PersianDate(Day)}
+            Form.Show()
+            Dim List = DocumentsCompany.Member(Of ListView)(Form, "lvNotes")
+            Assert.Equal(2, List.Items.Count)
+            List.Items(0).Selected = True
+            DocumentsCompany.Member(Of Button)(Form, "btnDone").PerformClick()
+            List.Items(1).Selected = True
+            DocumentsCompany.Member(Of Button)(Form, "btnDelete").PerformClick()
+            DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick()
+            Assert.Equal(DialogResult.OK, Form.DialogResult)
+        End Using
+        Assert.Equal(1, ds.Notes.Select("Status=1").Length)
+        Assert.Equal(1, ds.Notes.Select("", "", DataViewRowState.Deleted).Length)
+    End Sub
+
+    <Fact>
+    Public Sub CalendarViewCancelUndoesTheChanges()
+        Dim Day As New Date(2026, 9, 6)
+        Dim ds = CalendarWithNotes(Day)
+        Using Form As New azCalendarView With {.CalendarData = ds, .Date = New PersianDate(Day)}
+            Form.Show()
+            Dim List = DocumentsCompany.Member(Of ListView)(Form, "lvNotes")
+            List.Items(0).Selected = True
+            DocumentsCompany.Member(Of Button)(Form, "btnDelete").PerformClick()
+            DocumentsCompany.Member(Of Button)(Form, "btnCancel").PerformClick()
+        End Using
+        Assert.Equal(3, ds.Notes.Count)
+        Assert.Null(ds.GetChanges)
+    End Sub
+
+    <Fact>
+    Public Sub CalendarNoteForOwnUserAddsOneRow()
+        Dim Day As New Date(2026, 9, 6)
+        Dim ds = CalendarWithNotes(Day)
+        Using Form As New azCalendarNote With {.CalendarData = ds, .Date = New PersianDate(Day)}
+            Form.Show()
+            DocumentsCompany.Member(Of TextBox)(Form, "txtSubject").Text = "یادداشت آزمون"
+            DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick()
+            Assert.Equal(DialogResult.OK, Form.DialogResult)
+        End Using
+        Dim Added = ds.Notes.Select("Subject='یادداشت آزمون'")
+        Assert.Single(Added)
+        Assert.Equal(PublicValues.CurUser.ID, CInt(Added(0)("UserID")))
+    End Sub
+
+    <Fact>
+    Public Sub TimeMessageShowsTheMarkedTextAndFades()
+        Dim Form As New TimeMessage
+        Form.Show(1, "شماره جدید: <RED>13</RED>")
+        Dim Text = DocumentsCompany.Member(Of RichTextBox)(Form, "lblMsg").Text
+        Assert.Contains("13", Text)
+        Assert.DoesNotContain("<RED>", Text)
+        Dim Watch = Diagnostics.Stopwatch.StartNew
+        While Not Form.IsDisposed AndAlso Watch.ElapsedMilliseconds < 10000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(Form.IsDisposed)
+    End Sub
+End Class
+
+''' <summary>The voucher tests that write: they run alone, on vouchers 9001 and up that they remove again.</summary>
+<CollectionDefinition("Voucher writes", DisableParallelization:=True)>
+Public Class VoucherWritesCollection
+    Implements ICollectionFixture(Of DocumentsCompany)
+End Class
+
+''' <summary>
+''' Voucher maintenance, export and import (issue 14 jobs 4 to 6) on vouchers the tests save
+''' through Document.Save: 9001 and up, cash (1-01-001) against capital (3-01).
+''' </summary>
+<Collection("Voucher writes")>
+Public Class DocumentWritesTests
+    Implements IDisposable
+
+    Public Sub New()
+        Document.DeleteDocs(9001, 9999)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Document.DeleteDocs(9001, 9999)
+    End Sub
+
+    ''' <summary>Saves a voucher of the given lines (each debit cash and credit capital); gives its ID.</summary>
+    Private Shared Function SaveVoucher(ByVal Number As Integer, ByVal Day As Date, ParamArray Amounts() As Decimal) As Long
+        Dim ds As New dsDoc
+        Dim Header = ds.AccDocHeader.AddAccDocHeaderRow(Number, Number, Day, Amounts.Sum, "سند آزمون " & Number, 1, False, Now, 1, "")
+        Dim Order As Integer = 1
+        For Each Amount As Decimal In Amounts
+            ds.AccDocItem.AddAccDocItemRow(Header, 1, 1, 1, 0, 0, Amount, "بدهکار " & Amount, Order, Order, Now, 1, 0, 0, 0, 0, "", 0, 0)
+            ds.AccDocItem.AddAccDocItemRow(Header, 3, 8, 0, 0, Amount, 0, "بستانکار " & Amount, Order + 1, Order, Now, 1, 0, 0, 0, 0, "", 0, 0)
+            Order += 2
+        Next
+        Using Doc As New Document
+            Assert.True(Doc.Save(ds, False, True, False, False))
+            Return Doc.GetIDByNumber(Number)
+        End Using
+    End Function
+
+    Private Shared Function Numbers() As List(Of Long)
+        Using Doc As New Document
+            Return Doc.Select("Number>=9001").Select(Function(r) CLng(r.Number)).OrderBy(Function(n) n).ToList
+        End Using
+    End Function
+
+    Private Shared Function ItemCount(ByVal Number As Integer) As Integer
+        Using Doc As New Document
+            Return Doc.GetItemCount(CLng(Number))
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub SaveWritesTheVoucherAndItsLines()
+        Dim ID = SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Assert.True(ID > 0)
+        Assert.Equal(2, ItemCount(9001))
+        Using Doc As New Document
+            Assert.True(Doc.IsExistNum(9001))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CombiningLeavesOneVoucherWithBothSetsOfLines()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9002, New Date(2026, 10, 2), 2000, 3000)
+        Assert.Equal(2, CInt(Document.CombineDocs(9001, 9002)))
+        Assert.Equal(New List(Of Long) From {9002}, Numbers())
+        Assert.Equal(6, ItemCount(9002))
+    End Sub
+
+    <Fact>
+    Public Sub CombiningByDateMergesTheVouchersOfEachDay()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9002, New Date(2026, 10, 1), 2000)
+        SaveVoucher(9003, New Date(2026, 10, 2), 3000)
+        Assert.Equal(1, Document.CombineDocs(New Date(2026, 10, 1), New Date(2026, 10, 2)))
+        Assert.Equal(New List(Of Long) From {9001, 9003}, Numbers())
+        Assert.Equal(4, ItemCount(9001))
+    End Sub
+
+    <Fact>
+    Public Sub RenumberingGivesConsecutiveNumbers()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9005, New Date(2026, 10, 2), 2000)
+        SaveVoucher(9009, New Date(2026, 10, 3), 3000)
+        Using Doc As New Document
+            Assert.Equal(3, Doc.RearrangeDocNumbers(9001, 9001, 9009, False))
+        End Using
+        Assert.Equal(New List(Of Long) From {9001, 9002, 9003}, Numbers())
+    End Sub
+
+    <Fact>
+    Public Sub MovedLinesLeaveBothVouchersUnbalanced()
+        Dim IDFrom = SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Dim IDTo = SaveVoucher(9002, New Date(2026, 10, 2), 2000)
+        Dim Moved As Long
+        Using Doc As New Document
+            Dim ds As New dsDoc
+            Doc.FillByID(IDFrom, ds, False, True, False, True)
+            Moved = ds.AccDocItem.Select("HeaderID=" & IDFrom & " AND Debit>0").Cast(Of dsDoc.AccDocItemRow).First.ID
+            Assert.Equal(1, CInt(Document.MoveDocItems(CStr(Moved), Doc.GetMaxRelationID(IDTo), IDTo)))
+            Dim Unbalanced = Doc.GetUnBalancedDocs.Select(Function(r) CLng(r.Number)).ToList
+            Assert.Contains(9001L, Unbalanced)
+            Assert.Contains(9002L, Unbalanced)
+        End Using
+        Assert.Equal(1, ItemCount(9001))
+        Assert.Equal(3, ItemCount(9002))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyAndZeroVouchersAreDeleted()
+        Dim Empty = SaveVoucher(9001, New Date(2026, 10, 1))
+        SaveVoucher(9002, New Date(2026, 10, 2), 0)
+        SaveVoucher(9003, New Date(2026, 10, 3), 1000)
+        Assert.True(Empty > 0)
+        Assert.True(Document.DeleteEmptyDocs() >= 1)
+        Using Doc As New Document
+            Doc.DeleteZeroDocs(Doc.GetIDByNumber(9002))
+        End Using
+        Assert.Equal(New List(Of Long) From {9003}, Numbers())
+    End Sub
+
+    <Fact>
+    Public Sub PermanentFlagIsSetAndCleared()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9002, New Date(2026, 10, 2), 2000)
+        Using Doc As New Document
+            Assert.Equal(2, Doc.SetPermanentFlag(9001, 9002))
+            Assert.True(Doc.IsPermanent(Doc.GetIDByNumber(9002)))
+            Assert.Equal(1, Doc.ClearPermanentFlag(9002, 9002))
+            Assert.False(Doc.IsPermanent(Doc.GetIDByNumber(9002)))
+            Assert.True(Doc.IsPermanent(Doc.GetIDByNumber(9001)))
+        End Using
+    End Sub
+
+    ''' <summary>The lines of vouchers 9001 and up as text, to compare before and after.</summary>
+    Private Shared Function Snapshot() As String
+        Dim ds As New dsDoc
+        Using Doc As New Document
+            Doc.FillByFilter("ID>0 AND Number>=9001", ds, Nothing)
+        End Using
+        Return String.Join(vbLf, ds.AccDocItem.Where(Function(i) i.ID > 0).
+            Select(Function(i) ds.AccDocHeader.FindByID(i.HeaderID).Number & "|" & ds.AccDocHeader.FindByID(i.HeaderID).Description & "|" &
+                               i.TotalID & "-" & i.ControlID & "-" & i.DetailID1 & "|" & i.Debit & "|" & i.Credit & "|" & i.Description & "|" & i.ShowOrder).
+            OrderBy(Function(s) s))
+    End Function
+
+    ''' <summary>Exports vouchers 9001 to 9002 through the export form into File.</summary>
+    Private Shared Sub Export(ByVal File As String)
+        Using Form As New DocExport
+            Form.Show()
+            DocumentsCompany.Member(Of RadioButton)(Form, "rbByDocNo").Checked = True
+            Dim NumFrom = DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtDocFrom")
+            Dim NumTo = DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtDocTo")
+            NumTo.Maximum = 9999 : NumFrom.Maximum = 9999
+            NumFrom.Value = 9001 : NumTo.Value = 9002
+            DocumentsCompany.Member(Of TextBox)(Form, "txtFile").Text = File
+            DocumentsCompany.CloseMessages(Sub() DocumentsCompany.Member(Of Button)(Form, "btnExport").PerformClick())
+        End Using
+    End Sub
+
+    ''' <summary>Imports File through the import form with its default rule (a taken number gets a new one).</summary>
+    Private Shared Sub Import(ByVal File As String)
+        Using Form As New DocImport
+            Form.Show()
+            DocumentsCompany.Member(Of TextBox)(Form, "txtFile").Text = File
+            DocumentsCompany.CloseMessages(Sub() DocumentsCompany.Member(Of Button)(Form, "btnImport").PerformClick())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportReadBackByTheImportGivesTheSameVouchers()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9002, New Date(2026, 10, 2), 2000, 3000)
+        Dim Before = Snapshot()
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.ACDF")
+        Export(File)
+        Assert.True(IO.File.Exists(File))
+        Document.DeleteDocs(9001, 9002)
+        Assert.Empty(Numbers())
+        Import(File)
+        Assert.Equal(Before, Snapshot())
+    End Sub
+
+    <Fact>
+    Public Sub ImportOfTakenNumbersGivesNewNumbers()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        SaveVoucher(9002, New Date(2026, 10, 2), 2000)
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests2.ACDF")
+        Export(File)
+        Import(File)
+        Dim Now = Numbers()
+        Assert.Equal(4, Now.Count)
+        Assert.Equal(New List(Of Long) From {9001, 9002, 9003, 9004}, Now)
+    End Sub
+End Class
