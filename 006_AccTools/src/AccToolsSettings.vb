@@ -33,8 +33,17 @@ Public Module AccToolsSettings
     Public Property FontOfNumbersInReports As Font = New Font("Tahoma", 9.0!)
     Public Property FontOfSumsInReports As Font = New Font("Tahoma", 9.0!, FontStyle.Bold)
     Public Property FontOfSignsInReports As Font = New Font("Tahoma", 9.0!)
-    ''' <summary>Paper of the reports: 0 as each report chooses, 1 portrait, 2 landscape.</summary>
-    Public Property ReportPaperOrient As Integer = 0
+    ''' <summary>The paper the report dialogs start with.</summary>
+    Public Enum PrintOrient
+        ''' <summary>As each report chooses.</summary>
+        None = 0
+        Portrait = 1
+        Landscape = 2
+        A3Portrait = 3
+    End Enum
+
+    ''' <summary>Paper of the reports (PrintOrient).</summary>
+    Public Property ReportPaperOrient As PrintOrient = PrintOrient.None
 
     ''' <summary>Reports may combine several years' databases (the database list of the panels).</summary>
     Public Property UseCombinedReports As Boolean = False
