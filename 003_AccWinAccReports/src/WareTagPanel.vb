@@ -66,7 +66,7 @@ Public Class WareTagPanel
         Dim ttUtID As Long
         Dim uid As Long
         Dim ut As String = ""
-        Dim dtu As dsApplication.SmallListsDataTable = Common.GetSmallList(SmallLists.Units)
+        Dim dtu As dsApplication.SmallListsDataTable = Common.GetSmallList(AccTypes.SmallListTypes.Unit)
         ds.WareCount.Clear()
         ttUtID = -1
         ds.EnforceConstraints = False
