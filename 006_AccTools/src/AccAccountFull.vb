@@ -154,8 +154,9 @@ Public Class AccAccountFull
         End Get
     End Property
 
-    ''' <summary>Chooses an AccList row (Nothing clears the picker).</summary>
+    ''' <summary>Chooses an AccList row (Nothing clears the picker); AccSelected is raised when the choice changes.</summary>
     Public Sub SetSelected(ByVal Row As DataRow)
+        Dim Changed As Boolean = Row IsNot _SelectedRow
         _SelectedRow = Row
         Changing = True
         If Row Is Nothing Then
@@ -166,7 +167,7 @@ Public Class AccAccountFull
             txtTitle.Text = CStr(Row("Title")).Trim
         End If
         Changing = False
-        RaiseEvent AccSelected(Me, New AccSelectedEventClass(Row))
+        If Changed Then RaiseEvent AccSelected(Me, New AccSelectedEventClass(Row))
     End Sub
 
     ''' <summary>Chooses the account with these IDs (all 0 clears the picker).</summary>
