@@ -219,7 +219,7 @@ Partial Public Class LedgerElectronic
 
 #Region " ShowDocumentEvent "
 
-   Public Event ShowDocument As ShowDocHandler
+   Public Event ShowDocument As LedgerShow.ShowDocHandler
 
    Private Sub btnShowDoc_Click(sender As System.Object, e As System.EventArgs) Handles btnShowDoc.Click
 
@@ -229,9 +229,9 @@ Partial Public Class LedgerElectronic
             ' Return if item is not defined
             If Row.ID > 0 Then
                ' Flags 9990 opens the sell factor form. Any other value opens the document form.
-               Dim FormTyp As ShowDocEvent.FormType = CType(IIf(Row.Flags = 9990, ShowDocEvent.FormType.SellFactor, ShowDocEvent.FormType.Documnet), ShowDocEvent.FormType)
+               Dim FormTyp As LedgerShow.ShowDocEvent.FormType = CType(IIf(Row.Flags = 9990, LedgerShow.ShowDocEvent.FormType.SellFactor, LedgerShow.ShowDocEvent.FormType.Documnet), LedgerShow.ShowDocEvent.FormType)
                ' Raise Event
-               RaiseEvent ShowDocument(Me, New ShowDocEvent(Row.ID, Row.ItemID, FormTyp))
+               RaiseEvent ShowDocument(Me, New LedgerShow.ShowDocEvent(Row.ID, Row.ItemID, FormTyp))
             End If
          End If
       End If

@@ -13,6 +13,7 @@ Imports AccData.DB
 Imports AccData
 Partial Public Class LedgerElectronic : Inherits BaseFormRad
 
+#If False Then
     <DebuggerStepThrough>
     Public Class ShowDocEvent
         Inherits EventArgs
@@ -108,6 +109,7 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
         End Property
     End Class
     Public Delegate Sub ShowDocHandler(ByVal sender As Object, ByVal e As ShowDocEvent)
+#End If
     Private Sub btnShowSelected_Click(sender As Object, e As EventArgs) Handles btnShowSelected.Click
         ' Toggles between the date filter and the Selected column. Any other filter, such as a
         ' search, also falls back to the date filter.

@@ -10,6 +10,7 @@ Partial Public Class LedgerPanel
     ''' more accounts remain after it. Filter1 gets the records inside the chosen range and Filter
     ''' gets the ones before its start, so the caller can build an opening balance.
     ''' </summary>
+    Private NextRow As Integer
     Public Function ComputeLedgerFilter(ByVal dsoAcc As dsAccounts, ByRef Filter1 As String, ByRef Filter As String) As Boolean
         ComputeLedgerFilter = True
         ' Both filters start with a condition that is always present, so every later clause can

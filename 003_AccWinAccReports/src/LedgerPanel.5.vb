@@ -300,8 +300,10 @@ Partial Public Class LedgerPanel
         Return UseDetail
     End Function
 
+#If False Then
     ''' <summary>
     ''' Chooses which account level the filter matches on.
     ''' </summary>
     Public Property Type As AccTools.AccTypes.BookType
+#End If
 End Class

@@ -1,5 +1,5 @@
 Partial Class LedgerSearch
-    Inherits BaseForm
+    Inherits AccWin.AccTools.BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

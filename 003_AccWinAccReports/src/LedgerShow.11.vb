@@ -331,9 +331,9 @@ Partial Public Class LedgerShow
         ColorSelect.SelectedColor = btn.BackColor
         ' The keyboard is Persian only while the color dialog is open. Afterwards it is always set
         ' to English, not to the layout that was active before.
-        Language.Keyboard = Language.Keyboards.Persian
+        Language.Keyboard = Language.Keyboards.FarsiKB
         ColorSelect.ShowDialog(Me)
-        Language.Keyboard = Language.Keyboards.English
+        Language.Keyboard = Language.Keyboards.EnglishKB
         ' The chosen color is applied to the button, the sum panel, its seven labels and the
         ' grid's selection color.
         btn.BackColor = ColorSelect.SelectedColor

@@ -686,9 +686,9 @@ Partial Public Class LedgerShow
                                                 ' The date is written as yyyy/MM/dd to match CONVERT
                                                 ' style 111, so the format and the style must change
                                                 ' together.
-                                                ChequeFilter = "Status in (" & InDoc.ChequeStatus.NonCashed & "," & InDoc.ChequeStatus.JoziReceive & ") AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+                                                ChequeFilter = "Status in (" & AccTypes.ChequeStatus.UnCashed & "," & AccTypes.ChequeStatus.JoziReceive & ") AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
                                             Else
-                                                ChequeFilter = "Status=" & InDoc.ChequeStatus.NonCashed
+                                                ChequeFilter = "Status=" & AccTypes.ChequeStatus.UnCashed
                                             End If
                                             ChequeFilter &= " AND ID in (Select ChequeInID from AccChequeInCredit where  TotalID=" & Row.TotalID
                                             ' Sub-account IDs are added only when above 0, so a
@@ -701,7 +701,7 @@ Partial Public Class LedgerShow
 
 
                                         Else
-                                            ChequeFilter = "Status in (" & InDoc.ChequeStatus.NonCashed & "," & InDoc.ChequeStatus.JoziReceive & ") AND ID in (Select ChequeInID from AccChequeInCredit where  TotalID=" & Row.TotalID
+                                            ChequeFilter = "Status in (" & AccTypes.ChequeStatus.UnCashed & "," & AccTypes.ChequeStatus.JoziReceive & ") AND ID in (Select ChequeInID from AccChequeInCredit where  TotalID=" & Row.TotalID
                                             If Row.ControlID > 0 Then ChequeFilter &= " AND ControlID=" & Row.ControlID
                                             If Row.DetailID1 > 0 Then ChequeFilter &= " AND DetailID1=" & Row.DetailID1
                                             If Row.DetailID2 > 0 Then ChequeFilter &= " AND DetailID2=" & Row.DetailID2

@@ -28,7 +28,7 @@ Public Class LedgerUsanceBillPrint
     ''' Fills and configures a new report, then either prints it straight away without showing this
     ''' form or shows it as a preview.
     ''' </summary>
-    Public Sub ShowReport(ByVal Title As String, ByVal AccDt As dsTemp.UsanceDataTable, ByRef Options As PrinterOptions, ByRef MainForm As LedgerUsanceBill, ByVal Description As String)
+    Public Sub ShowReport(ByVal Title As String, ByVal AccDt As AccWinData.dsTemp.UsanceDataTable, ByRef Options As PrinterOptions, ByRef MainForm As LedgerUsanceBill, ByVal Description As String)
         ' ------------------------ Create Report
         Dim rpt As New rptLedgerUsanceBill
 
