@@ -112,6 +112,44 @@ Public Class DocumentsTests
         End Using
     End Sub
 
+    ''' <summary>The print rows of a voucher as the print panel's adapter reads them.</summary>
+    Private Shared Function PrintRows(ByVal Number As Integer) As dsReports.ViwDocumentDataTable
+        Dim dt As New dsReports.ViwDocumentDataTable
+        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwDocument WITH(NOLOCK) WHERE ID>0 AND Number=" & Number, SharedData.MainConnection)
+            da.MissingSchemaAction = MissingSchemaAction.Ignore
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    <Fact>
+    Public Sub VoucherPreviewUsesThePaperLayoutAndTheCompany()
+        Dim Rows = PrintRows(4)
+        Assert.Equal(2, Rows.Count)
+        Using Options As New PrinterOptions, Form As New DocPrint
+            Options.rbA4Portrait.IsChecked = True
+            Options.rbPreview.IsChecked = True
+            Form.ShowReport(Rows, Options, Nothing, False)
+            Dim Viewer = DocumentsCompany.Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Form, "CrystalReportViewer")
+            Dim Report = Assert.IsType(Of rptDocument)(Viewer.ReportSource)
+            Dim Names = Report.DataDefinition.ParameterFields.Cast(Of CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition).Select(Function(f) f.Name).ToList
+            Assert.Equal(17, Names.Count)
+            Assert.Contains("CoName", Names)
+            Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.txt")
+            Report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, File)
+            Dim Text = IO.File.ReadAllText(File)
+            Assert.Contains(SharedData.AppConfig.Company.Title, Text)
+            Assert.Contains(Rows(0).Description, Text)
+        End Using
+        Using Options As New PrinterOptions, Form As New DocPrint
+            Options.rbA4Landscape.IsChecked = True
+            Options.rbPreview.IsChecked = True
+            Form.ShowReport(Rows, Options, Nothing, True)
+            Dim Viewer = DocumentsCompany.Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Form, "CrystalReportViewer")
+            Assert.IsType(Of rptDocumentLandscape)(Viewer.ReportSource)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ShowDocItemShowsTheLine()
         Using Form As New ShowDocItem
