@@ -151,6 +151,35 @@ Public Class DocumentsTests
     End Sub
 
     <Fact>
+    Public Sub SearchPanelOffersTheWholeRangeOrOneVoucher()
+        Using Form As New DocSearchPanel, Doc As New Document
+            Form.Show("")
+            Assert.True(Form.Visible)
+            Assert.Equal(CDec(Doc.GetFirstNumber), DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtNumberFrom").Value)
+            Assert.Equal(CDec(Doc.GetLastNumber), DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtNumberTo").Value)
+        End Using
+        Using Form As New DocSearchPanel
+            Form.Show(4L)
+            Assert.Equal(4D, DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtNumberFrom").Value)
+            Assert.Equal(4D, DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtNumberTo").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchPanelStaysClosedWithoutTheRight()
+        Dim Rights As Long = PublicValues.CurUser.Access.Document
+        PublicValues.CurUser.Access.Document = 0
+        Try
+            Using Form As New DocSearchPanel
+                Form.Show("")
+                Assert.False(Form.Visible)
+            End Using
+        Finally
+            PublicValues.CurUser.Access.Document = Rights
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ShowDocItemShowsTheLine()
         Using Form As New ShowDocItem
             DocumentsCompany.CloseMessages(Sub()
@@ -286,6 +315,46 @@ Public Class DocumentsTests
         Dim Added = ds.Notes.Select("Subject='یادداشت آزمون'")
         Assert.Single(Added)
         Assert.Equal(PublicValues.CurUser.ID, CInt(Added(0)("UserID")))
+    End Sub
+
+    <Fact>
+    Public Sub ExcelSheetIsImportedThroughTheColumnMapping()
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.xlsx")
+        Dim App As New Microsoft.Office.Interop.Excel.Application
+        Dim Book = App.Workbooks.Add()
+        Dim Sheet As Microsoft.Office.Interop.Excel._Worksheet = Book.Sheets(1)
+        Sheet.Cells(1, 1).Value = "کد"
+        Sheet.Cells(1, 2).Value = "عنوان"
+        Sheet.Cells(2, 1).Value = "101"
+        Sheet.Cells(2, 2).Value = "صندوق"
+        Sheet.Cells(3, 1).Value = "102"
+        Sheet.Cells(3, 2).Value = "بانک ملت"
+        Sheet.Cells(4, 2).Value = "بدون کد"
+        Book.SaveAs(File)
+        Book.Close()
+
+        Dim Table As New DataTable
+        Table.Columns.Add("Code", GetType(String))
+        Table.Columns.Add("Title", GetType(String))
+        Using Form As New ImportExcel
+            Dim Driver As New Timer With {.Interval = 200}
+            AddHandler Driver.Tick,
+                Sub()
+                    Driver.Stop()
+                    DocumentsCompany.Member(Of TextBox)(Form, "txtFilePath").Text = File
+                    DocumentsCompany.Member(Of Button)(Form, "btnRefresh").PerformClick()
+                    Dim Columns = DocumentsCompany.Member(Of dsImportExcel)(Form, "DsImportExcel").ImportExcel
+                    Columns(0).ToColumn = "Code"
+                    Columns(1).ToColumn = "Title"
+                    DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick()
+                End Sub
+            Driver.Start()
+            Assert.Equal(DialogResult.OK, Form.ShowDialog(Table))
+            Driver.Dispose()
+        End Using
+        Assert.Equal(2, Table.Rows.Count)
+        Assert.Equal("101", Table.Rows(0)("Code"))
+        Assert.Equal("بانک ملت", Table.Rows(1)("Title"))
     End Sub
 
     <Fact>
