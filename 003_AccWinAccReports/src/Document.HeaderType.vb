@@ -7,6 +7,7 @@ Partial Public Class Document
     Public Enum HeaderType
         eDebitCheque
         eDebitChequePass
+        eCreditCheque
         eCreditChequePass
         eDebitCash
         eCreditCash
