@@ -416,7 +416,7 @@ Partial Public Class dsPOS
 
         Public Property Description() As String
             Get
-                Return Me.GetValue(Of String)("Description")
+                Return Me.GetValue(Of String)("Description", "")
             End Get
             Set(ByVal value As String)
                 Me("Description") = value
