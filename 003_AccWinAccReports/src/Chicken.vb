@@ -588,7 +588,7 @@ Public Class Chicken
                     .EnforceConstraints = False
                     cmd.CommandText = "SELECT * FROM Chicken WITH(NOLOCK) WHERE ID=" & ID
                     .Chicken.Load(cmd.ExecuteReader(), LoadOption.OverwriteChanges)
-                    da.Fill(.viwChicken, " Chicken.ID=1")
+                    da.Fill(.viwChicken, " Chicken.ID=" & ID)
                 End With
                 cmd.CommandText = "SELECT * FROM AccDocHeader WITH(NOLOCK) WHERE ID IN (SELECT HeaderID FROM AccDocItem WITH(NOLOCK) WHERE ID IN (SELECT DocItemID FROM Chicken WITH(NOLOCK) WHERE ID=" & ID & "))"
                 ds.AccDocHeader.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)

@@ -388,11 +388,17 @@ Public Class DocumentWritesTests
     Implements IDisposable
 
     Public Sub New()
-        Document.DeleteDocs(9001, 9999)
+        Dispose()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Document.DeleteDocs(9001, 9999)
+        Using com As New SqlClient.SqlCommand("DELETE FROM Chicken WHERE Number>=9001", SharedData.MainConnection)
+            Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
+            If Not WasOpen Then SharedData.MainConnection.Open()
+            com.ExecuteNonQuery()
+            If Not WasOpen Then SharedData.MainConnection.Close()
+        End Using
     End Sub
 
     ''' <summary>Saves a voucher of the given lines (each debit cash and credit capital); gives its ID.</summary>
@@ -505,6 +511,24 @@ Public Class DocumentWritesTests
             Assert.False(Doc.IsPermanent(Doc.GetIDByNumber(9002)))
             Assert.True(Doc.IsPermanent(Doc.GetIDByNumber(9001)))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub LiveHenOrderLoadsItsOwnViewRow()
+        Using com As New SqlClient.SqlCommand("INSERT INTO Chicken (Number, OrderDate, Request, Description, Updater) VALUES (9001, GETDATE(), 500, N'سفارش آزمون', 1)", SharedData.MainConnection)
+            Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
+            If Not WasOpen Then SharedData.MainConnection.Open()
+            com.ExecuteNonQuery()
+            If Not WasOpen Then SharedData.MainConnection.Close()
+        End Using
+        Dim ds As New dsChicken
+        Using Orders As New Chicken
+            Orders.FillByID(Orders.GetIDByNumber(9001), ds, False)
+        End Using
+        Assert.Equal(9001, ds.Chicken(0).Number)
+        Assert.Single(ds.viwChicken)
+        Assert.Equal(9001, CInt(ds.viwChicken(0)("Number")))
+        Assert.Equal(500D, CDec(ds.viwChicken(0)("Request")))
     End Sub
 
     ''' <summary>The lines of vouchers 9001 and up as text, to compare before and after.</summary>
