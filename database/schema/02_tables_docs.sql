@@ -1,6 +1,7 @@
 -- Vouchers (اسناد حسابداری), their lines and attachments, users, notes, live-hen records.
 -- AccDocHeader.Flags: 0 = note (یادداشت), 1 = ordinary, 2 = opening (افتتاحیه), 3 = closing (اختتامیه).
--- AccDocHeader.IsPermanent: 1 = made permanent (قطعی).
+-- AccDocHeader.IsPermanent: 0 = made permanent (قطعی), 1 = not yet (Document.SetPermanentFlag writes 0,
+-- ClearPermanentFlag 1, IsPermanent() reads 0 as permanent).
 -- Dates are datetime (Gregorian); Persian text comes from dbo.FARSI_DATE2.
 
 CREATE TABLE dbo.AccDocHeader (
@@ -11,7 +12,7 @@ CREATE TABLE dbo.AccDocHeader (
     DocValue     decimal(18,2) NOT NULL DEFAULT (0),
     Description  nvarchar(1000) NULL,
     Flags        int           NOT NULL DEFAULT (1),
-    IsPermanent  bit           NOT NULL DEFAULT (0),
+    IsPermanent  bit           NOT NULL DEFAULT (1),
     UpdateDate   datetime      NOT NULL DEFAULT (GETDATE()),
     Updater      bigint           NOT NULL DEFAULT (0),
     DocDatePer   nvarchar(10)  NULL

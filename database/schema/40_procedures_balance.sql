@@ -6,8 +6,8 @@
 -- the WHERE text of dbo.AccDocsWhere; the values go in as sp_executesql parameters.
 -- Each returns Selected, Debit, Credit, RemDebit, RemCredit, AccID, AccCode, Title:
 -- Debit / Credit the sums, RemDebit / RemCredit the remainder on its side.
--- @UsePermanent = 0 takes only the vouchers made permanent (the panels send 0 when "قطعی شده"
--- is checked); 1 takes them all. @ByDate = 1: DocDate in [@StartDate, @EndDate]; 0: voucher
+-- @UsePermanent = 0 takes only the vouchers made permanent (IsPermanent = 0; the panels send 0
+-- when "قطعی شده" is checked); 1 takes them all. @ByDate = 1: DocDate in [@StartDate, @EndDate]; 0: voucher
 -- Number in [@StartNum, @EndNum]; NULL: every voucher.
 
 CREATE FUNCTION dbo.AccDocsFrom ()
@@ -33,7 +33,7 @@ BEGIN
     IF ISNULL(@UseInitial, 1) = 0 SET @w = @w + N' AND Docs.Flags <> 2'
     IF ISNULL(@UseFinal, 1) = 0 SET @w = @w + N' AND Docs.Flags <> 3'
     IF ISNULL(@UseNote, 1) = 0 SET @w = @w + N' AND Docs.Flags <> 0'
-    IF ISNULL(@UsePermanent, 1) = 0 SET @w = @w + N' AND Docs.IsPermanent = 1'
+    IF ISNULL(@UsePermanent, 1) = 0 SET @w = @w + N' AND Docs.IsPermanent = 0'
     IF LTRIM(RTRIM(ISNULL(@CostCenterFilter, N''))) <> N'' SET @w = @w + N' AND (' + @CostCenterFilter + N')'
     IF LTRIM(RTRIM(ISNULL(@ProjectFilter, N''))) <> N'' SET @w = @w + N' AND (' + @ProjectFilter + N')'
     RETURN @w
@@ -52,7 +52,7 @@ BEGIN
     IF @ByDate = 1 SET @w = @w + N' AND (Docs.Flags = 2 AND Docs.DocDate <= @EndDate OR Docs.DocDate < @StartDate)'
     ELSE IF @ByDate = 0 SET @w = @w + N' AND (Docs.Flags = 2 AND Docs.Number <= @EndNum OR Docs.Number < @StartNum)'
     ELSE SET @w = @w + N' AND Docs.Flags = 2'
-    IF ISNULL(@UsePermanent, 1) = 0 SET @w = @w + N' AND Docs.IsPermanent = 1'
+    IF ISNULL(@UsePermanent, 1) = 0 SET @w = @w + N' AND Docs.IsPermanent = 0'
     IF LTRIM(RTRIM(ISNULL(@CostCenterFilter, N''))) <> N'' SET @w = @w + N' AND (' + @CostCenterFilter + N')'
     IF LTRIM(RTRIM(ISNULL(@ProjectFilter, N''))) <> N'' SET @w = @w + N' AND (' + @ProjectFilter + N')'
     RETURN @w

@@ -99,7 +99,7 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.POSMain WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.POSMain ON
-        INSERT INTO dbo.POSMain (ID, Number, [Date], Status) VALUES (0, 0, CONVERT(datetime, '2000/01/01', 111), 1)
+        INSERT INTO dbo.POSMain (ID, Number, [Date], Status, CashIDPay, CashIDPos, CashIDCredit, CashID) VALUES (0, 0, CONVERT(datetime, '2000/01/01', 111), 1, 0, 0, 0, 0)
         SET IDENTITY_INSERT dbo.POSMain OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.POSDetail WHERE ID = 0)
