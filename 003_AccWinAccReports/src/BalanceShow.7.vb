@@ -35,13 +35,13 @@ Partial Public Class BalanceShow
                     ' rest.
                     With _BalanceForm
                         Select Case .type
-                            Case BookType.الف
+                            Case BookType.Total
                                 fAccountInfo.ShowDialog(.acAccount.SelectedRow("TotalID"), 0, 0, 0, 0, 0, 0, 0, "")
-                            Case BookType.ب
+                            Case BookType.Control
                                 fAccountInfo.ShowDialog(.acAccount.SelectedRow("TotalID"), .acAccount.SelectedRow("ControlID"), 0, 0, 0, 0, 0, 0, "")
-                            Case BookType.ج
+                            Case BookType.Detail1
                                 fAccountInfo.ShowDialog(.acAccount.SelectedRow("TotalID"), .acAccount.SelectedRow("ControlID"), .acAccount.SelectedRow("DetailID1"), 0, 0, 0, 0, 0, "")
-                            Case BookType.تفصیلی
+                            Case BookType.Detail2
                                 fAccountInfo.ShowDialog(.acAccount.SelectedRow("TotalID"), .acAccount.SelectedRow("ControlID"), .acAccount.SelectedRow("DetailID1"), .acAccount.SelectedRow("DetailID2"), 0, 0, 0, 0, "")
                         End Select
                     End With
