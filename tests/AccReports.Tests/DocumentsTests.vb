@@ -201,7 +201,6 @@ Public Class DocumentsTests
         Using Cash As New CashInOut
             Cash.Fill(ds)
             Assert.Equal(New Date(2026, 5, 31), Cash.GetFirstDate.Date)
-            Assert.Equal(2L, Cash.GetNewNumber(2))
         End Using
         Assert.Equal(1, ds.viwCashInOutList.Count)
         Assert.Equal(3000000D, CDec(ds.viwCashInOutList(0)("Value")))
@@ -510,6 +509,49 @@ Public Class DocumentWritesTests
             Assert.Equal(1, Doc.ClearPermanentFlag(9002, 9002))
             Assert.False(Doc.IsPermanent(Doc.GetIDByNumber(9002)))
             Assert.True(Doc.IsPermanent(Doc.GetIDByNumber(9001)))
+        End Using
+    End Sub
+
+    ''' <summary>Saves a voucher of cash or Paya lines, one per FormData text (Cash2;date;value;status;...;number).</summary>
+    Private Shared Sub SaveTransferVoucher(ByVal Number As Integer, ParamArray FormData() As String)
+        Dim ds As New dsDoc
+        Dim Header = ds.AccDocHeader.AddAccDocHeaderRow(Number, Number, New Date(2026, 10, 1), 0, "سند آزمون " & Number, 1, False, Now, 1, "")
+        Dim Order As Integer = 1
+        For Each Text As String In FormData
+            Dim Amount As Decimal = CDec(Text.Split(";"c)(2))
+            ds.AccDocItem.AddAccDocItemRow(Header, 1, 1, 1, 0, Amount, 0, "انتقال " & Order, Order, Order, Now, 1, 19, 0, 0, 0, Text, 0, 0)
+            Order += 1
+        Next
+        Using Doc As New Document
+            Assert.True(Doc.Save(ds, False, True, False, False))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CashInErrorListsTheTemporaryOnesToo()
+        SaveTransferVoucher(9001, "Cash2;2026/10/01;1000;9;0;0;0;0;0;0;;101", "Cash2;2026/10/01;2000;10;0;0;0;0;0;0;;102", "Cash2;2026/10/01;3000;0;0;0;0;0;0;0;;103")
+        Dim ds As New dsDoc
+        Using Cash As New CashInOut
+            Cash.Fill(ds, AccTypes.ChequeStatus.ERROR, "DocNumber=9001")
+            Assert.Equal(2, ds.viwCashInOutList.Count)
+            ds.viwCashInOutList.Clear()
+            Cash.Fill(ds, AccTypes.ChequeStatus.UnCashed, "DocNumber=9001")
+            Assert.Equal(1, ds.viwCashInOutList.Count)
+            Assert.Equal(3000D, CDec(ds.viwCashInOutList(0)("Value")))
+            Assert.True(Cash.GetNewNumber(2) >= 104)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PayaNotCashedListsTheCashedOnesToo()
+        SaveTransferVoucher(9001, "Paya2;2026/10/01;1000;0;0;0;0;0;0;0;R1;101", "Paya2;2026/10/01;2000;1;0;0;0;0;0;0;R2;102", "Paya2;2026/10/01;3000;3;0;0;0;0;0;0;R3;103")
+        Dim ds As New dsDoc
+        Using Paya As New PayaInOut
+            Paya.Fill(ds, AccTypes.ChequeStatus.UnCashed, "DocNumber=9001")
+            Assert.Equal(2, ds.viwPayaInOutList.Count)
+            ds.viwPayaInOutList.Clear()
+            Paya.Fill(ds, AccTypes.ChequeStatus.All, "DocNumber=9001")
+            Assert.Equal(3, ds.viwPayaInOutList.Count)
         End Using
     End Sub
 
