@@ -224,12 +224,12 @@ Partial Public Class LedgerShow
             dgcDebit.Width = CInt(My.Settings.NumberColumnWidth)
             dgcDate.Width = My.Settings.DateColumnWidth
 
-            ' When the end date is not requested, the column is both zeroed and hidden.
+            ' When the end date is not requested, the column is narrowed to its minimum and hidden.
             If _LedgerForm IsNot Nothing AndAlso (_LedgerForm.cbShowEndDate.Checked) Then
                 dgcEndDate.Width = My.Settings.DateColumnWidth
                 dgcEndDate.Visible = True
             Else
-                dgcEndDate.Width = 0
+                dgcEndDate.Width = dgcEndDate.MinimumWidth
                 dgcEndDate.Visible = False
             End If
 

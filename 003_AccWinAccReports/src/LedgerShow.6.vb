@@ -777,13 +777,13 @@ Partial Public Class LedgerShow
                             dgcFactor.Width = 60
                             dgcFactor.Visible = True
                         Else
-                            dgcFactor.Width = 0
+                            dgcFactor.Width = dgcFactor.MinimumWidth
                             dgcFactor.Visible = False
 
                         End If
 
                     Else
-                        dgcFactor.Width = 0
+                        dgcFactor.Width = dgcFactor.MinimumWidth
                         dgcFactor.Visible = False
                     End If
 
@@ -1021,7 +1021,7 @@ Partial Public Class LedgerShow
             ' Search-form mode: rows come from the base command with the search filter, while
             ' the sums and counts come from AccDocumentGoodsPhase2 with the same filter.
             cbDescriptionFromPersonInfo.Visible = False
-            dgcFactor.Width = 0
+            dgcFactor.Width = dgcFactor.MinimumWidth
             dgcFactor.Visible = False
             ComputeDocSearchFilter(F, FPrev)
             With _SearchForm
