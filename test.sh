@@ -3,6 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build AccWin.sln -nologo -v q -clp:ErrorsOnly
+bash stubs/Printer/start.sh
 if [ -f stubs/SqlServer/start.sh ]; then
   bash stubs/SqlServer/start.sh start
   trap 'bash stubs/SqlServer/start.sh stop' EXIT
