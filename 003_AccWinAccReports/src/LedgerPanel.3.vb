@@ -51,7 +51,7 @@ Partial Public Class LedgerPanel
 
             Me.Height = 520
         Else
-            Me.Width = 57
+            Me.Width = 700
         End If
 
         ' Reset before the Select because the Newspaper case disables the account inputs and hides
