@@ -179,6 +179,44 @@ Public Class DocumentsTests
         End Try
     End Sub
 
+    ''' <summary>Prints voucher Number from the print panel (as entered or standard) to the preview; gives the preview's rows.</summary>
+    Private Shared Function PrintPreview(ByVal Number As Integer, ByVal Standard As Boolean) As String()
+        Dim Preview As DocPrint = Nothing
+        Using Panel As New DocPrintPanel
+            CType(Panel, Form).Show()
+            DocumentsCompany.Member(Of RadioButton)(Panel, "rbByDocNo").Checked = True
+            DocumentsCompany.Member(Of azNumericUpDown)(Panel, "txtDocFrom").Value = Number
+            DocumentsCompany.Member(Of azNumericUpDown)(Panel, "txtDocTo").Value = Number
+            DocumentsCompany.Member(Of RadioButton)(Panel, If(Standard, "rbTypeStandard", "rbTypeAsIs")).Checked = True
+            Dim Driver As New Timer With {.Interval = 200}
+            AddHandler Driver.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                        If f.Modal AndAlso TypeOf f Is PrinterOptions Then
+                            CType(f, PrinterOptions).rbPreview.IsChecked = True
+                            f.DialogResult = DialogResult.OK
+                        End If
+                    Next
+                End Sub
+            Driver.Start()
+            DocumentsCompany.Member(Of Button)(Panel, "btnPrint").PerformClick()
+            Driver.Dispose()
+            Preview = Application.OpenForms.OfType(Of DocPrint).Last
+        End Using
+        Dim Viewer = DocumentsCompany.Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Preview, "CrystalReportViewer")
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.csv")
+        CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.TabSeperatedText, File)
+        Preview.Close()
+        Return IO.File.ReadAllLines(File).Skip(1).ToArray
+    End Function
+
+    <Fact>
+    Public Sub PrintPanelPrintsTheVoucherAsEntered()
+        Dim Lines = PrintPreview(4, False)
+        Assert.Equal(2, Lines.Length)
+        Assert.Contains(Lines, Function(l) l.Contains("15000000"))
+    End Sub
+
     <Fact>
     Public Sub ShowDocItemShowsTheLine()
         Using Form As New ShowDocItem
