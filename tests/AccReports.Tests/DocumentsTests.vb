@@ -179,6 +179,24 @@ Public Class DocumentsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DocsShowSearchKeepsTheMatchingLines()
+        Using Form As New DocsShow
+            Form.Show(0)
+            Application.DoEvents()
+            DocumentsCompany.Member(Of Telerik.WinControls.UI.RadButton)(Form, "btnReload").PerformClick()
+            Dim Lines = DocumentsCompany.Member(Of dsReports2)(Form, "dsMain").AccDocs
+            Dim Search = DocumentsCompany.Member(Of Control)(Form, "txtSearch")
+            Search.Text = "پایا"
+            Assert.Equal(2, Lines.DefaultView.Count)
+            Assert.True(Lines.DefaultView.Cast(Of DataRowView).All(Function(r) CInt(r("Number")) = 12))
+            Search.Text = "4"
+            Assert.True(Lines.DefaultView.Cast(Of DataRowView).Any(Function(r) CInt(r("Number")) = 4))
+            Search.Text = ""
+            Assert.Equal(Lines.Count, Lines.DefaultView.Count)
+        End Using
+    End Sub
+
     ''' <summary>Prints voucher Number from the print panel (as entered or standard) to the preview; gives the preview's rows.</summary>
     Private Shared Function PrintPreview(ByVal Number As Integer, ByVal Standard As Boolean) As String()
         Dim Preview As DocPrint = Nothing
