@@ -175,7 +175,7 @@ Partial Public Class LedgerPanel
                     ' This returns two rows tagged 3 (credit sum) and 4 (debit sum). The differing
                     ' tag keeps UNION from merging them. Their order is not fixed, so the code
                     ' reads them by the tag and not by position.
-                    daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & ValueFilter & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & ValueFilter
+                    daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & AccFilter & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & AccFilter
                     daDocumentGoods.Fill(TempDataTable)
 
                     If Not Me.rbDetailed.Checked Then
