@@ -73,12 +73,14 @@ INSERT INTO dbo.SecUser (ID, UserName, Name, Title, Password, Access, Status, Is
 SET IDENTITY_INSERT dbo.SecUser OFF
 GO
 
--- Units (SmallLists Type 1).
+-- Units (SmallLists Type 1) and a special balance (Type 10: weight%(TotalID,ControlID,DetailID1,DetailID2,Type)
+-- terms; cash 1-01 plus bank 1-02 = 258,000,000 with the note voucher, 257,000,000 without).
 SET IDENTITY_INSERT dbo.SmallLists ON
 INSERT INTO dbo.SmallLists (ID, [Type], Title, Value, Description) VALUES
  (1, 1, N'کیلوگرم', 0, N''),
  (2, 1, N'عدد', 0, N''),
- (3, 1, N'تن', 0, N'')
+ (3, 1, N'تن', 0, N''),
+ (4, 10, N'نقدینگی صندوق و بانک', 0, N'100(1,1,0,0,0)100(1,2,0,0,0)')
 SET IDENTITY_INSERT dbo.SmallLists OFF
 GO
 
