@@ -359,7 +359,7 @@ Partial Public Class LedgerUsanceBill
                             Case RateTypes.Daily
                                 Rate *= 30
                             Case RateTypes.Yearly
-                                Rate /= 1
+                                Rate /= 12
                         End Select
                         Select Case TermType
                             Case TermTypes.Day
@@ -367,7 +367,7 @@ Partial Public Class LedgerUsanceBill
                                 ' months and leaves a 0.5 partial period.
                                 Term /= 30
                             Case TermTypes.Year
-                                Term *= 1
+                                Term *= 12
                         End Select
                         Usance = 0
                         Dim i As Integer = 1
@@ -401,7 +401,7 @@ Partial Public Class LedgerUsanceBill
                             Case RateTypes.Daily
                                 Rate *= 360
                             Case RateTypes.Monthly
-                                Rate *= 1
+                                Rate *= 12
                             Case RateTypes.Yearly
                         End Select
                         Select Case TermType
@@ -409,7 +409,7 @@ Partial Public Class LedgerUsanceBill
                                 ' Days become years on a 360-day basis.
                                 Term /= 360
                             Case TermTypes.Month
-                                Term /= 1
+                                Term /= 12
                             Case TermTypes.Year
                         End Select
                         Usance = 0
