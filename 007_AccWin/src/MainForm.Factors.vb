@@ -18,7 +18,7 @@ Partial Public Class MainForm
         AddJob(mnuFactor, "طراحی فرمت چاپ فاکتور فروش",
                Sub()
                    Using Designer As New FactorPrint
-                       Designer.ShowDialog(Nothing, True, AccTypes.FactorType.Sell)
+                       Designer.ShowDialog(CType(Nothing, AccWinData.dsFactor.AccFactorRow), True, AccTypes.FactorType.Sell)
                    End Using
                End Sub)
     End Sub
