@@ -45,6 +45,7 @@ Public Class PrinterOptions
     Public WithEvents rbPrintOn As RadRadioButton
     Public WithEvents rbPreview As RadRadioButton
     Public WithEvents cbPrinterList As ComboBox
+    Public WithEvents pnlPages As Panel
     Public WithEvents rbPageAll As RadRadioButton
     Public WithEvents rbPageSelected As RadRadioButton
     Public WithEvents txtPageFrom As NumericUpDown
@@ -89,6 +90,7 @@ Public Class PrinterOptions
         Me.rbPrintOn = New RadRadioButton()
         Me.rbPreview = New RadRadioButton()
         Me.cbPrinterList = New ComboBox()
+        Me.pnlPages = New Panel()
         Me.rbPageAll = New RadRadioButton()
         Me.rbPageSelected = New RadRadioButton()
         Me.txtPageFrom = New NumericUpDown()
@@ -149,15 +151,19 @@ Public Class PrinterOptions
         Me.cbPrinterList.Location = New Point(10, 84)
         Me.cbPrinterList.Size = New Size(216, 24)
         Me.gbPrinter.Controls.Add(Me.cbPrinterList)
-        AddRadio(Me.gbPrinter, Me.rbPageAll, "همه صفحه‌ها", 0, 3)
-        AddRadio(Me.gbPrinter, Me.rbPageSelected, "صفحه‌های", 0, 4)
+        ' The page choice is a group of its own, in its panel.
+        Me.pnlPages.Location = New Point(2, 112)
+        Me.pnlPages.Size = New Size(232, 108)
+        Me.gbPrinter.Controls.Add(Me.pnlPages)
+        AddRadio(Me.pnlPages, Me.rbPageAll, "همه صفحه‌ها", 0, 0)
+        AddRadio(Me.pnlPages, Me.rbPageSelected, "صفحه‌های", 0, 1)
         Me.rbPageAll.IsChecked = True
         Me.txtPageFrom.Minimum = 1 : Me.txtPageFrom.Maximum = 100000 : Me.txtPageFrom.Value = 1
-        Me.txtPageFrom.Location = New Point(80, 190) : Me.txtPageFrom.Size = New Size(60, 24)
+        Me.txtPageFrom.Location = New Point(80, 74) : Me.txtPageFrom.Size = New Size(60, 24)
         Me.txtPageTo.Minimum = 1 : Me.txtPageTo.Maximum = 100000 : Me.txtPageTo.Value = 1
-        Me.txtPageTo.Location = New Point(10, 190) : Me.txtPageTo.Size = New Size(60, 24)
-        Me.gbPrinter.Controls.Add(Me.txtPageFrom)
-        Me.gbPrinter.Controls.Add(Me.txtPageTo)
+        Me.txtPageTo.Location = New Point(10, 74) : Me.txtPageTo.Size = New Size(60, 24)
+        Me.pnlPages.Controls.Add(Me.txtPageFrom)
+        Me.pnlPages.Controls.Add(Me.txtPageTo)
         '
         'cbUseAlternate, cbMultiLine, cbPrintDate
         '
