@@ -91,7 +91,7 @@ Partial Public Class LedgerUsanceBill
 
         ' The grid stays unbound while Usance is refilled and is bound again once the calculation
         ' ends.
-        grdMain.DataSource = ""
+        grdMain.DataSource = Nothing
         ' Clearing here stops a repeated calculation from queuing duplicate rows for insertion.
         dtAdd.Clear()
 
