@@ -20,8 +20,33 @@ Public Class MainForm
         Child.Show()
     End Sub
 
+    ''' <summary>
+    ''' Opens the company's database named by the settings, reads its configuration, the chart of
+    ''' accounts and the signed-in user.
+    ''' </summary>
+    Private Sub OpenCompany()
+        Dim csb As New System.Data.SqlClient.SqlConnectionStringBuilder With {.DataSource = My.Settings.DBServer,
+            .InitialCatalog = My.Settings.DBName, .UserID = My.Settings.DBUser, .Password = My.Settings.DBPassword}
+        Dim Port As String = Environment.GetEnvironmentVariable("ACC_SQL_PORT")
+        If Not String.IsNullOrEmpty(Port) Then csb.DataSource = csb.DataSource.Split(","c)(0) & "," & Port
+        AccWin.AccTools.SharedData.Open(csb.ConnectionString)
+        AccWin.AccTools.SharedData.LoadConfiguration()
+        AccWin.AccTools.SharedData.SetCurrentUser(My.Settings.UserName)
+#If ACCPENDING Then
+        AccWin.AccReports.Accounts.LoadAccList(AccWin.AccTools.SharedData.dsoAccounts, AccWin.AccTools.SharedData.MainConnection)
+#End If
+        AccWin.AccTools.SharedData.daWarehouseInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccWarehouseInfo)
+        AccWin.AccTools.SharedData.daPersonInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccPersonInfo)
+        lblCompany.Text = AccWin.AccTools.SharedData.AppConfig.Company.Title
+    End Sub
+
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lblCompany.Text = My.Settings.DBName
+        Try
+            OpenCompany()
+        Catch ex As Exception
+            FenletorLib.azExceptionShow.Show(ex, Text, "اتصال به پایگاه داده ممکن نشد")
+        End Try
 #If ACCPENDING Then
         AddJobsBalance()
         AddJobsLedger()
