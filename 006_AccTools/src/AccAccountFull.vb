@@ -355,6 +355,7 @@ Public Class AccAccountFull
 
     Protected Overrides Sub OnBackColorChanged(ByVal e As EventArgs)
         MyBase.OnBackColorChanged(e)
+        If BackColor.A < 255 Then Return
         txtCode.BackColor = BackColor
         txtTitle.BackColor = BackColor
     End Sub

@@ -24,6 +24,8 @@ Public Module AccToolsSettings
     Public Property ListHeaderFont As Font = New Font("Tahoma", 9.0!, FontStyle.Bold)
     ''' <summary>Grids fit their columns to their contents.</summary>
     Public Property AutoResizeLists As Boolean = True
+    ''' <summary>The book prints show the voucher lines' order column.</summary>
+    Public Property ShowOrders As Boolean = False
 
     ' Fonts of the printed reports.
     Public Property FontOfCoNameInReports As Font = New Font("Tahoma", 14.0!, FontStyle.Bold)

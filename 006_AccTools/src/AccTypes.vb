@@ -23,6 +23,20 @@ Public Class AccTypes
         Pish = 4
         FakeFactor = 5
         AmaniOrder = 6
+        فروش_اقساطی = 7
+        برگشت_از_فروش_اقساطی = 8
+        سایر_فروش = 9
+        سفارش_بازاریاب = 10
+        سفارش_فروش = 11
+        ParvaneKharej = 12
+        ''' <summary>Kinds from here up have the company as the buyer and the invoice's party as the seller.</summary>
+        EmptyOptman = 50
+    End Enum
+
+    ''' <summary>The paper of a designed invoice layout (the layout's paper field).</summary>
+    Public Enum DefineTypeAdd
+        A4 = 20
+        A5 = 26
     End Enum
 
     ''' <summary>The invoice reports (goods, invoices and purchases, with their returns and pro formas, by goods, person or invoice), and the groupings of their print (Person, PersonOrder, OrderPerson).</summary>
@@ -94,7 +108,7 @@ Public Class AccTypes
 
     ''' <summary>State of a cheque (Status column of the cheque tables); All selects every state.</summary>
     Public Enum ChequeStatus
-        All = -1
+        All = 255
         UnCashed = 0
         Cashed = 1
         Refunded = 2
@@ -107,6 +121,8 @@ Public Class AccTypes
         ''' <summary>A cash record in error, and one kept for later (cash in and out).</summary>
         [ERROR] = 9
         TEMP = 10
+        ''' <summary>A received cheque partly collected.</summary>
+        JoziReceive = 11
     End Enum
 
     ''' <summary>Which code an account picker or a goods list shows and takes.</summary>

@@ -20,6 +20,7 @@ Public Class PrinterOptions
         A5Landscape = 5
         LetterPotrait = 6
         LetterLandscape = 7
+        A6 = 9
         ''' <summary>As the report lays itself out.</summary>
         Custom = 8
     End Enum

@@ -32,6 +32,21 @@ Public Module PublicValues
         Return New SqlConnection(csb.ConnectionString)
     End Function
 
+    ''' <summary>The background jobs that open a connection of their own.</summary>
+    Public Enum BackgroundWorkerCode
+        Factor = 1
+    End Enum
+
+    ''' <summary>A new, closed connection for a background job.</summary>
+    Public Function GetConnection(ByVal Code As BackgroundWorkerCode) As SqlConnection
+        Return GetConnection(240)
+    End Function
+
+    ''' <summary>Bits of CurUser.Access.Document besides showing (2) and printing (65536) vouchers.</summary>
+    Public Enum AccessLevels As Long
+        SearchDoc = 4
+    End Enum
+
     ''' <summary>The databases the program works on.</summary>
     Public Enum BaseType
         ''' <summary>The company's database on this computer (the one in use).</summary>
