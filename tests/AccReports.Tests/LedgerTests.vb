@@ -1,0 +1,223 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The sample company ("AccWin 1405") opened once for the ledger tests, signed in as its admin
+''' user, with its chart of accounts loaded (the ledger panel picks its accounts from it).
+''' </summary>
+Public Class LedgerCompany
+    Public Sub New()
+        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
+        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
+        SharedData.LoadConfiguration()
+        SharedData.SetCurrentUser("admin")
+        Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+    End Sub
+End Class
+
+''' <summary>
+''' The ledger jobs (issue 13) on the sample vouchers: علی رضایی (1-03-001) D 22,500,000 on
+''' 1405/02/10 and C 15,000,000 on 1405/02/20; current assets (1) D 398,500,000 C 58,000,000; the
+''' journal D = C = 522,500,000.
+''' </summary>
+Public Class LedgerTests
+    Implements IClassFixture(Of LedgerCompany)
+
+    Private Shared Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Return ChequesCompany.Control(Of T)(Form, Name)
+    End Function
+
+    ''' <summary>
+    ''' The ledger a book's panel shows for an account (all the vouchers, or from a date on);
+    ''' Job gets the ledger form before it is closed.
+    ''' </summary>
+    Private Shared Sub WithLedger(ByVal Type As AccTypes.BookType, ByVal Account() As Long, ByVal DateFrom As PersianDate, ByVal Job As Action(Of LedgerShow))
+        Using Panel As New LedgerPanel
+            Panel.Show(Type)
+            If Account IsNot Nothing Then Panel.acAccount.SetSelected(Account(0), Account(1), Account(2), Account(3))
+            If DateFrom IsNot Nothing Then
+                Control(Of RadioButton)(Panel, "rbByDate").Checked = True
+                Panel.txtDateFrom.DateValue = DateFrom
+            End If
+            Using Ledger As New LedgerShow
+                Ledger.Show(Panel, False)
+                Job(Ledger)
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Lines(ByVal Ledger As Form) As DataView
+        Return Control(Of dsReports)(Ledger, "dsMain").AccDocumentGoods.DefaultView
+    End Function
+
+    Private Shared Function Label(ByVal Form As Form, ByVal Name As String) As Decimal
+        Return Control(Of AccRialLabel)(Form, Name).Value
+    End Function
+
+    <Fact>
+    Public Sub DetailLedgerShowsTheAccountsLinesWithTheirRunningBalance()
+        WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, Nothing,
+                   Sub(Ledger)
+                       Dim View = Lines(Ledger)
+                       Assert.Equal(2, View.Count)
+                       Assert.Equal(22500000D, CDec(View(0)("Debit")))
+                       Assert.Equal(22500000D, CDec(View(0)("Remain")))
+                       Assert.Equal(15000000D, CDec(View(1)("Credit")))
+                       Assert.Equal(7500000D, CDec(View(1)("Remain")))
+                       Assert.Equal(22500000D, Label(Ledger, "lblDebitSum"))
+                       Assert.Equal(15000000D, Label(Ledger, "lblCreditSum"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinesBeforeThePeriodAreCarriedOver()
+        WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, New PersianDate(1405, 3, 1),
+                   Sub(Ledger)
+                       Assert.Equal(0, Lines(Ledger).Count)
+                       Assert.Equal(22500000D, Label(Ledger, "lblSumDebitPrev"))
+                       Assert.Equal(15000000D, Label(Ledger, "lblSumCreditPrev"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneralLedgerSumsEveryLineUnderTheTotalAccount()
+        WithLedger(AccTypes.BookType.Total, {1, 0, 0, 0}, New PersianDate(1405, 3, 1),
+                   Sub(Ledger)
+                       ' Before 1405/03/01: the opening 280,000,000, the sale 22,500,000 and the
+                       ' cheque 15,000,000 (debit and credit).
+                       Assert.Equal(317500000D, Label(Ledger, "lblSumDebitPrev"))
+                       Assert.Equal(15000000D, Label(Ledger, "lblSumCreditPrev"))
+                       ' The sums of the ledger take the carried-over sums in.
+                       Assert.Equal(398500000D, Label(Ledger, "lblDebitSum"))
+                       Assert.Equal(58000000D, Label(Ledger, "lblCreditSum"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub JournalBalances()
+        WithLedger(AccTypes.BookType.Journal, Nothing, Nothing,
+                   Sub(Ledger)
+                       ' The note voucher (Flags 0) is left out.
+                       Assert.Equal(24, Lines(Ledger).Count)
+                       Assert.Equal(522500000D, Label(Ledger, "lblDebitSum"))
+                       Assert.Equal(522500000D, Label(Ledger, "lblCreditSum"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BriefLedgerSumsEachVoucher()
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Total)
+            Panel.acAccount.SetSelected(1, 0, 0, 0)
+            Control(Of RadioButton)(Panel, "rbBrief").Checked = True
+            Using Ledger As New LedgerShow
+                Ledger.Show(Panel, False)
+                ' Voucher 4 moves the cheque inside the total account: one debit and one credit line.
+                Dim Voucher4 = Lines(Ledger).Table.Select("Number=4")
+                Assert.Equal(2, Voucher4.Length)
+                Assert.Equal(15000000D, Voucher4.Sum(Function(r) CDec(r("Debit"))))
+                Assert.Equal(15000000D, Voucher4.Sum(Function(r) CDec(r("Credit"))))
+                Assert.Equal(398500000D, Label(Ledger, "lblDebitSum"))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LedgerOfSeveralAccountsTakesTheLinesOfEach()
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Detail1)
+            Panel.acAccount.SetSelected(1, 3, 3, 0)
+            ' علی رضایی and حسن کریمی (1-03-003: D 46,000,000, C 20,000,000).
+            Panel.AccForm.acControls(0).SetSelected(1, 3, 3, 0)
+            Panel.AccForm.acControls(1).SetSelected(1, 3, 5, 0)
+            Assert.Equal(2, Panel.AccForm.Count)
+            Using Ledger As New LedgerShow
+                Ledger.Show(Panel, False)
+                Assert.Equal(4, Lines(Ledger).Count)
+                Assert.Equal(68500000D, Label(Ledger, "lblDebitSum"))
+                Assert.Equal(35000000D, Label(Ledger, "lblCreditSum"))
+            End Using
+            Panel.AccForm.Clear()
+            Assert.Equal(0, Panel.AccForm.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DueSalesAreTheCreditInvoicesPastTheirTerm()
+        Using Ledger As New LedgerShow
+            ' Sales invoice 1 (1405/02/10, on credit for 30 days) is due; invoice 2 is cash.
+            Ledger.Show("AccDocumentGoods", "ItemID in (Select DocItemID From AccFactor WITH(NOLOCK) WHERE [Type]=0 AND PayType=1 AND DATEADD(day, PayTime, [Date]) <= GETDATE())")
+            Dim View = Lines(Ledger)
+            Assert.Equal(1, View.Count)
+            Assert.Equal(7L, CLng(View(0)("ItemID")))
+            Assert.Equal(22500000D, CDec(View(0)("Debit")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElectronicBooksOfSummerCarryTheSpringOver()
+        Using Form As New LedgerElectronic
+            Form.Show()
+            Control(Of Telerik.WinControls.UI.RadRadioButton)(Form, "rbTabestan").IsChecked = True
+            Form.GetType().GetMethod("btnReload_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, New Object() {Nothing, EventArgs.Empty})
+            Dim View = Lines(Form)
+            ' Vouchers 7, 8, 10, 11 and 12 (1405/04/15 to 1405/06/15), two lines each.
+            Assert.Equal(10, View.Count)
+            Assert.Equal(96000000D, CDec(View.Table.Compute("SUM(Debit)", "")))
+            ' Vouchers 1 to 6 before 1405/04/01.
+            Assert.Equal(426500000D, Label(Form, "lblSumDebitPrev"))
+            Assert.Equal(426500000D, Label(Form, "lblSumCreditPrev"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UsanceBillChargesTheDaysOfEachBalance()
+        WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, Nothing,
+                   Sub(Ledger)
+                       Using Bill As New LedgerUsanceBill(False)
+                           Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                           Bill.GetType().GetField("dtLedger", Flags).SetValue(Bill, Control(Of dsReports)(Ledger, "dsMain").AccDocumentGoods)
+                           Control(Of AccDateFull)(Bill, "txtDateTo").GeorgianValue = New Date(2026, 9, 6)
+                           Control(Of RadioButton)(Bill, "rbRateMonth").Checked = True
+                           Control(Of RadioButton)(Bill, "rbLoanSimple").Checked = True
+                           Control(Of NumericUpDown)(Bill, "txtRate").Value = 3
+                           Bill.GetType().GetMethod("btnCalc_Click", Flags).Invoke(Bill, New Object() {Nothing, EventArgs.Empty})
+                           ' 3% a month is 0.1% a day: 10 days on -22,500,000 (-225,000), then 119
+                           ' days on -7,725,000 (-919,275).
+                           Assert.Equal(-1144275D, Label(Bill, "lblUsance"))
+                           Assert.Equal(-8644275D, Label(Bill, "lblResult"))
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoanRatesAreConvertedBetweenMonthsAndYears()
+        ' 12% a year compounded monthly is 1% a month: two months on 1,000,000.
+        Assert.Equal(1020100D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 60, 12, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
+                     LedgerUsanceBill.azLoanCalculator.RateTypes.Yearly, LedgerUsanceBill.azLoanCalculator.LoanTypes.Monthly))
+        ' 1% a month compounded yearly is 12% a year: one year on 1,000,000.
+        Assert.Equal(1120000D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 360, 1, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
+                     LedgerUsanceBill.azLoanCalculator.RateTypes.Monthly, LedgerUsanceBill.azLoanCalculator.LoanTypes.Yearly))
+        ' A partial month is charged pro rata with Divide and not at all with Ingnore.
+        Assert.Equal(1015000D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 15, 3, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
+                     LedgerUsanceBill.azLoanCalculator.RateTypes.Monthly, LedgerUsanceBill.azLoanCalculator.LoanTypes.Monthly, LedgerUsanceBill.azLoanCalculator.PartialTypes.Divide))
+        Assert.Equal(1000000D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 15, 3, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
+                     LedgerUsanceBill.azLoanCalculator.RateTypes.Monthly, LedgerUsanceBill.azLoanCalculator.LoanTypes.Monthly, LedgerUsanceBill.azLoanCalculator.PartialTypes.Ingnore))
+    End Sub
+
+    <Fact>
+    Public Sub GoodsAccountOfAPersonListsTheGoodsIssuedToHim()
+        Using Info As New AccountInfo
+            Info.Fill({1L}, {3L}, {3L}, {0L}, {0L, 0L, 0L, 0L}, "")
+            Dim Goods = Control(Of DataTable)(Info, "dtGoods")
+            ' Issue 1 of warehouse 1: 500 kg of rice at 32,000.
+            Assert.Equal(1, Goods.Rows.Count)
+            Assert.Equal(500D, CDec(Goods.Rows(0)("OutCount")))
+            Assert.Equal(16000000D, CDec(Goods.Rows(0)("OutValue")))
+            Assert.Equal(-500D, CDec(Goods.Rows(0)("RemCount")))
+        End Using
+    End Sub
+End Class
