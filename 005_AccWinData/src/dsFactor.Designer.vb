@@ -23,6 +23,7 @@ Partial Public Class dsFactor
         Me.Tables.Add(New ViwAccFactorDetailDataTable())
         Me.Tables.Add(New ViwAccFactorFactorDetailDataTable())
         Me.Tables.Add(New ViwAccFactorSummaryDataTable())
+        Me.AddRelation("AccDocItem_AccFactorDetail", "AccDocItem", "ID", "AccFactorDetail", "DocItemID")
         Me.AddRelation("FK_AccFactor_AccFactorDetail", "AccFactor", "ID", "AccFactorDetail", "FactorID", True)
         Me.AddRelation("AccFactor_ViwAccFactorDetail", "AccFactor", "ID", "ViwAccFactorDetail", "FactorID")
         Me.AddRelation("AccFactorDetail_ViwAccFactorDetail", "AccFactorDetail", "ID", "ViwAccFactorDetail", "ID")
@@ -192,6 +193,7 @@ Partial Public Class dsFactor
             Me.AddColumn("RelationTable", GetType(Integer))
             Me.AddColumn("ShowOrder", GetType(Integer))
             Me.AddColumn("TotalID", GetType(Long))
+            Me.AddColumn("RelationTableID", GetType(Long))
             Me.AddColumn("UpdateDate", GetType(Date))
             Me.AddColumn("Updater", GetType(Long))
             Me.SetKey("ID")
@@ -269,6 +271,12 @@ Partial Public Class dsFactor
             End Get
         End Property
 
+        Public ReadOnly Property RelationTableIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("RelationTableID")
+            End Get
+        End Property
+
         Public ReadOnly Property UpdateDateColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.Columns("UpdateDate")
@@ -285,8 +293,8 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccDocItemRow(ByVal ControlID As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal HeaderID As Long, ByVal RelationID As Integer, ByVal RelationTable As Integer, ByVal ShowOrder As Integer, ByVal TotalID As Long, ByVal UpdateDate As Date, ByVal Updater As Long) As AccDocItemRow
-            Return Me.AddRowValues(ControlID, Credit, Debit, Description, DetailID1, DetailID2, HeaderID, Nothing, RelationID, RelationTable, ShowOrder, TotalID, UpdateDate, Updater)
+        Public Overloads Function AddAccDocItemRow(ByVal ControlID As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal HeaderID As Long, ByVal RelationID As Integer, ByVal RelationTable As Integer, ByVal ShowOrder As Integer, ByVal TotalID As Long, ByVal RelationTableID As Long, ByVal UpdateDate As Date, ByVal Updater As Long) As AccDocItemRow
+            Return Me.AddRowValues(ControlID, Credit, Debit, Description, DetailID1, DetailID2, HeaderID, Nothing, RelationID, RelationTable, ShowOrder, TotalID, RelationTableID, UpdateDate, Updater)
         End Function
 
         Public Function FindByID(ByVal ID As Long) As AccDocItemRow
@@ -424,6 +432,15 @@ Partial Public Class dsFactor
             End Set
         End Property
 
+        Public Property RelationTableID() As Long
+            Get
+                Return Me.GetValue(Of Long)("RelationTableID")
+            End Get
+            Set(ByVal value As Long)
+                Me("RelationTableID") = value
+            End Set
+        End Property
+
         Public Property UpdateDate() As Date
             Get
                 Return Me.GetValue(Of Date)("UpdateDate")
@@ -538,6 +555,14 @@ Partial Public Class dsFactor
             Me("TotalID") = Global.System.Convert.DBNull
         End Sub
 
+        Public Function IsRelationTableIDNull() As Boolean
+            Return Me.IsNull("RelationTableID")
+        End Function
+
+        Public Sub SetRelationTableIDNull()
+            Me("RelationTableID") = Global.System.Convert.DBNull
+        End Sub
+
         Public Function IsUpdateDateNull() As Boolean
             Return Me.IsNull("UpdateDate")
         End Function
@@ -553,6 +578,10 @@ Partial Public Class dsFactor
         Public Sub SetUpdaterNull()
             Me("Updater") = Global.System.Convert.DBNull
         End Sub
+
+        Public Function GetAccFactorDetailRows() As AccFactorDetailRow()
+            Return Me.GetChildren(Of AccFactorDetailRow)("AccDocItem_AccFactorDetail")
+        End Function
 
     End Class
 
@@ -2449,6 +2478,15 @@ Partial Public Class dsFactor
         Public Sub SetValue2Null()
             Me("Value2") = Global.System.Convert.DBNull
         End Sub
+
+        Public Property AccDocItemRow() As AccDocItemRow
+            Get
+                Return Me.GetParent(Of AccDocItemRow)("AccDocItem_AccFactorDetail")
+            End Get
+            Set(ByVal value As AccDocItemRow)
+                Me.SetParent(value, "AccDocItem_AccFactorDetail")
+            End Set
+        End Property
 
         Public Property AccFactorRow() As AccFactorRow
             Get

@@ -2318,8 +2318,8 @@ Partial Public Class dsReports
             Me.AddColumn("IsDebit", GetType(Boolean))
             Me.AddColumn("SysName", GetType(String))
             Me.AddColumn("Code", GetType(String))
-            Me.AddColumn("CreditPrev", GetType(Decimal))
-            Me.AddColumn("DebitPrev", GetType(Decimal))
+            Me.AddColumn("CreditPrev", GetType(Decimal), DefaultValue:=CType(0, Decimal))
+            Me.AddColumn("DebitPrev", GetType(Decimal), DefaultValue:=CType(0, Decimal))
             Me.AddColumn("CostCenter", GetType(Integer))
             Me.AddColumn("Project", GetType(Integer))
             Me.AddColumn("Detail2Title", GetType(String))
@@ -3520,6 +3520,9 @@ Partial Public Class dsReports
             Me.AddColumn("UpdaterPerson", GetType(String))
             Me.AddColumn("PrinterPerson", GetType(String))
             Me.AddColumn("IsLast", GetType(Boolean))
+            Me.AddColumn("Expr", GetType(String))
+            Me.AddColumn("ID", GetType(Long))
+            Me.AddColumn("Selected", GetType(Boolean))
         End Sub
 
         Public ReadOnly Property NumberColumn() As Global.System.Data.DataColumn
@@ -3690,12 +3693,30 @@ Partial Public Class dsReports
             End Get
         End Property
 
+        Public ReadOnly Property ExprColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Expr")
+            End Get
+        End Property
+
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ID")
+            End Get
+        End Property
+
+        Public ReadOnly Property SelectedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Selected")
+            End Get
+        End Property
+
         Public Overloads Sub AddViwDocumentRow(ByVal row As ViwDocumentRow)
             Me.Rows.Add(row)
         End Sub
 
         Public Overloads Function AddViwDocumentRow(ByVal Number As Integer, ByVal UserNumber As Integer, ByVal DocDate As Date, ByVal DocValue As Decimal, ByVal Flags As Integer, ByVal IsPermanent As Boolean, ByVal HeaderID As Long, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Credit As Decimal, ByVal Debit As Decimal, ByVal Description As String, ByVal ShowOrder As Integer, ByVal RelationID As Integer, ByVal UpdateDate As Date, ByVal Updater As Long, ByVal DocDatePer As String, ByVal Confirmed As Long, ByVal AccountCode As String, ByVal AccountName As String, ByVal DocDescription As String, ByVal IsTotal As Boolean, ByVal IsDebit As Boolean, ByVal UpdaterPerson As String, ByVal PrinterPerson As String, ByVal IsLast As Boolean) As ViwDocumentRow
-            Return Me.AddRowValues(Number, UserNumber, DocDate, DocValue, Flags, IsPermanent, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, DocDatePer, Confirmed, AccountCode, AccountName, DocDescription, IsTotal, IsDebit, UpdaterPerson, PrinterPerson, IsLast)
+            Return Me.AddRowValues(Number, UserNumber, DocDate, DocValue, Flags, IsPermanent, HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater, DocDatePer, Confirmed, AccountCode, AccountName, DocDescription, IsTotal, IsDebit, UpdaterPerson, PrinterPerson, IsLast, Nothing, Nothing, Nothing)
         End Function
 
         Public Function NewViwDocumentRow() As ViwDocumentRow
@@ -3973,6 +3994,33 @@ Partial Public Class dsReports
             End Set
         End Property
 
+        Public Property Expr() As String
+            Get
+                Return Me.GetValue(Of String)("Expr")
+            End Get
+            Set(ByVal value As String)
+                Me("Expr") = value
+            End Set
+        End Property
+
+        Public Property ID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ID") = value
+            End Set
+        End Property
+
+        Public Property Selected() As Boolean
+            Get
+                Return Me.GetValue(Of Boolean)("Selected")
+            End Get
+            Set(ByVal value As Boolean)
+                Me("Selected") = value
+            End Set
+        End Property
+
         Public Function IsNumberNull() As Boolean
             Return Me.IsNull("Number")
         End Function
@@ -4195,6 +4243,30 @@ Partial Public Class dsReports
 
         Public Sub SetIsLastNull()
             Me("IsLast") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsExprNull() As Boolean
+            Return Me.IsNull("Expr")
+        End Function
+
+        Public Sub SetExprNull()
+            Me("Expr") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull("ID")
+        End Function
+
+        Public Sub SetIDNull()
+            Me("ID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsSelectedNull() As Boolean
+            Return Me.IsNull("Selected")
+        End Function
+
+        Public Sub SetSelectedNull()
+            Me("Selected") = Global.System.Convert.DBNull
         End Sub
 
     End Class
