@@ -471,6 +471,11 @@ Public Class AccConfigurationValues
     Public Chicken As New ChickenValue
 
 #Region " Load and save "
+    ''' <summary>The configuration of the company whose database is open (the defaults when none is).</summary>
+    Public Sub New()
+        If SharedData.MainConnection IsNot Nothing AndAlso SharedData.MainConnection.ConnectionString <> "" Then Load(SharedData.MainConnection)
+    End Sub
+
     ''' <summary>Reads the configuration from the company's database (table AccConfig). Fields with no row keep their defaults.</summary>
     Public Sub Load(ByVal Connection As SqlConnection)
         Dim Values As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -645,8 +650,8 @@ Public Class ConfigurablePrint
     Public Note3 As String = ""
     Public NoteEnd As String = ""
     Public CodeLen As Integer = 13
-    Public ValueLen As Integer = 0
-    Public FixedLen As Integer = 0
+    Public ValueLen As Integer = 5
+    Public FixedLen As Integer = 2
     Public FixedDecimal As Boolean
     Public HundredValue As Integer = 0
     Public HundredDiscont As Boolean
