@@ -540,7 +540,7 @@ Public Class Accounts
         SharedData.MainConnection.Close()
         End Try
     End Function
-    Public Function MoveData(ByVal FromAcc As dsAccounts.AccListRow, ByVal ToAcc As dsAccounts.AccListRow, ByVal MoveSub As Boolean) As Integer
+    Public Function MoveData(ByVal FromAcc As AccWinData.dsAccounts.AccListRow, ByVal ToAcc As AccWinData.dsAccounts.AccListRow, ByVal MoveSub As Boolean) As Integer
         SecLog.SaveLog("Accounts MoveData From=" & FromAcc.Title & " To=" & ToAcc.Title)
         ' This runs on the shared main connection, outside this instance's connection and
         ' transaction.
@@ -622,7 +622,7 @@ Public Class Accounts
         If IsDeleteable > 0 Then FenletorLib.AzMsgBox.Show("این حساب قابل حذف نیست." & vbCrLf & "در محل‌های ذیل استفاده شده است:" & vbCrLf & Objects)
         Return False
     End Function
-    Public Shared Sub LoadAccList(ByVal dsLoadList As dsAccounts, ByVal Conn As SqlConnection, Optional ByVal FillValues As Boolean = False, Optional ByVal FillNoSpace As Boolean = False)
+    Public Shared Sub LoadAccList(ByVal dsLoadList As AccWinData.dsAccounts, ByVal Conn As SqlConnection, Optional ByVal FillValues As Boolean = False, Optional ByVal FillNoSpace As Boolean = False)
         Dim StartTime As Long = Now.Ticks
         dsLoadList.Clear()
         ' These Shared fields carry the options and target dataset into the recursive Fill
@@ -637,7 +637,7 @@ Public Class Accounts
         ' EndLoadData further down turns them back on.
         CType(dsLoadList.AccList, AccListDataTable).BeginLoadData()
         If FillValues Then
-            dtDocValues = New dsDoc.AccValuesInDocsDataTable
+            dtDocValues = New AccWinData.dsDoc.AccValuesInDocsDataTable
             SharedData.daAccValuesInDocs.SelectCommand.Connection = Conn
             SharedData.daAccValuesInDocs.Fill(dtDocValues)
             SharedData.daAccValuesInDocs.SelectCommand.Connection = SharedData.MainConnection
@@ -760,8 +760,8 @@ Public Class Accounts
 
         End If
     End Sub
-    Private Shared dsLoadedList As dsAccounts
-    Private Shared dtDocValues As dsDoc.AccValuesInDocsDataTable
+    Private Shared dsLoadedList As AccWinData.dsAccounts
+    Private Shared dtDocValues As AccWinData.dsDoc.AccValuesInDocsDataTable
     Private Shared FillListValues, FillListNoSpace As Boolean
     Private Shared CommCode As String = ""
     Private Shared CommTitle As String = ""
@@ -774,7 +774,7 @@ Public Class Accounts
 
         Dim Rows() As DataRow = dsLoadedList.AccTotalControl.Select("TotalID=" & ParentID, "", DataViewRowState.CurrentRows)
         For Row As Integer = 0 To Rows.Length - 1
-            Dim CurTotalControl As dsAccounts.AccTotalControlRow = CType(Rows(Row), dsAccounts.AccTotalControlRow)
+            Dim CurTotalControl As AccWinData.dsAccounts.AccTotalControlRow = CType(Rows(Row), AccWinData.dsAccounts.AccTotalControlRow)
             MyControlRow = dsLoadedList.AccControl.FindByID(CurTotalControl.ControlID)
 
             If Not MyControlRow Is Nothing Then
@@ -821,7 +821,7 @@ Public Class Accounts
 
         Dim Rows() As DataRow = dsLoadedList.AccControlDetail.Select("ControlID=" & ParentID, "", DataViewRowState.CurrentRows)
         For Row As Integer = 0 To Rows.Length - 1
-            Dim CurControlDetail As dsAccounts.AccControlDetailRow = CType(Rows(Row), dsAccounts.AccControlDetailRow)
+            Dim CurControlDetail As AccWinData.dsAccounts.AccControlDetailRow = CType(Rows(Row), AccWinData.dsAccounts.AccControlDetailRow)
             MyDetailRow = dsLoadedList.AccDetail.FindByID(CurControlDetail.DetailID)
             If Not MyDetailRow Is Nothing Then
                 With MyDetailRow
@@ -854,7 +854,7 @@ Public Class Accounts
         Dim NewName As String
         Dim Rows() As DataRow = dsLoadedList.AccDetailDetail.Select("DetailID1=" & ParentID, "", DataViewRowState.CurrentRows)
         For Row As Integer = 0 To Rows.Length - 1
-            Dim CurDetailDetail As dsAccounts.AccDetailDetailRow = CType(Rows(Row), dsAccounts.AccDetailDetailRow)
+            Dim CurDetailDetail As AccWinData.dsAccounts.AccDetailDetailRow = CType(Rows(Row), AccWinData.dsAccounts.AccDetailDetailRow)
             MyDetailRow = dsLoadedList.AccDetail.FindByID(CurDetailDetail.DetailID2)
             If Not MyDetailRow Is Nothing Then
                 With MyDetailRow
@@ -875,7 +875,7 @@ Public Class Accounts
         Next
     End Sub
 
-    Public Sub FillByID(ByRef dt As dsAccounts.AccPersonInfoDataTable, ByVal Type As Integer, ByVal AccID As Int64)
+    Public Sub FillByID(ByRef dt As AccWinData.dsAccounts.AccPersonInfoDataTable, ByVal Type As Integer, ByVal AccID As Int64)
         Dim myCmd As New SqlClient.SqlCommand("", myConnection)
         myCmd.CommandTimeout = myCmd.Connection.ConnectionTimeout
         Try

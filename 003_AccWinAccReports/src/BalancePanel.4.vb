@@ -13,6 +13,15 @@ Partial Public Class BalancePanel
     Inherits BaseFormRad
 
     ''' <summary>
+    ''' Called by the show form with its current sort and description, then prints as if the print
+    ''' button were pressed.
+    ''' </summary>
+    Public Sub PrintReport(ByVal sender As Object, ByVal Sort As String, ByVal Desc As String)
+        SortOrder = Sort : Description = Desc
+        btnPrint_Click(sender, Nothing)
+    End Sub
+
+    ''' <summary>
     ''' Builds the print options, sets the query parameters from the panel, collects the balance
     ''' rows into dt1 at the chosen ledger level, and hands them to BalancePrint. Nothing is queried
     ''' unless the dialog returns OK.

@@ -19,7 +19,7 @@ Partial Public Class BalancePanel
     Private Sub miPrint_Click(ByVal sender As System.Object, _
                               ByVal e As System.EventArgs) Handles miPrint.Click
         If Not btnPrint.Enabled Then Return
-        btnPrint_Click(sender, e)
+        btnPrint_Click(btnPrint, e)
     End Sub
 
     Private Sub Balance_Activated(ByVal sender As System.Object, _

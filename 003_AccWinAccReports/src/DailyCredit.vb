@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 Imports System.Data.SqlClient
 Imports AccWin.CRMJoin
-Imports LedgerShow
+Imports AccWin.AccReports.LedgerShow
 
 Public Class DailyCredit
 

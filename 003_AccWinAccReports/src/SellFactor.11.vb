@@ -103,7 +103,7 @@ Partial Public Class SellFactor
         If GenBuy Then
 
             'buy
-            Desc = GenerateDocDescription(tr, DocDescEnum.Buy)
+            Desc = GenerateDocDescription(tr, DocDescType.Bharg1)
             tmpDocItemRow = DocItem.NewAccDocItemRow
             tmpDocItemRow.TotalID = tmpSellFactor.OrderTotalID
             tmpDocItemRow.ControlID = tmpSellFactor.OrderControlID
@@ -227,7 +227,7 @@ Partial Public Class SellFactor
             ' The purchase discount is posted only for a positive amount. A zero or negative
             ' BuyPrice2 writes no rows.
             If BuyPrice2 > 0 Then
-                Desc = GenerateDocDescription(tr, DocDescEnum.BuyTakhfif)
+                Desc = GenerateDocDescription(tr, DocDescType.Girande2)
                 tmpDocItemRow = DocItem.NewAccDocItemRow
                 If _Loss_Acc.IsEmpty Then
                     tmpDocItemRow.TotalID = tmpSellFactor.OrderTotalID
@@ -330,7 +330,7 @@ Partial Public Class SellFactor
             ' It is written only when Avarez is on and the levy is non-null and positive.
             If SharedData.AppConfig.Company.SellFactor.Avarez AndAlso Not tr.AccSellFactorRow.IsAvarezSellerNull AndAlso tr.AccSellFactorRow.AvarezSeller > 0 Then
 
-                Desc = GenerateDocDescription(tr, DocDescEnum.BuyerAvarez)
+                Desc = GenerateDocDescription(tr, DocDescType.AvarezBuyer)
                 tmpDocItemRow = DocItem.NewAccDocItemRow
                 tmpDocItemRow.TotalID = AppConfig.Global.AvarezSellerAccount.TotalID
                 tmpDocItemRow.ControlID = AppConfig.Global.AvarezSellerAccount.ControlID
@@ -433,7 +433,7 @@ Partial Public Class SellFactor
         End If
 
         If GenSell Then
-            Desc = GenerateDocDescription(tr, DocDescEnum.Sell)
+            Desc = GenerateDocDescription(tr, DocDescType.Bharg2)
             tmpDocItemRow = DocItem.NewAccDocItemRow
             tmpDocItemRow.TotalID = tmpSellFactor.BuyerTotalID
             tmpDocItemRow.ControlID = tmpSellFactor.BuyerControlID
@@ -523,7 +523,7 @@ Partial Public Class SellFactor
             ' A separated profit and a sale discount are never posted together. When benefitt is
             ' positive, the SellPrice2 leg is skipped even if SellPrice2 is also positive.
             If benefitt > 0 Then
-                Desc = GenerateDocDescription(tr, DocDescEnum.SellSeperatedProfit)
+                Desc = GenerateDocDescription(tr, DocDescType.Girande1)
                 tmpDocItemRow = DocItem.NewAccDocItemRow
                 tmpDocItemRow.TotalID = tmpSellFactor.BuyerTotalID
                 tmpDocItemRow.ControlID = tmpSellFactor.BuyerControlID
@@ -601,7 +601,7 @@ Partial Public Class SellFactor
 
                 DocItem.AddAccDocItemRow(tmpDocItemRow)
             ElseIf SellPrice2 > 0 Then
-                Desc = GenerateDocDescription(tr, DocDescEnum.SellTakhfif)
+                Desc = GenerateDocDescription(tr, DocDescType.Girande3)
                 tmpDocItemRow = DocItem.NewAccDocItemRow
                 tmpDocItemRow.TotalID = tmpSellFactor.BuyerTotalID
                 tmpDocItemRow.ControlID = tmpSellFactor.BuyerControlID
@@ -696,7 +696,7 @@ Partial Public Class SellFactor
 
             ' ADDING HAML AND CHAPER TO SELL FACTOR
             If GenBuy AndAlso SharedData.AppConfig.Company.SellFactor.UseHamlAndChaper Then
-                Desc = GenerateDocDescription(tr, DocDescEnum.Haml)
+                Desc = GenerateDocDescription(tr, DocDescType.Haml)
 
                 If Not tr.IsHamlTotalIDNull AndAlso Not tr.IsHamlPriceNull AndAlso tr.HamlTotalID <> 0 Then
                     tmpDocItemRow = DocItem.NewAccDocItemRow
@@ -722,7 +722,7 @@ Partial Public Class SellFactor
                     DocItem.AddAccDocItemRow(tmpDocItemRow)
                 End If
 
-                Desc = GenerateDocDescription(tr, DocDescEnum.Chaper)
+                Desc = GenerateDocDescription(tr, DocDescType.Chapper)
 
                 If Not tr.IsChaperTotalIDNull AndAlso Not tr.IsChaperPriceNull AndAlso tr.ChaperTotalID <> 0 Then
                     tmpDocItemRow = DocItem.NewAccDocItemRow
@@ -754,7 +754,7 @@ Partial Public Class SellFactor
             ' Buyer levy: the buyer is debited and the global buyer levy account is credited. The
             ' amount follows the same percentage formula as the seller levy, using sell prices.
             If SharedData.AppConfig.Company.SellFactor.Avarez AndAlso Not tr.AccSellFactorRow.IsAvarezBuyerNull AndAlso tr.AccSellFactorRow.AvarezBuyer > 0 Then
-                Desc = GenerateDocDescription(tr, DocDescEnum.SellerAvarez)
+                Desc = GenerateDocDescription(tr, DocDescType.AvarezSeller)
                 tmpDocItemRow = DocItem.NewAccDocItemRow
                 tmpDocItemRow.TotalID = tmpSellFactor.BuyerTotalID
                 tmpDocItemRow.ControlID = tmpSellFactor.BuyerControlID

@@ -9,7 +9,9 @@ Partial Public Class SellFactor
     Implements IDisposable
 
 #Region " Declarations "
+#If False Then ' StartupPath is declared in SellFactor.vb
     Private StartupPath As String
+#End If
 #End Region
 
     ''' <summary>
