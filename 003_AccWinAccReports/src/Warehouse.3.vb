@@ -319,7 +319,7 @@ Partial Public Class Warehouse : Implements IDisposable
 
             ' Issues are every header whose InOrOut is not in WareTypeInputs. That value must be a
             ' parenthesized list.
-            Cmd.CommandText &= " AND not InOrOut in " & WareTypeInputs
+            Cmd.CommandText &= " AND not InOrOut in " & AccTypes.WareTypeInputs
 
             ds.AccWarehouse.Load(Cmd.ExecuteReader(), LoadOption.OverwriteChanges)
             Dim IDList As String = GetIDList(ds.AccWarehouse, "ID", False)
@@ -371,7 +371,7 @@ Partial Public Class Warehouse : Implements IDisposable
                 Cmd.CommandText &= " AND WarehouseID in (" & AddListParameters(Cmd, "wh", WarehouseNumbers) & ")"
             End If
 
-            Cmd.CommandText &= " AND InOrOut in " & WareTypeInputs
+            Cmd.CommandText &= " AND InOrOut in " & AccTypes.WareTypeInputs
 
             ds.AccWarehouse.Load(Cmd.ExecuteReader(), LoadOption.OverwriteChanges)
             Dim IDList As String = GetIDList(ds.AccWarehouse, "ID", False)

@@ -190,13 +190,13 @@ Partial Public Class Warehouse
                 ds.ViwAccWarehouseDetails.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 cmd.CommandText = "SELECT * FROM AccDocHeader WITH(NOLOCK) WHERE ID IN " &
-                    "(SELECT HeaderID FROM AccDocItem WITH(NOLOCK) WHERE RelationTable=" & RelationType.AccWarehouse &
+                    "(SELECT HeaderID FROM AccDocItem WITH(NOLOCK) WHERE RelationTable=" & Document.RelatedObjectType.Warehouse &
                     " AND RelationTableID in " & Common.GetIDList(ds.AccWarehouseDetails, "ID", False) & ")" &
                     " or ID in (SELECT DocHeaderID FROM AccWarehouseDetails where ID in " & Common.GetIDList(ds.AccWarehouseDetails, "ID", False) & ")"
                 ds.AccDocHeader.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) WHERE HeaderID in " & Common.GetIDList(ds.AccDocHeader, "ID", False) &
-                    " OR (RelationTable=" & RelationType.AccWarehouse & " AND RelationTableID in " & Common.GetIDList(ds.AccWarehouseDetails, "ID", False) & ")"
+                    " OR (RelationTable=" & Document.RelatedObjectType.Warehouse & " AND RelationTableID in " & Common.GetIDList(ds.AccWarehouseDetails, "ID", False) & ")"
                 ds.AccDocItem.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 Common.SetDataAdapterTransaction(daWarehouse, LockTrans)
@@ -265,13 +265,13 @@ Partial Public Class Warehouse
                 ds.ViwAccWarehouseDetails.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 cmd.CommandText = "SELECT * FROM AccDocHeader WITH(NOLOCK) WHERE ID IN " &
-                    "(SELECT HeaderID FROM AccDocItem WITH(NOLOCK) WHERE RelationTable=" & RelationType.AccWarehouse &
+                    "(SELECT HeaderID FROM AccDocItem WITH(NOLOCK) WHERE RelationTable=" & Document.RelatedObjectType.Warehouse &
                     " AND RelationTableID = " & ID & ")" &
                     " or ID in (SELECT DocHeaderID FROM AccWarehouseDetails where ID in " & Common.GetIDList(ds.AccWarehouseDetails, "ID", False) & ")"
                 ds.AccDocHeader.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) WHERE HeaderID in " & Common.GetIDList(ds.AccDocHeader, "ID", False) &
-                    " OR (RelationTable=" & RelationType.AccWarehouse & " AND RelationTableID = " & ID & ")"
+                    " OR (RelationTable=" & Document.RelatedObjectType.Warehouse & " AND RelationTableID = " & ID & ")"
                 ds.AccDocItem.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 Common.SetDataAdapterTransaction(daWarehouse, LockTrans)

@@ -199,7 +199,7 @@ Partial Public Class Warehouse
             ' This list of incoming types also appears in the other template and summary
             ' methods. Change all of them together, or a type will get the wrong template or
             ' direction word.
-            Case AccTypes.WarehouseType.Buy, AccTypes.WarehouseType.MoveIn, AccTypes.WarehouseType.MoveInLocal, AccTypes.WarehouseType.Takhfif, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BackFromSell, AccTypes.WarehouseType.CommisionCommand
+            Case AccTypes.WarehouseType.ResidKala, AccTypes.WarehouseType.EntghalBeAnbar, AccTypes.WarehouseType.BargashtAzMasraf, AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran, AccTypes.WarehouseType.ResidTolidKala, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BargashtAzForoshKala, AccTypes.WarehouseType.ResidAmaniKala
                 GenerateDocDescription = AppConfig.Warehouse.DetailInText
             Case Else
                 GenerateDocDescription = AppConfig.Warehouse.DetailOutText
@@ -289,7 +289,7 @@ Partial Public Class Warehouse
     ''' </summary>
     Public Function GenerateDocDescription(ByVal Number As Integer, ByVal wr As dsDoc.AccWarehouseRow, ByVal Type As AccTypes.WarehouseType) As String
         Select Case Type
-            Case AccTypes.WarehouseType.Buy, AccTypes.WarehouseType.MoveIn, AccTypes.WarehouseType.MoveInLocal, AccTypes.WarehouseType.Takhfif, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BackFromSell, AccTypes.WarehouseType.CommisionCommand
+            Case AccTypes.WarehouseType.ResidKala, AccTypes.WarehouseType.EntghalBeAnbar, AccTypes.WarehouseType.BargashtAzMasraf, AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran, AccTypes.WarehouseType.ResidTolidKala, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BargashtAzForoshKala, AccTypes.WarehouseType.ResidAmaniKala
                 GenerateDocDescription = AppConfig.Warehouse.TotalInText
             Case Else
                 GenerateDocDescription = AppConfig.Warehouse.TotalOutText
@@ -368,7 +368,7 @@ Partial Public Class Warehouse
         Select Case Type
             ' Incoming types read "to" the warehouse and all others read "from". This uses the
             ' same type list as the templates.
-            Case AccTypes.WarehouseType.Buy, AccTypes.WarehouseType.MoveIn, AccTypes.WarehouseType.MoveInLocal, AccTypes.WarehouseType.Takhfif, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BackFromSell, AccTypes.WarehouseType.CommisionCommand
+            Case AccTypes.WarehouseType.ResidKala, AccTypes.WarehouseType.EntghalBeAnbar, AccTypes.WarehouseType.BargashtAzMasraf, AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran, AccTypes.WarehouseType.ResidTolidKala, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.BargashtAzForoshKala, AccTypes.WarehouseType.ResidAmaniKala
                 Sb.Append(" به ")
             Case Else
                 Sb.Append(" از ")

@@ -19,10 +19,10 @@ Partial Public Class Warehouse
         Dim dsc As String = GenerateDocDescription(tr, Type)
         Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
         Select Case Type
-            ' TafviliKhanjiBarAsasKala is not in this list, unlike in the discount and freight
+            ' AmaniMaNazdDigaran is not in this list, unlike in the discount and freight
             ' methods. Its goods lines therefore take the Case Else path and are debited from
             ' the order account.
-            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 Dim aro As AccWinData.dsAccounts.AccListRow = AccWin.AccTools.SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                 ' When UseTotalBuyForDoc is set, the corresponding Buy account replaces the
                 ' account-list lookup.
@@ -43,7 +43,7 @@ Partial Public Class Warehouse
                     arcr.DetailID2 = aro.DetailID2
                 End If
             Case Else
-                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala OrElse Type = AccWin.AccTools.AccTypes.WarehouseType.ForoshKala Then
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala OrElse Type = AccWin.AccTools.AccTypes.WarehouseType.ForoshKala Then
                     ' The Sale-corresponding account is used only when UseTotalFinalForDoc is
                     ' on and a final total account with TotalID above 0 is configured.
                     ' Otherwise FixedOutAccount is used, then the person.
@@ -78,10 +78,10 @@ Partial Public Class Warehouse
                     End If
                 Else
                     Dim amd As AccWinData.dsAccounts.AccListRow
-                    ' For TafviliKhanjiBarAsasKala the debit comes from the item's order
+                    ' For AmaniMaNazdDigaran the debit comes from the item's order
                     ' account; every other remaining type uses the person account. Either way,
                     ' a failed lookup falls back to the person IDs.
-                    If Type = AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala Then
+                    If Type = AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran Then
                         amd = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                     Else
                         amd = SharedData.FindAccListRow(tr.AccWarehouseRow.PersonTotalID, tr.AccWarehouseRow.PersonControlID, tr.AccWarehouseRow.PersonDetailID1, tr.AccWarehouseRow.PersonDetailID2, True, False)
@@ -120,7 +120,7 @@ Partial Public Class Warehouse
 
         arcr = tarc.NewAccDocItemRow
         Select Case Type
-            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 Dim afi As AccTools.AccConfigurationValues.Account = AccWin.AccTools.AccConfigurationValues.GetFixedInAccount(CInt(tr.AccWarehouseRow.WarehouseID))
                 ' The warehouse's fixed-in account is used only for ResidKala. The other
                 ' incoming types credit the person even when such an account is configured.
@@ -137,10 +137,10 @@ Partial Public Class Warehouse
                 End If
             Case Else
                 Dim aro1 As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
-                ' For TafviliKhanjiBarAsasKala the credit follows the same order as the
-                ' KharidKala and ForoshKala debit: Sale-corresponding account, else
+                ' For AmaniMaNazdDigaran the credit follows the same order as the
+                ' HavaleKala and ForoshKala debit: Sale-corresponding account, else
                 ' FixedOutAccount, else person.
-                If Type = AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala Then
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran Then
                     If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
                         aro1 = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                         aro1 = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
@@ -201,7 +201,7 @@ Partial Public Class Warehouse
     End Function
     ''' <summary>
     ''' Builds the discount pair for Row.Takhfif. Incoming types, here including
-    ''' TafviliKhanjiBarAsasKala, debit the fixed-in or person account and credit
+    ''' AmaniMaNazdDigaran, debit the fixed-in or person account and credit
     ''' TakhfifAccount. Outgoing types debit TakhfifAccount and credit the fixed out or person
     ''' account.
     ''' </summary>
@@ -211,7 +211,7 @@ Partial Public Class Warehouse
 
         Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
         Select Case Type
-            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
                 ' As for goods lines, the fixed-in account applies only to ResidKala with a
                 ' nonzero TotalID.
@@ -250,16 +250,16 @@ Partial Public Class Warehouse
 
         arcr = tarc.NewAccDocItemRow
         Select Case Type
-            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+            Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 arcr.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
                 arcr.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
                 arcr.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
                 arcr.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
 
             Case Else
-                ' Only KharidKala uses FixedOutAccount here; ForoshKala and other outgoing
+                ' Only HavaleKala uses FixedOutAccount here; ForoshKala and other outgoing
                 ' types credit the person.
-                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                         AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
                     arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
                     arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
@@ -306,7 +306,7 @@ Partial Public Class Warehouse
             arcr.DetailID2 = Row.PersonDetailID2
         Else
             Select Case Type
-                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                     Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
                     If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
                         arcr.TotalID = afi.TotalID
@@ -372,14 +372,14 @@ Partial Public Class Warehouse
             arcr.DetailID2 = Row.PersonDetailID2
         Else
             Select Case Type
-                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.TafviliKhanjiBarAsasKala, AccWin.AccTools.AccTypes.WarehouseType.ResidSayerKala 'Order In
+                Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                     arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
                     arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
                     arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
                     arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
 
                 Case Else
-                    If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                    If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                             AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
                         arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
                         arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
@@ -443,9 +443,9 @@ Partial Public Class Warehouse
             ' Details with a null, zero or negative Haml produce no row.
             If Not warehouseDetail.IsHamlNull AndAlso warehouseDetail.Haml > 0 Then
                 arcr = tarc.NewAccDocItemRow
-                ' By default each debit goes to the detail's order account. KharidKala uses
+                ' By default each debit goes to the detail's order account. HavaleKala uses
                 ' the configured fixed out account instead when its TotalID is nonzero.
-                If Type = AccWin.AccTools.AccTypes.WarehouseType.KharidKala AndAlso
+                If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                     AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
                     arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
                     arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID

@@ -28,18 +28,20 @@ Partial Public Class Warehouse
         ' opening line. They debit each detail and take one closing credit below. All other
         ' types get an opening debit here and credit each detail.
         Select Case Type
-            Case AccTypes.WarehouseType.InputBuyWarehouseHeader, _
-                    AccTypes.WarehouseType.InputSaleBackWarehouseHeader, _
-                    AccTypes.WarehouseType.OutputSaleWarehouseHeader, _
-                    AccTypes.WarehouseType.OutputBuyBackWarehouseHeader
-            Case AccTypes.WarehouseType.InputMergeWarehouseHeader, AccTypes.WarehouseType.InputProduceWarehouseHeader
+            Case AccTypes.WarehouseType.ResidKala, _
+                    AccTypes.WarehouseType.BargashtAzForoshKala, _
+                    AccTypes.WarehouseType.ForoshKala, _
+                    AccTypes.WarehouseType.BargashtAzKharid
+            Case AccTypes.WarehouseType.ResidTolidKala
+#If False Then
             Case AccTypes.WarehouseType.InputServiceChangeWarehouseHeader
+#End If
             Case Else
                 'Sum Amount of WarehouseDets
                 DocItemRow = tblDocs.NewAccDocItemRow
                 ' A TotalID of 0 means no fixed output account is configured, so the person's
                 ' account is used.
-                If Type = AccTypes.WarehouseType.OutputWarehouseHeader AndAlso AccTools.SharedData.AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
+                If Type = AccTypes.WarehouseType.HavaleKala AndAlso AccTools.SharedData.AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
                     DocItemRow.TotalID = AccTools.SharedData.AppConfig.Warehouse.FixedOutAccount.TotalID
                     DocItemRow.ControlID = AccTools.SharedData.AppConfig.Warehouse.FixedOutAccount.ControlID
                     DocItemRow.DetailID1 = AccTools.SharedData.AppConfig.Warehouse.FixedOutAccount.DetailID1
@@ -87,18 +89,20 @@ Partial Public Class Warehouse
                 DocItemRow.DetailID2 = Row1.DetailID2
             End If
             Select Case Type
-                Case AccTypes.WarehouseType.InputBuyWarehouseHeader, _
-                        AccTypes.WarehouseType.InputSaleBackWarehouseHeader, _
-                        AccTypes.WarehouseType.OutputSaleWarehouseHeader, _
-                        AccTypes.WarehouseType.OutputBuyBackWarehouseHeader
+                Case AccTypes.WarehouseType.ResidKala, _
+                        AccTypes.WarehouseType.BargashtAzForoshKala, _
+                        AccTypes.WarehouseType.ForoshKala, _
+                        AccTypes.WarehouseType.BargashtAzKharid
                     DocItemRow.Debit = WareDetRow.TotalPrice
                     DocItemRow.Credit = 0
-                Case AccTypes.WarehouseType.InputMergeWarehouseHeader, AccTypes.WarehouseType.InputProduceWarehouseHeader
+                Case AccTypes.WarehouseType.ResidTolidKala
                     DocItemRow.Debit = WareDetRow.TotalPrice
                     DocItemRow.Credit = 0
+#If False Then
                 Case AccTypes.WarehouseType.InputServiceChangeWarehouseHeader
                     DocItemRow.Debit = WareDetRow.TotalPrice
                     DocItemRow.Credit = 0
+#End If
                 Case Else
                     DocItemRow.Debit = 0
                     DocItemRow.Credit = WareDetRow.TotalPrice
@@ -116,18 +120,20 @@ Partial Public Class Warehouse
 
         'Sum Amount of WarehouseDets
         Select Case Type
-            Case AccTypes.WarehouseType.InputBuyWarehouseHeader, _
-                    AccTypes.WarehouseType.InputSaleBackWarehouseHeader, _
-                    AccTypes.WarehouseType.OutputSaleWarehouseHeader, _
-                    AccTypes.WarehouseType.OutputBuyBackWarehouseHeader, _
-                    AccTypes.WarehouseType.InputMergeWarehouseHeader, AccTypes.WarehouseType.InputProduceWarehouseHeader, _
+            Case AccTypes.WarehouseType.ResidKala, _
+                    AccTypes.WarehouseType.BargashtAzForoshKala, _
+                    AccTypes.WarehouseType.ForoshKala, _
+                    AccTypes.WarehouseType.BargashtAzKharid, _
+                    AccTypes.WarehouseType.ResidTolidKala
+#If False Then
                     AccTypes.WarehouseType.InputServiceChangeWarehouseHeader
+#End If
                 DocItemRow = tblDocs.NewAccDocItemRow
                 ' The fixed input account of this warehouse is used only when Type is
-                ' InputWarehouseHeader and that account has a nonzero TotalID; otherwise the
+                ' ResidKala and that account has a nonzero TotalID; otherwise the
                 ' person's account is credited.
                 Dim FixedAccount As AccConfigurationValues.Account = AccConfigurationValues.GetFixedInAccount(CType(Row.WarehouseID, Integer))
-                If Type = AccTypes.WarehouseType.InputWarehouseHeader AndAlso FixedAccount.TotalID <> 0 Then
+                If Type = AccTypes.WarehouseType.ResidKala AndAlso FixedAccount.TotalID <> 0 Then
                     DocItemRow.TotalID = FixedAccount.TotalID
                     DocItemRow.ControlID = FixedAccount.ControlID
                     DocItemRow.DetailID1 = FixedAccount.DetailID1

@@ -262,7 +262,7 @@ Imports AccWin.AccTools.PublicValues
     Public Function GetCount() As Integer
         Dim unuse As Decimal
 
-        Return GetCount(unuse, Nothing)
+        Return GetCount(unuse)
 
     End Function
 

@@ -25,7 +25,7 @@ Partial Public Class WarehouseInOutShow
                         ' The message is updated before each deletion, so it names the form
                         ' currently being deleted.
                         WaitMessage.Show("در حال حذف " & item.InOrOut & " شماره " & CStr(item.Number) & "...", "")
-                        _deleteAccess.DeleteFull(item.ID, False)
+                        _deleteAccess.DeleteFull(item.WarehouseID, False)
                     Next i
                 End Using
                 WaitMessage.Hide()

@@ -1,6 +1,6 @@
 Imports AccWin.AccTools
 Imports FenletorLib
-Imports LedgerShow
+Imports AccWin.AccReports.LedgerShow
 
 Public Class WarehouseKhoskKoniKharidPanel
 
@@ -241,9 +241,9 @@ Public Class WarehouseKhoskKoniKharidPanel
                     Catch ex As Exception
                         ' For transfer rows the suffix of InOrOut sets the direction, so
                         ' WarehouseNo and WarehouseIDTo trade places between the two branches.
-                        If s.InOrOut.EndsWith("از") Then
+                        If s.InOrOut = AccTypes.WarehouseType.EntghalAzAnbar Then
                             s.PersonTitle = "انتقالی از انبار " & s.WarehouseNo & " به انبار " & s.WarehouseIDTo
-                        ElseIf s.InOrOut.EndsWith("به") Then
+                        ElseIf s.InOrOut = AccTypes.WarehouseType.EntghalBeAnbar Then
                             s.PersonTitle = "انتقالی از انبار " & s.WarehouseIDTo & " به انبار " & s.WarehouseNo
                         Else
                             s.PersonTitle = "««نامشخص»»"

@@ -257,9 +257,9 @@ Public Class WarehouseKhoskKoniPanel
                         rw.TotalPrice -= rw.Takhfif - rw.DetailHaml - rw.DetailTakhfif
                         rw.TotalPrice = Math.Round(rw.TotalPrice)
                     Catch ex As Exception
-                        If rw.InOrOut.EndsWith("از") Then
+                        If rw.InOrOut = AccTypes.WarehouseType.EntghalAzAnbar Then
                             rw.PersonTitle = "انتقالی از انبار " & rw.WarehouseNo & " به انبار " & rw.WarehouseIDTo
-                        ElseIf rw.InOrOut.EndsWith("به") Then
+                        ElseIf rw.InOrOut = AccTypes.WarehouseType.EntghalBeAnbar Then
                             rw.PersonTitle = "انتقالی از انبار " & rw.WarehouseIDTo & " به انبار " & rw.WarehouseNo
                         Else
                             rw.PersonTitle = "««نامشخص»»"

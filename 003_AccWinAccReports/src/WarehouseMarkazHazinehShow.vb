@@ -373,10 +373,10 @@ Public Class WarehouseMarkazHazinehShow
             ' A row with a WarehouseID opens the warehouse document. Otherwise it opens the
             ' accounting document through DocItemID.
             If crCurrent.WarehouseID > 0 Then
-                RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(LedgerShow.enuShowDocType.Warehouse, _
+                RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(DocEventType.Warehouse, _
                 crCurrent.WarehouseID))
             Else
-                RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(LedgerShow.enuShowDocType.Doc, _
+                RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(DocEventType.Ledger, _
                 crCurrent.DocItemID))
             End If
             ' Repaint after the document handler returns, so the grid and the button states are

@@ -13,7 +13,7 @@ Public Class WarehousePrint
                           ByVal FromLabel As String, ByVal ToLabel As String,
                           ByVal AccTitle As String, ByVal AccCode As String,
                           ByRef Options As AccTools.PrinterOptions,
-                          ByVal MdiParent As Form, ByVal CountOnly As Boolean, ByVal PrintType As Integer)
+                          ByVal MdiParent As Form, Optional ByVal CountOnly As Boolean = False, Optional ByVal PrintType As Integer = 1)
         _DT = AccDt
         _Title = Title
         _FromLabel = FromLabel

@@ -340,7 +340,7 @@ Partial Public Class WarehouseShow
 
                 ' The other title column is given width only under this document generation
                 ' setting.
-                If AppConfig.Warehouse.DocGeneration = WarehouseDocGenerationTypes.create_head_for_line_doc Then
+                If AppConfig.Warehouse.DocGeneration = WarehouseDocGenerationTypes.Detailed Then
                     dgcOtherTitle.Width = 110
                 Else
                     dgcOtherTitle.Width = 0
