@@ -74,18 +74,18 @@ Public Class SellFactorSearch
         ' 1=0, so with none checked, "( 1=0 )" matches no rows.
         If Not (cbA.Checked = True AndAlso cbB.Checked = True AndAlso cbC.Checked = True AndAlso cbD.Checked = True) Then
             Filter &= " AND ( 1=0 "
-            If cbA.Checked Then Filter &= " OR ControlA "
-            If cbB.Checked Then Filter &= " OR ControlB "
-            If cbC.Checked Then Filter &= " OR ControlC "
-            If cbD.Checked Then Filter &= " OR ControlD "
+            If cbA.Checked Then Filter &= " OR ControlA=1 "
+            If cbB.Checked Then Filter &= " OR ControlB=1 "
+            If cbC.Checked Then Filter &= " OR ControlC=1 "
+            If cbD.Checked Then Filter &= " OR ControlD=1 "
             Filter &= " )"
         End If
         ' Three-state option: Indeterminate adds nothing, so rows with and without Trailer both
         ' pass.
         If cbTrailer.CheckState = Windows.Forms.CheckState.Checked Then
-            Filter &= " AND Trailer "
+            Filter &= " AND Trailer=1 "
         ElseIf cbTrailer.CheckState = Windows.Forms.CheckState.Unchecked Then
-            Filter &= " AND Not Trailer "
+            Filter &= " AND Trailer=0 "
         End If
         ' The seed " 0=0 " is exactly 5 characters, so this only holds when no condition was
         ' added. An empty Filter then means "no filter" to the caller.

@@ -115,8 +115,8 @@ Public Class SellFactorStatusShow
         _SumType = Type
         ' Only the buy and sell summaries are supported. Any other type returns without showing
         ' the form.
-        If _SumType <> AccTypes.SellFactorSummaryType.BuySummary AndAlso _SumType <> AccTypes.SellFactorSummaryType.SellSummary Then Return
-        If _SumType = AccTypes.SellFactorSummaryType.SellSummary Then
+        If _SumType <> AccTypes.SellFactorSummaryType.Seller AndAlso _SumType <> AccTypes.SellFactorSummaryType.Buyer Then Return
+        If _SumType = AccTypes.SellFactorSummaryType.Buyer Then
             dgcBuyPrice.HeaderText = "مبلغ فروش"
             dgcBuyType.HeaderText = "نوع فروش"
             cbGroupByBuyPrice.Text = "به تفكیك فی فروش"
@@ -152,7 +152,7 @@ Public Class SellFactorStatusShow
             If _Good("DetailID2") > 0 Then Filter &= " AND OrderDetailID2=" & _Good("DetailID2")
         End If
         If _Account IsNot Nothing Then
-            If _SumType = AccTypes.SellFactorSummaryType.SellSummary Then
+            If _SumType = AccTypes.SellFactorSummaryType.Buyer Then
                 Filter &= " AND BuyerTotalID=" & _Account("TotalID")
                 If _Account("ControlID") > 0 Then Filter &= " AND BuyerControlID=" & _Account("ControlID")
                 If _Account("DetailID1") > 0 Then Filter &= " AND BuyerDetailID1=" & _Account("DetailID1")
@@ -179,7 +179,7 @@ Public Class SellFactorStatusShow
         Try
             dtMain.Clear()
             Dim SqlQuery As String
-            If _SumType = AccTypes.SellFactorSummaryType.SellSummary Then
+            If _SumType = AccTypes.SellFactorSummaryType.Buyer Then
                 ' Diffrence is Request scaled by UnitMultiply minus TrucksWeight, and DiffBuyPrice
                 ' is price times that remainder. Example: Request 10, UnitMultiply 1000,
                 ' TrucksWeight 7500 gives 2500; at price 4 that is 10000. BuyPrice is a plain
@@ -207,7 +207,7 @@ Public Class SellFactorStatusShow
             If cbGroupByBuyPrice.Checked OrElse cbGroupByBuyType.Checked Then
                 SqlQuery &= " group by "
                 If cbGroupByBuyPrice.Checked Then
-                    If _SumType = AccTypes.SellFactorSummaryType.SellSummary Then
+                    If _SumType = AccTypes.SellFactorSummaryType.Buyer Then
                         SqlQuery &= " SellPrice"
                     Else
                         SqlQuery &= " BuyPrice"
@@ -216,7 +216,7 @@ Public Class SellFactorStatusShow
                 If cbGroupByBuyType.Checked Then
                     ' A comma is needed only when both grouping columns are present.
                     If cbGroupByBuyPrice.Checked Then SqlQuery &= ","
-                    If _SumType = AccTypes.SellFactorSummaryType.SellSummary Then
+                    If _SumType = AccTypes.SellFactorSummaryType.Buyer Then
                         SqlQuery &= " SellType"
                     Else
                         SqlQuery &= " BuyType"
