@@ -241,7 +241,6 @@ J:      DefineType = Type
     Private Sub FactorPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         tspHelp.Text = ""
         SharedData.AppConfig = New AccTools.AccConfigurationValues
-        SharedData.AppConfig.Load(SharedData.MainConnection)
         With SharedData.AppConfig.Factor
         End With
         SharedData.AppConfig.Save(0)
