@@ -6,7 +6,7 @@ Imports FenletorLib
 ''' them on the warehouse forms, per goods, with quantities and values. Slot i of the four ID arrays
 ''' is one account (its levels that are not 0 must match the form's person); the goods IDs, when
 ''' not 0, keep only goods under that goods account; DocIDs ("#" & ID & "#" ...), when given,
-''' keeps only the lines of those vouchers.
+''' leaves out the lines written into other vouchers.
 ''' </summary>
 Public Class AccountInfo
 
@@ -53,7 +53,7 @@ Public Class AccountInfo
                     cmd.Parameters.AddWithValue("@g" & Level, Goods(Level))
                 End If
             Next
-            cmd.CommandText = "SELECT d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2, d.DocHeaderID, w.InOROut, d.Request, d.TotalPrice " &
+            cmd.CommandText = "SELECT d.OrderTotalID, d.OrderControlID, d.OrderDetailID1, d.OrderDetailID2, ISNULL(d.DocHeaderID, 0) AS DocHeaderID, w.InOROut, d.Request, d.TotalPrice " &
                               "FROM AccWarehouseDetails d WITH(NOLOCK) INNER JOIN AccWarehouse w WITH(NOLOCK) ON w.ID = d.WarehouseID WHERE " & Filter
             cmd.Connection = SharedData.MainConnection
             Dim Lines As New DataTable
@@ -61,7 +61,7 @@ Public Class AccountInfo
                 da.Fill(Lines)
             End Using
             For Each Line As DataRow In Lines.Rows
-                If Not String.IsNullOrEmpty(DocIDs) AndAlso Not DocIDs.Contains("#" & CLng(Line("DocHeaderID")) & "#") Then Continue For
+                If Not String.IsNullOrEmpty(DocIDs) AndAlso CLng(Line("DocHeaderID")) > 0 AndAlso Not DocIDs.Contains("#" & CLng(Line("DocHeaderID")) & "#") Then Continue For
                 Dim Key As String = Line("OrderTotalID") & "," & Line("OrderControlID") & "," & Line("OrderDetailID1") & "," & Line("OrderDetailID2")
                 Dim GoodsRow As DataRow = dtGoods.Rows.Find(Key)
                 If GoodsRow Is Nothing Then

@@ -220,4 +220,17 @@ Public Class LedgerTests
             Assert.Equal(-500D, CDec(Goods.Rows(0)("RemCount")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GoodsAccountLeavesOutTheGoodsOfOtherVouchers()
+        Using Info As New AccountInfo
+            ' شرکت پارس تجارت: rice 2,000 kg written into voucher 2, oil 300 + 100 kg in no voucher.
+            Info.Fill({2L}, {6L}, {4L}, {0L}, {0L, 0L, 0L, 0L}, "##5#")
+            Dim Goods = Control(Of DataTable)(Info, "dtGoods")
+            Assert.Equal(1, Goods.Rows.Count)
+            Assert.Equal(400D, CDec(Goods.Rows(0)("InCount")))
+            Info.Fill({2L}, {6L}, {4L}, {0L}, {0L, 0L, 0L, 0L}, "##2#")
+            Assert.Equal(2, Goods.Rows.Count)
+        End Using
+    End Sub
 End Class
