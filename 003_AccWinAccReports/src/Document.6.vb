@@ -3,7 +3,7 @@ Imports AccWin.AccData
 Imports AccWin.AccTools.SharedData
 Imports System.Data.SqlClient
 Imports AccWinData
-Imports AccWin.Tax
+Imports Tools
 Imports AccWin.AccTools.Common
 Imports FenletorLib
 

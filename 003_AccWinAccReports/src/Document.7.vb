@@ -6,7 +6,7 @@ Imports AccWin.AccTools.SharedData
 Imports AccWin.AccTools.AccMesseges
 Imports AccWin.AccCompare.AccPrice
 Imports AccWinData
-Imports CRMJoin
+Imports AccWin.CRMJoin
 Partial Public Class Document
     Implements IDisposable
 

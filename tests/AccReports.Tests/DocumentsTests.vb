@@ -198,7 +198,7 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>Prints voucher Number from the print panel (as entered or standard) to the preview; gives the preview's rows.</summary>
-    Private Shared Function PrintPreview(ByVal Number As Integer, ByVal Standard As Boolean) As String()
+    Private Shared Function PrintPreview(ByVal Number As Integer, ByVal Standard As Boolean) As DataTable
         Dim Preview As DocPrint = Nothing
         Using Panel As New DocPrintPanel
             CType(Panel, Form).Show()
@@ -225,14 +225,36 @@ Public Class DocumentsTests
         Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.csv")
         CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.TabSeperatedText, File)
         Preview.Close()
-        Return IO.File.ReadAllLines(File).Skip(1).ToArray
+        Dim Lines = IO.File.ReadAllLines(File)
+        Dim Table As New DataTable
+        For Each Name As String In Lines(0).Split(ControlChars.Tab)
+            Table.Columns.Add(Name)
+        Next
+        For Each Line As String In Lines.Skip(1)
+            Table.Rows.Add(Line.Split(ControlChars.Tab))
+        Next
+        Return Table
     End Function
 
     <Fact>
     Public Sub PrintPanelPrintsTheVoucherAsEntered()
-        Dim Lines = PrintPreview(4, False)
-        Assert.Equal(2, Lines.Length)
-        Assert.Contains(Lines, Function(l) l.Contains("15000000"))
+        Dim Rows = PrintPreview(4, False)
+        Assert.Equal(2, Rows.Rows.Count)
+        Assert.Equal(15000000D, Rows.AsEnumerable.Sum(Function(r) CDec(r("Debit"))))
+        Assert.True(Rows.AsEnumerable.All(Function(r) CBool(r("IsTotal"))))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPanelPrintsTheVoucherWithTotalRows()
+        Dim Rows = PrintPreview(4, True).AsEnumerable.ToList
+        Dim Totals = Rows.Where(Function(r) CBool(r("IsTotal"))).ToList
+        Dim Lines = Rows.Where(Function(r) Not CBool(r("IsTotal"))).ToList
+        ' One total row for the debit side and one for the credit side of total account 1.
+        Assert.Equal(2, Totals.Count)
+        Assert.True(Totals.All(Function(r) CLng(r("TotalID")) = 1 AndAlso CLng(r("ControlID")) = 0))
+        Assert.Equal(15000000D, Totals.Sum(Function(r) CDec(r("Debit"))))
+        Assert.Equal(15000000D, Totals.Sum(Function(r) CDec(r("Credit"))))
+        Assert.Equal(2, Lines.Count)
     End Sub
 
     <Fact>
