@@ -274,6 +274,24 @@ Public Class DocumentsTests
     End Sub
 
     <Fact>
+    Public Sub SecondPopupShowsTheAccountAndClosesOnAnArrowKey()
+        Using Form As New ShowDocItem2
+            Dim Driver As New Timer With {.Interval = 200}
+            AddHandler Driver.Tick,
+                Sub()
+                    Driver.Stop()
+                    Form.GetType.GetMethod("me_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, {Form, New KeyEventArgs(Keys.Down)})
+                End Sub
+            Driver.Start()
+            Form.ShowDialog("حسابداری", "صندوق", "1-01-001", "موجودی اول دوره صندوق")
+            Driver.Dispose()
+            Assert.False(Form.Visible)
+            Assert.Equal("صندوق", DocumentsCompany.Member(Of TextBox)(Form, "txtAccTitle").Text)
+            Assert.Equal("1-01-001", DocumentsCompany.Member(Of Label)(Form, "txtAccCode").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CashListHoldsTheCashPayment()
         Dim ds As New dsDoc
         Using Cash As New CashInOut
