@@ -484,7 +484,7 @@ Partial Public Class POSForm
             If SharedData.AppConfig.POS.HundredDiscont Then
                 Discont = Total Mod 10 ^ SharedData.AppConfig.POS.HundredValue
             Else
-                Discont = Math.Round(Total, -SharedData.AppConfig.POS.HundredValue, MidpointRounding.ToEven)
+                Discont = Total - Math.Round(Total / CDec(10 ^ SharedData.AppConfig.POS.HundredValue), MidpointRounding.ToEven) * CDec(10 ^ SharedData.AppConfig.POS.HundredValue)
             End If
             txtDiscont.Value += Discont - txtDiscont.Tag
             txtDiscont.Tag = Discont
