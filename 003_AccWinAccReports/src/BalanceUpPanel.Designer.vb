@@ -274,6 +274,8 @@ Partial Class BalanceUpPanel
         '
         'cbTerminator
         '
+        Me.cbTerminator.Checked = True
+        Me.cbTerminator.CheckState = System.Windows.Forms.CheckState.Checked
         Me.cbTerminator.Location = New System.Drawing.Point(316, 20)
         Me.cbTerminator.Name = "cbTerminator"
         Me.cbTerminator.Size = New System.Drawing.Size(120, 24)
@@ -292,8 +294,6 @@ Partial Class BalanceUpPanel
         '
         'cbNote
         '
-        Me.cbNote.Checked = True
-        Me.cbNote.CheckState = System.Windows.Forms.CheckState.Checked
         Me.cbNote.Location = New System.Drawing.Point(56, 20)
         Me.cbNote.Name = "cbNote"
         Me.cbNote.Size = New System.Drawing.Size(120, 24)

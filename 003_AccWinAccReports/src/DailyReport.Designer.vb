@@ -100,7 +100,10 @@ Partial Class DailyReport
         Me.pnlDown.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.Panel5.SuspendLayout()
+        ' Mono resolves a BindingSource's list only outside BeginInit/EndInit (its Sort and the grids' DataMember need it)
+#If False Then
         CType(Me.DailyReportBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+#End If
         CType(Me.dsoTemp, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.epMain, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1305,7 +1308,9 @@ Partial Class DailyReport
         Me.Panel2.ResumeLayout(False)
         Me.Panel5.ResumeLayout(False)
         Me.Panel5.PerformLayout()
+#If False Then
         CType(Me.DailyReportBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+#End If
         CType(Me.dsoTemp, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.epMain, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SplitContainer1.Panel1.ResumeLayout(False)

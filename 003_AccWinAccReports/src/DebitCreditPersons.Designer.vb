@@ -149,7 +149,10 @@ Partial Class DebitCreditPersons
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         CType(Me.grdMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        ' Mono resolves a BindingSource's list only outside BeginInit/EndInit (its Sort and the grids' DataMember need it)
+#If False Then
         CType(Me.DebitCreditPersonsBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+#End If
         CType(Me.dsoTemp, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -1386,7 +1389,9 @@ Partial Class DebitCreditPersons
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         CType(Me.grdMain, System.ComponentModel.ISupportInitialize).EndInit()
+#If False Then
         CType(Me.DebitCreditPersonsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+#End If
         CType(Me.dsoTemp, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Security.Cryptography
 Imports SysIOP = System.IO.Path
-Imports Tax
+Imports Tools
 
 Imports System.Convert
 Imports Telerik.WinControls.UI

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports AccWin.Tax.Operations
+Imports Tools
 Imports FenletorLib
 Imports AccWin.Tools
 Imports AccWin.CRMJoin
