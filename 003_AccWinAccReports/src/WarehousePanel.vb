@@ -226,11 +226,9 @@ Public Class WarehousePanel
         Next
         If warehouses.Count > 0 Then Cmd.CommandText &= " AND WarehouseNo in (" & String.Join(",", warehouses) & ")"
 
-        If gbFormType.Visible Then
-            Dim types As String = FormTypes()
-            If types.Length = 0 Then types = "-1"
-            Cmd.CommandText &= " AND FormType in (" & types & ")"
-        End If
+        Dim types As String = FormTypes()
+        If types.Length = 0 Then types = "-1"
+        Cmd.CommandText &= " AND FormType in (" & types & ")"
 
         If cbShowNote.CheckState = CheckState.Unchecked Then
             Cmd.CommandText &= " AND (ISNULL(Status, 0) & " & CLng(Warehouse.WareFlag.Note) & ")=0"

@@ -339,17 +339,17 @@ Partial Public Class WarehouseShow
                 End If
 
                 ' The other title column is given width only under this document generation
-                ' setting.
+                ' setting; otherwise it is narrowed to its minimum.
                 If AppConfig.Warehouse.DocGeneration = WarehouseDocGenerationTypes.Detailed Then
                     dgcOtherTitle.Width = 110
                 Else
-                    dgcOtherTitle.Width = 0
+                    dgcOtherTitle.Width = dgcOtherTitle.MinimumWidth
                 End If
 
-                ' In count-only mode the price columns are both hidden and given zero width.
+                ' In count-only mode the price columns are hidden and narrowed to their minimum width.
                 If .cbCountOnly.Checked Then
-                    dgcTotalPrice.Width = 0
-                    dgcPrice.Width = 0
+                    dgcTotalPrice.Width = dgcTotalPrice.MinimumWidth
+                    dgcPrice.Width = dgcPrice.MinimumWidth
                     dgcTotalPrice.Visible = False
                     dgcPrice.Visible = False
                 Else

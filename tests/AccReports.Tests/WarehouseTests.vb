@@ -1,0 +1,216 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The warehouse stock card and delivery jobs (issue 18) on the sample: rice (1-05-001, IDs
+''' 1,5,6,0) in warehouse 1: 1000 kg @ 30,000 opening (1405/01/01), 2000 kg @ 33,000 received
+''' (1405/01/15), 500 and 1000 kg issued at the mean 32,000: 1500 kg worth 48,000,000 remain.
+''' Oil (1,5,7,0): 300 kg with serials 1001..1300 in warehouse 1 (100 delivered, 50 being
+''' delivered) and 100 kg in warehouse 2.
+''' </summary>
+Public Class WarehouseTests
+    Implements IClassFixture(Of SampleCompany)
+
+    Private Shared ReadOnly Rice As Long() = {1, 5, 6, 0}
+    Private Shared ReadOnly Oil As Long() = {1, 5, 7, 0}
+
+    Private Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Return DocumentsCompany.Member(Of T)(Form, Name)
+    End Function
+
+    Private Shared Function Label(ByVal Form As Form, ByVal Name As String) As Decimal
+        Return Member(Of AccRialLabel)(Form, Name).Value
+    End Function
+
+    Private Shared Function Goods(ByVal IDs As Long()) As dsAccounts.AccListRow
+        Return SharedData.FindAccListRow(IDs(0), IDs(1), IDs(2), IDs(3), False, False)
+    End Function
+
+    ''' <summary>A goods book panel of an item over every date of the sample.</summary>
+    Private Shared Function BookPanel(ByVal IDs As Long()) As WarehousePanel
+        Dim Panel As New WarehousePanel
+        Member(Of AccAccountFull)(Panel, "acAccount").SetSelected(IDs(0), IDs(1), IDs(2), IDs(3))
+        Member(Of RadioButton)(Panel, "rbByDate").Checked = True
+        Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 1, 1)
+        Member(Of AccDateFull)(Panel, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+        Return Panel
+    End Function
+
+    <Fact>
+    Public Sub StockCardShowsReceiptsAndIssuesWithTheRunningBalance()
+        Using Panel As WarehousePanel = BookPanel(Rice), Book As New WarehouseShow
+            Book.Show(Panel)
+            Dim View As DataView = Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse.DefaultView
+            Assert.Equal({1000D, 3000D, 2500D, 1500D}, View.Cast(Of DataRowView).Select(Function(r) CDec(r("RequestRem"))).ToArray)
+            ' The totals run up to the current row: the last one gives the whole book.
+            Member(Of azDataGridViw)(Book, "grdMain").CurrentRowIndex = 3
+            Assert.Equal(3000D, Label(Book, "lblRequestInSum"))
+            Assert.Equal(1500D, Label(Book, "lblRequestOutSum"))
+            Assert.Equal(96000000D, Label(Book, "lblRialRequestInSum"))
+            Assert.Equal(48000000D, Label(Book, "lblRialRequestOutSum"))
+            Member(Of azDataGridViw)(Book, "grdMain").CurrentRowIndex = 1
+            Assert.Equal(3000D, Label(Book, "lblRequestInSum"))
+            Assert.Equal(0D, Label(Book, "lblRequestOutSum"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StockCardKeepsToTheChosenRangeAndKinds()
+        Using Panel As WarehousePanel = BookPanel(Rice)
+            Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 2, 1)
+            Dim ds As New dsReports2
+            Panel.PrepareData(ds)
+            Assert.Equal({500D, 1000D}, ds.ViwAccWarehouse.Select(Function(r) r.RequestOut).ToArray)
+            Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 1, 1)
+            Member(Of CheckBox)(Panel, "cbOutput").Checked = False
+            Panel.PrepareData(ds)
+            Assert.Equal(2, ds.ViwAccWarehouse.Count)
+            Assert.True(ds.ViwAccWarehouse.All(Function(r) r.RequestOut = 0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StockCardOfOneWarehouseLeavesTheOthersOut()
+        Using Panel As WarehousePanel = BookPanel(Oil)
+            Dim ds As New dsReports2
+            Panel.PrepareData(ds)
+            Assert.Equal(400D, ds.ViwAccWarehouse.Sum(Function(r) r.RequestIn))
+            Member(Of TextBox)(Panel, "txtWarehouse").Text = "2"
+            Panel.PrepareData(ds)
+            Assert.Equal(100D, ds.ViwAccWarehouse.Sum(Function(r) r.RequestIn))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StockCardTakesTheSaleFormsOfTheVouchersWhenAsked()
+        Using Panel As WarehousePanel = BookPanel(Rice)
+            Dim ds As New dsReports2
+            Member(Of CheckBox)(Panel, "cbIncludeSellAndBuy").Checked = True
+            Panel.PrepareData(ds)
+            Dim Voucher = ds.ViwAccWarehouse.Single(Function(r) r.WarehouseID = 0)
+            Assert.Equal(500D, Voucher.RequestOut)
+            Assert.Equal(8L, Voucher.DocItemID)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryStatusComparesSerialReceiptsWithDeliveries()
+        Using Form As New WarehouseRem
+            Form.Show()
+            Dim Row = Member(Of dsReports2)(Form, "dsMain").ViwAccWarehouseRem.Single(Function(r) r.OrderDetailID1 = 7 AndAlso r.WarehouseNo = 1)
+            Assert.Equal(300D, Row.Request)
+            Assert.Equal(100D, Row.DeliveryValue)
+            Assert.Equal(200D, Row.RequestRem)
+            Assert.Equal(50D, Row.DeliveryRem)
+            Assert.Equal(300D, Row.WareRem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryStatusOfEveryReceipt()
+        Using Form As New WarehouseRem2
+            Form.Show()
+            ' Its rows go to the same table as the serial report's.
+            Dim Rows = Member(Of dsReports2)(Form, "dsMain").ViwAccWarehouseRem
+            Dim RiceRow = Rows.Single(Function(r) r.OrderDetailID1 = 6 AndAlso r.WarehouseNo = 1)
+            Assert.Equal(3000D, RiceRow.Request)
+            Assert.Equal(1500D, RiceRow.WareRem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoodsInformationOpensTheItemsRow()
+        ' The start reads the goods information when it opens the company.
+        SharedData.dsoAccounts.AccWarehouseInfo.Clear()
+        SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
+        Using Info As New AccWarehouseInfo
+            Dim Shown As DialogResult
+            Dim Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        Closer.Stop()
+                                        Info.DialogResult = DialogResult.Cancel
+                                    End Sub
+            Closer.Start()
+            Shown = Info.Show(Goods(Rice), False)
+            Assert.Equal(DialogResult.Cancel, Shown)
+            Assert.Equal(45000D, Member(Of AccCurrency)(Info, "txtPriceSell").Value)
+            Assert.Equal("6260000000011", Member(Of TextBox)(Info, "txtBarCode").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RemainderIsReceiptsLessIssues()
+        Using wh As New Warehouse
+            Assert.Equal(1500D, wh.GetRemainder(0, Goods(Rice)))
+            Assert.Equal(400D, wh.GetRemainder(0, Goods(Oil)))
+            Assert.Equal(100D, wh.GetRemainder(2, Goods(Oil)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MeanPriceIsTheWeightedMeanOfTheStock()
+        Dim SumPrice, SumNum, Mean As Decimal
+        Warehouse.ComputeNetPrice(Goods(Rice), New Date(2026, 12, 1), SumPrice, SumNum, Mean, AccConfigurationValues.WarehouseMeanTypes.Weighted, 0, 0)
+        Assert.Equal(1500D, SumNum)
+        Assert.Equal(48000000D, SumPrice)
+        Assert.Equal(32000D, Mean)
+        ' Before the issues: 3000 kg worth 96,000,000.
+        Warehouse.ComputeNetPrice(Goods(Rice), New Date(2026, 4, 20), SumPrice, SumNum, Mean, AccConfigurationValues.WarehouseMeanTypes.Weighted, 0, 0)
+        Assert.Equal(3000D, SumNum)
+        Assert.Equal(96000000D, SumPrice)
+    End Sub
+
+    <Fact>
+    Public Sub RenumberingKeepsTheDateOrder()
+        Using wh As New Warehouse
+            Assert.Equal(2, wh.RearrangeWareNumbers(AccTypes.WarehouseType.ResidKala, 1, 1))
+            Assert.Equal(2L, wh.GetLastNumber(AccTypes.WarehouseType.ResidKala, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeletingNoFormDeletesNothing()
+        Using wh As New Warehouse
+            Assert.False(wh.DeleteFull(0))
+            Assert.Equal(1500D, wh.GetRemainder(0, Goods(Rice)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductTreeReadsTheBillOfMaterials()
+        Dim ds As New dsTempReport
+        Dim Adapter As New dsTempReportTableAdapters.AccWareProductTreeTableAdapter
+        Adapter.GetType().GetProperty("Connection", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(Adapter, SharedData.MainConnection)
+        Adapter.Fill(ds.AccWareProductTree)
+        Dim Row = ds.AccWareProductTree.Single(Function(r) r.MainDetailID1 = 7)
+        Assert.Equal(6L, Row.DetailID1)
+        Assert.Equal(0.5D, Row.Value)
+    End Sub
+
+    <Fact>
+    Public Sub DescriptionsOfReceiptsAndIssuesTakeTheirOwnTemplates()
+        Dim ds As New dsDoc
+        Dim InText As String = SharedData.AppConfig.Warehouse.DetailInText
+        Dim OutText As String = SharedData.AppConfig.Warehouse.DetailOutText
+        SharedData.AppConfig.Warehouse.DetailInText = "IN"
+        SharedData.AppConfig.Warehouse.DetailOutText = "OUT"
+        Try
+            Using wh As New Warehouse
+                wh.FillByID(2, ds, False)
+                Dim Detail = ds.AccWarehouseDetails.Single(Function(r) r.ID = 2)
+                For Each Type In {AccTypes.WarehouseType.ResidKala, AccTypes.WarehouseType.FirstMojodi, AccTypes.WarehouseType.EntghalBeAnbar, AccTypes.WarehouseType.BargashtAzForoshKala, AccTypes.WarehouseType.ResidTolidKala}
+                    Assert.Equal("IN", wh.GenerateDocDescription(Detail, Type))
+                Next
+                For Each Type In {AccTypes.WarehouseType.HavaleKala, AccTypes.WarehouseType.ForoshKala, AccTypes.WarehouseType.EntghalAzAnbar, AccTypes.WarehouseType.BargashtAzKharid}
+                    Assert.Equal("OUT", wh.GenerateDocDescription(Detail, Type))
+                Next
+            End Using
+        Finally
+            SharedData.AppConfig.Warehouse.DetailInText = InText
+            SharedData.AppConfig.Warehouse.DetailOutText = OutText
+        End Try
+    End Sub
+End Class
