@@ -83,6 +83,28 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub CombinedLedgerCarriesOverTheLinesBeforeThePeriod()
+        ' The ledger read company by company (the current year's database ticked on the panel).
+        AccToolsSettings.UseCombinedReports = True
+        Try
+            WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, New PersianDate(1405, 3, 1),
+                       Sub(Ledger)
+                           Assert.Equal(0, Lines(Ledger).Count)
+                           Assert.Equal(22500000D, Label(Ledger, "lblSumDebitPrev"))
+                           Assert.Equal(15000000D, Label(Ledger, "lblSumCreditPrev"))
+                       End Sub)
+            WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, Nothing,
+                       Sub(Ledger)
+                           Assert.Equal(2, Lines(Ledger).Count)
+                           Assert.Equal(0D, Label(Ledger, "lblSumDebitPrev"))
+                           Assert.Equal(7500000D, CDec(Lines(Ledger)(1)("Remain")))
+                       End Sub)
+        Finally
+            AccToolsSettings.UseCombinedReports = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GeneralLedgerSumsEveryLineUnderTheTotalAccount()
         WithLedger(AccTypes.BookType.Total, {1, 0, 0, 0}, New PersianDate(1405, 3, 1),
                    Sub(Ledger)
