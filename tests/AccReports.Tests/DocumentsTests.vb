@@ -682,9 +682,10 @@ Public Class DocumentWritesTests
     End Function
 
     ''' <summary>Exports vouchers 9001 to 9002 through the export form into File.</summary>
-    Private Shared Sub Export(ByVal File As String)
+    Private Shared Sub Export(ByVal File As String, Optional ByVal AccountCodes As Boolean = False)
         Using Form As New DocExport
             Form.Show()
+            DocumentsCompany.Member(Of CheckBox)(Form, "cbUseAccountCode").Checked = AccountCodes
             DocumentsCompany.Member(Of RadioButton)(Form, "rbByDocNo").Checked = True
             Dim NumFrom = DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtDocFrom")
             Dim NumTo = DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtDocTo")
@@ -716,6 +717,21 @@ Public Class DocumentWritesTests
         Assert.Empty(Numbers())
         Import(File)
         Assert.Equal(Before, Snapshot())
+    End Sub
+
+    <Fact>
+    Public Sub ImportMapsTheLinesToTheChartByAccountCode()
+        Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Dim Before = Snapshot()
+        Dim Details As Integer = SharedData.dsoAccounts.AccDetail.Count
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests3.ACDF")
+        Export(File, True)
+        Assert.True(IO.File.Exists(File & "a"))
+        Document.DeleteDocs(9001, 9001)
+        Import(File)
+        Assert.Equal(Before, Snapshot())
+        Assert.Equal(Details, SharedData.dsoAccounts.AccDetail.Count)
     End Sub
 
     <Fact>
