@@ -26,6 +26,11 @@ Public Class FactorsTests
             Assert.Equal(22500000D, Rows.FindByID(2).TotalPrice)
             Assert.Equal(12500000D, Rows.FindByID(3).TotalPrice)
             Assert.Equal(500000D, Rows.FindByID(3).Discont)
+            ' The totals run up to the current row: on the first invoice they are its own.
+            Dim Grid = ChequesCompany.Control(Of DataGridView)(Form, "grdMain")
+            Grid.CurrentCell = Grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Assert.Equal(22500000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
+            Grid.CurrentCell = Grid.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
             Assert.Equal(35000000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
             ' Paid = lines - discount: 22,500,000 + 12,000,000.
             Assert.Equal(34500000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumPaied").Value)
