@@ -1,0 +1,221 @@
+Imports System.Data.SqlClient
+Imports Xunit
+Imports AccWin.AccTools
+
+''' <summary>
+''' The sample company ("AccWin 1405" on the SQL Server stand-in) opened once for the POS tests, signed in
+''' as its admin user. What the tests add (sales, drawer rows, voucher lines, layouts, settings) is taken
+''' out again at the end, so the sample stays as it was for the other tests.
+''' </summary>
+Public Class POSCompany
+    Implements IDisposable
+
+    ''' <summary>The tables the POS jobs write, in the order their rows can be deleted.</summary>
+    Private Shared ReadOnly Tables() As String = {"AccDocItem", "POSDetail", "POSMain", "POSCash", "SmallLists"}
+    Private ReadOnly LastIDs As New Dictionary(Of String, Long)
+    Private ReadOnly Config As New DataTable
+    Private ReadOnly SaleLinks As New DataTable
+
+    Public Sub New()
+        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
+        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
+        SharedData.LoadConfiguration()
+        SharedData.SetCurrentUser("admin")
+        ' The chart of accounts and the goods' information, read as the start reads them.
+#If ACCPENDING Then
+        AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+#End If
+        SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
+        For Each Table As String In Tables
+            LastIDs(Table) = CLng(Query("SELECT ISNULL(MAX(ID), 0) FROM " & Table).Rows(0)(0))
+        Next
+        Config = Query("SELECT Section, Name, Value FROM AccConfig")
+        SaleLinks = Query("SELECT ID, CashIDPay, CashIDPos, CashIDCredit, DocHeaderID, DocItemID FROM POSMain")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using com As New SqlCommand("", SharedData.MainConnection)
+            com.Parameters.AddWithValue("@ID", 0L)
+            For Each Table As String In Tables
+                com.CommandText = "DELETE FROM " & Table & " WHERE ID > @ID"
+                com.Parameters("@ID").Value = LastIDs(Table)
+                Execute(com)
+            Next
+            ' The end of shift links the sales it posts (the sample's too) to its drawer rows and voucher lines.
+            com.CommandText = "UPDATE POSMain SET CashIDPay = @CashIDPay, CashIDPos = @CashIDPos, CashIDCredit = @CashIDCredit, DocHeaderID = @DocHeaderID, DocItemID = @DocItemID WHERE ID = @ID"
+            For Each Row As DataRow In SaleLinks.Rows
+                com.Parameters.Clear()
+                For Each Column As DataColumn In SaleLinks.Columns
+                    com.Parameters.AddWithValue("@" & Column.ColumnName, Row(Column))
+                Next
+                Execute(com)
+            Next
+            com.Parameters.Clear()
+            com.CommandText = "DELETE FROM AccConfig"
+            Execute(com)
+            com.CommandText = "INSERT INTO AccConfig (Section, Name, Value) VALUES (@Section, @Name, @Value)"
+            com.Parameters.Add("@Section", SqlDbType.NVarChar, 100)
+            com.Parameters.Add("@Name", SqlDbType.NVarChar, 100)
+            com.Parameters.Add("@Value", SqlDbType.NVarChar, -1)
+            For Each Row As DataRow In Config.Rows
+                com.Parameters("@Section").Value = Row("Section")
+                com.Parameters("@Name").Value = Row("Name")
+                com.Parameters("@Value").Value = Row("Value")
+                Execute(com)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>The rows of a query on the company's database; Args are its parameters @p0, @p1, ...</summary>
+    Public Shared Function Query(ByVal Sql As String, ByVal ParamArray Args() As Object) As DataTable
+        Dim Result As New DataTable
+        Using da As New SqlDataAdapter(Sql, SharedData.MainConnection)
+            For i As Integer = 0 To Args.Length - 1
+                da.SelectCommand.Parameters.AddWithValue("@p" & i, Args(i))
+            Next
+            da.Fill(Result)
+        End Using
+        Return Result
+    End Function
+
+    Private Shared Sub Execute(ByVal com As SqlCommand)
+        Dim WasOpen As Boolean = com.Connection.State = ConnectionState.Open
+        If Not WasOpen Then com.Connection.Open()
+        Try
+            com.ExecuteNonQuery()
+        Finally
+            If Not WasOpen Then com.Connection.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a form as its job opens it (Open) and does Work once it shows; the form is closed after.
+    ''' A failure of Work, or a message box the job raises on the way (closed so that the run goes on),
+    ''' fails the test.
+    ''' </summary>
+    Public Shared Sub WhileShown(ByVal Form As Form, ByVal Open As Action, ByVal Work As Action)
+        Dim Failure As Exception = Nothing
+        Dim Messages As New List(Of String)
+        Using Watch As New Timer With {.Interval = 500}
+            AddHandler Watch.Tick, Sub()
+                                       For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                           If Box Is Form OrElse Not Box.Modal Then Continue For
+                                           Messages.Add(String.Join(" ", Box.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           Box.Close()
+                                       Next
+                                   End Sub
+            AddHandler Form.Shown, Sub()
+                                       Watch.Start()
+                                       Try
+                                           Work()
+                                       Catch ex As Exception
+                                           Failure = ex
+                                       End Try
+                                       Form.Close()
+                                   End Sub
+            Open()
+        End Using
+        If Failure IsNot Nothing Then Throw New InvalidOperationException(Failure.Message, Failure)
+        If Messages.Count > 0 Then Throw New InvalidOperationException("The job said: " & String.Join(" | ", Messages))
+    End Sub
+
+    ''' <summary>
+    ''' Sells at the cash desk: each line is typed as the goods' code followed by the quantity and added
+    ''' (F9), then the sale is saved (F2). Gives the sum the desk showed.
+    ''' </summary>
+    Public Shared Function Sell(ByVal ParamArray Lines() As String) As Decimal
+        Dim Total As Decimal
+        Using Desk As New POS.POSForm
+            WhileShown(Desk, Sub() Desk.ShowDialog(),
+                       Sub()
+                           For Each Line As String In Lines
+                               Desk.txtOrderCode.Text = Line
+                               Desk.btnAdd.PerformClick()
+                           Next
+                           Total = Desk.lblTotalSum.Value
+                           Desk.btnSave.PerformClick()
+                       End Sub)
+        End Using
+        Return Total
+    End Function
+End Class
+
+''' <summary>
+''' The jobs of the point of sale (issue 10) on the sample company, whose goods 1001 (rice, 45,000 a kg) and
+''' 1002 (oil, 62,000) the cash desk finds by their four-digit code.
+''' </summary>
+Public Class POSTests
+    Implements IClassFixture(Of POSCompany)
+
+    <Fact>
+    Public Sub SaleOfTwoGoodsIsSavedAndInTheSalesReport()
+        ' 2 kg of rice and 3 of oil: 2 x 45,000 + 3 x 62,000.
+        Dim Total As Decimal = POSCompany.Sell("10012", "10023")
+        Assert.Equal(276000D, Total)
+
+        Dim Sale As POS.dsPOS.POSMainRow
+        Using Data As New POS.POSData
+            Sale = Data.GetLastPOS(PublicValues.CurUser.ID)
+        End Using
+        Assert.Equal(276000D, Sale.PayCash)
+
+        Using Report As New POS.POSReportShow With {.PanelForm = Nothing}
+            Report.Show()
+            Dim Listed As POS.dsPOS.POSMainRow = Report.dsoPOS.POSMain.FindByID(Sale.ID)
+            Assert.NotNull(Listed)
+            Assert.Equal(276000D, Listed.PayCash)
+            Dim Lines() As POS.dsPOS.ViwPOSDetailRow = Listed.GetViwPOSDetailRows()
+            Assert.Equal(2, Lines.Length)
+            Assert.Equal(276000D, Lines.Sum(Function(l) l.TotalPrice))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EndOfShiftPostsTheOpenSalesToTheVoucher()
+        POSCompany.Sell("10011")
+        Dim LastItem As Long = CLng(POSCompany.Query("SELECT ISNULL(MAX(ID), 0) FROM AccDocItem").Rows(0)(0))
+        Dim Shown As Decimal
+        Dim DocNumber As Integer
+        Using Drawer As New POS.POSCash
+            POSCompany.WhileShown(Drawer, Sub() Drawer.ShowDialog(),
+                                  Sub()
+                                      Shown = Drawer.txtPayCash.Value + Drawer.txtPayPOS.Value + Drawer.txtPayDiscont.Value
+                                      DocNumber = CInt(Drawer.NumDocNumber.Value)
+                                      Drawer.btnEndShift.PerformClick()
+                                  End Sub)
+        End Using
+
+        Dim Posted As DataTable = POSCompany.Query("SELECT SUM(i.Debit) AS Debit, SUM(i.Credit) AS Credit FROM AccDocItem i INNER JOIN AccDocHeader h ON h.ID = i.HeaderID WHERE i.ID > @p0 AND h.Number = @p1", LastItem, DocNumber)
+        Assert.True(Shown >= 45000D)
+        Assert.Equal(Shown, CDec(Posted.Rows(0)("Debit")))
+        Assert.Equal(Shown, CDec(Posted.Rows(0)("Credit")))
+
+        ' No sale is left open for the next shift.
+        Using Data As New POS.POSData
+            Dim Open As New POS.dsPOS
+            Data.FillForCash(Open, "Status=0")
+            Assert.Equal(0, Open.POSMain.Select("Status=0").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OptionsAreSavedAndReadBack()
+        Using Options As New POS.POSOptions
+            POSCompany.WhileShown(Options, Sub() Options.ShowDialog(),
+                                  Sub()
+                                      Options.txtSellerName.Text = "فروشگاه آزمون"
+                                      Options.txtNote2.Text = "تا ساعت ۲۲ باز است"
+                                      Options.txtHundred.Value = 3
+                                      Options.rbHundredRound.Checked = True
+                                      Options.btnOk.PerformClick()
+                                  End Sub)
+        End Using
+
+        Dim Saved As New AccConfigurationValues
+        Saved.Load(SharedData.MainConnection)
+        Assert.Equal("فروشگاه آزمون", Saved.POS.SellerName)
+        Assert.Equal("تا ساعت ۲۲ باز است", Saved.POS.Note2)
+        Assert.Equal(3, Saved.POS.HundredValue)
+        Assert.False(Saved.POS.HundredDiscont)
+    End Sub
+End Class
