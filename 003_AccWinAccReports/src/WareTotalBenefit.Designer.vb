@@ -890,7 +890,6 @@ Partial Class WareTotalBenefit
         Me.WareTotalBenefitBindingSource.DataMember = "WareTotalBenefit"
         Me.WareTotalBenefitBindingSource.DataSource = Me.dsoTemp
         Me.WareTotalBenefitBindingSource.Filter = ""
-        Me.WareTotalBenefitBindingSource.Sort = "Code"
         '
         'dsoTemp
         '
@@ -941,6 +940,7 @@ Partial Class WareTotalBenefit
         CType(Me.grdMain, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.WareTotalBenefitBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dsoTemp, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.WareTotalBenefitBindingSource.Sort = "Code"
         Me.ResumeLayout(False)
 
     End Sub

@@ -1,0 +1,234 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The warehouse reports and stock-take jobs (issue 19) on the sample's warehouse lines: rice
+''' (1-05-001) 1000 kg opening @ 30,000 + 2000 kg received @ 33,000 − 500 and 1000 kg issued @
+''' 32,000 = 1500 kg; oil (1-05-002) 300 + 100 kg received @ 55,000 = 400 kg.
+''' </summary>
+Public Class WarehouseReportsTests
+    Implements IClassFixture(Of SampleCompany)
+
+    Private Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Return DocumentsCompany.Member(Of T)(Form, Name)
+    End Function
+
+    Private Shared Function Main(ByVal Form As Form) As dsReports2
+        Return Member(Of dsReports2)(Form, "dsMain")
+    End Function
+
+    ''' <summary>A report panel shown (its Load sets the sample's whole date range), then Job.</summary>
+    Private Shared Sub WithPanel(Of T As {Form, New})(ByVal Job As Action(Of T))
+        Using Panel As New T
+            Panel.Show()
+            Job(Panel)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BalanceShowsTheMovementAndRemainderOfEachItem()
+        WithPanel(Of WarehouseBalancePanel)(
+            Sub(Panel)
+                Member(Of CheckBox)(Panel, "cbIncludeSellAndBuy").Checked = False
+                Using Show As New WarehouseBalanceShow
+                    Show.Show(Panel)
+                    Dim Rice = Main(Show).AccWarehouseBalance.Single(Function(r) r.Title = "برنج هاشمی")
+                    Assert.Equal(3000D, Rice.RequestIn)
+                    Assert.Equal(1500D, Rice.RequestOut)
+                    Assert.Equal(1500D, Rice.RemRequest)
+                    Dim Oil = Main(Show).AccWarehouseBalance.Single(Function(r) r.Title = "روغن نباتی")
+                    Assert.Equal(400D, Oil.RemRequest)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BalanceOfOneWarehouse()
+        WithPanel(Of WarehouseBalancePanel)(
+            Sub(Panel)
+                Member(Of CheckBox)(Panel, "cbIncludeSellAndBuy").Checked = False
+                Member(Of azNumericUpDown)(Panel, "txtWarehouse").Value = 2
+                Using Show As New WarehouseBalanceShow
+                    Show.Show(Panel)
+                    Assert.Equal(100D, Main(Show).AccWarehouseBalance.Single.RemRequest)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EightColumnBalanceCarriesWhatCameBeforeThePeriod()
+        WithPanel(Of Warehouse8ColBalancePanel)(
+            Sub(Panel)
+                Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 2, 1)
+                Using Show As New Warehouse8ColBalanceShow
+                    Show.Show(Panel)
+                    Dim Rice = Main(Show).AccWarehouse8ColBalance.Single(Function(r) r.Title = "برنج هاشمی")
+                    Assert.Equal(3000D, Rice.RequestFirst)
+                    Assert.Equal(0D, Rice.RequestIn)
+                    Assert.Equal(1500D, Rice.RequestOut)
+                    Assert.Equal(96000000D, Rice.RequestFirstRial)
+                    Assert.Equal(48000000D, Rice.RequestOutRial)
+                    Dim Oil = Main(Show).AccWarehouse8ColBalance.Single(Function(r) r.Title = "روغن نباتی")
+                    Assert.Equal(0D, Oil.RequestFirst)
+                    Assert.Equal(400D, Oil.RequestIn)
+                    Assert.Equal(22000000D, Oil.RequestInRial)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EightColumnBalanceTakesOnlyTheCheckedKinds()
+        WithPanel(Of Warehouse8ColBalancePanel)(
+            Sub(Panel)
+                Member(Of CheckBox)(Panel, "cbOutput").Checked = False
+                Using Show As New Warehouse8ColBalanceShow
+                    Show.Show(Panel)
+                    Assert.Equal(0D, Main(Show).AccWarehouse8ColBalance.Single(Function(r) r.Title = "برنج هاشمی").RequestOut)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsAndIssuesListEveryLineWithItsVerification()
+        WithPanel(Of WarehouseInOutPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseInOutShow
+                    Show.Show(Panel)
+                    Dim Lines = Main(Show).ViwAccWarehouse
+                    Assert.Equal(6, Lines.Count)
+                    Assert.Equal(3400D, Lines.Sum(Function(r) r.RequestIn))
+                    Assert.Equal(1500D, Lines.Sum(Function(r) r.RequestOut))
+                    ' The sums run up to the current row; the last one gives the whole list.
+                    Member(Of azDataGridViw)(Show, "grdMain").CurrentRowIndex = 5
+                    Assert.Equal(4900D, Member(Of AccRialLabel)(Show, "lblSum").Value)
+                    Assert.Equal(3000D, Member(Of AccRialLabel)(Show, "lblVerify").Value)
+                    Assert.Equal(166000000D, Member(Of AccRialLabel)(Show, "lblRialSum").Value)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsAndIssuesSummedByKindOfForm()
+        WithPanel(Of WarehouseInOutPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseInOutSummaryShow
+                    Show.Show(Panel)
+                    Dim Kinds = Main(Show).ViwAccWarehouse
+                    Assert.Equal({"رسید انبار", "حواله انبار", "موجودی اول دوره"}, Kinds.Select(Function(r) r.PersonTitle).ToArray)
+                    Assert.Equal({2400D, 0D, 1000D}, Kinds.Select(Function(r) r.RequestIn).ToArray)
+                    Assert.Equal({0D, 1500D, 0D}, Kinds.Select(Function(r) r.RequestOut).ToArray)
+                    Assert.Equal({88000000D, 48000000D, 30000000D}, Kinds.Select(Function(r) r.TotalPrice).ToArray)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsListOfOnePerson()
+        WithPanel(Of WarehouseInOutPanel)(
+            Sub(Panel)
+                Panel.Controls.Find("acPerson", True).OfType(Of AccAccountFull).Single.SetSelected(2, 6, 4, 0)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds, False)
+                Assert.Equal({2L, 3L, 6L}, ds.ViwAccWarehouse.Select(Function(r) r.ID).OrderBy(Function(i) i).ToArray)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DryingSalesListTheReceiptsWithTheirPersons()
+        WithPanel(Of WarehouseKhoskKoniPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseKhoskKoniShow
+                    Show.Show(Panel)
+                    Dim Lines = Main(Show).ViwAccWarehouse
+                    Assert.Equal(4, Lines.Count)
+                    Assert.Equal(3, Lines.AsEnumerable.Count(Function(r) r.PersonTitle = "شرکت پارس تجارت"))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DryingPurchasesListTheReceiptsWithTheirPersons()
+        WithPanel(Of WarehouseKhoskKoniKharidPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Assert.Equal(3400D, ds.ViwAccWarehouse.Sum(Function(r) r.RequestIn))
+                Assert.Equal("««نامشخص»»", ds.ViwAccWarehouse.Single(Function(r) r.ID = 1).PersonTitle)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CostCentreBookListsTheLinesWithTheirPersons()
+        WithPanel(Of WarehouseMarkazHazinehPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Assert.Equal(6, ds.ViwAccWarehouse.Count)
+                Assert.Equal("علی رضایی", ds.ViwAccWarehouse.Single(Function(r) r.ID = 4).PersonTitle)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CountSheetsListEveryGoodsAccountWithBlankCounts()
+        WithPanel(Of WareCountPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Dim Rice = ds.ViwWareCount.First(Function(r) r.Title = "برنج هاشمی")
+                Assert.Equal("کیلوگرم", Rice.UnitName)
+                Assert.True(Rice.IsCount1Null)
+                Assert.True(ds.ViwWareCount.All(Function(r) Common.IsAccountLeaf(r.Code)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TagsPrintTheCountRows()
+        WithPanel(Of WareTagPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Using Print As New WareTagPrint
+                    Print.ShowReport("تگ انبارگردانی", ds.ViwWareCount, Nothing)
+                    Dim Report = Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource
+                    Assert.IsType(Of rptWareTagA4Portrait)(Report)
+                    Assert.Contains("تگ انبارگردانی", Print.Text)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingTheTotalAccountGivesTheAccount()
+        Using Dialog As New WareSelectTotal
+            Dim Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        Closer.Stop()
+                                        Member(Of AccAccountFull)(Dialog, "acAccount").SetSelected(1, 5, 0, 0)
+                                        Dialog.DialogResult = DialogResult.OK
+                                    End Sub
+            Closer.Start()
+            Assert.Equal(DialogResult.OK, Dialog.ShowDialog())
+            Assert.Equal("موجودی کالا", CStr(Dialog.SelectedRow("Title")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProfitOfTheIssuesIsTheirValueLessTheMeanCostOfWhatWasSold()
+        Using Form As New WareTotalBenefit
+            Form.Show(WareTotalBenefit.SellPriceType.WareOut)
+            ' The sample's issues have no vouchers yet.
+            Member(Of CheckBox)(Form, "cbIncludeDocumented").Checked = False
+            Member(Of Button)(Form, "btnRefresh").PerformClick()
+            Dim Rice = Member(Of dsTemp)(Form, "dsoTemp").WareTotalBenefit.Single(Function(r) r.RowState <> DataRowState.Deleted AndAlso r.DetailID1 = 6)
+            Assert.Equal(1500D, Rice.OutCount)
+            Assert.Equal(48000000D, Rice.SellTotalPrice)
+            ' 1500 of the 3000 kg received for 96,000,000.
+            Assert.Equal(48000000D, Rice.TotalPrice)
+            Assert.Equal(0D, Rice.TotalBenefit)
+            Dim Oil = Member(Of dsTemp)(Form, "dsoTemp").WareTotalBenefit.Where(Function(r) r.RowState <> DataRowState.Deleted AndAlso r.DetailID1 = 7)
+            Assert.Empty(Oil)
+        End Using
+    End Sub
+End Class
