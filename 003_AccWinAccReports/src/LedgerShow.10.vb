@@ -479,7 +479,7 @@ Partial Public Class LedgerShow
                 LastFirstDebitSum += row.DebitPrev
                 LastFirstCreditSum += row.CreditPrev
 
-                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Total AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
+                If _LedgerForm IsNot Nothing AndAlso _ShowFactorNum AndAlso _LedgerForm.Type = AccTypes.BookType.Journal AndAlso dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum]") Then
                     If rowP IsNot Nothing Then
                         If dsMain.AccDocumentGoods.DefaultView.Sort.StartsWith("[FactorNum] DESC") = False Then
                             ' With an ascending FactorNum sort, both rows turn red when the

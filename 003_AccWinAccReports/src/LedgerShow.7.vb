@@ -55,7 +55,7 @@ Partial Public Class LedgerShow
                     Select Case _LedgerForm.Type
                         Case BookType.Total
                             res = res & " AND BuyerTotalID=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
-                        Case BookType.Total
+                        Case BookType.Control
                             res = res & " AND BuyerControlID=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
                         Case BookType.Detail1
                             res = res & " AND BuyerDetailID1=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
@@ -76,7 +76,7 @@ Partial Public Class LedgerShow
                     Select Case _LedgerForm.Type
                         Case BookType.Total
                             res = res & " AND SellerTotalID=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
-                        Case BookType.Total
+                        Case BookType.Control
                             res = res & " AND SellerControlID=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
                         Case BookType.Detail1
                             res = res & " AND SellerDetailID1=" & CLng(_LedgerForm.acAccount.SelectedRow("ID"))
