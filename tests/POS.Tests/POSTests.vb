@@ -198,6 +198,34 @@ Public Class POSTests
         End Using
     End Sub
 
+    ''' <summary>The drawer's remainder the cash report shows for this desk (all dates), through its panel.</summary>
+    Private Shared Function DrawerRemainder() As Decimal
+        Using Panel As New POS.POSCashPanel
+            Panel.Show()
+            Panel.cbCashNames.SelectedItem = POS.My.MySettings.Default.CashName
+            Panel.btnShow.PerformClick()
+            Dim Report As POS.POSCashShow = Application.OpenForms.OfType(Of POS.POSCashShow)().Last()
+            Try
+                Return Report.lblRemainder.Value
+            Finally
+                Report.Close()
+            End Try
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub DrawerDepositRaisesTheRemainderInTheCashReport()
+        Dim Before As Decimal = DrawerRemainder()
+        Using Drawer As New POS.POSCash
+            POSCompany.WhileShown(Drawer, Sub() Drawer.ShowDialog(),
+                                  Sub()
+                                      Drawer.txtCashAdd.Value = 50000
+                                      Drawer.btnCashSave.PerformClick()
+                                  End Sub)
+        End Using
+        Assert.Equal(Before + 50000D, DrawerRemainder())
+    End Sub
+
     <Fact>
     Public Sub OptionsAreSavedAndReadBack()
         Using Options As New POS.POSOptions
