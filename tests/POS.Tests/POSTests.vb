@@ -91,15 +91,16 @@ Public Class POSCompany
     ''' <summary>
     ''' Opens a form as its job opens it (Open) and does Work once it shows; the form is closed after.
     ''' A failure of Work, or a message box the job raises on the way (closed so that the run goes on),
-    ''' fails the test.
+    ''' fails the test. A dialog the job opens is answered by Answer when it handles it (gives True).
     ''' </summary>
-    Public Shared Sub WhileShown(ByVal Form As Form, ByVal Open As Action, ByVal Work As Action)
+    Public Shared Sub WhileShown(ByVal Form As Form, ByVal Open As Action, ByVal Work As Action, Optional ByVal Answer As Func(Of Form, Boolean) = Nothing)
         Dim Failure As Exception = Nothing
         Dim Messages As New List(Of String)
         Using Watch As New Timer With {.Interval = 500}
             AddHandler Watch.Tick, Sub()
                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                            If Box Is Form OrElse Not Box.Modal Then Continue For
+                                           If Answer IsNot Nothing AndAlso Answer(Box) Then Continue For
                                            Messages.Add(String.Join(" ", Box.Controls.Cast(Of Control).Select(Function(c) c.Text)))
                                            Box.Close()
                                        Next
@@ -224,6 +225,42 @@ Public Class POSTests
                                   End Sub)
         End Using
         Assert.Equal(Before + 50000D, DrawerRemainder())
+    End Sub
+
+    <Fact>
+    Public Sub SavedReceiptLayoutIsTheOneTheNextPrintUses()
+        ' The layout designer opens on the first sale; its left margin is set to 7 mm and saved.
+        Dim Saved As String = Nothing
+        Using Designer As New POS.POSPrint
+            POSCompany.WhileShown(Designer, Sub() Designer.ShowDialog(Nothing, True),
+                                  Sub()
+                                      Designer.miMargins.PerformClick()
+                                      Saved = Designer.FormDefinition
+                                      Designer.btnSave.PerformClick()
+                                  End Sub,
+                                  Function(Dialog)
+                                      Dim Margins = TryCast(Dialog, POS.PaperMargins)
+                                      If Margins Is Nothing Then Return False
+                                      Margins.txtLeft.Value = 7
+                                      Margins.btnOk.PerformClick()
+                                      Return True
+                                  End Function)
+        End Using
+        ' The second field of a layout is its margin rectangle, "X;Y;Width;Height" in mm.
+        Dim SavedMargin As String = Saved.Split(","c)(1)
+        Assert.StartsWith("7;", SavedMargin)
+
+        ' The receipt of a sale, opened for printing, takes the saved layout's margin.
+        Dim Sale As New POS.dsPOS
+        Using Data As New POS.POSData
+            Data.FillByID(Data.GetFirstID(), Sale, False)
+        End Using
+        Dim Used As String = Nothing
+        Using Receipt As New POS.POSPrint
+            POSCompany.WhileShown(Receipt, Sub() Receipt.ShowDialog(CType(Sale.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow), False),
+                                  Sub() Used = Receipt.FormDefinition)
+        End Using
+        Assert.Equal(SavedMargin, Used.Split(","c)(1))
     End Sub
 
     <Fact>
