@@ -697,9 +697,10 @@ Public Class DocumentWritesTests
     End Sub
 
     ''' <summary>Imports File through the import form with its default rule (a taken number gets a new one).</summary>
-    Private Shared Sub Import(ByVal File As String)
+    Private Shared Sub Import(ByVal File As String, Optional ByVal Rule As String = "rbRepeatNew")
         Using Form As New DocImport
             Form.Show()
+            DocumentsCompany.CloseMessages(Sub() DocumentsCompany.Member(Of RadioButton)(Form, Rule).Checked = True)
             DocumentsCompany.Member(Of TextBox)(Form, "txtFile").Text = File
             DocumentsCompany.CloseMessages(Sub() DocumentsCompany.Member(Of Button)(Form, "btnImport").PerformClick())
         End Using
@@ -732,6 +733,34 @@ Public Class DocumentWritesTests
         Import(File)
         Assert.Equal(Before, Snapshot())
         Assert.Equal(Details, SharedData.dsoAccounts.AccDetail.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AutomaticImportRestoresTheLinesOfTheSameVoucher()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Dim Before = Snapshot()
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests4.ACDF")
+        Export(File)
+        Using com As New SqlClient.SqlCommand("UPDATE AccDocItem SET Debit=Debit+5, Description=N'تغییر' WHERE Debit>0 AND HeaderID IN (SELECT ID FROM AccDocHeader WHERE Number=9001)", SharedData.MainConnection)
+            Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
+            If Not WasOpen Then SharedData.MainConnection.Open()
+            com.ExecuteNonQuery()
+            If Not WasOpen Then SharedData.MainConnection.Close()
+        End Using
+        Assert.NotEqual(Before, Snapshot())
+        Import(File, "rbRepeatAutomatic")
+        Assert.Equal(Before, Snapshot())
+        Assert.Equal(New List(Of Long) From {9001}, Numbers())
+    End Sub
+
+    <Fact>
+    Public Sub IgnoringImportLeavesTakenNumbersAlone()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests5.ACDF")
+        Export(File)
+        Import(File, "rbRepeatIgnore")
+        Assert.Equal(New List(Of Long) From {9001}, Numbers())
+        Assert.Equal(2, ItemCount(9001))
     End Sub
 
     <Fact>
