@@ -49,6 +49,7 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'Warehouse', N'TotalAccountSell', N'4,9,0,0'),
  (N'Warehouse', N'TotalAccountFinal', N'5,10,0,0'),
  (N'Warehouse', N'MeanType', N'0'),
+ (N'Warehouse', N'MohasebehStandard', N'0'),
  (N'POS', N'POSName', N'فروشگاه نمونه'),
  (N'POS', N'POSDiscription', N'فروش فروشگاهی'),
  (N'POS', N'SellerName', N'شرکت نمونه بازرگانی'),

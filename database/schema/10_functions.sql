@@ -161,16 +161,18 @@ BEGIN
 END
 GO
 
--- Code of an account as the reports show it: the codes of its levels joined by '-'.
-CREATE FUNCTION dbo.AccCode (@TotalID int, @ControlID int, @DetailID1 int, @DetailID2 int)
+-- Code of an account as the chart of accounts writes it (AccList.Code): the codes of its levels
+-- joined by AccTools' Common.CodeSeparator, NCHAR(8234) + '-' + NCHAR(8235).
+CREATE FUNCTION dbo.AccCode (@TotalID bigint, @ControlID bigint, @DetailID1 bigint, @DetailID2 bigint)
 RETURNS nvarchar(100)
 AS
 BEGIN
-    DECLARE @s nvarchar(100)
+    DECLARE @s nvarchar(100), @sep nvarchar(3)
+    SET @sep = NCHAR(8234) + N'-' + NCHAR(8235)
     SELECT @s = RTRIM(Code) FROM dbo.AccTotal WHERE ID = @TotalID
-    IF @ControlID > 0 SELECT @s = @s + N'-' + RTRIM(Code) FROM dbo.AccControl WHERE ID = @ControlID
-    IF @DetailID1 > 0 SELECT @s = @s + N'-' + RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID1
-    IF @DetailID2 > 0 SELECT @s = @s + N'-' + RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID2
+    IF @ControlID > 0 SELECT @s = @s + @sep + RTRIM(Code) FROM dbo.AccControl WHERE ID = @ControlID
+    IF @DetailID1 > 0 SELECT @s = @s + @sep + RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID1
+    IF @DetailID2 > 0 SELECT @s = @s + @sep + RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID2
     RETURN ISNULL(@s, N'')
 END
 GO

@@ -224,9 +224,11 @@ SELECT f.ID AS FactorNo, f.[Type], f.Number, f.UserNumber, f.[Date], dbo.FARSI_D
        f.Taxid, f.Irtaxid, f.TaxUID, f.UID, f.TaxIns, f.IrID, f.UpdateDate, f.Updater,
        fd.ID AS DetailID, fd.OrderTotalID, fd.OrderControlID, fd.OrderDetailID1, fd.OrderDetailID2,
        ISNULL(fd.Request, 0) AS Request, ISNULL(fd.NetPrice, 0) AS NetPrice,
-       ISNULL(fd.TotalPrice, 0) AS TotalPrice, fd.WarehouseNo, fd.DocItemID
+       ISNULL(fd.TotalPrice, 0) AS TotalPrice, fd.WarehouseNo, fd.DocItemID,
+       f.ID AS FactorID, fd.RequestUnit, u1.Title AS UnitName
 FROM dbo.AccFactor AS f
      LEFT OUTER JOIN dbo.AccFactorDetail AS fd ON fd.FactorID = f.ID
+     LEFT OUTER JOIN dbo.SmallLists AS u1 ON u1.ID = fd.RequestUnit AND fd.RequestUnit <> 0
 WHERE f.ID <> 0
 GO
 
@@ -247,7 +249,7 @@ SELECT CASE f.[Type] WHEN 0 THEN 1 WHEN 1 THEN 8 WHEN 2 THEN 2 WHEN 4 THEN 0 WHE
        fd.OrderTotalID, fd.OrderControlID, fd.OrderDetailID1, fd.OrderDetailID2,
        dbo.AccTitle(fd.OrderTotalID, fd.OrderControlID, fd.OrderDetailID1, fd.OrderDetailID2) AS OrderName,
        dbo.AccCode(fd.OrderTotalID, fd.OrderControlID, fd.OrderDetailID1, fd.OrderDetailID2) AS OrderCode,
-       fd.Request, u1.Title AS RequestUnit, u1.Title AS UnitName, fd.Unit2, u2.Title AS Unit2Name,
+       fd.Request, fd.RequestUnit, u1.Title AS UnitName, fd.Unit2, u2.Title AS Unit2Name,
        ISNULL(fd.Value2, 0) AS Value2, fd.NetPrice, fd.TotalPrice,
        f.Discont, f.DiscontIsPercent,
        CASE WHEN f.DiscontIsPercent = 1 OR s.SumPrice = 0 THEN 0
@@ -572,7 +574,7 @@ SELECT sf.ID, sf.Number, sf.OrderDate, dbo.FARSI_DATE2(sf.OrderDate) AS OrderDat
        sf.Address, sf.Tel, sf.MelliCode, sf.PostalCode, sf.Description,
        tr.ID AS TrucksID, tr.TruckNo, tr.TruckName, tr.TruckTel, tr.[Date] AS TruckDate,
        dbo.FARSI_DATE2(tr.[Date]) AS TruckDatePer, tr.Weigh, tr.Pack, tr.BarName, tr.BarnameSerial,
-       tr.Flags, tr.ReportDate, tr.DocItemID, tr.DocHeaderID, tr.DocItemID AS TrucksDocItemID, tr.DocHeaderID AS TrucksDocHeaderID,
+       tr.Flags, tr.ReportDate, tr.DocItemID, tr.DocHeaderID, tr.DocItemID AS TrucksDocItemID, tr.DocHeaderID AS TrucksDocHeaderID, tr.DocItemRelationID AS TrucksDocItemRelationID,
        dbo.AccTitle(ISNULL(tr.HamlTotalID, 0), tr.HamlControlID, tr.HamlDetailID1, tr.HamlDetailID2) AS HamlName,
        CAST(0 AS bit) AS Selected
 FROM dbo.AccSellFactorTrucks AS tr

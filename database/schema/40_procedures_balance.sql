@@ -63,7 +63,8 @@ GO
 -- @TotalID = 0: the totals; @TotalID > 0 and @ControlID = 0: the controls under that total;
 -- @ControlID > 0 and @DetailID = 0: the first-level details under that control;
 -- @DetailID > 0: the second-level details under that detail. AccCode is @ParentCode (or the
--- parent's code) and the account's code joined by '-'. @Extra is a further SELECT of the same
+-- parent's code) and the account's code joined by Common.CodeSeparator (NCHAR(8234) '-' NCHAR(8235)),
+-- as AccList.Code writes it; the callers send @ParentCode with '-' alone. @Extra is a further SELECT of the same
 -- columns (TotalID, ControlID, DetailID1, DetailID2, Debit, Credit) added to the lines.
 CREATE PROCEDURE dbo.AccBalanceLevel
     @Where nvarchar(4000), @Extra nvarchar(4000),
@@ -79,7 +80,8 @@ BEGIN
     SET @TotalID = ISNULL(@TotalID, 0)
     SET @ControlID = ISNULL(@ControlID, 0)
     SET @DetailID = ISNULL(@DetailID, 0)
-    SET @Parent = LTRIM(RTRIM(ISNULL(@ParentCode, N'')))
+    SET @Parent = REPLACE(REPLACE(REPLACE(LTRIM(RTRIM(ISNULL(@ParentCode, N''))), NCHAR(8234), N''), NCHAR(8235), N''),
+                          N'-', NCHAR(8234) + N'-' + NCHAR(8235))
     IF @TotalID <= 0
         SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(L.Debit) AS Debit, SUM(L.Credit) AS Credit, '
                  + N'CASE WHEN SUM(L.Debit) > SUM(L.Credit) THEN SUM(L.Debit) - SUM(L.Credit) ELSE 0 END AS RemDebit, '
@@ -93,7 +95,7 @@ BEGIN
         SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(L.Debit) AS Debit, SUM(L.Credit) AS Credit, '
                  + N'CASE WHEN SUM(L.Debit) > SUM(L.Credit) THEN SUM(L.Debit) - SUM(L.Credit) ELSE 0 END AS RemDebit, '
                  + N'CASE WHEN SUM(L.Credit) > SUM(L.Debit) THEN SUM(L.Credit) - SUM(L.Debit) ELSE 0 END AS RemCredit, '
-                 + N'CAST(L.ControlID AS bigint) AS AccID, @Parent + N''-'' + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
+                 + N'CAST(L.ControlID AS bigint) AS AccID, @Parent + NCHAR(8234) + N''-'' + NCHAR(8235) + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
                  + N'FROM (' + @lines + N') AS L INNER JOIN dbo.AccControl AS a ON a.ID = L.ControlID '
                  + N'WHERE L.TotalID = @TotalID GROUP BY L.ControlID ORDER BY RTRIM(MAX(a.Code))'
     END
@@ -103,7 +105,7 @@ BEGIN
         SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(L.Debit) AS Debit, SUM(L.Credit) AS Credit, '
                  + N'CASE WHEN SUM(L.Debit) > SUM(L.Credit) THEN SUM(L.Debit) - SUM(L.Credit) ELSE 0 END AS RemDebit, '
                  + N'CASE WHEN SUM(L.Credit) > SUM(L.Debit) THEN SUM(L.Credit) - SUM(L.Debit) ELSE 0 END AS RemCredit, '
-                 + N'CAST(L.DetailID1 AS bigint) AS AccID, @Parent + N''-'' + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
+                 + N'CAST(L.DetailID1 AS bigint) AS AccID, @Parent + NCHAR(8234) + N''-'' + NCHAR(8235) + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
                  + N'FROM (' + @lines + N') AS L INNER JOIN dbo.AccDetail AS a ON a.ID = L.DetailID1 '
                  + N'WHERE L.TotalID = @TotalID AND L.ControlID = @ControlID GROUP BY L.DetailID1 ORDER BY RTRIM(MAX(a.Code))'
     END
@@ -113,7 +115,7 @@ BEGIN
         SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(L.Debit) AS Debit, SUM(L.Credit) AS Credit, '
                  + N'CASE WHEN SUM(L.Debit) > SUM(L.Credit) THEN SUM(L.Debit) - SUM(L.Credit) ELSE 0 END AS RemDebit, '
                  + N'CASE WHEN SUM(L.Credit) > SUM(L.Debit) THEN SUM(L.Credit) - SUM(L.Debit) ELSE 0 END AS RemCredit, '
-                 + N'CAST(L.DetailID2 AS bigint) AS AccID, @Parent + N''-'' + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
+                 + N'CAST(L.DetailID2 AS bigint) AS AccID, @Parent + NCHAR(8234) + N''-'' + NCHAR(8235) + RTRIM(MAX(a.Code)) AS AccCode, MAX(a.Title) AS Title '
                  + N'FROM (' + @lines + N') AS L INNER JOIN dbo.AccDetail AS a ON a.ID = L.DetailID2 '
                  + N'WHERE L.TotalID = @TotalID AND L.ControlID = @ControlID AND L.DetailID1 = @DetailID GROUP BY L.DetailID2 ORDER BY RTRIM(MAX(a.Code))'
     END

@@ -21,73 +21,73 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeIn WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeIn ON
-        INSERT INTO dbo.AccChequeIn (ID, ChequeDate) VALUES (0, CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccChequeIn (ID, Description, ChequeDate) VALUES (0, N'', CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccChequeIn OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeInCredit WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeInCredit ON
-        INSERT INTO dbo.AccChequeInCredit (ID, ChequeInID) VALUES (0, 0)
+        INSERT INTO dbo.AccChequeInCredit (ID, ChequeInID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccChequeInCredit OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeInOwner WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeInOwner ON
-        INSERT INTO dbo.AccChequeInOwner (ID, ChequeInID) VALUES (0, 0)
+        INSERT INTO dbo.AccChequeInOwner (ID, ChequeInID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccChequeInOwner OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeOut WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeOut ON
-        INSERT INTO dbo.AccChequeOut (ID, Number) VALUES (0, 0)
+        INSERT INTO dbo.AccChequeOut (ID, Number, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccChequeOut OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeOutItemInfo WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeOutItemInfo ON
-        INSERT INTO dbo.AccChequeOutItemInfo (ID, ChequeOutID, ChequeDate) VALUES (0, 0, CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccChequeOutItemInfo (ID, ChequeOutID, Description, ChequeDate) VALUES (0, 0, N'', CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccChequeOutItemInfo OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeOutDebit WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeOutDebit ON
-        INSERT INTO dbo.AccChequeOutDebit (ID, ChequeOutID) VALUES (0, 0)
+        INSERT INTO dbo.AccChequeOutDebit (ID, ChequeOutID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccChequeOutDebit OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeReceipt WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeReceipt ON
-        INSERT INTO dbo.AccChequeReceipt (ID, Numbr, ChequeDate) VALUES (0, 0, CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccChequeReceipt (ID, Numbr, Description, ChequeDate) VALUES (0, 0, N'', CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccChequeReceipt OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeReceiptItem WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeReceiptItem ON
-        INSERT INTO dbo.AccChequeReceiptItem (ID, ChequeReceiptID) VALUES (0, 0)
+        INSERT INTO dbo.AccChequeReceiptItem (ID, ChequeReceiptID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccChequeReceiptItem OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccFactor WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccFactor ON
-        INSERT INTO dbo.AccFactor (ID, [Type], Number, [Date]) VALUES (0, 0, 0, CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccFactor (ID, [Type], Number, Description, [Date]) VALUES (0, 0, 0, N'', CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccFactor OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccFactorDetail WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccFactorDetail ON
-        INSERT INTO dbo.AccFactorDetail (ID, FactorID) VALUES (0, 0)
+        INSERT INTO dbo.AccFactorDetail (ID, FactorID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccFactorDetail OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccWarehouse WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccWarehouse ON
-        INSERT INTO dbo.AccWarehouse (ID, InOROut, Number, [Date], WarehouseID) VALUES (0, 0, 0, CONVERT(datetime, '2000/01/01', 111), 0)
+        INSERT INTO dbo.AccWarehouse (ID, InOROut, Number, Description, [Date], WarehouseID) VALUES (0, 0, 0, N'', CONVERT(datetime, '2000/01/01', 111), 0)
         SET IDENTITY_INSERT dbo.AccWarehouse OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccWarehouseDetails WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccWarehouseDetails ON
-        INSERT INTO dbo.AccWarehouseDetails (ID, WarehouseID) VALUES (0, 0)
+        INSERT INTO dbo.AccWarehouseDetails (ID, WarehouseID, Description) VALUES (0, 0, N'')
         SET IDENTITY_INSERT dbo.AccWarehouseDetails OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.WareCount WHERE ID = 0)
@@ -99,7 +99,7 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.POSMain WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.POSMain ON
-        INSERT INTO dbo.POSMain (ID, Number, [Date], Status, CashIDPay, CashIDPos, CashIDCredit, CashID) VALUES (0, 0, CONVERT(datetime, '2000/01/01', 111), 1, 0, 0, 0, 0)
+        INSERT INTO dbo.POSMain (ID, Number, Description, [Date], Status, CashIDPay, CashIDPos, CashIDCredit, CashID) VALUES (0, 0, N'', CONVERT(datetime, '2000/01/01', 111), 1, 0, 0, 0, 0)
         SET IDENTITY_INSERT dbo.POSMain OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.POSDetail WHERE ID = 0)

@@ -287,8 +287,8 @@ BEGIN
 END
 GO
 
--- Eight-column stock balance per item: before the range (First), in and out in the range, as
--- quantities and values (Rial: the lines' TotalPrice; Rial2: with the lines' freight, less their
+-- Eight-column stock balance per item: before the range (First), in and out in the range, and what
+-- remains (RequestRem, RequestRemRial), as quantities and values (Rial: the lines' TotalPrice; Rial2: with the lines' freight, less their
 -- discount), in both units. @Filter is a condition on the forms (" FormType in (0,1) ").
 -- @Flags (freight in separate rows) is accepted for the caller; @Flags2 is the note choice.
 CREATE PROCEDURE dbo.AccWarehouse8ColBalance
@@ -304,6 +304,8 @@ BEGIN
                                @WarehouseNo, @WarehouseNums, @Flags2, @Filter, 1
     SELECT CAST(0 AS bit) AS Selected,
            m.RequestFirst, m.RequestIn, m.RequestOut,
+           m.RequestFirst + m.RequestIn - m.RequestOut AS RequestRem,
+           m.RequestFirstRial + m.RequestInRial - m.RequestOutRial AS RequestRemRial,
            m.RequestFirstRial, m.RequestInRial, m.RequestOutRial,
            m.RequestFirst2, m.RequestIn2, m.RequestOut2,
            m.RequestFirstRial2, m.RequestInRial2, m.RequestOutRial2,
