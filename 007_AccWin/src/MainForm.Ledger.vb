@@ -43,9 +43,10 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' The voucher line a ledger row stands for; a row that sums a voucher (brief ledgers, ItemID 0)
-    ''' opens that voucher's lines.
+    ''' opens that voucher's lines. The rows of unshipped orders are in no voucher.
     ''' </summary>
     Private Sub ShowLedgerDocument(ByVal sender As Object, ByVal e As LedgerShow.ShowDocEvent)
+        If e.TypeOfForm <> LedgerShow.ShowDocEvent.FormType.Documnet Then Exit Sub
         If e.ItemID > 0 Then
             Using Item As New ShowDocItem
                 Item.ShowDialog(e.ItemID)
