@@ -30,7 +30,7 @@ Public Class POSCompany
             LastIDs(Table) = CLng(Query("SELECT ISNULL(MAX(ID), 0) FROM " & Table).Rows(0)(0))
         Next
         Config = Query("SELECT Section, Name, Value FROM AccConfig")
-        SaleLinks = Query("SELECT ID, CashIDPay, CashIDPos, CashIDCredit, DocHeaderID, DocItemID FROM POSMain")
+        SaleLinks = Query("SELECT ID, CashIDPay, CashIDPos, CashIDCredit, DocHeaderID, DocItemID, Description FROM POSMain")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -41,8 +41,9 @@ Public Class POSCompany
                 com.Parameters("@ID").Value = LastIDs(Table)
                 Execute(com)
             Next
-            ' The end of shift links the sales it posts (the sample's too) to its drawer rows and voucher lines.
-            com.CommandText = "UPDATE POSMain SET CashIDPay = @CashIDPay, CashIDPos = @CashIDPos, CashIDCredit = @CashIDCredit, DocHeaderID = @DocHeaderID, DocItemID = @DocItemID WHERE ID = @ID"
+            ' The end of shift links the sales it posts (the sample's too) to its drawer rows and voucher
+            ' lines, and reading a sale marks its description (POSData.FillByID).
+            com.CommandText = "UPDATE POSMain SET CashIDPay = @CashIDPay, CashIDPos = @CashIDPos, CashIDCredit = @CashIDCredit, DocHeaderID = @DocHeaderID, DocItemID = @DocItemID, Description = @Description WHERE ID = @ID"
             For Each Row As DataRow In SaleLinks.Rows
                 com.Parameters.Clear()
                 For Each Column As DataColumn In SaleLinks.Columns
@@ -168,6 +169,35 @@ Public Class POSTests
             Dim Lines() As POS.dsPOS.ViwPOSDetailRow = Listed.GetViwPOSDetailRows()
             Assert.Equal(2, Lines.Length)
             Assert.Equal(276000D, Lines.Sum(Function(l) l.TotalPrice))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesReportForADayAndAGoodsListsOnlyThatGoods()
+        ' A sale of rice and oil; the report of today (to tomorrow's start) for rice alone.
+        POSCompany.Sell("10011", "10021")
+        Dim Sold As New POS.dsPOS
+        Using Data As New POS.POSData
+            Data.FillByID(Data.GetLastPOS(PublicValues.CurUser.ID).ID, Sold, False)
+        End Using
+        Dim Sale As POS.dsPOS.POSMainRow = CType(Sold.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow)
+        Dim Rice As POS.dsPOS.POSDetailRow = Sale.GetPOSDetailRows()(0)
+        Using Panel As New POS.POSReportPanel
+            Panel.Show()
+            Panel.rbByDate.Checked = True
+            Panel.txtDateFrom.GeorgianValue = Today
+            Panel.txtDateTo.GeorgianValue = Today.AddDays(1)
+            Panel.acOrder.SetSelected(Rice.OrderTotalID, Rice.OrderControlID, Rice.OrderDetailID1, Rice.OrderDetailID2)
+            Panel.btnShow.PerformClick()
+            Dim Report As POS.POSReportShow = Application.OpenForms.OfType(Of POS.POSReportShow)().Last()
+            Try
+                Dim Listed As POS.dsPOS.POSMainRow = Report.dsoPOS.POSMain.FindByID(Sale.ID)
+                Assert.NotNull(Listed)
+                Assert.Equal(1, Report.dsoPOS.POSDetail.Select("MainID = " & Sale.ID).Length)
+                Assert.All(Report.dsoPOS.POSMain.Rows.Cast(Of POS.dsPOS.POSMainRow), Sub(r) Assert.True(r._Date >= Today))
+            Finally
+                Report.Close()
+            End Try
         End Using
     End Sub
 
