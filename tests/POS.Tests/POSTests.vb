@@ -173,6 +173,36 @@ Public Class POSTests
     End Sub
 
     <Fact>
+    Public Sub ReopenedSaleWithALineDeletedKeepsTheOtherLine()
+        POSCompany.Sell("10011", "10021")
+        Dim ID As Long
+        Using Data As New POS.POSData
+            ID = Data.GetLastPOS(PublicValues.CurUser.ID).ID
+        End Using
+        ' The sale opened again by its ID; the newest line (the oil, listed first) deleted, confirmed, saved.
+        Dim Total As Decimal
+        Using Desk As New POS.POSForm
+            POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(ID),
+                                  Sub()
+                                      Desk.grdMainAutoResize.Refresh()
+                                      Desk.grdMainAutoResize.CurrentCell = Desk.grdMainAutoResize.Rows(0).Cells(Desk.grdMainAutoResize.FirstColumn)
+                                      Desk.btnDelete.PerformClick()
+                                      Total = Desk.lblTotalSum.Value
+                                      Desk.btnSave.PerformClick()
+                                  End Sub,
+                                  Function(Question)
+                                      Question.DialogResult = DialogResult.Yes
+                                      Return True
+                                  End Function)
+        End Using
+        Assert.Equal(45000D, Total)
+        Dim Lines As DataTable = POSCompany.Query("SELECT TotalPrice FROM POSDetail WHERE MainID = @p0", ID)
+        Assert.Equal(1, Lines.Rows.Count)
+        Assert.Equal(45000D, CDec(Lines.Rows(0)(0)))
+        Assert.Equal(45000D, CDec(POSCompany.Query("SELECT PayCash FROM POSMain WHERE ID = @p0", ID).Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub SalesReportForADayAndAGoodsListsOnlyThatGoods()
         ' A sale of rice and oil; the report of today (to tomorrow's start) for rice alone.
         POSCompany.Sell("10011", "10021")
