@@ -274,9 +274,9 @@ Partial Public Class WarehouseInOutShow
                     If .cbSearchFromStart.Checked Then
                         ' Single quotes are doubled so the typed text stays inside the
                         ' filter's string literal.
-                        SearchCriteria = SearchCriteria & " AND Description like N'" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        SearchCriteria = SearchCriteria & " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
                     Else
-                        SearchCriteria = SearchCriteria & " AND Description like N'%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        SearchCriteria = SearchCriteria & " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
                     End If
                 End If
 
@@ -285,7 +285,7 @@ Partial Public Class WarehouseInOutShow
                 End If
 
                 If .cbByDate.Checked Then
-                    SearchCriteria = SearchCriteria & " AND Date >=  Convert(datetime,'" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <=  Convert(datetime,'" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                    SearchCriteria = SearchCriteria & " AND Date >=  #" & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND Date <=  #" & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
                 End If
 
                 If .cbByRequest.Checked Then

@@ -233,17 +233,17 @@ Public Class WarehouseInOutSummaryShow
                     If .cbSearchFromStart.Checked Then
                         ' Single quotes are doubled to escape them inside the expression's string
                         ' literal.
-                        FilterExpression &= " AND Description like N'" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        FilterExpression &= " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
                     Else
-                        FilterExpression &= " AND Description like N'%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        FilterExpression &= " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
                     End If
                 End If
                 If .cbByNumber.Checked Then
                     FilterExpression &= " AND Number >= " & .txtNumFrom.Value & " AND Number <= " & .txtNumTo.Value
                 End If
                 If .cbByDate.Checked Then
-                    FilterExpression &= " AND Date >=  Convert(datetime,'" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) " & _
-                    "AND Date <=  Convert(datetime,'" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                    FilterExpression &= " AND Date >=  #" & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# " & _
+                    "AND Date <=  #" & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
                 End If
                 If frmSearch.cbByRequest.Checked Then
                     FilterExpression &= " AND ((RequestIn >= " & .txtRequestFrom.Value & " AND RequestIn <= " & .txtRequestTo.Value

@@ -312,7 +312,7 @@ Public Class WarehouseKhoskKoniKharidShow
                     End If
                 End If
                 If .cbByNumber.Checked Then Filter &= " AND Number >= " & .txtNumFrom.Value & " AND Number <= " & .txtNumTo.Value
-                If .cbByDate.Checked Then Filter &= " AND Date >=  Convert(datetime,'" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <=  Convert(datetime,'" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                If .cbByDate.Checked Then Filter &= " AND Date >=  #" & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND Date <=  #" & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
                 If .cbByRequest.Checked Then
                     Filter &= " AND ((RequestIn >= " & .txtRequestFrom.Value & " AND RequestIn <= " & .txtRequestTo.Value
                     Filter &= ") OR (RequestOut >= " & .txtRequestFrom.Value & " AND RequestOut <= " & .txtRequestTo.Value & "))"

@@ -289,7 +289,7 @@ DoNothing:
                     str &= " AND Number >= " & .txtNumFrom.Value & " AND Number <= " & .txtNumTo.Value
                 End If
                 If .cbByDate.Checked Then
-                    str &= " AND Date >=  Convert(datetime,'" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <=  Convert(datetime,'" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                    str &= " AND Date >=  #" & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND Date <=  #" & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
                 End If
                 If .cbByRequest.Checked Then
                     ' A row passes if either its in or out weight falls in the inclusive range.

@@ -401,9 +401,9 @@ Public Class WarehouseMarkazHazinehShow
                 If .cbSearchFromStart.Checked Then
                     ' Single quotes are doubled so the search text stays one string literal in the
                     ' filter expression.
-                    sRowFilter &= " AND Description like N'" & .txtDescription.Text.Replace("'", "''") & "%'"
+                    sRowFilter &= " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
                 Else
-                    sRowFilter &= " AND Description like N'%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                    sRowFilter &= " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
                 End If
             End If
             If .cbByNumber.Checked Then
@@ -411,8 +411,8 @@ Public Class WarehouseMarkazHazinehShow
                 " AND Number <= " & .txtNumTo.Value
             End If
             If .cbByDate.Checked Then
-                sRowFilter &= " AND Date >=  Convert(datetime,'" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & _
-                "', 111) AND Date <=  Convert(datetime,'" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                sRowFilter &= " AND Date >=  #" & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & _
+                "# AND Date <=  #" & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
             End If
             ' A row matches when either its incoming or its outgoing quantity falls inside the
             ' range.

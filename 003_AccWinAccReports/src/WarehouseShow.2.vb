@@ -35,9 +35,9 @@ Partial Public Class WarehouseShow
                 If .cbByDate.Checked Then
                     ' The dates come from the Gregorian value, whatever calendar the search form
                     ' displays.
-                    sSearch &= " AND Date >=  Convert(datetime,'" & _
-                                .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <=  Convert(datetime,'" & _
-                                .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                    sSearch &= " AND Date >=  #" & _
+                                .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# AND Date <=  #" & _
+                                .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", Globalization.CultureInfo.InvariantCulture) & "#"
                 End If
                 ' A row matches when either its receipt or its issue quantity falls within the
                 ' range. Both ends are inclusive.
