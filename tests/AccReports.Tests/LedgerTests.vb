@@ -168,6 +168,21 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub SearchLedgerShowsTheLinesOfTheVouchersFound()
+        Using Panel As New DocSearchPanel
+            Panel.Show(4L)
+            Using Ledger As New LedgerShow
+                Ledger.Show(Panel, Nothing)
+                Dim View = Lines(Ledger)
+                Assert.Equal(2, View.Count)
+                Assert.True(View.Cast(Of DataRowView).All(Function(r) CInt(r("Number")) = 4))
+                Assert.Equal(15000000D, Label(Ledger, "lblDebitSum"))
+                Assert.Equal(15000000D, Label(Ledger, "lblCreditSum"))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DueSalesAreTheCreditInvoicesPastTheirTerm()
         Using Ledger As New LedgerShow
             ' Sales invoice 1 (1405/02/10, on credit for 30 days) is due; invoice 2 is cash.
