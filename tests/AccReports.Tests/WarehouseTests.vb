@@ -58,6 +58,26 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub StockCardSearchKeepsTheLinesOfTheDates()
+        Using Panel As WarehousePanel = BookPanel(Rice), Book As New WarehouseShow
+            Book.Show(Panel)
+            Dim Search As WarehouseSearch = Member(Of WarehouseSearch)(Book, "frmSearch")
+            Member(Of CheckBox)(Search, "cbByDate").Checked = True
+            Member(Of AccDateFull)(Search, "txtDateFrom").DateValue = New PersianDate(1405, 2, 1)
+            Member(Of AccDateFull)(Search, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+            Dim Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        Closer.Stop()
+                                        Search.DialogResult = DialogResult.OK
+                                    End Sub
+            Closer.Start()
+            Member(Of Button)(Book, "btnSearch").PerformClick()
+            Dim View As DataView = Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse.DefaultView
+            Assert.Equal({500D, 1000D}, View.Cast(Of DataRowView).Select(Function(r) CDec(r("RequestOut"))).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StockCardKeepsToTheChosenRangeAndKinds()
         Using Panel As WarehousePanel = BookPanel(Rice)
             Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 2, 1)
