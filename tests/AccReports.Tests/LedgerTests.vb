@@ -148,6 +148,27 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub BriefByDateSumsThePeriodsOfTheGivenDays()
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Total)
+            Panel.acAccount.SetSelected(1, 0, 0, 0)
+            Control(Of RadioButton)(Panel, "rbBriefByDate").Checked = True
+            Panel.txtBriefByDateDays.Value = 30
+            Using Ledger As New LedgerShow
+                Ledger.Show(Panel, False)
+                ' 30-day periods from 1405/01/01: vouchers 10 (1405/06/01) and 12 (1405/06/15) fall in
+                ' the sixth, numbered by its first voucher.
+                Dim Sixth = Lines(Ledger).Table.Select("Number=10")
+                Assert.Equal(25000000D, Sixth.Sum(Function(r) CDec(r("Credit"))))
+                Assert.Equal(20000000D, Sixth.Sum(Function(r) CDec(r("Debit"))))
+                Assert.Equal(0, Lines(Ledger).Table.Select("Number=12").Length)
+                Assert.Equal(398500000D, Label(Ledger, "lblDebitSum"))
+                Assert.Equal(58000000D, Label(Ledger, "lblCreditSum"))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LedgerOfSeveralAccountsTakesTheLinesOfEach()
         Using Panel As New LedgerPanel
             Panel.Show(AccTypes.BookType.Detail1)
