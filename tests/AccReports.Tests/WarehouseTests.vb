@@ -77,6 +77,29 @@ Public Class WarehouseTests
         End Using
     End Sub
 
+    ''' <summary>The layout the goods book's print previews for a paper, count-only choice and print kind.</summary>
+    Private Shared Function PrintLayout(ByVal Paper As PrinterOptions.PaperType, ByVal CountOnly As Boolean, ByVal PrintType As Integer) As Object
+        Using Panel As WarehousePanel = BookPanel(Rice), Book As New WarehouseShow, Options As New PrinterOptions, Print As New WarehousePrint
+            Book.Show(Panel)
+            Options.Paper = Paper
+            Dim Lines = Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse
+            If PrintType = 0 Then
+                Print.ShowReport("دفتر كالا", Lines, "", "", "", "", Options, Nothing, CountOnly)
+            Else
+                Print.ShowReport("دفتر كالا", Lines, "", "", "", "", Options, Nothing, CountOnly, PrintType)
+            End If
+            Return Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StockCardPrintsOnTheLayoutOfThePaper()
+        Assert.IsType(Of rptWarehouseA4Portrait)(PrintLayout(PrinterOptions.PaperType.A4Portrait, False, 0))
+        Assert.IsType(Of rptWarehouseA4PortraitNoRiall)(PrintLayout(PrinterOptions.PaperType.A4Portrait, True, 0))
+        Assert.IsType(Of rptWarehouseA4Landscape)(PrintLayout(PrinterOptions.PaperType.A4Landscape, False, 0))
+        Assert.IsType(Of rptWarehouseA4Landscape2)(PrintLayout(PrinterOptions.PaperType.A4Portrait, False, 2))
+    End Sub
+
     <Fact>
     Public Sub StockCardKeepsToTheChosenRangeAndKinds()
         Using Panel As WarehousePanel = BookPanel(Rice)
