@@ -153,6 +153,40 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub DeliveryStatusReloadsOnItsTimerAndKeepsToTheSignsAsked()
+        Using Form As New WarehouseRem
+            Form.Show()
+            Dim Rows = Member(Of dsReports2)(Form, "dsMain").ViwAccWarehouseRem
+            Dim Count As Integer = Rows.Count
+            Rows.Clear()
+            Member(Of CheckBox)(Form, "cbRefresh").CheckState = CheckState.Indeterminate
+            Dim Timer As Timer = Member(Of Timer)(Form, "Timer1")
+            Assert.True(Timer.Enabled)
+            Assert.Equal(60000, Timer.Interval)
+            Assert.Equal(Count, Rows.Count)
+            ' Without the positive serial remainders the oil of warehouse 1 (200) goes.
+            Member(Of CheckBox)(Form, "cbRemPlus").Checked = False
+            Assert.DoesNotContain(Rows, Function(r) r.RequestRem > 0)
+            Member(Of CheckBox)(Form, "cbRefresh").CheckState = CheckState.Unchecked
+            Assert.False(Timer.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BalanceScreensOpenTheBookOfTheirItem()
+        Using Panel As WarehousePanel = BookPanel(Rice)
+            Panel.ShowReport()
+            Dim Book = Application.OpenForms.OfType(Of WarehouseShow).Last
+            Try
+                Assert.Equal(4, Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse.Count)
+                Assert.Equal("برنج هاشمی", Member(Of Label)(Book, "lblAccount").Text)
+            Finally
+                Book.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DeliveryStatusOfEveryReceipt()
         Using Form As New WarehouseRem2
             Form.Show()
