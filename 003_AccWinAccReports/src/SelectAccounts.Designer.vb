@@ -14,7 +14,6 @@ Partial Class SelectAccounts
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents acAccount0 As AccWin.AccTools.AccAccountFull
     Friend WithEvents acAccount1 As AccWin.AccTools.AccAccountFull
     Friend WithEvents acAccount2 As AccWin.AccTools.AccAccountFull
     Friend WithEvents acAccount3 As AccWin.AccTools.AccAccountFull
@@ -37,7 +36,6 @@ Partial Class SelectAccounts
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.acAccount0 = New AccWin.AccTools.AccAccountFull()
         Me.acAccount1 = New AccWin.AccTools.AccAccountFull()
         Me.acAccount2 = New AccWin.AccTools.AccAccountFull()
         Me.acAccount3 = New AccWin.AccTools.AccAccountFull()
@@ -57,14 +55,6 @@ Partial Class SelectAccounts
         Me.btnClear = New System.Windows.Forms.Button()
         Me.pnlKeys.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'acAccount0
-        '
-        Me.acAccount0.Dock = System.Windows.Forms.DockStyle.Top
-        Me.acAccount0.Location = New System.Drawing.Point(6, 6)
-        Me.acAccount0.Name = "acAccount0"
-        Me.acAccount0.Size = New System.Drawing.Size(448, 26)
-        Me.acAccount0.TabIndex = 0
         '
         'acAccount1
         '
@@ -232,7 +222,6 @@ Partial Class SelectAccounts
         Me.Controls.Add(Me.acAccount3)
         Me.Controls.Add(Me.acAccount2)
         Me.Controls.Add(Me.acAccount1)
-        Me.Controls.Add(Me.acAccount0)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

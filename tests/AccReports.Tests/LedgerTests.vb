@@ -174,14 +174,15 @@ Public Class LedgerTests
             Panel.Show(AccTypes.BookType.Detail1)
             Panel.acAccount.SetSelected(1, 3, 3, 0)
             ' علی رضایی and حسن کریمی (1-03-003: D 46,000,000, C 20,000,000).
-            Panel.AccForm.acControls(0).SetSelected(1, 3, 3, 0)
-            Panel.AccForm.acControls(1).SetSelected(1, 3, 5, 0)
+            Panel.AccForm.acControls(1).SetSelected(1, 3, 3, 0)
+            Panel.AccForm.acControls(2).SetSelected(1, 3, 5, 0)
             Assert.Equal(2, Panel.AccForm.Count)
             Using Ledger As New LedgerShow
                 Ledger.Show(Panel, False)
                 Assert.Equal(4, Lines(Ledger).Count)
                 Assert.Equal(68500000D, Label(Ledger, "lblDebitSum"))
                 Assert.Equal(35000000D, Label(Ledger, "lblCreditSum"))
+                Assert.Equal("علی رضایی و حسن کریمی", Control(Of Label)(Ledger, "lblAccount").Text)
             End Using
             Panel.AccForm.Clear()
             Assert.Equal(0, Panel.AccForm.Count)
