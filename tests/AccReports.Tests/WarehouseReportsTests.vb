@@ -28,6 +28,28 @@ Public Class WarehouseReportsTests
         End Using
     End Sub
 
+    ''' <summary>The rows a print form's preview shows (its report exported as text).</summary>
+    Private Shared Function Printed(ByVal Print As Form) As DataTable
+        Dim Viewer = Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2")
+        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "WarehouseReportsTests.txt")
+        CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.TabSeperatedText, File)
+        Dim Lines = IO.File.ReadAllLines(File)
+        Dim Table As New DataTable
+        For Each Name As String In Lines(0).Split(ControlChars.Tab)
+            Table.Columns.Add(Name)
+        Next
+        For Each Line As String In Lines.Skip(1)
+            Table.Rows.Add(Line.Split(ControlChars.Tab))
+        Next
+        Return Table
+    End Function
+
+    Private Shared Function A4Portrait() As PrinterOptions
+        Dim Options As New PrinterOptions
+        Options.Paper = PrinterOptions.PaperType.A4Portrait
+        Return Options
+    End Function
+
     <Fact>
     Public Sub BalanceShowsTheMovementAndRemainderOfEachItem()
         WithPanel(Of WarehouseBalancePanel)(
@@ -229,6 +251,65 @@ Public Class WarehouseReportsTests
             Assert.Equal(0D, Rice.TotalBenefit)
             Dim Oil = Member(Of dsTemp)(Form, "dsoTemp").WareTotalBenefit.Where(Function(r) r.RowState <> DataRowState.Deleted AndAlso r.DetailID1 = 7)
             Assert.Empty(Oil)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub EightColumnBalancePrintsItsRows()
+        WithPanel(Of Warehouse8ColBalancePanel)(
+            Sub(Panel)
+                Using Show As New Warehouse8ColBalanceShow, Print As New Warehouse8ColBalancePrint
+                    Show.Show(Panel)
+                    Dim Options As New PrinterOptions
+                    Options.Paper = PrinterOptions.PaperType.A4Landscape
+                    Print.ShowReport("گردش و موجودی انبار 8 ستونی", Main(Show).AccWarehouse8ColBalance, "", "", "", "", Options, Nothing)
+                    Dim Rows = Printed(Print)
+                    Assert.Equal(2, Rows.Rows.Count)
+                    Assert.Equal(3000D, CDec(Rows.Select("Title='برنج هاشمی'")(0)("RequestIn")))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsAndIssuesPrintTheirLines()
+        WithPanel(Of WarehouseInOutPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds, False)
+                Using Print As New WarehouseInOutPrint
+                    Print.ShowReport("لیست رسیدها و حواله‌ها", ds.ViwAccWarehouse, "", "", A4Portrait(), Nothing)
+                    Dim Rows = Printed(Print)
+                    Assert.Equal(6, Rows.Rows.Count)
+                    Assert.Equal(4900D, Rows.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("Request"))))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CountSheetsPrintOnThePaperChosen()
+        WithPanel(Of WareCountPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Using Print As New WareCountPrint
+                    Print.ShowReport("برگ شمارش", ds.ViwWareCount, A4Portrait(), Nothing)
+                    Assert.IsType(Of rptWareCountA4Portrait)(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource)
+                    Assert.Equal(ds.ViwWareCount.Count, Printed(Print).Rows.Count)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CountListPrintsTheCountsTaken()
+        Dim ds As New dsReports2
+        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwWareCount WITH(NOLOCK) WHERE ID<>0", SharedData.MainConnection)
+            ds.EnforceConstraints = False
+            da.Fill(ds.ViwWareCount)
+        End Using
+        Using Print As New WareCountListPrint
+            Print.ShowReport("لیست انبارگردانی", ds.ViwWareCount, A4Portrait(), Nothing, 1)
+            Assert.IsType(Of rptWareCountSimpleA4Portraint)(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource)
+            Dim Rows = Printed(Print)
+            Assert.Equal({"1500", "295"}, Rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Count1")).ToString("0")).ToArray)
         End Using
     End Sub
 End Class
