@@ -119,6 +119,28 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub CostCentreChoiceKeepsTheLinesThatHaveOne()
+        SharedData.AppConfig.DefDocument.ShowCostCenter = True
+        Try
+            Using Panel As New LedgerPanel
+                Panel.Show(AccTypes.BookType.Total)
+                Panel.acAccount.SetSelected(1, 0, 0, 0)
+                Panel.rbCostCenterDar.Checked = True
+                Using Ledger As New LedgerShow
+                    Ledger.Show(Panel, False)
+                    ' The sale to علی رضایی (centre 8), the travel cost paid in cash (9), the order's sale (8).
+                    Dim View = Lines(Ledger)
+                    Assert.Equal(3, View.Count)
+                    Assert.Equal(68500000D, Label(Ledger, "lblDebitSum"))
+                    Assert.Equal(3000000D, Label(Ledger, "lblCreditSum"))
+                End Using
+            End Using
+        Finally
+            SharedData.AppConfig.DefDocument.ShowCostCenter = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub JournalBalances()
         WithLedger(AccTypes.BookType.Journal, Nothing, Nothing,
                    Sub(Ledger)
