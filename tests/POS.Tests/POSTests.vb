@@ -173,6 +173,35 @@ Public Class POSTests
     End Sub
 
     <Fact>
+    Public Sub RoundingToThousandsPutsThePartRoundedAwayInTheDiscount()
+        ' Rounding (not cutting) to 10^3: 12,345 and 12,500 (a half goes to the even thousand) are paid as 12,000.
+        Dim Config = SharedData.AppConfig.POS
+        Dim Saved = New With {Config.HundredValue, Config.HundredDiscont}
+        Config.HundredValue = 3
+        Config.HundredDiscont = False
+        Try
+            For Each Price As Decimal In {12345D, 12500D}
+                Dim Discount, Cash As Decimal
+                Using Desk As New POS.POSForm
+                    POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                          Sub()
+                                              Desk.txtNetPrice.Value = Price
+                                              Desk.txtOrderCode.Text = "10011"
+                                              Desk.btnAdd.PerformClick()
+                                              Discount = Desk.txtDiscont.Value
+                                              Cash = Desk.txtCash.Value
+                                          End Sub)
+                End Using
+                Assert.Equal(Price - 12000D, Discount)
+                Assert.Equal(12000D, Cash)
+            Next
+        Finally
+            Config.HundredValue = Saved.HundredValue
+            Config.HundredDiscont = Saved.HundredDiscont
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReopenedSaleWithALineDeletedKeepsTheOtherLine()
         POSCompany.Sell("10011", "10021")
         Dim ID As Long
@@ -259,7 +288,7 @@ Public Class POSTests
         End Using
     End Sub
 
-    ''' <summary>The drawer's remainder the cash report shows for this desk (all dates), through its panel.</summary>
+    ''' <summary>The drawer's remainder the cash report shows for this desk (all dates, all rows), through its panel.</summary>
     Private Shared Function DrawerRemainder() As Decimal
         Using Panel As New POS.POSCashPanel
             Panel.Show()
@@ -267,6 +296,8 @@ Public Class POSTests
             Panel.btnShow.PerformClick()
             Dim Report As POS.POSCashShow = Application.OpenForms.OfType(Of POS.POSCashShow)().Last()
             Try
+                ' The report sums the rows down to the current one: the last row gives the whole drawer.
+                If Report.grdMain.Rows.Count > 0 Then Report.grdMain.CurrentCell = Report.grdMain.Rows(Report.grdMain.Rows.Count - 1).Cells(Report.grdMain.FirstColumn)
                 Return Report.lblRemainder.Value
             Finally
                 Report.Close()
