@@ -270,6 +270,12 @@ Public Class LedgerTests
                            ' days on -7,725,000 (-919,275).
                            Assert.Equal(-1144275D, Label(Bill, "lblUsance"))
                            Assert.Equal(-8644275D, Label(Bill, "lblResult"))
+                           ' Inserted into the ledger each at its date: 225,000 and 919,275 debit.
+                           Control(Of RadioButton)(Bill, "rbInsertDetail").Checked = True
+                           Bill.GetType().GetMethod("btnInsertLendger_Click", Flags).Invoke(Bill, New Object() {Nothing, EventArgs.Empty})
+                           Dim Added = Control(Of dsReports)(Ledger, "dsMain").AccDocumentGoods.Select("BackColor=" & Color.BurlyWood.ToArgb)
+                           Assert.Equal(2, Added.Length)
+                           Assert.Equal(1144275D, Added.Sum(Function(r) CDec(r("Debit"))))
                        End Using
                    End Sub)
     End Sub
