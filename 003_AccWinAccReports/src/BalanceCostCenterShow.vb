@@ -542,8 +542,8 @@ Public Class BalanceCostCenterShow
             dgcFirstDebit.Visible = True
             dgcFirstCredit.Visible = True
         Else
-            dgcFirstDebit.Width = 0
-            dgcFirstCredit.Width = 0
+            dgcFirstDebit.Width = dgcFirstDebit.MinimumWidth
+            dgcFirstCredit.Width = dgcFirstCredit.MinimumWidth
             dgcFirstDebit.Visible = False
             dgcFirstCredit.Visible = False
         End If

@@ -1,0 +1,199 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The balance jobs (issue 12) on the sample vouchers of 1405 (notes left out unless asked):
+''' group 1 D 398,500,000 C 58,000,000; 2 D 55,000,000 C 116,000,000; 3 C 280,000,000;
+''' 4 C 68,500,000; 5 D 69,000,000; cash 1-01 D 50,000,000 C 3,000,000; bank 1-02 D 215,000,000
+''' C 5,000,000; the note voucher 9 adds 1,000,000 to cash and capital.
+''' </summary>
+Public Class BalanceTests
+    Implements IClassFixture(Of SampleCompany)
+
+    Private Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Return DocumentsCompany.Member(Of T)(Form, Name)
+    End Function
+
+    ''' <summary>Runs a job, closing the messages and error windows it shows; fails on an error window.</summary>
+    Private Shared Sub Run(ByVal Job As Action)
+        Dim Errors As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 200}
+        AddHandler Closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                    If f.Modal AndAlso (f.GetType.FullName.Contains("AzMsgBox") OrElse f.GetType.FullName.Contains("azExceptionShow")) Then
+                        If f.GetType.FullName.Contains("azExceptionShow") Then Errors.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        Closer.Start()
+        Try
+            Job()
+        Finally
+            Closer.Stop()
+            Closer.Dispose()
+        End Try
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>The rows of the trial balance of a level, as BalanceShow shows them; Setup sets the panel's options.</summary>
+    Private Shared Function Balance(ByVal Type As AccTypes.BookType, Optional ByVal Setup As Action(Of BalancePanel) = Nothing) As dsReports.AccBalanceReportDataTable
+        Using Panel As New BalancePanel
+            Panel.Show(Type)
+            If Setup IsNot Nothing Then Setup(Panel)
+            Using Show As New BalanceShow
+                Show.Show(Panel)
+                Return CType(Member(Of dsReports)(Show, "dsMain").AccBalanceReport.Copy, dsReports.AccBalanceReportDataTable)
+            End Using
+        End Using
+    End Function
+
+    Private Shared Function Row(ByVal Table As DataTable, ByVal Title As String) As DataRow
+        Dim Rows() As DataRow = Table.Select("Title='" & Title & "'")
+        Assert.True(Rows.Length > 0, "no row " & Title)
+        Return Rows(0)
+    End Function
+
+    Private Shared Sub AssertSums(ByVal r As DataRow, ByVal Debit As Decimal, ByVal Credit As Decimal)
+        Assert.Equal(Debit, CDec(r("Debit")))
+        Assert.Equal(Credit, CDec(r("Credit")))
+    End Sub
+
+    <Fact>
+    Public Sub TotalBalanceGivesTheVouchersSums()
+        Dim t = Balance(AccTypes.BookType.Total)
+        Assert.Equal(5, t.Rows.Count)
+        AssertSums(Row(t, "دارایی‌های جاری"), 398500000D, 58000000D)
+        Assert.Equal(340500000D, CDec(Row(t, "دارایی‌های جاری")("RemDebit")))
+        AssertSums(Row(t, "بدهی‌های جاری"), 55000000D, 116000000D)
+        Assert.Equal(61000000D, CDec(Row(t, "بدهی‌های جاری")("RemCredit")))
+        AssertSums(Row(t, "حقوق صاحبان سهام"), 0D, 280000000D)
+        AssertSums(Row(t, "درآمدها"), 0D, 68500000D)
+        AssertSums(Row(t, "هزینه‌ها و خرید"), 69000000D, 0D)
+        Assert.Equal(CDec(t.Compute("Sum(Debit)", "")), CDec(t.Compute("Sum(Credit)", "")))
+    End Sub
+
+    <Fact>
+    Public Sub NoteVouchersCountOnlyWhenAsked()
+        Dim t = Balance(AccTypes.BookType.Total, Sub(p) Member(Of Telerik.WinControls.UI.RadCheckBox)(p, "cbNote").Checked = True)
+        AssertSums(Row(t, "دارایی‌های جاری"), 399500000D, 58000000D)
+        AssertSums(Row(t, "حقوق صاحبان سهام"), 0D, 281000000D)
+    End Sub
+
+    <Fact>
+    Public Sub ControlBalanceOfATotalAccountListsItsControls()
+        Dim t = Balance(AccTypes.BookType.Control, Sub(p) Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0))
+        AssertSums(Row(t, "صندوق"), 50000000D, 3000000D)
+        AssertSums(Row(t, "بانک"), 215000000D, 5000000D)
+        Assert.Equal(210000000D, CDec(Row(t, "بانک")("RemDebit")))
+        Assert.Equal(0, t.Select("Title='سرمایه'").Length)
+    End Sub
+
+    <Fact>
+    Public Sub BalanceByDateTakesTheVouchersOfThePeriod()
+        Dim t = Balance(AccTypes.BookType.Total,
+                        Sub(p)
+                            Member(Of Telerik.WinControls.UI.RadRadioButton)(p, "rbByDate").IsChecked = True
+                            Member(Of AccDateFull)(p, "txtDateFrom").DateValue = New PersianDate(1405, 3, 1)
+                            Member(Of AccDateFull)(p, "txtDateTo").DateValue = New PersianDate(1405, 6, 31)
+                        End Sub)
+        ' vouchers 5 to 12 (9 is a note): group 1 D 15,000,000 + 46,000,000 + 20,000,000, C 3,000,000 + 15,000,000 + 20,000,000 + 5,000,000
+        AssertSums(Row(t, "دارایی‌های جاری"), 81000000D, 43000000D)
+        Assert.Equal(0, t.Select("Title='حقوق صاحبان سهام'").Length)
+    End Sub
+
+    <Fact>
+    Public Sub VoucherAddedToTheSampleChangesTheBalanceByItsAmount()
+        Dim Before = Balance(AccTypes.BookType.Control, Sub(p) Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0))
+        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
+            cn.Open()
+            Dim Header As Long
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
+                                                  "VALUES (90, 90, @Date, 7000000, N'آزمون تراز', 1, 1, @Date, 1, N'1405/06/20'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
+                cmd.Parameters.AddWithValue("@Date", New Date(2026, 9, 11))
+                Header = CLng(cmd.ExecuteScalar())
+            End Using
+            Try
+                Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
+                                                      "(@H, 1, 1, 1, 0, 0, 7000000, N'آزمون', 1, 1, GETDATE(), 1), (@H, 1, 2, 2, 0, 7000000, 0, N'آزمون', 2, 1, GETDATE(), 1)", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Dim After = Balance(AccTypes.BookType.Control, Sub(p) Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0))
+                Assert.Equal(CDec(Row(Before, "صندوق")("Debit")) + 7000000D, CDec(Row(After, "صندوق")("Debit")))
+                Assert.Equal(CDec(Row(Before, "بانک")("Credit")) + 7000000D, CDec(Row(After, "بانک")("Credit")))
+            Finally
+                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CostCenterBalanceSplitsTheLinesByCenter()
+        Using Panel As New BalanceCostCenterPanel(True)
+            Panel.Show()
+            Using Show As New BalanceCostCenterShow
+                Show.Show(True, Panel)
+                Dim t = Member(Of dsReports)(Show, "dsMain").AccBalanceReport
+                AssertSums(Row(t, "مرکز هزینه فروش"), 68500000D, 68500000D)
+                AssertSums(Row(t, "مرکز هزینه اداری"), 3000000D, 3000000D)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UpwardBalanceGroupsTheControlsUnderTheirTotals()
+        Using Panel As New BalanceUpPanel
+            Panel.Show()
+            Using Show As New BalanceUpShow
+                Show.Show(Panel)
+                Dim t = Member(Of dsReports)(Show, "dsMain").AccBalanceReport
+                AssertSums(Row(t, "صندوق"), 50000000D, 3000000D)
+                AssertSums(Row(t, "سرمایه"), 0D, 280000000D)
+                ' each control has a header row of its total carrying the control's sums
+                Dim Cash As DataRow = Row(t, "صندوق")
+                Dim Header() As DataRow = t.Select("Level=" & (CInt(Cash("Level")) + 1))
+                Assert.Equal("دارایی‌های جاری", CStr(Header(0)("Title")))
+                Assert.Equal(50000000D, CDec(Header(0)("Debit")))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpecialBalanceAddsItsWeightedAccounts()
+        If SharedData.dsoApp.SmallLists.Count = 0 Then SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
+        ' A term's remainder is credit less debit: 100% of cash and bank (notes included, 48,000,000
+        ' and 210,000,000 on the debit side); type 1 takes the debit, 2 the credit.
+        Assert.Equal(-258000000D, DefineComputedAccountList.ComputeValues("100(1,1,0,0,0)100(1,2,0,0,0)"))
+        Assert.Equal(25500000D, DefineComputedAccountList.ComputeValues("50(1,1,0,0,1)"))
+        Assert.Equal(2500000D, DefineComputedAccountList.ComputeValues("50(1,2,0,0,2)"))
+        Using Form As New DefineComputedAccountList
+            Form.Show()
+            Dim t = Member(Of DataTable)(Form, "dtMain")
+            Assert.Equal(1, t.Rows.Count)
+            Assert.Equal(-258000000D, CDec(t.Rows(0)(2)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DailyLiquidityGivesEachDaysCashAndBank()
+        Using Form As New DailyCredit
+            Run(Sub() Form.Show())
+            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 3, 10)
+            Member(Of TrackBar)(Form, "tbDays").Value = 1
+            Run(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick())
+            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
+            Assert.Equal(2, t.Count)
+            ' up to 1405/03/09 the cash holds 50,000,000; on 1405/03/10 3,000,000 goes out
+            Assert.Equal(-50000000D, t(0).Cash)
+            Assert.Equal(3000000D, t(1).Cash)
+        End Using
+    End Sub
+End Class
