@@ -212,6 +212,22 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub PreselectedLinesAreTheOnlyOnesShown()
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Total)
+            Panel.acAccount.SetSelected(1, 0, 0, 0)
+            Using Ledger As New LedgerShow
+                ' The two sales lines (voucher lines 7 and 17).
+                Ledger.Show(Panel, False, {7L, 17L})
+                Dim View = Lines(Ledger)
+                Assert.Equal(2, View.Count)
+                Assert.True(View.Cast(Of DataRowView).All(Function(r) CBool(r("Selected"))))
+                Assert.Equal(68500000D, View.Cast(Of DataRowView).Sum(Function(r) CDec(r("Debit"))))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SearchLedgerShowsTheLinesOfTheVouchersFound()
         Using Panel As New DocSearchPanel
             Panel.Show(4L)
