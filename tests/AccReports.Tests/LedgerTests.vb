@@ -26,8 +26,12 @@ End Class
 Public Class LedgerTests
     Implements IClassFixture(Of LedgerCompany)
 
+    ''' <summary>A designer control (a Friend member) of a form of 003.</summary>
     Private Shared Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
-        Return ChequesCompany.Control(Of T)(Form, Name)
+        Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = Form.GetType().GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(Form), T)
+        Return CType(Form.GetType().GetField(Name, Flags).GetValue(Form), T)
     End Function
 
     ''' <summary>
