@@ -96,12 +96,10 @@ Partial Public Class dsReports
             Me.AddColumn("Title", GetType(String))
             Me.AddColumn("Selected", GetType(Boolean))
             Me.AddColumn("AccCode", GetType(String))
-            Me.AddColumn("ReportCount", GetType(Integer))
-            Me.AddColumn("Level", GetType(Integer))
-            Me.AddColumn("FirstDebit", GetType(Decimal))
-            Me.AddColumn("FirstCredit", GetType(Decimal))
-            Me.AddColumn("FirstRemDebit", GetType(Decimal))
-            Me.AddColumn("FirstRemCredit", GetType(Decimal))
+            Me.AddColumn("ReportCount", GetType(Integer), DefaultValue:=CType(0, Integer))
+            Me.AddColumn("Level", GetType(Integer), DefaultValue:=CType(0, Integer))
+            Me.AddColumn("FirstDebit", GetType(Decimal), DefaultValue:=CType(0, Decimal))
+            Me.AddColumn("FirstCredit", GetType(Decimal), DefaultValue:=CType(0, Decimal))
             Me.AddColumn("BackColor", GetType(Integer))
             Me.AddColumn("ForeColor", GetType(Integer))
         End Sub
@@ -178,18 +176,6 @@ Partial Public Class dsReports
             End Get
         End Property
 
-        Public ReadOnly Property FirstRemDebitColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("FirstRemDebit")
-            End Get
-        End Property
-
-        Public ReadOnly Property FirstRemCreditColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("FirstRemCredit")
-            End Get
-        End Property
-
         Public ReadOnly Property BackColorColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.Columns("BackColor")
@@ -206,8 +192,8 @@ Partial Public Class dsReports
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddAccBalanceReportRow(ByVal Debit As Decimal, ByVal Credit As Decimal, ByVal RemDebit As Decimal, ByVal RemCredit As Decimal, ByVal AccID As Long, ByVal Title As String, ByVal Selected As Boolean, ByVal AccCode As String, ByVal ReportCount As Integer, ByVal Level As Integer, ByVal FirstDebit As Decimal, ByVal FirstCredit As Decimal, ByVal FirstRemDebit As Decimal, ByVal FirstRemCredit As Decimal) As AccBalanceReportRow
-            Return Me.AddRowValues(Debit, Credit, RemDebit, RemCredit, AccID, Title, Selected, AccCode, ReportCount, Level, FirstDebit, FirstCredit, FirstRemDebit, FirstRemCredit, Nothing, Nothing)
+        Public Overloads Function AddAccBalanceReportRow(ByVal Debit As Decimal, ByVal Credit As Decimal, ByVal RemDebit As Decimal, ByVal RemCredit As Decimal, ByVal AccID As Long, ByVal Title As String, ByVal Selected As Boolean, ByVal AccCode As String, ByVal ReportCount As Integer, ByVal Level As Integer, ByVal FirstDebit As Decimal, ByVal FirstCredit As Decimal, ByVal BackColor As Integer, ByVal ForeColor As Integer) As AccBalanceReportRow
+            Return Me.AddRowValues(Debit, Credit, RemDebit, RemCredit, AccID, Title, Selected, AccCode, ReportCount, Level, FirstDebit, FirstCredit, BackColor, ForeColor)
         End Function
 
         Public Function NewAccBalanceReportRow() As AccBalanceReportRow
@@ -341,24 +327,6 @@ Partial Public Class dsReports
             End Set
         End Property
 
-        Public Property FirstRemDebit() As Decimal
-            Get
-                Return Me.GetValue(Of Decimal)("FirstRemDebit")
-            End Get
-            Set(ByVal value As Decimal)
-                Me("FirstRemDebit") = value
-            End Set
-        End Property
-
-        Public Property FirstRemCredit() As Decimal
-            Get
-                Return Me.GetValue(Of Decimal)("FirstRemCredit")
-            End Get
-            Set(ByVal value As Decimal)
-                Me("FirstRemCredit") = value
-            End Set
-        End Property
-
         Public Property BackColor() As Integer
             Get
                 Return Me.GetValue(Of Integer)("BackColor")
@@ -471,22 +439,6 @@ Partial Public Class dsReports
 
         Public Sub SetFirstCreditNull()
             Me("FirstCredit") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsFirstRemDebitNull() As Boolean
-            Return Me.IsNull("FirstRemDebit")
-        End Function
-
-        Public Sub SetFirstRemDebitNull()
-            Me("FirstRemDebit") = Global.System.Convert.DBNull
-        End Sub
-
-        Public Function IsFirstRemCreditNull() As Boolean
-            Return Me.IsNull("FirstRemCredit")
-        End Function
-
-        Public Sub SetFirstRemCreditNull()
-            Me("FirstRemCredit") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsBackColorNull() As Boolean

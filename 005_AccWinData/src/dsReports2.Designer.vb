@@ -559,14 +559,91 @@ Partial Public Class dsReports2
         End Sub
 
         Protected Overrides Sub InitClass()
+            Me.AddColumn("TotalID", GetType(Long))
+            Me.AddColumn("ControlID", GetType(Long))
+            Me.AddColumn("DetailID1", GetType(Long))
+            Me.AddColumn("DetailID2", GetType(Long))
+            Me.AddColumn("Price", GetType(Decimal))
+            Me.AddColumn("Request", GetType(Decimal))
+            Me.AddColumn("MeanPrice", GetType(Decimal))
+            Me.AddColumn("Request2", GetType(Decimal))
+            Me.AddColumn("MeanPrice2", GetType(Decimal))
+            Me.AddColumn("AccTitle", GetType(String))
+            Me.AddColumn("AccCode", GetType(String))
         End Sub
+
+        Public ReadOnly Property TotalIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("TotalID")
+            End Get
+        End Property
+
+        Public ReadOnly Property ControlIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("ControlID")
+            End Get
+        End Property
+
+        Public ReadOnly Property DetailID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DetailID1")
+            End Get
+        End Property
+
+        Public ReadOnly Property DetailID2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("DetailID2")
+            End Get
+        End Property
+
+        Public ReadOnly Property PriceColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Price")
+            End Get
+        End Property
+
+        Public ReadOnly Property RequestColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Request")
+            End Get
+        End Property
+
+        Public ReadOnly Property MeanPriceColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("MeanPrice")
+            End Get
+        End Property
+
+        Public ReadOnly Property Request2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("Request2")
+            End Get
+        End Property
+
+        Public ReadOnly Property MeanPrice2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("MeanPrice2")
+            End Get
+        End Property
+
+        Public ReadOnly Property AccTitleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("AccTitle")
+            End Get
+        End Property
+
+        Public ReadOnly Property AccCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("AccCode")
+            End Get
+        End Property
 
         Public Overloads Sub AddViwAccWarehouseSumAccountRow(ByVal row As ViwAccWarehouseSumAccountRow)
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseSumAccountRow() As ViwAccWarehouseSumAccountRow
-            Return Me.AddRowValues()
+        Public Overloads Function AddViwAccWarehouseSumAccountRow(ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Price As Decimal, ByVal Request As Decimal, ByVal MeanPrice As Decimal, ByVal Request2 As Decimal, ByVal MeanPrice2 As Decimal, ByVal AccTitle As String, ByVal AccCode As String) As ViwAccWarehouseSumAccountRow
+            Return Me.AddRowValues(TotalID, ControlID, DetailID1, DetailID2, Price, Request, MeanPrice, Request2, MeanPrice2, AccTitle, AccCode)
         End Function
 
         Public Function NewViwAccWarehouseSumAccountRow() As ViwAccWarehouseSumAccountRow
@@ -590,6 +667,193 @@ Partial Public Class dsReports2
 
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
+        End Sub
+
+        Public Property TotalID() As Long
+            Get
+                Return Me.GetValue(Of Long)("TotalID")
+            End Get
+            Set(ByVal value As Long)
+                Me("TotalID") = value
+            End Set
+        End Property
+
+        Public Property ControlID() As Long
+            Get
+                Return Me.GetValue(Of Long)("ControlID")
+            End Get
+            Set(ByVal value As Long)
+                Me("ControlID") = value
+            End Set
+        End Property
+
+        Public Property DetailID1() As Long
+            Get
+                Return Me.GetValue(Of Long)("DetailID1")
+            End Get
+            Set(ByVal value As Long)
+                Me("DetailID1") = value
+            End Set
+        End Property
+
+        Public Property DetailID2() As Long
+            Get
+                Return Me.GetValue(Of Long)("DetailID2")
+            End Get
+            Set(ByVal value As Long)
+                Me("DetailID2") = value
+            End Set
+        End Property
+
+        Public Property Price() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Price")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Price") = value
+            End Set
+        End Property
+
+        Public Property Request() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Request")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Request") = value
+            End Set
+        End Property
+
+        Public Property MeanPrice() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("MeanPrice")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("MeanPrice") = value
+            End Set
+        End Property
+
+        Public Property Request2() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("Request2")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("Request2") = value
+            End Set
+        End Property
+
+        Public Property MeanPrice2() As Decimal
+            Get
+                Return Me.GetValue(Of Decimal)("MeanPrice2")
+            End Get
+            Set(ByVal value As Decimal)
+                Me("MeanPrice2") = value
+            End Set
+        End Property
+
+        Public Property AccTitle() As String
+            Get
+                Return Me.GetValue(Of String)("AccTitle")
+            End Get
+            Set(ByVal value As String)
+                Me("AccTitle") = value
+            End Set
+        End Property
+
+        Public Property AccCode() As String
+            Get
+                Return Me.GetValue(Of String)("AccCode")
+            End Get
+            Set(ByVal value As String)
+                Me("AccCode") = value
+            End Set
+        End Property
+
+        Public Function IsTotalIDNull() As Boolean
+            Return Me.IsNull("TotalID")
+        End Function
+
+        Public Sub SetTotalIDNull()
+            Me("TotalID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsControlIDNull() As Boolean
+            Return Me.IsNull("ControlID")
+        End Function
+
+        Public Sub SetControlIDNull()
+            Me("ControlID") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDetailID1Null() As Boolean
+            Return Me.IsNull("DetailID1")
+        End Function
+
+        Public Sub SetDetailID1Null()
+            Me("DetailID1") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsDetailID2Null() As Boolean
+            Return Me.IsNull("DetailID2")
+        End Function
+
+        Public Sub SetDetailID2Null()
+            Me("DetailID2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsPriceNull() As Boolean
+            Return Me.IsNull("Price")
+        End Function
+
+        Public Sub SetPriceNull()
+            Me("Price") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequestNull() As Boolean
+            Return Me.IsNull("Request")
+        End Function
+
+        Public Sub SetRequestNull()
+            Me("Request") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsMeanPriceNull() As Boolean
+            Return Me.IsNull("MeanPrice")
+        End Function
+
+        Public Sub SetMeanPriceNull()
+            Me("MeanPrice") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsRequest2Null() As Boolean
+            Return Me.IsNull("Request2")
+        End Function
+
+        Public Sub SetRequest2Null()
+            Me("Request2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsMeanPrice2Null() As Boolean
+            Return Me.IsNull("MeanPrice2")
+        End Function
+
+        Public Sub SetMeanPrice2Null()
+            Me("MeanPrice2") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsAccTitleNull() As Boolean
+            Return Me.IsNull("AccTitle")
+        End Function
+
+        Public Sub SetAccTitleNull()
+            Me("AccTitle") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsAccCodeNull() As Boolean
+            Return Me.IsNull("AccCode")
+        End Function
+
+        Public Sub SetAccCodeNull()
+            Me("AccCode") = Global.System.Convert.DBNull
         End Sub
 
     End Class
@@ -2173,7 +2437,7 @@ Partial Public Class dsReports2
             Me.AddColumn("RialRemRequest", GetType(Decimal))
             Me.AddColumn("Mean", GetType(Decimal))
             Me.AddColumn("OrderPoint", GetType(Decimal))
-            Me.AddColumn("RemOrderPoint", GetType(Decimal))
+            Me.AddColumn("RemOrderPoint", GetType(Decimal), Expression:="RemRequest - OrderPoint")
             Me.AddColumn("RequestIn2", GetType(Decimal))
             Me.AddColumn("RemRequest2", GetType(Decimal))
             Me.AddColumn("RequestOut2", GetType(Decimal))
@@ -2310,7 +2574,7 @@ Partial Public Class dsReports2
         End Sub
 
         Public Overloads Function AddAccWarehouseBalanceRow(ByVal Selected As Boolean, ByVal RequestIn As Decimal, ByVal RequestOut As Decimal, ByVal RemRequest As Decimal, ByVal AccID As Long, ByVal AccCode As String, ByVal Title As String, ByVal RialRemRequest As Decimal, ByVal Mean As Decimal, ByVal OrderPoint As Decimal, ByVal RemOrderPoint As Decimal, ByVal RequestIn2 As Decimal, ByVal RemRequest2 As Decimal, ByVal RequestOut2 As Decimal, ByVal ErrorText As String, ByVal WarehouseNo As Integer, ByVal ForeColor As Integer, ByVal BackColor As Integer, ByVal WarehouseName As String, ByVal WarehouseAddress As String) As AccWarehouseBalanceRow
-            Return Me.AddRowValues(Selected, RequestIn, RequestOut, RemRequest, AccID, AccCode, Title, RialRemRequest, Mean, OrderPoint, RemOrderPoint, RequestIn2, RemRequest2, RequestOut2, ErrorText, WarehouseNo, ForeColor, BackColor, WarehouseName, WarehouseAddress)
+            Return Me.AddRowValues(Selected, RequestIn, RequestOut, RemRequest, AccID, AccCode, Title, RialRemRequest, Mean, OrderPoint, Nothing, RequestIn2, RemRequest2, RequestOut2, ErrorText, WarehouseNo, ForeColor, BackColor, WarehouseName, WarehouseAddress)
         End Function
 
         Public Function NewAccWarehouseBalanceRow() As AccWarehouseBalanceRow
@@ -4210,6 +4474,7 @@ Partial Public Class dsReports2
             Me.AddColumn("VUpdatername", GetType(String))
             Me.AddColumn("WarehouseID", GetType(Long))
             Me.AddColumn("WarehouseIDTo", GetType(Long))
+            Me.AddColumn("VDate", GetType(Date))
             Me.AddColumn("WarehouseName", GetType(String))
             Me.AddColumn("WarehouseNo", GetType(Integer))
             Me.AddColumn("Date", GetType(Date))
@@ -4509,6 +4774,12 @@ Partial Public Class dsReports2
             End Get
         End Property
 
+        Public ReadOnly Property VDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.Columns("VDate")
+            End Get
+        End Property
+
         Public ReadOnly Property WarehouseNameColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.Columns("WarehouseName")
@@ -4532,7 +4803,7 @@ Partial Public Class dsReports2
         End Sub
 
         Public Overloads Function AddViwAccWarehouseRow(ByVal DatePer As String, ByVal OtherTitle As String, ByVal FactorFee As Decimal, ByVal FactorProfit As Decimal, ByVal DetailUserNumber As Integer, ByVal RequestPayeh As Decimal, ByVal IsInOrOut As Integer, ByVal BackColor As Integer, ByVal Code As String, ByVal Decrease As Decimal, ByVal Description As String, ByVal DetailDescription As String, ByVal DetailHaml As Decimal, ByVal DetailTakhfif As Decimal, ByVal DocItemID As Long, ByVal ErrorText As String, ByVal FactorID As Long, ByVal FactorNum As Integer, ByVal ForeColor As Integer, ByVal ID As Long, ByVal InOrOut As Integer, ByVal NetPrice As Decimal, ByVal Number As Integer, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderTitle As String, ByVal OrderTotalID As Long, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonTitle As String, ByVal PersonTotalID As Long, ByVal Request As Decimal, ByVal RequestIn As Decimal, ByVal RequestIn2 As Decimal, ByVal RequestOut As Decimal, ByVal RequestOut2 As Decimal, ByVal RequestRem As Decimal, ByVal RequestRem2 As Decimal, ByVal Selected As Boolean, ByVal Takhfif As Decimal, ByVal TotalPrice As Decimal, ByVal VDatePer As String, ByVal VRequest As Decimal, ByVal VUpdater As Long, ByVal VUpdatername As String, ByVal WarehouseID As Long, ByVal WarehouseIDTo As Long, ByVal WarehouseName As String, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccWarehouseRow
-            Return Me.AddRowValues(DatePer, OtherTitle, FactorFee, FactorProfit, DetailUserNumber, RequestPayeh, IsInOrOut, BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, WarehouseName, WarehouseNo, _Date)
+            Return Me.AddRowValues(DatePer, OtherTitle, FactorFee, FactorProfit, DetailUserNumber, RequestPayeh, IsInOrOut, BackColor, Code, Decrease, Description, DetailDescription, DetailHaml, DetailTakhfif, DocItemID, ErrorText, FactorID, FactorNum, ForeColor, ID, InOrOut, NetPrice, Number, OrderControlID, OrderDetailID1, OrderDetailID2, OrderTitle, OrderTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, PersonTitle, PersonTotalID, Request, RequestIn, RequestIn2, RequestOut, RequestOut2, RequestRem, RequestRem2, Selected, Takhfif, TotalPrice, VDatePer, VRequest, VUpdater, VUpdatername, WarehouseID, WarehouseIDTo, Nothing, WarehouseName, WarehouseNo, _Date)
         End Function
 
         Public Function NewViwAccWarehouseRow() As ViwAccWarehouseRow
@@ -4999,6 +5270,15 @@ Partial Public Class dsReports2
             End Set
         End Property
 
+        Public Property VDate() As Date
+            Get
+                Return Me.GetValue(Of Date)("VDate")
+            End Get
+            Set(ByVal value As Date)
+                Me("VDate") = value
+            End Set
+        End Property
+
         Public Property WarehouseName() As String
             Get
                 Return Me.GetValue(Of String)("WarehouseName")
@@ -5416,6 +5696,14 @@ Partial Public Class dsReports2
 
         Public Sub SetWarehouseIDToNull()
             Me("WarehouseIDTo") = Global.System.Convert.DBNull
+        End Sub
+
+        Public Function IsVDateNull() As Boolean
+            Return Me.IsNull("VDate")
+        End Function
+
+        Public Sub SetVDateNull()
+            Me("VDate") = Global.System.Convert.DBNull
         End Sub
 
         Public Function IsWarehouseNameNull() As Boolean

@@ -4775,7 +4775,7 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("UnitBenefit", GetType(Decimal))
+            Me.AddColumn("UnitBenefit", GetType(Decimal), Expression:="SellNetPrice - NetPrice")
             Me.AddColumn("AccRem", GetType(Decimal))
             Me.AddColumn("Code", GetType(String))
             Me.AddColumn("ControlID", GetType(Long))
@@ -4790,7 +4790,7 @@ Partial Public Class dsTemp
             Me.AddColumn("SellTotalPrice", GetType(Decimal))
             Me.AddColumn("Title", GetType(String))
             Me.AddColumn("TitleNoSpace", GetType(String))
-            Me.AddColumn("TotalBenefit", GetType(Decimal))
+            Me.AddColumn("TotalBenefit", GetType(Decimal), Expression:="SellTotalPrice - TotalPrice")
             Me.AddColumn("TotalID", GetType(Long))
             Me.AddColumn("TotalPrice", GetType(Decimal))
         End Sub
@@ -4907,8 +4907,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddWareTotalBenefitRow(ByVal UnitBenefit As Decimal, ByVal AccRem As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Flags As Integer, ByVal InCount As Decimal, ByVal NetPrice As Decimal, ByVal OutCount As Decimal, ByVal Selected As Boolean, ByVal SellNetPrice As Decimal, ByVal SellTotalPrice As Decimal, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalBenefit As Decimal, ByVal TotalID As Long, ByVal TotalPrice As Decimal) As WareTotalBenefitRow
-            Return Me.AddRowValues(UnitBenefit, AccRem, Code, ControlID, DetailID1, DetailID2, Flags, InCount, NetPrice, OutCount, Selected, SellNetPrice, SellTotalPrice, Title, TitleNoSpace, TotalBenefit, TotalID, TotalPrice)
+        Public Overloads Function AddWareTotalBenefitRow(ByVal AccRem As Decimal, ByVal Code As String, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long, ByVal Flags As Integer, ByVal InCount As Decimal, ByVal NetPrice As Decimal, ByVal OutCount As Decimal, ByVal Selected As Boolean, ByVal SellNetPrice As Decimal, ByVal SellTotalPrice As Decimal, ByVal Title As String, ByVal TitleNoSpace As String, ByVal TotalID As Long, ByVal TotalPrice As Decimal) As WareTotalBenefitRow
+            Return Me.AddRowValues(Nothing, AccRem, Code, ControlID, DetailID1, DetailID2, Flags, InCount, NetPrice, OutCount, Selected, SellNetPrice, SellTotalPrice, Title, TitleNoSpace, Nothing, TotalID, TotalPrice)
         End Function
 
         Public Function NewWareTotalBenefitRow() As WareTotalBenefitRow

@@ -24,6 +24,11 @@ Public Class AccConfigurationValues
             Me.DetailID2 = DetailID2
         End Sub
 
+        ''' <summary>Clears the account (every level 0).</summary>
+        Public Sub Empty()
+            TotalID = 0 : ControlID = 0 : DetailID1 = 0 : DetailID2 = 0
+        End Sub
+
         ''' <summary>No account is set.</summary>
         Public ReadOnly Property IsEmpty As Boolean
             Get
@@ -161,6 +166,13 @@ Public Class AccConfigurationValues
 
     Public Class SellFactorValue
         Public UnitMultiply As Decimal = 1
+        ''' <summary>The abbreviation of the orders' unit.</summary>
+        Public UnitAbr As String = ""
+        ''' <summary>A text message goes to the buyer on an order / on a truck, with these texts.</summary>
+        Public SMSOrder2Buyer As Boolean
+        Public SMSTruck2Buyer As Boolean
+        Public SMSOrder2BuyerText As String = ""
+        Public SMSTruck2BuyerText As String = ""
         Public OrderDecimals As Integer = 0
         Public AllSameUnit As Boolean
         ''' <summary>The second (weighed) document of an order is decided automatically: by value (ValueFrom..ValueTo), by percent (PercentFrom..PercentTo), as Conditions says (1 value, 2 percent, 3 both).</summary>
@@ -311,11 +323,11 @@ Public Class AccConfigurationValues
         Public PrintBuyerRemCreditText As String = ""
         Public QRCode As String = ""
         ''' <summary>Image files of the printed invoice.</summary>
-        Public HeaderImg As String = ""
-        Public FactorLogoImg As String = ""
-        Public SellerSignImg As String = ""
-        Public BuyerSignImg As String = ""
-        Public WatermarkImg As String = ""
+        Public HeaderImg As Byte() = {}
+        Public FactorLogoImg As Byte() = {}
+        Public SellerSignImg As Byte() = {}
+        Public BuyerSignImg As Byte() = {}
+        Public WatermarkImg As Byte() = {}
         Public WatermarkDegre As Single = 45
         Public WatermarkSize As Single = 1
         Public WatermarkTransparency As Integer = 64
@@ -543,6 +555,9 @@ Public Class AccConfigurationValues
             Dim Key As String = Prefix & "." & f.Name
             If IsSection(f.FieldType) Then
                 ReadSection(Key, f.GetValue(Section), Values)
+            ElseIf f.FieldType Is GetType(Byte()) Then
+                Dim s As String = Nothing
+                If Values.TryGetValue(Key, s) Then f.SetValue(Section, Convert.FromBase64String(s))
             ElseIf f.FieldType.IsArray Then
                 Dim Arr As Array = CType(f.GetValue(Section), Array)
                 For i As Integer = 0 To Arr.Length - 1
@@ -562,6 +577,8 @@ Public Class AccConfigurationValues
             Dim Key As String = Prefix & "." & f.Name
             If IsSection(f.FieldType) Then
                 WriteSection(Key, f.GetValue(Section), Values)
+            ElseIf f.FieldType Is GetType(Byte()) Then
+                Values(Key) = Convert.ToBase64String(If(CType(f.GetValue(Section), Byte()), {}))
             ElseIf f.FieldType.IsArray Then
                 Dim Arr As Array = CType(f.GetValue(Section), Array)
                 For i As Integer = 0 To Arr.Length - 1

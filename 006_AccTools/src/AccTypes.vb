@@ -208,3 +208,12 @@ Public Class AccLevels
         Detail2 = 3
     End Enum
 End Class
+
+''' <summary>What an invoice print shows of the buyer's account (AccConfigurationValues.FactorValue.PrintBuyerRemainder).</summary>
+<Flags>
+Public Enum PrintBuyerRemainderITEM
+    ShowRemainder = 1
+    ExceptCurrent = 2
+    InTop = 4
+    AddBreakLine = 8
+End Enum

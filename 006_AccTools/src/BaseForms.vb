@@ -17,13 +17,18 @@ Public Class BaseForm
     Public Property UseStandardNavigation As Boolean
 
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-        If e.KeyCode = Keys.F1 AndAlso ShowHelpFile(Me) Then e.Handled = True
-        If Not e.Handled AndAlso UseStandardNavigation AndAlso e.KeyData = Keys.Enter AndAlso EnterMovesOn(ActiveControl) Then
-            SelectNextControl(ActiveControl, True, True, True, True)
+        BaseKeyDown(Me, e, UseStandardNavigation)
+        MyBase.OnKeyDown(e)
+    End Sub
+
+    ''' <summary>The keys all the program's forms share: F1 opens the help page; Enter moves on when StandardNavigation is set.</summary>
+    Friend Shared Sub BaseKeyDown(ByVal f As Form, ByVal e As KeyEventArgs, ByVal StandardNavigation As Boolean)
+        If e.KeyCode = Keys.F1 AndAlso ShowHelpFile(f) Then e.Handled = True
+        If Not e.Handled AndAlso StandardNavigation AndAlso e.KeyData = Keys.Enter AndAlso EnterMovesOn(f.ActiveControl) Then
+            f.SelectNextControl(f.ActiveControl, True, True, True, True)
             e.Handled = True
             e.SuppressKeyPress = True
         End If
-        MyBase.OnKeyDown(e)
     End Sub
 
     ''' <summary>Enter in this control moves on: not on a button, a list or a box of several lines.</summary>
@@ -62,8 +67,12 @@ Public Class BaseFormRad
         BaseForm.BaseFormSetup(Me)
     End Sub
 
+    ''' <summary>Enter moves to the next control, as on BaseForm.</summary>
+    <System.ComponentModel.DefaultValue(False)>
+    Public Property UseStandardNavigation As Boolean
+
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-        If e.KeyCode = Keys.F1 AndAlso BaseForm.ShowHelpFile(Me) Then e.Handled = True
+        BaseForm.BaseKeyDown(Me, e, UseStandardNavigation)
         MyBase.OnKeyDown(e)
     End Sub
 End Class
@@ -80,8 +89,12 @@ Public Class BaseFormKryp
         BaseForm.BaseFormSetup(Me)
     End Sub
 
+    ''' <summary>Enter moves to the next control, as on BaseForm.</summary>
+    <System.ComponentModel.DefaultValue(False)>
+    Public Property UseStandardNavigation As Boolean
+
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-        If e.KeyCode = Keys.F1 AndAlso BaseForm.ShowHelpFile(Me) Then e.Handled = True
+        BaseForm.BaseKeyDown(Me, e, UseStandardNavigation)
         MyBase.OnKeyDown(e)
     End Sub
 End Class

@@ -42,6 +42,36 @@ Public Module PublicValues
         Return GetConnection(240)
     End Function
 
+    ''' <summary>The jobs that ask for a connection of their own by name.</summary>
+    Public Enum ConnectionLifetime
+        GetConnectionLifetime = 0
+    End Enum
+
+    Public Enum ScreenIDs
+        BuyBill = 1
+    End Enum
+
+    Public Function GetConnection(ByVal Lifetime As ConnectionLifetime) As SqlConnection
+        Return GetConnection(240)
+    End Function
+
+    Public Function GetConnection(ByVal Screen As ScreenIDs) As SqlConnection
+        Return GetConnection(240)
+    End Function
+
+    ''' <summary>The print bits of CurUser.Access.Reports, one per book level.</summary>
+    Public Enum AccessLevelValues As Long
+        GeneralReports = 524288
+        SubAccountsReports = 2097152
+        AccountsReports = 8388608
+        AccountsReports2_3 = 33554432
+    End Enum
+
+    ''' <summary>Bits of CurUser.Access.Document: showing a voucher.</summary>
+    Public Enum AccessLevelDocValues As Long
+        DocBasketView = 2
+    End Enum
+
     ''' <summary>Bits of CurUser.Access.Document besides showing (2) and printing (65536) vouchers.</summary>
     Public Enum AccessLevels As Long
         SearchDoc = 4
