@@ -452,7 +452,7 @@ Public Class AccConfigurationValues
     End Class
 
     Public Class BackgroundValue
-        Public Color1 As Integer = System.Drawing.Color.Transparent.ToArgb
+        Public Color1 As Integer = System.Drawing.SystemColors.Control.ToArgb
     End Class
 
     Public Class VisualsValue

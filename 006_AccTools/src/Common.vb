@@ -348,15 +348,22 @@ Public Module Common
 
     ''' <summary>
     ''' Reads the cheque number and due date that a voucher line's description holds (the number
-    ''' after "شماره" and the first date written yyyy/mm/dd). False when either is missing.
+    ''' after "شماره" or the word cheque, and the date after it, yyyy/MM/dd or dd-MM-yyyy). False when either is missing.
     ''' </summary>
     Public Function FindChequeInfoFromItemDescription(ByVal Description As String, ByRef ChequeNumber As Long, ByRef ChequeDate As FenletorLib.PersianDate) As Boolean
         Dim Text As String = FenletorLib.Language.ReversNumFromStandardText(If(Description, ""))
-        Dim n As Match = Regex.Match(Text, "شماره\s*:?\s*(\d+)")
-        Dim d As Match = Regex.Match(Text, "(\d{2,4})\s*/\s*(\d{1,2})\s*/\s*(\d{1,2})")
-        If Not n.Success OrElse Not d.Success Then Return False
+        ' The number follows "شماره" or the word cheque (چك/چک and the words of its kind), the date
+        ' the number after a slash (/ or ⁄), written yyyy/MM/dd or dd-MM-yyyy.
+        Dim n As Match = Regex.Match(Text, "(?:شماره\s*:?|چ[كک][^\d/⁄]*)\s*(\d+)")
+        Dim d As Match = Regex.Match(Text, "(\d{4})\s*/\s*(\d{1,2})\s*/\s*(\d{1,2})")
+        Dim r As Match = Regex.Match(Text, "(\d{1,2})\s*-\s*(\d{1,2})\s*-\s*(\d{4})")
+        If Not n.Success OrElse Not (d.Success OrElse r.Success) Then Return False
         Dim pd As New FenletorLib.PersianDate()
-        pd.Value() = d.Groups(1).Value & "/" & d.Groups(2).Value & "/" & d.Groups(3).Value
+        If d.Success Then
+            pd.Value() = d.Groups(1).Value & "/" & d.Groups(2).Value & "/" & d.Groups(3).Value
+        Else
+            pd.Value() = r.Groups(3).Value & "/" & r.Groups(2).Value & "/" & r.Groups(1).Value
+        End If
         If pd.ErrorValue <> 0 Then Return False
         If Not Long.TryParse(n.Groups(1).Value, ChequeNumber) Then Return False
         ChequeDate = pd

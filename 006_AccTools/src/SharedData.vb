@@ -73,7 +73,9 @@ Public Module SharedData
         DataSettings.ConnectionString = ConnectionString
         If MainConnection.State <> ConnectionState.Closed Then MainConnection.Close()
         MainConnection.ConnectionString = ConnectionString
+        ' Opened once to check the settings, then closed: each job opens it as it needs it.
         MainConnection.Open()
+        MainConnection.Close()
         For Each da As SqlDataAdapter In Adapters.Values
             SetConnection(da)
         Next
@@ -234,8 +236,8 @@ Public Module SharedData
         If Connection Is Nothing Then Connection = MainConnection
         For Each com As SqlCommand In {da.SelectCommand, da.InsertCommand, da.UpdateCommand, da.DeleteCommand}
             If com IsNot Nothing Then
+                If com.Transaction IsNot Nothing AndAlso com.Transaction.Connection IsNot Connection Then com.Transaction = Nothing
                 com.Connection = Connection
-                com.Transaction = Nothing
             End If
         Next
     End Sub
@@ -374,14 +376,15 @@ Public Module SharedData
 
 #Region " Amounts "
     ''' <summary>
-    ''' The debit and credit of an account from the voucher lines: from a table of sums per account
-    ''' (daAccValuesInDocs) or, when Values is Nothing, from the database. With Summed, 0 in a level
-    ''' takes every account of that level (the account with all under it); without, the four IDs
-    ''' must match.
+    ''' The sums of an account (with every account under it: 0 in a level takes every account of
+    ''' that level) from the voucher lines: from a table of sums per account (daAccValuesInDocs) or,
+    ''' when Values is Nothing, from the database. DebitFirst gives (debit, credit) in (First,
+    ''' Second), as the chart of accounts reads them; without it (credit, debit), as the special
+    ''' balances read them.
     ''' </summary>
     Public Sub FindValues(ByVal Values As DataTable, ByVal TotalID As Long, ByVal ControlID As Long, ByVal DetailID1 As Long, ByVal DetailID2 As Long,
-                          ByRef Debit As Decimal, ByRef Credit As Decimal, ByVal Summed As Boolean)
-        Debit = 0 : Credit = 0
+                          ByRef First As Decimal, ByRef Second As Decimal, ByVal DebitFirst As Boolean)
+        Dim Debit As Decimal = 0, Credit As Decimal = 0
         If Values Is Nothing Then
             Values = New DataTable
             Dim da As New SqlDataAdapter(daAccValuesInDocs.SelectCommand.CommandText, PublicValues.GetConnection(240))
@@ -394,13 +397,18 @@ Public Module SharedData
             Dim Match As Boolean = True
             For i As Integer = 0 To 3
                 Dim v As Long = If(r.IsNull(Names(i)), 0, CLng(r(Names(i))))
-                If Summed AndAlso IDs(i) = 0 Then Continue For
+                If IDs(i) = 0 Then Continue For
                 If v <> IDs(i) Then Match = False : Exit For
             Next
             If Not Match Then Continue For
             If Not r.IsNull("Debit") Then Debit += CDec(r("Debit"))
             If Not r.IsNull("Credit") Then Credit += CDec(r("Credit"))
         Next
+        If DebitFirst Then
+            First = Debit : Second = Credit
+        Else
+            First = Credit : Second = Debit
+        End If
     End Sub
 
     ''' <summary>The debit and credit of an account (with every account under it) in all the vouchers; 0 in a level takes every account of it.</summary>

@@ -44,6 +44,23 @@ Public Class azDataGridViw
     ''' <summary>The marks are kept when the list closes.</summary>
     <DefaultValue(True)> Public Property AutoSaveSelected As Boolean = True
     ''' <summary>Above this many rows a report shows its rows unbound.</summary>
+    ''' <summary>
+    ''' The grid's data. A new source that is not a DataSet drops the DataMember of the DataSet
+    ''' before it (the designers bind a DataSet and a member, the code later a view).
+    ''' </summary>
+    Public Shadows Property DataSource As Object
+        Get
+            Return MyBase.DataSource
+        End Get
+        Set(ByVal value As Object)
+            If Not TypeOf value Is DataSet AndAlso Not String.IsNullOrEmpty(MyBase.DataMember) Then
+                MyBase.DataSource = Nothing
+                MyBase.DataMember = ""
+            End If
+            MyBase.DataSource = value
+        End Set
+    End Property
+
     <DefaultValue(5000)> Public Property ListItemsDataSource As Integer = 5000
 
     Private ExportMenu As ContextMenuStrip
