@@ -244,9 +244,14 @@ Public Class AccAccountFull
         Code = Code.Trim
         If Code = "" Then Return Nothing
         For Each r As DataRow In SharedData.dsoAccounts.AccList.Rows
-            If Offered(r) AndAlso CStr(r("Code")).Trim = Code Then Return r
+            If Offered(r) AndAlso PlainCode(CStr(r("Code"))) = PlainCode(Code) Then Return r
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>A code without the direction marks of its separators, as it is typed (e.g. "1-03-001").</summary>
+    Private Shared Function PlainCode(ByVal Code As String) As String
+        Return Code.Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "").Replace(ChrW(&H202C), "").Trim
     End Function
 
     Private Class Item
