@@ -32,6 +32,7 @@ Public Class MainForm
         AccWin.AccTools.SharedData.Open(csb.ConnectionString)
         AccWin.AccTools.SharedData.LoadConfiguration()
         AccWin.AccTools.SharedData.SetCurrentUser(My.Settings.UserName)
+        AccWin.AccTools.SharedData.daSmallLists.Fill(AccWin.AccTools.SharedData.dsoApp.SmallLists)
 #If ACCPENDING Then
         AccWin.AccReports.Accounts.LoadAccList(AccWin.AccTools.SharedData.dsoAccounts, AccWin.AccTools.SharedData.MainConnection)
 #End If

@@ -10,6 +10,7 @@ Public Class SampleCompany
         SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
         SharedData.LoadConfiguration()
         SharedData.SetCurrentUser("admin")
+        SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
         AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
     End Sub
 End Class
