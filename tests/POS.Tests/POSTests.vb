@@ -21,7 +21,8 @@ Public Class POSCompany
         SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
         SharedData.LoadConfiguration()
         SharedData.SetCurrentUser("admin")
-        ' The chart of accounts and the goods' information, read as the start reads them.
+        ' The small lists (units), the chart of accounts and the goods' information, read as the start reads them.
+        SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
 #If ACCPENDING Then
         AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
 #End If
