@@ -4,40 +4,29 @@ Imports AccWin.AccReports
 Imports AccWin.AccTools
 Imports AccWinData
 
-''' <summary>
-''' The sample company ("AccWin 1405" on the SQL Server stand-in) opened once for the cheque tests,
-''' signed in as its admin user.
-''' </summary>
-Public Class ChequesCompany
-    Public Sub New()
-        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
-        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
-        SharedData.LoadConfiguration()
-        SharedData.SetCurrentUser("admin")
-    End Sub
-
-    ''' <summary>A designer control (a Friend member) of a form of 003.</summary>
-    Public Shared Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
+''' <summary>The designer controls (Friend members) of the cheque and invoice forms, for the tests.</summary>
+Public Module ChequeForms
+    Public Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
         Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
         Dim p As PropertyInfo = Form.GetType().GetProperty(Name, Flags)
         If p IsNot Nothing Then Return CType(p.GetValue(Form), T)
         Return CType(Form.GetType().GetField(Name, Flags).GetValue(Form), T)
     End Function
-End Class
+End Module
 
 ''' <summary>
 ''' The cheque jobs (issue 15) on the sample: received cheques 123456 (15,000,000, cashed) and
 ''' 654321 (20,000,000, in hand), issued cheque 7001 (40,000,000) and the cash and Paya transfers.
 ''' </summary>
 Public Class ChequesTests
-    Implements IClassFixture(Of ChequesCompany)
+    Implements IClassFixture(Of SampleCompany)
 
     ''' <summary>The rows the cheque report gives for the kinds of a panel (all dates).</summary>
     Private Shared Function Report(ByVal ChequeIn As Boolean, ByVal ChequeOut As Boolean, ByVal CashIn As Boolean, ByVal CashOut As Boolean,
                                    ByVal PayaIn As Boolean, ByVal PayaOut As Boolean, Optional ByVal Status As String = "rbShowAll") As dsReports.AccChequeReportDataTable
         Using Panel As New ChequePanel
             Panel.Show(ChequeIn, ChequeOut, CashIn, CashOut, PayaIn, PayaOut)
-            ChequesCompany.Control(Of Telerik.WinControls.UI.RadRadioButton)(Panel, Status).IsChecked = True
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadRadioButton)(Panel, Status).IsChecked = True
             Dim ds As New dsReports
             ChequeReport.FillData(ds, Panel)
             Return ds.AccChequeReport
@@ -98,31 +87,60 @@ Public Class ChequesTests
         ds.AccChequeReport.Merge(Report(True, False, False, False, False, False))
         Using Form As New ChequeWeightedMean
             Form.Show(ds, False)
-            Dim BaseDate As Date = ChequesCompany.Control(Of AccDateFull)(Form, "txtBaseDate").GeorgianValue.Date
+            Dim BaseDate As Date = ChequeForms.Control(Of AccDateFull)(Form, "txtBaseDate").GeorgianValue.Date
             ' (15 x 2026/07/06 + 20 x 2026/12/22) / 35 = 2026/07/06 + 20 x 169 / 35 days.
             Dim Expected As Date = New Date(2026, 7, 6).AddDays(20 * 169 / 35)
             Assert.InRange(Math.Abs((BaseDate - Expected.Date).TotalDays), 0, 1)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub FaultyIssuedChequesAreFound()
-        Using Form As New ChequeErrors
-            Form.Show()
-            Dim Found As String = ChequesCompany.Control(Of TextBox)(Form, "TextBox2").Text
-            Assert.Contains("7001", Found)
+    ''' <summary>Runs a statement on the sample (a fault made for a test, and its undoing).</summary>
+    Private Shared Sub Execute(ByVal Sql As String)
+        Using Conn = PublicValues.GetConnection(60), Com As New SqlClient.SqlCommand(Sql, Conn)
+            Conn.Open()
+            Com.ExecuteNonQuery()
         End Using
     End Sub
 
     <Fact>
-    Public Sub FaultyReceivedChequesListOnlyChequesWithErrors()
-        Using Form As New ChequeInErrors
+    Public Sub SampleIssuedChequesHaveNoFault()
+        Using Form As New ChequeErrors
             Form.Show()
-            Dim Rows = ChequesCompany.Control(Of dsReports)(Form, "dsMain").AccChequeReport
-            For Each Row As dsReports.AccChequeReportRow In Rows
-                Assert.Contains("-", Row.Description)
-            Next
+            Assert.Equal("", ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text.Trim)
+            ' The matched cheque is listed with its voucher.
+            Dim Rows = ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport
+            Assert.Equal(1, Rows.Select("ChequeNo=7001").Length)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub IssuedChequeWhoseAmountDiffersFromItsVoucherIsFound()
+        Execute("UPDATE AccChequeOutItemInfo SET ChequeValue=39000000 WHERE ChequeNo=7001")
+        Try
+            Using Form As New ChequeErrors
+                Form.Show()
+                Dim Found As String = ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text
+                Assert.Contains("7001", Found)
+            End Using
+        Finally
+            Execute("UPDATE AccChequeOutItemInfo SET ChequeValue=40000000 WHERE ChequeNo=7001")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedChequeWhoseAmountDiffersFromItsVoucherIsListed()
+        Execute("UPDATE AccChequeIn SET ChequeValue=21000000 WHERE ChequeNo=654321")
+        Try
+            Using Form As New ChequeInErrors
+                Form.Show()
+                Dim Rows = ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport
+                Assert.Equal(1, Rows.Count)
+                Assert.Equal(654321D, Rows(0).ChequeNo)
+                Assert.Contains("-", Rows(0).Description)
+            End Using
+        Finally
+            Execute("UPDATE AccChequeIn SET ChequeValue=20000000 WHERE ChequeNo=654321")
+        End Try
     End Sub
 
     <Fact>
@@ -130,11 +148,11 @@ Public Class ChequesTests
         Dim Rows = Report(True, False, False, False, False, False)
         Rows.DefaultView.Sort = "ChequeNo"
         Using Search As New ChequeSearch
-            ChequesCompany.Control(Of CheckBox)(Search, "cbByNumber").Checked = True
-            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumFrom").Maximum = 999999999
-            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumTo").Maximum = 999999999
-            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumFrom").Value = 600000
-            ChequesCompany.Control(Of NumericUpDown)(Search, "txtNumTo").Value = 700000
+            ChequeForms.Control(Of CheckBox)(Search, "cbByNumber").Checked = True
+            ChequeForms.Control(Of NumericUpDown)(Search, "txtNumFrom").Maximum = 999999999
+            ChequeForms.Control(Of NumericUpDown)(Search, "txtNumTo").Maximum = 999999999
+            ChequeForms.Control(Of NumericUpDown)(Search, "txtNumFrom").Value = 600000
+            ChequeForms.Control(Of NumericUpDown)(Search, "txtNumTo").Value = 700000
             Assert.Equal(1, Search.FindNext(Rows.DefaultView, -1))
             ' Searching on from the found row finds nothing more.
             Assert.Equal(-1, Search.FindNext(Rows.DefaultView, 1))

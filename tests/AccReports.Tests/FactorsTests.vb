@@ -8,13 +8,13 @@ Imports AccWinData
 ''' sales 2 (9,400,000 + 3,100,000 less a discount of 500,000).
 ''' </summary>
 Public Class FactorsTests
-    Implements IClassFixture(Of ChequesCompany)
+    Implements IClassFixture(Of SampleCompany)
 
     ''' <summary>The invoice list of a kind, all dates.</summary>
     Private Shared Function List(ByVal Type As AccTypes.FactorType) As FactorList
         Dim Form As New FactorList
         Form.Show(Type)
-        ChequesCompany.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbShowAll").Checked = True
+        ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbShowAll").Checked = True
         Return Form
     End Function
 
@@ -27,13 +27,13 @@ Public Class FactorsTests
             Assert.Equal(12500000D, Rows.FindByID(3).TotalPrice)
             Assert.Equal(500000D, Rows.FindByID(3).Discont)
             ' The totals run up to the current row: on the first invoice they are its own.
-            Dim Grid = ChequesCompany.Control(Of DataGridView)(Form, "grdMain")
+            Dim Grid = ChequeForms.Control(Of DataGridView)(Form, "grdMain")
             Grid.CurrentCell = Grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            Assert.Equal(22500000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
+            Assert.Equal(22500000D, ChequeForms.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
             Grid.CurrentCell = Grid.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            Assert.Equal(35000000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
+            Assert.Equal(35000000D, ChequeForms.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
             ' Paid = lines - discount: 22,500,000 + 12,000,000.
-            Assert.Equal(34500000D, ChequesCompany.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumPaied").Value)
+            Assert.Equal(34500000D, ChequeForms.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumPaied").Value)
         End Using
     End Sub
 
@@ -60,7 +60,7 @@ Public Class FactorsTests
     Public Sub SummaryByGoodsAddsUpEachGoods()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Factor)
-            ChequesCompany.Control(Of RadioButton)(Panel, "rbGroupByOrder").Checked = True
+            ChequeForms.Control(Of RadioButton)(Panel, "rbGroupByOrder").Checked = True
             Dim ds As New dsFactor
             Panel.FillSummaryDataTable(ds.ViwAccFactorSummary)
             Assert.Equal(2, ds.ViwAccFactorSummary.Count)
