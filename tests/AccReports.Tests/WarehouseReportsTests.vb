@@ -55,12 +55,16 @@ Public Class WarehouseReportsTests
         WithPanel(Of WarehouseBalancePanel)(
             Sub(Panel)
                 Member(Of CheckBox)(Panel, "cbIncludeSellAndBuy").Checked = False
+                Member(Of CheckBox)(Panel, "cbCountOnly").Checked = False
                 Using Show As New WarehouseBalanceShow
                     Show.Show(Panel)
                     Dim Rice = Main(Show).AccWarehouseBalance.Single(Function(r) r.Title = "برنج هاشمی")
                     Assert.Equal(3000D, Rice.RequestIn)
                     Assert.Equal(1500D, Rice.RequestOut)
                     Assert.Equal(1500D, Rice.RemRequest)
+                    ' Valued at the weighted mean: 1500 kg × 32,000.
+                    Assert.Equal(32000D, Rice.Mean)
+                    Assert.Equal(48000000D, Rice.RialRemRequest)
                     Dim Oil = Main(Show).AccWarehouseBalance.Single(Function(r) r.Title = "روغن نباتی")
                     Assert.Equal(400D, Oil.RemRequest)
                 End Using
@@ -93,6 +97,8 @@ Public Class WarehouseReportsTests
                     Assert.Equal(1500D, Rice.RequestOut)
                     Assert.Equal(96000000D, Rice.RequestFirstRial)
                     Assert.Equal(48000000D, Rice.RequestOutRial)
+                    Assert.Equal(1500D, Rice.RequestRem)
+                    Assert.Equal(48000000D, Rice.RequestRemRial)
                     Dim Oil = Main(Show).AccWarehouse8ColBalance.Single(Function(r) r.Title = "روغن نباتی")
                     Assert.Equal(0D, Oil.RequestFirst)
                     Assert.Equal(400D, Oil.RequestIn)
