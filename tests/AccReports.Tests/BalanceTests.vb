@@ -196,4 +196,106 @@ Public Class BalanceTests
             Assert.Equal(3000000D, t(1).Cash)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DailyReceiptsAndPaymentsSplitTheDaysLinesIntoCreditorsAndDebtors()
+        Using Form As New DailyCreditDebit
+            Run(Sub() Form.Show())
+            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 2, 20)
+            Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 2, 20)
+            Run(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick())
+            ' voucher 4: the cheque of علی رضایی, 15,000,000 credited to him and debited to the cheques received
+            Dim Creditors = Member(Of dsTemp)(Form, "dsoCashCredit").DailyCreditDebit
+            Assert.Equal(1, Creditors.Count)
+            Assert.Equal("علی رضایی", Creditors(0).Title1)
+            Assert.Equal(15000000D, Creditors(0).Credit)
+            Dim Debtors = Member(Of dsTemp)(Form, "dsoCashDebit").DailyCreditDebit
+            Assert.Equal(1, Debtors.Count)
+            Assert.Equal(15000000D, Debtors(0).Debit)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DailyDashboardGivesEachDaysCash()
+        Using Form As New DailyReport
+            Run(Sub() Form.Show())
+            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 3, 10)
+            Member(Of TrackBar)(Form, "tbRefreshMin").Value = 1
+            Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
+            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
+            Assert.Equal(2, t.Count)
+            Assert.Equal(3000000D, t(1).Cash)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PersonsPositionsGiveBalanceAndUndueCheques()
+        Using Form As New DebitCreditPersons
+            Run(Sub() Form.Show())
+            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 1, 1)
+            Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+            Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
+            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DebitCreditPersons
+            Dim Karimi = CType(Row(t, "حسن کریمی"), dsTemp.DebitCreditPersonsRow)
+            ' 46,000,000 sold less his cheque 654321 of 20,000,000, which is not due yet
+            Assert.Equal(26000000D, Karimi.Debit)
+            Assert.Equal(20000000D, Karimi.ChequeIn)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PersonsDueBalancesListThePersons()
+        Using Form As New DebitCreditPersons2
+            Run(Sub() Form.Show())
+            Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+            Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
+            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DebitCreditPersons
+            Assert.Equal(26000000D, CType(Row(t, "حسن کریمی"), dsTemp.DebitCreditPersonsRow).Debit)
+            Assert.Equal(7500000D, CType(Row(t, "علی رضایی"), dsTemp.DebitCreditPersonsRow).Debit)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccountWithVoucherLinesCannotBeDeleted()
+        Dim Objects As String = ""
+        Assert.True(Accounts.IsAccountDeleteable(1, 1, 1, 0, False, True, Objects) > 0)
+        Assert.Contains("اسناد", Objects)
+        Assert.True(Accounts.HasChild(1, 1, 0, 0))
+        Objects = ""
+        Assert.Equal(0L, Accounts.IsAccountDeleteable(4, 12, 0, 0, False, True, Objects))
+        Assert.True(Accounts.CanDelete(4, 12, 0, 0, False, True))
+        Assert.False(Accounts.HasChild(4, 12, 0, 0))
+    End Sub
+
+    <Fact>
+    Public Sub MoveDataMovesTheLinesOfAnAccountToAnother()
+        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
+            cn.Open()
+            Dim Header As Long
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
+                                                  "VALUES (91, 91, @Date, 1000, N'آزمون انتقال', 1, 1, @Date, 1, N'1405/06/20'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
+                cmd.Parameters.AddWithValue("@Date", New Date(2026, 9, 11))
+                Header = CLng(cmd.ExecuteScalar())
+            End Using
+            Try
+                Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
+                                                      "(@H, 4, 12, 0, 0, 0, 1000, N'آزمون', 1, 1, GETDATE(), 1)", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Using Acc As New Accounts
+                    Assert.True(Acc.MoveData(SharedData.FindAccListRow(4, 12, 0, 0, True, False), SharedData.FindAccListRow(4, 13, 0, 0, True, False), False) >= 1)
+                End Using
+                Using cmd As New SqlClient.SqlCommand("SELECT ControlID FROM AccDocItem WHERE HeaderID=@H", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    Assert.Equal(13L, CLng(cmd.ExecuteScalar()))
+                End Using
+            Finally
+                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Try
+        End Using
+    End Sub
 End Class
