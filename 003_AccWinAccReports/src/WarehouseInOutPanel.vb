@@ -153,7 +153,7 @@ Public Class WarehouseInOutPanel
         If cbSellOut.Checked Then types.Add("11")
         If cbMoveFrom.Checked Then types.Add("12")
         If cbMoveTo.Checked Then types.Add("120")
-        If cbSellReturn.Checked Then types.Add("13")
+        If cbSellReturn.Checked Then types.Add("13") : types.Add("121")
         If types.Count = 0 Then types.Add("-1")
         Where &= " AND FormType in (" & String.Join(",", types) & ")"
 

@@ -147,8 +147,8 @@ Public Class WarehousePanel
     End Sub
 
     ''' <summary>
-    ''' The form kinds (FormType) of the checked boxes, in the numbering of the eight-column
-    ''' balance panel, as "0,1,2"; empty when none is checked.
+    ''' The form kinds (FormType) of the checked boxes, as "0,1,2" (the sale return as both 13, its
+    ''' form name's index, and 121, the eight-column panel's number); empty when none is checked.
     ''' </summary>
     Private Function FormTypes() As String
         Dim types As New List(Of String)
@@ -166,7 +166,7 @@ Public Class WarehousePanel
         If cbSellOut.Checked Then types.Add("11")
         If cbMoveFrom.Checked Then types.Add("12")
         If cbMoveTo.Checked Then types.Add("120")
-        If cbSellReturn.Checked Then types.Add("13")
+        If cbSellReturn.Checked Then types.Add("13") : types.Add("121")
         Return String.Join(",", types)
     End Function
 
