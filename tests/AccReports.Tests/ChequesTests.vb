@@ -175,5 +175,11 @@ Public Class ChequesTests
             Assert.Equal(1, ds.AccChequeOutItemInfo.Select("ID>0").Length)
             Assert.Equal(1, ds.AccChequeOutDebit.Select("ID>0").Length)
         End Using
+        Using Receipts As New ChequeReceipt
+            Dim ds As New dsDoc
+            Receipts.Fill(ds)
+            Assert.Equal(1, ds.AccChequeReceipt.Select("ID>0").Length)
+            Assert.Equal(123456D, CDec(ds.AccChequeReceiptItem.Select("ChequeInID=1")(0)("ChequeNo")))
+        End Using
     End Sub
 End Class

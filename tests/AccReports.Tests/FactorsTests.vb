@@ -46,6 +46,16 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub TaxStatusFilterKeepsOnlySentInvoices()
+        ' No invoice of the sample has gone to the tax system: without "not sent" the list is empty.
+        Using Form As FactorList = List(AccTypes.FactorType.Sell)
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxNotSend").Checked = False
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
+            Assert.Equal(0, Form.dsoMain.AccFactor.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SalesReportListsTheSalesLines()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Factor)
