@@ -11,7 +11,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Drawing.Printing
 Imports ComponentFactory.Krypton.Toolkit
-Imports Tax
+Imports Tools
 Imports System.Drawing.Drawing2D
 
 Partial Public Class FactorPrint

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports FenletorTools
 Imports FenletorLib
 Imports AccWin.AccTools
-Imports Tax
+Imports Tools
 Imports CRMJoin
 
 Partial Public Class FactorPrint
