@@ -55,14 +55,14 @@ INSERT INTO dbo.AccControl (ID, Code, Title, [Type], CreditType, Active, TitleNo
 SET IDENTITY_INSERT dbo.AccControl OFF
 GO
 
--- Details. Type: 23 persons, 4 goods, 21 cost centers, 22 projects.
+-- Details. Type: 2 persons, 3 companies, 4 goods, 21 cost centers, 22 projects.
 SET IDENTITY_INSERT dbo.AccDetail ON
 INSERT INTO dbo.AccDetail (ID, Code, Title, [Type], CreditType, Active, TitleNoSpace) VALUES
  (1, N'001', N'صندوق مرکزی', 0, 0, 1, N'صندوقمرکزی'),
  (2, N'001', N'بانک ملت جاری', 0, 0, 1, N'بانکملتجاری'),
- (3, N'001', N'علی رضایی', 23, 2, 1, N'علیرضایی'),
- (4, N'002', N'شرکت پارس تجارت', 23, 2, 1, N'شرکتپارستجارت'),
- (5, N'003', N'حسن کریمی', 23, 2, 1, N'حسنکریمی'),
+ (3, N'001', N'علی رضایی', 2, 2, 1, N'علیرضایی'),
+ (4, N'002', N'شرکت پارس تجارت', 3, 2, 1, N'شرکتپارستجارت'),
+ (5, N'003', N'حسن کریمی', 2, 2, 1, N'حسنکریمی'),
  (6, N'001', N'برنج هاشمی', 4, 0, 1, N'برنجهاشمی'),
  (7, N'002', N'روغن نباتی', 4, 0, 1, N'روغننباتی'),
  (8, N'001', N'مرکز هزینه فروش', 21, 0, 1, N'مرکزهزینهفروش'),

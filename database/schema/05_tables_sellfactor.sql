@@ -78,6 +78,8 @@ CREATE TABLE dbo.AccSellFactor (
     Flags               int           NULL DEFAULT (0),
     PrintCount          int           NULL DEFAULT (0),
     SendDate            datetime      NULL,
+    Sender              bigint        NULL,
+    Barbari             nvarchar(100) NULL,
     CancelDate          datetime      NULL,
     Canceler            bigint           NULL DEFAULT (0),
     DocItemID           bigint           NULL DEFAULT (0),

@@ -477,10 +477,31 @@ FROM dbo.AccSellFactorTrucks AS tr
      LEFT OUTER JOIN dbo.SecUser AS uc ON uc.ID = sf.Canceler AND sf.Canceler <> 0
 GO
 
--- Orders with names, codes, the voucher number and the weight of their trucks.
+-- Orders with names, codes, the voucher number and the weight of their trucks. Text columns are
+-- never NULL (the order e-mail reads them as strings); SendDate is the text 'yyyy/MM/dd' ('' when unsent),
+-- as the program keeps it in its rows.
 CREATE VIEW dbo.ViwAccSellFactor
 AS
-SELECT sf.*,
+SELECT sf.ID, sf.Number, sf.[Type], sf.OrderDate, sf.OrderTotalID, sf.OrderControlID, sf.OrderDetailID1,
+       sf.OrderDetailID2, sf.BuyerTotalID, sf.BuyerControlID, sf.BuyerDetailID1, sf.BuyerDetailID2,
+       sf.BuyerCostCenter, sf.BuyerProject, sf.SellerTotalID, sf.SellerControlID, sf.SellerDetailID1,
+       sf.SellerDetailID2, sf.SellerCostCenter, sf.SellerProject, sf.HamlTotalID, sf.HamlControlID,
+       sf.HamlDetailID1, sf.HamlDetailID2, sf.VizitorTotalID, sf.VizitorControlID, sf.VizitorDetailID1,
+       sf.VizitorDetailID2, sf.Request, sf.RequestUnit, ISNULL(sf.RequestText, N'') AS RequestText,
+       sf.SellPrice, sf.SellPrice2, sf.BuyPrice, sf.BuyPrice2, sf.SellType, sf.BuyType, sf.SellTime,
+       sf.BuyTime, sf.AvarezBuyer, sf.AvarezSeller, sf.ProfitType, sf.ControlA, sf.ControlB, sf.ControlC,
+       sf.ControlD, sf.Trailer, ISNULL(sf.Source, N'') AS Source, ISNULL(sf.Destination, N'') AS Destination,
+       ISNULL(sf.Destinition, N'') AS Destinition, ISNULL(sf.DestCode, N'') AS DestCode,
+       ISNULL(sf.City, N'') AS City, ISNULL(sf.Address, N'') AS Address, ISNULL(sf.Tel, N'') AS Tel,
+       ISNULL(sf.PostalCode, N'') AS PostalCode, ISNULL(sf.MelliCode, N'') AS MelliCode,
+       ISNULL(sf.FinancialCode, N'') AS FinancialCode, sf.BuyerRef, ISNULL(sf.BTakhsis, N'') AS BTakhsis,
+       ISNULL(sf.BPeygiri, N'') AS BPeygiri, ISNULL(sf.BKharidId, N'') AS BKharidId,
+       ISNULL(sf.ShomHavaleh, N'') AS ShomHavaleh, ISNULL(sf.Cottage, N'') AS Cottage, sf.WareOrderID,
+       ISNULL(sf.Description, N'') AS Description, sf.AddDescriptionToDoc, sf.BuyerPaid, sf.SellerPaid,
+       sf.DocItemType, sf.Flags, sf.PrintCount,
+       ISNULL(CONVERT(nvarchar(10), sf.SendDate, 111), N'') AS SendDate, sf.Sender,
+       ISNULL(sf.Barbari, N'') AS Barbari, sf.CancelDate, sf.Canceler, sf.DocItemID, sf.DocItemRelationID,
+       sf.InsertDate, sf.Inserter, sf.UpdateDate, sf.Updater,
        dbo.AccTitle(sf.BuyerTotalID, sf.BuyerControlID, sf.BuyerDetailID1, sf.BuyerDetailID2) AS BuyerName,
        dbo.AccCode(sf.BuyerTotalID, sf.BuyerControlID, sf.BuyerDetailID1, sf.BuyerDetailID2) AS BuyerCode,
        dbo.AccTitle(sf.SellerTotalID, sf.SellerControlID, sf.SellerDetailID1, sf.SellerDetailID2) AS SellerName,
@@ -489,7 +510,7 @@ SELECT sf.*,
        dbo.AccCode(sf.OrderTotalID, sf.OrderControlID, sf.OrderDetailID1, sf.OrderDetailID2) AS OrderCode,
        dbo.AccCode(sf.HamlTotalID, sf.HamlControlID, sf.HamlDetailID1, sf.HamlDetailID2) AS HamlCode,
        dbo.FARSI_DATE2(sf.OrderDate) AS OrderDatePer,
-       u.Title AS UnitName,
+       ISNULL(u.Title, N'') AS UnitName,
        ISNULL(tw.TrucksWeight, 0) AS TrucksWeight,
        ISNULL(tw.TrucksWeight, 0) AS SumTrucksWeight,
        sf.Request AS SumRequest,
@@ -497,7 +518,7 @@ SELECT sf.*,
        N'' AS RequestTrucksUnit,
        h.Number AS DocNumber,
        N'' AS CompanyCode, N'' AS CodeOstan, N'' AS CodeShar,
-       sf.MelliCode AS Meli, sf.Address AS AddressOrig
+       ISNULL(sf.MelliCode, N'') AS Meli, ISNULL(sf.Address, N'') AS AddressOrig
 FROM dbo.AccSellFactor AS sf
      LEFT OUTER JOIN (SELECT SellFactorID, SUM(Weigh) AS TrucksWeight, COUNT(*) AS TruckCount
                       FROM dbo.AccSellFactorTrucks WHERE ID <> 0 GROUP BY SellFactorID) AS tw ON tw.SellFactorID = sf.ID

@@ -69,7 +69,7 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.AccFactor WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccFactor ON
-        INSERT INTO dbo.AccFactor (ID, [Type], Number, Description, [Date]) VALUES (0, 0, 0, N'', CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccFactor (ID, [Type], Number, Description, [Date]) VALUES (0, -1, 0, N'', CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccFactor OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccFactorDetail WHERE ID = 0)

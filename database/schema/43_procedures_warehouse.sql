@@ -225,7 +225,8 @@ GO
 
 -- Stock movement and balance per item: quantities in and out in the range and their
 -- difference, in both units. AccID = the item's own ID, AccCode its code (as the chart of
--- accounts writes it), Title its title. @ParentCode is accepted for the caller.
+-- accounts writes it), Title its title, WarehouseNo the warehouse asked (0 = all). @ParentCode is
+-- accepted for the caller.
 CREATE PROCEDURE dbo.AccWarehouseBalance
     @ByDate bit = 1, @StartNum bigint = 0, @EndNum bigint = 0, @StartDate datetime = NULL, @EndDate datetime = NULL,
     @TotalID bigint = 0, @ControlID bigint = 0, @DetailID bigint = 0, @ParentCode nvarchar(30) = N'',
@@ -243,7 +244,8 @@ BEGIN
            dbo.AccCode(m.OrderTotalID, m.OrderControlID, m.OrderDetailID1, m.OrderDetailID2) AS AccCode,
            CAST(CASE WHEN m.OrderDetailID2 <> 0 THEN m.OrderDetailID2 WHEN m.OrderDetailID1 <> 0 THEN m.OrderDetailID1
                      WHEN m.OrderControlID <> 0 THEN m.OrderControlID ELSE m.OrderTotalID END AS bigint) AS AccID,
-           m.OrderTotalID, m.OrderControlID, m.OrderDetailID1, m.OrderDetailID2
+           m.OrderTotalID, m.OrderControlID, m.OrderDetailID1, m.OrderDetailID2,
+           CAST(ISNULL(@WarehouseNo, 0) AS int) AS WarehouseNo
       FROM (SELECT OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2,
                    SUM(CASE WHEN IsIn = 1 THEN Request ELSE 0 END) AS RequestIn,
                    SUM(CASE WHEN IsIn = 1 THEN 0 ELSE Request END) AS RequestOut,
