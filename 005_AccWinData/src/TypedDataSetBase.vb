@@ -10,19 +10,26 @@ Option Explicit On
 Public MustInherit Class AccDataTable(Of TRow As DataRow)
     Inherits Global.System.Data.TypedTableBase(Of TRow)
 
+    ''' <summary>The expression columns, set once every column is there (the designer's InitExpressions).</summary>
+    <Global.System.NonSerialized()>
+    Private Expressions As New Global.System.Collections.Generic.List(Of KeyValuePair(Of DataColumn, String))
+
     Protected Sub New(ByVal TableName As String)
         MyBase.New()
         Me.TableName = TableName
         Me.BeginInit()
         Me.InitClass()
         Me.EndInit()
+        For Each e As KeyValuePair(Of DataColumn, String) In Me.Expressions
+            e.Key.Expression = e.Value
+        Next
     End Sub
 
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context)
     End Sub
 
-    ''' <summary>Adds the columns, the key and the expressions.</summary>
+    ''' <summary>Adds the columns and the key.</summary>
     Protected MustOverride Sub InitClass()
 
     <Global.System.ComponentModel.Browsable(False)>
@@ -50,7 +57,7 @@ Public MustInherit Class AccDataTable(Of TRow As DataRow)
         End If
         If DefaultValue IsNot Nothing Then col.DefaultValue = DefaultValue
         If MaxLength > 0 Then col.MaxLength = MaxLength
-        If Expression IsNot Nothing Then col.Expression = Expression
+        If Expression IsNot Nothing Then Me.Expressions.Add(New KeyValuePair(Of DataColumn, String)(col, Expression))
         Return col
     End Function
 

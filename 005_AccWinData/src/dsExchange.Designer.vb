@@ -66,8 +66,8 @@ Partial Public Class dsExchange
             Me.AddColumn("SellerName", GetType(String))
             Me.AddColumn("Request", GetType(Decimal))
             Me.AddColumn("RequestText", GetType(String))
-            Me.AddColumn("SendDate", GetType(Date))
-            Me.AddColumn("SellFactorType", GetType(Integer))
+            Me.AddColumn("SendDate", GetType(String))
+            Me.AddColumn("SellFactorType", GetType(String))
             Me.AddColumn("BuyType", GetType(Integer))
             Me.AddColumn("BuyTime", GetType(Integer))
             Me.AddColumn("SellPrice", GetType(Decimal))
@@ -100,7 +100,7 @@ Partial Public Class dsExchange
             Me.AddColumn("BuyerRef", GetType(Long))
             Me.AddColumn("PostalCode", GetType(String))
             Me.AddColumn("FinancialCode", GetType(String))
-            Me.AddColumn("Tel", GetType(String))
+            Me.AddColumn("Tel", GetType(String), MaxLength:=50)
             Me.AddColumn("AddressBandar", GetType(String))
             Me.AddColumn("DestinationBandar", GetType(String))
             Me.AddColumn("DestCode", GetType(String))
@@ -577,7 +577,7 @@ Partial Public Class dsExchange
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddOrderRow(ByVal Number As Integer, ByVal OrderDate As Date, ByVal OrderTotalID As Long, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal Type As Integer, ByVal Source As String, ByVal BuyerName As String, ByVal SellerName As String, ByVal Request As Decimal, ByVal RequestText As String, ByVal SendDate As Date, ByVal SellFactorType As Integer, ByVal BuyType As Integer, ByVal BuyTime As Integer, ByVal SellPrice As Decimal, ByVal BuyPrice As Decimal, ByVal City As String, ByVal Destination As String, ByVal Address As String, ByVal Description As String, ByVal Trailer As Boolean, ByVal MOrderNo As Long, ByVal OrderDatePer As String, ByVal Add1 As String, ByVal Add2 As String, ByVal MGoodNo As Integer, ByVal Msin As Integer, ByVal Mdob As Integer, ByVal Period As Decimal, ByVal Status As Integer, ByVal MOrderRow As Integer, ByVal Count1 As Integer, ByVal Count2 As Integer, ByVal MCustCode As Long, ByVal Trl As Single, ByVal Karshenas As String, ByVal HAMLcode As String, ByVal CompanyCode As String, ByVal CustCode As String, ByVal Meli As String, ByVal Selected As Boolean, ByVal BuyerRef As Long, ByVal PostalCode As String, ByVal FinancialCode As String, ByVal Tel As String, ByVal AddressBandar As String, ByVal DestinationBandar As String, ByVal DestCode As String, ByVal AddressOrig As String, ByVal Destination50 As String, ByVal CodeOstan As String, ByVal Value1 As Decimal, ByVal Value2 As Decimal, ByVal Value3 As Decimal, ByVal Text1 As String, ByVal Text2 As String, ByVal Text3 As String, ByVal Text4 As String, ByVal Text5 As String, ByVal Text6 As String, ByVal Text7 As String, ByVal Text8 As String, ByVal Text9 As String, ByVal Flag1 As Boolean, ByVal Flag2 As Boolean, ByVal Value4 As Decimal, ByVal BTakhsis As String, ByVal BKharidId As String) As OrderRow
+        Public Overloads Function AddOrderRow(ByVal Number As Integer, ByVal OrderDate As Date, ByVal OrderTotalID As Long, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal Type As Integer, ByVal Source As String, ByVal BuyerName As String, ByVal SellerName As String, ByVal Request As Decimal, ByVal RequestText As String, ByVal SendDate As String, ByVal SellFactorType As String, ByVal BuyType As Integer, ByVal BuyTime As Integer, ByVal SellPrice As Decimal, ByVal BuyPrice As Decimal, ByVal City As String, ByVal Destination As String, ByVal Address As String, ByVal Description As String, ByVal Trailer As Boolean, ByVal MOrderNo As Long, ByVal OrderDatePer As String, ByVal Add1 As String, ByVal Add2 As String, ByVal MGoodNo As Integer, ByVal Msin As Integer, ByVal Mdob As Integer, ByVal Period As Decimal, ByVal Status As Integer, ByVal MOrderRow As Integer, ByVal Count1 As Integer, ByVal Count2 As Integer, ByVal MCustCode As Long, ByVal Trl As Single, ByVal Karshenas As String, ByVal HAMLcode As String, ByVal CompanyCode As String, ByVal CustCode As String, ByVal Meli As String, ByVal Selected As Boolean, ByVal BuyerRef As Long, ByVal PostalCode As String, ByVal FinancialCode As String, ByVal Tel As String, ByVal AddressBandar As String, ByVal DestinationBandar As String, ByVal DestCode As String, ByVal AddressOrig As String, ByVal Destination50 As String, ByVal CodeOstan As String, ByVal Value1 As Decimal, ByVal Value2 As Decimal, ByVal Value3 As Decimal, ByVal Text1 As String, ByVal Text2 As String, ByVal Text3 As String, ByVal Text4 As String, ByVal Text5 As String, ByVal Text6 As String, ByVal Text7 As String, ByVal Text8 As String, ByVal Text9 As String, ByVal Flag1 As Boolean, ByVal Flag2 As Boolean, ByVal Value4 As Decimal, ByVal BTakhsis As String, ByVal BKharidId As String) As OrderRow
             Return Me.AddRowValues(Nothing, Number, OrderDate, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2, OrderName, Type, Source, BuyerName, SellerName, Request, RequestText, SendDate, SellFactorType, BuyType, BuyTime, SellPrice, BuyPrice, City, Destination, Address, Description, Trailer, MOrderNo, OrderDatePer, Add1, Add2, MGoodNo, Msin, Mdob, Period, Status, MOrderRow, Count1, Count2, MCustCode, Trl, Karshenas, HAMLcode, CompanyCode, CustCode, Meli, Selected, BuyerRef, PostalCode, FinancialCode, Tel, AddressBandar, DestinationBandar, DestCode, AddressOrig, Destination50, CodeOstan, Value1, Value2, Value3, Text1, Text2, Text3, Text4, Text5, Text6, Text7, Text8, Text9, Flag1, Flag2, Value4, BTakhsis, BKharidId, Nothing, Nothing)
         End Function
 
@@ -734,20 +734,20 @@ Partial Public Class dsExchange
             End Set
         End Property
 
-        Public Property SendDate() As Date
+        Public Property SendDate() As String
             Get
-                Return Me.GetValue(Of Date)("SendDate")
+                Return Me.GetValue(Of String)("SendDate", "")
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As String)
                 Me("SendDate") = value
             End Set
         End Property
 
-        Public Property SellFactorType() As Integer
+        Public Property SellFactorType() As String
             Get
-                Return Me.GetValue(Of Integer)("SellFactorType")
+                Return Me.GetValue(Of String)("SellFactorType")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("SellFactorType") = value
             End Set
         End Property

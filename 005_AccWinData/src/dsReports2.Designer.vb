@@ -3008,8 +3008,8 @@ Partial Public Class dsReports2
             Me.AddColumn("SellerDetailID2", GetType(Long))
             Me.AddColumn("SellerName", GetType(String))
             Me.AddColumn("SellerTotalID", GetType(Long))
-            Me.AddColumn("SendDate", GetType(Date))
-            Me.AddColumn("ShomHavaleh", GetType(Integer))
+            Me.AddColumn("SendDate", GetType(String))
+            Me.AddColumn("ShomHavaleh", GetType(String))
             Me.AddColumn("Source", GetType(String))
             Me.AddColumn("Tel", GetType(String))
             Me.AddColumn("Trailer", GetType(Boolean))
@@ -3377,7 +3377,7 @@ Partial Public Class dsReports2
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As String, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As Long, ByVal SellPrice As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As Date, ByVal ShomHavaleh As Integer, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Boolean, ByVal TruckNo As String, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
+        Public Overloads Function AddViwAccSellFactorRow(ByVal Address As String, ByVal AddressOrig As String, ByVal BKharidId As String, ByVal BPeygiri As String, ByVal BTakhsis As String, ByVal BuyPrice As Decimal, ByVal BuyTime As Integer, ByVal BuyType As Integer, ByVal BuyerCode As String, ByVal BuyerControlID As Long, ByVal BuyerDetailID1 As Long, ByVal BuyerDetailID2 As Long, ByVal BuyerName As String, ByVal BuyerTotalID As Long, ByVal City As String, ByVal CodeOstan As String, ByVal CodeShar As String, ByVal CompanyCode As String, ByVal Description As String, ByVal DestCode As String, ByVal Destination As String, ByVal DocNumber As Integer, ByVal FinancialCode As String, ByVal HamlCode As String, ByVal ID As Long, ByVal MelliCode As String, ByVal Number As Integer, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDate As Date, ByVal OrderDatePer As String, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PostalCode As String, ByVal PrintCount As Integer, ByVal Request As Decimal, ByVal RequestText As String, ByVal RequestTrucksUnit As String, ByVal RequestUnit As Long, ByVal SellPrice As Decimal, ByVal SellTime As Integer, ByVal SellType As Integer, ByVal SellerCode As String, ByVal SellerControlID As Long, ByVal SellerDetailID1 As Long, ByVal SellerDetailID2 As Long, ByVal SellerName As String, ByVal SellerTotalID As Long, ByVal SendDate As String, ByVal ShomHavaleh As String, ByVal Source As String, ByVal Tel As String, ByVal Trailer As Boolean, ByVal TruckNo As String, ByVal TrucksWeight As Decimal, ByVal Type As Integer, ByVal UnitName As String) As ViwAccSellFactorRow
             Return Me.AddRowValues(Address, AddressOrig, BKharidId, BPeygiri, BTakhsis, BuyPrice, BuyTime, BuyType, BuyerCode, BuyerControlID, BuyerDetailID1, BuyerDetailID2, BuyerName, BuyerTotalID, City, CodeOstan, CodeShar, CompanyCode, Description, DestCode, Destination, DocNumber, FinancialCode, HamlCode, ID, MelliCode, Number, OrderCode, OrderControlID, OrderDate, OrderDatePer, OrderDetailID1, OrderDetailID2, OrderName, OrderTotalID, PostalCode, PrintCount, Request, RequestText, RequestTrucksUnit, RequestUnit, SellPrice, SellTime, SellType, SellerCode, SellerControlID, SellerDetailID1, SellerDetailID2, SellerName, SellerTotalID, SendDate, ShomHavaleh, Source, Tel, Trailer, TruckNo, TrucksWeight, Type, UnitName)
         End Function
 
@@ -3854,20 +3854,20 @@ Partial Public Class dsReports2
             End Set
         End Property
 
-        Public Property SendDate() As Date
+        Public Property SendDate() As String
             Get
-                Return Me.GetValue(Of Date)("SendDate")
+                Return Me.GetValue(Of String)("SendDate", "")
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As String)
                 Me("SendDate") = value
             End Set
         End Property
 
-        Public Property ShomHavaleh() As Integer
+        Public Property ShomHavaleh() As String
             Get
-                Return Me.GetValue(Of Integer)("ShomHavaleh")
+                Return Me.GetValue(Of String)("ShomHavaleh")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("ShomHavaleh") = value
             End Set
         End Property

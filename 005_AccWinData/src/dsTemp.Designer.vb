@@ -2723,7 +2723,7 @@ Partial Public Class dsTemp
             Me.AddColumn("Debit", GetType(Decimal))
             Me.AddColumn("Title1", GetType(String))
             Me.AddColumn("Title2", GetType(String))
-            Me.AddColumn("Value", GetType(Decimal))
+            Me.AddColumn("Value", GetType(Decimal), Expression:="Credit - Debit")
         End Sub
 
         Public ReadOnly Property TotalIDColumn() As Global.System.Data.DataColumn

@@ -209,10 +209,16 @@ Public Class AccAccountFull
         Return 1
     End Function
 
+    ''' <summary>The account kind (AccList.Type) is the one asked: People takes persons (2) and companies (3).</summary>
+    Private Function IsOfType(ByVal Type As Integer) As Boolean
+        If AccType = AccTypes.AccType.People Then Return Type = 2 OrElse Type = 3
+        Return Type = AccType
+    End Function
+
     ''' <summary>The row is one the picker offers.</summary>
     Private Function Offered(ByVal r As DataRow) As Boolean
         If r.RowState = DataRowState.Deleted OrElse r.IsNull("Code") Then Return False
-        If AccType <> AccTypes.AccType.Undefined AndAlso (r.IsNull("Type") OrElse CInt(r("Type")) <> AccType) Then Return False
+        If AccType <> AccTypes.AccType.Undefined AndAlso (r.IsNull("Type") OrElse Not IsOfType(CInt(r("Type")))) Then Return False
         If SelectionLevel > 0 AndAlso SelectionLevel < 10 AndAlso LevelOf(r) <> SelectionLevel Then Return False
         If Not InList(TotalIDs, CLng(r("TotalID"))) OrElse Not InList(ControlIDs, CLng(r("ControlID"))) Then Return False
         If Not InList(Detail1IDs, CLng(r("DetailID1"))) OrElse Not InList(Detail2IDs, CLng(r("DetailID2"))) Then Return False

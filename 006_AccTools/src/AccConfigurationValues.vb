@@ -205,7 +205,7 @@ Public Class AccConfigurationValues
         Public ShowOrderDateInTrucks As Boolean
         Public ImportOrderCustCodeFromBuyer As Integer
         Public ImportOrderHamlCodeFromSeller As Integer
-        Public ModallalCustCode As String = ""
+        Public ModallalCustCode As Long
         Public UseSign1 As Boolean
         Public UseSign2 As Boolean
         Public Buyer As String = ""
@@ -322,12 +322,12 @@ Public Class AccConfigurationValues
         Public PrintBuyerRemDebitText As String = ""
         Public PrintBuyerRemCreditText As String = ""
         Public QRCode As String = ""
-        ''' <summary>Image files of the printed invoice.</summary>
-        Public HeaderImg As Byte() = {}
-        Public FactorLogoImg As Byte() = {}
-        Public SellerSignImg As Byte() = {}
-        Public BuyerSignImg As Byte() = {}
-        Public WatermarkImg As Byte() = {}
+        ''' <summary>Image files of the printed invoice (Nothing when none is set).</summary>
+        Public HeaderImg As Byte()
+        Public FactorLogoImg As Byte()
+        Public SellerSignImg As Byte()
+        Public BuyerSignImg As Byte()
+        Public WatermarkImg As Byte()
         Public WatermarkDegre As Single = 45
         Public WatermarkSize As Single = 1
         Public WatermarkTransparency As Integer = 64
@@ -557,7 +557,7 @@ Public Class AccConfigurationValues
                 ReadSection(Key, f.GetValue(Section), Values)
             ElseIf f.FieldType Is GetType(Byte()) Then
                 Dim s As String = Nothing
-                If Values.TryGetValue(Key, s) Then f.SetValue(Section, Convert.FromBase64String(s))
+                If Values.TryGetValue(Key, s) Then f.SetValue(Section, If(s = "", Nothing, Convert.FromBase64String(s)))
             ElseIf f.FieldType.IsArray Then
                 Dim Arr As Array = CType(f.GetValue(Section), Array)
                 For i As Integer = 0 To Arr.Length - 1
@@ -578,7 +578,8 @@ Public Class AccConfigurationValues
             If IsSection(f.FieldType) Then
                 WriteSection(Key, f.GetValue(Section), Values)
             ElseIf f.FieldType Is GetType(Byte()) Then
-                Values(Key) = Convert.ToBase64String(If(CType(f.GetValue(Section), Byte()), {}))
+                Dim b As Byte() = CType(f.GetValue(Section), Byte())
+                Values(Key) = If(b Is Nothing, "", Convert.ToBase64String(b))
             ElseIf f.FieldType.IsArray Then
                 Dim Arr As Array = CType(f.GetValue(Section), Array)
                 For i As Integer = 0 To Arr.Length - 1

@@ -438,7 +438,8 @@ Public Module SharedData
     ''' <summary>
     ''' The debit and credit of an account (by its code; with every account under it) in the
     ''' vouchers of a period, of a cost center and a project when they are not 0. IncludeNotes also
-    ''' counts notes (vouchers with Flags 0); with IncludeFrom the first day counts.
+    ''' counts notes (vouchers with Flags 0); with IncludeFrom the first day counts. A DateFrom of
+    ''' Nothing (Date.MinValue) takes every voucher up to DateTo.
     ''' </summary>
     Public Sub GetAccountValues(ByVal Code As String, ByVal DateFrom As Date, ByVal DateTo As Date, ByVal CostCenter As Long, ByVal Project As Long,
                                 ByRef Debit As Decimal, ByRef Credit As Decimal, Optional ByVal IncludeNotes As Boolean = True, Optional ByVal IncludeFrom As Boolean = True)
@@ -446,7 +447,8 @@ Public Module SharedData
         Dim Acc As dsAccounts.AccListRow = FindAccListRow(Code, False)
         If Acc Is Nothing Then Return
         Dim Sql As String = "SELECT ISNULL(SUM(i.Debit), 0), ISNULL(SUM(i.Credit), 0) FROM AccDocItem i WITH(NOLOCK) INNER JOIN AccDocHeader h WITH(NOLOCK) ON h.ID = i.HeaderID " &
-            "WHERE i.TotalID = @TotalID AND h.DocDate <= @DateTo AND h.DocDate " & If(IncludeFrom, ">=", ">") & " @DateFrom"
+            "WHERE i.TotalID = @TotalID AND h.DocDate <= @DateTo"
+        If DateFrom <> Date.MinValue Then Sql &= " AND h.DocDate " & If(IncludeFrom, ">=", ">") & " @DateFrom"
         Using cn As SqlConnection = PublicValues.GetConnection(240), com As New SqlCommand("", cn)
             com.Parameters.AddWithValue("@TotalID", CLng(Acc("TotalID")))
             For Each c As String In {"ControlID", "DetailID1", "DetailID2"}
@@ -464,7 +466,7 @@ Public Module SharedData
                 com.Parameters.AddWithValue("@Project", Project)
             End If
             If Not IncludeNotes Then Sql &= " AND h.Flags <> 0"
-            com.Parameters.AddWithValue("@DateFrom", DateFrom.Date)
+            If DateFrom <> Date.MinValue Then com.Parameters.AddWithValue("@DateFrom", DateFrom.Date)
             com.Parameters.AddWithValue("@DateTo", DateTo.Date.AddDays(1).AddTicks(-1))
             com.CommandText = Sql
             cn.Open()
