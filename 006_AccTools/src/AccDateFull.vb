@@ -13,6 +13,8 @@ Public Class AccDateFull
     Private WithEvents txtDate As New MaskedTextBox
     Private _Date As New PersianDate
     Private _IsShamsi As Boolean = True
+    ''' <summary>The text ShowDate last wrote: while the box shows it, the date is _Date as it stands.</summary>
+    Private ShownText As String
 
     Public Sub New()
         MyBase.New()
@@ -79,7 +81,7 @@ Public Class AccDateFull
         End Get
     End Property
 
-    ''' <summary>The date (a copy of it may be changed without changing the box).</summary>
+    ''' <summary>The date; changed in place (Add), it is shown when it is assigned back.</summary>
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public Property DateValue As PersianDate
         Get
@@ -142,10 +144,12 @@ Public Class AccDateFull
 
     Private Sub ShowDate()
         txtDate.Text = _Date.Value(_IsShamsi, DayFirst, WithoutCentury, "/")
+        ShownText = txtDate.Text
     End Sub
 
     ''' <summary>Takes the typed text as the date; False (and the date kept) when it is no date.</summary>
     Private Function ReadText() As Boolean
+        If txtDate.Text = ShownText Then Return True
         If Not txtDate.MaskCompleted Then Return False
         Dim d As New PersianDate(_Date.GeorgianValue)
         d.Value(_IsShamsi, DayFirst, WithoutCentury, "/") = txtDate.Text

@@ -83,8 +83,6 @@ Public Class AccTypes
     Public Enum SellFactorSummaryType
         Seller = 0
         Buyer = 1
-        SellSummary = 2
-        BuySummary = 3
     End Enum
 
     ''' <summary>Kind of a warehouse form (AccWarehouse.FormType), in the order of the form names.</summary>
