@@ -35,36 +35,40 @@ Public Class POSCompany
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using com As New SqlCommand("", SharedData.MainConnection)
-            com.Parameters.AddWithValue("@ID", 0L)
-            For Each Table As String In Tables
-                com.CommandText = "DELETE FROM " & Table & " WHERE ID > @ID"
-                com.Parameters("@ID").Value = LastIDs(Table)
-                Execute(com)
-            Next
-            ' The end of shift links the sales it posts (the sample's too) to its drawer rows and voucher
-            ' lines, and reading a sale marks its description (POSData.FillByID).
-            com.CommandText = "UPDATE POSMain SET CashIDPay = @CashIDPay, CashIDPos = @CashIDPos, CashIDCredit = @CashIDCredit, DocHeaderID = @DocHeaderID, DocItemID = @DocItemID, Description = @Description WHERE ID = @ID"
-            For Each Row As DataRow In SaleLinks.Rows
-                com.Parameters.Clear()
-                For Each Column As DataColumn In SaleLinks.Columns
-                    com.Parameters.AddWithValue("@" & Column.ColumnName, Row(Column))
+        Using Connection As New SqlConnection(SharedData.MainConnection.ConnectionString)
+            Connection.Open()
+            Using Transaction As SqlTransaction = Connection.BeginTransaction(), com As New SqlCommand("", Connection, Transaction)
+                com.Parameters.AddWithValue("@ID", 0L)
+                For Each Table As String In Tables
+                    com.CommandText = "DELETE FROM " & Table & " WHERE ID > @ID"
+                    com.Parameters("@ID").Value = LastIDs(Table)
+                    com.ExecuteNonQuery()
                 Next
-                Execute(com)
-            Next
-            com.Parameters.Clear()
-            com.CommandText = "DELETE FROM AccConfig"
-            Execute(com)
-            com.CommandText = "INSERT INTO AccConfig (Section, Name, Value) VALUES (@Section, @Name, @Value)"
-            com.Parameters.Add("@Section", SqlDbType.NVarChar, 100)
-            com.Parameters.Add("@Name", SqlDbType.NVarChar, 100)
-            com.Parameters.Add("@Value", SqlDbType.NVarChar, -1)
-            For Each Row As DataRow In Config.Rows
-                com.Parameters("@Section").Value = Row("Section")
-                com.Parameters("@Name").Value = Row("Name")
-                com.Parameters("@Value").Value = Row("Value")
-                Execute(com)
-            Next
+                ' The end of shift links the sales it posts (the sample's too) to its drawer rows and voucher
+                ' lines, and reading a sale marks its description (POSData.FillByID).
+                com.CommandText = "UPDATE POSMain SET CashIDPay = @CashIDPay, CashIDPos = @CashIDPos, CashIDCredit = @CashIDCredit, DocHeaderID = @DocHeaderID, DocItemID = @DocItemID, Description = @Description WHERE ID = @ID"
+                For Each Row As DataRow In SaleLinks.Rows
+                    com.Parameters.Clear()
+                    For Each Column As DataColumn In SaleLinks.Columns
+                        com.Parameters.AddWithValue("@" & Column.ColumnName, Row(Column))
+                    Next
+                    com.ExecuteNonQuery()
+                Next
+                com.Parameters.Clear()
+                com.CommandText = "DELETE FROM AccConfig"
+                com.ExecuteNonQuery()
+                com.CommandText = "INSERT INTO AccConfig (Section, Name, Value) VALUES (@Section, @Name, @Value)"
+                com.Parameters.Add("@Section", SqlDbType.NVarChar, 100)
+                com.Parameters.Add("@Name", SqlDbType.NVarChar, 100)
+                com.Parameters.Add("@Value", SqlDbType.NVarChar, -1)
+                For Each Row As DataRow In Config.Rows
+                    com.Parameters("@Section").Value = Row("Section")
+                    com.Parameters("@Name").Value = Row("Name")
+                    com.Parameters("@Value").Value = Row("Value")
+                    com.ExecuteNonQuery()
+                Next
+                Transaction.Commit()
+            End Using
         End Using
     End Sub
 
@@ -79,16 +83,6 @@ Public Class POSCompany
         End Using
         Return Result
     End Function
-
-    Private Shared Sub Execute(ByVal com As SqlCommand)
-        Dim WasOpen As Boolean = com.Connection.State = ConnectionState.Open
-        If Not WasOpen Then com.Connection.Open()
-        Try
-            com.ExecuteNonQuery()
-        Finally
-            If Not WasOpen Then com.Connection.Close()
-        End Try
-    End Sub
 
     ''' <summary>
     ''' Opens a form as its job opens it (Open) and does Work once it shows; the form is closed after.
