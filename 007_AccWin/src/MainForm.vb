@@ -33,9 +33,7 @@ Public Class MainForm
         AccWin.AccTools.SharedData.LoadConfiguration()
         AccWin.AccTools.SharedData.SetCurrentUser(My.Settings.UserName)
         AccWin.AccTools.SharedData.daSmallLists.Fill(AccWin.AccTools.SharedData.dsoApp.SmallLists)
-#If ACCPENDING Then
         AccWin.AccReports.Accounts.LoadAccList(AccWin.AccTools.SharedData.dsoAccounts, AccWin.AccTools.SharedData.MainConnection)
-#End If
         AccWin.AccTools.SharedData.daWarehouseInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccWarehouseInfo)
         AccWin.AccTools.SharedData.daPersonInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccPersonInfo)
         lblCompany.Text = AccWin.AccTools.SharedData.AppConfig.Company.Title
@@ -48,7 +46,6 @@ Public Class MainForm
         Catch ex As Exception
             FenletorLib.azExceptionShow.Show(ex, Text, "اتصال به پایگاه داده ممکن نشد")
         End Try
-#If ACCPENDING Then
         AddJobsBalance()
         AddJobsLedger()
         AddJobsDocuments()
@@ -59,6 +56,5 @@ Public Class MainForm
         AddJobsWarehouseReports()
         AddJobsPOS()
         AddJobsTools()
-#End If
     End Sub
 End Class
