@@ -10,6 +10,9 @@ if [ -f stubs/SqlServer/start.sh ]; then
 fi
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 export MONO_IOMAP=all
-dlls=()
-for proj in tests/*/*.??proj; do dlls+=("bin/$(basename "${proj%.*}").dll"); done
-xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "${dlls[@]}" -parallel none -noshadow
+# One runner process an assembly, without app domains: Mono's Windows Forms keeps one per process.
+rc=0
+for proj in tests/*/*.??proj; do
+  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "bin/$(basename "${proj%.*}").dll" -parallel none -noshadow -noappdomain || rc=1
+done
+exit $rc
