@@ -169,16 +169,16 @@ Public Class BalanceTests
     <Fact>
     Public Sub SpecialBalanceAddsItsWeightedAccounts()
         If SharedData.dsoApp.SmallLists.Count = 0 Then SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
-        ' A term's remainder is credit less debit: 100% of cash and bank (notes included, 48,000,000
-        ' and 210,000,000 on the debit side); type 1 takes the debit, 2 the credit.
-        Assert.Equal(-258000000D, DefineComputedAccountList.ComputeValues("100(1,1,0,0,0)100(1,2,0,0,0)"))
-        Assert.Equal(25500000D, DefineComputedAccountList.ComputeValues("50(1,1,0,0,1)"))
-        Assert.Equal(2500000D, DefineComputedAccountList.ComputeValues("50(1,2,0,0,2)"))
+        ' A term's remainder is debit less credit: 100% of cash and bank (notes included: cash D 51,000,000
+        ' C 3,000,000, bank D 215,000,000 C 5,000,000); type 1 takes the credit (bes), 2 the debit (bed).
+        Assert.Equal(258000000D, DefineComputedAccountList.ComputeValues("100(1,1,0,0,0)100(1,2,0,0,0)"))
+        Assert.Equal(1500000D, DefineComputedAccountList.ComputeValues("50(1,1,0,0,1)"))
+        Assert.Equal(107500000D, DefineComputedAccountList.ComputeValues("50(1,2,0,0,2)"))
         Using Form As New DefineComputedAccountList
             Form.Show()
             Dim t = Member(Of DataTable)(Form, "dtMain")
             Assert.Equal(1, t.Rows.Count)
-            Assert.Equal(-258000000D, CDec(t.Rows(0)(2)))
+            Assert.Equal(258000000D, CDec(t.Rows(0)("Value")))
         End Using
     End Sub
 
