@@ -209,4 +209,35 @@ Public Class SellFactorTests
             Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OrderOpenedWithItsLockIsLockedForOthers()
+        Using Editor As New SellFactor, Other As New SellFactor
+            Dim ds As New dsDoc
+            Editor.FillByID(2, ds, True)
+            Assert.Equal(1, ds.AccSellFactor.Count)
+            Assert.Equal(2, ds.AccSellFactor(0).Number)
+            Assert.True(Other.IsLocked(2))
+            Assert.False(Other.IsLocked(1))
+            Editor.Clear()
+            Assert.False(Other.IsLocked(2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OrderIsDeletedWithItsTrucks()
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccSellFactor (Number, [Type], OrderDate, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2, BuyerTotalID, BuyerControlID, BuyerDetailID1, BuyerDetailID2, " &
+                                     "SellerTotalID, SellerControlID, SellerDetailID1, SellerDetailID2, Request, SellPrice, BuyPrice, ControlA, ControlB, ControlC, ControlD) " &
+                                     "VALUES (99, 0, GETDATE(), 1, 5, 6, 0, 1, 3, 3, 0, 2, 6, 4, 0, 1, 1, 1, 1, 0, 0, 0); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Scalar("INSERT INTO AccSellFactorTrucks (SellFactorID, [Date], TruckNo, Weigh, Pack) VALUES (" & ID & ", GETDATE(), N'99الف999', 10, 1)")
+            Using Order As New SellFactor
+                Assert.True(Order.DeleteFull(ID))
+            End Using
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccSellFactor WHERE ID = " & ID)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccSellFactorTrucks WHERE SellFactorID = " & ID)))
+        Finally
+            Scalar("DELETE FROM AccSellFactorTrucks WHERE SellFactorID = " & ID & "; DELETE FROM AccSellFactor WHERE ID = " & ID)
+        End Try
+    End Sub
 End Class
