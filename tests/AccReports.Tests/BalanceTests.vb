@@ -298,4 +298,39 @@ Public Class BalanceTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub BalancePrintedFromItsWindowHoldsItsRows()
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, "accwin-balance-print.csv")
+        Using Panel As New BalancePanel
+            Panel.Show(AccTypes.BookType.Total)
+            Using Show As New BalanceShow
+                Show.Show(Panel)
+                ' the print options dialog is accepted as it opens (preview)
+                Dim Accept As New Timer With {.Interval = 200}
+                AddHandler Accept.Tick,
+                    Sub()
+                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                            If f.Modal AndAlso TypeOf f Is PrinterOptions Then CType(f, PrinterOptions).btnOk.PerformClick()
+                        Next
+                    End Sub
+                Accept.Start()
+                Try
+                    Member(Of Button)(Show, "btnPrint").PerformClick()
+                Finally
+                    Accept.Stop()
+                End Try
+                Dim Print As BalancePrint = Application.OpenForms.OfType(Of BalancePrint).Single
+                Try
+                    Dim Report = CType(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer").ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                    Report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.CharacterSeparatedValues, File)
+                    Dim Text As String = IO.File.ReadAllText(File)
+                    Assert.Contains("دارایی‌های جاری", Text)
+                    Assert.Contains("هزینه‌ها و خرید", Text)
+                Finally
+                    Print.Close()
+                End Try
+            End Using
+        End Using
+    End Sub
 End Class
