@@ -10,6 +10,13 @@ Partial Public Class MainForm
         AddJob(mnuFactor, "گزارش سفارشات", Sub() PrintSellFactors(AccTypes.SellFactorReportType.Normal))
         AddJob(mnuFactor, "گزارش خودروهای سفارشات", Sub() PrintSellFactors(AccTypes.SellFactorReportType.Trucks))
         AddJob(mnuFactor, "کارت بارگیری خودروها", Sub() PrintSellFactors(AccTypes.SellFactorReportType.LadingCard))
+        AddJob(mnuFactor, "ارسال فایل سفارشات با نامه الکترونیکی",
+               Sub()
+                   Using Order As New SellFactor
+                       Order.ApplicationStartupPath = Application.StartupPath
+                       Order.SendAddressEmails(1)
+                   End Using
+               End Sub)
     End Sub
 
     ''' <summary>
