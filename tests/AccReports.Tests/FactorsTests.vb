@@ -89,6 +89,33 @@ Public Class FactorsTests
         Assert.Equal(New Date(2026, 9, 6), Data.GetLastDate(AccTypes.FactorType.Sell).Date)
     End Sub
 
+    ''' <summary>Runs a statement on the sample and gives its first value.</summary>
+    Private Shared Function Scalar(ByVal Sql As String) As Object
+        Using Conn = PublicValues.GetConnection(60), Com As New SqlClient.SqlCommand(Sql, Conn)
+            Conn.Open()
+            Return Com.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub DeletingAnInvoiceTakesItsLinesAndVoucherLines()
+        ' An invoice of the test's own (sales, number 90) with one line and one voucher line of its own.
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccFactor ([Type], Number, UserNumber, [Date], Description) VALUES (0, 90, 90, GETDATE(), N'test'); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Scalar("INSERT INTO AccFactorDetail (FactorID, Request, NetPrice, TotalPrice, Description) VALUES (" & ID & ", 1, 1000, 1000, N'test')")
+            Scalar("INSERT INTO AccDocItem (HeaderID, Description, RelationTable, RelationTableID) VALUES (0, N'test', 12, " & ID & ")")
+            Dim Data As New Factor
+            Data.DeleteFull(ID)
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccFactor WHERE ID=" & ID)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccFactorDetail WHERE FactorID=" & ID)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccDocItem WHERE RelationTable=12 AND RelationTableID=" & ID)))
+        Finally
+            Scalar("DELETE FROM AccDocItem WHERE RelationTable=12 AND RelationTableID=" & ID)
+            Scalar("DELETE FROM AccFactorDetail WHERE FactorID=" & ID)
+            Scalar("DELETE FROM AccFactor WHERE ID=" & ID)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RenumberingMovesTheNumbersAndBack()
         Dim Data As New Factor
