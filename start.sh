@@ -1,12 +1,12 @@
 #!/usr/bin/env bash
-# Builds the program and starts it under Xvfb (or on the present display) with the stand-ins it needs.
+# Builds the program and starts it (under Xvfb when no display is set) with the stand-ins it needs:
+# printer, mail server, SQL Server with the sample company.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build AccWin.sln -nologo -v q -clp:ErrorsOnly
 bash stubs/Printer/start.sh
-if [ -f stubs/SqlServer/start.sh ]; then
-  bash stubs/SqlServer/start.sh start
-fi
+bash stubs/Smtp/start.sh start
+bash stubs/SqlServer/start.sh start
 export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
   mono bin/AccWin.exe

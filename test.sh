@@ -1,13 +1,13 @@
 #!/usr/bin/env bash
-# Builds everything and runs the tests under Mono and Xvfb, against the SQL Server stand-in.
+# Builds everything and runs the tests under Mono and Xvfb, with the stand-ins they need
+# (printer, mail server, SQL Server with the sample company).
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build AccWin.sln -nologo -v q -clp:ErrorsOnly
 bash stubs/Printer/start.sh
-if [ -f stubs/SqlServer/start.sh ]; then
-  bash stubs/SqlServer/start.sh start
-  trap 'bash stubs/SqlServer/start.sh stop' EXIT
-fi
+bash stubs/Smtp/start.sh start
+bash stubs/SqlServer/start.sh start
+trap 'bash stubs/SqlServer/start.sh stop; bash stubs/Smtp/start.sh stop' EXIT
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 export MONO_IOMAP=all
 # One runner process an assembly, without app domains: Mono's Windows Forms keeps one per process.

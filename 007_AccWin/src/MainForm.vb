@@ -33,7 +33,7 @@ Public Class MainForm
         AccWin.AccTools.SharedData.LoadConfiguration()
         AccWin.AccTools.SharedData.SetCurrentUser(My.Settings.UserName)
         AccWin.AccTools.SharedData.daSmallLists.Fill(AccWin.AccTools.SharedData.dsoApp.SmallLists)
-        AccWin.AccReports.Accounts.LoadAccList(AccWin.AccTools.SharedData.dsoAccounts, AccWin.AccTools.SharedData.MainConnection)
+        AccWin.AccReports.Accounts.LoadAccList(AccWin.AccTools.SharedData.dsoAccounts, AccWin.AccTools.SharedData.MainConnection, True)
         AccWin.AccTools.SharedData.daWarehouseInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccWarehouseInfo)
         AccWin.AccTools.SharedData.daPersonInfo.Fill(AccWin.AccTools.SharedData.dsoAccounts.AccPersonInfo)
         lblCompany.Text = AccWin.AccTools.SharedData.AppConfig.Company.Title

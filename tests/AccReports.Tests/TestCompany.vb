@@ -11,6 +11,8 @@ Public Class SampleCompany
         SharedData.LoadConfiguration()
         SharedData.SetCurrentUser("admin")
         SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
-        AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+        AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection, True)
+        SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
+        SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
     End Sub
 End Class
