@@ -101,6 +101,59 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub GroupChangeSetsThePriceOfTheChosenLines()
+        Dim NetPriceOfLine6 = Function() As Decimal
+                                  Using Command As New SqlClient.SqlCommand("SELECT NetPrice FROM AccWarehouseDetails WHERE ID=6", SharedData.MainConnection)
+                                      Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
+                                      If Not WasOpen Then SharedData.MainConnection.Open()
+                                      Try
+                                          Return CDec(Command.ExecuteScalar())
+                                      Finally
+                                          If Not WasOpen Then SharedData.MainConnection.Close()
+                                      End Try
+                                  End Using
+                              End Function
+        Dim ChangeTo = Sub(Price As Decimal)
+                           Using Panel As WarehousePanel = BookPanel(Oil), Change As New WarehouseGroupChange
+                               Member(Of TextBox)(Panel, "txtWarehouse").Text = "2"
+                               Dim ds As New dsReports2
+                               Panel.PrepareData(ds)
+                               ' The dialog takes the price; its question is answered yes.
+                               Dim Driver As New Timer With {.Interval = 200}
+                               Dim Asked As Boolean = False
+                               AddHandler Driver.Tick,
+                                   Sub()
+                                       Dim Question = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.GetType.Name = "MsgForm")
+                                       If Question IsNot Nothing Then
+                                           For Each b In Question.Controls.OfType(Of Control).SelectMany(Function(c) If(TypeOf c Is Button, {c}, c.Controls.OfType(Of Control)().ToArray)).OfType(Of Button)()
+                                               If b.DialogResult = DialogResult.Yes Then b.PerformClick()
+                                           Next
+                                       ElseIf Not Asked AndAlso Change.Visible Then
+                                           Asked = True
+                                           Member(Of RadioButton)(Change, "rbNetPrice").Checked = True
+                                           Member(Of AccCurrency)(Change, "txtNetPrice").Value = Price
+                                           Member(Of CheckBox)(Change, "cbRecalculatePrice").Checked = False
+                                           Member(Of CheckBox)(Change, "cbGenDoc").Checked = False
+                                           Member(Of CheckBox)(Change, "cbRegenDoc").Checked = False
+                                           ' Clicked after this tick returns, so the timer runs on under the question.
+                                           Change.BeginInvoke(New Action(Sub() Member(Of Button)(Change, "btnOk").PerformClick()))
+                                       End If
+                                   End Sub
+                               Driver.Start()
+                               Change.ShowDialog(ds.ViwAccWarehouse.Select().Cast(Of dsReports2.ViwAccWarehouseRow).ToArray)
+                               Driver.Dispose()
+                           End Using
+                       End Sub
+        Try
+            ChangeTo(56000D)
+            Assert.Equal(56000D, NetPriceOfLine6())
+        Finally
+            ChangeTo(55000D)
+        End Try
+        Assert.Equal(55000D, NetPriceOfLine6())
+    End Sub
+
+    <Fact>
     Public Sub StockCardKeepsToTheChosenRangeAndKinds()
         Using Panel As WarehousePanel = BookPanel(Rice)
             Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(1405, 2, 1)
