@@ -38,11 +38,12 @@ Partial Public Class MainForm
                        AzMsgBox.Show("تعداد بندهای اصلاح شده: " & Math.Max(n, 0), "بازسازی فی حواله‌ها")
                    End Using
                End Sub)
+        ' The receipts of assembled goods (the product tree) with no price take the mean cost of their parts.
         AddJob(mnuWarehouse, "بازسازی فی رسیدهای تولید (درخت محصول)",
                Sub()
                    IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "Log"))
                    Using wh As New Warehouse
-                       Dim n As Integer = wh.RecalculateInNetPrice(Nothing, wh.GetFirstDate(""), wh.GetLastDate(""), Nothing, "", True, False, False, "")
+                       Dim n As Integer = wh.RecalculateInNetPrice(Nothing, wh.GetFirstDate(""), wh.GetLastDate(""), Nothing, "", False, True, True, "")
                        AzMsgBox.Show("تعداد بندهای اصلاح شده: " & Math.Max(n, 0), "بازسازی فی رسیدهای تولید")
                    End Using
                End Sub)
