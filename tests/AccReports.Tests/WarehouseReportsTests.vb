@@ -318,4 +318,24 @@ Public Class WarehouseReportsTests
             Assert.Equal({"1500", "295"}, Rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Count1")).ToString("0")).ToArray)
         End Using
     End Sub
+    <Fact>
+    Public Sub ProfitRowOpensTheGoodsBookOfItsItem()
+        Using Form As New WareTotalBenefit
+            Form.Show(WareTotalBenefit.SellPriceType.WareOut)
+            Member(Of CheckBox)(Form, "cbIncludeDocumented").Checked = False
+            Member(Of Button)(Form, "btnRefresh").PerformClick()
+            Dim Grid = Member(Of azDataGridViw)(Form, "grdMain")
+            Dim RiceRow = Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(CType(r.DataBoundItem, DataRowView).Row, dsTemp.WareTotalBenefitRow).DetailID1 = 6)
+            Grid.CurrentCell = RiceRow.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Member(Of Button)(Form, "btnShowWarebook").PerformClick()
+            Dim Book = Application.OpenForms.OfType(Of WarehouseShow).Last
+            Try
+                Dim Lines = Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse
+                Assert.Equal(4, Lines.Count)
+                Assert.True(Lines.All(Function(r) r.OrderDetailID1 = 6))
+            Finally
+                Book.Close()
+            End Try
+        End Using
+    End Sub
 End Class
