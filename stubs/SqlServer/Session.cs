@@ -63,6 +63,8 @@ public sealed partial class Session : IDisposable
             for (int attempt = 1; ; attempt++)
                 try { using var cmd = new NpgsqlCommand(Setup.Sql, c); cmd.ExecuteNonQuery(); break; }
                 catch (PostgresException) when (attempt < 5) { Thread.Sleep(300 * attempt); }
+            // the types that the setup has just made (tbit, ttinyint) were not there when the connection first read the catalog
+            c.ReloadTypes();
             using var r = new NpgsqlCommand("select lname, name from public.tds_names", c).ExecuteReader();
             while (r.Read()) names[r.GetString(0)] = r.GetString(1);
         }

@@ -142,6 +142,41 @@ create or replace function public.tsql_convert_datetime(v text, style int) retur
     when style in (103, 3) then to_timestamp(v, 'DD/MM/YYYY')::timestamp
     when style = 112 then to_timestamp(v, 'YYYYMMDD')::timestamp
     else v::timestamp end $$ language sql immutable;
+-- a string compared with a datetime is read as a datetime, as SQL Server converts it (datetime ranks above the string types)
+do $$ declare op text; begin
+  foreach op in array array['=', '<>', '<', '>', '<=', '>='] loop
+    if not exists (select 1 from pg_operator where oprname = op and oprleft = 'timestamp'::regtype and oprright = 'text'::regtype) then
+      execute format('create function public.tds_cmpdt_%s(timestamp, text) returns bool as ''select $1 operator(pg_catalog.%s) public.tsql_convert_datetime($2, 0)'' language sql immutable', md5(op), op);
+      execute format('create operator public.%s (leftarg = timestamp, rightarg = text, function = public.tds_cmpdt_%s)', op, md5(op));
+      execute format('create function public.tds_cmpdt2_%s(text, timestamp) returns bool as ''select public.tsql_convert_datetime($1, 0) operator(pg_catalog.%s) $2'' language sql immutable', md5(op), op);
+      execute format('create operator public.%s (leftarg = text, rightarg = timestamp, function = public.tds_cmpdt2_%s)', op, md5(op));
+    end if;
+  end loop;
+end $$;
+-- text compares as under a Persian collation: the Arabic letter forms ك (kaf) and ي, ى (yeh) equal the Persian ک and ی in =, <> and LIKE
+do $$ declare op text; sel text[]; begin
+  foreach op in array array['=', '<>', '~~', '!~~'] loop
+    execute format('create or replace function public.tds_fa_%s(text, text) returns bool as %L language sql immutable', md5(op),
+      format('select translate($1, %L, %L) operator(pg_catalog.%s) translate($2, %L, %L)', 'كيى', 'کیی', op, 'كيى', 'کیی'));
+    sel := case op when '=' then array['eqsel', 'eqjoinsel'] when '<>' then array['neqsel', 'neqjoinsel'] when '~~' then array['likesel', 'likejoinsel'] else array['nlikesel', 'nlikejoinsel'] end;
+    if not exists (select 1 from pg_operator where oprname = op and oprleft = 'text'::regtype and oprright = 'text'::regtype and oprnamespace = 'public'::regnamespace) then
+      execute format('create operator public.%s (leftarg = text, rightarg = text, function = public.tds_fa_%s, restrict = %s, join = %s)', op, md5(op), sel[1], sel[2]);
+    end if;
+  end loop;
+end $$;
+-- a string goes into a bit or tinyint column as SQL Server converts it ('1', '0', 'true', 'false')
+do $$ declare s text; begin
+  foreach s in array array['varchar'] loop
+    if not exists (select 1 from pg_cast where castsource = s::regtype and casttarget = 'public.tbit'::regtype) then
+      execute format('create cast (%s as public.tbit) with function public.tbit(text) as assignment', s);
+    end if;
+  end loop;
+  foreach s in array array['text', 'varchar'] loop
+    if not exists (select 1 from pg_cast where castsource = s::regtype and casttarget = 'public.ttinyint'::regtype) then
+      execute format('create cast (%s as public.ttinyint) with inout as assignment', s);
+    end if;
+  end loop;
+end $$;
 create or replace function public.object_id(text, text default null) returns int as $$
   declare n text := lower(replace(replace($1, '[', ''), ']', '')); s text := current_schema(); r int;
   begin
