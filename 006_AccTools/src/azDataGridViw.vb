@@ -290,6 +290,20 @@ Public Class azDataGridViw
         Return MyBase.ProcessDataGridViewKey(e)
     End Function
 
+    ''' <summary>
+    ''' Moves the current cell. When the grid's list is emptied (its binding source unbound before a
+    ''' refresh), Mono moves the current cell to a row the list no longer holds and positions the list
+    ''' there, which the list refuses ("list position"): the cell then stays where it is, until the
+    ''' rows are read again.
+    ''' </summary>
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        Try
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Catch ex As IndexOutOfRangeException When DataSource IsNot Nothing AndAlso rowIndex >= CType(BindingContext(DataSource, DataMember), CurrencyManager).Count
+            Return False
+        End Try
+    End Function
+
     Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
         MyBase.OnCellDoubleClick(e)
     End Sub
