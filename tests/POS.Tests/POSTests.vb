@@ -21,12 +21,11 @@ Public Class POSCompany
         SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
         SharedData.LoadConfiguration()
         SharedData.SetCurrentUser("admin")
-        ' The small lists (units), the chart of accounts and the goods' information, read as the start reads them.
+        ' The small lists (units), the chart of accounts, the goods and the persons, read as the start reads them.
         SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
-#If ACCPENDING Then
-        AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
-#End If
+        AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection, True)
         SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
+        SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
         For Each Table As String In Tables
             LastIDs(Table) = CLng(Query("SELECT ISNULL(MAX(ID), 0) FROM " & Table).Rows(0)(0))
         Next
