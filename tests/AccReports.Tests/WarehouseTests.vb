@@ -301,6 +301,38 @@ Public Class WarehouseTests
         End Using
     End Sub
 
+    ''' <summary>Runs a scalar query with its parameters on the sample.</summary>
+    Private Shared Function Scalar(ByVal Sql As String, ByVal ParamArray Values() As Object) As Object
+        Using Command As New SqlClient.SqlCommand(Sql, SharedData.MainConnection)
+            For i As Integer = 0 To Values.Length - 1
+                Command.Parameters.AddWithValue("@p" & i, Values(i))
+            Next
+            Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
+            If Not WasOpen Then SharedData.MainConnection.Open()
+            Try
+                Return Command.ExecuteScalar()
+            Finally
+                If Not WasOpen Then SharedData.MainConnection.Close()
+            End Try
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub DeletingAFormTakesItsLinesAndTheirDeliveries()
+        Dim FormID As Long = CLng(Scalar("INSERT INTO AccWarehouse (InOROut, Number, UserNumber, [Date], WarehouseID, PersonTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, Description, FromForm, FormID, Flags, Updater) " &
+                                         "VALUES (0, @p0, @p0, @p1, 2, 0, 0, 0, 0, N'test', 0, 0, 0, 1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", 99, New Date(2026, 6, 1)))
+        Dim LineID As Long = CLng(Scalar("INSERT INTO AccWarehouseDetails (WarehouseID, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2, Request, RequestUnit, NetPrice, TotalPrice, Takhfif, Description, [Date], FactorID, ShowOrder, DocHeaderID, DocItemID, Updater) " &
+                                         "VALUES (@p0, 1, 5, 7, 0, 10, 1, 55000, 550000, 0, N'test', @p1, 0, 1, 0, 0, 1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", FormID, New Date(2026, 6, 1)))
+        Scalar("INSERT INTO AccWarehouseDelivery (WareDetailsID, Request, Flags, Updater) VALUES (@p0, 10, 1, 1)", LineID)
+        Using wh As New Warehouse
+            Assert.Equal(410D, wh.GetRemainder(0, Goods(Oil)))
+            Assert.True(wh.DeleteFull(FormID))
+            Assert.Equal(400D, wh.GetRemainder(0, Goods(Oil)))
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccWarehouseDelivery WHERE WareDetailsID=@p0", LineID)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccWarehouse WHERE ID=@p0", FormID)))
+    End Sub
+
     <Fact>
     Public Sub DeletingNoFormDeletesNothing()
         Using wh As New Warehouse
