@@ -11,7 +11,7 @@ INSERT INTO dbo.AccChequeIn (ID, Number, ChequeNo, ChequeDate, ChequeValue, Bank
  (1, 1, 123456, CONVERT(datetime, '2026/07/06', 111), 15000000, N'ملی', N'شعبه مرکزی اصفهان', N'0101234567', N'چک علی رضایی بابت فاکتور 1', 1,
   1, 4, 3, 0, 1, 3, 3, 0, 9, 1, 15, 1, CONVERT(datetime, '2026/07/06', 111), CONVERT(datetime, '2026/07/06', 111), 1),
  (2, 2, 654321, CONVERT(datetime, '2026/12/22', 111), 20000000, N'صادرات', N'شعبه آزادی', N'0207654321', N'چک حسن کریمی بابت سفارش 1', 0,
-  1, 4, 5, 0, 1, 3, 5, 0, 21, 1, 0, 0, NULL, CONVERT(datetime, '2026/08/23', 111), 1)
+  1, 4, 5, 0, 1, 3, 5, 0, 21, 1, 0, 0, CONVERT(datetime, '2026/12/22', 111), CONVERT(datetime, '2026/08/23', 111), 1)
 SET IDENTITY_INSERT dbo.AccChequeIn OFF
 GO
 
@@ -37,8 +37,8 @@ INSERT INTO dbo.AccChequeOut (ID, Number, Description, CreditTotalID, CreditCont
 SET IDENTITY_INSERT dbo.AccChequeOut OFF
 GO
 
-INSERT INTO dbo.AccChequeOutItemInfo (ChequeOutID, ChequeInfoID, ChequeNo, ChequeDate, ChequeValue, Status, Description, CashDocItemID, ReturnDocItemID, UpdateDate, Updater) VALUES
- (1, 1, 7001, CONVERT(datetime, '2026/07/23', 111), 40000000, 0, N'چک 7001 شرکت پارس تجارت', 0, 0, CONVERT(datetime, '2026/05/26', 111), 1)
+INSERT INTO dbo.AccChequeOutItemInfo (ChequeOutID, ChequeInfoID, ChequeNo, ChequeDate, CashDate, ChequeValue, Status, Description, CashDocItemID, ReturnDocItemID, UpdateDate, Updater) VALUES
+ (1, 1, 7001, CONVERT(datetime, '2026/07/23', 111), CONVERT(datetime, '2026/07/23', 111), 40000000, 0, N'چک 7001 شرکت پارس تجارت', 0, 0, CONVERT(datetime, '2026/05/26', 111), 1)
 GO
 
 INSERT INTO dbo.AccChequeOutDebit (ChequeOutID, TotalID, ControlID, DetailID1, DetailID2, ChequeValue, Description) VALUES

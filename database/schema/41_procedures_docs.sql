@@ -21,7 +21,7 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeIn WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeIn ON
-        INSERT INTO dbo.AccChequeIn (ID, Description, ChequeDate) VALUES (0, N'', CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccChequeIn (ID, Description, ChequeDate, CashDate) VALUES (0, N'', CONVERT(datetime, '2000/01/01', 111), CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccChequeIn OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeInCredit WHERE ID = 0)
@@ -45,7 +45,7 @@ BEGIN
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeOutItemInfo WHERE ID = 0)
     BEGIN
         SET IDENTITY_INSERT dbo.AccChequeOutItemInfo ON
-        INSERT INTO dbo.AccChequeOutItemInfo (ID, ChequeOutID, Description, ChequeDate) VALUES (0, 0, N'', CONVERT(datetime, '2000/01/01', 111))
+        INSERT INTO dbo.AccChequeOutItemInfo (ID, ChequeOutID, Description, ChequeDate, CashDate) VALUES (0, 0, N'', CONVERT(datetime, '2000/01/01', 111), CONVERT(datetime, '2000/01/01', 111))
         SET IDENTITY_INSERT dbo.AccChequeOutItemInfo OFF
     END
     IF NOT EXISTS (SELECT ID FROM dbo.AccChequeOutDebit WHERE ID = 0)
