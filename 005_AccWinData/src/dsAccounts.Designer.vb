@@ -2190,7 +2190,7 @@ Partial Public Class dsAccounts
 
         Public Property Address() As String
             Get
-                Return Me.GetValue(Of String)("Address")
+                Return Me.GetValue(Of String)("Address", "")
             End Get
             Set(ByVal value As String)
                 Me("Address") = value
@@ -2199,7 +2199,7 @@ Partial Public Class dsAccounts
 
         Public Property Description() As String
             Get
-                Return Me.GetValue(Of String)("Description")
+                Return Me.GetValue(Of String)("Description", "")
             End Get
             Set(ByVal value As String)
                 Me("Description") = value
@@ -2208,7 +2208,7 @@ Partial Public Class dsAccounts
 
         Public Property Fax() As String
             Get
-                Return Me.GetValue(Of String)("Fax")
+                Return Me.GetValue(Of String)("Fax", "")
             End Get
             Set(ByVal value As String)
                 Me("Fax") = value
@@ -2217,7 +2217,7 @@ Partial Public Class dsAccounts
 
         Public Property FinancialCode() As String
             Get
-                Return Me.GetValue(Of String)("FinancialCode")
+                Return Me.GetValue(Of String)("FinancialCode", "")
             End Get
             Set(ByVal value As String)
                 Me("FinancialCode") = value
@@ -2226,7 +2226,7 @@ Partial Public Class dsAccounts
 
         Public Property Mobile() As String
             Get
-                Return Me.GetValue(Of String)("Mobile")
+                Return Me.GetValue(Of String)("Mobile", "")
             End Get
             Set(ByVal value As String)
                 Me("Mobile") = value
@@ -2235,7 +2235,7 @@ Partial Public Class dsAccounts
 
         Public Property Name() As String
             Get
-                Return Me.GetValue(Of String)("Name")
+                Return Me.GetValue(Of String)("Name", "")
             End Get
             Set(ByVal value As String)
                 Me("Name") = value
@@ -2244,7 +2244,7 @@ Partial Public Class dsAccounts
 
         Public Property Tel1() As String
             Get
-                Return Me.GetValue(Of String)("Tel1")
+                Return Me.GetValue(Of String)("Tel1", "")
             End Get
             Set(ByVal value As String)
                 Me("Tel1") = value
@@ -2253,7 +2253,7 @@ Partial Public Class dsAccounts
 
         Public Property Tel2() As String
             Get
-                Return Me.GetValue(Of String)("Tel2")
+                Return Me.GetValue(Of String)("Tel2", "")
             End Get
             Set(ByVal value As String)
                 Me("Tel2") = value
@@ -3213,7 +3213,7 @@ Partial Public Class dsAccounts
 
         Public Property Description() As String
             Get
-                Return Me.GetValue(Of String)("Description")
+                Return Me.GetValue(Of String)("Description", "")
             End Get
             Set(ByVal value As String)
                 Me("Description") = value
@@ -3402,7 +3402,7 @@ Partial Public Class dsAccounts
 
         Public Property Name() As String
             Get
-                Return Me.GetValue(Of String)("Name")
+                Return Me.GetValue(Of String)("Name", "")
             End Get
             Set(ByVal value As String)
                 Me("Name") = value
