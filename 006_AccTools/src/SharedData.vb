@@ -447,7 +447,7 @@ Public Module SharedData
         Dim Acc As dsAccounts.AccListRow = FindAccListRow(Code, False)
         If Acc Is Nothing Then Return
         Dim Sql As String = "SELECT ISNULL(SUM(i.Debit), 0), ISNULL(SUM(i.Credit), 0) FROM AccDocItem i WITH(NOLOCK) INNER JOIN AccDocHeader h WITH(NOLOCK) ON h.ID = i.HeaderID " &
-            "WHERE i.TotalID = @TotalID AND h.DocDate <= @DateTo"
+            "WHERE i.TotalID = @TotalID AND h.DocDate < @DateTo"
         If DateFrom <> Date.MinValue Then Sql &= " AND h.DocDate " & If(IncludeFrom, ">=", ">") & " @DateFrom"
         Using cn As SqlConnection = PublicValues.GetConnection(240), com As New SqlCommand("", cn)
             com.Parameters.AddWithValue("@TotalID", CLng(Acc("TotalID")))
@@ -467,7 +467,8 @@ Public Module SharedData
             End If
             If Not IncludeNotes Then Sql &= " AND h.Flags <> 0"
             If DateFrom <> Date.MinValue Then com.Parameters.AddWithValue("@DateFrom", DateFrom.Date)
-            com.Parameters.AddWithValue("@DateTo", DateTo.Date.AddDays(1).AddTicks(-1))
+            ' Before the next day: a datetime parameter of the day's last tick would round up to the next day.
+            com.Parameters.AddWithValue("@DateTo", DateTo.Date.AddDays(1))
             com.CommandText = Sql
             cn.Open()
             Using rd As SqlDataReader = com.ExecuteReader
