@@ -103,10 +103,13 @@ Public Class ChequesTests
     End Sub
 
     <Fact>
-    Public Sub SampleIssuedChequesHaveNoFault()
+    Public Sub SampleFaultyIssuedChequeIsFound()
         Using Form As New ChequeErrors
             Form.Show()
-            Assert.Equal("", ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text.Trim)
+            ' Cheque 7002 of the Mellat book is paid by voucher 11 but has no issued-cheque record.
+            Dim Found As String = ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text
+            Assert.Contains("7002", Found)
+            Assert.DoesNotContain("7001", Found)
             ' The matched cheque is listed with its voucher.
             Dim Rows = ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport
             Assert.Equal(1, Rows.Select("ChequeNo=7001").Length)
