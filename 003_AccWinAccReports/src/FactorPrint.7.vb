@@ -110,7 +110,7 @@ Partial Public Class FactorPrint
     End If
 
     Dim fnt As Font = New Drawing.Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-    gr.DrawString(Text, fnt, MyBrush, r, StrFormat)
+    DrawPageString(gr, Text, fnt, MyBrush, r, StrFormat)
     fnt.Dispose()
 
     If DefineFactor Then
@@ -167,7 +167,7 @@ Partial Public Class FactorPrint
       ' shows "1". Longer text keeps only its last MaxDigit characters.
       If MaxDigit - i + 1 <= Text.Length Then
 
-        gr.DrawString(Text.Substring(Text.Length - MaxDigit + i - 1, 1), fnt, MyBrush, r, StrFormat)
+        DrawPageString(gr, Text.Substring(Text.Length - MaxDigit + i - 1, 1), fnt, MyBrush, r, StrFormat)
       End If
       r.X = r.X + r.Width
     Next
