@@ -1,12 +1,12 @@
 -- database: AccWin 1405
 -- Vouchers of 1405 (1 to 3 made permanent: IsPermanent 0). Amounts in rials; sums to check by hand (notes, voucher 9, left out):
 --   cash 1-01-001 D 50,000,000 C 3,000,000 -> 47,000,000 D; bank 1-02-001 D 215,000,000 C 5,000,000 -> 210,000,000 D
---   1-03-001 علی رضایی D 23,120,000 C 15,000,000 -> 8,120,000 D; 1-03-003 حسن کریمی D 46,000,000 C 20,000,000 -> 26,000,000 D
---   1-04-001 D 15,000,000 C 15,000,000 -> 0; 1-04-003 D 20,000,000; stock 1-05-001 D 30,000,000; 1-05-002 C 620,000
+--   1-03-001 علی رضایی D 22,500,000 C 15,000,000 -> 7,500,000 D; 1-03-003 حسن کریمی D 46,000,000 C 20,000,000 -> 26,000,000 D
+--   1-04-001 D 15,000,000 C 15,000,000 -> 0; 1-04-003 D 20,000,000; stock 1-05-001 D 30,000,000
 --   2-01-002 D 55,000,000 C 66,000,000 -> 11,000,000 C; 2-02-002 C 50,000,000; capital 3-01 C 280,000,000
 --   sales 4-01-001 C 68,500,000; purchases 5-01-001 D 66,000,000; expenses 5-02 D 3,000,000
---   totals: 1: D 399,120,000 C 58,620,000; 2: D 55,000,000 C 116,000,000; 3: C 280,000,000;
---           4: C 68,500,000; 5: D 69,000,000; all: D = C = 523,120,000
+--   totals: 1: D 398,500,000 C 58,000,000; 2: D 55,000,000 C 116,000,000; 3: C 280,000,000;
+--           4: C 68,500,000; 5: D 69,000,000; all: D = C = 522,500,000
 -- With the note voucher: cash D 51,000,000 and capital C 281,000,000.
 -- Voucher 11 (cheque 7002) has no issued-cheque record: the faulty cheque ChequeErrors finds.
 -- Cheque lines are described as the cheque forms write them, in Language.StandardText's form
@@ -26,8 +26,7 @@ INSERT INTO dbo.AccDocHeader (ID, Number, UserNumber, DocDate, DocValue, Descrip
  (9, 9, 9, CONVERT(datetime, '2026/08/01', 111), 1000000, N'یادداشت: افزایش سرمایه در دست اقدام', 0, 1, CONVERT(datetime, '2026/08/01', 111), 1, N'1405/05/10'),
  (10, 10, 10, CONVERT(datetime, '2026/08/23', 111), 20000000, N'دریافت چک 654321 از حسن کریمی', 1, 1, CONVERT(datetime, '2026/08/23', 111), 1, N'1405/06/01'),
  (11, 11, 11, CONVERT(datetime, '2026/09/01', 111), 10000000, N'پرداخت چک 7002 به شرکت پارس تجارت', 1, 1, CONVERT(datetime, '2026/09/01', 111), 1, N'1405/06/10'),
- (12, 12, 12, CONVERT(datetime, '2026/09/06', 111), 5000000, N'پرداخت پایا به شرکت پارس تجارت', 1, 1, CONVERT(datetime, '2026/09/06', 111), 1, N'1405/06/15'),
- (13, 13, 13, CONVERT(datetime, '2026/09/11', 111), 620000, N'فروش 10 کیلوگرم روغن به علی رضایی (فرم خرید و فروش)', 1, 1, CONVERT(datetime, '2026/09/11', 111), 1, N'1405/06/20')
+ (12, 12, 12, CONVERT(datetime, '2026/09/06', 111), 5000000, N'پرداخت پایا به شرکت پارس تجارت', 1, 1, CONVERT(datetime, '2026/09/06', 111), 1, N'1405/06/15')
 SET IDENTITY_INSERT dbo.AccDocHeader OFF
 GO
 
@@ -60,14 +59,11 @@ INSERT INTO dbo.AccDocItem (ID, HeaderID, TotalID, ControlID, DetailID1, DetailI
  (23, 11, 2, 6, 4, 0, 0, 10000000, N'پرداخت چک 7002 / 1405/07/01 شرکت پارس تجارت', 1, 1, CONVERT(datetime, '2026/09/01', 111), 1, 0, 0, 0, 0, N'', 0, 0),
  (24, 11, 2, 7, 4, 0, 10000000, 0, N'چک پرداختی 7002 / 1405/07/01 بانک ملت', 2, 1, CONVERT(datetime, '2026/09/01', 111), 1, 0, 0, 0, 0, N'', 0, 0),
  (25, 12, 2, 6, 4, 0, 0, 5000000, N'پرداخت پایا به شرکت پارس تجارت', 1, 1, CONVERT(datetime, '2026/09/06', 111), 1, 19, 0, 0, 0, N'', 0, 0),
- (26, 12, 1, 2, 2, 0, 5000000, 0, N'حواله پایا PY-778899', 2, 1, CONVERT(datetime, '2026/09/06', 111), 1, 19, 0, 0, 0, N'Paya2;2026/09/06;5000000;1;0;0;2;6;4;0;PY-778899;1', 0, 0),
- (27, 13, 1, 3, 3, 0, 0, 620000, N'فروش 10 کیلوگرم روغن', 1, 1, CONVERT(datetime, '2026/09/11', 111), 1, 0, 0, 0, 0, N'', 0, 0),
- (28, 13, 1, 5, 7, 0, 620000, 0, N'فروش 10 کیلوگرم روغن', 2, 1, CONVERT(datetime, '2026/09/11', 111), 1, 0, 0, 0, 0, N'', 0, 0)
+ (26, 12, 1, 2, 2, 0, 5000000, 0, N'حواله پایا PY-778899', 2, 1, CONVERT(datetime, '2026/09/06', 111), 1, 19, 0, 0, 0, N'Paya2;2026/09/06;5000000;1;0;0;2;6;4;0;PY-778899;1', 0, 0)
 SET IDENTITY_INSERT dbo.AccDocItem OFF
 GO
 
--- A goods form (F9, AccSelAndBuyForm1) on the goods leg of voucher 13: 10 kg of oil sold straight
--- from the goods account, with no warehouse form (the stock balance with F9 forms counts it out).
+-- Goods quantities beside the sales line of voucher 3.
 INSERT INTO dbo.AccSelAndBuyForm1 (TotalID, ControlID, DetailID1, DetailID2, Value, Unit, Price, TimeType, [Time], Description, DocItemID, FactorNo, WarehouseNo) VALUES
- (1, 5, 7, 0, 10, 1, 62000, 0, 0, N'فروش روغن', 28, 0, 1)
+ (1, 5, 6, 0, 500, 1, 45000, 0, 0, N'فروش برنج', 8, 1, 1)
 GO
