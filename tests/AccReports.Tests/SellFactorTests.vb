@@ -189,6 +189,7 @@ Public Class SellFactorTests
         Dim Before As Integer = IO.Directory.GetFiles(MailDir, "*.eml").Length
         Scalar("UPDATE AccWarehouseInfo SET WareAddress = N'W1,orders@partner.example' WHERE [Type] = -1 AND TotalID = 1 AND ControlID = 5 AND DetailID1 = 6")
         Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+        SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
         Try
             Using Order As New SellFactor
                 Order.ApplicationStartupPath = Folder
@@ -206,7 +207,9 @@ Public Class SellFactorTests
         Finally
             Scalar("UPDATE AccWarehouseInfo SET WareAddress = N'قفسه الف' WHERE [Type] = -1 AND TotalID = 1 AND ControlID = 5 AND DetailID1 = 6")
             Scalar("UPDATE AccSellFactor SET PrintCount = 0, SendDate = NULL WHERE ID > 0")
-            Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+            Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection, True)
+            SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
+            SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
         End Try
     End Sub
 
