@@ -10,9 +10,9 @@ bash stubs/SqlServer/start.sh start
 trap 'bash stubs/SqlServer/start.sh stop; bash stubs/Smtp/start.sh stop' EXIT
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 export MONO_IOMAP=all
-# One runner process an assembly: Mono's Windows Forms does not outlive a second assembly in one process.
+# One runner process an assembly, without app domains: Mono's Windows Forms keeps one per process.
 rc=0
 for proj in tests/*/*.??proj; do
-  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "bin/$(basename "${proj%.*}").dll" -parallel none -noshadow || rc=1
+  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "bin/$(basename "${proj%.*}").dll" -parallel none -noshadow -noappdomain || rc=1
 done
 exit $rc
