@@ -10,12 +10,7 @@ Imports FenletorLib
 ''' tests, signed in as its admin user. The sample holds vouchers 1 to 12 of 1405 (9 a note).
 ''' </summary>
 Public Class DocumentsCompany
-    Public Sub New()
-        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
-        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
-        SharedData.LoadConfiguration()
-        SharedData.SetCurrentUser("admin")
-    End Sub
+    Inherits SampleCompany
 
     ''' <summary>A designer member (a Friend control or component) of a form of 003.</summary>
     Public Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T

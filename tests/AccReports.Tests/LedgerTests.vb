@@ -5,26 +5,12 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The sample company ("AccWin 1405") opened once for the ledger tests, signed in as its admin
-''' user, with its chart of accounts loaded (the ledger panel picks its accounts from it).
-''' </summary>
-Public Class LedgerCompany
-    Public Sub New()
-        Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
-        SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
-        SharedData.LoadConfiguration()
-        SharedData.SetCurrentUser("admin")
-        Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
-    End Sub
-End Class
-
-''' <summary>
 ''' The ledger jobs (issue 13) on the sample vouchers: علی رضایی (1-03-001) D 22,500,000 on
 ''' 1405/02/10 and C 15,000,000 on 1405/02/20; current assets (1) D 398,500,000 C 58,000,000; the
 ''' journal D = C = 522,500,000.
 ''' </summary>
 Public Class LedgerTests
-    Implements IClassFixture(Of LedgerCompany)
+    Implements IClassFixture(Of SampleCompany)
 
     ''' <summary>A designer control (a Friend member) of a form of 003.</summary>
     Private Shared Function Control(Of T)(ByVal Form As Object, ByVal Name As String) As T
