@@ -8,11 +8,16 @@ bash stubs/Printer/start.sh
 bash stubs/Smtp/start.sh start
 bash stubs/SqlServer/start.sh start
 trap 'bash stubs/SqlServer/start.sh stop; bash stubs/Smtp/start.sh stop' EXIT
-runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+tools=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)
 export MONO_IOMAP=all
 # One runner process an assembly, without app domains: Mono's Windows Forms keeps one per process.
+# So that the process reads the assembly's settings (its mail server), each assembly gets a copy of the
+# runner whose .config is the assembly's .config.
 rc=0
 for proj in tests/*/*.??proj; do
-  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "bin/$(basename "${proj%.*}").dll" -parallel none -noshadow -noappdomain || rc=1
+  name=$(basename "${proj%.*}") && runner=bin/xunit/$name
+  mkdir -p "$runner" && cp "$tools"/* "$runner"/
+  [ ! -f "bin/$name.dll.config" ] || cp "bin/$name.dll.config" "$runner/xunit.console.exe.config"
+  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner/xunit.console.exe" "bin/$name.dll" -parallel none -noshadow -noappdomain || rc=1
 done
 exit $rc

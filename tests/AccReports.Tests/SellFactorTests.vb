@@ -177,7 +177,7 @@ Public Class SellFactorTests
         End Using
     End Sub
 
-    <Fact(Skip:="The runner runs without app domains (test.sh), so the mail settings of the test assembly's App.config are not read.")>
+    <Fact>
     Public Sub OrderFileIsMailedToTheGoodsAddress()
         Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath, "accwin-order-mail")
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
