@@ -14,20 +14,25 @@ Public Class AccTypes
         Journal = 4
     End Enum
 
-    ''' <summary>Kind of an invoice (AccFactor.Type; the same kind plus 1000 is its tax copy).</summary>
+    ''' <summary>
+    ''' Kind of an invoice (AccFactor.Type; the same kind plus 1000 is its tax copy), as the reports
+    ''' store and filter it: 0 pro forma, 1 sales invoice, 2 sales return, 4 unofficial sale and 8
+    ''' purchase (the invoice panel's boxes); the kinds below 5 are the sales. A designed print layout
+    ''' is kept under the kind plus 20 (A4) or 26 (A5), read back from 20 to 29.
+    ''' </summary>
     Public Enum FactorType
-        Sell = 0
-        Buy = 1
+        Pish = 0
+        Sell = 1
         ReturnFactor = 2
-        Refound = 3
-        Pish = 4
-        FakeFactor = 5
-        AmaniOrder = 6
-        فروش_اقساطی = 7
-        برگشت_از_فروش_اقساطی = 8
-        سایر_فروش = 9
-        سفارش_بازاریاب = 10
-        سفارش_فروش = 11
+        سایر_فروش = 3
+        FakeFactor = 4
+        سفارش_بازاریاب = 5
+        سفارش_فروش = 6
+        AmaniOrder = 7
+        Buy = 8
+        Refound = 9
+        فروش_اقساطی = 10
+        برگشت_از_فروش_اقساطی = 11
         ParvaneKharej = 12
         ''' <summary>Kinds from here up have the company as the buyer and the invoice's party as the seller.</summary>
         EmptyOptman = 50

@@ -232,14 +232,14 @@ FROM dbo.AccFactor AS f
 WHERE f.ID <> 0
 GO
 
--- Invoice lines with their invoice (the invoice reports). [Type] is the report's kind code (FactorPanel's
--- boxes: 0 pro-forma, 1 sales invoice, 2 sales return, 4 unofficial, 8 purchase; 16 + the kind for the
--- others), FormType the invoice's own kind. Discont / Avarez / Haml with
+-- Invoice lines with their invoice (the invoice reports). [Type] and FormType are the invoice's kind
+-- (AccTypes.FactorType: 0 pro forma, 1 sales invoice, 2 sales return, 4 unofficial, 8 purchase, as
+-- FactorPanel's boxes filter them). Discont / Avarez / Haml with
 -- *IsPercent are the invoice's; DetailDiscontDivided is the invoice's discount amount shared over
 -- its lines by value; DetailDiscont / DetailAvarez / DetailMaliat are the line's own amounts.
 CREATE VIEW dbo.ViwAccFactorFactorDetail
 AS
-SELECT CASE f.[Type] WHEN 0 THEN 1 WHEN 1 THEN 8 WHEN 2 THEN 2 WHEN 4 THEN 0 WHEN 5 THEN 4 ELSE 16 + f.[Type] END AS [Type],
+SELECT f.[Type],
        f.[Type] AS FormType, f.Number, f.UserNumber, f.[Date], dbo.FARSI_DATE2(f.[Date]) AS DatePer,
        fd.FactorID, fd.ID,
        f.PersonTotalID, f.PersonControlID, f.PersonDetailID1, f.PersonDetailID2,

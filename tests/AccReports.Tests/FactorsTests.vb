@@ -100,7 +100,7 @@ Public Class FactorsTests
     <Fact>
     Public Sub DeletingAnInvoiceTakesItsLinesAndVoucherLines()
         ' An invoice of the test's own (sales, number 90) with one line and one voucher line of its own.
-        Dim ID As Long = CLng(Scalar("INSERT INTO AccFactor ([Type], Number, UserNumber, [Date], Description) VALUES (0, 90, 90, GETDATE(), N'test'); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccFactor ([Type], Number, UserNumber, [Date], Description) VALUES (1, 90, 90, GETDATE(), N'test'); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
         Try
             Scalar("INSERT INTO AccFactorDetail (FactorID, Request, NetPrice, TotalPrice, Description) VALUES (" & ID & ", 1, 1000, 1000, N'test')")
             Scalar("INSERT INTO AccDocItem (HeaderID, Description, RelationTable, RelationTableID) VALUES (0, N'test', 12, " & ID & ")")
@@ -128,5 +128,46 @@ Public Class FactorsTests
         End Try
         Assert.Equal(1, Data.GetNumberByID(2))
         Assert.Equal(2, Data.GetNumberByID(3))
+    End Sub
+    <Fact>
+    Public Sub LayoutSavedByTheDesignerIsReadByTheNextPrintOfItsKind()
+        Dim Original, Moved, Printed As Rectangle
+        Try
+            ' The designer of sales invoices (on the first one): the title picked, moved 3 mm
+            ' right with the arrow key, and the layout saved.
+            Using Designer As New FactorPrint
+                AddHandler Designer.Shown,
+                    Sub()
+                        Original = ChequeForms.Control(Of FactorPrint.FactorDefinitionType)(Designer, "ActiveFactor").TitleLoc
+                        Designer.ActiveItem = FactorPrint.ActiveItems.Title
+                        Dim KeyDown = GetType(FactorPrint).GetMethod("me_KeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                        For i As Integer = 1 To 3
+                            KeyDown.Invoke(Designer, New Object() {Designer, New KeyEventArgs(Keys.Right)})
+                        Next
+                        Moved = ChequeForms.Control(Of FactorPrint.FactorDefinitionType)(Designer, "ActiveFactor").TitleLoc
+                        ChequeForms.Control(Of ToolStripButton)(Designer, "btnSave").PerformClick()
+                        Designer.Close()
+                    End Sub
+                Designer.ShowDialog(CType(Nothing, dsFactor.AccFactorRow), True, AccTypes.FactorType.Sell)
+            End Using
+            Assert.Equal(Original.X + 3, Moved.X)
+            ' The print of sales invoice 2 lays it out with the saved title.
+            Dim ds As New dsFactor
+            Dim Data As New Factor
+            Data.FillByID(3, ds, False, True)
+            ds.ViwAccFactorDetail.DefaultView.RowFilter = "FactorID=3"
+            Using Print As New FactorPrint
+                AddHandler Print.Shown,
+                    Sub()
+                        Printed = ChequeForms.Control(Of FactorPrint.FactorDefinitionType)(Print, "ActiveFactor").TitleLoc
+                        Print.Close()
+                    End Sub
+                Print.ShowDialog(ds.AccFactor.FindByID(3), False)
+            End Using
+            Assert.Equal(Moved, Printed)
+        Finally
+            ' The sales layout on A4 (the kind + 20).
+            Scalar("DELETE FROM SmallLists WHERE [Type]=21")
+        End Try
     End Sub
 End Class

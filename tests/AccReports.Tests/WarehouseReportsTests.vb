@@ -260,6 +260,26 @@ Public Class WarehouseReportsTests
         End Using
     End Sub
     <Fact>
+    Public Sub ProfitByInvoicesCountsTheSalesNotThePurchase()
+        Using Form As New WareTotalBenefit
+            Form.Show(WareTotalBenefit.SellPriceType.Factor)
+            Member(Of CheckBox)(Form, "cbIncludeDocumented").Checked = False
+            Member(Of CheckBox)(Form, "cbIncludeNonOutput").Checked = False
+            Member(Of Button)(Form, "btnRefresh").PerformClick()
+            Dim Rows = Member(Of dsTemp)(Form, "dsoTemp").WareTotalBenefit.Where(Function(r) r.RowState <> DataRowState.Deleted).ToList
+            ' Sales 1 and 2: 500 + 200 kg rice (22,500,000 + 9,400,000), not the 2000 kg purchased.
+            Dim Rice = Rows.Single(Function(r) r.DetailID1 = 6)
+            Assert.Equal(700D, Rice.OutCount)
+            Assert.Equal(31900000D, Rice.SellTotalPrice)
+            ' 700 of the 3000 kg received for 96,000,000.
+            Assert.Equal(22400000D, Rice.TotalPrice)
+            Dim Oil = Rows.Single(Function(r) r.DetailID1 = 7)
+            Assert.Equal(50D, Oil.OutCount)
+            Assert.Equal(3100000D, Oil.SellTotalPrice)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EightColumnBalancePrintsItsRows()
         WithPanel(Of Warehouse8ColBalancePanel)(
             Sub(Panel)
