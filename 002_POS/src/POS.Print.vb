@@ -59,7 +59,7 @@ Partial Public Class POSPrint
             ' A new font scaled by ZoomRatio is created for every call and disposed right after
             ' drawing.
             Dim Fnt As New Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-            gr.DrawString(Text, Fnt, ItemBrsh, ScreenRec, StrFormat)
+            AccWin.AccTools.PageText.Draw(gr, _IsScreen, Text, Fnt, ItemBrsh, ScreenRec, StrFormat)
             Fnt.Dispose()
 
             If DefinePOS Then

@@ -432,7 +432,7 @@ Public Class POSPrintCash
         If TextBound.Width > 0 Then
             ' A zoom-scaled copy of the font is made for each call and disposed after drawing.
             Dim fnt As New Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-            gr.DrawString(Text, fnt, DrawBrush, TextBound, StrFormat)
+            PageText.Draw(gr, _IsScreen, Text, fnt, DrawBrush, TextBound, StrFormat)
             fnt.Dispose()
             If DefinePOS AndAlso IsActive Then gr.DrawRectangle(ActivePen, TextBound.X, TextBound.Y, TextBound.Width, TextBound.Height)
         Else

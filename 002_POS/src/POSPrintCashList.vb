@@ -555,7 +555,7 @@ Public Class POSPrintCashList
             ' A new Font scaled by ZoomRatio is made for each call and disposed right after
             ' drawing.
             newFont = New Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-            gr.DrawString(Text, newFont, sBrush, tRect, StrFormat)
+            PageText.Draw(gr, _IsScreen, Text, newFont, sBrush, tRect, StrFormat)
             newFont.Dispose()
             If DefinePOS AndAlso IsActive Then gr.DrawRectangle(ActivePen, tRect.X, tRect.Y, tRect.Width, tRect.Height)
         Else

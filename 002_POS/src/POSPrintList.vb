@@ -717,7 +717,7 @@ Public Class POSPrintList
             ' The font is rebuilt for each call with its size multiplied by ZoomRatio, and
             ' disposed right after drawing.
             Fn = New Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-            gr.DrawString(Text, Fn, gB, gLeft, StrFormat)
+            PageText.Draw(gr, _IsScreen, Text, Fn, gB, gLeft, StrFormat)
             Fn.Dispose()
             If DefinePOS Then
                 If IsActive Then

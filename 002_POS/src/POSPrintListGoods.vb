@@ -674,7 +674,7 @@ Public Class POSPrintListGoods
                                   ItemFont.Style,
                                   ItemFont.Unit,
                                   ItemFont.GdiCharSet)
-            gr.DrawString(Text,
+            PageText.Draw(gr, _IsScreen, Text,
                           MyItemFont,
                           Sb,
                           Pos,

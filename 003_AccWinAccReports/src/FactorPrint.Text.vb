@@ -1,36 +1,10 @@
-Imports System.Drawing.Drawing2D
-
 Partial Public Class FactorPrint
 
     ''' <summary>
-    ''' Draws Text in Layout on the invoice's millimetre page (PageUnit Millimeter). Mono's libgdiplus
-    ''' draws no text on such a page: there the text goes onto the printer's page in points, and onto
-    ''' the screen through a world transform in pixels with the font in millimetres (the page's lines
-    ''' are drawn there without the page scale, so the text leaves it out as well).
+    ''' Draws Text in Layout on the invoice's millimetre page (PageUnit Millimeter), where Mono's
+    ''' libgdiplus draws text of such a page (PageText.Draw).
     ''' </summary>
     Private Sub DrawPageString(ByVal gr As Graphics, ByVal Text As String, ByVal ItemFont As Font, ByVal TextBrush As Brush, ByVal Layout As RectangleF, ByVal Format As StringFormat)
-        If Type.GetType("Mono.Runtime") Is Nothing OrElse gr.PageUnit <> GraphicsUnit.Millimeter Then
-            gr.DrawString(Text, ItemFont, TextBrush, Layout, Format)
-            Return
-        End If
-        Dim State As GraphicsState = gr.Save()
-        Try
-            If _IsScreen Then
-                Dim ScaleX As Single = gr.DpiX / 25.4F
-                Dim ScaleY As Single = gr.DpiY / 25.4F
-                gr.PageUnit = GraphicsUnit.Pixel
-                gr.PageScale = 1
-                gr.ScaleTransform(ScaleX, ScaleY, MatrixOrder.Append)
-                Using MmFont As New Font(ItemFont.FontFamily, ItemFont.SizeInPoints * 25.4F / 72.0F, ItemFont.Style, GraphicsUnit.World, ItemFont.GdiCharSet)
-                    gr.DrawString(Text, MmFont, TextBrush, Layout, Format)
-                End Using
-            Else
-                Const PointsPerMm As Single = 72.0F / 25.4F
-                gr.PageUnit = GraphicsUnit.Point
-                gr.DrawString(Text, ItemFont, TextBrush, New RectangleF(Layout.X * PointsPerMm, Layout.Y * PointsPerMm, Layout.Width * PointsPerMm, Layout.Height * PointsPerMm), Format)
-            End If
-        Finally
-            gr.Restore(State)
-        End Try
+        PageText.Draw(gr, _IsScreen, Text, ItemFont, TextBrush, Layout, Format)
     End Sub
 End Class
