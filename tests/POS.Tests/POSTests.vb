@@ -134,6 +134,29 @@ Public Class POSCompany
         End Using
         Return Total
     End Function
+
+    ''' <summary>
+    ''' The text (pdftotext) of the newest PDF that the printer stand-in (cups-pdf, ACC_PDF_DIR or ~/PDF) wrote
+    ''' since Start, once its file stops growing; waits up to 30 s for it (printing runs in the background).
+    ''' </summary>
+    Public Shared Function PrintedText(ByVal Start As Date) As String
+        Dim Folder As String = If(Environment.GetEnvironmentVariable("ACC_PDF_DIR"), IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
+        Dim Size As Long = -1
+        For i As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            Dim Newest As IO.FileInfo = New IO.DirectoryInfo(Folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= Start).OrderBy(Function(f) f.LastWriteTime).LastOrDefault()
+            If Newest Is Nothing OrElse Newest.Length = 0 OrElse Newest.Length <> Size Then
+                Size = If(Newest Is Nothing, -1, Newest.Length)
+                Continue For
+            End If
+            Using Reader As Process = Process.Start(New ProcessStartInfo("pdftotext", "-q """ & Newest.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim Text As String = Reader.StandardOutput.ReadToEnd()
+                Reader.WaitForExit()
+                Return Text
+            End Using
+        Next
+        Return ""
+    End Function
 End Class
 
 ''' <summary>
@@ -146,6 +169,7 @@ Public Class POSTests
     <Fact>
     Public Sub SaleOfTwoGoodsIsSavedAndInTheSalesReport()
         ' 2 kg of rice and 3 of oil: 2 x 45,000 + 3 x 62,000.
+        Dim Start As Date = Now
         Dim Total As Decimal = POSCompany.Sell("10012", "10023")
         Assert.Equal(276000D, Total)
 
@@ -164,6 +188,9 @@ Public Class POSTests
             Assert.Equal(2, Lines.Length)
             Assert.Equal(276000D, Lines.Sum(Function(l) l.TotalPrice))
         End Using
+
+        ' The save printed the receipt: it comes out of the printer with its texts, the total as the receipt writes it.
+        Assert.Contains("276/000", POSCompany.PrintedText(Start))
     End Sub
 
     <Fact>
