@@ -472,7 +472,7 @@ namespace Tools
                 Source = "\"confirmationReferenceId\":";
                 Index = jSon.IndexOf(Source);
                 if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
-                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length), out idRef);
+                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                 foreach (DataRow R in DTEror.Rows)
                 {
                     // Null messages become empty strings so the cast to string below does not
@@ -514,7 +514,7 @@ namespace Tools
                 Source = "\"confirmationReferenceId\":";
                 Index = jSon.IndexOf(Source);
                 if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
-                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length), out idRef);
+                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                 foreach (DataRow R in DTEror.Rows)
                     RSLT.AddResultsRow(Uid, ReferenceNumber, Status, idRef, "تذکر", (string)R["code"], (string)R["message"], string.Empty, 0, "");
                 DTEror.Dispose();
@@ -544,7 +544,7 @@ namespace Tools
                 Source = "\"confirmationReferenceId\":";
                 Index = jSon.IndexOf(Source);
                 if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
-                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length), out idRef);
+                    Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                 string PacketType = string.Empty;
                 Source = "PacketType =";
                 Index = jSon.IndexOf(Source);
@@ -580,7 +580,7 @@ namespace Tools
                     Source = "\"confirmationReferenceId\":";
                     Index = jSon.IndexOf(Source);
                     if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
-                        Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length), out idRef);
+                        Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                     string PacketType = string.Empty;
                     Source = "PacketType =";
                     Index = jSon.IndexOf(Source);
@@ -609,7 +609,7 @@ namespace Tools
                     Source = "\"confirmationReferenceId\":";
                     Index = jSon.IndexOf(Source);
                     if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
-                        Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length), out idRef);
+                        Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                     string PacketType = string.Empty;
                     Source = "PacketType =";
                     Index = jSon.IndexOf(Source);

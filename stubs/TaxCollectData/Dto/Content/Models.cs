@@ -91,13 +91,13 @@ namespace TaxCollectData.Library.Dto.Content
         [JsonProperty("errorType")] public string ErrorType { get; set; }
     }
 
-    /// <summary>The outcome of checking one invoice.</summary>
+    /// <summary>The outcome of checking one invoice (confirmationReferenceId is read up to the comma after it).</summary>
     public class InquiryDataModel
     {
         [JsonProperty("error")] public List<InquiryMessageModel> Error { get; set; } = new List<InquiryMessageModel>();
         [JsonProperty("warning")] public List<InquiryMessageModel> Warning { get; set; } = new List<InquiryMessageModel>();
-        [JsonProperty("success")] public bool Success { get; set; }
         [JsonProperty("confirmationReferenceId")] public string ConfirmationReferenceId { get; set; }
+        [JsonProperty("success")] public bool Success { get; set; }
     }
 
     public class InquiryResultModel
