@@ -28,10 +28,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The voucher lines of the credit sales invoices (AccFactor: Type 0, PayType 1) whose term
+    ''' The voucher lines of the credit sales invoices (AccFactor: Type 1 = FactorType.Sell, PayType 1) whose term
     ''' (PayTime days after the invoice date) has passed.
     ''' </summary>
-    Private Const DueSalesFilter As String = "ItemID in (Select DocItemID From AccFactor WITH(NOLOCK) WHERE [Type]=0 AND PayType=1 AND DATEADD(day, PayTime, [Date]) <= GETDATE())"
+    Private Const DueSalesFilter As String = "ItemID in (Select DocItemID From AccFactor WITH(NOLOCK) WHERE [Type]=1 AND PayType=1 AND DATEADD(day, PayTime, [Date]) <= GETDATE())"
 
     ''' <summary>The ledger panel of a book; the lines its ledgers open are shown here.</summary>
     Private Sub ShowLedgerPanel(ByVal Type As AccTypes.BookType)

@@ -236,7 +236,7 @@ Public Class LedgerTests
     Public Sub DueSalesAreTheCreditInvoicesPastTheirTerm()
         Using Ledger As New LedgerShow
             ' Sales invoice 1 (1405/02/10, on credit for 30 days) is due; invoice 2 is cash.
-            Ledger.Show("AccDocumentGoods", "ItemID in (Select DocItemID From AccFactor WITH(NOLOCK) WHERE [Type]=0 AND PayType=1 AND DATEADD(day, PayTime, [Date]) <= GETDATE())")
+            Ledger.Show("AccDocumentGoods", "ItemID in (Select DocItemID From AccFactor WITH(NOLOCK) WHERE [Type]=1 AND PayType=1 AND DATEADD(day, PayTime, [Date]) <= GETDATE())")
             Dim View = Lines(Ledger)
             Assert.Equal(1, View.Count)
             Assert.Equal(7L, CLng(View(0)("ItemID")))
