@@ -7,7 +7,8 @@ dotnet build AccWin.sln -nologo -v q -clp:ErrorsOnly
 bash stubs/Printer/start.sh
 bash stubs/Smtp/start.sh start
 bash stubs/SqlServer/start.sh start
-trap 'bash stubs/SqlServer/start.sh stop; bash stubs/Smtp/start.sh stop' EXIT
+# The printer and the mail server stay up: they are shared by every run on this machine.
+trap 'bash stubs/SqlServer/start.sh stop' EXIT
 tools=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)
 export MONO_IOMAP=all
 # One runner process an assembly, without app domains: Mono's Windows Forms keeps one per process.
