@@ -301,7 +301,7 @@ Public Class BalanceTests
 
     <Fact>
     Public Sub BalancePrintedFromItsWindowHoldsItsRows()
-        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, "accwin-balance-print.csv")
+        Dim File As String = SampleCompany.TempFile("accwin-balance-print.csv")
         Using Panel As New BalancePanel
             Panel.Show(AccTypes.BookType.Total)
             Using Show As New BalanceShow

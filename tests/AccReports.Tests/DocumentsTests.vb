@@ -130,7 +130,7 @@ Public Class DocumentsTests
             Dim Names = Report.DataDefinition.ParameterFields.Cast(Of CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition).Select(Function(f) f.Name).ToList
             Assert.Equal(17, Names.Count)
             Assert.Contains("CoName", Names)
-            Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.txt")
+            Dim File = SampleCompany.TempFile("DocumentsTests.txt")
             Report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.Text, File)
             Dim Text = IO.File.ReadAllText(File)
             Assert.Contains(SharedData.AppConfig.Company.Title, Text)
@@ -217,7 +217,7 @@ Public Class DocumentsTests
             Preview = Application.OpenForms.OfType(Of DocPrint).Last
         End Using
         Dim Viewer = DocumentsCompany.Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Preview, "CrystalReportViewer")
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.csv")
+        Dim File = SampleCompany.TempFile("DocumentsTests.csv")
         CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.TabSeperatedText, File)
         Preview.Close()
         Dim Lines = IO.File.ReadAllLines(File)
@@ -706,7 +706,7 @@ Public Class DocumentWritesTests
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
         SaveVoucher(9002, New Date(2026, 10, 2), 2000, 3000)
         Dim Before = Snapshot()
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.ACDF")
+        Dim File = SampleCompany.TempFile("DocumentsTests.ACDF")
         Export(File)
         Assert.True(IO.File.Exists(File))
         Document.DeleteDocs(9001, 9002)
@@ -721,7 +721,7 @@ Public Class DocumentWritesTests
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
         Dim Before = Snapshot()
         Dim Details As Integer = SharedData.dsoAccounts.AccDetail.Count
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests3.ACDF")
+        Dim File = SampleCompany.TempFile("DocumentsTests3.ACDF")
         Export(File, True)
         Assert.True(IO.File.Exists(File & "a"))
         Document.DeleteDocs(9001, 9001)
@@ -730,11 +730,11 @@ Public Class DocumentWritesTests
         Assert.Equal(Details, SharedData.dsoAccounts.AccDetail.Count)
     End Sub
 
-    <Fact(Skip:="Fails now and then on a freshly loaded sample company; to be found.")>
+    <Fact>
     Public Sub AutomaticImportRestoresTheLinesOfTheSameVoucher()
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
         Dim Before = Snapshot()
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests4.ACDF")
+        Dim File = SampleCompany.TempFile("DocumentsTests4.ACDF")
         Export(File)
         Using com As New SqlClient.SqlCommand("UPDATE AccDocItem SET Debit=Debit+5, Description=N'تغییر' WHERE Debit>0 AND HeaderID IN (SELECT ID FROM AccDocHeader WHERE Number=9001)", SharedData.MainConnection)
             Dim WasOpen As Boolean = SharedData.MainConnection.State = ConnectionState.Open
@@ -751,7 +751,7 @@ Public Class DocumentWritesTests
     <Fact>
     Public Sub IgnoringImportLeavesTakenNumbersAlone()
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests5.ACDF")
+        Dim File = SampleCompany.TempFile("DocumentsTests5.ACDF")
         Export(File)
         Import(File, "rbRepeatIgnore")
         Assert.Equal(New List(Of Long) From {9001}, Numbers())
@@ -762,7 +762,7 @@ Public Class DocumentWritesTests
     Public Sub ImportOfTakenNumbersGivesNewNumbers()
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
         SaveVoucher(9002, New Date(2026, 10, 2), 2000)
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests2.ACDF")
+        Dim File = SampleCompany.TempFile("DocumentsTests2.ACDF")
         Export(File)
         Import(File)
         Dim Now = Numbers()

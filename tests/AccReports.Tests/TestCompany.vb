@@ -5,6 +5,9 @@ Imports AccWin.AccTools
 ''' opened as the start opens it: configuration, chart of accounts and the admin user.
 ''' </summary>
 Public Class SampleCompany
+    ''' <summary>A folder of this test run's own for the files the tests write (runs side by side don't share them).</summary>
+    Private Shared ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, "accwin-tests-" & Guid.NewGuid.ToString("N"))).FullName
+
     Public Sub New()
         Dim Port As String = If(Environment.GetEnvironmentVariable("ACC_SQL_PORT"), "14330")
         SharedData.Open("Data Source=127.0.0.1," & Port & ";Initial Catalog=AccWin 1405;User ID=sa;Password=AccWin")
@@ -15,4 +18,9 @@ Public Class SampleCompany
         SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
         SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
     End Sub
+
+    ''' <summary>The path of a file named Name in this run's own folder.</summary>
+    Public Shared Function TempFile(ByVal Name As String) As String
+        Return IO.Path.Combine(Folder, Name)
+    End Function
 End Class
