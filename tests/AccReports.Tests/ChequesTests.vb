@@ -105,7 +105,7 @@ Public Class ChequesTests
     <Fact>
     Public Sub SampleFaultyIssuedChequeIsFound()
         Using Form As New ChequeErrors
-            Form.Show()
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
             ' Cheque 7002 of the Mellat book is paid by voucher 11 but has no issued-cheque record.
             Dim Found As String = ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text
             Assert.Contains("7002", Found)
@@ -121,7 +121,7 @@ Public Class ChequesTests
         Execute("UPDATE AccChequeOutItemInfo SET ChequeValue=39000000 WHERE ChequeNo=7001")
         Try
             Using Form As New ChequeErrors
-                Form.Show()
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
                 Dim Found As String = ChequeForms.Control(Of TextBox)(Form, "TextBox2").Text
                 Assert.Contains("7001", Found)
             End Using
@@ -174,7 +174,7 @@ Public Class ChequesTests
         End Using
         Using Cheques As New ChequeOut
             Dim ds As New dsDoc
-            Cheques.Fill(ds, AccTypes.ChequeStatus.All)
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Cheques.Fill(ds, AccTypes.ChequeStatus.All)))
             Assert.Equal(1, ds.AccChequeOutItemInfo.Select("ID>0").Length)
             Assert.Equal(1, ds.AccChequeOutDebit.Select("ID>0").Length)
         End Using

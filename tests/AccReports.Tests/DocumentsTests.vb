@@ -65,7 +65,7 @@ Public Class DocumentsTests
     Public Sub FillByIDLoadsTheVoucherWithItsCheque()
         Dim ds As New dsDoc
         Using Doc As New Document
-            Doc.FillByID(4, ds, False, True, False, True)
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Doc.FillByID(4, ds, False, True, False, True)))
         End Using
         Dim Header = ds.AccDocHeader.FindByID(4)
         Assert.NotNull(Header)
@@ -566,7 +566,7 @@ Public Class DocumentWritesTests
         Dim Moved As Long
         Using Doc As New Document
             Dim ds As New dsDoc
-            Doc.FillByID(IDFrom, ds, False, True, False, True)
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Doc.FillByID(IDFrom, ds, False, True, False, True)))
             Moved = ds.AccDocItem.Select("HeaderID=" & IDFrom & " AND Debit>0").Cast(Of dsDoc.AccDocItemRow).First.ID
             Assert.Equal(1, CInt(Document.MoveDocItems(CStr(Moved), Doc.GetMaxRelationID(IDTo), IDTo)))
             Dim Unbalanced = Doc.GetUnBalancedDocs.Select(Function(r) CLng(r.Number)).ToList
@@ -717,7 +717,7 @@ Public Class DocumentWritesTests
 
     <Fact>
     Public Sub ImportMapsTheLinesToTheChartByAccountCode()
-        Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection)
+        SampleCompany.LoadChart()
         SaveVoucher(9001, New Date(2026, 10, 1), 1000)
         Dim Before = Snapshot()
         Dim Details As Integer = SharedData.dsoAccounts.AccDetail.Count

@@ -91,6 +91,8 @@ Public Class LedgerTests
                        End Sub)
         Finally
             AccToolsSettings.UseCombinedReports = False
+            ' Reading the chart company by company empties the shared chart's tables; the next tests need them.
+            SampleCompany.LoadChart()
         End Try
     End Sub
 

@@ -14,6 +14,11 @@ Public Class SampleCompany
         SharedData.LoadConfiguration()
         SharedData.SetCurrentUser("admin")
         SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
+        LoadChart()
+    End Sub
+
+    ''' <summary>Reads the chart as the start reads it: with its sums, goods and persons (also to restore it after a job that reloads it otherwise).</summary>
+    Public Shared Sub LoadChart()
         AccWin.AccReports.Accounts.LoadAccList(SharedData.dsoAccounts, SharedData.MainConnection, True)
         SharedData.daWarehouseInfo.Fill(SharedData.dsoAccounts.AccWarehouseInfo)
         SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
