@@ -409,19 +409,20 @@ Public Class DocumentsTests
 
     <Fact>
     Public Sub ExcelSheetIsImportedThroughTheColumnMapping()
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "DocumentsTests.xlsx")
-        Dim App As New Microsoft.Office.Interop.Excel.Application
-        Dim Book = App.Workbooks.Add()
-        Dim Sheet As Microsoft.Office.Interop.Excel._Worksheet = Book.Sheets(1)
-        Sheet.Cells(1, 1).Value = "کد"
-        Sheet.Cells(1, 2).Value = "عنوان"
-        Sheet.Cells(2, 1).Value = "101"
-        Sheet.Cells(2, 2).Value = "صندوق"
-        Sheet.Cells(3, 1).Value = "102"
-        Sheet.Cells(3, 2).Value = "بانک ملت"
-        Sheet.Cells(4, 2).Value = "بدون کد"
-        Book.SaveAs(File)
-        Book.Close()
+        ' The sheet is a grid exported from the program: the voucher-line browser's lines of
+        ' voucher 4 (its title in row 1, the column headers in row 2, a row per line below).
+        Dim File As String
+        Dim Shown As New List(Of String)
+        Using Form As New DocsShow
+            Form.Show(4)
+            Application.DoEvents()
+            Dim Grid = DocumentsCompany.Member(Of azDataGridViw)(Form, "grdMainNoAutoSize")
+            File = Grid.ExportExcel("اسناد 4 تا 4", False, False)
+            For Each Row As DataGridViewRow In Grid.Rows
+                If Not Row.IsNewRow Then Shown.Add(Row.Cells("dgcCode1").FormattedValue & "|" & Row.Cells("dgcDescription").FormattedValue)
+            Next
+        End Using
+        Assert.Equal(2, Shown.Count)
 
         Dim Table As New DataTable
         Table.Columns.Add("Code", GetType(String))
@@ -432,19 +433,21 @@ Public Class DocumentsTests
                 Sub()
                     Driver.Stop()
                     DocumentsCompany.Member(Of TextBox)(Form, "txtFilePath").Text = File
+                    DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtTitleRow").Value = 2
                     DocumentsCompany.Member(Of Button)(Form, "btnRefresh").PerformClick()
                     Dim Columns = DocumentsCompany.Member(Of dsImportExcel)(Form, "DsImportExcel").ImportExcel
-                    Columns(0).ToColumn = "Code"
-                    Columns(1).ToColumn = "Title"
+                    Dim Code = Columns.First(Function(c) c.Title = "کد حساب")
+                    Code.ToColumn = "Code"
+                    Columns.First(Function(c) c.Title = "شرح بند").ToColumn = "Title"
+                    DocumentsCompany.Member(Of azNumericUpDown)(Form, "txtBaseCol").Value = Code.ExcelCol
                     DocumentsCompany.Member(Of Button)(Form, "btnOk").PerformClick()
                 End Sub
             Driver.Start()
             Assert.Equal(DialogResult.OK, Form.ShowDialog(Table))
             Driver.Dispose()
         End Using
-        Assert.Equal(2, Table.Rows.Count)
-        Assert.Equal("101", Table.Rows(0)("Code"))
-        Assert.Equal("بانک ملت", Table.Rows(1)("Title"))
+        IO.File.Delete(File)
+        Assert.Equal(Shown, Table.AsEnumerable.Select(Function(r) r("Code") & "|" & r("Title")).ToList)
     End Sub
 
     <Fact>
