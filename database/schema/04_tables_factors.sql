@@ -1,6 +1,6 @@
 -- Purchase and sales invoices (فاکتور) and the tax office log.
--- AccFactor.Type: the program's FactorType (0 sales, 1 purchase, 2 sales return, 3 purchase return,
--- 4 pro-forma, 5 unofficial, ...); the lists take Type and Type + 1000 together.
+-- AccFactor.Type: the program's FactorType (0 pro-forma, 1 sales, 2 sales return, 4 unofficial,
+-- 8 purchase, 9 purchase return, ...); the lists take Type and Type + 1000 together.
 -- TaxUID / UID: the tax office's ids of the invoice; the zero GUID until it is sent.
 -- Discont / Avarez / Haml are the invoice-level discount, duty and freight (an amount, or a
 -- percent when *IsPercent = 1); the lines hold their own Discont / Avarez / Maliat amounts.

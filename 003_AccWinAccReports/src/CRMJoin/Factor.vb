@@ -20,12 +20,13 @@ Namespace Global.AccWin.CRMJoin
             Dim FromDate As Date = ToDate(DateFrom).Date
             Dim ToDay As Date = ToDate(DateTo).Date.AddDays(1)
             Using cn As New SqlConnection(ConnectionString)
+                ' the kinds: 1 sales, 2 sales return, 8 purchase, 9 purchase return (AccTypes.FactorType)
                 Using cmd As New SqlCommand("SELECT Count(*), " &
-                        " Sum(CASE [Type] % 1000 WHEN 0 THEN TotalPrice WHEN 2 THEN -TotalPrice WHEN 1 THEN -TotalPrice WHEN 3 THEN TotalPrice ELSE 0 END), " &
-                        " Sum(CASE [Type] % 1000 WHEN 0 THEN PrePayment ELSE 0 END), " &
-                        " Sum(CASE [Type] % 1000 WHEN 1 THEN PrePayment ELSE 0 END) " &
+                        " Sum(CASE [Type] % 1000 WHEN 1 THEN TotalPrice WHEN 2 THEN -TotalPrice WHEN 8 THEN -TotalPrice WHEN 9 THEN TotalPrice ELSE 0 END), " &
+                        " Sum(CASE [Type] % 1000 WHEN 1 THEN PrePayment ELSE 0 END), " &
+                        " Sum(CASE [Type] % 1000 WHEN 8 THEN PrePayment ELSE 0 END) " &
                         " FROM dbo.AccFactor WITH(NOLOCK) " &
-                        " WHERE [Type] % 1000 IN (0, 1, 2, 3) AND [Date] >= @DateFrom AND [Date] < @DateTo " &
+                        " WHERE [Type] % 1000 IN (1, 2, 8, 9) AND [Date] >= @DateFrom AND [Date] < @DateTo " &
                         " AND (@TotalID = 0 OR PersonTotalID = @TotalID) AND (@ControlID = 0 OR PersonControlID = @ControlID) " &
                         " AND (@DetailID1 = 0 OR PersonDetailID1 = @DetailID1) AND (@DetailID2 = 0 OR PersonDetailID2 = @DetailID2)", cn)
                     cmd.Parameters.Add("@DateFrom", SqlDbType.DateTime).Value = FromDate
