@@ -643,17 +643,17 @@ Public Class Accounts
             SharedData.daAccValuesInDocs.SelectCommand.Connection = SharedData.MainConnection
         End If
 
-        CType(SharedData.dsoAccounts.AccTotalControl, AccTotalControlDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccControlDetail, AccControlDetailDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccDetailDetail, AccDetailDetailDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccCommittee, AccCommitteeDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccWarehouseInfo, AccWarehouseInfoDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccPersonInfo, AccPersonInfoDataTable).Clear()
+        CType(dsLoadList.AccTotalControl, AccTotalControlDataTable).Clear()
+        CType(dsLoadList.AccControlDetail, AccControlDetailDataTable).Clear()
+        CType(dsLoadList.AccDetailDetail, AccDetailDetailDataTable).Clear()
+        CType(dsLoadList.AccCommittee, AccCommitteeDataTable).Clear()
+        CType(dsLoadList.AccWarehouseInfo, AccWarehouseInfoDataTable).Clear()
+        CType(dsLoadList.AccPersonInfo, AccPersonInfoDataTable).Clear()
 
-        CType(SharedData.dsoAccounts.AccTotal, AccTotalDataTable).Clear()
+        CType(dsLoadList.AccTotal, AccTotalDataTable).Clear()
 
-        CType(SharedData.dsoAccounts.AccControl, AccControlDataTable).Clear()
-        CType(SharedData.dsoAccounts.AccDetail, AccDetailDataTable).Clear()
+        CType(dsLoadList.AccControl, AccControlDataTable).Clear()
+        CType(dsLoadList.AccDetail, AccDetailDataTable).Clear()
 
 
         ' The shared adapters are pointed at the given connection for one fill only. They are then

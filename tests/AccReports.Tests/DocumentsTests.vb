@@ -20,15 +20,17 @@ Public Class DocumentsCompany
         Return CType(Form.GetType().GetField(Name, Flags).GetValue(Form), T)
     End Function
 
-    ''' <summary>Runs a job that opens modal windows, closing each message box it shows; gives their texts.</summary>
+    ''' <summary>Runs a job that opens modal windows, closing each message and error box it shows; gives their texts (the words of all their controls).</summary>
     Public Shared Function CloseMessages(ByVal Job As Action) As List(Of String)
         Dim Texts As New List(Of String)
+        Dim Words As Func(Of Control, IEnumerable(Of String)) = Nothing
+        Words = Function(c) {c.Text}.Concat(c.Controls.Cast(Of Control).SelectMany(Words))
         Dim Closer As New Timer With {.Interval = 200}
         AddHandler Closer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    If f.Modal AndAlso f.GetType.FullName.Contains("AzMsgBox") Then
-                        Texts.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                    If f.Modal AndAlso (f.GetType.FullName.Contains("AzMsgBox") OrElse f.GetType.FullName.Contains("azExceptionShow")) Then
+                        Texts.Add(String.Join(" ", Words(f)))
                         f.Close()
                     End If
                 Next

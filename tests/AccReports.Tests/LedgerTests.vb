@@ -76,6 +76,7 @@ Public Class LedgerTests
     Public Sub CombinedLedgerCarriesOverTheLinesBeforeThePeriod()
         ' The ledger read company by company (the current year's database ticked on the panel).
         AccToolsSettings.UseCombinedReports = True
+        Dim Goods As Integer = SharedData.dsoAccounts.AccDetail.Count
         Try
             WithLedger(AccTypes.BookType.Detail1, {1, 3, 3, 0}, New PersianDate(1405, 3, 1),
                        Sub(Ledger)
@@ -89,10 +90,10 @@ Public Class LedgerTests
                            Assert.Equal(0D, Label(Ledger, "lblSumDebitPrev"))
                            Assert.Equal(7500000D, CDec(Lines(Ledger)(1)("Remain")))
                        End Sub)
+            ' each company's chart is read into a dataset of its own; the program's chart stays
+            Assert.Equal(Goods, SharedData.dsoAccounts.AccDetail.Count)
         Finally
             AccToolsSettings.UseCombinedReports = False
-            ' Reading the chart company by company empties the shared chart's tables; the next tests need them.
-            SampleCompany.LoadChart()
         End Try
     End Sub
 

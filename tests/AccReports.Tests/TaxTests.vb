@@ -108,34 +108,6 @@ Public Class TaxTests
         Return ds
     End Function
 
-    ''' <summary>
-    ''' Runs a job, closing each message and error box it shows; gives their texts. As DocumentsCompany.CloseMessages,
-    ''' but with the words of every control (AzMsgBox shows its words in a panel) and the error box closed too.
-    ''' </summary>
-    Private Shared Function Shown(ByVal Job As Action) As List(Of String)
-        Dim Texts As New List(Of String)
-        Dim Words As Func(Of Control, IEnumerable(Of String)) = Nothing
-        Words = Function(c) {c.Text}.Concat(c.Controls.Cast(Of Control).SelectMany(Words))
-        Dim Closer As New Timer With {.Interval = 200}
-        AddHandler Closer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    If f.Modal AndAlso (f.GetType.FullName.Contains("AzMsgBox") OrElse f.GetType.FullName.Contains("azExceptionShow")) Then
-                        Texts.Add(String.Join(" ", Words(f)))
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        Closer.Start()
-        Try
-            Job()
-        Finally
-            Closer.Stop()
-            Closer.Dispose()
-        End Try
-        Return Texts
-    End Function
-
     ''' <summary>Puts the sample back: no log of the invoice, no tax ids on it.</summary>
     Private Shared Sub Restore(ByVal ID As Long)
         Execute("DELETE FROM TaxResults WHERE ReferenceNumber IN (SELECT ReferenceNumber FROM TaxFactorHeader WHERE ID = @ID)", ID)
@@ -150,7 +122,7 @@ Public Class TaxTests
         Dim ds As dsTax = Invoice(Tax, 3)
         Dim Header As dsTax.FactorHeaderRow = ds.FactorHeader(0)
         Dim Sent As Integer
-        Assert.Empty(Shown(Sub() Sent = Tax.SendInvoicesByTable(ds)))
+        Assert.Empty(DocumentsCompany.CloseMessages(Sub() Sent = Tax.SendInvoicesByTable(ds)))
         Assert.Equal(1, Sent)
         Assert.NotEqual(Guid.Empty, Header.UID)
         Assert.NotEqual(Guid.Empty, Header.ReferenceNumber)
@@ -175,7 +147,7 @@ Public Class TaxTests
         Dim Tax As New Tools.Tax(MemoryID, PrivateKey, "", False, "")
         Dim ds As dsTax = Invoice(Tax, 2)
         Dim Header As dsTax.FactorHeaderRow = ds.FactorHeader(0)
-        Assert.Empty(Shown(Sub() Tax.SendInvoicesByTable(ds)))
+        Assert.Empty(DocumentsCompany.CloseMessages(Sub() Tax.SendInvoicesByTable(ds)))
         Dim Status As dsTax = Tax.InquiryByReferenceId(Header.ReferenceNumber.ToString)
         Dim Result As dsTax.ResultsRow = Status.Results.Single
         Assert.Equal("SUCCESS", Result.Status.Trim)
@@ -199,7 +171,7 @@ Public Class TaxTests
         Dim ds As dsTax = Invoice(Tax, 2)
         Dim Header As dsTax.FactorHeaderRow = ds.FactorHeader(0)
         Header.Taxid = ""
-        Dim Messages As List(Of String) = Shown(Sub() Tax.SendInvoicesByTable(ds))
+        Dim Messages As List(Of String) = DocumentsCompany.CloseMessages(Sub() Tax.SendInvoicesByTable(ds))
         Assert.Contains("PKT-02", Assert.Single(Messages))
         Assert.Equal(Guid.Empty, Header.UID)
     End Sub
@@ -210,7 +182,7 @@ Public Class TaxTests
         Dim Tax As New Tools.Tax(MemoryID, PrivateKey, "", False, "")
         Dim ds As dsTax = Invoice(Tax, 3)
         ds.FactorBody(1).Sstid = ""
-        Assert.Empty(Shown(Sub() Tax.SendInvoicesByTable(ds)))
+        Assert.Empty(DocumentsCompany.CloseMessages(Sub() Tax.SendInvoicesByTable(ds)))
         Assert.NotEqual(Guid.Empty, ds.FactorHeader(0).UID)
         Dim Errors = Tax.InquiryByReferenceId(ds.FactorHeader(0).ReferenceNumber.ToString).Results.Where(Function(r) r.Type = "خطا")
         Assert.Contains(Errors, Function(r) r.code = "BDY-02" AndAlso r.msg.Contains("Sstid") AndAlso r.Status.Trim = "FAILED")
