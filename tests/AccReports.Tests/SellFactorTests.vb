@@ -179,7 +179,7 @@ Public Class SellFactorTests
 
     <Fact>
     Public Sub OrderFileIsMailedToTheGoodsAddress()
-        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath, "accwin-order-mail")
+        Dim Folder As String = SampleCompany.TempFile("accwin-order-mail")
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "New Changes"))
         ' the partner's Access template is only looked for on this path (XML files)

@@ -31,7 +31,7 @@ Public Class WarehouseReportsTests
     ''' <summary>The rows a print form's preview shows (its report exported as text).</summary>
     Private Shared Function Printed(ByVal Print As Form) As DataTable
         Dim Viewer = Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2")
-        Dim File = IO.Path.Combine(IO.Path.GetTempPath, "WarehouseReportsTests.txt")
+        Dim File = SampleCompany.TempFile("WarehouseReportsTests.txt")
         CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.TabSeperatedText, File)
         Dim Lines = IO.File.ReadAllLines(File)
         Dim Table As New DataTable
