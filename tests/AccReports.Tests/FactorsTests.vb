@@ -56,6 +56,26 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub CorrectionTakesThePlaceOfTheInvoiceItCorrectsInTheTotals()
+        ' Sales 2 sent to the tax system as the correction (TaxIns 2) of sales 1.
+        Scalar("UPDATE AccFactor SET TaxIns = 2, IrID = 2 WHERE ID = 3")
+        Try
+            Using Form As FactorList = List(AccTypes.FactorType.Sell)
+                ' the corrected invoice is left out, unless asked for; its amounts are netted out then
+                Assert.Equal(3L, Form.dsoMain.AccFactor.Single.ID)
+                ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxIrSource").Checked = True
+                ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
+                Assert.Equal(2, Form.dsoMain.AccFactor.Count)
+                Dim Grid = ChequeForms.Control(Of DataGridView)(Form, "grdMain")
+                Grid.CurrentCell = Grid.Rows(Grid.RowCount - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                Assert.Equal(12500000D, ChequeForms.Control(Of FenletorLib.AccRialLabel)(Form, "lblSumTotal").Value)
+            End Using
+        Finally
+            Scalar("UPDATE AccFactor SET TaxIns = 0, IrID = 0 WHERE ID = 3")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SalesReportListsTheSalesLines()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Factor)
