@@ -388,7 +388,7 @@ Partial Public Class LedgerShow
 
     ''' <summary>
     ''' Writes a running balance into Remain for every row of the view. The balance starts from
-    ''' the previous-period credit minus debit.
+    ''' the previous-period credit minus debit, signed as the loop signs the first row.
     ''' </summary>
     Private Sub ShowRem()
         Dim [Rem] As Decimal
@@ -401,6 +401,10 @@ Partial Public Class LedgerShow
 
         If dsMain.AccDocumentGoods.DefaultView.Count > 0 Then
             [Rem] = lblSumCreditPrev.Value - lblSumDebitPrev.Value
+            ' Where the loop signs each row by its account's credit type, a debit-type account
+            ' carries its balance over as debit minus credit.
+            If (SharedData.AppConfig.Company.ValueNegativeBoth OrElse SharedData.AppConfig.Company.ValueNegativeDebit = False AndAlso SharedData.AppConfig.Company.ValueNegativeCredit = False) AndAlso
+                Common.GetCreditType(DirectCast(dsMain.AccDocumentGoods.DefaultView(0).Row, dsReports.AccDocumentGoodsRow).TotalID) <> 1 Then [Rem] = -[Rem]
 
 
             For Each drv As Data.DataRowView In dsMain.AccDocumentGoods.DefaultView

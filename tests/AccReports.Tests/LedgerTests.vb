@@ -112,6 +112,16 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub RunningBalanceOfALaterPeriodContinuesTheCarriedOverOne()
+        ' A debit account: 302,500,000 carried over, then the cash expense C 3,000,000 (1405/03/10).
+        WithLedger(AccTypes.BookType.Total, {1, 0, 0, 0}, New PersianDate(1405, 3, 1),
+                   Sub(Ledger) Assert.Equal(299500000D, CDec(Lines(Ledger)(0)("Remain"))))
+        ' A credit account: 66,000,000 carried over, then the cheque paid D 40,000,000 (1405/03/05).
+        WithLedger(AccTypes.BookType.Total, {2, 0, 0, 0}, New PersianDate(1405, 3, 1),
+                   Sub(Ledger) Assert.Equal(26000000D, CDec(Lines(Ledger)(0)("Remain"))))
+    End Sub
+
+    <Fact>
     Public Sub CostCentreChoiceKeepsTheLinesThatHaveOne()
         SharedData.AppConfig.DefDocument.ShowCostCenter = True
         Try
