@@ -542,6 +542,7 @@ Public Class ChequeInErrors
         Dim cr3 As Integer = 0
         Dim pdt As New FenletorLib.PersianDate
         For Each drChequeIn As AccWinData.dsDoc.AccChequeInRow In dsoDoc.AccChequeIn
+            pdt.GeorgianValue = drChequeIn.ChequeDate
             If drChequeIn.DocItemID <= 0 Then
                 ' Unlike the checks in Load, these patterns have no leading %, so a description
                 ' matches only if it starts with the phrase. When several lines match, the first

@@ -147,6 +147,32 @@ Public Class ChequesTests
     End Sub
 
     <Fact>
+    Public Sub LinkingAFaultyReceivedChequeFindsItsReceiptLine()
+        ' Cheque 123456 has lost its links to its receipt (line 9) and cashing (line 15) and
+        ' stands as in hand: the list shows it.
+        Execute("UPDATE AccChequeIn SET DocItemID=0, CashDocItemID=0, Status=0 WHERE ChequeNo=123456")
+        Try
+            Using Form As New ChequeInErrors
+                Form.Show()
+                Assert.Equal(123456D, ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport.Single.ChequeNo)
+                Dim Said = DocumentsCompany.CloseMessages(Sub() ChequeForms.Control(Of Button)(Form, "Button1").PerformClick())
+                Assert.Contains("«1» چک با بندهای دریافت", Said.Single)
+            End Using
+            Using Cheques As New ChequeIn
+                Dim ds As New dsDoc
+                Cheques.Fill(ds, AccTypes.ChequeStatus.All)
+                Assert.Equal(9L, ds.AccChequeIn.Select("ChequeNo=123456")(0)("DocItemID"))
+            End Using
+            Using Form As New ChequeInErrors
+                Form.Show()
+                Assert.Empty(ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport)
+            End Using
+        Finally
+            Execute("UPDATE AccChequeIn SET DocItemID=9, DocItemRelationID=1, CashDocItemID=15, CashItemRelationID=1, Status=1 WHERE ChequeNo=123456")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SearchFindsTheNextChequeInTheNumberRange()
         Dim Rows = Report(True, False, False, False, False, False)
         Rows.DefaultView.Sort = "ChequeNo"
