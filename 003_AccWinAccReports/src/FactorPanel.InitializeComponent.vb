@@ -491,6 +491,8 @@ Partial Class FactorPanel
         Me.cbCostCenter.Size = New System.Drawing.Size(120, 24)
         Me.cbCostCenter.TabIndex = 40
         Me.cbCostCenter.Text = "دارای مرکز هزینه"
+        Me.cbCostCenter.ThreeState = True
+        Me.cbCostCenter.CheckState = System.Windows.Forms.CheckState.Indeterminate
         Me.cbCostCenter.UseVisualStyleBackColor = True
         '
         'pnlProject
@@ -528,6 +530,8 @@ Partial Class FactorPanel
         Me.cbProject.Size = New System.Drawing.Size(120, 24)
         Me.cbProject.TabIndex = 44
         Me.cbProject.Text = "دارای پروژه"
+        Me.cbProject.ThreeState = True
+        Me.cbProject.CheckState = System.Windows.Forms.CheckState.Indeterminate
         Me.cbProject.UseVisualStyleBackColor = True
         '
         'Panel1

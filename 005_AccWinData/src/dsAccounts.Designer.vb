@@ -1344,6 +1344,8 @@ Partial Public Class dsAccounts
             Me.AddColumn("Value3", GetType(Double))
             Me.AddColumn("Value4", GetType(Double))
             Me.AddColumn("CreditType", GetType(Integer))
+            ' The account's own ID: the ID of its lowest level (a cost center's or project's ID).
+            Me.AddColumn("ID", GetType(Long), Expression:="IIF(DetailID2 <> 0, DetailID2, IIF(DetailID1 <> 0, DetailID1, IIF(ControlID <> 0, ControlID, TotalID)))")
         End Sub
 
         Public ReadOnly Property TotalIDColumn() As Global.System.Data.DataColumn

@@ -253,6 +253,8 @@ Public Module SharedData
         For Level As Integer = 3 To 0 Step -1
             If Level < 3 AndAlso Not AllowParent Then Exit For
             If Level < 3 Then IDs(Level + 1) = 0
+            ' All four 0 is no account (the chart's total 0 only holds the cost centers and projects).
+            If IDs.All(Function(ID) ID = 0) Then Exit For
             For Each r As dsAccounts.AccListRow In dsoAccounts.AccList.Rows
                 If r.RowState = DataRowState.Deleted Then Continue For
                 If CLng(r("TotalID")) = IDs(0) AndAlso CLng(r("ControlID")) = IDs(1) AndAlso CLng(r("DetailID1")) = IDs(2) AndAlso CLng(r("DetailID2")) = IDs(3) Then

@@ -8,7 +8,9 @@
 --   2 بدهی‌های جاری: 2-01 حساب‌های پرداختنی (the three persons), 2-02 اسناد پرداختنی (002 شرکت پارس تجارت)
 --   3 حقوق صاحبان سهام: 3-01 سرمایه
 --   4 درآمدها: 4-01 فروش کالا (the two goods), 4-02 تخفیفات فروش, 4-03 درآمدهای متفرقه; 3-02 برداشت
---   5 هزینه‌ها: 5-01 خرید کالا (the two goods), 5-02 هزینه‌های عمومی (cost centers 001, 002 and project 003)
+--   5 هزینه‌ها: 5-01 خرید کالا (the two goods), 5-02 هزینه‌های عمومی
+--   0 مراکز هزینه و پروژه‌ها: 0-0 (cost centers 001, 002 and project 003: TotalID 0, ControlID 0, DetailID1 the
+--     center's ID, as the balances and ledgers choose a center: SetSelected(0, 0, ID, 0))
 
 -- Configuration rows (AccConfigurationValues: Section, Name, Value; accounts as "TotalID,ControlID,DetailID1,DetailID2").
 INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
@@ -37,6 +39,8 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'Company', N'SellFactor.UnitMultiply', N'1000'),
  (N'Company', N'SellFactor.OrderLoadPrevYear', N'True'),
  (N'Global', N'DefaultUnit', N'1'),
+ (N'DefDocument', N'ShowCostCenter', N'True'),
+ (N'DefDocument', N'ShowProject', N'True'),
  (N'Global', N'ChangeDigitShapes', N'False'),
  (N'Factor', N'WarehouseNo', N'1'),
  (N'Factor', N'EditByListDays', N'365'),
@@ -95,6 +99,7 @@ GO
 -- Total accounts. CreditType: 0 debit, 1 credit, 2 either.
 SET IDENTITY_INSERT dbo.AccTotal ON
 INSERT INTO dbo.AccTotal (ID, Code, Title, [Type], CreditType, CommitteRef, TitleNoSpace) VALUES
+ (0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, 0, N'مراکزهزینهوپروژه‌ها'),
  (1, N'1', N'دارایی‌های جاری', 0, 0, 1, N'دارایی‌هایجاری'),
  (2, N'2', N'بدهی‌های جاری', 0, 1, 1, N'بدهی‌هایجاری'),
  (3, N'3', N'حقوق صاحبان سهام', 0, 1, 1, N'حقوقصاحبانسهام'),
@@ -105,6 +110,7 @@ GO
 
 SET IDENTITY_INSERT dbo.AccControl ON
 INSERT INTO dbo.AccControl (ID, Code, Title, [Type], CreditType, Active, TitleNoSpace) VALUES
+ (0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, 1, N'مراکزهزینهوپروژه‌ها'),
  (1, N'01', N'صندوق', 0, 0, 1, N'صندوق'),
  (2, N'02', N'بانک', 0, 0, 1, N'بانک'),
  (3, N'03', N'حساب‌های دریافتنی', 0, 0, 1, N'حساب‌هایدریافتنی'),
@@ -139,12 +145,12 @@ SET IDENTITY_INSERT dbo.AccDetail OFF
 GO
 
 INSERT INTO dbo.AccTotalControl (TotalID, ControlID) VALUES
- (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (3, 14), (4, 9), (4, 12), (4, 13), (5, 10), (5, 11)
+ (0, 0), (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (3, 14), (4, 9), (4, 12), (4, 13), (5, 10), (5, 11)
 GO
 
 INSERT INTO dbo.AccControlDetail (ControlID, DetailID) VALUES
  (1, 1), (2, 2), (3, 3), (3, 4), (3, 5), (4, 3), (4, 4), (4, 5), (5, 6), (5, 7),
- (6, 3), (6, 4), (6, 5), (7, 4), (9, 6), (9, 7), (10, 6), (10, 7), (11, 8), (11, 9), (11, 10)
+ (6, 3), (6, 4), (6, 5), (7, 4), (9, 6), (9, 7), (10, 6), (10, 7), (0, 8), (0, 9), (0, 10)
 GO
 
 INSERT INTO dbo.AccPersonInfo ([Type], AccID, Name, Family, MelliCode, FinancialCode, PostalCode, Tel1, Mobile, City, Address, Description) VALUES

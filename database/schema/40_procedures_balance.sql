@@ -60,7 +60,8 @@ END
 GO
 
 -- The balance of one level of the chart, from the lines chosen by @Where:
--- @TotalID = 0: the totals; @TotalID > 0 and @ControlID = 0: the controls under that total;
+-- @TotalID = 0 with no @ParentCode: the totals (total 0, the chart's cost centers and projects, has
+-- no lines); @TotalID > 0 and @ControlID = 0: the controls under that total;
 -- @ControlID > 0 and @DetailID = 0: the first-level details under that control;
 -- @DetailID > 0: the second-level details under that detail. AccCode is @ParentCode (or the
 -- parent's code) and the account's code joined by Common.CodeSeparator (NCHAR(8234) '-' NCHAR(8235)),
@@ -82,7 +83,7 @@ BEGIN
     SET @DetailID = ISNULL(@DetailID, 0)
     SET @Parent = REPLACE(REPLACE(REPLACE(LTRIM(RTRIM(ISNULL(@ParentCode, N''))), NCHAR(8234), N''), NCHAR(8235), N''),
                           N'-', NCHAR(8234) + N'-' + NCHAR(8235))
-    IF @TotalID <= 0
+    IF @TotalID <= 0 AND @Parent = N''
         SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(L.Debit) AS Debit, SUM(L.Credit) AS Credit, '
                  + N'CASE WHEN SUM(L.Debit) > SUM(L.Credit) THEN SUM(L.Debit) - SUM(L.Credit) ELSE 0 END AS RemDebit, '
                  + N'CASE WHEN SUM(L.Credit) > SUM(L.Debit) THEN SUM(L.Credit) - SUM(L.Debit) ELSE 0 END AS RemCredit, '
@@ -238,15 +239,22 @@ GO
 
 -- The upward balance: the lines of a lower account (@ControlID, @DetailID1, @DetailID2, the ones
 -- above 0) grouped by a higher level (@GroupBy 'TotalID', 'ControlID' or 'DetailID1'): under
--- which totals (controls, details) the account was used, and how much.
+-- which totals (controls, details) the account was used, and how much. AccCode is the lower
+-- account's own code, Common.CodeSeparator and the higher account's code, so that the code of the
+-- header row BalanceUpShow writes for the lower account (its own code) begins each of its rows.
+-- With no lower account (all three 0) there are no lines.
 CREATE PROCEDURE dbo.AccBalanceUpLevel
     @Where nvarchar(4000), @GroupBy nvarchar(10), @ControlID bigint, @DetailID1 bigint, @DetailID2 bigint,
     @StartNum bigint, @EndNum bigint, @StartDate datetime, @EndDate datetime
 AS
 BEGIN
     SET NOCOUNT ON
-    DECLARE @sql nvarchar(max), @keys nvarchar(200), @code nvarchar(300), @title nvarchar(300), @id nvarchar(50)
+    DECLARE @sql nvarchar(max), @keys nvarchar(200), @code nvarchar(300), @title nvarchar(300), @id nvarchar(50), @Low nvarchar(30)
     SET @GroupBy = LTRIM(RTRIM(ISNULL(@GroupBy, N'TotalID')))
+    IF @DetailID2 > 0 SELECT @Low = RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID2
+    ELSE IF @DetailID1 > 0 SELECT @Low = RTRIM(Code) FROM dbo.AccDetail WHERE ID = @DetailID1
+    ELSE IF @ControlID > 0 SELECT @Low = RTRIM(Code) FROM dbo.AccControl WHERE ID = @ControlID
+    ELSE SET @Where = @Where + N' AND 1 = 0'
     IF @ControlID > 0 SET @Where = @Where + N' AND Docs.ControlID = @ControlID'
     IF @DetailID1 > 0 SET @Where = @Where + N' AND Docs.DetailID1 = @DetailID1'
     IF @DetailID2 > 0 SET @Where = @Where + N' AND Docs.DetailID2 = @DetailID2'
@@ -274,12 +282,12 @@ BEGIN
     SET @sql = N'SELECT CAST(0 AS bit) AS Selected, SUM(Docs.Debit) AS Debit, SUM(Docs.Credit) AS Credit, '
              + N'CASE WHEN SUM(Docs.Debit) > SUM(Docs.Credit) THEN SUM(Docs.Debit) - SUM(Docs.Credit) ELSE 0 END AS RemDebit, '
              + N'CASE WHEN SUM(Docs.Credit) > SUM(Docs.Debit) THEN SUM(Docs.Credit) - SUM(Docs.Debit) ELSE 0 END AS RemCredit, '
-             + N'CAST(' + @id + N' AS bigint) AS AccID, ' + @code + N' AS AccCode, ' + @title + N' AS Title '
+             + N'CAST(' + @id + N' AS bigint) AS AccID, ISNULL(@Low, N'''') + NCHAR(8234) + N''-'' + NCHAR(8235) + ' + @code + N' AS AccCode, ' + @title + N' AS Title '
              + N'FROM ' + dbo.AccDocsFrom() + N' WHERE ' + @Where
              + N' GROUP BY ' + @keys + N' ORDER BY ' + @code
     EXEC sp_executesql @sql,
-        N'@StartNum bigint, @EndNum bigint, @StartDate datetime, @EndDate datetime, @ControlID bigint, @DetailID1 bigint, @DetailID2 bigint',
-        @StartNum, @EndNum, @StartDate, @EndDate, @ControlID, @DetailID1, @DetailID2
+        N'@StartNum bigint, @EndNum bigint, @StartDate datetime, @EndDate datetime, @ControlID bigint, @DetailID1 bigint, @DetailID2 bigint, @Low nvarchar(30)',
+        @StartNum, @EndNum, @StartDate, @EndDate, @ControlID, @DetailID1, @DetailID2, @Low
 END
 GO
 

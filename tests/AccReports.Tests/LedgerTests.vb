@@ -113,6 +113,7 @@ Public Class LedgerTests
 
     <Fact>
     Public Sub CostCentreChoiceKeepsTheLinesThatHaveOne()
+        Dim Shown As Boolean = SharedData.AppConfig.DefDocument.ShowCostCenter
         SharedData.AppConfig.DefDocument.ShowCostCenter = True
         Try
             Using Panel As New LedgerPanel
@@ -129,7 +130,7 @@ Public Class LedgerTests
                 End Using
             End Using
         Finally
-            SharedData.AppConfig.DefDocument.ShowCostCenter = False
+            SharedData.AppConfig.DefDocument.ShowCostCenter = Shown
         End Try
     End Sub
 
