@@ -283,7 +283,7 @@ Public Class BalanceUpShow
             End If
         End If
 
-        If acRow IsNot Nothing Then
+        If bf.acAccount.SelectedRow IsNot Nothing Then
             lblAccCode.Text = CStr(acRow("Code"))
             lblAccTitle.Text = CStr(acRow("Title"))
         Else

@@ -348,6 +348,8 @@ Public Class WareTotalBenefit
             Try
                 InvRow = DirectCast(DirectCast(DgRow.DataBoundItem, DataRowView).Row, dsTemp.WareTotalBenefitRow)
                 If InvRow.IsTotalBenefitNull Then Continue For
+                ' A parent level's row is left out when a row under it is listed, so nothing is summed twice.
+                If dsoTemp.WareTotalBenefit.Select("Code Like '" & InvRow.Code.Trim & Common.CodeSeparator & "%'").Length > 0 Then Continue For
             Catch ex As Exception
                 Continue For
             End Try
