@@ -266,7 +266,10 @@ Public Class DefineComputedAccountList
         frm.dtAccounts.Clear()
         frm.txtTitle.Text = ""
 
-        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then SaveItems()
+        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+            SaveItems()
+            daSmallLists.Update(dsoApp.SmallLists)
+        End If
     End Sub
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click

@@ -149,6 +149,52 @@ Public Class BalanceTests
     End Sub
 
     <Fact>
+    Public Sub CostCenterRowOpensTheBalanceOfThatCenter()
+        Using Panel As New BalanceCostCenterPanel(True)
+            Panel.Show()
+            Using Show As New BalanceCostCenterShow
+                Show.Show(True, Panel)
+                Dim View = Member(Of dsReports)(Show, "dsMain").AccBalanceReport.DefaultView
+                Member(Of azDataGridViw)(Show, "grdMainNoAutoSize").CurrentRowIndex = Enumerable.Range(0, View.Count).First(Function(i) CStr(View(i)("Title")) = "مرکز هزینه اداری")
+                Member(Of Button)(Show, "btnBalance").PerformClick()
+                Using Balance As BalanceShow = Application.OpenForms.OfType(Of BalanceShow).Single
+                    ' voucher 6, the travel cost of centre 002 paid in cash: 5-02 D 3,000,000, 1-01 C 3,000,000
+                    Dim t = Member(Of dsReports)(Balance, "dsMain").AccBalanceReport
+                    Assert.Equal(2, t.Rows.Count)
+                    AssertSums(Row(t, "هزینه‌ها و خرید"), 3000000D, 0D)
+                    AssertSums(Row(t, "دارایی‌های جاری"), 0D, 3000000D)
+                End Using
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UpwardBalanceFooterCountsEachLineOnce()
+        Using Panel As New BalanceUpPanel
+            Panel.Show()
+            Using Show As New BalanceUpShow
+                Show.Show(Panel)
+                ' every control under its totals, each under its header: all the lines once (notes left out)
+                Assert.Equal(522500000D, Member(Of AccRialLabel)(Show, "lblDebitSum").Value)
+                Assert.Equal(522500000D, Member(Of AccRialLabel)(Show, "lblCreditSum").Value)
+                Assert.Equal("", Member(Of Label)(Show, "lblAccTitle").Text)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProfitFooterWithTheParentLevelsCountsTheGoodsOnce()
+        Using Form As New WareTotalBenefit
+            Form.Show(WareTotalBenefit.SellPriceType.WareOut)
+            Member(Of CheckBox)(Form, "cbIncludeDocumented").Checked = False
+            Member(Of CheckBox)(Form, "cbShowControls").Checked = True
+            Member(Of Button)(Form, "btnRefresh").PerformClick()
+            ' 1-05 موجودی کالا is listed above the rice it holds: 1500 kg issued for 48,000,000
+            Assert.Equal(48000000D, Member(Of AccRialLabel)(Form, "lblTotalSellSum").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UpwardBalanceGroupsTheControlsUnderTheirTotals()
         Using Panel As New BalanceUpPanel
             Panel.Show()
@@ -179,6 +225,47 @@ Public Class BalanceTests
             Dim t = Member(Of DataTable)(Form, "dtMain")
             Assert.Equal(1, t.Rows.Count)
             Assert.Equal(258000000D, CDec(t.Rows(0)("Value")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewSpecialBalanceIsWrittenToTheDatabase()
+        If SharedData.dsoApp.SmallLists.Count = 0 Then SharedData.daSmallLists.Fill(SharedData.dsoApp.SmallLists)
+        Using Form As New DefineComputedAccountList
+            Form.Show()
+            ' the formula dialog: 100% of the cash's remainder
+            Dim Fill As New Timer With {.Interval = 200}
+            AddHandler Fill.Tick,
+                Sub()
+                    For Each f As DefineComputedAccount In Application.OpenForms.OfType(Of DefineComputedAccount).Where(Function(x) x.Modal).ToArray
+                        Fill.Stop()
+                        Member(Of TextBox)(f, "txtTitle").Text = "آزمون ویژه"
+                        Member(Of AccAccountFull)(f, "ac01").SetSelected(1, 1, 0, 0)
+                        Member(Of Button)(f, "btnOk").PerformClick()
+                    Next
+                End Sub
+            Fill.Start()
+            Try
+                Member(Of Button)(Form, "btnNew").PerformClick()
+            Finally
+                Fill.Stop()
+            End Try
+        End Using
+        Dim Added = SharedData.dsoApp.SmallLists.Single(Function(r) r.RowState <> DataRowState.Deleted AndAlso r.Title = "آزمون ویژه")
+        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
+            cn.Open()
+            Try
+                Using cmd As New SqlClient.SqlCommand("SELECT Description FROM SmallLists WHERE [Type]=10 AND Title=N'آزمون ویژه'", cn)
+                    ' cash D 51,000,000 C 3,000,000 (notes included)
+                    Assert.Equal(48000000D, DefineComputedAccountList.ComputeValues(CStr(cmd.ExecuteScalar())))
+                End Using
+            Finally
+                Using cmd As New SqlClient.SqlCommand("DELETE FROM SmallLists WHERE [Type]=10 AND Title=N'آزمون ویژه'", cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Added.Delete()
+                Added.AcceptChanges()
+            End Try
         End Using
     End Sub
 
