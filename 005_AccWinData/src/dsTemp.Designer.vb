@@ -2111,13 +2111,13 @@ Partial Public Class dsTemp
         End Sub
 
         Protected Overrides Sub InitClass()
-            Me.AddColumn("Date", GetType(Date))
+            Me.AddColumn("LatDate", GetType(Date))
             Me.AddColumn("PerDate", GetType(String))
             Me.AddColumn("Description", GetType(String))
             Me.AddColumn("Cash", GetType(Decimal))
             Me.AddColumn("Bank", GetType(Decimal))
-            Me.AddColumn("Incoms", GetType(Decimal))
-            Me.AddColumn("Outcoms", GetType(Decimal))
+            Me.AddColumn("Incoms", GetType(Decimal), Expression:="Cash + Bank + ChequeIn + ChequeCash + Sales + PishDaryaft + OtherIncoms")
+            Me.AddColumn("Outcoms", GetType(Decimal), Expression:="ChequeOut + Buys + PishPardakht + OtherOutcoms")
             Me.AddColumn("OtherIncoms", GetType(Decimal))
             Me.AddColumn("OtherOutcoms", GetType(Decimal))
             Me.AddColumn("Sales", GetType(Decimal))
@@ -2128,19 +2128,12 @@ Partial Public Class dsTemp
             Me.AddColumn("ChequeIn", GetType(Decimal))
             Me.AddColumn("ChequeOut", GetType(Decimal))
             Me.AddColumn("ChequeCash", GetType(Decimal))
-            Me.AddColumn("Remainder", GetType(Decimal))
+            Me.AddColumn("Remainder", GetType(Decimal), Expression:="Incoms - Outcoms")
             Me.AddColumn("RemainderSum", GetType(Decimal))
             Me.AddColumn("ChequeInCount", GetType(Integer))
             Me.AddColumn("ChequeOutCount", GetType(Integer))
             Me.AddColumn("ChequeCashCount", GetType(Integer))
-            Me.AddColumn("LatDate", GetType(Date))
         End Sub
-
-        Public ReadOnly Property _DateColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.Columns("Date")
-            End Get
-        End Property
 
         Public ReadOnly Property PerDateColumn() As Global.System.Data.DataColumn
             Get
@@ -2278,8 +2271,8 @@ Partial Public Class dsTemp
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddDailyCreditRow(ByVal _Date As Date, ByVal PerDate As String, ByVal Description As String, ByVal Cash As Decimal, ByVal Bank As Decimal, ByVal Incoms As Decimal, ByVal Outcoms As Decimal, ByVal OtherIncoms As Decimal, ByVal OtherOutcoms As Decimal, ByVal Sales As Decimal, ByVal Buys As Decimal, ByVal PishDaryaft As Decimal, ByVal PishPardakht As Decimal, ByVal Selected As Boolean, ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal ChequeCash As Decimal, ByVal Remainder As Decimal, ByVal RemainderSum As Decimal) As DailyCreditRow
-            Return Me.AddRowValues(_Date, PerDate, Description, Cash, Bank, Incoms, Outcoms, OtherIncoms, OtherOutcoms, Sales, Buys, PishDaryaft, PishPardakht, Selected, ChequeIn, ChequeOut, ChequeCash, Remainder, RemainderSum, Nothing, Nothing, Nothing, Nothing)
+        Public Overloads Function AddDailyCreditRow(ByVal LatDate As Date, ByVal PerDate As String, ByVal Description As String, ByVal Cash As Decimal, ByVal Bank As Decimal, ByVal OtherIncoms As Decimal, ByVal OtherOutcoms As Decimal, ByVal Sales As Decimal, ByVal Buys As Decimal, ByVal PishDaryaft As Decimal, ByVal PishPardakht As Decimal, ByVal ChequeInCount As Integer, ByVal ChequeOutCount As Integer, ByVal Selected As Boolean, ByVal ChequeIn As Decimal, ByVal ChequeOut As Decimal, ByVal ChequeCash As Decimal, ByVal ChequeCashCount As Integer, ByVal RemainderSum As Decimal) As DailyCreditRow
+            Return Me.AddRowValues(LatDate, PerDate, Description, Cash, Bank, Nothing, Nothing, OtherIncoms, OtherOutcoms, Sales, Buys, PishDaryaft, PishPardakht, Selected, ChequeIn, ChequeOut, ChequeCash, Nothing, RemainderSum, ChequeInCount, ChequeOutCount, ChequeCashCount)
         End Function
 
         Public Function NewDailyCreditRow() As DailyCreditRow
@@ -2304,15 +2297,6 @@ Partial Public Class dsTemp
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
         End Sub
-
-        Public Property _Date() As Date
-            Get
-                Return Me.GetValue(Of Date)("Date")
-            End Get
-            Set(ByVal value As Date)
-                Me("Date") = value
-            End Set
-        End Property
 
         Public Property PerDate() As String
             Get
@@ -2511,14 +2495,6 @@ Partial Public Class dsTemp
                 Me("LatDate") = value
             End Set
         End Property
-
-        Public Function Is_DateNull() As Boolean
-            Return Me.IsNull("Date")
-        End Function
-
-        Public Sub Set_DateNull()
-            Me("Date") = Global.System.Convert.DBNull
-        End Sub
 
         Public Function IsPerDateNull() As Boolean
             Return Me.IsNull("PerDate")

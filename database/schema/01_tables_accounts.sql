@@ -60,7 +60,9 @@ GO
 CREATE TABLE dbo.AccTotalControl (
     ID         bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     TotalID    bigint NOT NULL DEFAULT (0),
-    ControlID  bigint NOT NULL DEFAULT (0)
+    ControlID  bigint NOT NULL DEFAULT (0),
+    DetailID1  bigint NOT NULL DEFAULT (0),
+    DetailID2  bigint NOT NULL DEFAULT (0)
 )
 GO
 

@@ -1,0 +1,91 @@
+Imports Xunit
+Imports AccWin.AccReports
+Imports AccWin.AccTools
+Imports AccWinData
+Imports FenletorLib
+
+''' <summary>
+''' The daily reports (issue 24) on a voucher of 1405/08/10 (2026/11/01) that the tests add: حسن کریمی
+''' pays 10,000,000 in cash (cash 1-01-001 D, 1-03-003 C); and whether a detail account is used.
+''' </summary>
+Public Class DailyTests
+    Implements IClassFixture(Of DocumentsCompany)
+
+    Private Shared ReadOnly Day As New Date(2026, 11, 1)
+
+    Private Shared Function Member(Of T)(ByVal Form As Object, ByVal Name As String) As T
+        Return DocumentsCompany.Member(Of T)(Form, Name)
+    End Function
+
+    ''' <summary>Runs a job with the voucher of the day added (lines: TotalID, ControlID, DetailID1, Debit, Credit), and takes it away after.</summary>
+    Private Shared Sub WithVoucher(ByVal Lines(,) As Long, ByVal Job As Action)
+        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
+            cn.Open()
+            Dim Header As Long
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
+                                                  "VALUES (92, 92, @Date, 0, N'آزمون گزارش روزانه', 1, 1, @Date, 1, N'1405/08/10'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
+                cmd.Parameters.AddWithValue("@Date", Day)
+                Header = CLng(cmd.ExecuteScalar())
+            End Using
+            Try
+                For i As Integer = 0 To Lines.GetLength(0) - 1
+                    Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Debit, Credit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
+                                                          "(@H, @T, @C, @D, 0, @Debit, @Credit, N'آزمون', @Order, 1, GETDATE(), 1)", cn)
+                        cmd.Parameters.AddWithValue("@H", Header)
+                        cmd.Parameters.AddWithValue("@T", Lines(i, 0))
+                        cmd.Parameters.AddWithValue("@C", Lines(i, 1))
+                        cmd.Parameters.AddWithValue("@D", Lines(i, 2))
+                        cmd.Parameters.AddWithValue("@Debit", Lines(i, 3))
+                        cmd.Parameters.AddWithValue("@Credit", Lines(i, 4))
+                        cmd.Parameters.AddWithValue("@Order", i + 1)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+                Job()
+            Finally
+                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
+                    cmd.Parameters.AddWithValue("@H", Header)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Karimi's cash payment of the day: cash 1-01-001 D 10,000,000, 1-03-003 C 10,000,000.</summary>
+    Private Shared ReadOnly CashIn(,) As Long = {{1, 1, 1, 10000000, 0}, {1, 3, 5, 0, 10000000}}
+
+    <Fact>
+    Public Sub DailyLiquiditySumsTheDaysIncomesAndRemainders()
+        WithVoucher(CashIn,
+            Sub()
+                Using Form As New DailyCredit
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
+                    Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(Day)
+                    Member(Of TrackBar)(Form, "tbDays").Value = 1
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick()))
+                    Dim t = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
+                    Assert.Equal(2, t.Count)
+                    Dim r = t(1)
+                    Assert.Equal(Day, r.LatDate)
+                    ' the cash column is the cash account's credit less its debit, as the form computes it
+                    Assert.Equal(-10000000D, r.Cash)
+                    Assert.Equal(r.Cash + r.Bank + r.ChequeIn + r.ChequeCash + r.Sales + r.PishDaryaft, r.Incoms)
+                    Assert.Equal(r.ChequeOut + r.Buys + r.PishPardakht, r.Outcoms)
+                    Assert.Equal(r.Incoms - r.Outcoms, r.Remainder)
+                    Assert.Equal(t(0).Remainder + r.Remainder, r.RemainderSum)
+                    ' the default filter (a day with incomes or payments) shows both rows
+                    Assert.Equal(2, Member(Of BindingSource)(Form, "DailyCreditBindingSource").Count)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DetailIDUsedCountsTheLinesOfAUsedDetailOnly()
+        Dim Doc, Rel, Ware, Factor, Order, Cheque, Chicken, SelAndBuy, POS As Integer
+        ' حسن کریمی (detail 5): voucher lines 17, 21 and 22
+        Assert.True(Accounts.DetailIDUsed(5, Doc, Rel, Ware, Factor, Order, Cheque, Chicken, SelAndBuy, POS) > 0)
+        Assert.Equal(3, Doc)
+        ' the project 003 (detail 10) stands on voucher lines only as a project, never as a detail
+        Assert.Equal(0, Accounts.DetailIDUsed(10, Doc, Rel, Ware, Factor, Order, Cheque, Chicken, SelAndBuy, POS))
+    End Sub
+End Class
