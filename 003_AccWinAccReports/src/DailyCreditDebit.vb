@@ -141,11 +141,25 @@ Public Class DailyCreditDebit
             prgForm.Close()
         End Try
         WaitMessage.Show("در حال نمایش اطلاعات", "")
+        ' The sums of the lists (a creditor's Value is its credit less debit, a debtor's the opposite) and their differences.
+        Dim CashCredit As Decimal = SumOfValues(dsoCashCredit), CashDebit As Decimal = -SumOfValues(dsoCashDebit)
+        Dim ChequeCredit As Decimal = SumOfValues(dsoChequeCredit), ChequeDebit As Decimal = -SumOfValues(dsoChequeDebit)
+        Label9.Text = "جمع: " & CashCredit.ToString("#,0") & " ریال"
+        Label8.Text = "جمع: " & CashDebit.ToString("#,0") & " ریال"
+        Label12.Text = "ما به التفاوت: " & (CashCredit - CashDebit).ToString("#,0") & " ریال"
+        Label11.Text = "جمع: " & ChequeCredit.ToString("#,0") & " ریال"
+        Label10.Text = "جمع: " & ChequeDebit.ToString("#,0") & " ریال"
+        Label13.Text = "ما به التفاوت: " & (ChequeCredit - ChequeDebit).ToString("#,0") & " ریال"
         WaitMessage.Hide()
 
         Me.btnRefresh.Enabled = True
 
     End Sub
+
+    Private Shared Function SumOfValues(ByVal ds As dsTemp) As Decimal
+        Dim Sum As Object = ds.DailyCreditDebit.Compute("Sum(Value)", "")
+        Return If(IsDBNull(Sum), 0D, CDec(Sum))
+    End Function
 
 #End Region
 

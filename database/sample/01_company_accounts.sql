@@ -9,6 +9,8 @@
 --   3 حقوق صاحبان سهام: 3-01 سرمایه
 --   4 درآمدها: 4-01 فروش کالا (the two goods), 4-02 تخفیفات فروش, 4-03 درآمدهای متفرقه; 3-02 برداشت
 --   5 هزینه‌ها: 5-01 خرید کالا (the two goods), 5-02 هزینه‌های عمومی (cost centers 001, 002 and project 003)
+--   6 اسناد دریافتنی (6-04) and 7 اسناد پرداختنی (7-02): the cheques' own totals, which the daily reports'
+--     TotalAccountDaryaftani / TotalAccountPardakhtani name (their lists split the lines by TotalID)
 
 -- Configuration rows (AccConfigurationValues: Section, Name, Value; accounts as "TotalID,ControlID,DetailID1,DetailID2").
 INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
@@ -30,10 +32,10 @@ INSERT INTO dbo.AccConfig (Section, Name, Value) VALUES
  (N'Company', N'TotalAccountCash', N'1,1,0,0'),
  (N'Company', N'TotalAccountBank', N'1,2,0,0'),
  (N'Company', N'TotalAccountAshkhas', N'1,3,0,0'),
- (N'Company', N'TotalAccountDaryaftani', N'1,4,0,0'),
- (N'Company', N'TotalAccountPardakhtani', N'2,7,0,0'),
+ (N'Company', N'TotalAccountDaryaftani', N'6,4,0,0'),
+ (N'Company', N'TotalAccountPardakhtani', N'7,7,0,0'),
  (N'Company', N'TotalAccountJarianVosul', N'1,4,0,0'),
- (N'Company', N'TotalAccountSherkat', N'3,8,0,0'),
+ (N'Company', N'TotalAccountSherkat', N'2,6,0,0'),
  (N'Company', N'SellFactor.UnitMultiply', N'1000'),
  (N'Company', N'SellFactor.OrderLoadPrevYear', N'True'),
  (N'Global', N'DefaultUnit', N'1'),
@@ -99,7 +101,9 @@ INSERT INTO dbo.AccTotal (ID, Code, Title, [Type], CreditType, CommitteRef, Titl
  (2, N'2', N'بدهی‌های جاری', 0, 1, 1, N'بدهی‌هایجاری'),
  (3, N'3', N'حقوق صاحبان سهام', 0, 1, 1, N'حقوقصاحبانسهام'),
  (4, N'4', N'درآمدها', 0, 1, 2, N'درآمدها'),
- (5, N'5', N'هزینه‌ها و خرید', 0, 0, 2, N'هزینه‌هاوخرید')
+ (5, N'5', N'هزینه‌ها و خرید', 0, 0, 2, N'هزینه‌هاوخرید'),
+ (6, N'6', N'اسناد دریافتنی', 0, 0, 1, N'اسناددریافتنی'),
+ (7, N'7', N'اسناد پرداختنی', 0, 1, 1, N'اسنادپرداختنی')
 SET IDENTITY_INSERT dbo.AccTotal OFF
 GO
 
@@ -139,7 +143,7 @@ SET IDENTITY_INSERT dbo.AccDetail OFF
 GO
 
 INSERT INTO dbo.AccTotalControl (TotalID, ControlID) VALUES
- (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (3, 14), (4, 9), (4, 12), (4, 13), (5, 10), (5, 11)
+ (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 6), (2, 7), (3, 8), (3, 14), (4, 9), (4, 12), (4, 13), (5, 10), (5, 11), (6, 4), (7, 7)
 GO
 
 INSERT INTO dbo.AccControlDetail (ControlID, DetailID) VALUES

@@ -80,6 +80,37 @@ Public Class DailyTests
     End Sub
 
     <Fact>
+    Public Sub DailyReceiptsAndPaymentsSplitCashFromChequesAndSumThem()
+        ' with Karimi's cash, his cheque of 8,000,000 into the cheques' own total: 6-04-003 D, 1-03-003 C
+        WithVoucher({{1, 1, 1, 10000000, 0}, {1, 3, 5, 0, 10000000}, {6, 4, 5, 8000000, 0}, {1, 3, 5, 0, 8000000}},
+            Sub()
+                Using Form As New DailyCreditDebit
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
+                    Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(Day)
+                    Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(Day)
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick()))
+                    Dim Creditors = Member(Of dsTemp)(Form, "dsoCashCredit").DailyCreditDebit
+                    Assert.Equal(1, Creditors.Count)
+                    Assert.Equal("حسن کریمی", Creditors(0).Title1)
+                    Assert.Equal(18000000D, Creditors(0).Value)
+                    Dim Debtors = Member(Of dsTemp)(Form, "dsoCashDebit").DailyCreditDebit
+                    Assert.Equal(1, Debtors.Count)
+                    Assert.Equal("صندوق مرکزی", Debtors(0).Title1)
+                    Assert.Empty(Member(Of dsTemp)(Form, "dsoChequeCredit").DailyCreditDebit)
+                    Dim Cheques = Member(Of dsTemp)(Form, "dsoChequeDebit").DailyCreditDebit
+                    Assert.Equal(1, Cheques.Count)
+                    Assert.Equal(8000000D, Cheques(0).Debit)
+                    Dim Rials As Func(Of String, Decimal, String) = Function(Title, Value) Title & ": " & Value.ToString("#,0") & " ریال"
+                    Assert.Equal(Rials("جمع", 18000000D), Member(Of Label)(Form, "Label9").Text)
+                    Assert.Equal(Rials("جمع", 10000000D), Member(Of Label)(Form, "Label8").Text)
+                    Assert.Equal(Rials("ما به التفاوت", 8000000D), Member(Of Label)(Form, "Label12").Text)
+                    Assert.Equal(Rials("جمع", 8000000D), Member(Of Label)(Form, "Label10").Text)
+                    Assert.Equal(Rials("ما به التفاوت", -8000000D), Member(Of Label)(Form, "Label13").Text)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DetailIDUsedCountsTheLinesOfAUsedDetailOnly()
         Dim Doc, Rel, Ware, Factor, Order, Cheque, Chicken, SelAndBuy, POS As Integer
         ' حسن کریمی (detail 5): voucher lines 17, 21 and 22
