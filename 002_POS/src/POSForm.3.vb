@@ -220,9 +220,9 @@ Partial Public Class POSForm
         ' Refreshes the change amount before the payable amount is worked out.
         txtPayed_TextChanged(Nothing, Nothing)
 
-        If SharedData.AppConfig.POS.HundredValue > 0 Then
-            pay = lblTotalSum.Value - txtDiscont.Value
+        pay = lblTotalSum.Value - txtDiscont.Value
 
+        If SharedData.AppConfig.POS.HundredValue > 0 Then
             ' This is skipped while IChangingSum is set, so rounding only adjusts the discount
             ' when ShowPayable is called outside the sum handlers.
             If Not IChangingSum AndAlso pay Mod (10 ^ SharedData.AppConfig.POS.HundredValue) > 0 Then
@@ -242,22 +242,22 @@ Partial Public Class POSForm
 
                 txtCash.Value = lblTotalSum.Value - txtDiscont.Value - txtPOS.Value
             End If
+        End If
 
-            If SharedData.AppConfig.POS.ShowPayAsRial Then
-                lblToman.Text = "ريال"
-                lblPayable.Value = pay
-            Else
-                lblToman.Text = "تومان"
-                ' The toman value is pay / 10, rounded to even. For example, 12,345 rial becomes
-                ' 1,234.
-                lblPayable.Value = Math.Round(pay / 10)
-            End If
+        If SharedData.AppConfig.POS.ShowPayAsRial Then
+            lblToman.Text = "ريال"
+            lblPayable.Value = pay
+        Else
+            lblToman.Text = "تومان"
+            ' The toman value is pay / 10, rounded to even. For example, 12,345 rial becomes
+            ' 1,234.
+            lblPayable.Value = Math.Round(pay / 10)
+        End If
 
-            If SharedData.AppConfig.POS.ShowPayLetterAsRial Then
-                lblPayText.Text = Tools.Num2Alphabet(pay) & " " & SharedData.AppConfig.Company.PriceUnit
-            Else
-                lblPayText.Text = Tools.Num2Alphabet(Math.Round(pay / 10)) & " تومان"
-            End If
+        If SharedData.AppConfig.POS.ShowPayLetterAsRial Then
+            lblPayText.Text = Tools.Num2Alphabet(pay) & " " & SharedData.AppConfig.Company.PriceUnit
+        Else
+            lblPayText.Text = Tools.Num2Alphabet(Math.Round(pay / 10)) & " تومان"
         End If
     End Sub
 
