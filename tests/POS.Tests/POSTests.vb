@@ -116,6 +116,17 @@ Public Class POSCompany
     End Sub
 
     ''' <summary>
+    ''' A key pressed in a control of a shown form, handed on as the message loop hands on the window system's
+    ''' key message: to the control's PreProcessMessage (shortcuts, dialog keys) and, when that does not take
+    ''' it, to the control's window procedure (the form's key preview, then the control's own key events).
+    ''' </summary>
+    Public Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
+        Dim Msg As Message = Message.Create(Target.Handle, &H100, New IntPtr(Key), IntPtr.Zero)
+        If Target.PreProcessMessage(Msg) Then Return
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Msg})
+    End Sub
+
+    ''' <summary>
     ''' Sells at the cash desk: each line is typed as the goods' code followed by the quantity and added
     ''' (F9), then the sale is saved (F2). Gives the sum the desk showed.
     ''' </summary>
@@ -194,6 +205,54 @@ Public Class POSTests
     End Sub
 
     <Fact>
+    Public Sub SaleRungUpWithTheKeysAloneIsSaved()
+        ' The code of 2 kg of rice typed, added with F9 and the sale saved with F2, the keys as the desk gets them.
+        Dim LastID As Long = CLng(POSCompany.Query("SELECT ISNULL(MAX(ID), 0) FROM POSMain").Rows(0)(0))
+        Dim LastSaleShown As Decimal
+        Using Desk As New POS.POSForm
+            POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                  Sub()
+                                      Desk.txtOrderCode.Text = "10012"
+                                      POSCompany.Press(Desk.txtOrderCode, Keys.F9)
+                                      POSCompany.Press(Desk.txtOrderCode, Keys.F2)
+                                      LastSaleShown = Desk.lblPrevRial.Value
+                                  End Sub)
+        End Using
+        Dim Sales As DataTable = POSCompany.Query("SELECT ID, PayCash FROM POSMain WHERE ID > @p0", LastID)
+        Assert.Equal(1, Sales.Rows.Count)
+        Assert.Equal(90000D, CDec(Sales.Rows(0)("PayCash")))
+        Assert.Equal(90000D, CDec(POSCompany.Query("SELECT SUM(TotalPrice) FROM POSDetail WHERE MainID = @p0", Sales.Rows(0)("ID")).Rows(0)(0)))
+        ' The new sale's panel shows what the saved one was to be paid.
+        Assert.Equal(90000D, LastSaleShown)
+    End Sub
+
+    <Fact>
+    Public Sub PayableWithoutRoundingIsTheTotalLessTheDiscount()
+        ' No rounding (as the sample has it): 2 kg of rice (90,000) with 5,000 off are to be paid 85,000, in figures and in words.
+        Dim Config = SharedData.AppConfig.POS
+        Dim Saved As Integer = Config.HundredValue
+        Config.HundredValue = 0
+        Dim Payable As Decimal
+        Dim Words As String = ""
+        Try
+            Using Desk As New POS.POSForm
+                POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                      Sub()
+                                          Desk.txtOrderCode.Text = "10012"
+                                          Desk.btnAdd.PerformClick()
+                                          Desk.txtDiscont.Value = 5000
+                                          Payable = Desk.lblPayable.Value
+                                          Words = Desk.lblPayText.Text
+                                      End Sub)
+            End Using
+        Finally
+            Config.HundredValue = Saved
+        End Try
+        Assert.Equal(85000D, Payable)
+        Assert.Equal("هشتاد و پنج هزار ریال", Words)
+    End Sub
+
+    <Fact>
     Public Sub RoundingToThousandsPutsThePartRoundedAwayInTheDiscount()
         ' Rounding (not cutting) to 10^3: 12,345 and 12,500 (a half goes to the even thousand) are paid as 12,000.
         Dim Config = SharedData.AppConfig.POS
@@ -202,7 +261,7 @@ Public Class POSTests
         Config.HundredDiscont = False
         Try
             For Each Price As Decimal In {12345D, 12500D}
-                Dim Discount, Cash As Decimal
+                Dim Discount, Cash, Payable As Decimal
                 Using Desk As New POS.POSForm
                     POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
                                           Sub()
@@ -211,10 +270,12 @@ Public Class POSTests
                                               Desk.btnAdd.PerformClick()
                                               Discount = Desk.txtDiscont.Value
                                               Cash = Desk.txtCash.Value
+                                              Payable = Desk.lblPayable.Value
                                           End Sub)
                 End Using
                 Assert.Equal(Price - 12000D, Discount)
                 Assert.Equal(12000D, Cash)
+                Assert.Equal(12000D, Payable)
             Next
         Finally
             Config.HundredValue = Saved.HundredValue
@@ -332,8 +393,9 @@ Public Class POSTests
         Using Drawer As New POS.POSCash
             POSCompany.WhileShown(Drawer, Sub() Drawer.ShowDialog(),
                                   Sub()
+                                      ' Saved with its key (F4), as the drawer gets it.
                                       Drawer.txtCashAdd.Value = 50000
-                                      Drawer.btnCashSave.PerformClick()
+                                      POSCompany.Press(Drawer.txtCashAdd, Keys.F4)
                                   End Sub)
         End Using
         Assert.Equal(Before + 50000D, DrawerRemainder())
