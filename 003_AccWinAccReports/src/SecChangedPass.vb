@@ -16,10 +16,14 @@ Public Class SecChangedPass
             Return MyHashedPassword
         End Get
     End Property
-    ReadOnly Property HashSalt() As String
+    ''' <summary>The salt of both hashes; set it to the stored password's salt so that OldPassword can be compared with it (empty: a new salt).</summary>
+    Property HashSalt() As String
         Get
             Return MyHashSalt
         End Get
+        Set(ByVal value As String)
+            MyHashSalt = value
+        End Set
     End Property
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click

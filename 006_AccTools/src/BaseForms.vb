@@ -41,6 +41,69 @@ Public Class BaseForm
         Return True
     End Function
 
+    ' Under Mono a button's DialogResult closes a modal form at once, before the button's Click handlers run;
+    ' on Windows the form closes after them, so that a handler can refuse the input by setting DialogResult
+    ' back to None. The form's own code sets its result through the property below; a result set otherwise
+    ' on a modal form comes from a button, and its close is held until that button's Click handlers have run.
+    Private Held, Setting As Boolean
+    Private HeldResult As DialogResult
+    Private ReadOnly HeldButtons As New List(Of Button)
+
+    ''' <summary>The form's result (Form.DialogResult); while a button's result is held, the held one.</summary>
+    Public Shadows Property DialogResult As DialogResult
+        Get
+            Return If(Held, HeldResult, MyBase.DialogResult)
+        End Get
+        Set(ByVal value As DialogResult)
+            If Held Then
+                HeldResult = value
+                Return
+            End If
+            Setting = True
+            Try
+                MyBase.DialogResult = value
+            Finally
+                Setting = False
+            End Try
+        End Set
+    End Property
+
+    Protected Overrides Sub OnClosing(ByVal e As CancelEventArgs)
+        If Not Held AndAlso Not Setting AndAlso Modal AndAlso MyBase.DialogResult <> Windows.Forms.DialogResult.None Then
+            HoldFor(Me, MyBase.DialogResult)
+            If HeldButtons.Count > 0 Then
+                Held = True
+                HeldResult = MyBase.DialogResult
+                e.Cancel = True
+                Return
+            End If
+        End If
+        ' A Click handler's Close() keeps the button's result.
+        If Held AndAlso MyBase.DialogResult = Windows.Forms.DialogResult.None Then MyBase.DialogResult = HeldResult
+        MyBase.OnClosing(e)
+    End Sub
+
+    ''' <summary>Runs Release after the Click handlers of the buttons under Parent that carry Result.</summary>
+    Private Sub HoldFor(ByVal Parent As Control, ByVal Result As DialogResult)
+        For Each c As Control In Parent.Controls
+            If TypeOf c Is Button AndAlso CType(c, Button).DialogResult = Result Then
+                AddHandler c.Click, AddressOf Release
+                HeldButtons.Add(CType(c, Button))
+            End If
+            HoldFor(c, Result)
+        Next
+    End Sub
+
+    ''' <summary>The button's Click handlers have run: the form closes with the result they left, unless None.</summary>
+    Private Sub Release(ByVal sender As Object, ByVal e As EventArgs)
+        For Each b As Button In HeldButtons
+            RemoveHandler b.Click, AddressOf Release
+        Next
+        HeldButtons.Clear()
+        Held = False
+        If HeldResult <> Windows.Forms.DialogResult.None Then DialogResult = HeldResult
+    End Sub
+
     ''' <summary>The form settings all the program's forms share.</summary>
     Friend Shared Sub BaseFormSetup(ByVal f As Form)
         f.RightToLeft = RightToLeft.Yes

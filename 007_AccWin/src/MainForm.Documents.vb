@@ -228,10 +228,25 @@ Partial Public Class MainForm
         Form.Show(Now, ds)
     End Sub
 
-    ''' <summary>The current user's new password: its hash and salt are stored in the user's SecUser row.</summary>
+    ''' <summary>
+    ''' The current user's new password, when the old one given is the stored one: its hash and salt are stored
+    ''' in the user's SecUser row. A stored password with a salt is kept as its hash; one without (the sample's)
+    ''' as it is.
+    ''' </summary>
     Private Sub ChangePassword()
+        Dim User As New DataTable
+        Using da As New SqlClient.SqlDataAdapter("SELECT Password, HashSalt FROM SecUser WHERE ID=@ID", SharedData.MainConnection)
+            da.SelectCommand.Parameters.AddWithValue("@ID", PublicValues.CurUser.ID)
+            da.Fill(User)
+        End Using
+        Dim Stored As String = User.Rows(0)("Password").ToString, Salt As String = User.Rows(0)("HashSalt").ToString
         Using Form As New SecChangedPass
+            Form.HashSalt = Salt
             If Form.ShowDialog() <> DialogResult.OK OrElse String.IsNullOrEmpty(Form.HashedPassword) Then Exit Sub
+            If Form.OldPassword <> If(Salt = "", Security.EncryptPassword(Stored, Form.HashSalt), Stored) Then
+                AzMsgBox.Show("رمز عبور فعلی درست نیست؛ رمز عبور تغییر نکرد.", "تغییر رمز عبور", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
             Using com As New SqlClient.SqlCommand("UPDATE SecUser SET Password=@Password, HashSalt=@HashSalt WHERE ID=@ID", SharedData.MainConnection)
                 com.Parameters.AddWithValue("@Password", Form.HashedPassword)
                 com.Parameters.AddWithValue("@HashSalt", Form.HashSalt)
