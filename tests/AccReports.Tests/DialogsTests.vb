@@ -44,16 +44,9 @@ Public Class DialogsTests
         Return StillOpen
     End Function
 
-    Private Shared Function Scalar(ByVal Sql As String) As Object
-        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString), cmd As New SqlClient.SqlCommand(Sql, cn)
-            cn.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>Puts back the sample's password (kept as it is, without a salt).</summary>
     Private Shared Sub RestorePassword()
-        Scalar("UPDATE SecUser SET Password=N'admin', HashSalt=NULL WHERE ID=1")
+        FactorsTests.Scalar("UPDATE SecUser SET Password=N'admin', HashSalt=NULL WHERE ID=1")
     End Sub
 
     ''' <summary>The start's job ابزار/تغییر رمز عبور with the old password, the new one and its repeat; gives the messages it shows.</summary>
@@ -100,8 +93,8 @@ Public Class DialogsTests
     Public Sub WrongOldPasswordChangesNothing()
         Try
             Assert.Contains("درست نیست", Assert.Single(ChangePassword("wrong", "new-pass")))
-            Assert.Equal("admin", Scalar("SELECT Password FROM SecUser WHERE ID=1"))
-            Assert.Equal(DBNull.Value, Scalar("SELECT HashSalt FROM SecUser WHERE ID=1"))
+            Assert.Equal("admin", FactorsTests.Scalar("SELECT Password FROM SecUser WHERE ID=1"))
+            Assert.Equal(DBNull.Value, FactorsTests.Scalar("SELECT HashSalt FROM SecUser WHERE ID=1"))
         Finally
             RestorePassword()
         End Try
@@ -112,10 +105,10 @@ Public Class DialogsTests
         Try
             ' From the sample's password, kept as it is, then from the hash that change stored.
             Assert.Contains("تغییر کرد", Assert.Single(ChangePassword("admin", "new-pass")))
-            Dim Salt As String = CStr(Scalar("SELECT HashSalt FROM SecUser WHERE ID=1"))
-            Assert.Equal(Security.EncryptPassword("new-pass", Salt), Scalar("SELECT Password FROM SecUser WHERE ID=1"))
+            Dim Salt As String = CStr(FactorsTests.Scalar("SELECT HashSalt FROM SecUser WHERE ID=1"))
+            Assert.Equal(Security.EncryptPassword("new-pass", Salt), FactorsTests.Scalar("SELECT Password FROM SecUser WHERE ID=1"))
             Assert.Contains("تغییر کرد", Assert.Single(ChangePassword("new-pass", "next-pass")))
-            Assert.Equal(Security.EncryptPassword("next-pass", Salt), Scalar("SELECT Password FROM SecUser WHERE ID=1"))
+            Assert.Equal(Security.EncryptPassword("next-pass", Salt), FactorsTests.Scalar("SELECT Password FROM SecUser WHERE ID=1"))
         Finally
             RestorePassword()
         End Try

@@ -110,7 +110,7 @@ Public Class FactorsTests
     End Sub
 
     ''' <summary>Runs a statement on the sample and gives its first value.</summary>
-    Private Shared Function Scalar(ByVal Sql As String) As Object
+    Friend Shared Function Scalar(ByVal Sql As String) As Object
         Using Conn = PublicValues.GetConnection(60), Com As New SqlClient.SqlCommand(Sql, Conn)
             Conn.Open()
             Return Com.ExecuteScalar()
