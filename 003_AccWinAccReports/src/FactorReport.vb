@@ -91,6 +91,7 @@ Public Class FactorReport
 			dt.PaiedPriceColumn.Expression = "TotalPrice-Discont-DetailDiscont+Haml+DetailAvarez+DetailMaliat"
 			dt.DiscontRialColumn.Expression = "DetailDiscont+Discont"
 		Else
+			dt.DiscontRialColumn.Expression = "IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont)"
 			If SharedData.AppConfig.Factor.AvarezAfterDiscont Then
 				dt.AvarezRialColumn.Expression = "IIf(AvarezIsPercent, (TotalPrice-(IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont))) * Avarez / 100, Avarez)"
 				dt.PaiedPriceColumn.Expression = "TotalPrice-(IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont))" &

@@ -3228,7 +3228,7 @@ Partial Public Class dsFactor
             Me.AddColumn("DocDatePer", GetType(String))
             Me.AddColumn("DocNum", GetType(Integer))
             Me.AddColumn("FactorID", GetType(Long))
-            Me.AddColumn("FormType", GetType(Integer))
+            Me.AddColumn("FormType", GetType(String))
             Me.AddColumn("Haml", GetType(Decimal))
             Me.AddColumn("ID", GetType(Long))
             Me.AddColumn("NetPrice", GetType(Decimal))
@@ -3575,7 +3575,7 @@ Partial Public Class dsFactor
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccFactorFactorDetailRow(ByVal Selected As Boolean, ByVal Number As Integer, ByVal PayType As Integer, ByVal Description As String, ByVal UserNumber As Integer, ByVal OrderNumber As Integer, ByVal AccRem As Decimal, ByVal Avarez As Decimal, ByVal AvarezRial As Decimal, ByVal DatePer As String, ByVal Discont As Decimal, ByVal DiscontRial As Decimal, ByVal DocDate As Date, ByVal DocDatePer As String, ByVal DocNum As Integer, ByVal FactorID As Long, ByVal FormType As Integer, ByVal Haml As Decimal, ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderDocDate As Date, ByVal OrderDocDatePer As String, ByVal OrderDocNumber As Integer, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PaiedPrice As Decimal, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonName As String, ByVal PersonTotalID As Long, ByVal Profit As Decimal, ByVal Request As Decimal, ByVal RequestUnit As Long, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal Unit2 As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal WareFee As Decimal, ByVal WareOutID As Long, ByVal WareRem As Decimal, ByVal WareRemTotal As Decimal, ByVal WareTotal As Decimal, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccFactorFactorDetailRow
+        Public Overloads Function AddViwAccFactorFactorDetailRow(ByVal Selected As Boolean, ByVal Number As Integer, ByVal PayType As Integer, ByVal Description As String, ByVal UserNumber As Integer, ByVal OrderNumber As Integer, ByVal AccRem As Decimal, ByVal Avarez As Decimal, ByVal AvarezRial As Decimal, ByVal DatePer As String, ByVal Discont As Decimal, ByVal DiscontRial As Decimal, ByVal DocDate As Date, ByVal DocDatePer As String, ByVal DocNum As Integer, ByVal FactorID As Long, ByVal FormType As String, ByVal Haml As Decimal, ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderCode As String, ByVal OrderControlID As Long, ByVal OrderDetailID1 As Long, ByVal OrderDetailID2 As Long, ByVal OrderDocDate As Date, ByVal OrderDocDatePer As String, ByVal OrderDocNumber As Integer, ByVal OrderName As String, ByVal OrderTotalID As Long, ByVal PaiedPrice As Decimal, ByVal PersonControlID As Long, ByVal PersonDetailID1 As Long, ByVal PersonDetailID2 As Long, ByVal PersonName As String, ByVal PersonTotalID As Long, ByVal Profit As Decimal, ByVal Request As Decimal, ByVal RequestUnit As Long, ByVal TotalPrice As Decimal, ByVal Type As Integer, ByVal Unit2 As Decimal, ByVal Unit2Name As String, ByVal UnitName As String, ByVal Value2 As Decimal, ByVal WareFee As Decimal, ByVal WareOutID As Long, ByVal WareRem As Decimal, ByVal WareRemTotal As Decimal, ByVal WareTotal As Decimal, ByVal WarehouseNo As Integer, ByVal _Date As Date) As ViwAccFactorFactorDetailRow
             Return Me.AddRowValues(Selected, Number, PayType, Description, UserNumber, OrderNumber, AccRem, Avarez, AvarezRial, DatePer, Discont, DiscontRial, DocDate, DocDatePer, DocNum, FactorID, FormType, Haml, ID, NetPrice, OrderCode, OrderControlID, OrderDetailID1, OrderDetailID2, OrderDocDate, OrderDocDatePer, OrderDocNumber, OrderName, OrderTotalID, PaiedPrice, PersonControlID, PersonDetailID1, PersonDetailID2, PersonName, PersonTotalID, Profit, Request, RequestUnit, TotalPrice, Type, Unit2, Unit2Name, UnitName, Value2, WareFee, WareOutID, WareRem, WareRemTotal, WareTotal, WarehouseNo, _Date)
         End Function
 
@@ -3746,11 +3746,11 @@ Partial Public Class dsFactor
             End Set
         End Property
 
-        Public Property FormType() As Integer
+        Public Property FormType() As String
             Get
-                Return Me.GetValue(Of Integer)("FormType")
+                Return Me.GetValue(Of String)("FormType")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("FormType") = value
             End Set
         End Property

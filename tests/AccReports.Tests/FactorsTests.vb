@@ -87,6 +87,46 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub GoodsReportNamesTheKindOfEachLine()
+        Using Panel As New FactorPanel
+            Panel.Show(AccTypes.FactorReportType.Kala)
+            Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+            Panel.FillDataTable(Lines)
+            Using Report As New FactorReport
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() Report.Show(Lines, AccTypes.FactorReportType.Kala, Panel, False)))
+                ' the kind's name in the column "نوع فاکتور" of each line
+                Dim Grid = ChequeForms.Control(Of DataGridView)(Report, "grdMain")
+                Dim Kinds = Grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("dgcFormType").Value)).ToList
+                Assert.Equal(1, Kinds.Where(Function(k) k = Common.FactorFormName(AccTypes.FactorType.Buy, 1)).Count)
+                Assert.Equal(3, Kinds.Where(Function(k) k = Common.FactorFormName(AccTypes.FactorType.Sell, 1)).Count)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DiscountAndFreightShowInTheListAndTheReport()
+        ' Sales 2 (less 500,000) with a freight of 300,000 of its own.
+        Scalar("UPDATE AccFactor SET Haml = 300000 WHERE ID = 3")
+        Try
+            Using Form As FactorList = List(AccTypes.FactorType.Sell)
+                Assert.Equal(500000D, Form.dsoMain.AccFactor.FindByID(3).DiscontRial)
+                Assert.Equal(300000D, Form.dsoMain.AccFactor.FindByID(3).HamlRial)
+            End Using
+            Using Panel As New FactorPanel
+                Panel.Show(AccTypes.FactorReportType.Factor)
+                Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+                Panel.FillDataTable(Lines)
+                Using Report As New FactorReport
+                    Report.Show(Lines, AccTypes.FactorReportType.Factor, Panel, False)
+                    Assert.All(Lines.Where(Function(r) r.FactorID = 3), Sub(r) Assert.Equal(500000D, r.DiscontRial))
+                End Using
+            End Using
+        Finally
+            Scalar("UPDATE AccFactor SET Haml = 0 WHERE ID = 3")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SummaryByGoodsAddsUpEachGoods()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Factor)
