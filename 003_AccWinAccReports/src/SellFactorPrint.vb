@@ -159,9 +159,10 @@ Public Class SellFactorPrint
             End If
             Try
                 ' SetPrintStatus runs only when PrintToPrinter returns without throwing, so a
-                ' failed print marks nothing.
+                ' failed print marks nothing. As with the print button, only a truck list marks
+                ' its rows.
                 MyRep.PrintToPrinter(1, False, pfrom, pto)
-                SetPrintStatus()
+                If RepType = AccTypes.SellFactorReportType.Trucks Then SetPrintStatus()
             Catch ex As Exception
                 FenletorLib.azExceptionShow.Show(ex, "توجه", "با توجه به خطای پیش آمده، این چاپ منظور نشد")
             End Try

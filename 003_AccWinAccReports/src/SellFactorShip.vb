@@ -389,6 +389,7 @@ Public Class SellFactorShip
         ' A null cottage is sent as an empty string.
         cmd.Parameters.AddWithValue("@Cottage", If(Cottage, ""))
         Dim obj As Object = cmd.ExecuteScalar
+        CloseConn()
         If obj Is Nothing OrElse obj Is System.DBNull.Value Then
             Return -1
         Else

@@ -113,6 +113,23 @@ Public Class SellFactorTests
     End Sub
 
     <Fact>
+    Public Sub ShipIsDeletedAfterItsCottageRem()
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccSellFactorShip (Cottage, VaznCottage, Keshti, KalaTotalID, KalaControlID, KalaDetailID1, TarikhShoro, Description) VALUES (N'99999-T', 100, N'test', 1, 5, 6, GETDATE(), N'test'); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Using Ship As New SellFactorShip
+                Dim ds As New dsDoc
+                Ship.Fill(ds, "ID = " & ID)
+                Assert.Equal(-1D, Ship.CottageRem("99999-T"))
+                ds.AccSellFactorShip(0).Delete()
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() Ship.Save(ds, True)))
+            End Using
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccSellFactorShip WHERE ID = " & ID)))
+        Finally
+            Scalar("DELETE FROM AccSellFactorShip WHERE ID = " & ID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BuyerOfLastYearIsFoundByNationalId()
         Dim Address, City, Destination, Tel, PostalCode, FinancialCode, DestCode As String
         Using Order As New SellFactor
@@ -178,12 +195,27 @@ Public Class SellFactorTests
     End Sub
 
     <Fact>
+    Public Sub PrintedOrderListEndsWithoutAMessage()
+        Dim Table As New dsReports2.ViwAccSellFactorDataTable
+        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwAccSellFactor ORDER BY Number", SharedData.MainConnection.ConnectionString)
+            da.Fill(Table)
+        End Using
+        Dim Options As New PrinterOptions
+        Options.rbPrintOn.IsChecked = True
+        Options.rbPrintAll.IsChecked = True
+        Using Print As New SellFactorPrint
+            ' only a truck list marks (and says so); an order list has no trucks to mark
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Print.ShowReport("سفارشات", Table, Options, "", 0, False, "", AccTypes.SellFactorReportType.Normal, "", "")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OrderFileIsMailedToTheGoodsAddress()
         Dim Folder As String = SampleCompany.TempFile("accwin-order-mail")
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "New Changes"))
-        ' the partner's Access template is only looked for on this path (XML files)
-        IO.File.WriteAllBytes(IO.Path.Combine(Folder, "New Changes", "OrderToEmani.mdb"), New Byte() {})
+        ' the file every file type looks for beside the program, as the build ships it
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SellFactor).Assembly.Location), "New Changes", "OrderToEmani.mdb"), IO.Path.Combine(Folder, "New Changes", "OrderToEmani.mdb"))
         Dim MailDir As String = If(Environment.GetEnvironmentVariable("ACC_MAIL_DIR"), IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Mail"))
         IO.Directory.CreateDirectory(MailDir)
         Dim Before As Integer = IO.Directory.GetFiles(MailDir, "*.eml").Length
