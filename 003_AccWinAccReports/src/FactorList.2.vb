@@ -170,8 +170,10 @@ Partial Public Class FactorList
             dsoMain.AccFactor.DiscontRialColumn.Expression = "Discont"
             dsoMain.AccFactor.HamlRialColumn.Expression = "IIf(HamlIsPercent,(TotalPrice-(IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont)))*Haml/100,Haml)"
         Else
-            dsoMain.AccFactor.DiscontRialColumn.Expression = "IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont)"
-            dsoMain.AccFactor.HamlRialColumn.Expression = "IIf(HamlIsPercent,(TotalPrice-(IIf(DiscontIsPercent,TotalPrice*Discont/100,Discont)))*Haml/100,Haml)"
+            ' The query below gives Discont in rials (a percentage already applied), as under the
+            ' new tax mode; percentage freight is taken on the discounted total.
+            dsoMain.AccFactor.DiscontRialColumn.Expression = "Discont"
+            dsoMain.AccFactor.HamlRialColumn.Expression = "IIf(HamlIsPercent,(TotalPrice-Discont)*Haml/100,Haml)"
             If SharedData.AppConfig.Factor.AvarezAfterDiscont Then
                 ' Levy is charged after discount. Example: total 1000, discount 10% gives 100,
                 ' freight 5% of 900 gives 45, levy 9% of 900 gives 81, so paid is 1026.

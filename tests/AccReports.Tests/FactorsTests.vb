@@ -105,12 +105,12 @@ Public Class FactorsTests
 
     <Fact>
     Public Sub DiscountAndFreightShowInTheListAndTheReport()
-        ' Sales 2 (less 500,000) with a freight of 300,000 of its own.
-        Scalar("UPDATE AccFactor SET Haml = 300000 WHERE ID = 3")
+        ' Sales 2 (less 500,000) with a freight of 2% of what is left (12,000,000).
+        Scalar("UPDATE AccFactor SET Haml = 2, HamlIsPercent = 1 WHERE ID = 3")
         Try
             Using Form As FactorList = List(AccTypes.FactorType.Sell)
                 Assert.Equal(500000D, Form.dsoMain.AccFactor.FindByID(3).DiscontRial)
-                Assert.Equal(300000D, Form.dsoMain.AccFactor.FindByID(3).HamlRial)
+                Assert.Equal(240000D, Form.dsoMain.AccFactor.FindByID(3).HamlRial)
             End Using
             Using Panel As New FactorPanel
                 Panel.Show(AccTypes.FactorReportType.Factor)
@@ -122,7 +122,7 @@ Public Class FactorsTests
                 End Using
             End Using
         Finally
-            Scalar("UPDATE AccFactor SET Haml = 0 WHERE ID = 3")
+            Scalar("UPDATE AccFactor SET Haml = 0, HamlIsPercent = 0 WHERE ID = 3")
         End Try
     End Sub
 
