@@ -126,6 +126,7 @@ Partial Public Class Warehouse
 
                                             If drW.NetPrice <> Fi Then
                                                 drW.NetPrice = Fi
+                                                drW.TotalPrice = drW.NetPrice * drW.Request
                                                 SavedCount = SavedCount + 1
                                                 Save(ds, False, True, False)
                                             End If

@@ -10097,7 +10097,7 @@ Partial Public Class dsDoc
             Me.AddColumn("UnitName", GetType(String))
             Me.AddColumn("OrderCode", GetType(String))
             Me.AddColumn("Unit2Name", GetType(String))
-            Me.AddColumn("UsedDocNumber", GetType(Integer))
+            Me.AddColumn("UsedDocNumber", GetType(String))
         End Sub
 
         Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
@@ -10146,7 +10146,7 @@ Partial Public Class dsDoc
             Me.Rows.Add(row)
         End Sub
 
-        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As Integer) As ViwAccWarehouseDetailsRow
+        Public Overloads Function AddViwAccWarehouseDetailsRow(ByVal ID As Long, ByVal NetPrice As Decimal, ByVal OrderTitle As String, ByVal UnitName As String, ByVal OrderCode As String, ByVal Unit2Name As String, ByVal UsedDocNumber As String) As ViwAccWarehouseDetailsRow
             Return Me.AddRowValues(ID, NetPrice, OrderTitle, UnitName, OrderCode, Unit2Name, UsedDocNumber)
         End Function
 
@@ -10227,11 +10227,11 @@ Partial Public Class dsDoc
             End Set
         End Property
 
-        Public Property UsedDocNumber() As Integer
+        Public Property UsedDocNumber() As String
             Get
-                Return Me.GetValue(Of Integer)("UsedDocNumber")
+                Return Me.GetValue(Of String)("UsedDocNumber", "")
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("UsedDocNumber") = value
             End Set
         End Property

@@ -341,6 +341,58 @@ Public Class WarehouseTests
         End Using
     End Sub
 
+    ''' <summary>Adds a form of one line (Request of the goods IDs at NetPrice, no voucher) on Day; gives its ID.</summary>
+    Private Shared Function AddForm(ByVal Type As AccTypes.WarehouseType, ByVal WarehouseNo As Integer, ByVal Day As Date, ByVal IDs As Long(), ByVal Request As Decimal, ByVal NetPrice As Decimal) As Long
+        Dim FormID As Long = CLng(Scalar("INSERT INTO AccWarehouse (InOROut, Number, UserNumber, [Date], WarehouseID, PersonTotalID, PersonControlID, PersonDetailID1, PersonDetailID2, Description, FromForm, FormID, Flags, Updater) " &
+                                         "VALUES (@p0, 99, 99, @p1, @p2, 0, 0, 0, 0, N'test', 0, 0, 0, 1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", CInt(Type), Day, WarehouseNo))
+        Scalar("INSERT INTO AccWarehouseDetails (WarehouseID, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2, Request, RequestUnit, NetPrice, TotalPrice, Takhfif, Description, [Date], FactorID, ShowOrder, DocHeaderID, DocItemID, Updater) " &
+               "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 1, @p6, @p7, 0, N'test', @p8, 0, 1, 0, 0, 1)", FormID, IDs(0), IDs(1), IDs(2), IDs(3), Request, NetPrice, Request * NetPrice, Day)
+        Return FormID
+    End Function
+
+    ''' <summary>Runs a re-pricing job over the sample's whole range as the menu does (its log folder made, its messages closed); gives how many lines it changed.</summary>
+    Private Shared Function Reprice(ByVal Job As Func(Of Warehouse, Integer)) As Integer
+        IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "Log"))
+        Dim Changed As Integer
+        Using wh As New Warehouse
+            DocumentsCompany.CloseMessages(Sub() Changed = Job(wh))
+        End Using
+        Return Changed
+    End Function
+
+    <Fact>
+    Public Sub RepricingTheIssuesGivesThemTheMovingMean()
+        ' Warehouse 2 gets 100 kg of rice at 12,000 and issues 40 kg with no price and no voucher.
+        Dim Receipt As Long = AddForm(AccTypes.WarehouseType.ResidKala, 2, New Date(2026, 6, 1), Rice, 100, 12000)
+        Dim Issue As Long = AddForm(AccTypes.WarehouseType.HavaleKala, 2, New Date(2026, 6, 2), Rice, 40, 0)
+        Try
+            ' Only the new issue changes: the sample's issues of rice already stand at their mean.
+            Assert.Equal(1, Reprice(Function(wh) wh.RecalculateOutNetPrice(Nothing, wh.GetFirstDate(""), wh.GetLastDate(""), Nothing, "", True, False, False)))
+            Assert.Equal(12000D, CDec(Scalar("SELECT NetPrice FROM AccWarehouseDetails WHERE WarehouseID=@p0", Issue)))
+            Assert.Equal(480000D, CDec(Scalar("SELECT TotalPrice FROM AccWarehouseDetails WHERE WarehouseID=@p0", Issue)))
+        Finally
+            Using wh As New Warehouse
+                wh.DeleteFull(Issue)
+                wh.DeleteFull(Receipt)
+            End Using
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RepricingProductionReceiptsValuesThemAtPriceTimesQuantity()
+        ' 10 kg of oil made in warehouse 1, whose product tree takes 0.5 kg of rice (mean 32,000) a kg.
+        Dim Receipt As Long = AddForm(AccTypes.WarehouseType.ResidTolidKala, 1, New Date(2026, 6, 1), Oil, 10, 0)
+        Try
+            Assert.Equal(1, Reprice(Function(wh) wh.RecalculateInNetPrice(Nothing, wh.GetFirstDate(""), wh.GetLastDate(""), Nothing, "", False, True, True, "")))
+            Assert.Equal(16000D, CDec(Scalar("SELECT NetPrice FROM AccWarehouseDetails WHERE WarehouseID=@p0", Receipt)))
+            Assert.Equal(160000D, CDec(Scalar("SELECT TotalPrice FROM AccWarehouseDetails WHERE WarehouseID=@p0", Receipt)))
+        Finally
+            Using wh As New Warehouse
+                wh.DeleteFull(Receipt)
+            End Using
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProductTreeReadsTheBillOfMaterials()
         Dim ds As New dsTempReport
