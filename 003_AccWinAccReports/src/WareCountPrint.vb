@@ -41,7 +41,7 @@ Public Class WareCountPrint
             rptDoc = New rptWareCountA4Landscape
             rptDoc.PrintOptions.PaperSize = PaperSize.PaperA4
             rptDoc.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-        ElseIf Options.Paper = PrinterOptions.PaperType.A4Landscape Then
+        Else
             rptDoc = New rptWareCountA4Landscape
             rptDoc.PrintOptions.PaperSize = PaperSize.PaperA3
             rptDoc.PrintOptions.PaperOrientation = PaperOrientation.Portrait

@@ -103,7 +103,7 @@ Public Class WarehouseKhoskKoniKharidPanel
 
         If po.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
 
-        Using print As New WarehouseKhoskKoniKharidPrint
+        Dim print As New WarehouseKhoskKoniKharidPrint
             ' 1- create dataset
             Dim ds As New AccWinData.dsReports2
             PrepareData(ds)
@@ -137,7 +137,6 @@ Public Class WarehouseKhoskKoniKharidPanel
             End If
 
             print.ShowReport(subject, ds.ViwAccWarehouse, dateFrom, dateTo, personTitle, ordercode, po, Me.MdiParent)
-        End Using
     End Sub
 
     Private Sub miShow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miShow.Click

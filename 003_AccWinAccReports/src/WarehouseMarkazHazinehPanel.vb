@@ -124,9 +124,9 @@ Public Class WarehouseMarkazHazinehPanel
 
         Dim DlgPrintOptions As New AccTools.PrinterOptions()
 
-        ' Both A4 layouts are disabled in the print options dialog.
+        ' A4 landscape is disabled in the print options dialog; the print has an A4 portrait layout only.
         DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Landscape, False)
-        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Portrait, False)
+        DlgPrintOptions.SetEnablePaper(AccTools.PrinterOptions.PaperType.A4Portrait, True)
         DlgPrintOptions.cbUseAlternate.Enabled = True
         DlgPrintOptions.cbMultiLine.Enabled = True
 

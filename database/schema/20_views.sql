@@ -294,7 +294,8 @@ GO
 
 -- One row per warehouse line with its form: ID = the line, WarehouseID = the form's ID,
 -- WarehouseNo = the warehouse number, FormType = InOrOut; RequestIn / RequestOut split the
--- quantity by the form's direction (dbo.WareIsInput). Names are case-insensitive, so this is also
+-- quantity by the form's direction (dbo.WareIsInput); RequestPayeh (the drying reports' weight) is
+-- the quantity. Names are case-insensitive, so this is also
 -- the ViwAccWarehouse that dsReports2 names.
 CREATE VIEW dbo.ViwAccWareHouse
 AS
@@ -321,7 +322,8 @@ SELECT w.InOROut AS InOrOut, w.InOROut AS FormType, w.Number, w.UserNumber, w.[D
        d.VRequest, d.VDate, dbo.FARSI_DATE2(d.VDate) AS VDatePer, d.VUpdater,
        d.Description AS DetailDescription, ISNULL(d.Haml, 0) AS DetailHaml, d.Takhfif AS DetailTakhfif,
        w.Takhfif, w.HamlAndOther, d.ShowOrder, w.CostCenter, w.Project,
-       dbo.WareIsInput(w.InOROut) AS IsInOrOut, w.UserNumber AS DetailUserNumber, f.Number AS FactorNum
+       dbo.WareIsInput(w.InOROut) AS IsInOrOut, w.UserNumber AS DetailUserNumber, f.Number AS FactorNum,
+       d.Request AS RequestPayeh
 FROM dbo.AccWarehouseDetails AS d
      INNER JOIN dbo.AccWarehouse AS w ON w.ID = d.WarehouseID
      LEFT OUTER JOIN dbo.AccFactor AS f ON f.ID = d.FactorID AND d.FactorID <> 0

@@ -178,6 +178,19 @@ Public Class WarehouseReportsTests
     End Sub
 
     <Fact>
+    Public Sub DryingSalesShowTheWeightOfEachLine()
+        WithPanel(Of WarehouseKhoskKoniPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseKhoskKoniShow
+                    Show.Show(Panel)
+                    Dim Rows = Member(Of azDataGridViw)(Show, "grdMain").Rows.Cast(Of DataGridViewRow).ToArray
+                    Assert.All(Rows, Sub(r) Assert.Equal(CDec(CType(r.DataBoundItem, DataRowView)("Request")), CDec(r.Cells("RequestPayeh").Value)))
+                    Assert.Equal(3400D, Rows.Sum(Function(r) CDec(r.Cells("RequestPayeh").Value)))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DryingPurchasesListTheReceiptsWithTheirPersons()
         WithPanel(Of WarehouseKhoskKoniKharidPanel)(
             Sub(Panel)
@@ -338,6 +351,67 @@ Public Class WarehouseReportsTests
             Assert.Equal({"1500", "295"}, Rows.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Count1")).ToString("0")).ToArray)
         End Using
     End Sub
+
+    ''' <summary>Clicks a panel's print, its print options taken as offered (preview); checks the preview it leaves open (no message shown), then closes it.</summary>
+    Private Shared Sub PrintFromPanel(Of T As Form)(ByVal Panel As Form, ByVal Check As Action(Of T))
+        Dim Accept As New Timer With {.Interval = 200}
+        AddHandler Accept.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                    If f.Modal AndAlso TypeOf f Is PrinterOptions Then CType(f, PrinterOptions).btnOk.PerformClick()
+                Next
+            End Sub
+        Accept.Start()
+        Try
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Panel, "btnPrint").PerformClick()))
+        Finally
+            Accept.Stop()
+        End Try
+        Dim Print As T = Application.OpenForms.OfType(Of T).SingleOrDefault
+        Assert.NotNull(Print)
+        Try
+            Check(Print)
+        Finally
+            Print.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DryingPurchasesPreviewStaysOpen()
+        WithPanel(Of WarehouseKhoskKoniKharidPanel)(
+            Sub(Panel) PrintFromPanel(Of WarehouseKhoskKoniKharidPrint)(Panel,
+                Sub(Print)
+                    Assert.True(Print.Visible)
+                    Assert.Equal(3400D, Printed(Print).Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("RequestIn"))))
+                End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub CostCentreBookPrintsFromItsPanel()
+        WithPanel(Of WarehouseMarkazHazinehPanel)(
+            Sub(Panel) PrintFromPanel(Of WarehouseMarkazHazinehPrint)(Panel,
+                Sub(Print)
+                    Assert.IsType(Of rptWarehouseMarkazHazinehA4Portrait)(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource)
+                    Assert.Equal(6, Printed(Print).Rows.Count)
+                End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub CountSheetsPrintOnTheOtherPapersToo()
+        WithPanel(Of WareCountPanel)(
+            Sub(Panel)
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Dim Options As New PrinterOptions
+                Options.Paper = PrinterOptions.PaperType.A5Portrait
+                Using Print As New WareCountPrint
+                    Print.ShowReport("برگ شمارش", ds.ViwWareCount, Options, Nothing)
+                    Assert.IsType(Of rptWareCountA4Landscape)(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2").ReportSource)
+                    Assert.Equal(ds.ViwWareCount.Count, Printed(Print).Rows.Count)
+                End Using
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ProfitRowOpensTheGoodsBookOfItsItem()
         Using Form As New WareTotalBenefit
