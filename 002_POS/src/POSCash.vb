@@ -99,16 +99,6 @@ Public Class POSCash
 
     End Sub
 
-    Private Sub POSCash_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' The keys of the context menu's items (F2 end of shift, F4 save, ...): Mono's Windows Forms
-        ' does not run a context menu's shortcuts, so the form runs the item whose key was pressed.
-        Dim Item As ToolStripMenuItem = ContextMenuStrip1.Items.OfType(Of ToolStripMenuItem).FirstOrDefault(Function(mi) mi.ShortcutKeys <> Keys.None AndAlso mi.ShortcutKeys = e.KeyData)
-        If Item IsNot Nothing Then
-            Item.PerformClick()
-            e.Handled = True
-        End If
-    End Sub
-
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click, miRefresh.Click
         RefreshValues()
     End Sub

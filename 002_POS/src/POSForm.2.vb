@@ -291,15 +291,6 @@ Partial Public Class POSForm
             btnReturn.Text = "&عودتي"
         End If
 
-        ' The keys of the context menu's items (F9 add, F2 save, ...): Mono's Windows Forms does not
-        ' run a context menu's shortcuts, so the form runs the item whose key was pressed.
-        Dim Item As ToolStripMenuItem = cmMenu.Items.OfType(Of ToolStripMenuItem).FirstOrDefault(Function(mi) mi.ShortcutKeys <> Keys.None AndAlso mi.ShortcutKeys = e.KeyData)
-        If Item IsNot Nothing Then
-            Item.PerformClick()
-            e.Handled = True
-            Return
-        End If
-
         ' Ctrl+Left moves to the next receipt and Ctrl+Right to the previous one.
         If e.KeyCode = Keys.Left AndAlso e.Modifiers = Keys.Control Then
             e.Handled = GoNext()

@@ -21,9 +21,18 @@ Public Class BaseForm
         MyBase.OnKeyDown(e)
     End Sub
 
-    ''' <summary>The keys all the program's forms share: F1 opens the help page; Enter moves on when StandardNavigation is set.</summary>
+    ''' <summary>
+    ''' The keys all the program's forms share: F1 opens the help page; the keys of the form's context menu run
+    ''' its items (Mono's Windows Forms does not run a context menu's shortcuts; on Windows the menu takes its
+    ''' keys before KeyDown); Enter moves on when StandardNavigation is set.
+    ''' </summary>
     Friend Shared Sub BaseKeyDown(ByVal f As Form, ByVal e As KeyEventArgs, ByVal StandardNavigation As Boolean)
         If e.KeyCode = Keys.F1 AndAlso ShowHelpFile(f) Then e.Handled = True
+        Dim Item As ToolStripMenuItem = If(f.ContextMenuStrip Is Nothing, Nothing, f.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem).FirstOrDefault(Function(mi) mi.ShortcutKeys <> Keys.None AndAlso mi.ShortcutKeys = e.KeyData))
+        If Not e.Handled AndAlso Item IsNot Nothing Then
+            Item.PerformClick()
+            e.Handled = True
+        End If
         If Not e.Handled AndAlso StandardNavigation AndAlso e.KeyData = Keys.Enter AndAlso EnterMovesOn(f.ActiveControl) Then
             f.SelectNextControl(f.ActiveControl, True, True, True, True)
             e.Handled = True
