@@ -191,6 +191,13 @@ Public Class AccAccountFull
     Public Sub SelectAll()
         txtTitle.SelectAll()
     End Sub
+
+    ''' <summary>True while the picker has the focus, that is one of its boxes (the panels wait for it before they stop putting the focus here).</summary>
+    Public Shadows ReadOnly Property Focused As Boolean
+        Get
+            Return ContainsFocus
+        End Get
+    End Property
 #End Region
 
 #Region " The accounts offered "

@@ -122,6 +122,24 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub PanelLetsTheFocusLeaveTheAccountOnceItHasHadIt()
+        ' The panel's timer puts the focus on the account picker until the picker has it, then lets it go.
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Total)
+            Panel.Activate()
+            Control(Of RadioButton)(Panel, "rbByDate").Checked = True
+            For Each Box As Control In {Panel.acAccount, Panel.txtDateFrom}
+                Box.Focus()
+                Dim Until As Date = Now.AddSeconds(1)
+                While Now < Until
+                    Application.DoEvents()
+                End While
+            Next
+            Assert.True(Panel.txtDateFrom.ContainsFocus)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CostCentreChoiceKeepsTheLinesThatHaveOne()
         Dim Shown As Boolean = SharedData.AppConfig.DefDocument.ShowCostCenter
         SharedData.AppConfig.DefDocument.ShowCostCenter = True
