@@ -393,20 +393,7 @@ Public Class BalanceTests
             Panel.Show(AccTypes.BookType.Total)
             Using Show As New BalanceShow
                 Show.Show(Panel)
-                ' the print options dialog is accepted as it opens (preview)
-                Dim Accept As New Timer With {.Interval = 200}
-                AddHandler Accept.Tick,
-                    Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                            If f.Modal AndAlso TypeOf f Is PrinterOptions Then CType(f, PrinterOptions).btnOk.PerformClick()
-                        Next
-                    End Sub
-                Accept.Start()
-                Try
-                    Member(Of Button)(Show, "btnPrint").PerformClick()
-                Finally
-                    Accept.Stop()
-                End Try
+                SampleCompany.AcceptPrintOptions(Sub() Member(Of Button)(Show, "btnPrint").PerformClick())
                 Dim Print As BalancePrint = Application.OpenForms.OfType(Of BalancePrint).Single
                 Try
                     Dim Report = CType(Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer").ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)

@@ -24,6 +24,23 @@ Public Class SampleCompany
         SharedData.daPersonInfo.Fill(SharedData.dsoAccounts.AccPersonInfo)
     End Sub
 
+    ''' <summary>Runs Job (a print) while the print options dialog it opens is accepted as offered (preview).</summary>
+    Public Shared Sub AcceptPrintOptions(ByVal Job As Action)
+        Dim Accept As New Timer With {.Interval = 200}
+        AddHandler Accept.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                    If f.Modal AndAlso TypeOf f Is PrinterOptions Then CType(f, PrinterOptions).btnOk.PerformClick()
+                Next
+            End Sub
+        Accept.Start()
+        Try
+            Job()
+        Finally
+            Accept.Stop()
+        End Try
+    End Sub
+
     ''' <summary>The path of a file named Name in this run's own folder.</summary>
     Public Shared Function TempFile(ByVal Name As String) As String
         Return IO.Path.Combine(Folder, Name)

@@ -354,19 +354,7 @@ Public Class WarehouseReportsTests
 
     ''' <summary>Clicks a panel's print, its print options taken as offered (preview); checks the preview it leaves open (no message shown), then closes it.</summary>
     Private Shared Sub PrintFromPanel(Of T As Form)(ByVal Panel As Form, ByVal Check As Action(Of T))
-        Dim Accept As New Timer With {.Interval = 200}
-        AddHandler Accept.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    If f.Modal AndAlso TypeOf f Is PrinterOptions Then CType(f, PrinterOptions).btnOk.PerformClick()
-                Next
-            End Sub
-        Accept.Start()
-        Try
-            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Panel, "btnPrint").PerformClick()))
-        Finally
-            Accept.Stop()
-        End Try
+        Assert.Empty(DocumentsCompany.CloseMessages(Sub() SampleCompany.AcceptPrintOptions(Sub() Member(Of Button)(Panel, "btnPrint").PerformClick())))
         Dim Print As T = Application.OpenForms.OfType(Of T).SingleOrDefault
         Assert.NotNull(Print)
         Try
