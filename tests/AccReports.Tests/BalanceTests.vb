@@ -109,30 +109,12 @@ Public Class BalanceTests
     <Fact>
     Public Sub VoucherAddedToTheSampleChangesTheBalanceByItsAmount()
         Dim Before = Balance(AccTypes.BookType.Control, Sub(p) Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0))
-        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
-            cn.Open()
-            Dim Header As Long
-            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
-                                                  "VALUES (90, 90, @Date, 7000000, N'آزمون تراز', 1, 1, @Date, 1, N'1405/06/20'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
-                cmd.Parameters.AddWithValue("@Date", New Date(2026, 9, 11))
-                Header = CLng(cmd.ExecuteScalar())
-            End Using
-            Try
-                Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
-                                                      "(@H, 1, 1, 1, 0, 0, 7000000, N'آزمون', 1, 1, GETDATE(), 1), (@H, 1, 2, 2, 0, 7000000, 0, N'آزمون', 2, 1, GETDATE(), 1)", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    cmd.ExecuteNonQuery()
-                End Using
+        SampleCompany.WithVoucher(90, New Date(2026, 9, 11), {{1, 1, 1, 7000000, 0}, {1, 2, 2, 0, 7000000}},
+            Sub(Header)
                 Dim After = Balance(AccTypes.BookType.Control, Sub(p) Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0))
                 Assert.Equal(CDec(Row(Before, "صندوق")("Debit")) + 7000000D, CDec(Row(After, "صندوق")("Debit")))
                 Assert.Equal(CDec(Row(Before, "بانک")("Credit")) + 7000000D, CDec(Row(After, "بانک")("Credit")))
-            Finally
-                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
@@ -356,34 +338,19 @@ Public Class BalanceTests
 
     <Fact>
     Public Sub MoveDataMovesTheLinesOfAnAccountToAnother()
-        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
-            cn.Open()
-            Dim Header As Long
-            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
-                                                  "VALUES (91, 91, @Date, 1000, N'آزمون انتقال', 1, 1, @Date, 1, N'1405/06/20'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
-                cmd.Parameters.AddWithValue("@Date", New Date(2026, 9, 11))
-                Header = CLng(cmd.ExecuteScalar())
-            End Using
-            Try
-                Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Credit, Debit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
-                                                      "(@H, 4, 12, 0, 0, 0, 1000, N'آزمون', 1, 1, GETDATE(), 1)", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    cmd.ExecuteNonQuery()
-                End Using
+        SampleCompany.WithVoucher(91, New Date(2026, 9, 11), {{4, 12, 0, 1000, 0}},
+            Sub(Header)
                 Using Acc As New Accounts
                     Assert.True(Acc.MoveData(SharedData.FindAccListRow(4, 12, 0, 0, True, False), SharedData.FindAccListRow(4, 13, 0, 0, True, False), False) >= 1)
                 End Using
-                Using cmd As New SqlClient.SqlCommand("SELECT ControlID FROM AccDocItem WHERE HeaderID=@H", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    Assert.Equal(13L, CLng(cmd.ExecuteScalar()))
+                Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
+                    cn.Open()
+                    Using cmd As New SqlClient.SqlCommand("SELECT ControlID FROM AccDocItem WHERE HeaderID=@H", cn)
+                        cmd.Parameters.AddWithValue("@H", Header)
+                        Assert.Equal(13L, CLng(cmd.ExecuteScalar()))
+                    End Using
                 End Using
-            Finally
-                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>

@@ -17,47 +17,13 @@ Public Class DailyTests
         Return DocumentsCompany.Member(Of T)(Form, Name)
     End Function
 
-    ''' <summary>Runs a job with the voucher of the day added (lines: TotalID, ControlID, DetailID1, Debit, Credit), and takes it away after.</summary>
-    Private Shared Sub WithVoucher(ByVal Lines(,) As Long, ByVal Job As Action)
-        Using cn As New SqlClient.SqlConnection(SharedData.MainConnection.ConnectionString)
-            cn.Open()
-            Dim Header As Long
-            Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocHeader (Number, UserNumber, DocDate, DocValue, Description, Flags, IsPermanent, UpdateDate, Updater, DocDatePer) " &
-                                                  "VALUES (92, 92, @Date, 0, N'آزمون گزارش روزانه', 1, 1, @Date, 1, N'1405/08/10'); SELECT CAST(SCOPE_IDENTITY() AS bigint)", cn)
-                cmd.Parameters.AddWithValue("@Date", Day)
-                Header = CLng(cmd.ExecuteScalar())
-            End Using
-            Try
-                For i As Integer = 0 To Lines.GetLength(0) - 1
-                    Using cmd As New SqlClient.SqlCommand("INSERT INTO AccDocItem (HeaderID, TotalID, ControlID, DetailID1, DetailID2, Debit, Credit, Description, ShowOrder, RelationID, UpdateDate, Updater) VALUES " &
-                                                          "(@H, @T, @C, @D, 0, @Debit, @Credit, N'آزمون', @Order, 1, GETDATE(), 1)", cn)
-                        cmd.Parameters.AddWithValue("@H", Header)
-                        cmd.Parameters.AddWithValue("@T", Lines(i, 0))
-                        cmd.Parameters.AddWithValue("@C", Lines(i, 1))
-                        cmd.Parameters.AddWithValue("@D", Lines(i, 2))
-                        cmd.Parameters.AddWithValue("@Debit", Lines(i, 3))
-                        cmd.Parameters.AddWithValue("@Credit", Lines(i, 4))
-                        cmd.Parameters.AddWithValue("@Order", i + 1)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-                Job()
-            Finally
-                Using cmd As New SqlClient.SqlCommand("DELETE FROM AccDocItem WHERE HeaderID=@H; DELETE FROM AccDocHeader WHERE ID=@H", cn)
-                    cmd.Parameters.AddWithValue("@H", Header)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Try
-        End Using
-    End Sub
-
     ''' <summary>Karimi's cash payment of the day: cash 1-01-001 D 10,000,000, 1-03-003 C 10,000,000.</summary>
     Private Shared ReadOnly CashIn(,) As Long = {{1, 1, 1, 10000000, 0}, {1, 3, 5, 0, 10000000}}
 
     <Fact>
     Public Sub DailyLiquiditySumsTheDaysIncomesAndRemainders()
-        WithVoucher(CashIn,
-            Sub()
+        SampleCompany.WithVoucher(92, Day, CashIn,
+            Sub(Header)
                 Using Form As New DailyCredit
                     Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
                     Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(Day)
@@ -82,8 +48,8 @@ Public Class DailyTests
     <Fact>
     Public Sub DailyReceiptsAndPaymentsSplitCashFromChequesAndSumThem()
         ' with Karimi's cash, his cheque of 8,000,000 into the cheques' own total: 6-04-003 D, 1-03-003 C
-        WithVoucher({{1, 1, 1, 10000000, 0}, {1, 3, 5, 0, 10000000}, {6, 4, 5, 8000000, 0}, {1, 3, 5, 0, 8000000}},
-            Sub()
+        SampleCompany.WithVoucher(92, Day, {{1, 1, 1, 10000000, 0}, {1, 3, 5, 0, 10000000}, {6, 4, 5, 8000000, 0}, {1, 3, 5, 0, 8000000}},
+            Sub(Header)
                 Using Form As New DailyCreditDebit
                     Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
                     Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(Day)
