@@ -850,6 +850,8 @@ Partial Class DailyReport
         '
         'grdDaryaftPardakht
         '
+        ' The report's lists take no new rows, as the other report lists (Mono's grid loses a list's rows beside a new row when the list changes under it)
+        Me.grdDaryaftPardakht.AllowUserToAddRows = False
         Me.grdDaryaftPardakht.AutoGenerateColumns = False
         Me.grdDaryaftPardakht.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.DisplayedCells
         Me.grdDaryaftPardakht.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -1054,6 +1056,7 @@ Partial Class DailyReport
         '
         'grdMojodiBank
         '
+        Me.grdMojodiBank.AllowUserToAddRows = False
         Me.grdMojodiBank.AutoGenerateColumns = False
         Me.grdMojodiBank.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.DisplayedCells
         Me.grdMojodiBank.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -1186,12 +1189,13 @@ Partial Class DailyReport
         '
         'grdTalabkaran
         '
+        Me.grdTalabkaran.AllowUserToAddRows = False
         Me.grdTalabkaran.AutoGenerateColumns = False
         Me.grdTalabkaran.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.DisplayedCells
         Me.grdTalabkaran.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdTalabkaran.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.ValueDataGridViewTextBoxColumn})
         Me.grdTalabkaran.CurrentRowIndex = -1
-        Me.grdTalabkaran.DataMember = "TitleValue"
+        Me.grdTalabkaran.DataMember = "Creditors"
         Me.grdTalabkaran.DataSource = Me.DailyReportBindingSource
         Me.grdTalabkaran.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdTalabkaran.EnabledExport = True

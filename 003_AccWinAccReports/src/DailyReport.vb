@@ -73,7 +73,11 @@ Public Class DailyReport
             ' The grids are unbound before the dataset is cleared and refilled, so they do not
             ' follow each row as it is added. They are bound again after the loop.
             DailyReportBindingSource.DataMember = ""
+            ' Mono's binding source drops for good a grid's list (DailyInOut, TitleValue) that its
+            ' source lacks even for a moment (Creditors too), so the source stays the data set.
+#If False Then
             DailyReportBindingSource.DataSource = Nothing
+#End If
             btnRefresh.Enabled = False
             Dim waitMessage As New FenletorLib.ProgressWaitMessage("در حال محاسبه ...")
             waitMessage.Minimum = 1
@@ -219,6 +223,8 @@ Public Class DailyReport
                     CashRemainder = 0
                     BankRemainder = 0
                 Next
+                AccRialLabel1.Value = TotalRemainder
+                FillDayLists(command)
                 ' This hides the shared WaitMessage, which is separate from the local waitMessage
                 ' that the Finally block disposes.
                 FenletorLib.WaitMessage.Hide()
@@ -242,6 +248,63 @@ Public Class DailyReport
             btnRefresh.Enabled = True
         End If
     End Sub
+
+    ''' <summary>
+    ''' The lists of the chosen day under one DailyReport row: a row a voucher that moves the cash
+    ''' or the banks (received and paid, with the voucher's other accounts as from and to), each
+    ''' bank's balance and each creditor person at the day's end, and their sums.
+    ''' </summary>
+    Private Sub FillDayLists(ByVal command As SqlClient.SqlCommand)
+        Dim Company = SharedData.AppConfig.Company
+        Dim DayEnd As Date = txtDateFrom.DateValue.GeorgianValue.Date
+        Dim Report As AccWinData.dsTemp.DailyReportRow = dsoTemp.DailyReport.AddDailyReportRow(1)
+        command.Parameters.Clear()
+        command.Parameters.AddWithValue("@Day", DayEnd)
+        command.CommandText = "select i.HeaderID, i.TotalID, i.ControlID, i.DetailID1, i.DetailID2, i.Debit, i.Credit, COALESCE(d2.Title, d1.Title, c.Title, t.Title, '') as Title" &
+                              " from dbo.AccDocItem i with(nolock) inner join dbo.AccDocHeader h with(nolock) on h.ID = i.HeaderID" &
+                              " left outer join dbo.AccTotal t on t.ID = i.TotalID left outer join dbo.AccControl c on c.ID = i.ControlID" &
+                              " left outer join dbo.AccDetail d1 on d1.ID = i.DetailID1 left outer join dbo.AccDetail d2 on d2.ID = i.DetailID2" &
+                              " where dbo.DatePart(h.DocDate) = @Day order by i.HeaderID, i.ShowOrder"
+        Dim Lines As New DataTable
+        Call New SqlClient.SqlDataAdapter(command).Fill(Lines)
+        Dim Sum = Function(Rows As IEnumerable(Of DataRow), Column As String) Rows.Sum(Function(r) CDec(r(Column)))
+        Dim Titles = Function(Rows As IEnumerable(Of DataRow), Column As String) String.Join("، ", Rows.Where(Function(r) CDec(r(Column)) <> 0).Select(Function(r) CStr(r("Title"))))
+        For Each Voucher In Lines.Rows.Cast(Of DataRow).GroupBy(Function(r) CLng(r("HeaderID")))
+            Dim Cash = Voucher.Where(Function(r) IsUnder(Company.TotalAccountCash, r)).ToList
+            Dim Banks = Voucher.Where(Function(r) IsUnder(Company.TotalAccountBank, r)).ToList
+            If Cash.Count + Banks.Count = 0 Then Continue For
+            Dim Others = Voucher.Except(Cash).Except(Banks)
+            dsoTemp.DailyInOut.AddDailyInOutRow(Report.ID, Sum(Cash, "Debit"), Sum(Banks, "Debit"), Titles(Others, "Credit"),
+                                                Sum(Cash, "Credit"), Sum(Banks, "Credit"), Titles(Others, "Debit"))
+        Next
+        Dim Debit As Decimal, Credit As Decimal
+        ' Each bank: an account one level below the banks' account.
+        Dim Depth = Function(IDs As Long()) IDs.Count(Function(ID) ID <> 0)
+        Dim Bank = Company.TotalAccountBank
+        For Each Acc As AccWinData.dsAccounts.AccListRow In SharedData.dsoAccounts.AccList.Rows
+            If Not IsUnder(Bank, Acc) OrElse Depth({Acc.TotalID, Acc.ControlID, Acc.DetailID1, Acc.DetailID2}) <> Depth({Bank.TotalID, Bank.ControlID, Bank.DetailID1, Bank.DetailID2}) + 1 Then Continue For
+            SharedData.GetAccountValues(Acc.Code, Date.MinValue, DayEnd, 0, 0, Debit, Credit, True, True)
+            dsoTemp.TitleValue.AddTitleValueRow(Report.ID, Acc.Title, Debit - Credit, Acc.TotalID, Acc.ControlID, Acc.DetailID1, Acc.DetailID2, Acc.Code)
+        Next
+        ' The persons and companies, as the persons' summary takes them; a creditor is owed more than he owes.
+        For Each Acc As AccWinData.dsAccounts.AccListRow In SharedData.dsoAccounts.AccList.Select("(Type = 2 OR Type = 3)")
+            SharedData.GetAccountValues(Acc.Code, Date.MinValue, DayEnd, 0, 0, Debit, Credit, True, True)
+            If Credit > Debit Then dsoTemp.Creditors.AddTitleValueRow(Report.ID, Acc.Title, Credit - Debit, Acc.TotalID, Acc.ControlID, Acc.DetailID1, Acc.DetailID2, Acc.Code)
+        Next
+        Dim InOut = Report.GetDailyInOutRows
+        lblDaryaft.Value = InOut.Sum(Function(r) r._In + r.BankIn)
+        lblPardakht.Value = InOut.Sum(Function(r) r.Out + r.BankOut)
+        lblBaghi.Value = lblDaryaft.Value - lblPardakht.Value
+        lblTotalItem.Text = InOut.Length.ToString
+        AccRialLabel7.Value = Report.GetTitleValueRows.Sum(Function(r) r.Value)
+        AccRialLabel4.Value = Report.GetChildRows("Creditors").Cast(Of AccWinData.dsTemp.TitleValueRow).Sum(Function(r) r.Value)
+    End Sub
+
+    ''' <summary>Whether a voucher line or chart row (TotalID .. DetailID2) is a configured account or stands under it (0 takes every account of a level).</summary>
+    Private Shared Function IsUnder(ByVal Account As AccConfigurationValues.Account, ByVal Row As DataRow) As Boolean
+        Return Account.TotalID <> 0 AndAlso Row("TotalID") = Account.TotalID AndAlso (Account.ControlID = 0 OrElse Row("ControlID") = Account.ControlID) AndAlso
+               (Account.DetailID1 = 0 OrElse Row("DetailID1") = Account.DetailID1) AndAlso (Account.DetailID2 = 0 OrElse Row("DetailID2") = Account.DetailID2)
+    End Function
 
     Private Sub DailyReport_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.WindowState = FormWindowState.Maximized

@@ -17,6 +17,8 @@ Partial Public Class dsTemp
 
     Protected Overrides Sub InitClass()
         Me.Tables.Add(New TitleValueDataTable())
+        ' The daily report's second list of titles and values (its creditors), beside TitleValue (its banks).
+        Me.Tables.Add(New TitleValueDataTable() With {.TableName = "Creditors"})
         Me.Tables.Add(New DailyInOutDataTable())
         Me.Tables.Add(New DailyReportDataTable())
         Me.Tables.Add(New ForChequeSelectDataTable())
@@ -35,6 +37,7 @@ Partial Public Class dsTemp
         Me.Tables.Add(New WareTotalBenefitDataTable())
         Me.AddRelation("DailyInOut", "DailyReport", "ID", "DailyInOut", "ReportID")
         Me.AddRelation("TitleValue", "DailyReport", "ID", "TitleValue", "ReportID")
+        Me.AddRelation("Creditors", "DailyReport", "ID", "Creditors", "ReportID")
     End Sub
 
     <Global.System.ComponentModel.Browsable(false),  _
@@ -42,6 +45,14 @@ Partial Public Class dsTemp
     Public ReadOnly Property TitleValue() As TitleValueDataTable
         Get
             Return CType(Me.Tables("TitleValue"), TitleValueDataTable)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property Creditors() As TitleValueDataTable
+        Get
+            Return CType(Me.Tables("Creditors"), TitleValueDataTable)
         End Get
     End Property
 

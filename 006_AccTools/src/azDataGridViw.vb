@@ -46,14 +46,15 @@ Public Class azDataGridViw
     ''' <summary>Above this many rows a report shows its rows unbound.</summary>
     ''' <summary>
     ''' The grid's data. A new source that is not a DataSet drops the DataMember of the DataSet
-    ''' before it (the designers bind a DataSet and a member, the code later a view).
+    ''' before it (the designers bind a DataSet and a member, the code later a view); a binding
+    ''' source keeps it (a list of its rows, e.g. a relation of its current row).
     ''' </summary>
     Public Shadows Property DataSource As Object
         Get
             Return MyBase.DataSource
         End Get
         Set(ByVal value As Object)
-            If Not TypeOf value Is DataSet AndAlso Not String.IsNullOrEmpty(MyBase.DataMember) Then
+            If Not TypeOf value Is DataSet AndAlso Not TypeOf value Is BindingSource AndAlso Not String.IsNullOrEmpty(MyBase.DataMember) Then
                 MyBase.DataSource = Nothing
                 MyBase.DataMember = ""
             End If

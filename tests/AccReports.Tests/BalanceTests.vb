@@ -285,19 +285,6 @@ Public Class BalanceTests
     End Sub
 
     <Fact>
-    Public Sub DailyDashboardGivesEachDaysCash()
-        Using Form As New DailyReport
-            Run(Sub() Form.Show())
-            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 3, 10)
-            Member(Of TrackBar)(Form, "tbRefreshMin").Value = 1
-            Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
-            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
-            Assert.Equal(2, t.Count)
-            Assert.Equal(3000000D, t(1).Cash)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub PersonsPositionsGiveBalanceAndUndueCheques()
         Using Form As New DebitCreditPersons
             Run(Sub() Form.Show())

@@ -6,7 +6,8 @@ Imports FenletorLib
 
 ''' <summary>
 ''' The daily reports (issue 24) on a voucher of 1405/08/10 (2026/11/01) that the tests add: حسن کریمی
-''' pays 10,000,000 in cash (cash 1-01-001 D, 1-03-003 C); and whether a detail account is used.
+''' pays 10,000,000 in cash (cash 1-01-001 D, 1-03-003 C), with more lines where a test needs them; and
+''' whether a detail account is used.
 ''' </summary>
 Public Class DailyTests
     Implements IClassFixture(Of DocumentsCompany)
@@ -72,6 +73,36 @@ Public Class DailyTests
                     Assert.Equal(Rials("ما به التفاوت", 8000000D), Member(Of Label)(Form, "Label12").Text)
                     Assert.Equal(Rials("جمع", 8000000D), Member(Of Label)(Form, "Label10").Text)
                     Assert.Equal(Rials("ما به التفاوت", -8000000D), Member(Of Label)(Form, "Label13").Text)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DailyReportListsTheDaysMoneyTheBanksAndTheCreditors()
+        ' Karimi pays 10,000,000 in cash and 5,000,000 into the bank; 2,000,000 of the cash goes to Pars Tejarat (2-01-002)
+        SampleCompany.WithVoucher(92, Day, {{1, 1, 1, 10000000, 0}, {1, 2, 2, 5000000, 0}, {1, 3, 5, 0, 15000000}, {2, 6, 4, 2000000, 0}, {1, 1, 1, 0, 2000000}},
+            Sub(Header)
+                Using Form As New DailyReport
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
+                    Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(Day)
+                    Member(Of TrackBar)(Form, "tbRefreshMin").Value = 1
+                    Assert.Empty(DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick()))
+                    ' the rows each grid shows
+                    Dim Shown = Function(Grid As String) Member(Of DataGridView)(Form, Grid).Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList
+                    Dim InOut = Shown("grdDaryaftPardakht")
+                    Assert.Equal(1, InOut.Count)
+                    Assert.Equal({10000000D, 5000000D, "حسن کریمی", 2000000D, 0D, "شرکت پارس تجارت"}, {"In", "BankIn", "From", "Out", "BankOut", "To"}.Select(Function(c) InOut(0)(c)))
+                    Assert.Equal(13000000D, Member(Of AccRialLabel)(Form, "lblBaghi").Value)
+                    ' the bank 1-02-001: 210,000,000 of the sample and the 5,000,000 of the day
+                    Dim Banks = Shown("grdMojodiBank")
+                    Assert.Equal(1, Banks.Count)
+                    Assert.Equal({"بانک ملت جاری", 215000000D}, {Banks(0)("Title"), Banks(0)("Value")})
+                    ' Pars Tejarat's 11,000,000 less the 2,000,000 paid; Karimi owes, so he is no creditor
+                    Dim Creditors = Shown("grdTalabkaran").Select(Function(r) r("Title") & " " & CDec(r("Value")).ToString("#,0")).ToList
+                    Assert.Contains("شرکت پارس تجارت 9,000,000", Creditors)
+                    Assert.DoesNotContain(Creditors, Function(c) c.StartsWith("حسن کریمی"))
+                    Dim Days = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
+                    Assert.Equal(Days(1).RemainderSum, Member(Of AccRialLabel)(Form, "AccRialLabel1").Value)
                 End Using
             End Sub)
     End Sub
