@@ -73,11 +73,7 @@ Public Class DailyReport
             ' The grids are unbound before the dataset is cleared and refilled, so they do not
             ' follow each row as it is added. They are bound again after the loop.
             DailyReportBindingSource.DataMember = ""
-            ' Mono's binding source drops for good a grid's list (DailyInOut, TitleValue) that its
-            ' source lacks even for a moment (Creditors too), so the source stays the data set.
-#If False Then
             DailyReportBindingSource.DataSource = Nothing
-#End If
             btnRefresh.Enabled = False
             Dim waitMessage As New FenletorLib.ProgressWaitMessage("در حال محاسبه ...")
             waitMessage.Minimum = 1
