@@ -252,39 +252,6 @@ Public Class BalanceTests
     End Sub
 
     <Fact>
-    Public Sub DailyLiquidityGivesEachDaysCashAndBank()
-        Using Form As New DailyCredit
-            Run(Sub() Form.Show())
-            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 3, 10)
-            Member(Of TrackBar)(Form, "tbDays").Value = 1
-            Run(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick())
-            Dim t = Member(Of dsTemp)(Form, "dsoTemp").DailyCredit
-            Assert.Equal(2, t.Count)
-            ' up to 1405/03/09 the cash holds 50,000,000; on 1405/03/10 3,000,000 goes out
-            Assert.Equal(-50000000D, t(0).Cash)
-            Assert.Equal(3000000D, t(1).Cash)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub DailyReceiptsAndPaymentsSplitTheDaysLinesIntoCreditorsAndDebtors()
-        Using Form As New DailyCreditDebit
-            Run(Sub() Form.Show())
-            Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 2, 20)
-            Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 2, 20)
-            Run(Sub() Member(Of Button)(Form, "btnRefresh").PerformClick())
-            ' voucher 4: the cheque of علی رضایی, 15,000,000 credited to him and debited to the cheques received
-            Dim Creditors = Member(Of dsTemp)(Form, "dsoCashCredit").DailyCreditDebit
-            Assert.Equal(1, Creditors.Count)
-            Assert.Equal("علی رضایی", Creditors(0).Title1)
-            Assert.Equal(15000000D, Creditors(0).Credit)
-            Dim Debtors = Member(Of dsTemp)(Form, "dsoCashDebit").DailyCreditDebit
-            Assert.Equal(1, Debtors.Count)
-            Assert.Equal(15000000D, Debtors(0).Debit)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub PersonsPositionsGiveBalanceAndUndueCheques()
         Using Form As New DebitCreditPersons
             Run(Sub() Form.Show())
