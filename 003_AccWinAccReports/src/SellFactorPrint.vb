@@ -159,10 +159,10 @@ Public Class SellFactorPrint
             End If
             Try
                 ' SetPrintStatus runs only when PrintToPrinter returns without throwing, so a
-                ' failed print marks nothing. As with the print button, only a truck list marks
-                ' its rows.
+                ' failed print marks nothing. Only the truck reports (the truck list and the lading
+                ' cards) mark their rows; the other reports have no truck rows.
                 MyRep.PrintToPrinter(1, False, pfrom, pto)
-                If RepType = AccTypes.SellFactorReportType.Trucks Then SetPrintStatus()
+                If RepType = AccTypes.SellFactorReportType.Trucks OrElse RepType = AccTypes.SellFactorReportType.LadingCard Then SetPrintStatus()
             Catch ex As Exception
                 FenletorLib.azExceptionShow.Show(ex, "توجه", "با توجه به خطای پیش آمده، این چاپ منظور نشد")
             End Try

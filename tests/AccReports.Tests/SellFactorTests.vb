@@ -158,8 +158,10 @@ Public Class SellFactorTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub PrintedTruckListMarksItsTrucksPrinted()
+    <Theory>
+    <InlineData(AccTypes.SellFactorReportType.Trucks)>
+    <InlineData(AccTypes.SellFactorReportType.LadingCard)>
+    Public Sub PrintedTruckReportMarksItsTrucksPrinted(RepType As AccTypes.SellFactorReportType)
         Dim Table As New dsReports2.ViwSellFactorDetailDataTable
         Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwSellFactorDetail WHERE ID = 1 ORDER BY TruckDate", SharedData.MainConnection.ConnectionString)
             da.Fill(Table)
@@ -170,7 +172,7 @@ Public Class SellFactorTests
             Options.rbPrintOn.IsChecked = True
             Options.rbPrintAll.IsChecked = True
             Using Print As New SellFactorPrint
-                DocumentsCompany.CloseMessages(Sub() Print.ShowReport("خودروها", Table, Options, "", 0, True, "", AccTypes.SellFactorReportType.Trucks, "", ""))
+                DocumentsCompany.CloseMessages(Sub() Print.ShowReport("خودروها", Table, Options, "", 0, True, "", RepType, "", ""))
             End Using
             Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM AccSellFactorTrucks WHERE SellFactorID = 1 AND (Flags & 1) = 1")))
         Finally
