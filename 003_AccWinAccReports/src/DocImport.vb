@@ -62,6 +62,11 @@ Public Class DocImport
         ' and items keep the account IDs from the file unchanged.
         If File.Exists(txtFile.Text & "a") Then
             At.ReadXml(txtFile.Text & "a")
+            ' Total 0 and control 0 of the chart only hold the cost centres and projects: a line's ID
+            ' of 0 is no level, as the lookups below take an ID with no row.
+            For Each Zero As DataRow In At.AccTotal.Select("ID = 0").Concat(At.AccControl.Select("ID = 0")).ToList
+                Zero.Table.Rows.Remove(Zero)
+            Next
         End If
 
 

@@ -25,8 +25,11 @@ Public Module SharedData
 
     ' The adapters of the program's tables: "SELECT * FROM" the table; their insert, update and
     ' delete commands are made for each row from the table's columns (see NewAdapter).
-    Public daTotal As SqlDataAdapter = NewAdapter("AccTotal")
-    Public daControl As SqlDataAdapter = NewAdapter("AccControl")
+    ' Total 0 and control 0, which hold the cost centers and projects (AccList rows (0, 0, ID, 0), as
+    ' SetSelected(0, 0, ID, 0) chooses them), are added to the chart as it is read. They are not in the
+    ' database, where an ID of 0 is no account.
+    Public daTotal As SqlDataAdapter = NewAdapter("AccTotal", "SELECT * FROM AccTotal WITH(NOLOCK) UNION ALL SELECT 0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, NULL, 0, 0, 0, GETDATE(), 0, NULL, N''")
+    Public daControl As SqlDataAdapter = NewAdapter("AccControl", "SELECT * FROM AccControl WITH(NOLOCK) UNION ALL SELECT 0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, NULL, 0, 0, GETDATE(), 0, CAST(1 AS bit), NULL, N''")
     Public daDetail As SqlDataAdapter = NewAdapter("AccDetail")
     Public daTotalControl As SqlDataAdapter = NewAdapter("AccTotalControl")
     Public daControlDetail As SqlDataAdapter = NewAdapter("AccControlDetail")
@@ -253,7 +256,7 @@ Public Module SharedData
         For Level As Integer = 3 To 0 Step -1
             If Level < 3 AndAlso Not AllowParent Then Exit For
             If Level < 3 Then IDs(Level + 1) = 0
-            ' All four 0 is no account (the chart's total 0 only holds the cost centers and projects).
+            ' All four 0 is no account (no chart row has ID 0; the cost centers are the details of control 0).
             If IDs.All(Function(ID) ID = 0) Then Exit For
             For Each r As dsAccounts.AccListRow In dsoAccounts.AccList.Rows
                 If r.RowState = DataRowState.Deleted Then Continue For

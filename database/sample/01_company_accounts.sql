@@ -10,7 +10,9 @@
 --   4 درآمدها: 4-01 فروش کالا (the two goods), 4-02 تخفیفات فروش, 4-03 درآمدهای متفرقه; 3-02 برداشت
 --   5 هزینه‌ها: 5-01 خرید کالا (the two goods), 5-02 هزینه‌های عمومی
 --   0 مراکز هزینه و پروژه‌ها: 0-0 (cost centers 001, 002 and project 003: TotalID 0, ControlID 0, DetailID1 the
---     center's ID, as the balances and ledgers choose a center: SetSelected(0, 0, ID, 0))
+--     center's ID, as the balances and ledgers choose a center: SetSelected(0, 0, ID, 0)). Total 0 and control 0
+--     are not in the database, so that four zero IDs are no account there; SharedData's adapters add them to the
+--     chart the program loads.
 --   6 اسناد دریافتنی (6-04) and 7 اسناد پرداختنی (7-02): the cheques' own totals, which the daily reports'
 --     TotalAccountDaryaftani / TotalAccountPardakhtani name (their lists split the lines by TotalID)
 
@@ -101,7 +103,6 @@ GO
 -- Total accounts. CreditType: 0 debit, 1 credit, 2 either.
 SET IDENTITY_INSERT dbo.AccTotal ON
 INSERT INTO dbo.AccTotal (ID, Code, Title, [Type], CreditType, CommitteRef, TitleNoSpace) VALUES
- (0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, 0, N'مراکزهزینهوپروژه‌ها'),
  (1, N'1', N'دارایی‌های جاری', 0, 0, 1, N'دارایی‌هایجاری'),
  (2, N'2', N'بدهی‌های جاری', 0, 1, 1, N'بدهی‌هایجاری'),
  (3, N'3', N'حقوق صاحبان سهام', 0, 1, 1, N'حقوقصاحبانسهام'),
@@ -114,7 +115,6 @@ GO
 
 SET IDENTITY_INSERT dbo.AccControl ON
 INSERT INTO dbo.AccControl (ID, Code, Title, [Type], CreditType, Active, TitleNoSpace) VALUES
- (0, N'0', N'مراکز هزینه و پروژه‌ها', 0, 2, 1, N'مراکزهزینهوپروژه‌ها'),
  (1, N'01', N'صندوق', 0, 0, 1, N'صندوق'),
  (2, N'02', N'بانک', 0, 0, 1, N'بانک'),
  (3, N'03', N'حساب‌های دریافتنی', 0, 0, 1, N'حساب‌هایدریافتنی'),

@@ -60,8 +60,8 @@ END
 GO
 
 -- The balance of one level of the chart, from the lines chosen by @Where:
--- @TotalID = 0 with no @ParentCode: the totals (total 0, the chart's cost centers and projects, has
--- no lines); @TotalID > 0 and @ControlID = 0: the controls under that total;
+-- @TotalID = 0 with no @ParentCode: the totals (total 0 has no chart row: the cost centers and
+-- projects are details of control 0); @TotalID > 0 and @ControlID = 0: the controls under that total;
 -- @ControlID > 0 and @DetailID = 0: the first-level details under that control;
 -- @DetailID > 0: the second-level details under that detail. AccCode is @ParentCode (or the
 -- parent's code) and the account's code joined by Common.CodeSeparator (NCHAR(8234) '-' NCHAR(8235)),

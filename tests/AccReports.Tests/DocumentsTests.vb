@@ -723,9 +723,10 @@ Public Class DocumentWritesTests
     <Fact>
     Public Sub ImportMapsTheLinesToTheChartByAccountCode()
         SampleCompany.LoadChart()
-        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        ' the credit line on total 5 alone: its control ID 0 is no control
+        FactorsTests.Scalar("UPDATE AccDocItem SET TotalID = 5, ControlID = 0 WHERE Credit > 0 AND HeaderID = " & SaveVoucher(9001, New Date(2026, 10, 1), 1000))
         Dim Before = Snapshot()
-        Dim Details As Integer = SharedData.dsoAccounts.AccDetail.Count
+        Dim Details As Integer = SharedData.dsoAccounts.AccDetail.Count, Controls As Integer = SharedData.dsoAccounts.AccControl.Count
         Dim File = SampleCompany.TempFile("DocumentsTests3.ACDF")
         Export(File, True)
         Assert.True(IO.File.Exists(File & "a"))
@@ -733,6 +734,7 @@ Public Class DocumentWritesTests
         Import(File)
         Assert.Equal(Before, Snapshot())
         Assert.Equal(Details, SharedData.dsoAccounts.AccDetail.Count)
+        Assert.Equal(Controls, SharedData.dsoAccounts.AccControl.Count)
     End Sub
 
     <Fact>

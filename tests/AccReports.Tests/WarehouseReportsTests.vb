@@ -129,6 +129,8 @@ Public Class WarehouseReportsTests
                     Assert.Equal(6, Lines.Count)
                     Assert.Equal(3400D, Lines.Sum(Function(r) r.RequestIn))
                     Assert.Equal(1500D, Lines.Sum(Function(r) r.RequestOut))
+                    ' a form with no person (IDs 0) names none
+                    Assert.Equal("", CStr(Lines.Single(Function(r) CLng(r("PersonTotalID")) = 0)("PersonTitle")))
                     ' The sums run up to the current row; the last one gives the whole list.
                     Member(Of azDataGridViw)(Show, "grdMain").CurrentRowIndex = 5
                     Assert.Equal(4900D, Member(Of AccRialLabel)(Show, "lblSum").Value)
