@@ -256,7 +256,7 @@ Public Module SharedData
         For Level As Integer = 3 To 0 Step -1
             If Level < 3 AndAlso Not AllowParent Then Exit For
             If Level < 3 Then IDs(Level + 1) = 0
-            ' All four 0 is no account (no chart row has ID 0; the cost centers are the details of control 0).
+            ' All four 0 is no account (the chart's total 0 only holds the cost centers and projects).
             If IDs.All(Function(ID) ID = 0) Then Exit For
             For Each r As dsAccounts.AccListRow In dsoAccounts.AccList.Rows
                 If r.RowState = DataRowState.Deleted Then Continue For
