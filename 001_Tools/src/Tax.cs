@@ -358,13 +358,13 @@ namespace Tools
         }
 
         /// <summary>
-        /// Wraps one pair in a list. The service is expected to return at least one result whenever
-        /// it returns a list at all.
+        /// Wraps one pair in a list and returns its first result, or null when the service returns
+        /// none.
         /// </summary>
         public InquiryResultModel InquiryByUidAndFiscalId(UidAndFiscalId uidAndFiscalId)
         {
             List<InquiryResultModel> RSLT = InquiryByUidAndFiscalIds(new List<UidAndFiscalId>() { uidAndFiscalId });
-            if (RSLT != null)
+            if (RSLT != null && RSLT.Count > 0)
                 return RSLT[0];
             else
                 return null;
@@ -476,7 +476,7 @@ namespace Tools
                 foreach (DataRow R in DTEror.Rows)
                 {
                     // Null messages become empty strings so the cast to string below does not
-                    // throw. The warning block has no such guard.
+                    // throw. The warning block does the same.
                     if (R["message"] is DBNull)
                         R["message"] = string.Empty;
                     // One result row per error entry. Each row repeats the packet's Uid,
@@ -516,7 +516,11 @@ namespace Tools
                 if (Index > 0 && jSon.Substring(Index).IndexOf(",") > 0)
                     Guid.TryParse(jSon.Substring(Index + Source.Length, jSon.Substring(Index).IndexOf(",") - Source.Length).Trim('"'), out idRef);
                 foreach (DataRow R in DTEror.Rows)
+                {
+                    if (R["message"] is DBNull)
+                        R["message"] = string.Empty;
                     RSLT.AddResultsRow(Uid, ReferenceNumber, Status, idRef, "تذکر", (string)R["code"], (string)R["message"], string.Empty, 0, "");
+                }
                 DTEror.Dispose();
             }
             // A pending packet adds one row whose type column is the status itself. Its code
