@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The balance jobs (issue 12) on the sample vouchers of 1405 (notes left out unless asked):
+''' The balance jobs on the sample vouchers of 1405 (notes left out unless asked):
 ''' group 1 D 398,500,000 C 58,000,000; 2 D 55,000,000 C 116,000,000; 3 C 280,000,000;
 ''' 4 C 68,500,000; 5 D 69,000,000; cash 1-01 D 50,000,000 C 3,000,000; bank 1-02 D 215,000,000
 ''' C 5,000,000; the note voucher 9 adds 1,000,000 to cash and capital.

@@ -15,7 +15,7 @@ Public Module ChequeForms
 End Module
 
 ''' <summary>
-''' The cheque jobs (issue 15) on the sample: received cheques 123456 (15,000,000, cashed) and
+''' The cheque jobs on the sample: received cheques 123456 (15,000,000, cashed) and
 ''' 654321 (20,000,000, in hand), issued cheque 7001 (40,000,000) and the cash and Paya transfers.
 ''' </summary>
 Public Class ChequesTests

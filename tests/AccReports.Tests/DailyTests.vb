@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The daily reports (issue 24) on a voucher of 1405/08/10 (2026/11/01) that the tests add: حسن کریمی
+''' The daily reports on a voucher of 1405/08/10 (2026/11/01) that the tests add: حسن کریمی
 ''' pays 10,000,000 in cash (cash 1-01-001 D, 1-03-003 C), with more lines where a test needs them; and
 ''' whether a detail account is used.
 ''' </summary>

@@ -4,7 +4,7 @@ Imports AccWin.AccReports
 Imports AccWin.AccTools
 
 ''' <summary>
-''' Dialogs whose OK button carries DialogResult OK and whose Click handler refuses the input (issue 28),
+''' Dialogs whose OK button carries DialogResult OK and whose Click handler refuses the input,
 ''' shown modally and clicked as a user would; the start's password change.
 ''' </summary>
 Public Class DialogsTests

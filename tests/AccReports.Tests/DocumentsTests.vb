@@ -47,7 +47,7 @@ Public Class DocumentsCompany
 End Class
 
 ''' <summary>
-''' The voucher jobs that only read (issue 14): range helpers, the voucher-line browser, the line
+''' The voucher jobs that only read: range helpers, the voucher-line browser, the line
 ''' popup, the cash and Paya lists, the password and calendar dialogs and the timed message.
 ''' </summary>
 Public Class DocumentsTests
@@ -475,7 +475,7 @@ Public Class VoucherWritesCollection
 End Class
 
 ''' <summary>
-''' Voucher maintenance, export and import (issue 14 jobs 4 to 6) on vouchers the tests save
+''' Voucher maintenance, export and import on vouchers the tests save
 ''' through Document.Save: 9001 and up, cash (1-01-001) against capital (3-01).
 ''' </summary>
 <Collection("Voucher writes")>

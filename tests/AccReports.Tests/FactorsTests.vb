@@ -4,7 +4,7 @@ Imports AccWin.AccTools
 Imports AccWinData
 
 ''' <summary>
-''' The invoice jobs (issue 16) on the sample: purchase 1 (66,000,000), sales 1 (22,500,000) and
+''' The invoice jobs on the sample: purchase 1 (66,000,000), sales 1 (22,500,000) and
 ''' sales 2 (9,400,000 + 3,100,000 less a discount of 500,000).
 ''' </summary>
 Public Class FactorsTests

@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The ledger jobs (issue 13) on the sample vouchers: علی رضایی (1-03-001) D 22,500,000 on
+''' The ledger jobs on the sample vouchers: علی رضایی (1-03-001) D 22,500,000 on
 ''' 1405/02/10 and C 15,000,000 on 1405/02/20; current assets (1) D 398,500,000 C 58,000,000; the
 ''' journal D = C = 522,500,000.
 ''' </summary>

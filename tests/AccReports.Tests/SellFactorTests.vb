@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The sales-order jobs (issue 17) on the sample orders: order 1 (2 t rice for حسن کریمی from شرکت
+''' The sales-order jobs on the sample orders: order 1 (2 t rice for حسن کریمی from شرکت
 ''' پارس تجارت at 46,000 / 40,000 a kg, trucks of 1000 and 800 kg), order 2 (1 t for علی رضایی, no
 ''' truck), order 3 (cancelled); the declaration 12345 of 5000 kg; last year's buyer محمد صادقی.
 ''' </summary>

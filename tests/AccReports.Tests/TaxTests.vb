@@ -23,7 +23,7 @@ Public Class TaxCompany
 End Class
 
 ''' <summary>
-''' The tax jobs (issue 6): the sample's sales invoices sent through Tools.Tax as the README shows,
+''' The tax jobs: the sample's sales invoices sent through Tools.Tax as the README shows,
 ''' their ids written back and logged by Factor, the service's status asked for, a refusal shown.
 ''' Sales 1 (ID 2): 500 kg rice x 45,000; sales 2 (ID 3): 200 kg rice + 50 kg oil, 500,000 off.
 ''' </summary>

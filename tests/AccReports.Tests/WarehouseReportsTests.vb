@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The warehouse reports and stock-take jobs (issue 19) on the sample's warehouse lines: rice
+''' The warehouse reports and stock-take jobs on the sample's warehouse lines: rice
 ''' (1-05-001) 1000 kg opening @ 30,000 + 2000 kg received @ 33,000 − 500 and 1000 kg issued @
 ''' 32,000 = 1500 kg; oil (1-05-002) 300 + 100 kg received @ 55,000 = 400 kg.
 ''' </summary>

@@ -5,7 +5,7 @@ Imports AccWinData
 Imports FenletorLib
 
 ''' <summary>
-''' The warehouse stock card and delivery jobs (issue 18) on the sample: rice (1-05-001, IDs
+''' The warehouse stock card and delivery jobs on the sample: rice (1-05-001, IDs
 ''' 1,5,6,0) in warehouse 1: 1000 kg @ 30,000 opening (1405/01/01), 2000 kg @ 33,000 received
 ''' (1405/01/15), 500 and 1000 kg issued at the mean 32,000: 1500 kg worth 48,000,000 remain.
 ''' Oil (1,5,7,0): 300 kg with serials 1001..1300 in warehouse 1 (100 delivered, 50 being

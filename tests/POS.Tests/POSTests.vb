@@ -171,7 +171,7 @@ Public Class POSCompany
 End Class
 
 ''' <summary>
-''' The jobs of the point of sale (issue 10) on the sample company, whose goods 1001 (rice, 45,000 a kg) and
+''' The jobs of the point of sale on the sample company, whose goods 1001 (rice, 45,000 a kg) and
 ''' 1002 (oil, 62,000) the cash desk finds by their four-digit code.
 ''' </summary>
 Public Class POSTests
