@@ -61,9 +61,9 @@ Partial Public Class LedgerPanel
             Dim TitleAccountFrom As String = String.Empty
             Dim TitleAccountTo As String = String.Empty
 
-            Dim TempFilter As String = ""
-            Dim AccFilter As String = ""
-            Dim ValueFilter As String = ""
+            Dim FilterFull As String = ""
+            Dim FilterBefore As String = ""
+            Dim FilterNoDate As String = ""
 
             Select Case Me.Type
                 Case AccTypes.BookType.Total
@@ -104,13 +104,13 @@ Partial Public Class LedgerPanel
                 TitleTo = "تا سند:" & CStr(txtDocTo.Value)
             End If
 
-            Dim PortionChangeAccountSelection As Boolean = False
+            Dim MoreAccounts As Boolean = False
             ' This runs one report per pass for as long as ComputeLedgerFilter returns True. Each
             ' pass rebuilds the three filters and resets the account titles from UseRow, which
             ' replaces the titles set above.
             Do
 
-                PortionChangeAccountSelection = ComputeLedgerFilter(TempFilter, AccFilter, ValueFilter)
+                MoreAccounts = ComputeLedgerFilter(FilterFull, FilterBefore, FilterNoDate)
 
 
                 If Me.UseRow Is Nothing Then
@@ -134,16 +134,16 @@ Partial Public Class LedgerPanel
                 Dim LedgerData As New dsReports.AccDocumentGoodsDataTable
                 Try
                     If Me.rbDetailed.Checked Then 'Detailed
-                        daDocumentGoods.SelectCommand.CommandText &= " Where " & TempFilter
+                        daDocumentGoods.SelectCommand.CommandText &= " Where " & FilterFull
                     ElseIf Me.rbBrief.Checked Then 'Brief
                         If Me.cbFullAccount.Checked Then
                             ' Keeping ControlID and the detail IDs in the grouping gives one line
                             ' per full account. The other branch sets them to zero, so lines
                             ' collapse to the total account. Ordering by Debit desc puts debit
                             ' lines before credit lines within a voucher.
-                            daDocumentGoods.SelectCommand.CommandText = "SELECT ID, Number, UserNumber, DocDate, Flags, 0 as ItemID, TotalID, ControlID, DetailID1, DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(DocDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & TempFilter & " GROUP BY dbo.IsZero(Credit), ID, Number, UserNumber, DocDate, TotalID, ControlID, DetailID1, DetailID2, Flags, IsPermanent order by number, Debit desc"
+                            daDocumentGoods.SelectCommand.CommandText = "SELECT ID, Number, UserNumber, DocDate, Flags, 0 as ItemID, TotalID, ControlID, DetailID1, DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(DocDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & FilterFull & " GROUP BY dbo.IsZero(Credit), ID, Number, UserNumber, DocDate, TotalID, ControlID, DetailID1, DetailID2, Flags, IsPermanent order by number, Debit desc"
                         Else
-                            daDocumentGoods.SelectCommand.CommandText = "SELECT ID, Number, UserNumber, DocDate, Flags, 0 as ItemID, TotalID, 0 as ControlID, 0 as DetailID1, 0 as DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(DocDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & TempFilter & " GROUP BY dbo.IsZero(Credit), ID, Number, UserNumber, DocDate, TotalID, Flags, IsPermanent order by number, Debit desc"
+                            daDocumentGoods.SelectCommand.CommandText = "SELECT ID, Number, UserNumber, DocDate, Flags, 0 as ItemID, TotalID, 0 as ControlID, 0 as DetailID1, 0 as DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(DocDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & FilterFull & " GROUP BY dbo.IsZero(Credit), ID, Number, UserNumber, DocDate, TotalID, Flags, IsPermanent order by number, Debit desc"
                         End If
                     ElseIf Me.rbBriefByDate.Checked Then 'Brief By Date
                         ' The grouping query below reads TempNumber and TempDate, so this
@@ -164,7 +164,7 @@ Partial Public Class LedgerPanel
                         daDocumentGoods.SelectCommand.Connection.Close()
                         daDocumentGoods.SelectCommand.CommandType = CommandType.Text
                         ' Each bucket takes ID 0 and the smallest UserNumber as its Number.
-                        daDocumentGoods.SelectCommand.CommandText = "SELECT 0 as ID, Min(UserNumber) as Number, 0 as UserNumber, TempDate as Docdate, Flags, 0 as ItemID, TotalID, 0 as ControlID, 0 as DetailID1, 0 as DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(TempDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & TempFilter & " GROUP BY dbo.IsZero(Credit), TempNumber, TempDate, TotalID, Flags, IsPermanent order by number"
+                        daDocumentGoods.SelectCommand.CommandText = "SELECT 0 as ID, Min(UserNumber) as Number, 0 as UserNumber, TempDate as Docdate, Flags, 0 as ItemID, TotalID, 0 as ControlID, 0 as DetailID1, 0 as DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(TempDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & FilterFull & " GROUP BY dbo.IsZero(Credit), TempNumber, TempDate, TotalID, Flags, IsPermanent order by number"
                     End If
 
 
@@ -175,7 +175,7 @@ Partial Public Class LedgerPanel
                     ' This returns two rows tagged 3 (credit sum) and 4 (debit sum). The differing
                     ' tag keeps UNION from merging them. Their order is not fixed, so the code
                     ' reads them by the tag and not by position.
-                    daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & AccFilter & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & AccFilter
+                    daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & FilterBefore & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & FilterBefore
                     daDocumentGoods.Fill(TempDataTable)
 
                     If Not Me.rbDetailed.Checked Then
@@ -243,25 +243,25 @@ Partial Public Class LedgerPanel
 #End Region
 
 #Region " Compute Summation "
-                Dim SumBoth As Decimal = 0
-                Dim SumAll As Decimal = 0
+                Dim SumCreditPrev As Decimal = 0
+                Dim SumDebitPrev As Decimal = 0
                 If Me.cbSumOfPreviusePage.Checked Then
                     ' This expects exactly the two tagged rows. SUM over no matching rows gives
-                    ' NULL, which becomes 0. The credit total goes to SumBoth and the debit total
-                    ' to SumAll.
+                    ' NULL, which becomes 0. The credit total goes to SumCreditPrev and the debit total
+                    ' to SumDebitPrev.
                     For j As Integer = 0 To 1
                         Select Case TempDataTable.Rows(j)(2)
                             Case 3
                                 If TempDataTable.Rows(j)(0) Is DBNull.Value Then
-                                    SumBoth = 0
+                                    SumCreditPrev = 0
                                 Else
-                                    SumBoth = CDec(TempDataTable.Rows(j)(0))
+                                    SumCreditPrev = CDec(TempDataTable.Rows(j)(0))
                                 End If
                             Case 4
                                 If TempDataTable.Rows(j)(0) Is DBNull.Value Then
-                                    SumAll = 0
+                                    SumDebitPrev = 0
                                 Else
-                                    SumAll = CDec(TempDataTable.Rows(j)(0))
+                                    SumDebitPrev = CDec(TempDataTable.Rows(j)(0))
                                 End If
                         End Select
                     Next
@@ -395,15 +395,15 @@ Partial Public Class LedgerPanel
                         End Using
 
                         ' Rows due before the start of the range are counted only when carrying
-                        ' totals forward. Their debits go to SumAll and their credits to SumBoth,
+                        ' totals forward. Their debits go to SumDebitPrev and their credits to SumCreditPrev,
                         ' the same mapping as the tags 4 and 3 above. The rows are then removed.
                         Dim q As String = " EndDate < '" & txtEndDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "'"
 
                         If Me.cbSumOfPreviusePage.Checked Then
                             Dim rows As DataRow() = LedgerData.Select(q)
                             For Each rw As dsReports.AccDocumentGoodsRow In rows
-                                SumAll += rw.Debit
-                                SumBoth += rw.Credit
+                                SumDebitPrev += rw.Debit
+                                SumCreditPrev += rw.Credit
                                 LedgerData.RemoveAccDocumentGoodsRow(rw)
                             Next
                         End If
@@ -420,11 +420,11 @@ Partial Public Class LedgerPanel
 
                     End If
 
-                    prn2.ShowReport(Title, LedgerData, TitleFrom, TitleTo, TitleAccountFrom, TitleAccountTo, prn, SumBoth, SumAll, MdiParent, Me.rbTypeUnCombined.Checked, Me.cbShowEndDate.Checked, Me.rbByEndDate.Checked, "")
+                    prn2.ShowReport(Title, LedgerData, TitleFrom, TitleTo, TitleAccountFrom, TitleAccountTo, prn, SumCreditPrev, SumDebitPrev, MdiParent, Me.rbTypeUnCombined.Checked, Me.cbShowEndDate.Checked, Me.rbByEndDate.Checked, "")
 
 
                 End If
-            Loop While PortionChangeAccountSelection
+            Loop While MoreAccounts
 
             ' All accounts are selected again after the reports run.
             Me.acAccount.SelectAll()

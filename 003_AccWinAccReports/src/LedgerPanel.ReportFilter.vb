@@ -12,17 +12,17 @@ Partial Public Class LedgerPanel
     ''' </summary>
     Public Function ComputeLedgerFilter(ByRef FilterFull As String, ByRef FilterBefore As String, ByRef FilterNoDate As String) As Boolean
         ' Both Statics keep their values between calls, so this method walks an account range one
-        ' account per call. UseDetail is true while accounts remain, and CU is the index of the
+        ' account per call. MultiAccount is true while accounts remain, and NextIndex is the index of the
         ' next account in the shared view.
-        Static UseDetail As Boolean = False
-        Static CU As Integer
+        Static MultiAccount As Boolean = False
+        Static NextIndex As Integer
 
         FilterFull = " not TotalID is null "
 
         ' The range is expanded only at the start of a walk, and only when an end account is
         ' chosen and the normal type is selected. Otherwise the single account in acAccount is
         ' used.
-        If Not UseDetail AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
+        If Not MultiAccount AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
             ' Sorting by Code makes the walk follow account codes. The RowFilter compares Code as
             ' text, inclusive at both ends.
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.Sort = "Code"
@@ -37,20 +37,20 @@ Partial Public Class LedgerPanel
                 Case AccTools.AccTypes.BookType.Detail2
                     AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter &= " AND DetailID2>0"
             End Select
-            ' An empty range leaves UseDetail False, so the call falls through to the
+            ' An empty range leaves MultiAccount False, so the call falls through to the
             ' single-account branch.
-            UseDetail = AccTools.SharedData.dsoAccounts.AccList.DefaultView.Count > 0
-            CU = 0
+            MultiAccount = AccTools.SharedData.dsoAccounts.AccList.DefaultView.Count > 0
+            NextIndex = 0
         End If
 
-        If UseDetail Then
-            UseRow = AccTools.SharedData.dsoAccounts.AccList.DefaultView(CU).Row
-            CU += 1
+        If MultiAccount Then
+            UseRow = AccTools.SharedData.dsoAccounts.AccList.DefaultView(NextIndex).Row
+            NextIndex += 1
             ' After the last row the shared view's filter is cleared and False is returned. For
             ' example, a range matching 3 accounts returns True, True, then False.
-            If CU >= AccTools.SharedData.dsoAccounts.AccList.DefaultView.Count Then
+            If NextIndex >= AccTools.SharedData.dsoAccounts.AccList.DefaultView.Count Then
                 AccTools.SharedData.dsoAccounts.AccList.DefaultView.RowFilter = ""
-                UseDetail = False
+                MultiAccount = False
             End If
         Else
             ' Clears any filter left on the shared view, which other code also reads.
@@ -297,7 +297,7 @@ Partial Public Class LedgerPanel
             FilterBefore = FilterFull & " AND DocDate <  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") + "', 111)"
         End If
 
-        Return UseDetail
+        Return MultiAccount
     End Function
 
 #If False Then

@@ -343,7 +343,7 @@ Partial Public Class LedgerPanel
             With New LedgerShow
                 AddHandler .ShowDocument, AddressOf frmLedgerShow_ShowDocument
                 .MdiParent = Me.MdiParent
-                Dim ii As Boolean = False
+                Dim ShowFactorNum As Boolean = False
                 ' Factor numbers are only considered for a journal that does not use combined
                 ' reports.
                 If Me.Type = AccTypes.BookType.Journal AndAlso AccToolsSettings.UseCombinedReports = False Then
@@ -351,17 +351,17 @@ Partial Public Class LedgerPanel
                     ' leaves them hidden.
                     Select Case SharedData.AppConfig.Global.JournalFactorNumShow
                         Case 1
-                            ii = False
+                            ShowFactorNum = False
                         Case 2
-                            ii = True
+                            ShowFactorNum = True
                         Case 3
                             With New LedgerSelectFactorType
-                                If .ShowDialog = Windows.Forms.DialogResult.Yes Then ii = True
+                                If .ShowDialog = Windows.Forms.DialogResult.Yes Then ShowFactorNum = True
                             End With
                     End Select
                 End If
-                ' ii and the preselected items are passed to the new report window.
-                .Show(Me, ii, _PreSelectItems)
+                ' ShowFactorNum and the preselected items are passed to the new report window.
+                .Show(Me, ShowFactorNum, _PreSelectItems)
             End With
         End If
     End Sub
