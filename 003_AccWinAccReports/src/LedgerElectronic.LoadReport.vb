@@ -284,7 +284,7 @@ Partial Public Class LedgerElectronic
          Dim SubAccountsAlign As String
          Dim CurrencyAlign As String
 
-         Dim RTC As New LedgerPrint
+         Dim frmLedger As New LedgerPrint
          CompanyNameAlign = String.Empty
          AccNameAlign = String.Empty
          DateRangeStr = String.Empty
@@ -297,7 +297,7 @@ Partial Public Class LedgerElectronic
             Me.dsMain.AccDocumentGoods.DefaultView.Sort = "[DocDate], [Number], [ShowOrder], [ItemID]"
          End If
 
-         RTC.ShowReport(CompanyNameAlign, Me.dsMain.AccDocumentGoods, AccNameAlign, DateRangeStr, SubAccountsAlign, CurrencyAlign, printer, Me.SumCreditPrev, Me.SumDebitPrev, MdiParent, False, False, False, txtDescription.Text)
+         frmLedger.ShowReport(CompanyNameAlign, Me.dsMain.AccDocumentGoods, AccNameAlign, DateRangeStr, SubAccountsAlign, CurrencyAlign, printer, Me.SumCreditPrev, Me.SumDebitPrev, MdiParent, False, False, False, txtDescription.Text)
       End If
    End Sub
 

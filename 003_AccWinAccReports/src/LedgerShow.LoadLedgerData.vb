@@ -17,7 +17,7 @@ Partial Public Class LedgerShow
     ''' </summary>
     Private Sub LoadLedgerData()
         Dim sFilter As String = ""
-        Dim sFactorFilter As String = ""
+        Dim sPrevFilter As String = ""
         Dim con As SqlConnection
         Dim dsAcc As New AccWinData.dsAccounts
         Dim f = _LedgerForm
@@ -56,7 +56,7 @@ Partial Public Class LedgerShow
 
                     ' When the filter cannot be built, this company is skipped after a message and
                     ' the others still run.
-                    If Not ComputeLedgerFilter(dsAcc, sFilter, sFactorFilter) Then
+                    If Not ComputeLedgerFilter(dsAcc, sFilter, sPrevFilter) Then
                         azMsgBox.Show("اطلاعات " & ctlAcc.Text & vbCrLf & vbCrLf & "حساب با كد داده شده یافت نشد. چشم پوشی گردید.", "خطا در تولید گزارش")
                         Continue For
                     End If
@@ -124,8 +124,8 @@ Partial Public Class LedgerShow
                                                  & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 2 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & sFilter
                         daDocumentGoods.Fill(dt)
 
-                        daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & sFactorFilter _
-                                                 & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & sFactorFilter
+                        daDocumentGoods.SelectCommand.CommandText = "SELECT SUM(Credit) AS ValueSum, COUNT(*) AS ValueCount, 3 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Credit > 0) AND " & sPrevFilter _
+                                                 & " UNION SELECT SUM(Debit) AS ValueSum, COUNT(*) AS ValueCount, 4 FROM dbo.AccDocumentGoods WITH(NOLOCK) WHERE (Debit > 0) AND " & sPrevFilter
                         daDocumentGoods.Fill(dt)
 
                         If f.rbBrief.Checked Then
