@@ -242,7 +242,7 @@ Partial Public Class LedgerShow
                                 If Row.Credit <> 0 AndAlso Row.Debit <> 0 Then
                                     Dim newRow As dsReports.AccDocumentGoodsRow
                                     newRow = dsMain.AccDocumentGoods.AddAccDocumentGoodsRow(Row.ID, Row.Number, Row.UserNumber, Row.DocDate, Row.Flags, Row.IsPermanent, Row.ItemID,
-        Row.TotalID, 0, 0, 0, Row.Credit, 0, CStr(Desc), Row.DocDate, Row.DocDatePer, Row.DocDatePer, AccountRow.Code, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", Row.CreditPrev, Row.DebitPrev, 0, 0, "",
+        Row.TotalID, 0, 0, 0, Row.Credit, 0, Desc, Row.DocDate, Row.DocDatePer, Row.DocDatePer, AccountRow.Code, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", Row.CreditPrev, Row.DebitPrev, 0, 0, "",
                                         0, Now.Date, "", "", "", 0, "-1")
                                     newRow.SetForeColorNull()
                                     newRow.SetBackColorNull()
@@ -324,20 +324,20 @@ Partial Public Class LedgerShow
 
                         Select Case .Type
                             Case AccTools.AccTypes.BookType.Total
-                                btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 2L) > 0
+                                btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2L) > 0
                                 lblTitle.Text = "دفتــــــــر كـــــــــل"
                             Case AccTools.AccTypes.BookType.Control
-                                btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 8L) > 0
+                                btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8L) > 0
                                 lblTitle.Text = "دفتــــــــر مـعـیـــــن"
                             Case AccTools.AccTypes.BookType.Detail1
-                                btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 32L) > 0
+                                btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 32L) > 0
                                 lblTitle.Text = "دفتــــــــر تفصیــــلی"
                             Case AccTools.AccTypes.BookType.Detail2
-                                btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 128L) > 0
+                                btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 128L) > 0
                                 lblTitle.Text = "دفتــر تفصیلی در تفصیلی"
                         End Select
                     Else
-                        btnPrint.Enabled = (CLng(PublicValues.CurUser.Access.Reports) And 512L) > 0
+                        btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 512L) > 0
                         lblAccount.Visible = False
                         lblCode.Visible = False
                         Label3.Visible = False
