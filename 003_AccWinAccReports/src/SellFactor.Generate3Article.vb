@@ -92,7 +92,7 @@ Partial Public Class SellFactor
             detailRow.DetailID2 = .BuyerDetailID2
             detailRow.Credit = 0
             detailRow.Debit = Buyer2_Debit
-            detailRow.Description = GenerateDocDescription(OrderRow, 2)
+            detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Bharg2)
             detailRow.RelationID = OrderRow.DocItemRelationID
             detailRow.HeaderID = 0
             detailRow.ShowOrder = 0
@@ -127,7 +127,7 @@ Partial Public Class SellFactor
             detailRow.DetailID2 = .SellerDetailID2
             detailRow.Credit = Seller2_Credit
             detailRow.Debit = 0
-            detailRow.Description = GenerateDocDescription(OrderRow, 1)
+            detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Bharg1)
             detailRow.RelationID = OrderRow.DocItemRelationID
             detailRow.HeaderID = 0
             detailRow.ShowOrder = 0
@@ -207,7 +207,7 @@ Partial Public Class SellFactor
                     detailRow.DetailID2 = ProfitAccount.DetailID2
                     detailRow.Credit = Buyer2_Debit - Seller2_Credit
                     detailRow.Debit = 0
-                    detailRow.Description = GenerateDocDescription(OrderRow, 3)
+                    detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Sood)
                     accDocItemDatatable.AddAccDocItemRow(detailRow)
                 ElseIf Buyer2_Debit < Seller2_Credit Then
                     detailRow.TotalID = LossAccount.TotalID
@@ -216,7 +216,7 @@ Partial Public Class SellFactor
                     detailRow.DetailID2 = LossAccount.DetailID2
                     detailRow.Credit = 0
                     detailRow.Debit = Seller2_Credit - Buyer2_Debit
-                    detailRow.Description = GenerateDocDescription(OrderRow, 4)
+                    detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Zian)
                     accDocItemDatatable.AddAccDocItemRow(detailRow)
                 Else
                     detailRow.Delete()
@@ -235,7 +235,7 @@ Partial Public Class SellFactor
                 detailRow.DetailID2 = .BuyerDetailID2
                 detailRow.Credit = 0
                 detailRow.Debit = Buyer2_Credit
-                detailRow.Description = GenerateDocDescription(OrderRow, 2)
+                detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Bharg2)
                 detailRow.RelationID = OrderRow.DocItemRelationID
 
                 detailRow.HeaderID = 0
@@ -267,7 +267,7 @@ Partial Public Class SellFactor
                 detailRow.DetailID2 = .SellerDetailID2
                 detailRow.Credit = Seller2_Debit
                 detailRow.Debit = 0
-                detailRow.Description = GenerateDocDescription(OrderRow, 1)
+                detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Bharg1)
                 detailRow.RelationID = OrderRow.DocItemRelationID
 
                 detailRow.HeaderID = 0
@@ -339,7 +339,7 @@ Partial Public Class SellFactor
                         detailRow.DetailID2 = ProfitAccount.DetailID2
                         detailRow.Credit = Buyer2_Credit - Seller2_Debit
                         detailRow.Debit = 0
-                        detailRow.Description = GenerateDocDescription(OrderRow, 3)
+                        detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Sood)
                         accDocItemDatatable.AddAccDocItemRow(detailRow)
                     ElseIf (Buyer2_Credit < Seller2_Debit) Then
                         detailRow.TotalID = LossAccount.TotalID
@@ -348,7 +348,7 @@ Partial Public Class SellFactor
                         detailRow.DetailID2 = LossAccount.DetailID2
                         detailRow.Credit = 0
                         detailRow.Debit = Seller2_Debit - Buyer2_Credit
-                        detailRow.Description = GenerateDocDescription(OrderRow, 4)
+                        detailRow.Description = GenerateDocDescription(OrderRow, DocDescType.Zian)
                         accDocItemDatatable.AddAccDocItemRow(detailRow)
                     Else
                         detailRow.Delete()

@@ -85,7 +85,7 @@ Partial Public Class SellFactor
         dr.Debit = sellPrice
         ' GenerateDocDescription receives 2 for the buyer line, 1 for the seller line, 3 for
         ' profit and 4 for loss.
-        dr.Description = GenerateDocDescription(tr, 2)
+        dr.Description = GenerateDocDescription(tr, DocDescType.Bharg2)
         ' RelationID and RelationTable = 1 tie every row of this voucher back to the same
         ' delivery row.
         dr.RelationID = tr.DocItemRelationID
@@ -123,7 +123,7 @@ Partial Public Class SellFactor
         dr.DetailID2 = accsellFactor.SellerDetailID2
         dr.Credit = buyPrice
         dr.Debit = Decimal.Zero
-        dr.Description = GenerateDocDescription(tr, 1)
+        dr.Description = GenerateDocDescription(tr, DocDescType.Bharg1)
         dr.RelationID = tr.DocItemRelationID
         dr.HeaderID = 0
         dr.ShowOrder = 0
@@ -208,7 +208,7 @@ Partial Public Class SellFactor
                 dr.DetailID2 = profitAccount.DetailID2
                 dr.Credit = sellPrice - buyPrice
                 dr.Debit = Decimal.Zero
-                dr.Description = GenerateDocDescription(tr, 3)
+                dr.Description = GenerateDocDescription(tr, DocDescType.Sood)
                 accDoc.AddAccDocItemRow(dr)
             ElseIf sellPrice < buyPrice Then
                 dr.TotalID = lossAccount.TotalID
@@ -217,7 +217,7 @@ Partial Public Class SellFactor
                 dr.DetailID2 = lossAccount.DetailID2
                 dr.Credit = Decimal.Zero
                 dr.Debit = buyPrice - sellPrice
-                dr.Description = GenerateDocDescription(tr, 4)
+                dr.Description = GenerateDocDescription(tr, DocDescType.Zian)
                 accDoc.AddAccDocItemRow(dr)
             Else
                 dr.Delete()
@@ -238,7 +238,7 @@ Partial Public Class SellFactor
             dr.DetailID2 = accsellFactor.BuyerDetailID2
             dr.Credit = Decimal.Zero
             dr.Debit = sellPrice2
-            dr.Description = GenerateDocDescription(tr, 2)
+            dr.Description = GenerateDocDescription(tr, DocDescType.Bharg2)
             dr.RelationID = tr.DocItemRelationID
             dr.HeaderID = 0
             dr.ShowOrder = 0
@@ -271,7 +271,7 @@ Partial Public Class SellFactor
             dr.DetailID2 = accsellFactor.SellerDetailID2
             dr.Credit = buyPrice2
             dr.Debit = Decimal.Zero
-            dr.Description = GenerateDocDescription(tr, 1)
+            dr.Description = GenerateDocDescription(tr, DocDescType.Bharg1)
             dr.RelationID = tr.DocItemRelationID
             dr.HeaderID = 0
             dr.ShowOrder = 0
@@ -346,7 +346,7 @@ Partial Public Class SellFactor
                     dr.DetailID2 = profitAccount.DetailID2
                     dr.Credit = sellPrice2 - buyPrice2
                     dr.Debit = Decimal.Zero
-                    dr.Description = GenerateDocDescription(tr, 3)
+                    dr.Description = GenerateDocDescription(tr, DocDescType.Sood)
                     accDoc.AddAccDocItemRow(dr)
                 ElseIf sellPrice2 < buyPrice2 Then
                     dr.TotalID = lossAccount.TotalID
@@ -355,7 +355,7 @@ Partial Public Class SellFactor
                     dr.DetailID2 = lossAccount.DetailID2
                     dr.Credit = Decimal.Zero
                     dr.Debit = buyPrice2 - sellPrice2
-                    dr.Description = GenerateDocDescription(tr, 4)
+                    dr.Description = GenerateDocDescription(tr, DocDescType.Zian)
                     accDoc.AddAccDocItemRow(dr)
                 Else
                     dr.Delete()

@@ -101,7 +101,7 @@ Partial Public Class SellFactor
 
             If GenBuy Then
 
-                Description = GenerateDocDescription(OrderRow, 1)
+                Description = GenerateDocDescription(OrderRow, DocDescType.Bharg1)
                 BuyerRow = tblDocItem.NewAccDocItemRow
                 BuyerRow.TotalID = .OrderTotalID
                 BuyerRow.ControlID = .OrderControlID
@@ -187,7 +187,7 @@ Partial Public Class SellFactor
                 tblDocItem.AddAccDocItemRow(BuyerRow)
 
                 If SellPrice > 0 Then
-                    Description = GenerateDocDescription(OrderRow, 8)
+                    Description = GenerateDocDescription(OrderRow, DocDescType.Girande2)
                     BuyerRow = tblDocItem.NewAccDocItemRow
                     ' When LossAcc is set, it takes this debit in place of the order or goods
                     ' account.
@@ -283,7 +283,7 @@ Partial Public Class SellFactor
                 ' short-circuits, and reading a null column of a typed row throws. A zero or
                 ' negative levy rate adds no lines.
                 If ActiveSettings.Company.SellFactor.Avarez AndAlso Not .IsAvarezSellerNull AndAlso .AvarezSeller > 0 Then
-                    Description = GenerateDocDescription(OrderRow, 11)
+                    Description = GenerateDocDescription(OrderRow, DocDescType.AvarezSeller)
                     BuyerRow = tblDocItem.NewAccDocItemRow
                     BuyerRow.TotalID = ActiveSettings.Global.AvarezSellerAccount.TotalID
                     BuyerRow.ControlID = ActiveSettings.Global.AvarezSellerAccount.ControlID
@@ -371,7 +371,7 @@ Partial Public Class SellFactor
 
 
             If GenSell Then
-                Description = GenerateDocDescription(OrderRow, 2)
+                Description = GenerateDocDescription(OrderRow, DocDescType.Bharg2)
                 BuyerRow = tblDocItem.NewAccDocItemRow
                 BuyerRow.TotalID = .BuyerTotalID
                 BuyerRow.ControlID = .BuyerControlID
@@ -457,7 +457,7 @@ Partial Public Class SellFactor
                 ' zero, the secondary-price pair under ElseIf is never written, even if
                 ' BuyPrice is also above zero.
                 If ProfitPrice > 0 Then
-                    Description = GenerateDocDescription(OrderRow, 7)
+                    Description = GenerateDocDescription(OrderRow, DocDescType.Girande1)
                     BuyerRow = tblDocItem.NewAccDocItemRow
                     BuyerRow.TotalID = .BuyerTotalID
                     BuyerRow.ControlID = .BuyerControlID
@@ -524,7 +524,7 @@ Partial Public Class SellFactor
                     tblDocItem.AddAccDocItemRow(BuyerRow)
 
                 ElseIf BuyPrice > 0 Then
-                    Description = GenerateDocDescription(OrderRow, 9)
+                    Description = GenerateDocDescription(OrderRow, DocDescType.Girande3)
                     BuyerRow = tblDocItem.NewAccDocItemRow
                     BuyerRow.TotalID = .BuyerTotalID
                     BuyerRow.ControlID = .BuyerControlID
@@ -618,7 +618,7 @@ Partial Public Class SellFactor
                 ' As with the seller levy, the null test must come first, and a zero or
                 ' negative rate adds no lines.
                 If ActiveSettings.Company.SellFactor.Avarez AndAlso Not .IsAvarezBuyerNull AndAlso .AvarezBuyer > 0 Then
-                    Description = GenerateDocDescription(OrderRow, 10)
+                    Description = GenerateDocDescription(OrderRow, DocDescType.AvarezBuyer)
                     BuyerRow = tblDocItem.NewAccDocItemRow
                     BuyerRow.TotalID = .BuyerTotalID
                     BuyerRow.ControlID = .BuyerControlID

@@ -17,27 +17,27 @@ Partial Public Class SellFactor
     Dim FinalDescription As String = String.Empty
 
     Select Case DescType
-      Case 1
+      Case DocDescType.Bharg1
         FinalDescription = AppConfig.Company.SellFactor.DescBuyMain
-      Case 2
+      Case DocDescType.Bharg2
         FinalDescription = AppConfig.Company.SellFactor.DescSellMain
-      Case 7
+      Case DocDescType.Girande1
         FinalDescription = AppConfig.Company.SellFactor.DescSellMain.Replace("فروش ", "سایر درآمدها ")
-      Case 8
+      Case DocDescType.Girande2
         FinalDescription = AppConfig.Company.SellFactor.DescBuyMain
-      Case 9
+      Case DocDescType.Girande3
         FinalDescription = AppConfig.Company.SellFactor.DescSellMain
-      Case 3
+      Case DocDescType.Sood
         FinalDescription = AppConfig.Company.SellFactor.DescSoodMain
-      Case 4
+      Case DocDescType.Zian
         FinalDescription = AppConfig.Company.SellFactor.DescZianMain
-      Case 5
+      Case DocDescType.Haml
         FinalDescription = AppConfig.Company.SellFactor.DescHaml
-      Case 6
+      Case DocDescType.Chapper
         FinalDescription = AppConfig.Company.SellFactor.DescChapper
-      Case 10
+      Case DocDescType.AvarezBuyer
         FinalDescription = AppConfig.Company.SellFactor.DescAvarezBuyer
-      Case 11
+      Case DocDescType.AvarezSeller
         FinalDescription = AppConfig.Company.SellFactor.DescAvarezSeller
     End Select
 
