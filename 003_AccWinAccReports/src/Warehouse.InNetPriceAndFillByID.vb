@@ -116,9 +116,9 @@ Partial Public Class Warehouse
                                             End If
 
                                             ComputeNetPrice(accDetail, Row1._Date, Net, Total, Control, AppConfig.Warehouse.MeanType, Row1.ID, Row1.WarehouseID, Nothing)
-                                            Dim fff As Decimal = Math.Round(Control, AppConfig.Warehouse.Decimals)
+                                            Dim RoundedMean As Decimal = Math.Round(Control, AppConfig.Warehouse.Decimals)
 
-                                            total1 += fff * value
+                                            total1 += RoundedMean * value
                                         Next
 
                                         If total1 > 0 Then
