@@ -69,10 +69,10 @@ Public Class Warehouse8ColBalancePanel
                 End Using
                 Me.Cursor = Cursors.Default
             End Using
-            ' 4294967296 is 2^32, so this tests bit 32 of the warehouse access value. The mask
+            ' FinancialAccess.Price is 2^32, so this tests bit 32 of the warehouse access value. The mask
             ' only fits in a Long, and an access value that fits in 32 bits always leaves the mean
             ' options hidden.
-            hasMeanAccess = (CLng(PublicValues.CurUser.Access.Warehouse) And 4294967296L) > 0
+            hasMeanAccess = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
             cbShowMean.Visible = hasMeanAccess
             pnlMeanType.Visible = hasMeanAccess
             If Not hasMeanAccess Then

@@ -84,7 +84,7 @@ Public Class WarehouseBalancePanel
 
         ' The access value is widened to Long because the tested bit lies above the 32-bit range.
         ' Users without it are forced into count-only, and the valuation options are hidden.
-        Dim bIsAccOrders As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And 4294967296L) > 0
+        Dim bIsAccOrders As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
         cbCountOnly.Visible = bIsAccOrders
         pnlMeanType.Visible = bIsAccOrders
         If Not bIsAccOrders Then cbCountOnly.Checked = True

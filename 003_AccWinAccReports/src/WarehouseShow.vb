@@ -224,9 +224,9 @@ Partial Public Class WarehouseShow
     Private Sub Warehouse_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If Not Me.DesignMode Then
             Me.Cursor = Cursors.WaitCursor
-            ' The literal is a Long, so the And test is done in 64 bits. A nonzero result
+            ' FinancialAccess.Price is a Long, so the And test is done in 64 bits. A nonzero result
             ' shows the group change button.
-            Dim UserHasEditRight As Boolean = (CurUser.Access.Warehouse And 4294967296L) > 0
+            Dim UserHasEditRight As Boolean = (CurUser.Access.Warehouse And FinancialAccess.Price) > 0
 
             btnGroupChange.Visibility = IIf(UserHasEditRight, Telerik.WinControls.ElementVisibility.Visible, Telerik.WinControls.ElementVisibility.Hidden)
 
