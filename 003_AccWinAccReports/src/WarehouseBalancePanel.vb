@@ -84,10 +84,10 @@ Public Class WarehouseBalancePanel
 
         ' The access value is widened to Long because the tested bit lies above the 32-bit range.
         ' Users without it are forced into count-only, and the valuation options are hidden.
-        Dim bIsAccOrders As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
-        cbCountOnly.Visible = bIsAccOrders
-        pnlMeanType.Visible = bIsAccOrders
-        If Not bIsAccOrders Then cbCountOnly.Checked = True
+        Dim HasPriceAccess As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
+        cbCountOnly.Visible = HasPriceAccess
+        pnlMeanType.Visible = HasPriceAccess
+        If Not HasPriceAccess Then cbCountOnly.Checked = True
 
         cbWarehouse.Searchable = SharedData.AppConfig.Warehouse.SearchWareNames
     End Sub
