@@ -201,8 +201,8 @@ Partial Public Class SellFactor
                         AnbarStart = ReportForm.AnbarStart
                         AnbarEnd1 = ReportForm.AnbarEnd1
                         AnbarEnd2 = ReportForm.AnbarEnd2
-                        Afzayesh1 = CType(ReportForm.Afzayesh1, Decimal)
-                        Afzayesh2 = CType(ReportForm.Afzayesh2, Decimal)
+                        Afzayesh1 = ReportForm.Afzayesh1
+                        Afzayesh2 = ReportForm.Afzayesh2
                         AfzayeshType = ReportForm.AfzayeshType
                         Ended = ReportForm.isEnded
                         RemTonaj1 = ReportForm.Remainder
@@ -212,7 +212,7 @@ Partial Public Class SellFactor
                         RemTonaj = RemTonaj1
                         Source = Source2
                         ShomMojavez = Mojavez
-                        Days = CType(ReportForm.Days, Integer)
+                        Days = ReportForm.Days
                         rdr.Close()
                         Return 1
                     Else

@@ -34,12 +34,12 @@ Public Class Warehouse8ColBalancePrint
         Report.SetDataSource(AccDt)
 
         Dim m As Integer = 0
-        If DirectCast(AccDt, DataTable).DefaultView.Sort.Trim <> String.Empty Then
+        If AccDt.DefaultView.Sort.Trim <> String.Empty Then
             Dim sf As FieldDefinition
             ' The view sort string is split on spaces. For example, "[DocDatePer] DESC, Code"
             ' gives the tokens "[DOCDATEPER]", "DESC," and "CODE". Brackets and commas are
             ' stripped below.
-            For Each s0 As String In DirectCast(AccDt, DataTable).DefaultView.Sort.ToUpper.Split(" "c)
+            For Each s0 As String In AccDt.DefaultView.Sort.ToUpper.Split(" "c)
                 Dim s As String = s0
                 If s.StartsWith(",") Then s = s.Substring(1)
                 If s.StartsWith("[") Then s = s.Substring(1)
