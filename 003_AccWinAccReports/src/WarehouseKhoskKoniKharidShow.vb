@@ -276,9 +276,9 @@ Public Class WarehouseKhoskKoniKharidShow
         ' A row with a warehouse ID opens that warehouse record as kind 0. Any other row opens its
         ' ledger item, DocItemID, as kind 1.
         If CurrentRow.WarehouseID > 0 Then
-            RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(0, CLng(CurrentRow.WarehouseID)))
+            RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(0, CurrentRow.WarehouseID))
         Else
-            RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(1, CLng(CurrentRow.DocItemID)))
+            RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(1, CurrentRow.DocItemID))
         End If
         Me.Refresh()
     End Sub
