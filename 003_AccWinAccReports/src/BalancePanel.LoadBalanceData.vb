@@ -114,21 +114,21 @@ Partial Public Class BalancePanel
                     ' Type 0, or any type with a chosen account, needs only one read, scoped by
                     ' the parameters set below. Otherwise the report is built level by level, with
                     ' one read per parent account. Type 0 ignores a chosen account.
-                    If Me.type = 0 OrElse AccDetail IsNot Nothing Then
+                    If Me.type = AccTypes.BookType.Total OrElse AccDetail IsNot Nothing Then
 
 
                         'پيش فرض
                         Select Case Me.type
-                            Case 0
+                            Case AccTypes.BookType.Total
                                 Me.daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
-                            Case 1
+                            Case AccTypes.BookType.Control
 
                                 Me.daBalanceReport.SelectCommand.Parameters("@TotalID").Value = AccDetail.Item("TotalID")
                                 Me.daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = AccDetail.Item("Code")
                                 daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = AccDetail.Item("TotalID")
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = AccDetail.Item("Code")
-                            Case 2
+                            Case AccTypes.BookType.Detail1
                                 Me.daBalanceReport.SelectCommand.Parameters("@TotalID").Value = AccDetail.Item("TotalID")
                                 Me.daBalanceReport.SelectCommand.Parameters("@ControlID").Value = AccDetail.Item("ControlID")
 
@@ -137,7 +137,7 @@ Partial Public Class BalancePanel
                                 daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = AccDetail.Item("ControlID")
 
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = AccDetail.Item("Code")
-                            Case 3
+                            Case AccTypes.BookType.Detail2
                                 Me.daBalanceReport.SelectCommand.Parameters("@TotalID").Value = AccDetail.Item("TotalID")
                                 Me.daBalanceReport.SelectCommand.Parameters("@ControlID").Value = AccDetail.Item("ControlID")
                                 Me.daBalanceReport.SelectCommand.Parameters("@DetailID").Value = AccDetail.Item("DetailID1")
@@ -182,7 +182,7 @@ Partial Public Class BalancePanel
                         Dim dtTmp As New dsReports.AccBalanceReportDataTable 'بايد مشخص شود که نتيجه براي سطح انتخاب شده است يا براي يک سطح بالاتر از آن
                         Dim dtTmp2 As New dsReports.AccBalanceReportDataTable 'بايد مشخص شود که نتيجه براي سطح انتخاب شده است يا براي يک سطح بالاتر از آن
                         Select Case Me.type
-                            Case 1
+                            Case AccTypes.BookType.Control
                                 dtTmp.Clear()
 
                                 Me.daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
@@ -299,7 +299,7 @@ Partial Public Class BalancePanel
                                     End If
                                 Next
 
-                            Case 2
+                            Case AccTypes.BookType.Detail1
                                 dtTmp.Clear()
 
                                 Me.daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
@@ -487,7 +487,7 @@ Partial Public Class BalancePanel
                                         Next
                                     End If
                                 Next
-                            Case 3
+                            Case AccTypes.BookType.Detail2
                                 ' At level 4 each account with DetailID1 set and DetailID2 at 0
                                 ' forms its own group.
                                 Level = 4

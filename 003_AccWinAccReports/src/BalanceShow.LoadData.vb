@@ -71,21 +71,21 @@ Partial Public Class BalanceShow
             End If
 
             Select Case p.type
-                Case 0
+                Case AccTypes.BookType.Total
                     ' Print is enabled only when the user's Reports mask has the bit tested for
                     ' this type, and each type tests a different bit.
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 524288L) > 0
                     lblTitle.Text = "تـــراز دفتـــر كـــــــــل"
                     lblAccType.Text = "حساب:"
-                Case 1
+                Case AccTypes.BookType.Control
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 2097152L) > 0
                     lblTitle.Text = "تـــراز دفتـــر مـعـیـــــن"
                     lblAccType.Text = "حساب كل:"
-                Case 2
+                Case AccTypes.BookType.Detail1
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 8388608L) > 0
                     lblTitle.Text = "تـــراز دفتـــر تفصیــــلی"
                     lblAccType.Text = "حساب معین:"
-                Case 3
+                Case AccTypes.BookType.Detail2
                     btnPrint.Enabled = (PublicValues.CurUser.Access.Reports And 33554432L) > 0
                     lblTitle.Text = "تـــراز دفتــر تفصیلی در تفصیلی"
                     lblAccType.Text = "حساب تفصیلی:"
@@ -203,12 +203,12 @@ Partial Public Class BalanceShow
             ' the top level when ParentCode is empty. Otherwise types 1 to 3 build the report
             ' section by section over every AccList row. Type 0 never reaches that branch, which
             ' is why it has no Case there.
-            If p.type = 0 OrElse p.acAccount.SelectedRow IsNot Nothing Then
+            If p.type = AccTypes.BookType.Total OrElse p.acAccount.SelectedRow IsNot Nothing Then
                 Select Case p.type
-                    Case 0
+                    Case AccTypes.BookType.Total
                         daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                         daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
-                    Case 1
+                    Case AccTypes.BookType.Control
                         daBalanceReport.SelectCommand.Parameters("@TotalID").Value = p.acAccount.SelectedRow("TotalID")
                         ' U+202A and U+202B are the Unicode left-to-right and right-to-left
                         ' embedding marks. They are stripped so the bare code is sent as
@@ -217,7 +217,7 @@ Partial Public Class BalanceShow
 
                         daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = p.acAccount.SelectedRow("TotalID")
                         daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = p.acAccount.SelectedRow("Code").Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "")
-                    Case 2
+                    Case AccTypes.BookType.Detail1
                         daBalanceReport.SelectCommand.Parameters("@TotalID").Value = p.acAccount.SelectedRow("TotalID")
                         daBalanceReport.SelectCommand.Parameters("@ControlID").Value = p.acAccount.SelectedRow("ControlID")
                         daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = p.acAccount.SelectedRow("Code").Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "")
@@ -225,7 +225,7 @@ Partial Public Class BalanceShow
                         daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = p.acAccount.SelectedRow("TotalID")
                         daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = p.acAccount.SelectedRow("ControlID")
                         daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = p.acAccount.SelectedRow("Code").Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "")
-                    Case 3
+                    Case AccTypes.BookType.Detail2
                         daBalanceReport.SelectCommand.Parameters("@TotalID").Value = p.acAccount.SelectedRow("TotalID")
                         daBalanceReport.SelectCommand.Parameters("@ControlID").Value = p.acAccount.SelectedRow("ControlID")
                         ' For type 3 the @DetailID parameter is taken from the DetailID1 column.
@@ -263,7 +263,7 @@ Partial Public Class BalanceShow
 
             Else
                 Select Case p.type
-                    Case 1
+                    Case AccTypes.BookType.Control
                         dtTemp.Clear()
                         daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                         daBalanceReport.SelectCommand.Parameters("@ControlID").Value = 0
@@ -346,7 +346,7 @@ Partial Public Class BalanceShow
                     ' Type 2 first collects the top rows and the children of every ControlID-0 row
                     ' into dtTemp. dtTemp is only the lookup source for headings in the second
                     ' loop; nothing is added to dsMain in this first loop.
-                    Case 2
+                    Case AccTypes.BookType.Detail1
                         dtTemp.Clear()
                         dtTemp.Clear()
                         daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
@@ -478,7 +478,7 @@ Partial Public Class BalanceShow
                     ' Type 3 starts like type 2, with the top rows and the children of ControlID-0
                     ' rows fetched into dtTemp, and then adds a third level of fetches in the loop
                     ' below.
-                    Case 3
+                    Case AccTypes.BookType.Detail2
                         dtTemp.Clear()
                         daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                         daBalanceReport.SelectCommand.Parameters("@ControlID").Value = 0
