@@ -823,10 +823,10 @@ Partial Public Class BalancePanel
                     ' Rows with zero turnover and zero opening amounts are dropped, header rows
                     ' included. Rem columns are not checked. The rows are taken into an array
                     ' before removal, so the table changes while the loop runs over that array.
-                    Dim drueReports() As DataRow = dt1.Select("Credit=0 AND Debit=0 AND FirstCredit=0 AND FirstDebit=0")
-                    For i As Integer = 0 To drueReports.Length - 1
-                        With DirectCast(drueReports(i), dsReports.AccBalanceReportRow)
-                            dt1.Rows.Remove(drueReports(i))
+                    Dim zeroRows() As DataRow = dt1.Select("Credit=0 AND Debit=0 AND FirstCredit=0 AND FirstDebit=0")
+                    For i As Integer = 0 To zeroRows.Length - 1
+                        With DirectCast(zeroRows(i), dsReports.AccBalanceReportRow)
+                            dt1.Rows.Remove(zeroRows(i))
                         End With
                     Next i
                 End If

@@ -169,7 +169,7 @@ Partial Public Class BalanceShow
         ' The row is taken by index from DefaultView, not from the table. With a RowFilter active,
         ' the grid index still lines up with the visible rows.
         If Me.dsMain.AccBalanceReport.DefaultView.Count > 0 AndAlso grdMainNoAutoSize.CurrentRow IsNot Nothing AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-            Dim acNm As AccWinData.dsReports.AccBalanceReportRow = DirectCast(dsMain.AccBalanceReport.DefaultView.Item(grdMainNoAutoSize.CurrentRowIndex).Row, AccWinData.dsReports.AccBalanceReportRow)
+            Dim cRow As AccWinData.dsReports.AccBalanceReportRow = DirectCast(dsMain.AccBalanceReport.DefaultView.Item(grdMainNoAutoSize.CurrentRowIndex).Row, AccWinData.dsReports.AccBalanceReportRow)
 
             If AccTools.SharedData.AppConfig.DefDocument.ShowCostCenter AndAlso My.Computer.Keyboard.AltKeyDown OrElse
                AccTools.SharedData.AppConfig.DefDocument.ShowProject AndAlso My.Computer.Keyboard.CtrlKeyDown Then
@@ -181,7 +181,7 @@ Partial Public Class BalanceShow
                 Dim frmShow As New BalanceCostCenterShow
 
                 AddHandler frmShow.ShowDocument, AddressOf frmBalanceShow_ShowDocument
-                frmPanel.acAccount.SetSelected(acNm.AccCode)
+                frmPanel.acAccount.SetSelected(cRow.AccCode)
                 frmShow.MdiParent = Me.MdiParent
 
                 ' The period, document range and option flags are copied so the drill-down report
@@ -207,7 +207,7 @@ Partial Public Class BalanceShow
             Else
                 ' A leaf account always opens its ledger, and Shift forces the ledger for any
                 ' account. Otherwise the report drills down one account level.
-                If AccTools.Common.IsAccountLeaf(acNm.AccCode) Or My.Computer.Keyboard.ShiftKeyDown Then
+                If AccTools.Common.IsAccountLeaf(cRow.AccCode) Or My.Computer.Keyboard.ShiftKeyDown Then
 
                     ' The ledger panel is reused across drill-downs and is rebuilt only after it
                     ' has been disposed.
@@ -215,7 +215,7 @@ Partial Public Class BalanceShow
 
                     With Me.frmLedgerPanel
                         .Type = _BalanceForm.type
-                        .acAccount.SetSelected(acNm.AccCode)
+                        .acAccount.SetSelected(cRow.AccCode)
                         .rbByAll.Checked = _BalanceForm.rbByAll.IsChecked
                         .rbByDate.Checked = _BalanceForm.rbByDate.IsChecked
                         .rbByDocNo.Checked = _BalanceForm.rbByDocNo.IsChecked
@@ -270,7 +270,7 @@ Partial Public Class BalanceShow
                     ' Both the new panel and the new report forward ShowDocument up through this
                     ' form, so documents opened at any depth reach the same subscriber.
                     AddHandler frmPanel.ShowDocument, AddressOf frmBalanceShow_ShowDocument
-                    frmPanel.acAccount.SetSelected(acNm.AccCode)
+                    frmPanel.acAccount.SetSelected(cRow.AccCode)
                     frmShow.MdiParent = Me.MdiParent
 
                     With _BalanceForm

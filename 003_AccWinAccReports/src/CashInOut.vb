@@ -196,8 +196,8 @@ Public Class CashInOut
         End Try
     End Function
 
-    Private Function GetMax(ByVal Filed As String) As Integer
-        Dim Cmd As New SqlCommand("SELECT Max(" & Filed & ") FROM ViwCashinoutList WITH(NOLOCK)", Connection)
+    Private Function GetMax(ByVal Field As String) As Integer
+        Dim Cmd As New SqlCommand("SELECT Max(" & Field & ") FROM ViwCashinoutList WITH(NOLOCK)", Connection)
         Cmd.CommandTimeout = Cmd.Connection.ConnectionTimeout
         If OpenConn() Then Cmd.Transaction = LockTrans
         Try

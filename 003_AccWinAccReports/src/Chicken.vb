@@ -390,8 +390,8 @@ Public Class Chicken
         End Try
     End Function
 
-    Private Function GetMax(ByVal Filed As String) As Integer
-        Dim cmd As New SqlCommand("SELECT Max(" & Filed & ") FROM Chicken WITH(NOLOCK)", myConnection)
+    Private Function GetMax(ByVal Field As String) As Integer
+        Dim cmd As New SqlCommand("SELECT Max(" & Field & ") FROM Chicken WITH(NOLOCK)", myConnection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
         If OpenConn() Then
             cmd.Transaction = LockTrans

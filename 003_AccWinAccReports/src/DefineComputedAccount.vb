@@ -57,18 +57,18 @@ Public Class DefineComputedAccount
         For i = 1 To pnlMain.Controls.Count
             Dim acc As AccConfigurationValues.Account = acControls(i).SelectedAcc
             If acc.TotalID > 0 Then
-                Dim remaider, debitRem As Decimal
+                Dim remainder, debitRem As Decimal
                 Dim dt As AccWinData.dsDoc.AccValuesInDocsDataTable = Nothing
-                AccTools.SharedData.FindValues(dt, acc.TotalID, acc.ControlID, acc.DetailID1, acc.DetailID2, remaider, debitRem, False)
-                ' Index 1 takes remaider, 2 takes debitRem, and any other index, including -1 for
+                AccTools.SharedData.FindValues(dt, acc.TotalID, acc.ControlID, acc.DetailID1, acc.DetailID2, remainder, debitRem, False)
+                ' Index 1 takes remainder, 2 takes debitRem, and any other index, including -1 for
                 ' no selection, takes their difference. For example, 1000 at 50 percent gives 500.
                 Select Case cbControls(i).SelectedIndex
                     Case 1
-                        valControls(i).Value = remaider * percentControls(i).Value / 100
+                        valControls(i).Value = remainder * percentControls(i).Value / 100
                     Case 2
                         valControls(i).Value = debitRem * percentControls(i).Value / 100
                     Case Else
-                        valControls(i).Value = (debitRem - remaider) * percentControls(i).Value / 100
+                        valControls(i).Value = (debitRem - remainder) * percentControls(i).Value / 100
                 End Select
                 lblSum.Value += valControls(i).Value
             Else

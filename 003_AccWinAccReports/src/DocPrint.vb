@@ -14,23 +14,23 @@ Public Class DocPrint : Inherits BaseForm
     Private PrintDialog1 As New PrintDialog
 
     Public Sub ShowReport(ByVal dt As AccWinData.dsReports.ViwDocumentDataTable, ByRef Options As PrinterOptions, ByVal MdiParent As Form, ByVal PrintUserNumber As Boolean)
-        Dim crxa As ReportClass
+        Dim rpt As ReportClass
         ' Holding Ctrl picks rptDocumentAlterio whatever the paper and code-column settings. Ctrl
         ' is read again below, so that layout also gets portrait A4 and comma-separated dates.
         If My.Computer.Keyboard.CtrlKeyDown Then
-            crxa = New rptDocumentAlterio
+            rpt = New rptDocumentAlterio
         Else
             If SharedData.AppConfig.DefDocument.PrintCodeColumn Then
                 If Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
-                    crxa = New rptDocumentCode
+                    rpt = New rptDocumentCode
                 Else
-                    crxa = New rptDocumentLandscapeCode
+                    rpt = New rptDocumentLandscapeCode
                 End If
             Else
                 If Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
-                    crxa = New rptDocument
+                    rpt = New rptDocument
                 Else
-                    crxa = New rptDocumentLandscape
+                    rpt = New rptDocumentLandscape
                 End If
             End If
 
@@ -50,62 +50,62 @@ Public Class DocPrint : Inherits BaseForm
             End If
         End If
 
-        crxa.SetDataSource(dt)
-        crxa.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
+        rpt.SetDataSource(dt)
+        rpt.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
         If (Options.Paper = AccTools.PrinterOptions.PaperType.A4Landscape And Not My.Computer.Keyboard.CtrlKeyDown) Then 'Landscape
-            crxa.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+            rpt.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+            rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
         ElseIf Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Or My.Computer.Keyboard.CtrlKeyDown Then 'Potrait
-            crxa.PrintOptions.PaperOrientation = PaperOrientation.Portrait
-            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+            rpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
+            rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
         Else
-            crxa.PrintOptions.PaperOrientation = PaperOrientation.Portrait
-            crxa.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA3
+            rpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
+            rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA3
         End If
 
         ' The parameter is set to an empty string rather than skipped, so the report always has a
         ' value for it.
         If Options.cbPrintDate.Checked Then
             Dim t As New PersianDate
-            crxa.SetParameterValue("PrintDate", "زمان چاپ: " & t.GetLongDateTime(3, Not SharedData.AppConfig.Company.TarikhBaGharn, True, SharedData.AppConfig.Company.TarikhShamsi))
+            rpt.SetParameterValue("PrintDate", "زمان چاپ: " & t.GetLongDateTime(3, Not SharedData.AppConfig.Company.TarikhBaGharn, True, SharedData.AppConfig.Company.TarikhShamsi))
         Else
-            crxa.SetParameterValue("PrintDate", "")
+            rpt.SetParameterValue("PrintDate", "")
         End If
-        crxa.SetParameterValue("CoName", SharedData.AppConfig.Company.Title)
-        crxa.SetParameterValue("MultiLine", Options.cbMultiLine.Checked)
+        rpt.SetParameterValue("CoName", SharedData.AppConfig.Company.Title)
+        rpt.SetParameterValue("MultiLine", Options.cbMultiLine.Checked)
         ' Holding Shift while this runs leaves the banner empty.
         If Not My.Computer.Keyboard.ShiftKeyDown Then
-            crxa.SetParameterValue("Banner", "سیستم مكانیزه مالی Tel:(0000)0000000 vendor.example")
+            rpt.SetParameterValue("Banner", "سیستم مكانیزه مالی Tel:(0000)0000000 vendor.example")
         Else
-            crxa.SetParameterValue("Banner", String.Empty)
+            rpt.SetParameterValue("Banner", String.Empty)
         End If
-        crxa.SetParameterValue("Decimal", SharedData.AppConfig.Company.Decimals)
-        crxa.SetParameterValue("Sign1", SharedData.AppConfig.DefDocument.Sign1)
-        crxa.SetParameterValue("Sign2", SharedData.AppConfig.DefDocument.Sign2)
-        crxa.SetParameterValue("Sign3", SharedData.AppConfig.DefDocument.Sign3)
+        rpt.SetParameterValue("Decimal", SharedData.AppConfig.Company.Decimals)
+        rpt.SetParameterValue("Sign1", SharedData.AppConfig.DefDocument.Sign1)
+        rpt.SetParameterValue("Sign2", SharedData.AppConfig.DefDocument.Sign2)
+        rpt.SetParameterValue("Sign3", SharedData.AppConfig.DefDocument.Sign3)
 
-        crxa.SetParameterValue("NumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfNumbersInReports))
+        rpt.SetParameterValue("NumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfNumbersInReports))
         ' A strikeout number font sends -1 instead of 7.
         If AccWin.AccTools.AccToolsSettings.FontOfNumbersInReports.Strikeout Then
-            crxa.SetParameterValue("ReduceFontSize", -1)
+            rpt.SetParameterValue("ReduceFontSize", -1)
         Else
-            crxa.SetParameterValue("ReduceFontSize", 7)
+            rpt.SetParameterValue("ReduceFontSize", 7)
         End If
 
-        crxa.SetParameterValue("TextFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTextsInReports))
-        crxa.SetParameterValue("MainTitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfMainTitleInReports))
-        crxa.SetParameterValue("CoNameFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfCoNameInReports))
-        crxa.SetParameterValue("TitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTitlesInReports))
-        crxa.SetParameterValue("SumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSumsInReports))
-        crxa.SetParameterValue("SignFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSignsInReports))
+        rpt.SetParameterValue("TextFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTextsInReports))
+        rpt.SetParameterValue("MainTitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfMainTitleInReports))
+        rpt.SetParameterValue("CoNameFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfCoNameInReports))
+        rpt.SetParameterValue("TitleFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfTitlesInReports))
+        rpt.SetParameterValue("SumFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSumsInReports))
+        rpt.SetParameterValue("SignFont", AccWin.AccTools.AccConfigurationValues.Font2Str4Print(AccWin.AccTools.AccToolsSettings.FontOfSignsInReports))
 
-        crxa.SetParameterValue("PrintUserNumber", PrintUserNumber)
+        rpt.SetParameterValue("PrintUserNumber", PrintUserNumber)
         ' A failure on either object is ignored. If BoxTitle fails, BoxSumEnd is not suppressed
         ' either.
         If Options.cbUseAlternate.Checked = False Then
             Try
-                crxa.ReportDefinition.ReportObjects("BoxTitle").ObjectFormat.EnableSuppress = True
-                crxa.ReportDefinition.ReportObjects("BoxSumEnd").ObjectFormat.EnableSuppress = True
+                rpt.ReportDefinition.ReportObjects("BoxTitle").ObjectFormat.EnableSuppress = True
+                rpt.ReportDefinition.ReportObjects("BoxSumEnd").ObjectFormat.EnableSuppress = True
             Catch ex As Exception
 
             End Try
@@ -115,26 +115,26 @@ Public Class DocPrint : Inherits BaseForm
         ' example, left 500 and right 300 become left 300 and right 500.
         If SharedData.AppConfig.Global.LeftMargin = True Then
             Dim pm As PageMargins
-            With crxa.PrintOptions.PageMargins
+            With rpt.PrintOptions.PageMargins
                 pm = New PageMargins(.rightMargin, .topMargin, .leftMargin, .bottomMargin)
             End With
-            crxa.PrintOptions.ApplyPageMargins(pm)
+            rpt.PrintOptions.ApplyPageMargins(pm)
         End If
 
         ' On direct printing the form is never shown, and the viewer gets no report source.
         If Options.rbPrintOn.IsChecked Then
-            crxa.PrintOptions.PrinterName = CType(Options.cbPrinterList.SelectedItem(), String)
+            rpt.PrintOptions.PrinterName = CType(Options.cbPrinterList.SelectedItem(), String)
             If Options.rbPageSelected.IsChecked Then
                 Dim fromPg As Int32 = CType(Options.txtPageFrom.Value, Int32)
                 Dim toPg As Int32 = CType(Options.txtPageTo.Value, Int32)
             End If
             ' Prints one uncollated copy of pages 1 through 10000.
-            crxa.PrintToPrinter(1, False, 1, 10000)
+            rpt.PrintToPrinter(1, False, 1, 10000)
 
         Else
-            CrystalReportViewer.ReportSource = crxa
+            CrystalReportViewer.ReportSource = rpt
             ' Carries the report's record selection into the viewer.
-            CrystalReportViewer.ViewTimeSelectionFormula = crxa.RecordSelectionFormula
+            CrystalReportViewer.ViewTimeSelectionFormula = rpt.RecordSelectionFormula
             Me.MdiParent = MdiParent
             Me.Show()
         End If
@@ -166,7 +166,7 @@ Public Class DocPrint : Inherits BaseForm
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
         ' Assumes the preview path of ShowReport set ReportSource.
-        Dim crxa As ReportClass = CType(CrystalReportViewer.ReportSource, ReportClass)
+        Dim rpt As ReportClass = CType(CrystalReportViewer.ReportSource, ReportClass)
         ' The dialog allows only all pages or a page range.
         PrintDialog1.AllowCurrentPage = False
         PrintDialog1.AllowPrintToFile = False
@@ -175,7 +175,7 @@ Public Class DocPrint : Inherits BaseForm
         PrintDialog1.UseEXDialog = True
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             Dim settings As PrinterSettings = PrintDialog1.PrinterSettings
-            crxa.PrintOptions.PrinterName = settings.PrinterName
+            rpt.PrintOptions.PrinterName = settings.PrinterName
             Dim fromPg As Int32 = settings.FromPage
             Dim toPg As Int32 = settings.ToPage
             Select Case settings.PrintRange
@@ -185,7 +185,7 @@ Public Class DocPrint : Inherits BaseForm
             End Select
             Try
                 ' Print errors are shown to the user and not rethrown.
-                crxa.PrintToPrinter(settings.Copies, settings.Collate, fromPg, toPg)
+                rpt.PrintToPrinter(settings.Copies, settings.Collate, fromPg, toPg)
             Catch ex As Exception
                 azExceptionShow.Show(ex)
             End Try

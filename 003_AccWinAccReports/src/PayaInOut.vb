@@ -219,8 +219,8 @@ Public Class PayaInOut
     Private Shared MaxNumber1 As Integer = 0
     Private Shared MaxNumber2 As Integer = 0
 
-    Private Function GetMax(ByVal Filed As String) As Integer
-        Dim Com As New SqlClient.SqlCommand("SELECT Max(" & Filed & ") FROM ViwPayainoutList WITH(NOLOCK)", Connection)
+    Private Function GetMax(ByVal Field As String) As Integer
+        Dim Com As New SqlClient.SqlCommand("SELECT Max(" & Field & ") FROM ViwPayainoutList WITH(NOLOCK)", Connection)
         Dim objVal As Object
         Com.CommandTimeout = Com.Connection.ConnectionTimeout
         If OpenConn() Then
