@@ -25,8 +25,7 @@ Partial Public Class BalanceShow
             If grdMainNoAutoSize.CurrentRow IsNot Nothing Then
                 If grdMainNoAutoSize.CurrentRowIndex >= 0 Then
                     Dim cRow As AccWinData.dsReports.AccBalanceReportRow = CType(dsMain.AccBalanceReport.DefaultView.Item(grdMainNoAutoSize.CurrentRowIndex).Row, AccWinData.dsReports.AccBalanceReportRow)
-                    Dim Rect As Rectangle = grdMainNoAutoSize.GetCellDisplayRectangle(1, grdMainNoAutoSize.CurrentRowIndex, True)
-                    CurPos.Y = Rect.Top
+                    CurPos.Y = grdMainNoAutoSize.GetCellDisplayRectangle(1, grdMainNoAutoSize.CurrentRowIndex, True).Top
                     CurPos.X = 0
                     fAccountInfo.Top = grdMainNoAutoSize.PointToClient(CurPos).Y
 

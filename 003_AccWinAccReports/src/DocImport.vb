@@ -204,8 +204,7 @@ Public Class DocImport
                         ' code is not found, the missing total, control and detail rows and their
                         ' links are created in order. Each level uses the row chosen at the level
                         ' above.
-                        Dim AccListTestRow = SharedData.FindAccListRow(AccCode, False)
-                        If AccListTestRow Is Nothing Then
+                        If SharedData.FindAccListRow(AccCode, False) Is Nothing Then
 
                             '--------کمی پیچیده تر با ریشه
 

@@ -19,8 +19,7 @@ Partial Public Class Document
         Using CustDoc As New Document
             ' Both numbers are resolved to IDs on a temporary Document, which is disposed
             ' after the merge returns.
-            Dim ResID = CombineDocs(CustDoc.GetIDByNumber(NumFrom), CustDoc.GetIDByNumber(NumTo))
-            Return ResID
+            Return CombineDocs(CustDoc.GetIDByNumber(NumFrom), CustDoc.GetIDByNumber(NumTo))
         End Using
     End Function
 
