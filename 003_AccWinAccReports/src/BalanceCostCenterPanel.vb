@@ -71,7 +71,7 @@ Public Class BalanceCostCenterPanel
             AzMsgBox.Show("F7")
         End If
     End Sub
-    Private Sub Ledger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BalanceCostCenterPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not DesignMode Then
             Using adoDocument As New Document
                 ' An empty document table only shows a warning. Loading continues with default

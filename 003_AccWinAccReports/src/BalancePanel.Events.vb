@@ -143,7 +143,7 @@ Partial Public Class BalancePanel
         Balance_Activated(sender, e)
     End Sub
 
-    Private Sub rbCosCenter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbCostCenterRange.CheckStateChanged, rbCostCenterDar.CheckStateChanged, rbCostCenterNaDar.CheckStateChanged
+    Private Sub rbCostCenter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbCostCenterRange.CheckStateChanged, rbCostCenterDar.CheckStateChanged, rbCostCenterNaDar.CheckStateChanged
         ' The same handler serves all three options. The range pickers are editable only while the
         ' range option is checked.
         pnlCostCenterFrom.Enabled = rbCostCenterRange.IsChecked

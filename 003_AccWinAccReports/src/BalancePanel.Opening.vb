@@ -91,7 +91,7 @@ Partial Public Class BalancePanel
         End If
     End Sub
 
-    Private Sub Ledger_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BalancePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If DesignMode Then Exit Sub
         Using Doc As New Document
             ' This only warns; loading goes on with empty ranges.

@@ -34,7 +34,7 @@ Public Class DocExport
 #Region "Data Control"
 
 
-    Private Sub Ledger_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DocExport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me.DesignMode Then Exit Sub
 
         ' A saved path of one character or less counts as none; the default folder is created

@@ -26,7 +26,7 @@ Public Class DocImport
     End Function
 #End Region
 
-    Private Sub Ledger_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DocImport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If DesignMode Then Exit Sub
         ' A path of one character or less is treated as empty and replaced by My
         ' AccDocs\DocFiles.ACDF under My Documents. The folder is created if it is missing.

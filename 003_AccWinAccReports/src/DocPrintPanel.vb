@@ -31,7 +31,7 @@ Public Class DocPrintPanel
     End Sub
 
 
-    Private Sub Ledger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DocPrintPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         If DesignMode Then Exit Sub
         Using Doc As New Document

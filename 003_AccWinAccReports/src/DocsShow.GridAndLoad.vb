@@ -209,7 +209,7 @@ Partial Public Class DocsShow
         Filter &= " AND Number >= " & txtDocFrom.Value & " AND Number <=" & txtDocTo.Value
     End Sub
 
-    Private Sub Ledger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DocsShow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not DesignMode Then
             Cursor = Cursors.WaitCursor
             pnlSelectionSum.Location = New Point(250, pnlSelectionSum.Location.Y)
