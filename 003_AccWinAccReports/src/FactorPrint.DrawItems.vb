@@ -84,11 +84,11 @@ Partial Public Class FactorPrint
                 .DiscontWidth = 0
             End If
 
-            Dim xa = MainRow.GetViwAccFactorDetailRows
+            Dim DetailRows = MainRow.GetViwAccFactorDetailRows
             Dim RowComp = New RowComparer()
             ' Rows are sorted before any paging, so the row number that starts each page refers to
             ' the same row on every redraw.
-            Array.Sort(xa, RowComp)
+            Array.Sort(DetailRows, RowComp)
             gr.PageScale = ZoomRatio
             Dim S, ST, SE As String
             Dim I, a, TotalColCount As Integer
@@ -427,7 +427,7 @@ Partial Public Class FactorPrint
             Else
                 ' New-tax mode reserves one extra row slot for the totals row. Example: 23 rows at
                 ' 11 per page give Ceiling(24/11) = 3 pages.
-                PageCount = Math.Ceiling((xa.Length + IIf(UseNewTax, 1, 0)) / a)
+                PageCount = Math.Ceiling((DetailRows.Length + IIf(UseNewTax, 1, 0)) / a)
                 If PageCount <= 0 Then PageCount = 1
             End If
             ' Height available to the table on a full page. It runs from the top of the detail
@@ -449,8 +449,8 @@ Partial Public Class FactorPrint
                     I = cbPageNumber.SelectedIndex
                     If I < 0 Then I = 0
                     I = I * (Math.Floor((BuyerStartLine - .DetailTitleHeight) / .ItemHeight))
-                    If (xa.Length - I) < 0 Then I = xa.Length
-                    .DetailLoc.Height = Math.Min(BuyerStartLine, .DetailTitleHeight + ((xa.Length - I) * .ItemHeight))
+                    If (DetailRows.Length - I) < 0 Then I = DetailRows.Length
+                    .DetailLoc.Height = Math.Min(BuyerStartLine, .DetailTitleHeight + ((DetailRows.Length - I) * .ItemHeight))
                     If .DetailLoc.Height < 0 Then
                         AzMsgBox.Show(.DetailLoc.Height.ToString)
                         Exit Sub
@@ -461,13 +461,13 @@ Partial Public Class FactorPrint
             If I <= 0 Then
                 PageCount = cbPageNumber.SelectedIndex
             Else
-                PageCount = Math.Ceiling((xa.Length + IIf(UseNewTax, 1, 0)) / I)
+                PageCount = Math.Ceiling((DetailRows.Length + IIf(UseNewTax, 1, 0)) / I)
             End If
             If PageCount <= 0 Then PageCount = 0
             ' ItemHeigth2 is the number of rows left for the last page. If they do not fit the
             ' last page's own capacity a, one more page is added. Example: 31 rows, 14 per page
             ' and 3 pages leave 31 - 28 = 3, which fits when a is 11.
-            ItemHeigth2 = (xa.Length + IIf(UseNewTax, 1, 0)) - (I * (PageCount - 1))
+            ItemHeigth2 = (DetailRows.Length + IIf(UseNewTax, 1, 0)) - (I * (PageCount - 1))
             If ItemHeigth2 > a Then PageCount += 1
             ' When the computed page count differs from the page list, the list is rebuilt, page 1
             ' is selected and the whole invoice is drawn again by a nested call, after which this
@@ -503,7 +503,7 @@ Partial Public Class FactorPrint
                     .DetailLoc.Height = PageHeigth2
                 Else
                     I = cbPageNumber.SelectedIndex * (Math.Floor((BuyerStartLine - .DetailTitleHeight) / .ItemHeight))
-                    .DetailLoc.Height = Math.Min(BuyerStartLine, .DetailTitleHeight + (((xa.Length - I) + IIf(UseNewTax, 1, 0)) * .ItemHeight))
+                    .DetailLoc.Height = Math.Min(BuyerStartLine, .DetailTitleHeight + (((DetailRows.Length - I) + IIf(UseNewTax, 1, 0)) * .ItemHeight))
 
                     If .DetailLoc.Height < 0 Then
                         .DetailLoc.Height = 0
@@ -524,11 +524,11 @@ Partial Public Class FactorPrint
             ' 10 and half the description width.
             If SharedData.AppConfig.Factor.PrintAccCode <> AccConfigurationValues.FactorPrintCodeType.No Then
                 While mRec.Bottom <= .DetailLoc.Bottom
-                    If I > xa.Length Then
+                    If I > DetailRows.Length Then
                         Exit While
                     End If
 
-                    With xa(I - 1)
+                    With DetailRows(I - 1)
                         If Not .IsOrderCodeNull Then
                             fcode = .OrderCode
                             If SharedData.AppConfig.Factor.PrintAccCode = AccConfigurationValues.FactorPrintCodeType.Settings AndAlso fcode.LastIndexOf("-") > 0 Then
@@ -551,12 +551,12 @@ Partial Public Class FactorPrint
             Dim SumDetail_GrandTotal, SumDetail_MaliatAvarez, SumDetail_DiscontTotal As Decimal
             Dim SumDetail_Discont, SumDetail_TotalPrice, SumDetail_NetPrice, SumDetail_Haml, SumDetail_Avarez, SumDetail_ZowjKol As Decimal
             Dim SumDetail_ZowjInUnit, LastLineHeight, SumOptman, SumOptman_TotalPrice, SumOptman_GrandTotal, SumOptman_MaliatAvarez As Decimal
-            Dim SumOptman_DiscontTotal, SumOptman_Discont, SumOptman_NetPrice, DiscountValue2, temp2, K, SumLblHeight, PrintedSumlast As Decimal
+            Dim SumOptman_DiscontTotal, SumOptman_Discont, SumOptman_NetPrice, DiscountValue2, temp2, K, PrePayment, PrintedSumlast As Decimal
             Dim strDarmanSodur As String
             ' Totals are taken over every row of the invoice, not just the rows on this page, so
             ' the totals row and the summary show the same figures on every page. Null Maliat,
             ' Avarez and Discont are written into the rows themselves as 0.
-            For Each Row As AccWinData.dsFactor.ViwAccFactorDetailRow In xa
+            For Each Row As AccWinData.dsFactor.ViwAccFactorDetailRow In DetailRows
                 If Row.IsMaliatNull Then Row.Maliat = 0
                 If Row.IsAvarezNull Then Row.Avarez = 0
                 If Row.IsDiscontNull Then Row.Discont = 0
@@ -609,7 +609,7 @@ Partial Public Class FactorPrint
                 ' The totals row is drawn when the rows run out, or, with ShowSumAllPage, when the
                 ' next row would take the page's last slot. It appears only on the last page
                 ' unless ShowSumAllPage is on, and only in new-tax mode.
-                If I > xa.Length OrElse (mRec.Bottom > (.DetailLoc.Bottom - .ItemHeight) AndAlso SharedData.AppConfig.Factor.ShowSumAllPage) Then
+                If I > DetailRows.Length OrElse (mRec.Bottom > (.DetailLoc.Bottom - .ItemHeight) AndAlso SharedData.AppConfig.Factor.ShowSumAllPage) Then
                     If SharedData.AppConfig.Factor.ShowSumAllPage OrElse PageCount = cbPageNumber.SelectedIndex + 1 Then
                         If UseNewTax Then
                             mRec.Y = mRec.Y + .ItemHeight
@@ -655,8 +655,8 @@ Partial Public Class FactorPrint
                         End If
                     End If
                 End If
-                If I > xa.Length Then Exit While
-                Dim DetRow As AccWinData.dsFactor.ViwAccFactorDetailRow = xa(I - 1)
+                If I > DetailRows.Length Then Exit While
+                Dim DetRow As AccWinData.dsFactor.ViwAccFactorDetailRow = DetailRows(I - 1)
                 ' Even rows are shaded across the full width. The count is the invoice row number,
                 ' so the pattern carries on across pages.
                 If I Mod 2 = 0 Then
@@ -936,19 +936,19 @@ Partial Public Class FactorPrint
                     SumDetail_Haml = MainRow.Haml
                 End If
             End If
-            ' SumLblHeight holds the prepayment here, or 0 when there is none.
+            ' PrePayment holds the invoice's prepayment, or 0 when there is none.
             If MainRow.IsPrePaymentNull Then
-                SumLblHeight = 0
+                PrePayment = 0
             Else
-                SumLblHeight = MainRow.PrePayment
+                PrePayment = MainRow.PrePayment
             End If
             ' In new-tax mode the rows' GrandTotal already includes tax, so the invoice-level
             ' Avarez is printed but not added. Old-mode example: 1,000,000 - 50,000 + 85,500 +
             ' 20,000 - 100,000 = 955,500.
             If UseNewTax Then
-                SumDetail_NetPrice = SumDetail_GrandTotal - SumDetail_Discont + SumDetail_Haml - SumLblHeight
+                SumDetail_NetPrice = SumDetail_GrandTotal - SumDetail_Discont + SumDetail_Haml - PrePayment
             Else
-                SumDetail_NetPrice = SumDetail_TotalPrice - SumDetail_Discont + SumDetail_Avarez + SumDetail_Haml - SumLblHeight
+                SumDetail_NetPrice = SumDetail_TotalPrice - SumDetail_Discont + SumDetail_Avarez + SumDetail_Haml - PrePayment
             End If
             StrFormat.Alignment = StringAlignment.Near
             If PageCount = cbPageNumber.SelectedIndex + 1 Then
@@ -1008,7 +1008,7 @@ Partial Public Class FactorPrint
                 If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.DiscontTotal,
                         .SummaryDigitFont, .DiscontTotalLoc, SumDetail_DiscontTotal.ToString("#,#0.##;(#,#0.##)"), .SummaryLoc) Then Exit Sub
                 If SharedData.AppConfig.Factor.ShowPrePayment AndAlso Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.PrePay,
-                    .SummaryDigitFont, .PrePayLoc, SumLblHeight.ToString("#,#0.##;(#,#0.##)"), .SummaryLoc) Then Exit Sub
+                    .SummaryDigitFont, .PrePayLoc, PrePayment.ToString("#,#0.##;(#,#0.##)"), .SummaryLoc) Then Exit Sub
                 If Not DrawText(gr, IsScreen AndAlso ActiveItem = ActiveItems.Payable,
                         .PayableDigitFont, .PayableLoc, SumDetail_NetPrice.ToString("#,#0.##;(#,#0.##)"), .SummaryLoc) Then Exit Sub
                 ' The Gray format drops the caption before the amount in words.
@@ -1470,9 +1470,9 @@ Partial Public Class FactorPrint
                         If SharedData.AppConfig.Factor.Use2Unit AndAlso SharedData.AppConfig.Factor.UniqueUnit Then
                             ' With UniqueUnit, the first sorted row's unit names stand for every
                             ' row.
-                            If xa.Length > 0 AndAlso Not xa(0).IsUnit2NameNull Then
+                            If DetailRows.Length > 0 AndAlso Not DetailRows(0).IsUnit2NameNull Then
                                 If Not DrawText(gr, False, .DetailTitleFont,
-                                    mRec, xa(0).Unit2Name) Then Exit Sub
+                                    mRec, DetailRows(0).Unit2Name) Then Exit Sub
                             Else
                                 If Not DrawText(gr, False, .DetailTitleFont,
                                     mRec, "واحد ۲") Then Exit Sub
@@ -1527,7 +1527,7 @@ Partial Public Class FactorPrint
                     W = W - .ValueWidth
                     If SharedData.AppConfig.Factor.Use2Unit AndAlso SharedData.AppConfig.Factor.UniqueUnit Then
                         If Not DrawText(gr, False, .DetailTitleFont,
-                            mRec, SharedData.AppConfig.Factor.ValueText & vbNewLine & "(" & xa(0).UnitName & ")") Then Exit Sub
+                            mRec, SharedData.AppConfig.Factor.ValueText & vbNewLine & "(" & DetailRows(0).UnitName & ")") Then Exit Sub
                     Else
                         If Not DrawText(gr, False, .DetailTitleFont,
                             mRec, SharedData.AppConfig.Factor.ValueText & IIf(SharedData.AppConfig.Factor.Use2Unit, vbNewLine & SharedData.AppConfig.Factor.ValueText & " 2", "")) Then Exit Sub
@@ -1582,7 +1582,7 @@ Partial Public Class FactorPrint
                         If SharedData.AppConfig.Factor.Use2Unit Then
                             If SharedData.AppConfig.Factor.UniqueUnit Then
                                 If Not DrawText(gr, (IsScreen AndAlso ActiveItem = ActiveItems.ValueSum),
-                                    .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0") & " " & xa(0).UnitName & " معادل " & GrandSumRequest.ToString("#,#0.###;(#,#0.###);0") & " " & xa(0).Unit2Name, .SummaryLoc) Then Exit Sub
+                                    .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0") & " " & DetailRows(0).UnitName & " معادل " & GrandSumRequest.ToString("#,#0.###;(#,#0.###);0") & " " & DetailRows(0).Unit2Name, .SummaryLoc) Then Exit Sub
                             Else
                                 If Not DrawText(gr, (IsScreen AndAlso ActiveItem = ActiveItems.ValueSum),
                                     .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0") & " معادل " & GrandSumRequest.ToString("#,#0.###;(#,#0.###);0"), .SummaryLoc) Then Exit Sub
@@ -1590,7 +1590,7 @@ Partial Public Class FactorPrint
                         Else
                             If SharedData.AppConfig.Factor.UniqueUnit Then
                                 If Not DrawText(gr, (IsScreen AndAlso ActiveItem = ActiveItems.ValueSum),
-                                    .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0") & " " & xa(0).UnitName, .SummaryLoc) Then Exit Sub
+                                    .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0") & " " & DetailRows(0).UnitName, .SummaryLoc) Then Exit Sub
                             Else
                                 If Not DrawText(gr, (IsScreen AndAlso ActiveItem = ActiveItems.ValueSum),
                                     .ValueFont, .ValueSumLoc, "جمع: " & GrandSumValue.ToString("#,#0.###;(#,#0.###);0"), .SummaryLoc) Then Exit Sub
@@ -1670,16 +1670,16 @@ Partial Public Class FactorPrint
                         QRCode = QRCode.Replace(Language.StandardText("«جمعمالیات»"), SumDetail_MaliatAvarez)
                         QRCode = QRCode.Replace(Language.StandardText("«شماره»"), MainRow.Number)
                         QRCode = QRCode.Replace(Language.StandardText("«جمعتخفیف»"), SumDetail_DiscontTotal)
-                        QRCode = QRCode.Replace(Language.StandardText("«تعداد»"), xa.Length)
-                        QRCode = QRCode.Replace(Language.StandardText("«تعدادبند»"), xa.Length)
+                        QRCode = QRCode.Replace(Language.StandardText("«تعداد»"), DetailRows.Length)
+                        QRCode = QRCode.Replace(Language.StandardText("«تعدادبند»"), DetailRows.Length)
                         QRCode = QRCode.Replace(Language.StandardText("«تاريخ»"), pd.Value(SharedData.AppConfig.Company.TarikhShamsi, False, Not SharedData.AppConfig.Company.TarikhBaGharn, "/"))
                         QRCode = QRCode.Replace(Language.StandardText("«خریدار»"), PName)
                         Dim fName = ""
                         Dim fPrice As Decimal = 0
                         ' The item name and unit price placeholders take the first sorted row
                         ' only.
-                        If xa.Length > 0 Then
-                            With xa(0)
+                        If DetailRows.Length > 0 Then
+                            With DetailRows(0)
                                 fPrice = .NetPrice
                                 AccOrderListRow = SharedData.FindAccListRow(.OrderTotalID, .OrderControlID, .OrderDetailID1, .OrderDetailID2, False, False)
                                 If AccOrderListRow IsNot Nothing Then
