@@ -351,7 +351,7 @@ Partial Public Class FactorPanel
 
         Dim acRow As dsAccounts.AccListRow
         Dim lsRow As dsApplication.SmallListsRow
-        Dim intTmp As Integer = 0
+        Dim CommonUnit As Integer = 0
 
         For Each drRow As dsFactor.ViwAccFactorFactorDetailRow In dtTable
 
@@ -395,13 +395,13 @@ Partial Public Class FactorPanel
             Else
                 drRow.Unit2Name = lsRow.Title
             End If
-            ' intTmp is 0 before the first row. It holds the shared RequestUnit while all rows
+            ' CommonUnit is 0 before the first row. It holds the shared RequestUnit while all rows
             ' agree and becomes -1 once two units differ. The summary UnitName below is the title
             ' only when SmallLists has a row for that value, and empty otherwise.
-            If intTmp = 0 Then
-                intTmp = drRow.RequestUnit
-            ElseIf intTmp <> drRow.RequestUnit Then
-                intTmp = -1
+            If CommonUnit = 0 Then
+                CommonUnit = drRow.RequestUnit
+            ElseIf CommonUnit <> drRow.RequestUnit Then
+                CommonUnit = -1
             End If
 
             ' Returns are negated here in the client so that grid totals subtract them, the same
@@ -432,10 +432,10 @@ Partial Public Class FactorPanel
 
         Next
 
-        If SharedData.dsoApp.SmallLists.FindByID(intTmp) Is Nothing Then
+        If SharedData.dsoApp.SmallLists.FindByID(CommonUnit) Is Nothing Then
             UnitName = ""
         Else
-            UnitName = SharedData.dsoApp.SmallLists.FindByID(intTmp).Title
+            UnitName = SharedData.dsoApp.SmallLists.FindByID(CommonUnit).Title
         End If
 
 
