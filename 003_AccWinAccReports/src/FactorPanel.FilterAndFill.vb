@@ -38,19 +38,19 @@ Partial Public Class FactorPanel
         If Not (Me.cbUseFactors.Checked AndAlso Me.cbUsePishes.Checked AndAlso Me.cbUseReturns.Checked AndAlso Me.cbUseGheirRasmi.Checked AndAlso Me.cbUseKharid.Checked) Then
             strWhere &= " AND FD.Type in (-1"
             If Me.cbUsePishes.Checked Then
-                strWhere &= "," & 0
+                strWhere &= "," & AccTypes.FactorType.Pish
             End If
             If Me.cbUseFactors.Checked Then
-                strWhere &= "," & 1
+                strWhere &= "," & AccTypes.FactorType.Sell
             End If
             If Me.cbUseReturns.Checked Then
-                strWhere &= "," & 2
+                strWhere &= "," & AccTypes.FactorType.ReturnFactor
             End If
             If Me.cbUseGheirRasmi.Checked Then
-                strWhere &= "," & 4
+                strWhere &= "," & AccTypes.FactorType.FakeFactor
             End If
             If Me.cbUseKharid.Checked Then
-                strWhere &= "," & 8
+                strWhere &= "," & AccTypes.FactorType.Buy
             End If
             strWhere &= ")"
         End If
@@ -274,10 +274,10 @@ Partial Public Class FactorPanel
             ' Avarez, Haml and Value2. NetPrice is 0 when the net Request is 0, which avoids a
             ' division by zero. Otherwise it is the price per unit, e.g. a TotalPrice of 5000 over
             ' a Request of 10 gives 500.
-            Me.daFactor.SelectCommand.CommandText &= ", Sum(FD.TotalPrice) as BaseTotalPrice, SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) AS Request, count(DISTINCT FD.FactorID) as FactorCount, MIN(FD.FactorID) as FactorID,CASE SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) WHEN 0 THEN 0 ELSE Sum(FD.TotalPrice)/SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) END AS NetPrice,SUM(CASE FD.Type WHEN " & 2 & " THEN -(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) ELSE (case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) END+FD.DetailDiscont) AS Discont, SUM(CASE FD.Type WHEN " & 2 & " THEN -(CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Avarez/100 ELSE FD.Avarez END) ELSE (CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Avarez/100 ELSE FD.Avarez END) END+FD.DetailAvarez+FD.DetailMaliat) AS Avarez, SUM(CASE FD.Type WHEN " & 2 & " THEN -(CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) ELSE (CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) END) AS Haml, SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Value2 ELSE FD.Value2 END) AS Value2"
+            Me.daFactor.SelectCommand.CommandText &= ", Sum(FD.TotalPrice) as BaseTotalPrice, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) AS Request, count(DISTINCT FD.FactorID) as FactorCount, MIN(FD.FactorID) as FactorID,CASE SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) WHEN 0 THEN 0 ELSE Sum(FD.TotalPrice)/SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) END AS NetPrice,SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) ELSE (case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) END+FD.DetailDiscont) AS Discont, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Avarez/100 ELSE FD.Avarez END) ELSE (CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Avarez/100 ELSE FD.Avarez END) END+FD.DetailAvarez+FD.DetailMaliat) AS Avarez, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) ELSE (CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) END) AS Haml, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Value2 ELSE FD.Value2 END) AS Value2"
         Else
 
-            Me.daFactor.SelectCommand.CommandText &= ", Sum(FD.TotalPrice) as BaseTotalPrice, SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) AS Request, count(DISTINCT FD.FactorID) as FactorCount, MIN(FD.FactorID) as FactorID,CASE SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) WHEN 0 THEN 0 ELSE Sum(FD.TotalPrice)/SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Request ELSE FD.Request END) END AS NetPrice,SUM(CASE FD.Type WHEN " & 2 & " THEN -(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) ELSE (case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) END+FD.DetailDiscont)  AS Discont, SUM(CASE FD.Type WHEN " & 2 & " THEN -(CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice)*FD.Avarez/100 ELSE FD.Avarez END) ELSE (CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice)*FD.Avarez/100 ELSE FD.Avarez END) END+FD.DetailAvarez+FD.DetailMaliat) AS Avarez, SUM(CASE FD.Type WHEN " & 2 & " THEN -(CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) ELSE (CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) END) AS Haml, SUM(CASE FD.Type WHEN " & 2 & " THEN -FD.Value2 ELSE FD.Value2 END) AS Value2"
+            Me.daFactor.SelectCommand.CommandText &= ", Sum(FD.TotalPrice) as BaseTotalPrice, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) AS Request, count(DISTINCT FD.FactorID) as FactorCount, MIN(FD.FactorID) as FactorID,CASE SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) WHEN 0 THEN 0 ELSE Sum(FD.TotalPrice)/SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Request ELSE FD.Request END) END AS NetPrice,SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) ELSE (case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END) END+FD.DetailDiscont)  AS Discont, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice)*FD.Avarez/100 ELSE FD.Avarez END) ELSE (CASE FD.AvarezIsPercent WHEN 1 THEN (FD.TotalPrice)*FD.Avarez/100 ELSE FD.Avarez END) END+FD.DetailAvarez+FD.DetailMaliat) AS Avarez, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -(CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) ELSE (CASE FD.HamlIsPercent WHEN 1 THEN (FD.TotalPrice-(case FD.DiscontIsPercent WHEN 1 THEN FD.TotalPrice*FD.Discont/100 ELSE FD.DetailDiscontDivided END))*FD.Haml/100 ELSE FD.Haml END) END) AS Haml, SUM(CASE FD.Type WHEN " & AccTypes.FactorType.ReturnFactor & " THEN -FD.Value2 ELSE FD.Value2 END) AS Value2"
         End If
 
         If rbGroupByPersonOrder.Checked OrElse Not Me.rbGroupByOrder.Checked Then
@@ -406,7 +406,7 @@ Partial Public Class FactorPanel
 
             ' Returns are negated here in the client so that grid totals subtract them, the same
             ' way the summary query does in SQL.
-            If drRow.Type = 2 Then
+            If drRow.Type = AccTypes.FactorType.ReturnFactor Then
                 drRow.Request = -drRow.Request
                 drRow.NetPrice = -drRow.NetPrice
                 drRow.TotalPrice = -drRow.TotalPrice
