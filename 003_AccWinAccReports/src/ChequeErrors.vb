@@ -53,7 +53,7 @@ Public Class ChequeErrors
             CommonCheque = dsMain.AccChequeReport.DefaultView(grdMain.CurrentRowIndex).Row
             For Each CurrentView As DataRowView In dsMain.AccChequeReport.DefaultView
                 Dim CurrentCheque As AccWinData.dsReports.AccChequeReportRow = CurrentView.Row
-                If CurrentCheque.Status = 1 Then
+                If CurrentCheque.Status = AccTypes.ChequeStatus.Cashed Then
                     SumAllCashed += CurrentCheque.ChequeValue
                 Else
                     SumAllUnCashed += CurrentCheque.ChequeValue
@@ -82,7 +82,7 @@ Public Class ChequeErrors
             For i As Integer = 0 To Rows.Length - 1
                 Cheque = Rows(i)
                 lblSelValueSum.Value += Cheque.ChequeValue
-                If Cheque.Status = 1 Then
+                If Cheque.Status = AccTypes.ChequeStatus.Cashed Then
                     lblSelValueSumCashed.Value += Cheque.ChequeValue
                 Else
                     lblSelValueSumUnCashed.Value += Cheque.ChequeValue
@@ -92,14 +92,14 @@ Public Class ChequeErrors
             Dim Cheque As AccWinData.dsReports.AccChequeReportRow = e.Row
             If e.Action Then
                 lblSelValueSum.Value -= Cheque.ChequeValue
-                If Cheque.Status = 1 Then
+                If Cheque.Status = AccTypes.ChequeStatus.Cashed Then
                     lblSelValueSumCashed.Value -= Cheque.ChequeValue
                 Else
                     lblSelValueSumUnCashed.Value -= Cheque.ChequeValue
                 End If
             Else
                 lblSelValueSum.Value += Cheque.ChequeValue
-                If Cheque.Status = 1 Then
+                If Cheque.Status = AccTypes.ChequeStatus.Cashed Then
                     lblSelValueSumCashed.Value += Cheque.ChequeValue
                 Else
                     lblSelValueSumUnCashed.Value += Cheque.ChequeValue
@@ -194,7 +194,7 @@ Public Class ChequeErrors
                             ' CommonInfos.Length = 1, so the value read at 965 always comes
                             ' from the current cheque number.
                             CommonCashedInfos = dsoDoc.AccChequeOutItemInfo.Select("CashDocItemID in " & GetIDs(CommonItems), "", DataViewRowState.CurrentRows)
-                            If CommonInfos(0).Status = 1 Then
+                            If CommonInfos(0).Status = AccTypes.ChequeStatus.Cashed Then
                                 If CommonCashedInfos.Length <> 1 Then
                                     If CommonCashedInfos.Length <= 0 Then
                                         ErrText &= "- بندهاي وصول وجود ندارد"
@@ -306,13 +306,13 @@ Public Class ChequeErrors
             DataObj.Save(dsoDoc, False)
 
             For Each _AccChequeInfoRow As AccWinData.dsReports.AccChequeReportRow In dsMain.AccChequeReport
-                If _AccChequeInfoRow.Status = 1 Then
+                If _AccChequeInfoRow.Status = AccTypes.ChequeStatus.Cashed Then
                     _AccChequeInfoRow.ForeColor = ListSelectionColor1.ToArgb
                     lblCashed.Value += 1
                 Else
                     lblNoCashed.Value += 1
                 End If
-                If _AccChequeInfoRow.Status = 1 Then SumAllCashed += _AccChequeInfoRow.ChequeValue Else SumAllUnCashed += _AccChequeInfoRow.ChequeValue
+                If _AccChequeInfoRow.Status = AccTypes.ChequeStatus.Cashed Then SumAllCashed += _AccChequeInfoRow.ChequeValue Else SumAllUnCashed += _AccChequeInfoRow.ChequeValue
             Next
             lblValueSumCashed.Value = SumAllCashed
             lblValueSumUnCashed.Value = SumAllUnCashed

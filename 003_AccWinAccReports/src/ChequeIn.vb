@@ -356,7 +356,7 @@ Public Class ChequeIn
             End Try
         End If
     End Sub
-    Public Sub Fill(ByVal ds As AccWinData.dsDoc, Optional ByVal Status As AccTypes.ChequeStatus = 255,
+    Public Sub Fill(ByVal ds As AccWinData.dsDoc, Optional ByVal Status As AccTypes.ChequeStatus = AccTypes.ChequeStatus.All,
                     Optional ByVal Filter As String = "", Optional ByVal LoadDocs As Boolean = False,
                     Optional ByVal Clear As Boolean = True)
         Dim cmd As New SqlClient.SqlCommand("", Connection)
@@ -370,7 +370,7 @@ Public Class ChequeIn
                 cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) WHERE Description Like N'%چك%' OR Description Like N'%در جریان وصول%' OR ID=0"
                 ds.AccDocItem.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             End If
-            If Status = 255 Then
+            If Status = AccTypes.ChequeStatus.All Then
                 If Filter.Trim = "" Then
                     ds.EnforceConstraints = False
                     cmd.CommandText = "SELECT * FROM AccChequeIn WITH(NOLOCK)"
@@ -390,7 +390,7 @@ Public Class ChequeIn
                 End If
             Else
                 Dim StrStatus As String = "Status=" & Status
-                If Status = 0 Then StrStatus = "(" & StrStatus & " OR Status=" & AccTypes.ChequeStatus.Fraudulent & ")"
+                If Status = AccTypes.ChequeStatus.UnCashed Then StrStatus = "(" & StrStatus & " OR Status=" & AccTypes.ChequeStatus.Fraudulent & ")"
                 If Filter.Trim = "" Then
                     cmd.CommandText = "SELECT * FROM AccChequeIn WITH(NOLOCK) WHERE " & StrStatus
                     ds.AccChequeIn.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
@@ -411,7 +411,7 @@ Public Class ChequeIn
             CloseConn()
         End Try
     End Sub
-    Public Sub FillChequeFree(ByVal ds As AccWinData.dsDoc, Optional ByVal Filter As String = "", Optional ByVal Status As AccTypes.ChequeStatus = 255)
+    Public Sub FillChequeFree(ByVal ds As AccWinData.dsDoc, Optional ByVal Filter As String = "", Optional ByVal Status As AccTypes.ChequeStatus = AccTypes.ChequeStatus.All)
         Dim cmd As New SqlClient.SqlCommand("SELECT * FROM ViewChequeFreeReport WITH(NOLOCK) WHERE CashDocItemID=1", Connection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
         If OpenConn() Then cmd.Transaction = LockTrans
@@ -455,7 +455,7 @@ Public Class ChequeIn
                         ChequeInRow.CreditControlID = ChequeFreeRow.DebitControlID
                         ChequeInRow.CreditDetailID1 = ChequeFreeRow.DebitDetailID1
                         ChequeInRow.CreditDetailID2 = ChequeFreeRow.DebitDetailID2
-                        ChequeInRow.Status = 1
+                        ChequeInRow.Status = AccTypes.ChequeStatus.Cashed
                         ChequeFreeRow.Delete()
                     End If
                 End If

@@ -335,7 +335,7 @@ Public Class ChequeReceipt
                 Cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) WHERE Description Like N'%چك%' OR Description Like N'%در جریان وصول%' OR ID=0"
                 ds.AccDocItem.Load(Cmd.ExecuteReader, LoadOption.OverwriteChanges)
             End If
-            If Status = 255 Then
+            If Status = ChequeStatus.All Then
                 If Filter.Trim = "" Then
                     ds.EnforceConstraints = False
                     Cmd.CommandText = "SELECT * FROM AccChequeReceipt WITH(NOLOCK)"

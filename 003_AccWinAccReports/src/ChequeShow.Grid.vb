@@ -67,11 +67,11 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
 			ChequeTrans = lItem.Row
 
 			Select Case ChequeTrans.Status
-				Case 1 ' cashed
+				Case AccTypes.ChequeStatus.Cashed ' cashed
 					SumCashed += ChequeTrans.ChequeValue
 					lblCashed.Value += 1
 
-				Case 0 ' no cashed
+				Case AccTypes.ChequeStatus.UnCashed ' no cashed
 					SumNoCashed += ChequeTrans.ChequeValue
 					lblNoCashed.Value += 1
 
@@ -123,7 +123,7 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
                 ' Any status other than 0, including returned, migrated and 4, is counted as
                 ' cashed in the selection totals. This differs from the grid totals, where status
                 ' 4 counts as uncashed.
-                If row.Status <> 0 Then
+                If row.Status <> AccTypes.ChequeStatus.UnCashed Then
                     lblSelValueSumCashed.Value += row.ChequeValue
                     lblSelCountCashed.Value += 1
                 Else
@@ -141,7 +141,7 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
                 lblSelValueSum.Value -= row.ChequeValue
                 lblSelCount.Value -= 1
 
-                If row.Status = 0 Then
+                If row.Status = AccTypes.ChequeStatus.UnCashed Then
                     lblSelValueSumUnCashed.Value -= row.ChequeValue
                     lblSelCountUnCashed.Value -= 1
                 Else
@@ -152,7 +152,7 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
                 lblSelValueSum.Value += row.ChequeValue
                 lblSelCount.Value += 1
 
-                If row.Status = 0 Then
+                If row.Status = AccTypes.ChequeStatus.UnCashed Then
                     lblSelValueSumUnCashed.Value += row.ChequeValue
                     lblSelCountUnCashed.Value += 1
                 Else
@@ -323,12 +323,12 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
             ' Status 0 and status 4 rows keep the default text color. Every other status gets a
             ' color along with its own sum.
             Select Case ChequeTrans.Status
-                Case 1 ' cashed
+                Case AccTypes.ChequeStatus.Cashed ' cashed
 					ChequeTrans.ForeColor = Color.Green.ToArgb
 					SumCashed += ChequeTrans.ChequeValue
                     lblCashed.Value += 1
 
-                Case 0 ' no cashed
+                Case AccTypes.ChequeStatus.UnCashed ' no cashed
                     SumNoCashed += ChequeTrans.ChequeValue
                     lblNoCashed.Value += 1
 
