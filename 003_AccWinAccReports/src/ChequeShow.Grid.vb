@@ -199,8 +199,7 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
 	Private Sub Cheque_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		If DesignMode Then Exit Sub
 		Me.Cursor = Cursors.WaitCursor
-		Dim theFormat As String = Common.NumberFormat
-		dgcValue.DefaultCellStyle.Format = theFormat
+		dgcValue.DefaultCellStyle.Format = Common.NumberFormat
         dgcValue.Width = My.Settings.NumberColumnWidth
 		dgcChequeDate.Visible = Not SharedData.AppConfig.Company.TarikhShamsi
 		dgcDate.Visible = SharedData.AppConfig.Company.TarikhShamsi

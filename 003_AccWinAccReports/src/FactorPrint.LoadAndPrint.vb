@@ -252,8 +252,7 @@ Partial Public Class FactorPrint
                 End If
                 ' The gap between the detail bottom and the summary top, less 1, so the summary
                 ' lands just below the detail.
-                Dim MoveUp As Integer = .SummaryLoc.Top - .DetailLoc.Bottom - 1
-                MoveUpSummary(MoveUp)
+                MoveUpSummary(.SummaryLoc.Top - .DetailLoc.Bottom - 1)
             End If
         End With
     End Sub

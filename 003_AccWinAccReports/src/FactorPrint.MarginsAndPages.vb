@@ -109,15 +109,13 @@ Partial Public Class FactorPrint
 
 
     Private Sub btnPagePrev_Click(sender As Object, e As EventArgs) Handles btnPagePrev.Click
-        Dim SelectedPageNo = cbPageNumber.SelectedIndex
         ' Setting SelectedIndex raises SelectedIndexChanged, which updates both buttons and
         ' repaints.
-        If SelectedPageNo > 0 Then cbPageNumber.SelectedIndex -= 1
+        If cbPageNumber.SelectedIndex > 0 Then cbPageNumber.SelectedIndex -= 1
     End Sub
 
     Private Sub btnPageNext_Click(sender As Object, e As EventArgs) Handles btnPageNext.Click
-        Dim SelectedPageNo = cbPageNumber.SelectedIndex
-        If SelectedPageNo < cbPageNumber.Items.Count - 1 Then cbPageNumber.SelectedIndex += 1
+        If cbPageNumber.SelectedIndex < cbPageNumber.Items.Count - 1 Then cbPageNumber.SelectedIndex += 1
     End Sub
 
     Private Sub cbPageNumber_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbPageNumber.SelectedIndexChanged

@@ -362,8 +362,7 @@ Partial Public Class FactorPrint
         Dim di As New System.IO.DirectoryInfo(DefFilePath)
         ' Directory.GetFiles throws when the folder is missing, so the folder is created first.
         If Not di.Exists Then System.IO.Directory.CreateDirectory(DefFilePath)
-        Dim sIn As String() = System.IO.Directory.GetFiles(DefFilePath, "*.pdef")
-        For Each sFile In sIn
+        For Each sFile In System.IO.Directory.GetFiles(DefFilePath, "*.pdef")
             ' Cuts the folder and the ".pdef" extension off the full path. The start skips the
             ' folder plus its separator, and the length removes those plus the five extension
             ' characters. Example: folder "C:\Defs" (7 characters) and file "C:\Defs\Shop.pdef"
@@ -433,8 +432,7 @@ Partial Public Class FactorPrint
             ' The file holds the FormDefinition text as it is. StreamWriter's default UTF-8
             ' matches what StreamReader reads by default in btnLoadFile.
             Dim sOut As New System.IO.StreamWriter(sFile, False)
-            Dim S As String = FormDefinition
-            sOut.Write(S)
+            sOut.Write(FormDefinition)
             sOut.Close()
             sOut.Dispose()
             AzMsgBox.Show("تعریف چاپ فاکتور در فایل زیر ذخیره شد." + vbCr + vbCr + sFile)
