@@ -1510,10 +1510,10 @@ Public Class Factor
     Public Shared Function ExecuteProcedure(ByVal ProcedureName As String, ByVal TheType As FactorType, ByVal StartNumber As Integer, ByVal FromNumber As Integer, ByVal ToNumber As Integer) As Integer
         Dim cm As New SqlCommand(ProcedureName, SharedData.MainConnection)
         cm.CommandTimeout = cm.Connection.ConnectionTimeout
-        Dim ceid As Boolean = False
+        Dim OpenedHere As Boolean = False
         If SharedData.MainConnection.State = ConnectionState.Closed Then
             SharedData.MainConnection.Open()
-            ceid = True
+            OpenedHere = True
         End If
         Try
             cm.CommandType = CommandType.StoredProcedure
@@ -1527,17 +1527,17 @@ Public Class Factor
             cm.Parameters("@ToNumber").Value = ToNumber
             Return cm.ExecuteScalar
         Finally
-            If ceid Then SharedData.MainConnection.Close()
+            If OpenedHere Then SharedData.MainConnection.Close()
         End Try
     End Function
 
     Private Shared Function ExecuteSQL(ByVal SQLCmd As String) As Integer
         Dim cm As New SqlCommand(SQLCmd, SharedData.MainConnection)
         cm.CommandTimeout = cm.Connection.ConnectionTimeout
-        Dim ceid As Boolean = False
+        Dim OpenedHere As Boolean = False
         If SharedData.MainConnection.State = ConnectionState.Closed Then
             SharedData.MainConnection.Open()
-            ceid = True
+            OpenedHere = True
         End If
         Try
             Return cm.ExecuteNonQuery
@@ -1545,17 +1545,17 @@ Public Class Factor
             Common.ReportErrors(ex)
             Return 0
         Finally
-            If ceid Then SharedData.MainConnection.Close()
+            If OpenedHere Then SharedData.MainConnection.Close()
         End Try
     End Function
 
     Private Shared Function ExecuteCountSQL(ByVal SQLCmd As String) As Integer
         Dim cm As New SqlCommand(SQLCmd, SharedData.MainConnection)
         cm.CommandTimeout = cm.Connection.ConnectionTimeout
-        Dim ceid As Boolean = False
+        Dim OpenedHere As Boolean = False
         If SharedData.MainConnection.State = ConnectionState.Closed Then
             SharedData.MainConnection.Open()
-            ceid = True
+            OpenedHere = True
         End If
         Try
             Return cm.ExecuteScalar
@@ -1563,7 +1563,7 @@ Public Class Factor
             Common.ReportErrors(ex)
             Return 0
         Finally
-            If ceid Then SharedData.MainConnection.Close()
+            If OpenedHere Then SharedData.MainConnection.Close()
         End Try
     End Function
 
@@ -1577,10 +1577,10 @@ Public Class Factor
     Public Function DeleteFull(ByVal FactorID As Long, Optional ByVal OnlyRelation As Boolean = False, Optional ByVal Deleteware As Boolean = True, Optional ByVal DeleteSellFactor As Boolean = True) As Boolean
         Dim cm As New SqlCommand("DeleteFactorAndRelations", SharedData.MainConnection)
         cm.CommandTimeout = cm.Connection.ConnectionTimeout
-        Dim ceid As Boolean = False
+        Dim OpenedHere As Boolean = False
         If SharedData.MainConnection.State = ConnectionState.Closed Then
             SharedData.MainConnection.Open()
-            ceid = True
+            OpenedHere = True
         End If
         Try
             cm.CommandType = CommandType.StoredProcedure
@@ -1597,7 +1597,7 @@ Public Class Factor
             Common.ReportErrors(ex)
             Return False
         Finally
-            If ceid Then SharedData.MainConnection.Close()
+            If OpenedHere Then SharedData.MainConnection.Close()
         End Try
     End Function
 
