@@ -209,16 +209,16 @@ Partial Public Class POSForm
         ' Takes the deepest account level that has an ID. DID (3 down to 0) and that ID select the
         ' warehouse price row.
         If OrderRow.DetailID2 > 0 Then
-            DID = 3
+            DID = AccLevels.Level.Detail2
             DeRoID = OrderRow.DetailID2
         ElseIf OrderRow.DetailID1 > 0 Then
-            DID = 2
+            DID = AccLevels.Level.Detail1
             DeRoID = OrderRow.DetailID1
         ElseIf OrderRow.ControlID > 0 Then
-            DID = 1
+            DID = AccLevels.Level.Control
             DeRoID = OrderRow.ControlID
         Else
-            DID = 0
+            DID = AccLevels.Level.Total
             DeRoID = OrderRow.TotalID
         End If
 

@@ -35,7 +35,7 @@ Partial Public Class POSForm
         dsoPOS.ViwPOSDetail.DefaultView.Sort = " ID DESC "
         grdMainAutoResize.DataMember = ""
         grdMainAutoResize.DataSource = dsoPOS.ViwPOSDetail.DefaultView
-        Common.SetSmallListComboBox(cbUnit, CType(1, AccTypes.SmallListTypes))
+        Common.SetSmallListComboBox(cbUnit, AccTypes.SmallListTypes.Unit)
 
         Dim RetVal As DialogResult = MyBase.ShowDialog()
 
