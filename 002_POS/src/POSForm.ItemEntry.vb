@@ -331,17 +331,17 @@ Partial Public Class POSForm
     Private Sub btnShowPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowPrev.Click
         ' Read before saving, because a save overwrites lblPrevNum with the current number. The
         ' receipt opened is therefore the earlier one, not the one just saved.
-        Dim LID As Integer = CInt(lblPrevNum.Value)
-        Dim X As Integer
+        Dim PrevNumber As Integer = CInt(lblPrevNum.Value)
+        Dim ModifyType As Integer
         ' Saves only when the current sale has lines and SavePOS succeeds. Only then do the
         ' "previous" labels take this sale's number, count and payable amount.
-        If lblCount.Value > 0 AndAlso SavePOS(X) Then
+        If lblCount.Value > 0 AndAlso SavePOS(ModifyType) Then
             SaveToDB()
             lblPrevNum.Value = txtNumber.Value
             lblPrevCount.Value = lblCount.Value
             lblPrevRial.Value = lblPayable.Value
         End If
-        LoadRec(DataObj.GetIDByNumber(LID), LID)
+        LoadRec(DataObj.GetIDByNumber(PrevNumber), PrevNumber)
     End Sub
 
     Private Sub miShowPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miShowPrev.Click

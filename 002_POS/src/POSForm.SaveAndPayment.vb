@@ -266,7 +266,7 @@ Partial Public Class POSForm
     End Sub
 
     Private Sub btnReturn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReturn.Click, miReturn.Click
-        Dim index As Integer
+        Dim ChangedCount As Integer
 
         ' Holding Shift undoes a return (Status 1 to 0). Otherwise selected items are marked as
         ' returned (Status 0 to 1).
@@ -280,12 +280,12 @@ Partial Public Class POSForm
                     dsoPOS.POSDetail.FindByID(I.ID).Status = 0
                     I.Status = 0
                     I.SetForeColorNull()
-                    index += 1
+                    ChangedCount += 1
                 End If
             Next
 
             ' Nothing is saved unless at least one selected row changed status.
-            If index <= 0 Then
+            If ChangedCount <= 0 Then
                 AzMsgBox.Show("كالاهاي «برگشت از عودتي» را مشخص كنيد")
             Else
                 SaveToDB()
@@ -298,11 +298,11 @@ Partial Public Class POSForm
                     dsoPOS.POSDetail.FindByID(I.ID).Status = 1
                     I.Status = 1
                     I.ForeColor = Color.Red.ToArgb
-                    index += 1
+                    ChangedCount += 1
                 End If
             Next
 
-            If index <= 0 Then
+            If ChangedCount <= 0 Then
                 AzMsgBox.Show("كالاهاي «عودتي» را مشخص كنيد")
             Else
                 SaveToDB()
@@ -317,22 +317,22 @@ Partial Public Class POSForm
     End Sub
 
     Public Function FindAccByCode(ByVal Type As AccTypes.CodeTypes, ByVal AccCode As String) As dsAccounts.AccListRow
-        Dim Sort As String = ""
+        Dim CodeColumn As String = ""
 
         Select Case Type
             Case AccTypes.CodeTypes.None
                 Return Nothing
             Case AccTypes.CodeTypes.BarCode
-                Sort = "BarCode"
+                CodeColumn = "BarCode"
             Case AccTypes.CodeTypes.IranCode
-                Sort = "IranCode"
+                CodeColumn = "IranCode"
             Case AccTypes.CodeTypes.StandardCode
-                Sort = "StandardCode"
+                CodeColumn = "StandardCode"
         End Select
 
         ' Single quotes are doubled for DataTable.Select filter syntax, and a Nothing code is
         ' treated as an empty string.
-        Dim rec() As dsAccounts.AccWarehouseInfoRow = CType(SharedData.dsoAccounts.AccWarehouseInfo.Select(Sort & " = '" & If(AccCode, "").Replace("'", "''") & "'"), dsAccounts.AccWarehouseInfoRow())
+        Dim rec() As dsAccounts.AccWarehouseInfoRow = CType(SharedData.dsoAccounts.AccWarehouseInfo.Select(CodeColumn & " = '" & If(AccCode, "").Replace("'", "''") & "'"), dsAccounts.AccWarehouseInfoRow())
         Dim res() As dsAccounts.AccListRow = Nothing
 
         ' Only a code that matches exactly one warehouse record is used. No match or a duplicate
