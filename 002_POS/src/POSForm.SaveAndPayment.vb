@@ -50,7 +50,7 @@ Partial Public Class POSForm
                     If .Updater <> PublicValues.CurUser.ID Then .Updater = PublicValues.CurUser.ID
                 End If
 
-                If ActiveRow.IsPersonNameNull OrElse ActiveRow.PersonName <> CType(acPerson.txtTitle, TextBox).Text.Trim Then ActiveRow.PersonName = CType(acPerson.txtTitle, TextBox).Text.Trim
+                If ActiveRow.IsPersonNameNull OrElse ActiveRow.PersonName <> acPerson.txtTitle.Text.Trim Then ActiveRow.PersonName = acPerson.txtTitle.Text.Trim
             End With
 
             Return True
@@ -81,15 +81,12 @@ Partial Public Class POSForm
 
     Private Sub btnDeletePOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePOS.Click, miDeletePOS.Click
         If AzMsgBox.Show("شما در حال حذف همه اطلاعات نمايش داده شده هستيد." & vbNewLine & vbNewLine & "آيا مطمئن هستيد؟", "خطر حذف", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.Yes Then
-            Dim ID As Long
-
             ' Always takes item 0 of the view because a deleted row leaves the DefaultView. A For
             ' Each over the same view would change under its own iteration.
             While dsoPOS.ViwPOSDetail.DefaultView.Count > 0
                 Common.DeleteRow(dsoPOS.ViwPOSDetail.DefaultView(0).Row)
             End While
 
-            ID = ActiveRow.ID
             Common.DeleteRow(ActiveRow)
             SaveToDBDeleted()
             DialogResult = Windows.Forms.DialogResult.Yes
@@ -176,9 +173,9 @@ Partial Public Class POSForm
 
     Private Sub txtCash_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCash.TextChanged
         If txtCash.Value < 0 Then
-            CType(txtCash, Control).BackColor = Color.RosyBrown
+            txtCash.BackColor = Color.RosyBrown
         Else
-            CType(txtCash, Control).BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Window)
+            txtCash.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Window)
         End If
 
         If Not IChangingSum Then
@@ -208,9 +205,9 @@ Partial Public Class POSForm
 
     Private Sub lblReturn_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblReturn.TextChanged
         If lblReturn.Value < 0 Then
-            CType(lblReturn, Control).BackColor = Color.Maroon
+            lblReturn.BackColor = Color.Maroon
         Else
-            CType(lblReturn, Control).BackColor = Color.Navy
+            lblReturn.BackColor = Color.Navy
         End If
     End Sub
 
