@@ -220,15 +220,15 @@ Partial Public Class POSPrint
                 If Vertical Then
                     ' A 5-unit strip centred on the old line, extended by 1 past each end so the
                     ' line's end caps are also erased.
-                    InvalidRect.X = CInt(OldY - 2)
-                    InvalidRect.Width = CInt(5)
-                    InvalidRect.Y = CInt(StartPoint - 1)
-                    InvalidRect.Height = CInt(EndPoint - StartPoint + 2)
+                    InvalidRect.X = OldY - 2
+                    InvalidRect.Width = 5
+                    InvalidRect.Y = StartPoint - 1
+                    InvalidRect.Height = EndPoint - StartPoint + 2
                 Else
-                    InvalidRect.Y = CInt(OldY - 2)
-                    InvalidRect.Height = CInt(5)
-                    InvalidRect.X = CInt(StartPoint)
-                    InvalidRect.Width = CInt(EndPoint - StartPoint)
+                    InvalidRect.Y = OldY - 2
+                    InvalidRect.Height = 5
+                    InvalidRect.X = StartPoint
+                    InvalidRect.Width = EndPoint - StartPoint
                 End If
                 InvalidRect.X = CInt(InvalidRect.X * (DPM * ZoomRatio))
                 InvalidRect.Y = CInt(InvalidRect.Y * (DPM * ZoomRatio))
@@ -597,9 +597,7 @@ Partial Public Class POSPrint
         If dsDefinition.Count > 0 Then
             dsDefinition(0).Description = FormDefinition
         Else
-            Dim Str As String = ""
-            Str = "چارچوب رسيد فروش"
-            dsDefinition.AddSmallListsRow(50, Str, 0, FormDefinition)
+            dsDefinition.AddSmallListsRow(50, "چارچوب رسيد فروش", 0, FormDefinition)
         End If
         ' Writes the added or changed row back to the shared small-lists table.
         AccWin.AccTools.SharedData.daSmallLists.Update(dsDefinition)
