@@ -576,15 +576,15 @@ Partial Public Class POSPrint
         txtZoom.Text = "200%"
     End Sub
     Private Sub txtZoom_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtZoom.TextChanged
-        Dim ZoomDese As String
+        Dim ZoomText As String
         Dim ZoomValue As Double
 
         ' An empty box means 100% and a trailing % is optional. Text that does not parse
         ' (culture-dependent for decimals) leaves the current zoom as it is.
-        ZoomDese = txtZoom.Text.Trim
-        If ZoomDese.Length = 0 Then ZoomDese = "100"
-        If ZoomDese.EndsWith("%") Then ZoomDese = ZoomDese.Substring(0, ZoomDese.Length - 1)
-        If Not Double.TryParse(ZoomDese, ZoomValue) Then Exit Sub
+        ZoomText = txtZoom.Text.Trim
+        If ZoomText.Length = 0 Then ZoomText = "100"
+        If ZoomText.EndsWith("%") Then ZoomText = ZoomText.Substring(0, ZoomText.Length - 1)
+        If Not Double.TryParse(ZoomText, ZoomValue) Then Exit Sub
         ' Stored as a ratio: "75%" gives 0.75.
         ZoomRatio = ZoomValue / 100
         SetZoomCheck()
