@@ -105,10 +105,10 @@ Public Class POSCashShow
 
     Private Sub grdMain_CurrentCellChanged(sender As Object, e As EventArgs) Handles grdMain.CurrentCellChanged
         If grdMain.CurrentRow IsNot Nothing AndAlso grdMain.CurrentRow.DataBoundItem.GetType.Equals(GetType(DataRowView)) Then
-            Dim Ersale As dsPOS.POSCashRow = CType(CType(grdMain.CurrentRow.DataBoundItem, DataRowView).Row, dsPOS.POSCashRow)
+            Dim CashRow As dsPOS.POSCashRow = CType(CType(grdMain.CurrentRow.DataBoundItem, DataRowView).Row, dsPOS.POSCashRow)
             ' CurrentRowIndex is zero-based, so one is added for display.
             lblCounter.Text = CStr(grdMain.CurrentRowIndex + 1) & " از " & grdMain.Rows.Count
-            SumUpto(Ersale)
+            SumUpto(CashRow)
         End If
     End Sub
 

@@ -389,12 +389,12 @@ Public Class POSData
     Public Function GetLastPOS(ByVal UserID As Int64) As dsPOS.POSMainRow
         Dim cmd As New SqlCommand("SELECT TOP 1 * FROM POSMain WITH(NOLOCK) WHERE Updater=" & UserID & " ORDER BY UpdateDate DESC", Me.Connection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
-        Dim TTT As New dsPOS.POSMainDataTable
+        Dim DT As New dsPOS.POSMainDataTable
 
         If Me.OpenConn Then cmd.Transaction = LockTrans
         Try
-            TTT.Load(cmd.ExecuteReader(CommandBehavior.SequentialAccess), LoadOption.OverwriteChanges)
-            If TTT.Count > 0 Then Return TTT(0) Else Return Nothing
+            DT.Load(cmd.ExecuteReader(CommandBehavior.SequentialAccess), LoadOption.OverwriteChanges)
+            If DT.Count > 0 Then Return DT(0) Else Return Nothing
         Finally
             Me.CloseConn()
         End Try
@@ -519,11 +519,11 @@ Public Class POSData
             ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
             'load data
-            Dim idd As String
-            idd = cmd.CommandText.Replace("* FROM", "ID FROM")
-            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in (" & idd & ")"
+            Dim MainIDQuery As String
+            MainIDQuery = cmd.CommandText.Replace("* FROM", "ID FROM")
+            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in (" & MainIDQuery & ")"
             ds.POSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            cmd.CommandText = "SELECT * FROM ViwPOSDetail WITH(NOLOCK) where MainID in (" & idd & ")"
+            cmd.CommandText = "SELECT * FROM ViwPOSDetail WITH(NOLOCK) where MainID in (" & MainIDQuery & ")"
             ds.ViwPOSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             cmd.CommandText = "SELECT * FROM POSCash WITH(NOLOCK) where RTRIM(CashName) = @CashName"
             cmd.Parameters.AddWithValue("@CashName", My.MySettings.Default.CashName)
@@ -594,9 +594,9 @@ Public Class POSData
             End If
 
             ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            Dim xx As String
-            xx = Common.GetIDList(CType(ds.POSMain, DataTable), "ID", False)
-            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in " & xx
+            Dim MainIDs As String
+            MainIDs = Common.GetIDList(CType(ds.POSMain, DataTable), "ID", False)
+            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in " & MainIDs
             ds.POSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
         Finally
             Me.CloseConn()
@@ -780,16 +780,16 @@ Public Class POSData
 
         If Unlock Then
             Dim txt As String = ""
-            Dim NN As String = ""
+            Dim Numbers As String = ""
             Dim Count As Integer = 0
 
             If Count > 0 Then
                 txt = txt.Substring(0, txt.Length - 11)
-                NN = NN.Substring(0, NN.Length - 3)
+                Numbers = Numbers.Substring(0, Numbers.Length - 3)
                 If Count > 1 Then
-                    txt = "اشخاص ديگري در حال اصلاح اسناد <RED><B>" & txt & " هستند." & vbCrLf & vbCrLf & " براي ذخيره بايد اسناد " & NN & " آزاد شوند."
+                    txt = "اشخاص ديگري در حال اصلاح اسناد <RED><B>" & txt & " هستند." & vbCrLf & vbCrLf & " براي ذخيره بايد اسناد " & Numbers & " آزاد شوند."
                 Else
-                    txt = "شخـص ديگري در حال اصلاح سند <RED><B>" & txt & " است." & vbCrLf & vbCrLf & "براي ذخيره بايد سند " & NN & " آزاد شود."
+                    txt = "شخـص ديگري در حال اصلاح سند <RED><B>" & txt & " است." & vbCrLf & vbCrLf & "براي ذخيره بايد سند " & Numbers & " آزاد شود."
                 End If
                 AzMsgBox.Show(txt)
                 Return False
@@ -1466,24 +1466,24 @@ Public Class POSData
 
         If UnLock Then
             Dim txt As String = ""
-            Dim NN As String = ""
+            Dim Numbers As String = ""
             Dim Count As Integer = 0
 
             For Each dr As dsPOS.AccDocHeaderRow In ds.AccDocHeader
                 If Me.IsLocked(dr.ID) Then
                     Count += 1
                     txt &= dr.Number & "</B></RED> و <RED><B>"
-                    NN &= dr.Number & " و "
+                    Numbers &= dr.Number & " و "
                 End If
             Next
 
             If Count > 0 Then
                 txt = txt.Substring(0, txt.Length - 11)
-                NN = NN.Substring(0, NN.Length - 3)
+                Numbers = Numbers.Substring(0, Numbers.Length - 3)
                 If Count > 1 Then
-                    txt = "اشخاص ديگري در حال اصلاح اسناد <RED><B>" & txt & " هستند." & vbCrLf & vbCrLf & " براي ذخيره بايد اسناد " & NN & " آزاد شوند."
+                    txt = "اشخاص ديگري در حال اصلاح اسناد <RED><B>" & txt & " هستند." & vbCrLf & vbCrLf & " براي ذخيره بايد اسناد " & Numbers & " آزاد شوند."
                 Else
-                    txt = "شخـص ديگري در حال اصلاح سند <RED><B>" & txt & " است." & vbCrLf & vbCrLf & "براي ذخيره بايد سند " & NN & " آزاد شود."
+                    txt = "شخـص ديگري در حال اصلاح سند <RED><B>" & txt & " است." & vbCrLf & vbCrLf & "براي ذخيره بايد سند " & Numbers & " آزاد شود."
                 End If
                 AzMsgBox.Show(txt)
                 Return False
