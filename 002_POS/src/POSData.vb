@@ -442,7 +442,7 @@ Public Class POSData
                 ds.POSMain.Clear()
                 cmd.CommandText = "SELECT * FROM POSMain WITH(NOLOCK) "
                 If Filter.Trim.Length > 0 Then cmd.CommandText &= " where " & Filter
-                cmd.CommandText &= " AND ID in " & Common.GetIDList(CType(ds.POSDetail, DataTable), "MainID", False)
+                cmd.CommandText &= " AND ID in " & Common.GetIDList(ds.POSDetail, "MainID", False)
                 ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             End If
 
@@ -528,9 +528,9 @@ Public Class POSData
             cmd.CommandText = "SELECT * FROM POSCash WITH(NOLOCK) where RTRIM(CashName) = @CashName"
             cmd.Parameters.AddWithValue("@CashName", My.MySettings.Default.CashName)
             ds.POSCash.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) where ID in " & Common.GetIDList(CType(ds.POSCash, DataTable), "DocItemID", False) & " OR id in " & Common.GetIDList(CType(ds.POSMain, DataTable), "DocItemID", False)
+            cmd.CommandText = "SELECT * FROM AccDocItem WITH(NOLOCK) where ID in " & Common.GetIDList(ds.POSCash, "DocItemID", False) & " OR id in " & Common.GetIDList(ds.POSMain, "DocItemID", False)
             ds.AccDocItem.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            cmd.CommandText = "SELECT * FROM AccDocHeader WITH(NOLOCK) where ID in " & Common.GetIDList(CType(ds.POSCash, DataTable), "DocHeaderID", False) & " OR id in " & Common.GetIDList(CType(ds.POSMain, DataTable), "DocHeaderID", False) & " OR id in " & Common.GetIDList(CType(ds.AccDocItem, DataTable), "HeaderID", False)
+            cmd.CommandText = "SELECT * FROM AccDocHeader WITH(NOLOCK) where ID in " & Common.GetIDList(ds.POSCash, "DocHeaderID", False) & " OR id in " & Common.GetIDList(ds.POSMain, "DocHeaderID", False) & " OR id in " & Common.GetIDList(ds.AccDocItem, "HeaderID", False)
             ds.AccDocHeader.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
         Finally
             Me.CloseConn()
@@ -569,7 +569,7 @@ Public Class POSData
 
             cmd.CommandText = "SELECT * FROM POSMain WITH(NOLOCK) where CashID =" & CashID
             ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in " & Common.GetIDList(CType(ds.POSMain, DataTable), "ID", False)
+            cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in " & Common.GetIDList(ds.POSMain, "ID", False)
             ds.POSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
         Finally
             Me.CloseConn()
@@ -595,7 +595,7 @@ Public Class POSData
 
             ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             Dim MainIDs As String
-            MainIDs = Common.GetIDList(CType(ds.POSMain, DataTable), "ID", False)
+            MainIDs = Common.GetIDList(ds.POSMain, "ID", False)
             cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in " & MainIDs
             ds.POSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
         Finally
