@@ -131,7 +131,6 @@ namespace Tools
                         if (HeaderRow.IsTaxStatusNull())
                             HeaderRow.TaxStatus = string.Empty;
 
-                        InvoiceHeaderDto dsdtHeader = null;
                         // Ins is cast straight to InsStatus. Values outside 0 to 4 give an unnamed
                         // enum value, which then takes the same path as an original (InsMain)
                         // invoice in the checks below.
@@ -142,17 +141,16 @@ namespace Tools
                         // where Inp is not 7 and Inty is 1. Tinb is sent only when longer than 10
                         // characters. Crn goes only with Inp 4. The customs fields Cdcn, Cdcd,
                         // Tonw, Torv and Tocv go only with Inp 7.
-                        InvoiceHeaderDto dsdetafactor = new InvoiceHeaderDto { Taxid = HeaderRow.Taxid, Indatim = HeaderRow.Indatim, Inty = (InsStatu == InsStatus.InsModify || InsStatu == InsStatus.InsReturn || InsStatu == InsStatus.InsCancel ? null : HeaderRow.Inty as int?), Inno = HeaderRow.Inno, Irtaxid = (InsStatu == InsStatus.InsModify || InsStatu == InsStatus.InsReturn || InsStatu == InsStatus.InsCancel ? HeaderRow.Irtaxid : null), Inp = (InsStatu != InsStatus.InsCancel ? HeaderRow.Inp as int? : null), Ins = HeaderRow.Ins, Tins = HeaderRow.Tins, Tob = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Tob as int?) : null), Bid = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Bid) : null), Tinb = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Tinb.Length > 10 ? HeaderRow.Tinb : null),
+                        InvoiceHeaderDto HeaderDto = new InvoiceHeaderDto { Taxid = HeaderRow.Taxid, Indatim = HeaderRow.Indatim, Inty = (InsStatu == InsStatus.InsModify || InsStatu == InsStatus.InsReturn || InsStatu == InsStatus.InsCancel ? null : HeaderRow.Inty as int?), Inno = HeaderRow.Inno, Irtaxid = (InsStatu == InsStatus.InsModify || InsStatu == InsStatus.InsReturn || InsStatu == InsStatus.InsCancel ? HeaderRow.Irtaxid : null), Inp = (InsStatu != InsStatus.InsCancel ? HeaderRow.Inp as int? : null), Ins = HeaderRow.Ins, Tins = HeaderRow.Tins, Tob = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Tob as int?) : null), Bid = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Bid) : null), Tinb = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Tinb.Length > 10 ? HeaderRow.Tinb : null),
                             Sbc = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel ? HeaderRow.Sbc : null),
                             Bpc = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Bpc) : null),
                             Bbc = (InsStatu != InsStatus.InsModify && InsStatu != InsStatus.InsReturn && InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? (HeaderRow.Inty != 1 ? null : HeaderRow.Bbc) : null),
                             Crn = (HeaderRow.Inp != 4 ? null : HeaderRow.Crn),
                             Tprdis = (InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? HeaderRow.TprdisTotalPrice as decimal? : null), Tdis = (InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? HeaderRow.TdisDiscont as decimal? : null), Tadis = (InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 ? HeaderRow.Tadis as decimal? : null), Tvam = (InsStatu != InsStatus.InsCancel ? HeaderRow.TvamMaliatAfzodeh as decimal? : null), Todam = (InsStatu != InsStatus.InsCancel ? HeaderRow.TodamSayerMaliat as decimal? : null), Tbill = (InsStatu != InsStatus.InsCancel ? HeaderRow.TbillPaid as decimal? : null), Setm = (InsStatu != InsStatus.InsCancel && HeaderRow.Inp != 7 && HeaderRow.Inty == 1 ? HeaderRow.Setm as int? : null), Cdcn = (HeaderRow.Inp != 7 ? null : HeaderRow.Cdcn), Cdcd = (HeaderRow.Inp != 7 ? null : HeaderRow.Cdcd as int?), Tonw = (HeaderRow.Inp != 7 ? null : HeaderRow.Tonw as decimal?), Torv = (HeaderRow.Inp != 7 ? null : HeaderRow.Torv as decimal?), Tocv = (HeaderRow.Inp != 7 ? null : HeaderRow.Tocv as decimal?) };
-                        dsdtHeader = dsdetafactor;
                         // Body rows are linked to the header through HeaderID. This count only
                         // sizes the list.
                         int Count = dsoTax.FactorBody.Select("HeaderID=" + HeaderRow.ID.ToString()).Length;
-                        List<InvoiceBodyDto> dtetFacXs = new List<InvoiceBodyDto>(Count);
+                        List<InvoiceBodyDto> BodyDtos = new List<InvoiceBodyDto>(Count);
                         Count = 0;
                         // A cancel invoice is sent with an empty body, so its item rows are never
                         // read.
@@ -172,7 +170,7 @@ namespace Tools
                                 // With Inp 7, Fee and the discount fields are left out and Cut,
                                 // Exr, Nw, Ssrv and Sscv are sent instead. Every other Inp value
                                 // does the reverse.
-                                InvoiceBodyDto Inv_new = new InvoiceBodyDto
+                                InvoiceBodyDto BodyDto = new InvoiceBodyDto
                                 {
                                     Sstid = FactorRow.Sstid,
                                     Sstt = FactorRow.Sstt,
@@ -191,7 +189,7 @@ namespace Tools
                                     Ssrv = (HeaderRow.Inp != 7 ? null : FactorRow.Ssrv as decimal?),
                                     Sscv = (HeaderRow.Inp != 7 ? null : FactorRow.Sscv as decimal?),
                                 };
-                                dtetFacXs.Add(Inv_new);
+                                BodyDtos.Add(BodyDto);
 
                                 Count++;
                             }
@@ -199,7 +197,7 @@ namespace Tools
                         // FactorList only ever holds this one invoice, because it is cleared at
                         // the end of each iteration. Each selected row is therefore its own
                         // request with its own token.
-                        FactorList.Add(new InvoiceDto() { Header = dsdtHeader, Body = dtetFacXs });
+                        FactorList.Add(new InvoiceDto() { Header = HeaderDto, Body = BodyDtos });
                         RSlt++;
                         // A null response means SendInvoices has already shown the error. The row
                         // is then left without a UID and the loop moves on.
