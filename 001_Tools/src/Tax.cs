@@ -869,22 +869,22 @@ namespace Tools
                 if (asJacson)
                     return sim.ToString();
 
-                string Error = "اطلاعات دریافتی از سامانه مودیان:\n";
+                string Info = "اطلاعات دریافتی از سامانه مودیان:\n";
 
                 // The <BLU> tags are kept in the text as they are, for whatever displays it.
-                Error += "\nوضعیت: <BLU> " + sim.TaxpayerStatus + "</BLU>";
+                Info += "\nوضعیت: <BLU> " + sim.TaxpayerStatus + "</BLU>";
                 if (sim.TaxpayerType != null)
-                    Error += "\nنـــوع: <BLU> " + sim.TaxpayerType + "</BLU>";
-                Error += "\nنــــام: <BLU> " + sim.NameTrade + "</BLU>";
+                    Info += "\nنـــوع: <BLU> " + sim.TaxpayerType + "</BLU>";
+                Info += "\nنــــام: <BLU> " + sim.NameTrade + "</BLU>";
                 if (sim.PostalcodeTaxpayer != null)
-                    Error += "\nکد پستی:<BLU> " + sim.PostalcodeTaxpayer + "</BLU>";
+                    Info += "\nکد پستی:<BLU> " + sim.PostalcodeTaxpayer + "</BLU>";
                 if (sim.AddressTaxpayer != null)
-                    Error += "\nآدرس:<BLU> " + sim.AddressTaxpayer + "</BLU>";
+                    Info += "\nآدرس:<BLU> " + sim.AddressTaxpayer + "</BLU>";
 
                 PostalCode = sim.PostalcodeTaxpayer;
                 Address = sim.AddressTaxpayer;
 
-                return Error;
+                return Info;
             }
             catch (Exception E)
             {
@@ -967,17 +967,17 @@ namespace Tools
                     return "اطلاعاتی از سامانه مودیان ارسال نشد.\n\nدر صورتی‌که خطای با متن انگلیسی دریافت نکردید، این وضعیت معمولا به معنی عدم ثبت نام شناسه استعلام شده در سامانه مودیان است.";
                 else ResEconomicCode = EconomicCode;
 
-                string Error = "اطلاعات دریافتی از سامانه مودیان:\n";
+                string Info = "اطلاعات دریافتی از سامانه مودیان:\n";
 
-                Error += "\nوضعیت: <BLU> " + sim1.TaxpayerStatus + "</BLU>";
+                Info += "\nوضعیت: <BLU> " + sim1.TaxpayerStatus + "</BLU>";
                 if (sim1.TaxpayerType != null)
-                    Error += "\nنـــوع: <BLU> " + sim1.TaxpayerType + "</BLU>";
-                Error += "\nنــــام: <BLU> " + sim1.NameTrade + "</BLU>";
+                    Info += "\nنـــوع: <BLU> " + sim1.TaxpayerType + "</BLU>";
+                Info += "\nنــــام: <BLU> " + sim1.NameTrade + "</BLU>";
                 if (sim1.PostalcodeTaxpayer != null)
-                    Error += "\nکد پستی:<BLU> " + sim1.PostalcodeTaxpayer + "</BLU>";
+                    Info += "\nکد پستی:<BLU> " + sim1.PostalcodeTaxpayer + "</BLU>";
                 if (sim1.AddressTaxpayer != null)
-                    Error += "\nآدرس:<BLU> " + sim1.AddressTaxpayer + "</BLU>";
-                return Error;
+                    Info += "\nآدرس:<BLU> " + sim1.AddressTaxpayer + "</BLU>";
+                return Info;
             }
             catch (Exception E)
             {
