@@ -101,7 +101,9 @@ Partial Public Class POSPrint
         If ScreenRec.Width > 0 Then
             ' If the file is missing, nothing is drawn except the active outline.
             If File.Exists(ImageFile) Then
-                gr.DrawImage(Image.FromFile(ImageFile), ScreenRec.X, ScreenRec.Y, ScreenRec.Width, ScreenRec.Height)
+                Using Img As Image = Image.FromFile(ImageFile)
+                    gr.DrawImage(Img, ScreenRec.X, ScreenRec.Y, ScreenRec.Width, ScreenRec.Height)
+                End Using
             End If
 
             If DefinePOS Then
@@ -355,9 +357,10 @@ Partial Public Class POSPrint
                 ' rounds back to 10, while 9 becomes 8.5 and rounds to 8.
                 Dim NewWidth As Integer = CInt(Loc.Width - e.Delta / 120I)
 
-                ' The width stays in the range 5 up to (but not including) the margin width. Any
-                ' result outside that range resets it to 5.
-                If NewWidth >= 5 AndAlso NewWidth < ActivePOS.Margin.Width Then
+                ' The width stays in the range 5 up to (but not including) the margin width; the
+                ' margin itself may widen up to the paper's right edge. Any result outside that
+                ' range resets it to 5.
+                If NewWidth >= 5 AndAlso (NewWidth < ActivePOS.Margin.Width OrElse (Loc = ActivePOS.Margin AndAlso Loc.X + NewWidth <= Paper.Width)) Then
                     Loc.Width = NewWidth
                 Else
                     Loc.Width = 5
@@ -380,7 +383,7 @@ Partial Public Class POSPrint
                 If NewHeight >= 0 AndAlso NewHeight < ActivePOS.Margin.Height Then
                     Loc.Height = NewHeight
                 Else
-                    Loc.Height = 0
+                    Loc.Height = If(NewHeight < 0, 0, ActivePOS.Margin.Height)
                 End If
             End If
 
@@ -405,16 +408,16 @@ Partial Public Class POSPrint
         Dim v As Integer
 
         If My.Computer.Keyboard.ShiftKeyDown Then
-            ' Unlike the rectangle overload, a value out of range snaps to an end chosen by the
-            ' sign of Delta instead of always going to 0.
+            ' Unlike the rectangle overload's position and width, a value out of range snaps to an
+            ' end chosen by the sign of Delta instead of going to 0.
             v = CInt(Loc - e.Delta / 120I)
 
             If v >= 0 AndAlso v < ActivePOS.Margin.Width Then
                 Loc = v
             ElseIf e.Delta > 0 Then
-                Loc = ActivePOS.Margin.Width
-            Else
                 Loc = 0
+            Else
+                Loc = ActivePOS.Margin.Width
             End If
         Else 'change y
             v = CInt(Loc - e.Delta / 120I)
@@ -422,9 +425,9 @@ Partial Public Class POSPrint
             If v >= 0 AndAlso v < ActivePOS.Margin.Height Then
                 Loc = v
             ElseIf e.Delta > 0 Then
-                Loc = ActivePOS.Margin.Height
-            Else
                 Loc = 0
+            Else
+                Loc = ActivePOS.Margin.Height
             End If
 
         End If
@@ -523,11 +526,13 @@ Partial Public Class POSPrint
 
         Painting = True
 
-        tspInfo.Text = e.ClipRectangle.ToString
+        Try
+            tspInfo.Text = e.ClipRectangle.ToString
 
-        DrawItems(e.Graphics, True)
-
-        Painting = False
+            DrawItems(e.Graphics, True)
+        Finally
+            Painting = False
+        End Try
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs)
