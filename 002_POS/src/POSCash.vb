@@ -38,6 +38,9 @@ Public Class POSCash
         NumDocNumber.Value = 0
         NumDocNumber.Maximum = ObjPos.GetDocLastNumber
         NumDocNumber.Value = NumDocNumber.Maximum
+        ' The designer sets the timer's 60000 after the refresh box's value, so the box's minutes
+        ' are applied here.
+        Timer1.Interval = txtRefreshTime.Value * 60000
 
         RefreshValues()
     End Sub
@@ -251,7 +254,7 @@ Public Class POSCash
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If Me.IsAccessible Then
+        If Me.Visible Then
             RefreshValues()
         End If
     End Sub
