@@ -40,7 +40,6 @@ Partial Public Class POSForm
                 isCommand = True
 
             Case "F9"
-                btnAdd.PerformClick()
                 isCommand = True
             Case "F10"
                 isCommand = True
@@ -144,9 +143,9 @@ Partial Public Class POSForm
         ' Clears the box and restores add mode, so the next entry adds a line instead of editing
         ' the selected one.
         If isCommand Then
+            If txtOrderCode.Text <> "F11" Then txtOrderCode.Focus()
             txtOrderCode.Text = ""
             btnAdd.Text = "F9: ا&ضافه"
-            txtOrderCode.Focus()
             Return
         End If
         ' Input must hold at least CodeLen characters. The first CodeLen characters are the item
