@@ -287,6 +287,12 @@ Public Class POSOptions
             Else
                 .PrintCodeType = AccTypes.CodeTypes.BarCode
             End If
+            .PrintCode = cbPrintCode.Checked
+            .PrintNetPrice = cbPrintNetPrice.Checked
+            .PrintRequest = cbPrintRequest.Checked
+            .PrintTitle = cbPrintTitle.Checked
+            .PrintTotalPrice = cbPrintTotalPrice.Checked
+            .PrintUnit = cbPrintUnit.Checked
             .PrintPayAsRial = rbPrintPayAsRial.Checked
             .PrintPayLetterAsRial = rbPrintPayLetterAsRial.Checked
             .PrintPayAsType = cbPrintPayAsType.Checked
