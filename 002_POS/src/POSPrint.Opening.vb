@@ -135,7 +135,7 @@ Partial Public Class POSPrint
             POSPrint_Load(Nothing, Nothing)
             btnPrint.PerformClick()
         Else
-            ShowDialog()
+            Return ShowDialog()
         End If
 
 
