@@ -289,7 +289,7 @@ Partial Public Class POSPrint
             Dim PaperKindID As PaperKind = PaperKind.Custom
             PaperKindID = PaperKind.Custom
 
-            PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", Paper.Width, Paper.Height)
+            PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
 
             PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
             ' A printer entry of kind Custom, if one exists, replaces the size built just above.
@@ -302,10 +302,10 @@ Partial Public Class POSPrint
             Next
 
             PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
-            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = Me.ActivePOS.Margin.Left
-            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = Me.ActivePOS.Margin.Left
-            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = Me.ActivePOS.Margin.Top
-            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = Me.ActivePOS.Margin.Top
+            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = CInt(Me.ActivePOS.Margin.Left * 100 / 25.4)
+            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = CInt(Me.ActivePOS.Margin.Left * 100 / 25.4)
+            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = CInt(Me.ActivePOS.Margin.Top * 100 / 25.4)
+            PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = CInt(Me.ActivePOS.Margin.Top * 100 / 25.4)
 
             ' OrElse skips the dialog when printing directly. The settings prepared above are then
             ' used without change.
@@ -317,7 +317,9 @@ Partial Public Class POSPrint
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim OldZoom As Single = ZoomRatio
         DrawItems(e.Graphics, False)
+        ZoomRatio = OldZoom
         ' Ending the job after one page keeps the long roll as one page.
         e.HasMorePages = False
     End Sub
@@ -373,7 +375,7 @@ Partial Public Class POSPrint
                 .BuyerTitleLoc.Y -= Gap
 
                 .DetailLoc = .Margin
-                .DetailLoc.Y = .SellerNameLoc.Bottom
+                .DetailLoc.Y = .TimeLoc.Bottom + 1
                 .DetailLoc.X = 0
                 ' This is the most space the table may take: the margin height less its own top
                 ' and the blocks printed below it.
@@ -384,9 +386,9 @@ Partial Public Class POSPrint
                 .DetailLoc.Height = Math.Min(.DetailLoc.Height, .DetailTitleHeight + MainRow.GetViwPOSDetailRows.Length * .ItemHeight)
 
                 ' The gap leaves 1 mm between the item table and the summary. With the defaults
-                ' below, the seller name ends at 30, so 3 rows end at 58, the summary top of 65
-                ' gives 65 - 58 - 1 = 6 and the summary moves up to 59. With many rows the gap is
-                ' negative and the summary moves down instead.
+                ' below, the time row ends at 42, so the table starts at 43 and 3 rows end at 71,
+                ' the summary top of 65 gives 65 - 71 - 1 = -7 and the summary moves down to 72.
+                ' With few rows the gap is positive and the summary moves up instead.
                 Gap = .SummaryLoc.Top - .DetailLoc.Bottom - 1
                 MoveUpSummary(Gap)
             End With
@@ -436,8 +438,9 @@ Partial Public Class POSPrint
             ' When the columns do not fit, the title column gets the remaining width. If that
             ' drops under 5 mm it is held at 5 and the value column takes the rest, then unit, net
             ' price and total price in turn. Each column already held reserves another 5 mm. With
-            ' the defaults, 17 + 0 + 10 + 20 + 5 = 52 fits in 72, so nothing changes.
-            If .NetPriceWidth + _
+            ' the defaults, 22 + 17 + 0 + 10 + 20 + 5 = 74 exceeds 72, so the title drops to 18.
+            If .TotalPriceWidth + _
+               .NetPriceWidth + _
                .UnitWidth + _
                .ValueWidth + _
                .TitleWidth + 5 > .DetailLoc.Width _
@@ -451,7 +454,8 @@ Partial Public Class POSPrint
 
             If .TitleWidth < 5 Then
                 .TitleWidth = 5
-                If .NetPriceWidth + _
+                If .TotalPriceWidth + _
+                   .NetPriceWidth + _
                    .UnitWidth + _
                    .ValueWidth + 10 > .DetailLoc.Width _
                 Then
@@ -463,7 +467,8 @@ Partial Public Class POSPrint
 
                 If .ValueWidth < 5 Then
                     .ValueWidth = 5
-                    If .NetPriceWidth + _
+                    If .TotalPriceWidth + _
+                       .NetPriceWidth + _
                        .UnitWidth + 15 > .DetailLoc.Width _
                     Then
                         .UnitWidth = .DetailLoc.Width - _
@@ -473,14 +478,14 @@ Partial Public Class POSPrint
 
                     If .UnitWidth < 5 Then
                         .UnitWidth = 5
-                        If .NetPriceWidth + 20 > .DetailLoc.Width Then
+                        If .TotalPriceWidth + .NetPriceWidth + 20 > .DetailLoc.Width Then
                             .NetPriceWidth = .DetailLoc.Width - _
                                             .TotalPriceWidth - 20
                         End If
 
                         If .NetPriceWidth < 5 Then
                             .NetPriceWidth = 5
-                            If 25 > .DetailLoc.Width Then
+                            If .TotalPriceWidth + 25 > .DetailLoc.Width Then
                                 .TotalPriceWidth = .DetailLoc.Width - 25
                             End If
 
