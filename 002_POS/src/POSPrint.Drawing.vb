@@ -14,6 +14,7 @@ Partial Public Class POSPrint
         _IsScreen = IsScreen
         nText += 1
 
+        MyPen?.Dispose()
         MyPen = New Pen(Drawing.Color.Black, 0.2F)
 
         StrFormat.LineAlignment = StringAlignment.Center
@@ -210,7 +211,7 @@ Partial Public Class POSPrint
                 For n = 1 To items.Length
                     Dim item = items(n - 1)
                     StrFormat.Alignment = StringAlignment.Near
-                    DetailRec.X = 0
+                    DetailRec.X = .DetailLoc.X
                     DetailRec.Width = 0
                     Remain = .DetailLoc.Width
 
@@ -288,7 +289,7 @@ Partial Public Class POSPrint
 
                 ' Vertical separators go at every column boundary except the last, spanning both
                 ' header and rows. The row-number column is closed by the table border.
-                DetailRec.X = 0
+                DetailRec.X = .DetailLoc.X
                 DetailRec.Width = 0
                 DetailRec.X = DetailRec.Right
                 DetailRec.Width = .TotalPriceWidth
