@@ -53,12 +53,12 @@ Partial Public Class POSPrint
     End Function
 
     ''' <summary>
-    ''' The order is name;size;style;unit;charset, with style and unit written as enum names.
-    ''' For example, a 9-point regular font measured in points with charset 1 becomes
-    ''' "&lt;name&gt;;9;Regular;Point;1".
+    ''' The order is name;size;style;unit;charset, with style written as its number and unit as
+    ''' its enum name. For example, a 9-point regular font measured in points with charset 1
+    ''' becomes "&lt;name&gt;;9;0;Point;1".
     ''' </summary>
     Private Function FontToStr(fnt As Font) As String
-        Return fnt.Name & ";" & fnt.Size.ToString & ";" & fnt.Style.ToString & ";" & fnt.Unit.ToString() & ";" & fnt.GdiCharSet.ToString
+        Return fnt.Name & ";" & fnt.Size.ToString & ";" & CInt(fnt.Style).ToString & ";" & fnt.Unit.ToString() & ";" & fnt.GdiCharSet.ToString
     End Function
 
     ''' <summary>
