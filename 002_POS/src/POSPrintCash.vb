@@ -120,7 +120,7 @@ Public Class POSPrintCash
             Call POSPrintCash_Load(Nothing, Nothing)
             btnPrint.PerformClick()
         Else
-            MyBase.ShowDialog()
+            Return MyBase.ShowDialog()
         End If
     End Function
 
@@ -216,7 +216,7 @@ Public Class POSPrintCash
         Dim PaperType As PaperKind = PaperKind.Custom
         Dim PageSize As PaperSize
         PaperType = PaperKind.Custom
-        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", Paper.Width, Paper.Height)
+        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
         Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         ' If the driver lists a Custom paper size, the first one found replaces the size set
         ' above.
@@ -230,10 +230,10 @@ Public Class POSPrintCash
         Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
 
         ' The right margin mirrors the left one and the bottom mirrors the top one.
-        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = Me.ActivePOS.Margin.Left
-        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = Me.ActivePOS.Margin.Left
-        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = Me.ActivePOS.Margin.Top
-        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = Me.ActivePOS.Margin.Top
+        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = CInt(Me.ActivePOS.Margin.Left * 100 / 25.4)
+        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = CInt(Me.ActivePOS.Margin.Left * 100 / 25.4)
+        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = CInt(Me.ActivePOS.Margin.Top * 100 / 25.4)
+        Me.PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = CInt(Me.ActivePOS.Margin.Top * 100 / 25.4)
 
         ' In direct mode the dialog is skipped, and its current printer settings are used as they
         ' stand.
@@ -248,7 +248,12 @@ Public Class POSPrintCash
     ''' calibration.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        DrawItems(e.Graphics, False)
+        Dim SavedZoom As Single = ZoomRatio
+        Try
+            DrawItems(e.Graphics, False)
+        Finally
+            ZoomRatio = SavedZoom
+        End Try
         e.HasMorePages = False
     End Sub
 
@@ -266,7 +271,7 @@ Public Class POSPrintCash
         pnlPaper.Width = Paper.Width * DPM * ZoomRatio + 2 'for border width
         pnlPaper.Height = Paper.Height * DPM * ZoomRatio
         If pnlPaper.Width > Me.ClientSize.Width Then
-            pnlPaper.Top = 0
+            pnlPaper.Left = 0
         Else
             pnlPaper.Left = ((pnlMain.Width - pnlPaper.Width) / 2)
             If pnlPaper.Left <> Math.Round((pnlMain.Width - pnlPaper.Width) / 2) Then pnlPaper.Left = ((pnlMain.Width - pnlPaper.Width) / 2)
@@ -295,11 +300,12 @@ Public Class POSPrintCash
         _IsScreen = IsScreen
         nText += 1
         Dim TextBound As RectangleF
+        MyPen.Dispose()
         MyPen = New Pen(Color.Black, 0.2)
         StrFormat.LineAlignment = StringAlignment.Center
         StrFormat.FormatFlags = StringFormatFlags.DirectionRightToLeft
-        ' Printing sets ZoomRatio to 1 and leaves it there. The preview then draws at 100% until
-        ' the zoom text changes again.
+        ' Printing draws at ZoomRatio 1; PrintDocument1_PrintPage restores the screen zoom
+        ' afterwards.
         If Not IsScreen Then ZoomRatio = 1.0 'کنترل کننده چاپ بین سیستم واقعی و سیستمی که در حال مشاهده چاپ است
         With gr
             .PageUnit = GraphicsUnit.Millimeter 'تنظیم واحد برای چاپ
@@ -460,7 +466,11 @@ Public Class POSPrintCash
             TextBound.Y -= CalibrateY
         End If
         If TextBound.Width > 0 Then
-            If System.IO.File.Exists(ImageFile) Then gr.DrawImage(Image.FromFile(ImageFile), TextBound.X, TextBound.Y, TextBound.Width, TextBound.Height)
+            If System.IO.File.Exists(ImageFile) Then
+                Using img As Image = Image.FromFile(ImageFile)
+                    gr.DrawImage(img, TextBound.X, TextBound.Y, TextBound.Width, TextBound.Height)
+                End Using
+            End If
             If DefinePOS AndAlso IsActive Then gr.DrawRectangle(ActivePen, TextBound.X, TextBound.Y, TextBound.Width, TextBound.Height)
         Else
             If DefinePOS AndAlso IsActive Then gr.DrawLine(ActivePen, TextBound.X, TextBound.Y, TextBound.X, TextBound.Y + TextBound.Height)
@@ -634,10 +644,12 @@ Public Class POSPrintCash
             If My.Computer.Keyboard.ShiftKeyDown Then
                 If Resize Then
                     Dim W As Integer = (Loc.Width - (e.Delta / 120))
-                    ' Width stays between 5 mm and the margin width. Any value outside that range
-                    ' falls back to 5.
+                    ' Width stays between 5 mm and the margin width. A value past the margin width
+                    ' stops at it; one below 5 falls back to 5.
                     If W >= 5 AndAlso W < ActivePOS.Margin.Width Then
                         Loc.Width = W
+                    ElseIf W >= ActivePOS.Margin.Width Then
+                        Loc.Width = ActivePOS.Margin.Width
                     Else
                         Loc.Width = 5
                     End If
@@ -654,8 +666,10 @@ Public Class POSPrintCash
                     Dim H As Integer = (Loc.Height - (e.Delta / 120))
                     If H >= 0 AndAlso H < ActivePOS.Margin.Height Then
                         Loc.Height = H
+                    ElseIf H > 0 Then
+                        Loc.Height = ActivePOS.Margin.Height
                     Else
-                        Loc.X = 0
+                        Loc.Height = 0
                     End If
                 End If
             Else
@@ -1238,14 +1252,14 @@ Public Class POSPrintCash
 
     ''' <summary>
     ''' Empty text counts as 100 and a trailing % is dropped, so "125%" gives 1.25. Text that does
-    ''' not parse keeps the previous zoom. "0" gives ZoomRatio 0 and a 2 px wide panel.
+    ''' not parse, or is zero or less, keeps the previous zoom.
     ''' </summary>
     Private Sub txtZoom_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtZoom.TextChanged
         Dim tmp As String = Me.txtZoom.Text.Trim
         If tmp.Length = 0 Then tmp = "100"
         If tmp.EndsWith("%") Then tmp = tmp.Substring(0, tmp.Length - 1)
         Dim Percent As Double
-        If Not Double.TryParse(tmp, Percent) Then Exit Sub
+        If Not Double.TryParse(tmp, Percent) OrElse Percent <= 0 Then Exit Sub
         Me.ZoomRatio = CSng(Percent / 100)
         SetZoomCheck()
         SetPictureSize()
