@@ -306,7 +306,7 @@ Partial Class POSPrintCashList
         Me.miFontValue.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.miFontValue.Name = "miFontValue"
         Me.miFontValue.ShortcutKeyDisplayString = ""
-        Me.miFontValue.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D9), System.Windows.Forms.Keys)
+        Me.miFontValue.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D6), System.Windows.Forms.Keys)
         Me.miFontValue.Size = New System.Drawing.Size(266, 24)
         Me.miFontValue.Text = "&6- مقدار"
         '
@@ -336,7 +336,7 @@ Partial Class POSPrintCashList
         Me.miFontDescription.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.miFontDescription.Name = "miFontDescription"
         Me.miFontDescription.ShortcutKeyDisplayString = ""
-        Me.miFontDescription.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D6), System.Windows.Forms.Keys)
+        Me.miFontDescription.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D9), System.Windows.Forms.Keys)
         Me.miFontDescription.Size = New System.Drawing.Size(266, 24)
         Me.miFontDescription.Text = "&9- توضيحات چاپ"
         '
