@@ -134,7 +134,7 @@ Public Class POSPrintCashList
             POSPrintCashLis_Load(Nothing, Nothing)
             btnPrint.PerformClick()
         Else
-            MyBase.ShowDialog()
+            Return MyBase.ShowDialog()
         End If
 
     End Function
@@ -225,7 +225,7 @@ Public Class POSPrintCashList
 
         Dim PK As PaperKind = PaperKind.Custom
         PK = PaperKind.Custom
-        PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", Paper.Width, Paper.Height)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         ' The first printer paper whose kind is Custom replaces the paper size built just above.
         For Each p As PaperSize In PrintDialog1.PrinterSettings.PaperSizes
@@ -236,10 +236,10 @@ Public Class POSPrintCashList
         Next
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         ' The left margin is used for the right as well, and the top margin for the bottom.
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = ActivePOS.Margin.Top
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = ActivePOS.Margin.Top
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = CInt(ActivePOS.Margin.Top * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = CInt(ActivePOS.Margin.Top * 100 / 25.4)
 
         If _DirectPrint OrElse PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
@@ -251,7 +251,12 @@ Public Class POSPrintCashList
     ''' Everything fits on one page; there is never a second page.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        DrawItems(e.Graphics, False)
+        Dim HoldZoom As Single = ZoomRatio
+        Try
+            DrawItems(e.Graphics, False)
+        Finally
+            ZoomRatio = HoldZoom
+        End Try
         e.HasMorePages = False
     End Sub
     Public Sub SetLocations()
@@ -265,7 +270,7 @@ Public Class POSPrintCashList
         pnlPaper.Width = Paper.Width * DPM * ZoomRatio + 2
         pnlPaper.Height = Paper.Height * DPM * ZoomRatio
         If pnlPaper.Width > Me.ClientSize.Width Then
-            pnlPaper.Top = 0
+            pnlPaper.Left = 0
         Else
             pnlPaper.Left = (pnlMain.Width - pnlPaper.Width) / 2
             If pnlPaper.Left <> Math.Round((pnlMain.Width - pnlPaper.Width) / 2) Then
@@ -320,7 +325,7 @@ Public Class POSPrintCashList
             If .DateWidth < 5 Then
                 .DateWidth = 5
                 If .ActionWidth + .PriceWidth + 10 > .DetailLoc.Width Then
-                    .ActionWidth = .DetailLoc.Width - 10
+                    .ActionWidth = .DetailLoc.Width - .PriceWidth - 10
                     If .PriceWidth + 15 > .DetailLoc.Width Then
                         .PriceWidth = .DetailLoc.Width - 15
                     End If
@@ -337,6 +342,7 @@ Public Class POSPrintCashList
     Private Sub DrawItems(ByVal gr As Graphics, ByVal IsScreen As Boolean)
         _IsScreen = IsScreen
         nText += 1
+        MyPen.Dispose()
         MyPen = New Pen(Color.Black, 0.2)
         StrFormat.LineAlignment = StringAlignment.Center
         StrFormat.FormatFlags = StringFormatFlags.DirectionRightToLeft Or StringFormatFlags.FitBlackBox
@@ -582,7 +588,11 @@ Public Class POSPrintCashList
         End If
 
         If tRect.Width > 0 Then
-            If File.Exists(ImageFile) Then gr.DrawImage(Image.FromFile(ImageFile), tRect.X, tRect.Y, tRect.Width, tRect.Height)
+            If File.Exists(ImageFile) Then
+                Using img As Image = Image.FromFile(ImageFile)
+                    gr.DrawImage(img, tRect.X, tRect.Y, tRect.Width, tRect.Height)
+                End Using
+            End If
             If DefinePOS AndAlso IsActive Then gr.DrawRectangle(ActivePen, tRect.X, tRect.Y, tRect.Width, tRect.Height)
         Else
             If DefinePOS AndAlso IsActive Then gr.DrawLine(ActivePen, tRect.X, tRect.Y, tRect.X, tRect.Y + tRect.Height)
@@ -736,8 +746,10 @@ Public Class POSPrintCashList
         If My.Computer.Keyboard.ShiftKeyDown Then
             If Resize Then
                 S = Loc.Width - e.Delta / 120
-                If S >= 5 AndAlso S < ActivePOS.Margin.Width Then
+                If S >= 5 AndAlso (S < ActivePOS.Margin.Width OrElse (Loc = ActivePOS.Margin AndAlso Loc.X + S <= Paper.Width)) Then
                     Loc.Width = S
+                ElseIf S >= ActivePOS.Margin.Width Then
+                    Loc.Width = ActivePOS.Margin.Width
                 Else
                     Loc.Width = 5
                 End If
@@ -754,8 +766,10 @@ Public Class POSPrintCashList
                 S = Loc.Height - e.Delta / 120
                 If S >= 0 AndAlso S < ActivePOS.Margin.Height Then
                     Loc.Height = S
+                ElseIf S > 0 Then
+                    Loc.Height = ActivePOS.Margin.Height
                 Else
-                    Loc.X = 0
+                    Loc.Height = 0
                 End If
             End If
         Else
@@ -1376,7 +1390,7 @@ Public Class POSPrintCashList
         Return True
     End Function
     Private Function FontToStr(ByVal fnt As Font) As String
-        Return fnt.Name & ";" & fnt.Size.ToString & ";" & fnt.Style.ToString & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
+        Return fnt.Name & ";" & fnt.Size.ToString & ";" & CInt(fnt.Style).ToString & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
 
     End Function
     ''' <summary>
@@ -1574,7 +1588,7 @@ Public Class POSPrintCashList
                 If param1.Value < param2.Value Then Return -1
                 If param1.Value > param2.Value Then Return 1
                 Return 0
-            ElseIf param1.Table.DefaultView.Sort.Trim = "[PayPOS] DESC" Then
+            ElseIf param1.Table.DefaultView.Sort.Trim = "[Value] DESC" Then
                 If param1.Value < param2.Value Then Return +1
                 If param1.Value > param2.Value Then Return -1
                 Return 0
