@@ -306,7 +306,7 @@ Partial Class POSPrintList
         Me.miFontPrice.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.miFontPrice.Name = "miFontPrice"
         Me.miFontPrice.ShortcutKeyDisplayString = ""
-        Me.miFontPrice.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D9), System.Windows.Forms.Keys)
+        Me.miFontPrice.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D6), System.Windows.Forms.Keys)
         Me.miFontPrice.Size = New System.Drawing.Size(304, 24)
         Me.miFontPrice.Text = "&6- مقدار"
         '
@@ -336,7 +336,7 @@ Partial Class POSPrintList
         Me.miFontDescription.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.miFontDescription.Name = "miFontDescription"
         Me.miFontDescription.ShortcutKeyDisplayString = ""
-        Me.miFontDescription.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D6), System.Windows.Forms.Keys)
+        Me.miFontDescription.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D9), System.Windows.Forms.Keys)
         Me.miFontDescription.Size = New System.Drawing.Size(304, 24)
         Me.miFontDescription.Text = "&9- توضيحات چاپ"
         '
