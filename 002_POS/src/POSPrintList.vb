@@ -197,7 +197,7 @@ Public Class POSPrintList
             btnPrint.PerformClick()
         Else
             ' Load runs from inside this call, after DefinePOS has been set.
-            ShowDialog()
+            Return ShowDialog()
         End If
 
     End Function
@@ -306,7 +306,7 @@ Public Class POSPrintList
         PType = CType(PaperKind.Custom, PaperKind)
         ' A "Custom" size is built from Paper. It is replaced by the printer's first Custom paper
         ' size when the printer lists one.
-        PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", Paper.Width, Paper.Height)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         For Each PS As PaperSize In PrintDialog1.PrinterSettings.PaperSizes
             If PS.Kind = PType Then
@@ -316,10 +316,10 @@ Public Class POSPrintList
         Next
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
 
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = ActivePOS.Margin.Top
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = ActivePOS.Margin.Top
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = CInt(ActivePOS.Margin.Top * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = CInt(ActivePOS.Margin.Top * 100 / 25.4)
 
 
         ' OrElse short-circuits, so with direct print the dialog is never shown and the settings
@@ -332,7 +332,9 @@ Public Class POSPrintList
 
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim OldZoom As Single = ZoomRatio
         DrawItems(e.Graphics, False)
+        ZoomRatio = OldZoom
 
         ' Only one page is ever produced; anything past the page length is cut off.
         e.HasMorePages = False
@@ -350,7 +352,7 @@ Public Class POSPrintList
         pnlPaper.Width = CInt(Paper.Width * DPM * ZoomRatio + 2)
         pnlPaper.Height = CInt(Paper.Height * DPM * ZoomRatio)
         If pnlPaper.Width > Me.ClientSize.Width Then
-            pnlPaper.Top = 0
+            pnlPaper.Left = 0
         Else
             pnlPaper.Left = CInt((pnlMain.Width - pnlPaper.Width) / 2)
             If pnlPaper.Left <> Math.Round((pnlMain.Width - pnlPaper.Width) / 2) Then
@@ -413,7 +415,7 @@ Public Class POSPrintList
             If .NumberWidth < 5 Then
                 .NumberWidth = 5
                 If .DateWidth + .PriceWidth + 10 > .DetailLoc.Width Then
-                    .DateWidth = .DetailLoc.Width - 10
+                    .DateWidth = .DetailLoc.Width - .PriceWidth - 10
                     If .PriceWidth + 15 > .DetailLoc.Width Then
                         .PriceWidth = .DetailLoc.Width - 15
                     End If
@@ -431,6 +433,7 @@ Public Class POSPrintList
         _IsScreen = IsScreen
         nText += 1
 
+        If MyPen IsNot Nothing Then MyPen.Dispose()
         MyPen = New Pen(Color.Black, 0.2)
         StrFormat.LineAlignment = StringAlignment.Center
         StrFormat.FormatFlags = StringFormatFlags.DirectionRightToLeft
@@ -919,7 +922,8 @@ Public Class POSPrintList
     ''' <summary>
     ''' Each wheel notch (Delta 120) is one step, and rolling up lowers the value. Shift changes the
     ''' width (never below 5), Ctrl moves X, and the plain wheel moves Y. Values that leave the
-    ''' margin reset to the low limit.
+    ''' margin reset to the low limit, except a height, which is held at the limit it passed; the
+    ''' margin itself may widen up to the paper's right edge.
     ''' </summary>
     Private Sub MoveLocation(ByRef Loc As Rectangle, ByVal e As System.Windows.Forms.MouseEventArgs, Optional ByVal Resize As Boolean = True)
         If DefinePOS = False Then Exit Sub
@@ -927,7 +931,7 @@ Public Class POSPrintList
             If .ShiftKeyDown Then
                 If Resize Then
                     Dim NewW As Integer = CInt(Loc.Width - e.Delta / 120)
-                    If NewW >= 5 AndAlso NewW < ActivePOS.Margin.Width Then
+                    If NewW >= 5 AndAlso (NewW < ActivePOS.Margin.Width OrElse (Loc = ActivePOS.Margin AndAlso Loc.X + NewW <= Paper.Width)) Then
                         Loc.Width = NewW
                     Else
                         Loc.Width = 5
@@ -947,7 +951,7 @@ Public Class POSPrintList
                     If NewH >= 0 AndAlso NewH < ActivePOS.Margin.Height Then
                         Loc.Height = NewH
                     Else
-                        Loc.X = 0
+                        Loc.Height = If(NewH < 0, 0, ActivePOS.Margin.Height)
                     End If
                 End If
             Else
@@ -973,9 +977,9 @@ Public Class POSPrintList
                     Loc = NewW
                 Else
                     If e.Delta > 0 Then
-                        Loc = ActivePOS.Margin.Width
-                    Else
                         Loc = 0
+                    Else
+                        Loc = ActivePOS.Margin.Width
                     End If
                 End If
             Else
@@ -984,9 +988,9 @@ Public Class POSPrintList
                     Loc = NewY
                 Else
                     If e.Delta > 0 Then
-                        Loc = ActivePOS.Margin.Height
-                    Else
                         Loc = 0
+                    Else
+                        Loc = ActivePOS.Margin.Height
                     End If
                 End If
             End If
@@ -1035,9 +1039,12 @@ Public Class POSPrintList
             Exit Sub
         End If
         Painting = True
-        tspInfo.Text = e.ClipRectangle.ToString
-        DrawItems(e.Graphics, True)
-        Painting = False
+        Try
+            tspInfo.Text = e.ClipRectangle.ToString
+            DrawItems(e.Graphics, True)
+        Finally
+            Painting = False
+        End Try
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -1515,7 +1522,7 @@ Public Class POSPrintList
         If txt.Length = 0 Then txt = "100"
         If txt.EndsWith("%") Then txt = txt.Substring(0, txt.Length - 1)
         Dim zoomValue As Double
-        If Not Double.TryParse(txt, zoomValue) Then Exit Sub
+        If Not Double.TryParse(txt, zoomValue) OrElse zoomValue <= 0 Then Exit Sub
         ZoomRatio = CSng(zoomValue / 100.0)
         SetZoomCheck()
         SetPictureSize()
@@ -1621,11 +1628,11 @@ Public Class POSPrintList
         Return True
     End Function
     ''' <summary>
-    ''' Style and Unit are written as enum names and the character set as its number, which is what
-    ''' StrToFont parses back.
+    ''' Style is written as its number, Unit as its enum name and the character set as its number,
+    ''' which is what StrToFont parses back.
     ''' </summary>
     Private Function FontToStr(ByVal fnt As Font) As String
-        Return fnt.Name & ";" & fnt.Size.ToString & ";" & fnt.Style.ToString & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
+        Return fnt.Name & ";" & fnt.Size.ToString & ";" & CInt(fnt.Style).ToString & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
     End Function
     ''' <summary>
     ''' Throws on missing parts or unknown style or unit names; the FormDefinition setter catches
