@@ -248,7 +248,9 @@ Public Class AccWarehouseInfo
     ''' F2 shortcut saves through the same path as the OK button.
     ''' </summary>
     Private Sub miUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miUpdate.Click
-        btnUpdate_Click(sender, e)
+        If btnUpdate.Enabled Then
+            btnUpdate_Click(sender, e)
+        End If
     End Sub
 
     Private Sub miEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miEnd.Click
