@@ -236,18 +236,19 @@ Public Class Accounts
 
         If MyDR.Read Then
             If MyDR("Count") Is System.DBNull.Value Then
-                FactorCount = 0
+                ChequeCount = 0
             Else
-                FactorCount = CInt(MyDR("Count"))
+                ChequeCount = CInt(MyDR("Count"))
             End If
             MyDR.Close()
         Else
-            FactorCount = 0
+            ChequeCount = 0
             MyDR.Close()
         End If
         ' -------------------------------------------------------------------------
 
         ' Number Of Factor Details -----------------------------------------------
+        FactorCount = 0
         MyCmd.CommandText = "Select Count(*) as [Count] from AccFactorDetail with(nolock) where Order" & IDName & "=@ID"
         MyDR = MyCmd.ExecuteReader(CommandBehavior.SingleResult)
 
@@ -605,9 +606,9 @@ Public Class Accounts
             ' When the account is not in AccList, the fallback reads the cached relation tables in
             ' SharedData, not the database.
             If SearchDB Then
-                If ControlID = 0 Then Return SharedData.dsoAccounts.AccTotalControl.Select("TotalID=" & TotalID & " AND ControlID=" & ControlID).Length > 0
-                If DetailID1 = 0 Then Return SharedData.dsoAccounts.AccControlDetail.Select("ControlID=" & ControlID & " AND DetailID=" & DetailID1).Length > 0
-                If DetailID1 = 0 Then Return SharedData.dsoAccounts.AccTotalControl.Select("DetailID1=" & DetailID1 & " AND DetailID2=" & DetailID2).Length > 0
+                If ControlID = 0 Then Return SharedData.dsoAccounts.AccTotalControl.Select("TotalID=" & TotalID).Length > 0
+                If DetailID1 = 0 Then Return SharedData.dsoAccounts.AccControlDetail.Select("ControlID=" & ControlID).Length > 0
+                If DetailID2 = 0 Then Return SharedData.dsoAccounts.AccDetailDetail.Select("DetailID1=" & DetailID1).Length > 0
             End If
             Return False
         End If
@@ -755,10 +756,9 @@ Public Class Accounts
                     End If
                 Next
             End If
-            CType(dsLoadList.AccList, AccListDataTable).EndLoadData()
-            CType(dsLoadList.AccList, AccListDataTable).AcceptChanges()
-
         End If
+        CType(dsLoadList.AccList, AccListDataTable).EndLoadData()
+        CType(dsLoadList.AccList, AccListDataTable).AcceptChanges()
     End Sub
     Private Shared dsLoadedList As AccWinData.dsAccounts
     Private Shared dtDocValues As AccWinData.dsDoc.AccValuesInDocsDataTable
@@ -861,7 +861,7 @@ Public Class Accounts
                     NewName = ""
                     If FillListNoSpace Then NewName = FenletorLib.Language.RemoveSpace(.Title)
                     If .IsTitleNoSpaceNull OrElse .TitleNoSpace <> NewName Then .TitleNoSpace = NewName
-                    If FillListValues Then SharedData.FindValues(dtDocValues, TotalID, ParentID, .ID, 0, Detail2Debit, Detail2Credit, True)
+                    If FillListValues Then SharedData.FindValues(dtDocValues, TotalID, ControlID, ParentID, .ID, Detail2Debit, Detail2Credit, True)
                     If .Type < 0 Then .Type = UpperType
                     dsLoadedList.AccList.AddAccListRow(TotalID, ControlID, ParentID, .ID, ParentCode & Common.CodeSeparator & .Code.Trim, .Title.Trim, Detail2Credit, Detail2Debit, Detail2Credit, Detail2Debit, 0, 0, 0, 0, CommCode, CommTitle, CommType, True, 0, 0, False, .Type, .TitleNoSpace, "", 0.0, 0.0, 0.0, 0.0, .CreditType)
                     ' This is the deepest level, so it only adds its own amounts to the parent's
@@ -878,6 +878,7 @@ Public Class Accounts
     Public Sub FillByID(ByRef dt As AccWinData.dsAccounts.AccPersonInfoDataTable, ByVal Type As Integer, ByVal AccID As Int64)
         Dim myCmd As New SqlClient.SqlCommand("", myConnection)
         myCmd.CommandTimeout = myCmd.Connection.ConnectionTimeout
+        myCmd.Transaction = LockTrans
         Try
             OpenConn()
             myCmd.CommandText = "SELECT * FROM AccPersonInfo WITH(NOLOCK) WHERE Type=@Type AND AccID=@AccID"
