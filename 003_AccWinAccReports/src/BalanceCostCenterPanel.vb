@@ -202,20 +202,23 @@ Public Class BalanceCostCenterPanel
                 daBalanceCostCenterReportInitial.SelectCommand.Parameters("@ByDate").Value = 0
             End If
             daBalanceCostCenterReport.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue
-            ' 71999.9 seconds is 19h 59m 59.9s, so the range ends at 19:59:59.9 on the last
-            ' selected day, not at midnight. Entries later that day fall outside the range.
-            daBalanceCostCenterReport.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            ' 86399.9 seconds is 23h 59m 59.9s, so the range ends at 23:59:59.9 on the last
+            ' selected day and takes in every entry of that day.
+            daBalanceCostCenterReport.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceCostCenterReport.SelectCommand.Parameters("@StartNum").Value = txtDocFrom.Value
             daBalanceCostCenterReport.SelectCommand.Parameters("@EndNum").Value = txtDocTo.Value
 
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue
-            daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@StartNum").Value = txtDocFrom.Value
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndNum").Value = txtDocTo.Value
 
             If cbPermanent.Checked = True Then
                 daBalanceCostCenterReport.SelectCommand.Parameters("@UsePermanent").Value = 0
                 daBalanceCostCenterReportInitial.SelectCommand.Parameters("@UsePermanent").Value = 0
+            Else
+                daBalanceCostCenterReport.SelectCommand.Parameters("@UsePermanent").Value = 1
+                daBalanceCostCenterReportInitial.SelectCommand.Parameters("@UsePermanent").Value = 1
             End If
 
             If cbNote.Checked = False Then
@@ -428,6 +431,9 @@ Public Class BalanceCostCenterPanel
                             rows(0).RemDebit = rowInitial.RemDebit - rows(0).RemCredit
                             rows(0).RemCredit = 0
                         End If
+                    Else
+                        rows(0).RemDebit = rowInitial.RemDebit
+                        rows(0).RemCredit = rowInitial.RemCredit
                     End If
                 Else
                     ' If the account has no period row, a new row is added with zero period debit
