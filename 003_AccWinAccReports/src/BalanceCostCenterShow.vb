@@ -62,8 +62,9 @@ Public Class BalanceCostCenterShow
         If dsMain.AccBalanceReport.DefaultView.Count > 0 AndAlso
                     grdMainNoAutoSize.CurrentRow IsNot Nothing AndAlso
                     grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-            If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccBalanceReport.DefaultView.Count Then grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count
+            If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccBalanceReport.DefaultView.Count Then grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count - 1
 
+            btnPrint.Enabled = True
             btnSelect.Enabled = True
             ' The ledger button needs bit 2 of the user's Document access value.
             btnBook.Enabled = (CInt(PublicValues.CurUser.Access.Document) And 2) > 0
@@ -209,9 +210,9 @@ Public Class BalanceCostCenterShow
 
     Private Sub BalanceShow_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The title column takes whatever form width the other columns leave, and never goes below
-        ' zero.
-        dgcTitle.Width = Me.Width - (dgcSelected.Width + dgcCode.Width + dgcCredit.Width + dgcDebit.Width + dgcRemCredit.Width + dgcRemDebit.Width + dgcFirstCredit.Width + dgcFirstDebit.Width) - 0
-        If dgcTitle.Width < 0 Then dgcTitle.Width = 0
+        ' its minimum width (a width below it is refused), for example with six readable number
+        ' columns in a form that is not maximized.
+        dgcTitle.Width = Math.Max(dgcTitle.MinimumWidth, Me.Width - (dgcSelected.Width + dgcCode.Width + dgcCredit.Width + dgcDebit.Width + dgcRemCredit.Width + dgcRemDebit.Width + dgcFirstCredit.Width + dgcFirstDebit.Width) - 0)
         grdMainNoAutoSize.Focus()
     End Sub
 
@@ -241,8 +242,8 @@ Public Class BalanceCostCenterShow
                     ' Remainders are netted. Same-side amounts add. Opposite sides subtract, and
                     ' the result flips side when the opening amount is larger. Example: RemDebit
                     ' 100 against an opening RemCredit of 150 gives RemCredit 50 and RemDebit 0.
-                    ' When the matched row has no remainder on either side, its remainders stay
-                    ' unchanged.
+                    ' When the matched row has no remainder on either side, it takes the opening
+                    ' remainders.
                     If rows(0).RemCredit > 0 AndAlso RowInitial.RemCredit > 0 Then
                         rows(0).RemCredit += RowInitial.RemCredit
 
@@ -263,6 +264,9 @@ Public Class BalanceCostCenterShow
                             rows(0).RemDebit = RowInitial.RemDebit - rows(0).RemCredit
                             rows(0).RemCredit = 0
                         End If
+                    Else
+                        rows(0).RemDebit = RowInitial.RemDebit
+                        rows(0).RemCredit = RowInitial.RemCredit
                     End If
 
 
@@ -425,14 +429,14 @@ Public Class BalanceCostCenterShow
 #Region "Set Parameters"
 
             daBalanceCostCenterReport.SelectCommand.Parameters("@StartDate").Value = .txtDateFrom.DateValue.GeorgianValue
-            ' 20 * 3600 - 0.1 seconds is 71999.9 s, so from the start of the end day the bound
-            ' becomes 19:59:59.9 of that day.
-            daBalanceCostCenterReport.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(20 * 3600 - 0.1)
+            ' 24 * 3600 - 0.1 seconds is 86399.9 s, so from the start of the end day the bound
+            ' becomes 23:59:59.9 of that day.
+            daBalanceCostCenterReport.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(24 * 3600 - 0.1)
             daBalanceCostCenterReport.SelectCommand.Parameters("@StartNum").Value = .txtDocFrom.Value
             daBalanceCostCenterReport.SelectCommand.Parameters("@EndNum").Value = .txtDocTo.Value
 
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@StartDate").Value = .txtDateFrom.DateValue.GeorgianValue
-            daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(20 * 3600 - 0.1)
+            daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(24 * 3600 - 0.1)
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@StartNum").Value = .txtDocFrom.Value
             daBalanceCostCenterReportInitial.SelectCommand.Parameters("@EndNum").Value = .txtDocTo.Value
 
@@ -534,10 +538,9 @@ Public Class BalanceCostCenterShow
         grdMainNoAutoSize.DataSource = dsMain.AccBalanceReport.DefaultView
 
         If _BalanceForm.cb6Col.Checked Then
-            ' 14 is above the 10-pixel threshold, so this width is copied to the other number
-            ' columns by grdMain_ColumnWidthChanged.
-            dgcFirstDebit.Width = 14
-            dgcFirstCredit.Width = 14
+            ' The opening columns take the width of the other number columns.
+            dgcFirstDebit.Width = dgcDebit.Width
+            dgcFirstCredit.Width = dgcDebit.Width
 
             dgcFirstDebit.Visible = True
             dgcFirstCredit.Visible = True
@@ -718,11 +721,11 @@ Public Class BalanceCostCenterShow
 
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            ' Two normalized forms of the text plus the raw text are tried. Quotes are doubled for
-            ' the filter syntax.
-            Dim stxt As String = Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim stxt2 As String = Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            Dim stxtRaw As String = txtSearch.Text.Trim.Replace("'", "''")
+            ' Two normalized forms of the text plus the raw text are tried. Quotes are doubled and
+            ' like wildcards and brackets bracketed for the filter syntax.
+            Dim stxt As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim stxt2 As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+            Dim stxtRaw As String = EscapeLike(txtSearch.Text.Trim)
             dsMain.AccBalanceReport.DefaultView.RowFilter =
                 "Title like '%" & stxt & "%' OR Title like '%" & stxt2 & "%' " &
                 "OR Convert(Debit, 'System.String') like '%" & stxtRaw & "%' " &
@@ -795,7 +798,7 @@ Public Class BalanceCostCenterShow
                 ' DetailID2 set there is no deeper level, so nothing opens.
                 If _BalanceForm.acAccount.SelectedRow IsNot Nothing AndAlso
                    _BalanceForm.acAccount.SelectedRow("TotalID") > 0 Then
-                    .type = AccTypes.BookType.Total
+                    .type = AccTypes.BookType.Control
                     If _BalanceForm.acAccount.SelectedRow("ControlID") > 0 Then
                         .type = AccTypes.BookType.Detail1
                         If _BalanceForm.acAccount.SelectedRow("DetailID1") > 0 Then
