@@ -219,6 +219,7 @@ Partial Public Class BalancePanel
                                 ' TotalID and code.
                                 For Each drHesabKol As dsAccounts.AccListRow In dsoAccounts.AccList
                                     If drHesabKol.ControlID = 0 Then
+                                        ReportCnt += 1
                                         Me.daBalanceReport.SelectCommand.Parameters("@TotalID").Value = drHesabKol.TotalID
                                         ' U+202A and U+202B are the left-to-right and
                                         ' right-to-left embedding marks. They and any surrounding
@@ -436,7 +437,7 @@ Partial Public Class BalancePanel
 
                                                 drTmp0 = Nothing
                                             Else
-                                                With dt.AddAccBalanceReportRow(0, 0, 0, 0, drHesab.TotalID, drHesab.Title, False, drHesab.Code, ReportCnt, 2, 0, 0, 0, 0)
+                                                With dt.AddAccBalanceReportRow(0, 0, 0, 0, drHesab.ControlID, drHesab.Title, False, drHesab.Code, ReportCnt, 3, 0, 0, 0, 0)
                                                     .SetForeColorNull()
                                                     .SetBackColorNull()
                                                 End With
@@ -674,14 +675,16 @@ Partial Public Class BalancePanel
             If dr1.AccCode.Trim = dr2.AccCode.Trim Then
                 dr1.Credit += dr2.Credit
                 dr1.Debit += dr2.Debit
+                dr1.FirstCredit += dr2.FirstCredit
+                dr1.FirstDebit += dr2.FirstDebit
 
-                ' The remainder is the net of the merged totals and sits on one side only. Equal
-                ' totals give 0 on both sides.
-                If dr1.Credit > dr1.Debit Then
-                    dr1.RemCredit = dr1.Credit - dr1.Debit
+                ' The remainder is the net of the merged totals, opening figures included, and sits
+                ' on one side only. Equal totals give 0 on both sides.
+                If dr1.Credit + dr1.FirstCredit > dr1.Debit + dr1.FirstDebit Then
+                    dr1.RemCredit = dr1.Credit + dr1.FirstCredit - dr1.Debit - dr1.FirstDebit
                     dr1.RemDebit = 0
                 Else
-                    dr1.RemDebit = dr1.Debit - dr1.Credit
+                    dr1.RemDebit = dr1.Debit + dr1.FirstDebit - dr1.Credit - dr1.FirstCredit
                     dr1.RemCredit = 0
                 End If
 
