@@ -155,18 +155,21 @@ Partial Public Class BalancePanel
                 daBalanceReportInitial.SelectCommand.Parameters("@ByDate").Value = 0
             End If
             daBalanceReport.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue
-            ' The end bound is moved 71999.9 seconds (19 h 59 min 59.9 s) past the end date value.
+            ' The end bound is moved 86399.9 seconds (23 h 59 min 59.9 s) past the end date value.
             ' Both adapters use the same bounds.
-            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReport.SelectCommand.Parameters("@StartNum").Value = txtDocFrom.Value
             daBalanceReport.SelectCommand.Parameters("@EndNum").Value = txtDocTo.Value
             daBalanceReportInitial.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue
-            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReportInitial.SelectCommand.Parameters("@StartNum").Value = txtDocFrom.Value
             daBalanceReportInitial.SelectCommand.Parameters("@EndNum").Value = txtDocTo.Value
             If cbPermanent.IsChecked Then
                 daBalanceReport.SelectCommand.Parameters("@UsePermanent").Value = 0
                 daBalanceReportInitial.SelectCommand.Parameters("@UsePermanent").Value = 0
+            Else
+                daBalanceReport.SelectCommand.Parameters("@UsePermanent").Value = 1
+                daBalanceReportInitial.SelectCommand.Parameters("@UsePermanent").Value = 1
             End If
 
             If cbNote.IsChecked = False Then
@@ -493,7 +496,7 @@ Partial Public Class BalancePanel
                                             End With
                                         Else
                                             Dim drTmp As dsReports.AccBalanceReportRow
-                                            drTmp = dt1.AddAccBalanceReportRow(0, 0, 0, 0, accRow.TotalID, accRow.Title, False, accRow.Code, ReportCount, Level - 1, 0, 0, 0, 0)
+                                            drTmp = dt1.AddAccBalanceReportRow(0, 0, 0, 0, accRow.ControlID, accRow.Title, False, accRow.Code, ReportCount, Level - 1, 0, 0, 0, 0)
                                             drTmp.SetForeColorNull()
                                             drTmp.SetBackColorNull()
                                         End If
@@ -647,7 +650,7 @@ Partial Public Class BalancePanel
                                             End With
                                         Else
                                             Dim drTmp As dsReports.AccBalanceReportRow
-                                            drTmp = dt1.AddAccBalanceReportRow(0, 0, 0, 0, accRow.TotalID, accRow.Title, False, accRow.Code.Trim, ReportCount, Level - 2, 0, 0, 0, 0)
+                                            drTmp = dt1.AddAccBalanceReportRow(0, 0, 0, 0, accRow.ControlID, accRow.Title, False, accRow.Code.Trim, ReportCount, Level - 2, 0, 0, 0, 0)
                                             drTmp.SetForeColorNull()
                                             drTmp.SetBackColorNull()
                                         End If
