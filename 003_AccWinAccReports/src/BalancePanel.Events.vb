@@ -113,6 +113,9 @@ Partial Public Class BalancePanel
                             r(0).RemDebit = rnew.RemDebit - r(0).RemCredit
                             r(0).RemCredit = 0
                         End If
+                    Else
+                        r(0).RemDebit = rnew.RemDebit
+                        r(0).RemCredit = rnew.RemCredit
                     End If
                 Else
                     ' Accounts that exist only in the opening table become new rows carrying the
