@@ -84,7 +84,7 @@ Public Class BalancePrint
                 Dim SortTokens() As String = AccDt.DefaultView.Sort.ToUpper.Split(CChar(" "))
                 For Each FieldName As String In SortTokens
                     ' DESC applies to SortFields(i - 1), the field most recently matched.
-                    If FieldName = "DESC" Then
+                    If FieldName = "DESC" OrElse FieldName = "DESC," Then
                         CrystalReport.DataDefinition.SortFields(i - 1).SortDirection = _
                         CrystalDecisions.Shared.SortDirection.DescendingOrder
                     Else
@@ -255,6 +255,8 @@ Public Class BalancePrint
             End If
             ' The form is never shown on this path, so the viewer gets no ReportSource.
             CrystalReport.PrintToPrinter(1, False, pPageFrom, pPageTo)
+            CrystalReport.Close()
+            CrystalReport.Dispose()
         Else
             Me.CrystalReportViewer.ReportSource = CrystalReport
             ' Copies the report's filter to the viewer so the preview shows the same rows as the
@@ -320,6 +322,8 @@ Public Class BalancePrint
 
             Select Case Sets.PrintRange
                 Case System.Drawing.Printing.PrintRange.AllPages
+                    PageFrom = 1
+                    PageTo = 10000
 
                 Case System.Drawing.Printing.PrintRange.Selection
 
@@ -329,7 +333,7 @@ Public Class BalancePrint
             Try
                 ' A printing failure is shown to the user instead of being rethrown, so the
                 ' preview stays open.
-                cReport.PrintToPrinter(Sets.Copies, Sets.Collate, Sets.FromPage, Sets.ToPage)
+                cReport.PrintToPrinter(Sets.Copies, Sets.Collate, PageFrom, PageTo)
             Catch ex As Exception
                 FenletorLib.azExceptionShow.Show(ex, "", "")
             End Try
