@@ -54,7 +54,7 @@ Partial Public Class BalanceShow
         If dsMain.AccBalanceReport.DefaultView.Count > 0 AndAlso grdMainNoAutoSize.CurrentRow IsNot Nothing _
            AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
 
-            If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccBalanceReport.DefaultView.Count Then grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count
+            If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccBalanceReport.DefaultView.Count Then grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count - 1
 
 
             ' This reads _BalanceForm, which only the Show and ShowDialog overloads below set.
