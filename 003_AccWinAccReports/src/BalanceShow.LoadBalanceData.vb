@@ -139,11 +139,11 @@ Partial Public Class BalanceShow
             End If
             Dim ShowSum As Boolean = .cbShowSum.IsChecked
             daBalanceReport.SelectCommand.Parameters("@StartDate").Value = .txtDateFrom.DateValue.GeorgianValue
-            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReport.SelectCommand.Parameters("@StartNum").Value = .txtDocFrom.Value
             daBalanceReport.SelectCommand.Parameters("@EndNum").Value = .txtDocTo.Value
             daBalanceReportInitial.SelectCommand.Parameters("@StartDate").Value = .txtDateFrom.DateValue.GeorgianValue
-            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = .txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReportInitial.SelectCommand.Parameters("@StartNum").Value = .txtDocFrom.Value
             daBalanceReportInitial.SelectCommand.Parameters("@EndNum").Value = .txtDocTo.Value
             If Not .cbNote.IsChecked Then
@@ -478,7 +478,7 @@ Partial Public Class BalanceShow
                                                     End With
                                                 End With
                                             Else
-                                                With dsMain.AccBalanceReport.AddAccBalanceReportRow(0, 0, 0, 0, ParentAcc.TotalID, ParentAcc.Title, False, ParentAcc.Code.Trim, 0, 2, 0, 0, 0, 0)
+                                                With dsMain.AccBalanceReport.AddAccBalanceReportRow(0, 0, 0, 0, ParentAcc.ControlID, ParentAcc.Title, False, ParentAcc.Code.Trim, 0, 3, 0, 0, 0, 0)
                                                     .SetForeColorNull()
                                                     .SetBackColorNull()
                                                 End With
@@ -652,10 +652,10 @@ Partial Public Class BalanceShow
             Dim LastIndex As Integer = dsMain.AccBalanceReport.DefaultView.Count - 1
             Dim I As Integer = 0
             ' Merges rows that share the same trimmed AccCode. After the sort above, such rows sit
-            ' next to each other. Only Credit and Debit are added together, so FirstDebit,
-            ' FirstCredit and every other column of the removed row are dropped. Example: two
-            ' "1101" rows with Debit 300 and 200 and Credit 100 and 50 become one row with Debit
-            ' 500, Credit 150, RemDebit 350 and RemCredit 0.
+            ' next to each other. Credit, Debit, FirstCredit and FirstDebit are added together, and
+            ' the remainder is netted from them. Example: two "1101" rows with Debit 300 and 200
+            ' and Credit 100 and 50 become one row with Debit 500, Credit 150, RemDebit 350 and
+            ' RemCredit 0.
             While I < LastIndex
                 Dim Row1 As dsReports.AccBalanceReportRow = dsMain.AccBalanceReport.DefaultView.Item(I).Row
                 Dim Row2 As dsReports.AccBalanceReportRow = dsMain.AccBalanceReport.DefaultView.Item(I + 1).Row
@@ -665,11 +665,13 @@ Partial Public Class BalanceShow
                     With Row1
                         .Credit += Row2.Credit
                         .Debit += Row2.Debit
-                        If .Credit > .Debit Then
-                            .RemCredit = .Credit - .Debit
+                        .FirstCredit += Row2.FirstCredit
+                        .FirstDebit += Row2.FirstDebit
+                        If .Credit + .FirstCredit > .Debit + .FirstDebit Then
+                            .RemCredit = .Credit + .FirstCredit - .Debit - .FirstDebit
                             .RemDebit = 0
                         Else
-                            .RemDebit = .Debit - .Credit
+                            .RemDebit = .Debit + .FirstDebit - .Credit - .FirstCredit
                             .RemCredit = 0
                         End If
                         dsMain.AccBalanceReport.RemoveAccBalanceReportRow(Row2)
