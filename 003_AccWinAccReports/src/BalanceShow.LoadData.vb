@@ -138,14 +138,14 @@ Partial Public Class BalanceShow
             End If
             Dim ShowSum As Boolean = p.cbShowSum.IsChecked
             daBalanceReport.SelectCommand.Parameters("@StartDate").Value = p.txtDateFrom.DateValue.GeorgianValue
-            ' The end bound is the end date plus 71999.9 seconds, which is 19:59:59.9 on that day,
-            ' so postings stamped later on the end date fall outside the range. Both the date
+            ' The end bound is the end date plus 86399.9 seconds, which is 23:59:59.9 on that day,
+            ' so postings stamped at any time on the end date fall inside the range. Both the date
             ' bounds and the document bounds are sent on every run, whichever range is selected.
-            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = p.txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReport.SelectCommand.Parameters("@EndDate").Value = p.txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReport.SelectCommand.Parameters("@StartNum").Value = p.txtDocFrom.Value
             daBalanceReport.SelectCommand.Parameters("@EndNum").Value = p.txtDocTo.Value
             daBalanceReportInitial.SelectCommand.Parameters("@StartDate").Value = p.txtDateFrom.DateValue.GeorgianValue
-            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = p.txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+            daBalanceReportInitial.SelectCommand.Parameters("@EndDate").Value = p.txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
             daBalanceReportInitial.SelectCommand.Parameters("@StartNum").Value = p.txtDocFrom.Value
             daBalanceReportInitial.SelectCommand.Parameters("@EndNum").Value = p.txtDocTo.Value
 
@@ -445,7 +445,7 @@ Partial Public Class BalanceShow
 
                                         BB1 = Nothing
                                     Else
-                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.TotalID, R.Title, False, R.Code.Trim(), 0, 2, 0, 0D, 0, 0)
+                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.ControlID, R.Title, False, R.Code.Trim(), 0, 3, 0, 0D, 0, 0)
                                             .SetForeColorNull()
                                             .SetBackColorNull()
                                         End With
@@ -572,7 +572,7 @@ Partial Public Class BalanceShow
                                         MainRow.SetBackColorNull()
                                         BB1 = Nothing
                                     Else
-                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.TotalID, R.Title, False, R.Code.Trim(), 0, 3, 0, 0D, 0, 0)
+                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.ControlID, R.Title, False, R.Code.Trim(), 0, 3, 0, 0D, 0, 0)
                                         MainRow.SetForeColorNull()
                                         MainRow.SetBackColorNull()
                                     End If
