@@ -289,15 +289,15 @@ Partial Public Class BalanceShow
                         frmPanel.cbTerminator.Checked = .cbTerminator.Checked
                         frmPanel.cb6Col.Checked = .cb6Col.Checked
                         If AccTools.SharedData.AppConfig.DefDocument.ShowCostCenter Then
-                            frmPanel.acCostCenterFrom.SetSelected(0, 0, .acCostCenterFrom.SelectedAcc.DetailID1, 0)
-                            frmPanel.acCostCenterTo.SetSelected(0, 0, .acCostCenterTo.SelectedAcc.DetailID1, 0)
+                            If .acCostCenterFrom.SelectedRow IsNot Nothing Then frmPanel.acCostCenterFrom.SetSelected(0, 0, .acCostCenterFrom.SelectedAcc.DetailID1, 0)
+                            If .acCostCenterTo.SelectedRow IsNot Nothing Then frmPanel.acCostCenterTo.SetSelected(0, 0, .acCostCenterTo.SelectedAcc.DetailID1, 0)
                             If .rbCostCenterRange.IsChecked Then frmPanel.rbCostCenterRange.IsChecked = True
                             If .rbCostCenterDar.IsChecked Then frmPanel.rbCostCenterDar.IsChecked = True
                             If .rbCostCenterNaDar.IsChecked Then frmPanel.rbCostCenterNaDar.IsChecked = True
                         End If
                         If AccTools.SharedData.AppConfig.DefDocument.ShowProject Then
-                            frmPanel.acProjectFrom.SetSelected(0, 0, .acProjectFrom.SelectedAcc.DetailID1, 0)
-                            frmPanel.acProjectTo.SetSelected(0, 0, .acProjectTo.SelectedAcc.DetailID1, 0)
+                            If .acProjectFrom.SelectedRow IsNot Nothing Then frmPanel.acProjectFrom.SetSelected(0, 0, .acProjectFrom.SelectedAcc.DetailID1, 0)
+                            If .acProjectTo.SelectedRow IsNot Nothing Then frmPanel.acProjectTo.SetSelected(0, 0, .acProjectTo.SelectedAcc.DetailID1, 0)
                             If .rbProjectRange.IsChecked Then frmPanel.rbProjectRange.IsChecked = True
                             If .rbProjectDar.IsChecked Then frmPanel.rbProjectDar.IsChecked = True
                             If .rbProjectNaDar.IsChecked Then frmPanel.rbProjectNaDar.IsChecked = True
@@ -338,10 +338,11 @@ Partial Public Class BalanceShow
                 If .txtTitle.Text.Trim <> "" Then
                     If .cbSearchFromStart.Checked Then
                         ' Single quotes are doubled to keep the text a single DataView string
-                        ' literal. The "from start" option drops the leading % wildcard.
-                        fldr &= " AND Title like '" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        ' literal, and like wildcards and brackets are bracketed so they match as
+                        ' typed. The "from start" option drops the leading % wildcard.
+                        fldr &= " AND Title like '" & EscapeLike(.txtTitle.Text) & "%'"
                     Else
-                        fldr &= " AND Title like '%" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        fldr &= " AND Title like '%" & EscapeLike(.txtTitle.Text) & "%'"
                     End If
                 End If
 
