@@ -32,11 +32,11 @@ Public Class CashInOut
 
     Public Sub Clear()
         If LockTrans IsNot Nothing Then
-            LockTrans.Rollback()
+            If LockTrans.Connection IsNot Nothing Then LockTrans.Rollback()
             LockTrans.Dispose()
             LockTrans = Nothing
         End If
-        If myConnection.State = ConnectionState.Open Then myConnection.Close()
+        If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then myConnection.Close()
     End Sub
 
     Public Sub New()
@@ -138,11 +138,11 @@ Public Class CashInOut
     End Function
 
     Public Function GetCount(ByRef SumValues As Decimal, ByVal CashDate As Date, ByVal CashIn As Boolean, ByVal CashOut As Boolean) As Integer
-        Return GetCount(SumValues, CashIn, CashOut, "FormDate= Convert(datetime,'" & CashDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, CashIn, CashOut, "FormDate= Convert(datetime,'" & CashDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal CashDate As Date, ByVal CashIn As Boolean, ByVal CashOut As Boolean) As Integer
-        Return GetCount(SumValues, CashIn, CashOut, "FormDate<= Convert(datetime,'" & CashDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, CashIn, CashOut, "FormDate<= Convert(datetime,'" & CashDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Sub FillByFilter(ByVal ds As AccWinData.dsDoc, ByVal Filter As String)
@@ -173,7 +173,7 @@ Public Class CashInOut
     Public Function GetFirstDate() As DateTime
         Dim Cmd As New SqlClient.SqlCommand("SELECT Top 1 FormDate FROM ViwCashinoutList WITH(NOLOCK) ORDER BY FormDate ASC", Connection)
         Cmd.CommandTimeout = Cmd.Connection.ConnectionTimeout
-        Connection.Open() 'این متود فقط به تنهایی فراخوانی شده.بنابراین به کانکشن کاری نداریم
+        If OpenConn() Then Cmd.Transaction = LockTrans
         Try
             Dim o As Object = Cmd.ExecuteScalar()
             If o Is Nothing OrElse o Is DBNull.Value Then Return Now
@@ -320,7 +320,7 @@ Public Class CashInOut
                 Return 0
             End If
         Finally
-            Connection.Close()
+            CloseConn()
         End Try
     End Function
 
@@ -358,7 +358,7 @@ Public Class CashInOut
                 End If
             End If
         Finally
-            Connection.Close()
+            CloseConn()
         End Try
     End Function
 
