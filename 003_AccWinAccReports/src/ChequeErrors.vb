@@ -27,8 +27,8 @@ Public Class ChequeErrors
     ''' </summary>
     Private Sub grdMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         If dsMain.AccChequeReport.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.AccChequeReport.DefaultView.Count Then
-                grdMain.CurrentCell = grdMain.Rows(dsMain.AccChequeReport.DefaultView.Count).Cells(grdMain.FirstColumn)
+            If grdMain.CurrentRowIndex >= dsMain.AccChequeReport.DefaultView.Count Then
+                grdMain.CurrentCell = grdMain.Rows(dsMain.AccChequeReport.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
             End If
             btnPrint.Enabled = True
 
@@ -76,6 +76,8 @@ Public Class ChequeErrors
     Private Sub grdMain_RowSelected(ByVal sender As Object, ByVal e As AccTools.azDataGridViw.AccGridRowSelectedEvent) Handles grdMain.RowSelected
         If e Is Nothing Then
             lblSelValueSum.Value = 0
+            lblSelValueSumCashed.Value = 0
+            lblSelValueSumUnCashed.Value = 0
             ' The filter uses the boolean Selected column directly as the condition.
             Dim Rows() As DataRow = dsMain.AccChequeReport.Select("Selected")
             Dim Cheque As AccWinData.dsReports.AccChequeReportRow
