@@ -37,7 +37,7 @@ Public Class ChequeIn
             LockTrans.Dispose()
             LockTrans = Nothing
         End If
-        If myConnection.State = ConnectionState.Open Then myConnection.Close()
+        If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then myConnection.Close()
     End Sub
     Public Sub New()
         ConnIsMine = True
@@ -92,7 +92,7 @@ Public Class ChequeIn
             cmd.CommandText &= " Where " & WhereStr
         End If
         If OpenConn() Then cmd.Transaction = LockTrans
-        Dim dr As SqlClient.SqlDataReader
+        Dim dr As SqlClient.SqlDataReader = Nothing
         Try
             dr = cmd.ExecuteReader(CommandBehavior.SingleRow)
             If dr.Read Then
@@ -104,6 +104,7 @@ Public Class ChequeIn
                 Return 0
             End If
         Finally
+            If dr IsNot Nothing Then dr.Close()
             CloseConn()
         End Try
     End Function
@@ -170,7 +171,7 @@ Public Class ChequeIn
     Public Function GetFirstDate() As Date
         Dim cmd As New SqlClient.SqlCommand("SELECT Top 1 ChequeDate FROM AccChequeIn WITH(NOLOCK) ORDER BY ChequeDate ASC", Connection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
-        Connection.Open()
+        If OpenConn() Then cmd.Transaction = LockTrans
         Try
             Dim obj1 As Object = cmd.ExecuteScalar
             cmd.CommandText = "SELECT Top 1 ChequeDate FROM AccChequeFree WITH(NOLOCK) ORDER BY ChequeDate ASC"
@@ -343,12 +344,14 @@ Public Class ChequeIn
 
         Common.SetDataAdapterTransaction(SharedData.daChequeIn, LockTrans)
         SharedData.SetConnection(SharedData.daChequeIn, myConnection)
-        If ds.AccChequeIn.Count > 0 Then
+        Dim IDRows() As DataRow = ds.AccChequeIn.Select("ID=" & ID)
+        If IDRows.Length > 0 Then
+            Dim Row As AccWinData.dsDoc.AccChequeInRow = CType(IDRows(0), AccWinData.dsDoc.AccChequeInRow)
             Try
-                If ds.AccChequeIn(0).Description.EndsWith(" ") Then
-                    ds.AccChequeIn(0).Description = ds.AccChequeIn(0).Description.Trim
+                If Row.Description.EndsWith(" ") Then
+                    Row.Description = Row.Description.Trim
                 Else
-                    ds.AccChequeIn(0).Description &= " "
+                    Row.Description &= " "
                 End If
                 SharedData.daChequeIn.Update(ds.AccChequeIn)
             Finally
@@ -477,7 +480,7 @@ Public Class ChequeIn
                     0, ' ByVal PrimaryControlID As Long, 
                     0, ' ByVal PrimaryDetailID1 As Long, 
                     0, ' ByVal PrimaryDetailID2 As Long, 
-                    AccList.Title, ' ByVal PrimaryTitle As String, 
+                    If(AccList Is Nothing, "", AccList.Title), ' ByVal PrimaryTitle As String, 
                     "",
                     "",
                     ChequeInRow.ChequeNo, ' ByVal ChequeNo As Integer, 
@@ -544,7 +547,7 @@ Public Class ChequeIn
                     Return 0
                 End If
             Finally
-                Connection.Close()
+                CloseConn()
             End Try
         Else
             Return Rows(0).ID
