@@ -64,7 +64,7 @@ Public Class ChequeInErrors
         ' Print, select and show-voucher are enabled only when the view has rows and a current
         ' row.
         If dsMain.AccChequeReport.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.AccChequeReport.DefaultView.Count Then
+            If grdMain.CurrentRowIndex >= dsMain.AccChequeReport.DefaultView.Count Then
                 grdMain.CurrentCell = grdMain.Rows(dsMain.AccChequeReport.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
             End If
             btnPrint.Enabled = True
@@ -239,7 +239,7 @@ Public Class ChequeInErrors
                 End If
 
                 'وصول چك دريافتي 100012 ⁄ 1389/3/5
-                ststr = "Description Like '%وصول چك دريافتي " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, Not AppConfig.Global.RevDate, Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                ststr = "Description Like '%وصول چك دريافتي " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
                 ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
                 dr1 = dsoDoc.AccDocItem.Select(ststr)
                 If dr1.Length > 0 Then
