@@ -42,7 +42,7 @@ Public Class ChequeOut
       LockTrans.Dispose()
       LockTrans = Nothing
     End If
-    If myConnection.State = ConnectionState.Open Then myConnection.Close()
+    If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then myConnection.Close()
   End Sub
 #End Region
 
@@ -90,7 +90,7 @@ Public Class ChequeOut
     If WhereStr IsNot Nothing AndAlso WhereStr.Trim.Length > 0 Then Com.CommandText &= " Where " & WhereStr
     If OpenConn() Then Com.Transaction = LockTrans
     Try
-      Dim DR As SqlDataReader = Com.ExecuteReader(CommandBehavior.SingleRow)
+      Using DR As SqlDataReader = Com.ExecuteReader(CommandBehavior.SingleRow)
       If DR.Read Then
         If DR.IsDBNull(1) Then
           SumValues = 0
@@ -102,6 +102,7 @@ Public Class ChequeOut
         SumValues = 0
         Return 0
       End If
+      End Using
     Finally
       CloseConn()
     End Try
@@ -413,12 +414,12 @@ Public Class ChequeOut
       End If
       While i < dt.DefaultView.Count
         Dim NewRow As dsReports.AccChequeReportRow = CType(dt.DefaultView.Item(i).Row, dsReports.AccChequeReportRow), NextRow As dsReports.AccChequeReportRow = Nothing
+        NewRow.CreditTotalID = NewRow.DebitTotalID
+        NewRow.CreditControlID = NewRow.DebitControlID
+        NewRow.CreditDetailID1 = NewRow.DebitDetailID1
+        NewRow.CreditDetailID2 = NewRow.DebitDetailID2
         If i < dt.DefaultView.Count - 1 Then
           NextRow = CType(dt.DefaultView.Item(i + 1).Row, dsReports.AccChequeReportRow)
-          NewRow.CreditTotalID = NewRow.DebitTotalID
-          NewRow.CreditControlID = NewRow.DebitControlID
-          NewRow.CreditDetailID1 = NewRow.DebitDetailID1
-          NewRow.CreditDetailID2 = NewRow.DebitDetailID2
           NextRow.CreditTotalID = NextRow.DebitTotalID
           NextRow.CreditControlID = NextRow.DebitControlID
           NextRow.CreditDetailID1 = NextRow.DebitDetailID1
@@ -440,7 +441,7 @@ Public Class ChequeOut
           Dim NewChequeRow As AccWinData.dsDoc.ChequeListRow = ds.ChequeList.AddChequeListRow(.ID + 10000000, _
                 .DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, _
                 .CreditTotalID, .CreditControlID, .CreditDetailID1, .CreditDetailID2, _
-                0, 0, 0, 0, "", Row.Title, "", _
+                0, 0, 0, 0, "", If(Row Is Nothing, "", Row.Title), "", _
                 .ChequeNo, .ChequeDatePer, .ChequeValue, 0, 0, False, .Description, _
                 .ChequeDatePer, .Status, .ChequeDate, .CostCenter, .Project)
           NewChequeRow.SetBackColorNull()
@@ -488,12 +489,13 @@ Public Class ChequeOut
     ds.AccChequeOutDebit.Load(Com.ExecuteReader, Data.LoadOption.OverwriteChanges)
     SetDataAdapterTransaction(daChequeOut, LockTrans)
     SetConnection(daChequeOut, myConnection)
-    If ds.AccChequeOut.Count > 0 Then
+    Dim Row As AccChequeOutRow = ds.AccChequeOut.FindByID(ID)
+    If Row IsNot Nothing Then
       Try
-        If ds.AccChequeOut(0).Description.EndsWith(" ") Then
-          ds.AccChequeOut(0).Description = ds.AccChequeOut(0).Description.Trim
+        If Row.Description.EndsWith(" ") Then
+          Row.Description = Row.Description.Trim
         Else
-          ds.AccChequeOut(0).Description &= " "
+          Row.Description &= " "
         End If
         daChequeOut.Update(ds.AccChequeOut)
       Finally
@@ -582,7 +584,7 @@ Public Class ChequeOut
   Function FindForChequeOutInfo(ByVal ForType As Integer, ByVal PersonRow As dsAccounts.AccListRow, ByVal ForID As Long, ByRef Number As Integer, ByRef Warehouse As Integer, ByRef RemValue As Decimal) As Boolean
     Dim Com As New SqlCommand("", myConnection), DR As SqlDataReader
     Com.CommandTimeout = com.Connection.ConnectionTimeout
-    OpenConn()
+    If OpenConn() Then Com.Transaction = LockTrans
     Try
       Com.CommandText = "Select distinct  " + _
                         "Ware.InOROut, Ware.Number, Ware.Date, Ware.WarehouseID ,  Detail.* " + _
@@ -669,9 +671,11 @@ Public Class ChequeOut
         ForID = MyFor.ForID
         ForType = MyFor.ForType
         Warehouse = MyFor.Warehouse
+        MyFor.Dispose()
         DR.Close()
         Return True
       Else
+        MyFor.Dispose()
         ForType = ChequeType.None
         ForID = 0
         Num = 0
