@@ -34,7 +34,7 @@ Public Class ChequeReceipt
 
 
     Public Sub Clear()
-        If myConnection.State = ConnectionState.Open Then
+        If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then
             myConnection.Close()
         End If
     End Sub
@@ -95,7 +95,7 @@ Public Class ChequeReceipt
         End If
         OpenConn()
         Try
-            Dim Rdr As SqlClient.SqlDataReader = SCmd.ExecuteReader(CommandBehavior.SingleRow)
+            Using Rdr As SqlClient.SqlDataReader = SCmd.ExecuteReader(CommandBehavior.SingleRow)
             If Rdr.Read Then
                 If Rdr.IsDBNull(1) Then SumValues = 0D Else SumValues = Rdr.GetDecimal(1)
                 If Rdr.IsDBNull(0) Then Return 0
@@ -104,6 +104,7 @@ Public Class ChequeReceipt
                 SumValues = 0
                 Return 0
             End If
+            End Using
         Finally
             CloseConn()
         End Try
@@ -116,17 +117,17 @@ Public Class ChequeReceipt
 
     Public Function GetCount(ByRef SumValues As Decimal, ByVal ChequeDate As Date, Optional ByVal UnCashed As Boolean = False) As Integer
         If Not UnCashed Then
-            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111)")
+            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
         Else
-            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.UnCashed)
+            Return GetCount(SumValues, "ChequeDate= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Status=" & ChequeStatus.UnCashed)
         End If
     End Function
 
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal ChequeDate As Date, Optional ByVal UnCashed As Boolean = False) As Integer
         If Not UnCashed Then
-            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111)")
+            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
         Else
-            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd") & "', 111) AND Status=" & ChequeStatus.UnCashed)
+            Return GetCount(SumValues, "ChequeDate<= Convert(datetime,'" & ChequeDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Status=" & ChequeStatus.UnCashed)
         End If
     End Function
 
@@ -301,24 +302,29 @@ Public Class ChequeReceipt
             Using daChequeReceiptItem As New SqlClient.SqlDataAdapter(CmdItemText, myConnection)
                 Dim SCmd As New SqlClient.SqlCommand("", myConnection)
                 SCmd.CommandTimeout = SCmd.Connection.ConnectionTimeout
-                Me.Connection.Open()
+                OpenConn()
+                Try
                 ds.Clear()
                 SCmd.CommandText = "SELECT * FROM AccChequeReceipt WITH(NOLOCK) WHERE ID=0 or ID=" & ID
                 ds.AccChequeReceipt.Load(SCmd.ExecuteReader, LoadOption.OverwriteChanges)
                 SCmd.CommandText = "SELECT * FROM AccChequeReceiptItem WITH(NOLOCK) WHERE ID=0 OR ChequeReceiptID = " & ID
                 ds.AccChequeReceiptItem.Load(SCmd.ExecuteReader, LoadOption.OverwriteChanges)
-                If ds.AccChequeReceipt.Count > 0 Then
+                Dim Row As AccWinData.dsDoc.AccChequeReceiptRow = ds.AccChequeReceipt.FindByID(ID)
+                If Row IsNot Nothing Then
                     Try
-                        If ds.AccChequeReceipt(0).Description.EndsWith(" ") Then
-                            ds.AccChequeReceipt(0).Description = ds.AccChequeReceipt(0).Description.Trim
+                        If Row.Description.EndsWith(" ") Then
+                            Row.Description = Row.Description.Trim
                         Else
-                            ds.AccChequeReceipt(0).Description &= " "
+                            Row.Description &= " "
                         End If
                         daChequeReceipt.Update(ds.AccChequeReceipt)
                     Finally
                         SharedData.SetConnection(daChequeReceipt)
                     End Try
                 End If
+                Finally
+                    CloseConn()
+                End Try
             End Using
         End Using
     End Sub
@@ -420,7 +426,7 @@ Public Class ChequeReceipt
                 End If
                 With r
                     Dim accList As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(.DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, True, False) ' در محاسبه گردش
-                    Dim p As AccWinData.dsDoc.ChequeListRow = ds.ChequeList.AddChequeListRow(.ID + 10000000L, .DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, .CreditTotalID, .CreditControlID, .CreditDetailID1, .CreditDetailID2, 0, 0, 0, 0, accList.Title, "", "", .ChequeNo, .ChequeDatePer, .ChequeValue, 0, 0, False, .Description, .ChequeDatePer, .Status, .ChequeDate, .CostCenter, .Project)
+                    Dim p As AccWinData.dsDoc.ChequeListRow = ds.ChequeList.AddChequeListRow(.ID + 10000000L, .DebitTotalID, .DebitControlID, .DebitDetailID1, .DebitDetailID2, .CreditTotalID, .CreditControlID, .CreditDetailID1, .CreditDetailID2, 0, 0, 0, 0, If(accList IsNot Nothing, accList.Title, ""), "", "", .ChequeNo, .ChequeDatePer, .ChequeValue, 0, 0, False, .Description, .ChequeDatePer, .Status, .ChequeDate, .CostCenter, .Project)
                     p.SetBackColorNull()
                     p.SetForeColorNull()
                 End With
@@ -473,7 +479,7 @@ Public Class ChequeReceipt
                     Return 0
                 End If
             Finally
-                Connection.Close()
+                CloseConn()
             End Try
         Else
             Return rows(0).ID
