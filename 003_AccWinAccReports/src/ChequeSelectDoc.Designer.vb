@@ -479,7 +479,7 @@ Partial Class ChequeSelectDoc
         '
         Me.AcceptButton = Me.btnCheque
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96!, 96!)
-        Me.CancelButton = Me.btnCashed
+        Me.CancelButton = Me.btnCancel
         Me.ClientSize = New System.Drawing.Size(384, 232)
         Me.ContextMenuStrip = Me.ContextMenuStrip1
         Me.ControlBox = false
