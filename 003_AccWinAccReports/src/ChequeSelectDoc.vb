@@ -15,6 +15,9 @@ Public Class ChequeSelectDoc
         btnCheque.Enabled = (numCheque > 0)
         btnCashed.Enabled = (numCash > 0)
         btnReturn.Enabled = (numReturn > 0)
+        miCheque.Enabled = (numCheque > 0)
+        miChashed.Enabled = (numCash > 0)
+        miReturn.Enabled = (numReturn > 0)
 
         btnCheque.Focus()
         Return Me.ShowDialog
