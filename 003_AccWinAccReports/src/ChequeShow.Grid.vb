@@ -23,7 +23,7 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
 			btnShowDoc.Enabled = False
 			Exit Sub
 		Else
-			If grdMain.CurrentRowIndex > dsMain.AccChequeReport.DefaultView.Count Then grdMain.CurrentCell = grdMain.Rows(dsMain.AccChequeReport.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
+			If grdMain.CurrentRowIndex >= dsMain.AccChequeReport.DefaultView.Count Then grdMain.CurrentCell = grdMain.Rows(dsMain.AccChequeReport.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
 			btnPrint.Enabled = True
 			btnSelect.Enabled = True
 			btnShowDoc.Enabled = True
