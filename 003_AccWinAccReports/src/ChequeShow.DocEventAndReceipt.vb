@@ -104,9 +104,9 @@ Partial Public Class ChequeShow
                                             row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.DetailID1).Title
                     ElseIf row.ControlID > 0 Then
                         If SharedData.dsoAccounts.AccControl.FindByID(row.ControlID) IsNot Nothing Then _
-                                            row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.ControlID).Title
+                                            row.BankName = SharedData.dsoAccounts.AccControl.FindByID(row.ControlID).Title
                     ElseIf row.TotalID > 0 AndAlso SharedData.dsoAccounts.AccTotal.FindByID(row.TotalID) IsNot Nothing Then
-                        row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.CreditTotalID).Title
+                        row.BankName = SharedData.dsoAccounts.AccTotal.FindByID(row.TotalID).Title
                     End If
                 ' Empty case: VB does not fall through, so these rows keep their loaded BankName.
                 Case Document.HeaderType.eDebitCheque
@@ -120,10 +120,10 @@ Partial Public Class ChequeShow
                             row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.DebitDetailID1).Title
                     ElseIf row.DebitControlID > 0 Then
                         If SharedData.dsoAccounts.AccControl.FindByID(row.DebitControlID) IsNot Nothing Then _
-                            row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.DebitControlID).Title
+                            row.BankName = SharedData.dsoAccounts.AccControl.FindByID(row.DebitControlID).Title
 
                     ElseIf row.DebitTotalID > 0 AndAlso SharedData.dsoAccounts.AccTotal.FindByID(row.DebitTotalID) IsNot Nothing Then
-                        row.BankName = SharedData.dsoAccounts.AccDetail.FindByID(row.DebitTotalID).Title
+                        row.BankName = SharedData.dsoAccounts.AccTotal.FindByID(row.DebitTotalID).Title
                     End If
                 Case Document.HeaderType.eDebitCash
                     row.BankName = "دریافت نقدی"
