@@ -87,8 +87,8 @@ Public Class ChequeWeightedMean
         Dim SelectedOnly As Boolean = False
         Dim ValueSum As Decimal = 0
         Dim WeightedSum As Decimal = 0
-        ' The grid is detached while DayToBase changes on every row. The Activated handler binds
-        ' it back to the DefaultView.
+        ' The grid is detached while DayToBase changes on every row and is bound back to the
+        ' DefaultView after the loop.
         grdMain.DataSource = Nothing
         For Each r As AccChequeWeightedMeanRow In dsMain.AccChequeWeightedMean
             ' This lets queued messages run in the middle of the loop, so other handlers can fire
@@ -104,6 +104,7 @@ Public Class ChequeWeightedMean
                 End If
             End If
         Next
+        grdMain.DataSource = dsMain.AccChequeWeightedMean.DefaultView
         lblTotalSum.Value = ValueSum
         If ValueSum > 0 Then
             ' The 2-decimal text shown here is also what the convergence test below parses. The
@@ -425,11 +426,11 @@ Public Class ChequeWeightedMean
                         StartPos = Pos + 1
                     End If
                     Pos = R.ItemDescription.LastIndexOf("از", StartPos + 1)
-                    If Pos > 0 AndAlso Pos < StartPos + 3 Then
+                    If Pos > 0 AndAlso Pos > StartPos - 3 AndAlso Pos < StartPos + 3 Then
                         StartPos = Pos + 1
                     End If
                     Pos = R.ItemDescription.LastIndexOf("در", StartPos + 1)
-                    If Pos > 0 AndAlso Pos < StartPos + 3 Then
+                    If Pos > 0 AndAlso Pos > StartPos - 3 AndAlso Pos < StartPos + 3 Then
                         StartPos = Pos + 1
                     End If
                     ' For "pay to «N» done", StartPos moves from 7 to 4 and EndPos is 9. Cutting
