@@ -17,6 +17,7 @@ Public Class ChequeWeightedMeanPrint
 		Dim rptDoc As New rptChequeWeightedMean
 		rptDoc.SetDataSource(_DT)
 		Dim I As Integer
+		Dim Applied As Boolean = False
 
 		'
 		'Sort Table
@@ -45,10 +46,11 @@ Public Class ChequeWeightedMeanPrint
 				' DESC changes the sort field set by the preceding name token, so it must follow
 				' one.
 				If S = "DESC" Then
-					rptDoc.DataDefinition.SortFields(I - 1).SortDirection = SortDirection.DescendingOrder
+					If Applied Then rptDoc.DataDefinition.SortFields(I - 1).SortDirection = SortDirection.DescendingOrder
 				Else
 					Dim F As FieldDefinition
 					F = rptDoc.Database.Tables(0).Fields(S)
+					Applied = F IsNot Nothing
 					' Names the report table lacks are skipped and take no sort slot, so later
 					' fields shift up.
 					If F IsNot Nothing Then
@@ -121,13 +123,15 @@ Public Class ChequeWeightedMeanPrint
 
 		If _Options.rbPrintOn.IsChecked Then
 			rptDoc.PrintOptions.PrinterName = _Options.cbPrinterList.SelectedItem
-			Dim F, L As Integer
+			Dim F As Integer = 1, L As Integer = 10000
 			If _Options.rbPageSelected.IsChecked Then
 				F = _Options.txtPageFrom.Value
 				L = _Options.txtPageTo.Value
 			End If
-			rptDoc.PrintToPrinter(1, False, 1, 10000)
+			rptDoc.PrintToPrinter(1, False, F, L)
 			' Direct printing leaves the form unshown, so FormClosed never disposes this report.
+			rptDoc.Close()
+			rptDoc.Dispose()
 			Exit Sub
 		Else
 			CrystalReportViewer.ReportSource = rptDoc
@@ -174,7 +178,8 @@ Public Class ChequeWeightedMeanPrint
 				Dim lastPage As Integer = .ToPage
 				Select Case .PrintRange
 					Case Printing.PrintRange.AllPages
-
+						firstPage = 0
+						lastPage = 0
 					Case Printing.PrintRange.Selection
 
 					Case Printing.PrintRange.SomePages
@@ -182,7 +187,7 @@ Public Class ChequeWeightedMeanPrint
 				End Select
 				Try
 					' Print errors are shown to the user instead of being raised.
-					cro.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+					cro.PrintToPrinter(.Copies, .Collate, firstPage, lastPage)
 				Catch ex As Exception
 					FenletorLib.azExceptionShow.Show(ex, "", "")
 				End Try
