@@ -10,8 +10,8 @@ Imports AccWin.AccReports.LedgerShow
 Public Class DailyCredit
 
     ''' <summary>
-    ''' This single panel instance is reused by every cheque drill-down, so fields one click sets
-    ''' stay in place for the next click unless that case sets them again.
+    ''' This panel instance is reused by the in-collection cheque drill-down. The other cheque
+    ''' drill-downs replace it with a fresh panel, so the account one click sets does not carry over.
     ''' </summary>
     Dim frmChequePanel As New ChequePanel
     Public Sub New()
@@ -141,7 +141,7 @@ Public Class DailyCredit
                 ' The same command is reused every day, so old parameters must be cleared or
                 ' AddWithValue would add duplicates.
                 SQLCmd.Parameters.Clear()
-                SQLCmd.Parameters.AddWithValue("@ChequeDate", CurDate.GeorgianValue.ToString("yyyy/MM/dd"))
+                SQLCmd.Parameters.AddWithValue("@ChequeDate", CurDate.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
                 SQLCmd.Parameters.AddWithValue("@TotalID", SharedData.AppConfig.Company.TotalAccountJarianVosul.TotalID)
                 ' This counts cheques whose DebitTotalID equals the configured in-collection
                 ' account. The next query counts every other DebitTotalID for the same date and
@@ -440,6 +440,7 @@ Public Class DailyCredit
                 frmChequePanel.btnShow.PerformClick()
 
             Case 6, 7
+                frmChequePanel = New ChequePanel
                 frmChequePanel.MdiParent = Owner
                 frmChequePanel.txtDateFrom.DateValue = New PersianDate(drow.LatDate)
                 frmChequePanel.txtDateTo.DateValue = New PersianDate(drow.LatDate)
@@ -483,6 +484,7 @@ Public Class DailyCredit
                 End With
 
             Case 13, 14
+                frmChequePanel = New ChequePanel
                 frmChequePanel.MdiParent = Owner
                 frmChequePanel.txtDateFrom.DateValue = New PersianDate(drow.LatDate)
                 frmChequePanel.txtDateTo.DateValue = New PersianDate(drow.LatDate)
