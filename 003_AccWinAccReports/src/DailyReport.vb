@@ -130,7 +130,7 @@ Public Class DailyReport
                     ' Parameters must be cleared every day, or AddWithValue would add duplicates.
                     ' The same two parameters then serve all three cheque queries of the day.
                     command.Parameters.Clear()
-                    command.Parameters.AddWithValue("@ChequeDate", dateF.GeorgianValue.ToString("yyyy/MM/dd"))
+                    command.Parameters.AddWithValue("@ChequeDate", dateF.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
                     command.Parameters.AddWithValue("@JarianVosulID", SharedData.AppConfig.Company.TotalAccountJarianVosul.TotalID)
                     command.CommandText = "select Count(*) as Num, Sum(ChequeValue) as Debit" &
                                           " from dbo.AccChequeInCredit with(nolock) " &
@@ -346,7 +346,7 @@ Public Class DailyReport
     ''' what a double-click opens.
     ''' </summary>
     Private Sub grdMain_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
-        If dsoTemp IsNot Nothing Then
+        If dsoTemp IsNot Nothing AndAlso e.RowIndex >= 0 Then
             Dim Row As AccWinData.dsTemp.DailyCreditRow = Me.DailyReportBindingSource(e.RowIndex).Row
             If Row IsNot Nothing Then
                 Select Case e.ColumnIndex
