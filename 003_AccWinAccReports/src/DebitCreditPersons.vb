@@ -126,6 +126,8 @@ Public Class DebitCreditPersons
         ' button is disabled, so SumUpTo does not run for every row change during the rebuild.
         btnRefresh.Enabled = False
 
+        Try
+
         WaitMessage.Show("در حال دریافت اطلاعات", "")
         dsoTemp.Clear()
 
@@ -142,7 +144,7 @@ Public Class DebitCreditPersons
                 "TotalID, ControlID, DetailID1, DetailID2 " & _
                 "from dbo.AccChequeInCredit with(nolock) " & _
                 " where ChequeInID in (select ID from dbo.AccChequeIn with(nolock)" & _
-                "                       where ChequeDate > Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) or Status=0)" & _
+                "                       where ChequeDate > Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) or Status=0)" & _
                 " group by TotalID, ControlID, DetailID1, DetailID2 "
 
         ' Uncleared received cheques are those dated after the "to" date or with Status 0. There
@@ -154,7 +156,7 @@ Public Class DebitCreditPersons
                "TotalID, ControlID, DetailID1, DetailID2 " & _
                "from dbo.AccChequeOutDebit with(nolock) " & _
                " where ChequeOutID in (select ChequeOutID from dbo.AccChequeOutItemInfo with(nolock)" & _
-               "                       where ChequeDate > Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111))" & _
+               "                       where ChequeDate > Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111))" & _
                " group by TotalID, ControlID, DetailID1, DetailID2 "
 
         ' Paid cheques count as uncleared only by date, after the "to" date; no status is checked
@@ -369,9 +371,9 @@ Public Class DebitCreditPersons
                                 If cbOrderHavaleh.Checked Then
                                     If curFound.OrderDate.AddDays(curFound.SellTime) >= txtDateFrom.DateValue.GeorgianValue Then
                                         If curFound.ControlA OrElse curFound.ControlB Then
-                                            NewRow.OrderSellRouz += curFound.SellPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
+                                            NewRow.OrderSellHavaleh += curFound.SellPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
                                         Else
-                                            NewRow.OrderSellRouz += curFound.SellPrice * curFound.UnDocumentedTrucks
+                                            NewRow.OrderSellHavaleh += curFound.SellPrice * curFound.UnDocumentedTrucks
                                         End If
                                     End If
                                 End If
@@ -380,9 +382,9 @@ Public Class DebitCreditPersons
                                 If cbOrderHavaleh.Checked Then
                                     If curFound.OrderDate.AddDays(curFound.SellTime) >= txtDateFrom.DateValue.GeorgianValue Then
                                         If curFound.ControlA OrElse curFound.ControlB Then
-                                            NewRow.OrderSellRouz += curFound.SellPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
+                                            NewRow.OrderSellHavaleh += curFound.SellPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
                                         Else
-                                            NewRow.OrderSellRouz += curFound.SellPrice * curFound.UnDocumentedTrucks
+                                            NewRow.OrderSellHavaleh += curFound.SellPrice * curFound.UnDocumentedTrucks
                                         End If
                                     End If
                                 End If
@@ -487,9 +489,9 @@ Public Class DebitCreditPersons
                                 If cbOrderHavaleh.Checked Then
                                     If curFound.OrderDate.AddDays(curFound.BuyTime) >= txtDateFrom.DateValue.GeorgianValue Then
                                         If curFound.ControlA OrElse curFound.ControlB Then
-                                            NewRow.OrderBuyRouz += curFound.BuyPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
+                                            NewRow.OrderBuyHavaleh += curFound.BuyPrice * (SharedData.AppConfig.Company.SellFactor.UnitMultiply * curFound.Request - curFound.DocumentedTrucks)
                                         Else
-                                            NewRow.OrderBuyRouz += curFound.BuyPrice * curFound.UnDocumentedTrucks
+                                            NewRow.OrderBuyHavaleh += curFound.BuyPrice * curFound.UnDocumentedTrucks
                                         End If
                                     End If
                                 End If
@@ -545,8 +547,6 @@ Public Class DebitCreditPersons
         Next
         ProgressMsg.Dispose()
         WaitMessage.Show("در حال نمایش اطلاعات", "")
-        ' Reapplies the brief or full column choice to the rebuilt table.
-        cbShowBrief_CheckedChanged(Nothing, Nothing)
 
         ProgressMsg.Value = ProgressMsg.Maximum - 1
 
@@ -557,16 +557,24 @@ Public Class DebitCreditPersons
         ' The same base filter as the designer and the search box use. Rows with both balances
         ' zero stay in the table but are not shown.
         DebitCreditPersonsBindingSource.Filter = "DebitNow<>0 or Debit<>0"
+        ' Reapplies the brief or full column choice to the rebuilt table.
+        cbShowBrief_CheckedChanged(Nothing, Nothing)
 
         grdMain.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCellsExceptHeader)
         ' This full pass stores the debtor and creditor counts that later partial sums show as "n
         ' از m".
         SumUpTo(Nothing)
+        Finally
         WaitMessage.Hide()
+        If DebitCreditPersonsBindingSource.DataSource Is Nothing Then
+            DebitCreditPersonsBindingSource.DataSource = dsoTemp
+            DebitCreditPersonsBindingSource.DataMember = "DebitCreditPersons"
+        End If
         ' Re-enabled only after the grid is reattached and summed, so cell-change events fired
         ' during reattaching were ignored.
         btnRefresh.Enabled = True
         NotifyIcon1.Visible = False
+        End Try
     End Sub
 
     Private Sub HideZeroColumns()
@@ -729,8 +737,8 @@ Public Class DebitCreditPersons
 
     ''' <summary>
     ''' Titles are matched anywhere in two normalised forms of the text. Balances match by the start
-    ''' of their text form, and Code matches anywhere. Single quotes are doubled for the DataView
-    ''' filter syntax.
+    ''' of their text form, and Code matches anywhere. Single quotes are doubled and the wildcards
+    ''' and brackets are bracketed for the DataView filter syntax.
     ''' </summary>
     Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         ' Disabled so the cell changes caused by the new filter do not run SumUpTo.
@@ -738,9 +746,9 @@ Public Class DebitCreditPersons
         ' Repeats the base filter so zero-balance rows stay hidden while searching.
         Dim selStr = "(DebitNow<>0 OR Debit<>0)"
 
-        Dim varStr As String = Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-        Dim varStr2 As String = Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-        Dim searchText As String = txtSearch.Text.Trim.Replace("'", "''")
+        Dim varStr As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+        Dim varStr2 As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+        Dim searchText As String = EscapeLike(txtSearch.Text.Trim)
         selStr &= " AND (Title like '%" & varStr & "%' OR Title like '%" & varStr2 & "%' OR Convert(Debit, 'System.String') like '" & searchText & "%' " & _
                         " OR Convert(DebitNow, 'System.String') like '" & searchText & "%' " & _
                         " OR Code like '%" & searchText & "%') "
