@@ -113,6 +113,7 @@ Public Class DebitCreditPersons2
         ' While this stays disabled, grdMain_CurrentCellChanged skips recomputing totals, which
         ' keeps it off the half-built table.
         Me.btnRefresh.Enabled = False
+        Try
         WaitMessage.Show("در حال دریافت اطلاعات", "")
         dsoTemp.Clear()
 
@@ -153,7 +154,7 @@ Public Class DebitCreditPersons2
             "GROUP BY Factor.ID, Factor.Number, Factor.OrderDate, Factor.OrderTotalID, Factor.OrderControlID, Factor.OrderDetailID1, Factor.OrderDetailID2, Factor.BuyerTotalID, " + vbTab +
             "Factor.BuyerControlID, Factor.BuyerDetailID1, Factor.BuyerDetailID2, Factor.SellerTotalID, Factor.SellerControlID, Factor.SellerDetailID1, Factor.SellerDetailID2, " + vbTab +
             "Factor.Request, Factor.SendDate, Factor.ControlA, Factor.ControlB, Factor.ControlC, Factor.ControlD, Factor.SellType, Factor.SellTime, Factor.SellPrice, " + vbTab +
-            "Factor.BuyType, Factor.BuyTime, Factor.BuyPrice) as ViwSellFactorTruckWeight where(BuyType=3 AND ControlD = 0 And SellerTotalID <> 0 And SellPrice > 0) group by BuyType, BuyTime, BuyPrice, OrderDate, ControlA, ControlB, ControlC, SellerTotalID, SellerControlID, SellerDetailID1, SellerDetailID2"
+            "Factor.BuyType, Factor.BuyTime, Factor.BuyPrice) as ViwSellFactorTruckWeight where(BuyType=3 AND ControlD = 0 And SellerTotalID <> 0 And BuyPrice > 0) group by BuyType, BuyTime, BuyPrice, OrderDate, ControlA, ControlB, ControlC, SellerTotalID, SellerControlID, SellerDetailID1, SellerDetailID2"
         da1.Fill(Me.dsoTemp.SellFactorBuyValues)
 
         ' Only account types 2 and 3 are listed, narrowed by every nonzero level of the chosen
@@ -334,9 +335,11 @@ Public Class DebitCreditPersons2
         ' A full pass also stores the item counts that later "n of m" displays use as
         ' denominators.
         SumUpTo(Nothing)
+        Finally
         WaitMessage.Hide()
 
         Me.btnRefresh.Enabled = True
+        End Try
         Me.NotifyIcon1.Visible = False
     End Sub
 
@@ -445,9 +448,9 @@ Public Class DebitCreditPersons2
         Dim Filter As String = "(DebitNow<>0 OR Debit<>0)"
         ' Quotes are doubled for the DataView expression. Titles match anywhere in either
         ' normalized form, amounts match by string prefix, and codes match anywhere.
-        Dim SearchText As String = Replace(Language.StandardText(Me.txtSearch.Text.Trim(), True, False), "'", "''")
-        Dim SearchText2 As String = Replace(Language.StandardText(Me.txtSearch.Text.Trim(), True, True), "'", "''")
-        Dim RawText As String = Replace(Me.txtSearch.Text.Trim(), "'", "''")
+        Dim SearchText As String = EscapeLike(Language.StandardText(Me.txtSearch.Text.Trim(), True, False))
+        Dim SearchText2 As String = EscapeLike(Language.StandardText(Me.txtSearch.Text.Trim(), True, True))
+        Dim RawText As String = EscapeLike(Me.txtSearch.Text.Trim())
         Filter &= " AND (Title like '%" & SearchText & "%'" & _
         " OR Title like '%" & SearchText2 & "%'" & _
         " OR Convert(Debit, 'System.String') like '" & RawText & "%' " & _
