@@ -111,7 +111,7 @@ Public Class DocExport
             SqlWhere = " ID>0 "
         ElseIf rbByDate.Checked Then
             ' The yyyy/MM/dd text matches SQL Server style 111 used by Convert.
-            SqlWhere = " ID>0 AND DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            SqlWhere = " ID>0 AND DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         ElseIf rbByDocNo.Checked Then
             SqlWhere = " ID>0 AND Number >= " & txtDocFrom.Value & " AND Number <=" & txtDocTo.Value
         ElseIf rbByUserNo.Checked Then
@@ -123,6 +123,7 @@ Public Class DocExport
         pw.Value = 1
         pw.Show()
         pw.Refresh()
+        Try
 
         ' With account codes chosen, the account table is filled too and written beside the
         ' voucher file with "a" appended, e.g. DocFiles.ACDF gives DocFiles.ACDFa.
@@ -144,7 +145,9 @@ Public Class DocExport
         End If
         pw.Value = 5
         pw.Refresh()
-        pw.Hide()
+        Finally
+            pw.Close()
+        End Try
 
         AzMsgBox.Show("ذخیره شد", "پایان عملیات")
         Me.Close()
