@@ -45,6 +45,7 @@ Public Class DocImport
     Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
         If Not File.Exists(txtFile.Text) Then AzMsgBox.Show("فایل مشخص شده یافت نشد") : Exit Sub
         Dim WaitObj As New ProgressWaitMessage("در حال دریافت اطلاعات از فایل ...")
+        Try
 
         WaitObj.Minimum = 1
         WaitObj.Maximum = 5
@@ -154,14 +155,19 @@ Public Class DocImport
                     End With
                 ElseIf rbRepeatReplace.Checked Then
                     ' The stored voucher is loaded into the separate A1, so deleting its items
-                    ' does not touch dsoDoc. Only its items are deleted, through their own Save
-                    ' call before the final save. The imported header is then added as a new row.
+                    ' does not touch dsoDoc. Its items and then its header are deleted, through their own Save
+                    ' calls before the final save. The imported header is then added as a new row.
                     DataObj.FillByID(DataObj.GetIDByNumber(DocHeader.Number), A1, False, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
                     CurDoc = A1.AccDocHeader.FindByID(DataObj.GetIDByNumber(DocHeader.Number))
                     For Each DocItem As dsDoc.AccDocItemRow In CurDoc.GetAccDocItemRows
                         DocItem.Delete()
                     Next
-                    DataObj.Save(A1, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, True)
+                    If DataObj.Save(A1, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, True) Then
+                        ' Save's lock check reads each header's ID, which a deleted row no longer gives,
+                        ' so the header, checked by the save above, goes in a save of its own.
+                        CurDoc.Delete()
+                        DataObj.Save(A1, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
+                    End If
                     With DocHeader
                         CurDoc = SharedData.dsoDoc.AccDocHeader.AddAccDocHeaderRow(.Number, .UserNumber, .DocDate, .DocValue, .Description, .Flags, .IsPermanent, .UpdateDate, .Updater, .DocDatePer)
                     End With
@@ -238,7 +244,7 @@ Public Class DocImport
                             End If
 
                             '--- Append Controls
-                            If Not cntrl Is Nothing Then
+                            If Not cntrl Is Nothing AndAlso CurTotals IsNot Nothing Then
                                 ' The leading -1 keeps the IN list valid when the total has no
                                 ' linked controls yet, giving "ID in (-1)". A control code counts
                                 ' as present only when it is linked to this total, so the same
@@ -274,7 +280,7 @@ Public Class DocImport
                             End If
 
                             '-- Detail1 Append
-                            If Not d1 Is Nothing Then
+                            If Not d1 Is Nothing AndAlso CurTotalControls IsNot Nothing Then
                                 ' Same pattern one level down: a detail code is matched only among
                                 ' details linked to the chosen control.
                                 Dim str As String = " AND ID in (-1"
@@ -302,7 +308,7 @@ Public Class DocImport
                             End If
 
                             '-- Detail2 Append
-                            If Not d2 Is Nothing Then
+                            If Not d2 Is Nothing AndAlso CurDetails1 IsNot Nothing Then
                                 ' Second-level details are matched only among details linked to
                                 ' the chosen first detail.
                                 Dim str As String = " AND ID in (-1"
@@ -384,6 +390,9 @@ Public Class DocImport
         DataObj.Save(SharedData.dsoDoc, False, True, False, True)
 
         WaitObj.Hide()
+        Finally
+            WaitObj.Dispose()
+        End Try
 
         AzMsgBox.Show("ذخیره شد", "پایان عملیات")
         Me.Close()
