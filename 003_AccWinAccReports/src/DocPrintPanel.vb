@@ -109,8 +109,8 @@ Public Class DocPrintPanel
                 Condition = " ID>0 AND (Credit+Debit)>0"
             ElseIf rbByDate.Checked Then
                 Condition = " ID>0 AND (Credit+Debit)>0 AND DocDate >=  Convert(datetime,@DateFrom, 111) AND DocDate <= Convert(datetime,@DateTo, 111)"
-                daDocument.SelectCommand.Parameters.AddWithValue("@DateFrom", Me.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd"))
-                daDocument.SelectCommand.Parameters.AddWithValue("@DateTo", txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99"))
+                daDocument.SelectCommand.Parameters.AddWithValue("@DateFrom", Me.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
+                daDocument.SelectCommand.Parameters.AddWithValue("@DateTo", txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd '23:59:59.997'", Globalization.CultureInfo.InvariantCulture))
             ElseIf rbByDocNo.Checked Then
                 Condition = " ID>0 AND (Credit+Debit)>0 AND Number >= @From AND Number <=@To"
                 daDocument.SelectCommand.Parameters.AddWithValue("@From", txtDocFrom.Value)
@@ -321,6 +321,7 @@ Public Class DocPrintPanel
 
             End If
         End If
+        PO.Dispose()
 
     End Sub
 
