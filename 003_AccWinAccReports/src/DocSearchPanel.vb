@@ -8,6 +8,7 @@ Public Class DocSearchPanel
     Private FirstDocUser As Long
     Private LastDocUser As Long
     Private LastValue As Long
+    Private SuggestionsLoaded As Boolean
 
 #Region "Sub New"
     Sub New()
@@ -115,6 +116,7 @@ Public Class DocSearchPanel
 
 
         txtItemDescription.AutoCompleteCustomSource = acSource
+        SuggestionsLoaded = True
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -289,10 +291,11 @@ Public Class DocSearchPanel
     End Sub
 
     ''' <summary>
-    ''' Runs on every close, including cancel. It creates the Data folder if needed and overwrites
-    ''' the qc file with the whole suggestion list.
+    ''' Runs on every close, including cancel. When Load has read the suggestions, it creates the
+    ''' Data folder if needed and overwrites the qc file with the whole suggestion list.
     ''' </summary>
     Private Sub DocSearchPanel_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not SuggestionsLoaded Then Exit Sub
         With txtItemDescription.AutoCompleteCustomSource
             Dim Filename As String = Application.StartupPath & "\Data"
             If IO.Directory.Exists(Filename) = False Then
