@@ -31,8 +31,8 @@ Partial Public Class DocsShow
         ' exists. This is re-checked on every paint.
         If dsMain.AccDocs.DefaultView.Count > 0 Then
             If grdMainNoAutoSize.CurrentRow IsNot Nothing AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-                If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccDocs.DefaultView.Count Then
-                    grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocs.DefaultView.Count
+                If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccDocs.DefaultView.Count Then
+                    grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocs.DefaultView.Count - 1
                 End If
                 btnExcel.Enabled = True
                 btnSelect.Enabled = True
@@ -173,7 +173,7 @@ Partial Public Class DocsShow
     ''' </summary>
     Public Sub Show(ByVal DocNum As Long, Optional ByVal SaveExcel As Boolean = False)
         _DocNumber = DocNum
-        _SaveExcel = True
+        _SaveExcel = SaveExcel
         MyBase.Show()
     End Sub
     Private Sub DocsShow_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -203,8 +203,8 @@ Partial Public Class DocsShow
             Filter &= " AND Doc.DetailID2=" & acDetail2.SelectedRow.Item("ID")
         End If
         ' Dates are sent as Gregorian text, and SQL Server style 111 reads them as yyyy/mm/dd.
-        ' The upper bound carries a time of day so the last day is not cut off at midnight.
-        Filter &= " AND DocDate >= Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+        ' The upper bound is the start of the next day, so the last day is not cut off at midnight.
+        Filter &= " AND DocDate >= Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate < Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         ' Both voucher number bounds are inclusive.
         Filter &= " AND Number >= " & txtDocFrom.Value & " AND Number <=" & txtDocTo.Value
     End Sub
@@ -326,6 +326,7 @@ Partial Public Class DocsShow
         ' This keeps the cutting edits from remaining as pending row changes.
         dsMain.AccDocs.AcceptChanges()
         grdMainNoAutoSize.MoveLast()
+        Doc.Dispose()
         Cursor = Cursors.Default
     End Sub
 
