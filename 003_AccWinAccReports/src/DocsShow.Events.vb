@@ -20,15 +20,17 @@ Partial Public Class DocsShow
     Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
             ' Single quotes are doubled so the text stays inside the quoted literals of the
-            ' RowFilter expression. ts and ws are two StandardText forms of the input, and each
-            ' text column is tested against both.
-            Dim ts As String = Replace(StandardText(txtSearch.Text.Trim, True, False), "'", "''")
-            Dim ws As String = Replace(StandardText(txtSearch.Text.Trim, True, True), "'", "''")
+            ' RowFilter expression, and EscapeLike brackets * % [ ] so they match as typed. ts and
+            ' ws are two StandardText forms of the input, and each text column is tested against
+            ' both.
+            Dim ts As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, False))
+            Dim ws As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, True))
             Dim st As String = Replace(txtSearch.Text.Trim, "'", "''")
+            Dim lst As String = EscapeLike(txtSearch.Text.Trim)
             ' Text columns match anywhere in the value, while Debit, Credit and Rem match as a
             ' string prefix. Number must equal the input exactly. DocDatePer is tried as typed and
             ' also in the form StrRevBySeparator returns for "/".
-            dsMain.AccDocs.DefaultView.RowFilter = " (Description like '%" & ts & "%' OR Description like '%" & ws & "%' OR gTitle like '%" & ts & "%' OR gTitle like '%" & ws & "%' OR tTitle like '%" & ts & "%' OR tTitle like '%" & ws & "%' OR cTitle like '%" & ts & "%' OR cTitle like '%" & ws & "%' OR d1Title like '%" & ts & "%' OR d1Title like '%" & ws & "%' OR d2Title like '%" & ts & "%' OR d2Title like '%" & ws & "%' OR Convert(Debit, 'System.String') like '" & st & "%'  OR Convert(Credit, 'System.String') like '" & st & "%'  OR Convert(Rem, 'System.String') like '" & st & "%'  OR Convert(Number, 'System.String') = '" & st & "'  OR DocDatePer like '%" & st & "%' OR DocDatePer like '%" & StrRevBySeparator(st, "/") & "%')"
+            dsMain.AccDocs.DefaultView.RowFilter = " (Description like '%" & ts & "%' OR Description like '%" & ws & "%' OR gTitle like '%" & ts & "%' OR gTitle like '%" & ws & "%' OR tTitle like '%" & ts & "%' OR tTitle like '%" & ws & "%' OR cTitle like '%" & ts & "%' OR cTitle like '%" & ws & "%' OR d1Title like '%" & ts & "%' OR d1Title like '%" & ws & "%' OR d2Title like '%" & ts & "%' OR d2Title like '%" & ws & "%' OR Convert(Debit, 'System.String') like '" & lst & "%'  OR Convert(Credit, 'System.String') like '" & lst & "%'  OR Convert(Rem, 'System.String') like '" & lst & "%'  OR Convert(Number, 'System.String') = '" & st & "'  OR DocDatePer like '%" & lst & "%' OR DocDatePer like '%" & EscapeLike(StrRevBySeparator(txtSearch.Text.Trim, "/")) & "%')"
         Else
             dsMain.AccDocs.DefaultView.RowFilter = ""
         End If
