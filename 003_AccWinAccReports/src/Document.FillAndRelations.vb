@@ -127,7 +127,7 @@ Partial Public Class Document
                     Return 0
                 End If
             Finally
-                myConnection.Close()
+                CloseConn()
             End Try
         End Using
     End Function
@@ -509,6 +509,7 @@ Partial Public Class Document
                     End While
 
                 Case RelatedObjectType.None
+                    drWorking.RelationTableID = 0
 
                 Case Else
                     ' Any other link type loses its temporary number and is left unlinked at 0.
