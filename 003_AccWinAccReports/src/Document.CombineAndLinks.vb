@@ -286,12 +286,14 @@ Partial Public Class Document
                     ForID = Cheques.ForID
                     ForType = Cheques.ForType
                     Warehouse = Cheques.Warehouse
+                    Cheques.Dispose()
                     Reader.Close()
                     Return True
                 Else
                     ' On cancel, ForType becomes 1 and ForID and RemValue become 0. Num and
                     ' Warehouse keep their incoming values, so callers must check the return
                     ' value before using them.
+                    Cheques.Dispose()
                     ForType = 1
                     ForID = Nothing
                     intWareNum = Nothing
@@ -324,7 +326,7 @@ Partial Public Class Document
                                 "			from AccDocItem  WITH(NOLOCK) where FormData like 'Cash" & InOutType & "%') cash where ForID>0 AND ForType=1 group by ForID) as Cash " & _
                                 "	on Cash.ForID = Ware.ForID	where TotalPrice>0 and not Cash.CashValue is null and (Ware.TotalPrice-isnull(Cash.CashValue,0)) >0 ) Detail left outer join	dbo.AccWarehouse as Ware " & _
                                 "on Detail.ForID=Ware.id" & _
-                                " where Detail.ForID >=" & ForID
+                                " where Detail.ForID >=" & ForID & " order by Detail.ForID"
 
                 Dim Reader As SqlDataReader
                 Reader = cmd.ExecuteReader
@@ -412,9 +414,11 @@ Partial Public Class Document
                     ForID = Cheques.ForID
                     ForType = Cheques.ForType
                     Warehouse = Cheques.Warehouse
+                    Cheques.Dispose()
                     Reader.Close()
                     Return True
                 Else
+                    Cheques.Dispose()
                     ForType = 1
                     ForID = Nothing
                     intWareNum = Nothing
@@ -447,7 +451,7 @@ Partial Public Class Document
                                 "			from AccDocItem  WITH(NOLOCK) where FormData like 'Paya" & InOutType & "%') Paya where ForID>0 AND ForType=1 group by ForID) as Paya " & _
                                 "	on Paya.ForID = Ware.ForID	where TotalPrice>0 and not Paya.PayaValue is null and (Ware.TotalPrice-isnull(Paya.PayaValue,0)) >0 ) Detail left outer join	dbo.AccWarehouse as Ware " & _
                                 "on Detail.ForID=Ware.id" & _
-                                " where Detail.ForID >=" & ForID
+                                " where Detail.ForID >=" & ForID & " order by Detail.ForID"
 
                 Dim Reader As SqlDataReader
                 Reader = cmd.ExecuteReader
