@@ -118,6 +118,10 @@ Partial Public Class Document
             For value As Long = IDFrom To IDTo
                 removeText = removeText & value.ToString() & ","
             Next
+        Else
+            IDFrom = 0
+            IDTo = 0
+            Return False
         End If
         If removeText <> String.Empty Then
             IDs = IDs.Replace(removeText, "")
