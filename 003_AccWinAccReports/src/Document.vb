@@ -257,7 +257,7 @@ Partial Public Class Document
             myCommand.CommandTimeout = myCommand.Connection.ConnectionTimeout
             If OpenConn() Then myCommand.Transaction = LockTrans
             Try
-                Return myCommand.ExecuteScalar
+                Return myCommand.ExecuteNonQuery
 
             Finally
                 CloseConn()
@@ -306,6 +306,7 @@ Partial Public Class Document
                     End While
                     HeaderIDs = HeaderIDs & ")"
 
+                    ReadData.Close()
                     CloseConn()
                     Return [Select](" Number IN " & HeaderIDs)
                 End If
@@ -495,11 +496,11 @@ Partial Public Class Document
             myCommand.CommandTimeout = myCommand.Connection.ConnectionTimeout
             If OpenConn() Then myCommand.Transaction = LockTrans
             Try
-                myCommand.CommandText = String.Format("SELECT * FROM AccDocHeader WITH(NOLOCK) WHERE DocDate= Convert(datetime,'{0}', 111)", DocDate.ToString("yyyy/MM/dd"))
+                myCommand.CommandText = String.Format("SELECT * FROM AccDocHeader WITH(NOLOCK) WHERE DocDate= Convert(datetime,'{0}', 111)", DocDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
                 If Filter.Trim.Length > 0 Then myCommand.CommandText += " AND " & Filter
                 myCommand.CommandText += " order by Number ASC"
                 ds.AccDocHeader.Load(myCommand.ExecuteReader, LoadOption.OverwriteChanges)
-                Dim rows As AccWinData.dsDoc.AccDocHeaderRow() = ds.AccDocHeader.Select(String.Format("DocDate='#{0}#'", DocDate.ToString("yyyy/MM/dd")))
+                Dim rows As AccWinData.dsDoc.AccDocHeaderRow() = ds.AccDocHeader.Select(String.Format("DocDate='{0}'", DocDate.ToString("yyyy/MM/dd")))
                 If rows.Length > 0 Then Return rows(rows.Length - 1)
                 Return Nothing
 
