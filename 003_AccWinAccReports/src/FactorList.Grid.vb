@@ -13,8 +13,8 @@ Partial Public Class FactorList
         If dsoMain.AccFactor.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
             ' اگر سطر کنونی بزرگتر از تعداد کل گروه گردش خاصه مرجع بود، 
             ' سطر کنونی را برابر با آخرین سطر قرار بده
-            If grdMain.CurrentRowIndex > dsoMain.AccFactor.DefaultView.Count Then
-                grdMain.CurrentCell = grdMain.Rows(dsoMain.AccFactor.DefaultView.Count).Cells(grdMain.FirstColumn)
+            If grdMain.CurrentRowIndex >= dsoMain.AccFactor.DefaultView.Count Then
+                grdMain.CurrentCell = grdMain.Rows(dsoMain.AccFactor.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
             End If
 
             btnModify.Enabled = True
@@ -226,7 +226,7 @@ Partial Public Class FactorList
                     ' must match the stored text exactly.
                     If cbTaxSendFailed.Checked OrElse cbTaxSendSuccess.Checked Then
                         If cbTaxSendSuccess.Checked Then
-                            WhereText &= " AND [UID] IN (select [UID] from TaxResults where [Status]=' SUCCESS' OR ([Status]=' FAILED' AND Type=N'خطا' AND code='0300101'))"
+                            WhereText &= " AND (TaxUID = CAST(0x0 AS UNIQUEIDENTIFIER) OR [UID] IN (select [UID] from TaxResults where [Status]=' SUCCESS' OR ([Status]=' FAILED' AND Type=N'خطا' AND code='0300101')))"
                         Else
                             WhereText &= " AND NOT [UID] IN (select [UID] from TaxResults where [Status]=' SUCCESS' OR ([Status]=' FAILED' AND Type=N'خطا' AND code='0300101'))"
                         End If
@@ -238,7 +238,7 @@ Partial Public Class FactorList
                     ' boxes are forced on.
                     cbTaxSendFailed.Checked = True
                     cbTaxSendSuccess.Checked = True
-                    WhereText &= " AND TaxUID <> CAST(0x1 AS UNIQUEIDENTIFIER)"
+                    WhereText &= " AND TaxUID <> CAST(0x0 AS UNIQUEIDENTIFIER)"
                 End If
             End If
 
@@ -271,7 +271,7 @@ Partial Public Class FactorList
                 WhereText &= " OR FactorNo in (Select IrID from AccFactor WITH(NOLOCK) where TaxIns in (2,3)))"
             End If
             If Not cbShowAll.Checked Then
-                WhereText &= " AND Date BETWEEN Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                WhereText &= " AND Date >= Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
             End If
             SharedData.daFactor.SelectCommand.CommandText = "SELECT FactorNo as ID, [Type], Number, UserNumber, [Date], SeriallID, PersonTotalID, PersonControlID, " & _
         "PersonDetailID1, PersonDetailID2, PersonAddress, PersonFinancialCode, PersonTel, PersonFax, PersonEmail, " & _
