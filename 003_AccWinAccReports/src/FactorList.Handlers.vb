@@ -390,11 +390,12 @@ Partial Public Class FactorList
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
             ' Single quotes are doubled so the text stays inside the RowFilter string literals.
-            Dim strText As String = txtSearch.Text.Trim.Replace("'", "''")
+            ' Like wildcards and brackets are wrapped in brackets so they match literally.
+            Dim strText As String = EscapeLike(txtSearch.Text.Trim)
             ' Text columns are matched against both StandardText forms of the input, and numeric
             ' columns against the trimmed raw text.
-            Dim strAz As String = Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim strKa As String = Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
+            Dim strAz As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim strKa As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
             ' Number and UserNumber must match exactly, while the other fields match on any
             ' substring.
             dsoMain.AccFactor.DefaultView.RowFilter = "PersonName like '%" & strAz & "%' OR PersonName like '%" & strKa & "%' " & _
