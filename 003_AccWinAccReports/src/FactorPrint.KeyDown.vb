@@ -188,10 +188,10 @@ Partial Public Class FactorPrint
                             ' shift the whole print offset.
                             Case ActiveItems.Margin : MoveLocation(ActiveFactor.Margin, e, True)
                             Case ActiveItems.NetPriceLine : MoveLocation(ActiveFactor.NetPriceWidth, e)
-                            Case ActiveItems.ZowjKolLine : If ActiveFactor.ZowjInUnitLineWidth < 0 Then ActiveFactor.ZowjInUnitLineWidth = 0
-                                MoveLocation(ActiveFactor.ZowjKolWidth, e)
-                            Case ActiveItems.ZowjInUnitLine : If ActiveFactor.ZowjKolWidth < 0 Then ActiveFactor.ZowjKolWidth = 1
-                                MoveLocation(ActiveFactor.ZowjInUnitLineWidth, e)
+                            Case ActiveItems.ZowjKolLine : MoveLocation(ActiveFactor.ZowjKolWidth, e)
+                                If ActiveFactor.ZowjKolWidth < 0 Then ActiveFactor.ZowjKolWidth = 1
+                            Case ActiveItems.ZowjInUnitLine : MoveLocation(ActiveFactor.ZowjInUnitLineWidth, e)
+                                If ActiveFactor.ZowjInUnitLineWidth < 0 Then ActiveFactor.ZowjInUnitLineWidth = 0
                             Case ActiveItems.WidthLine : MoveLocation(ActiveFactor.WidthWidth, e)
                             Case ActiveItems.LenghtLine : MoveLocation(ActiveFactor.LenghtWidth, e)
                             Case ActiveItems.HeighLine : MoveLocation(ActiveFactor.HeighWidth, e)
@@ -236,7 +236,6 @@ Partial Public Class FactorPrint
                                 MoveLocation(ActiveFactor.SellerTelLblLoc, e, False)
                                 MoveLocation(ActiveFactor.SellerTitleLblLoc, e, False)
                                 MoveLocation(ActiveFactor.SellerTitleLoc, e, False)
-                                MoveLocation(ActiveFactor.SellerTelLoc, e, False)
                                 MoveLocation(ActiveFactor.SellerWebLoc, e, False)
                                 MoveLocation(ActiveFactor.SellerWebLblLoc, e, False)
                                 MoveLocation(ActiveFactor.SellerShenasLoc, e, False)
