@@ -74,7 +74,7 @@ Partial Public Class FactorPrint
                 miZoom50.Checked = True
             Case 0.75
                 miZoom75.Checked = True
-            Case 0.3
+            Case 0.3F
                 miZoom30.Checked = True
             Case Else
                 txtZoom.BackColor = Color.FromName("Window")
@@ -280,11 +280,12 @@ Partial Public Class FactorPrint
     End Function
     ''' <summary>
     ''' Inverse of StrToFont: name;size;style;unit;charset. The size is written with the current
-    ''' culture's decimal separator.
+    ''' culture's decimal separator. A combined style such as "Bold, Italic" holds a comma, so it
+    ''' alone is written as its number, which StrToFont reads as well.
     ''' </summary>
     Private Function FontToStr(ByVal fnt As Font) As String
         Return fnt.Name & ";" & fnt.Size.ToString &
-                ";" & fnt.Style.ToString & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
+                ";" & IIf(fnt.Style.ToString.Contains(","), CInt(fnt.Style).ToString, fnt.Style.ToString) & ";" & fnt.Unit.ToString & ";" & fnt.GdiCharSet.ToString
     End Function
     ''' <summary>
     ''' Expects five ";" parts in the order FontToStr writes them. Fewer parts, or unknown style or
