@@ -29,7 +29,8 @@ Partial Public Class FactorPrint
                 Page.cbPrintFormat.SelectedIndex = ActiveFactor.PrintFormat
 
             Catch ex As Exception
-
+                azExceptionShow.Show(ex, "", "")
+                Return
             End Try
             If Page.ShowDialog = DialogResult.OK Then
                 Paper.Width = Page.pnlPaper.Width
