@@ -28,7 +28,7 @@ Partial Public Class FactorPrint
     ShowSellerWeb = 2 ^ 10
     ShowSellerShenas = 2 ^ 11
     ShowSellerPosti = 2 ^ 12
-    ShowSeller = 7936
+    ShowSeller = 8176
 
     ShowBuyerName = 2 ^ 16
     ShowBuyerFinancialCode = 2 ^ 17
