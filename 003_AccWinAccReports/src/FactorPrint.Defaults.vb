@@ -174,7 +174,7 @@ Partial Public Class FactorPrint
                     ' and the row shrinks from 7 to 2. Example: with Space = 5 this label moves
                     ' from y 46 to 36 while BuyerLoc moves from 39 to 34.
                     ActiveFactor.BuyerTitleLblLoc = New Rectangle(235 - Space, 46 - Space - Space, 35, 7)
-                    ActiveFactor.BuyerTitleLoc = New Rectangle(155, 46 - Space, 80 - Space - Space, 7)
+                    ActiveFactor.BuyerTitleLoc = New Rectangle(155, 46 - Space - Space, 80 - Space, 7)
 
                     ActiveFactor.BuyerFinancialCodeLblLoc = New Rectangle(140, 47 - Space - Space, 25, 5)
                     ActiveFactor.BuyerFinancialCodeLoc = New Rectangle(110, 47 - Space - Space, 30, 5)
