@@ -24,11 +24,11 @@ Partial Public Class FactorPrint
             End If
         End If
 
-        If Drawing.Color.FromArgb(SharedData.AppConfig.Visuals.Background.Color1) <> Color.Transparent Then BackColor = Color.FromArgb(SharedData.AppConfig.Visuals.Background.Color1)
+        If Drawing.Color.FromArgb(SharedData.AppConfig.Visuals.Background.Color1).A <> 0 Then BackColor = Color.FromArgb(SharedData.AppConfig.Visuals.Background.Color1)
         Text = "چاپ " & Common.FactorFormName(MainRow.Type, 1)
         If SharedData.AppConfig.Factor.PrintFormNums Then
             Using wh As New Warehouse
-                If MainRow.FromWarehouse Then
+                If MainRow.IsFromWarehouseNull OrElse MainRow.FromWarehouse Then
                     If Not MainRow.IsFromWarehouseNull AndAlso MainRow.FromWarehouse Then
                         'انبار مبداء
                         CreatedFrom = wh.GetNumberWarehouseByID(MainRow.WarehouseID)
@@ -115,7 +115,7 @@ Partial Public Class FactorPrint
             PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         Else
             PK = PaperKind.Custom
-            PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", Paper.Width, Paper.Height)
+            PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
             PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         End If
         ' The first printer paper size of the matching kind is used. If the printer lists none,
