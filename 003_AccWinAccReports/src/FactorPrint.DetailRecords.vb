@@ -29,10 +29,10 @@ Partial Public Class FactorPrint
             .DetailLoc.Height = .Margin.Height - .DetailLoc.Top - .SummaryLoc.Height - .PayableAlphabetLoc.Height - .DescriptionLoc.Height - .SellerSignLoc.Height
             If .DetailLoc.Height < .DetailTitleHeight + .ItemHeight Then
                 Dim Remain As Integer = (.DetailLoc.Height - .DetailTitleHeight - .ItemHeight)
-                Dim Decre As Double = Int(Remain / 5)
+                Dim Decre As Double = Int(Remain / 4)
                 ' Remain is negative here, so Decre is negative, and Remain only grows more
                 ' negative. Once this test passes, every nested step runs. For example, Remain =
-                ' -12 gives Decre = Int(-2.4) = -3. The four lower areas each lose 3, and the
+                ' -12 gives Decre = Int(-3) = -3. The four lower areas each lose 3, and the
                 ' recompute below gives the table 12 more.
                 If Remain < 1 Then
                     .DetailLoc.Height -= Decre
@@ -74,28 +74,28 @@ Partial Public Class FactorPrint
             ' description, value, unit, net price, total price, and then, for new tax only,
             ' discount, discount total, tax and grand total. The allowance grows by 5 for each
             ' column already fixed at 5.
-            If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .NetPriceWidth + .UnitWidth + .ValueWidth + .DescriptionWidth) + 5) > .DetailLoc.Width Then
-                .DescriptionWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - .UnitWidth - .ValueWidth - .GrandTotalWidth - .MaliatAvarezWidth - .DiscontTotalWidth - .DiscontWidth - 5
+            If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .TotalPriceWidth + .NetPriceWidth + .UnitWidth + .ValueWidth + .DescriptionWidth) + 5) > .DetailLoc.Width Then
+                .DescriptionWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - .UnitWidth - .ValueWidth - IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) - 5
             End If
             If .DescriptionWidth < 5 Then
                 .DescriptionWidth = 5
-                If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .NetPriceWidth + .UnitWidth + .ValueWidth) + 10) > .DetailLoc.Width Then
-                    .ValueWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - .UnitWidth - .GrandTotalWidth - .MaliatAvarezWidth - .DiscontTotalWidth - .DiscontWidth - 10
+                If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .TotalPriceWidth + .NetPriceWidth + .UnitWidth + .ValueWidth) + 10) > .DetailLoc.Width Then
+                    .ValueWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - .UnitWidth - IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) - 10
                 End If
                 If .ValueWidth < 5 Then
                     .ValueWidth = 5
-                    If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .NetPriceWidth + .UnitWidth) + 15) > .DetailLoc.Width Then
-                        .UnitWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - .GrandTotalWidth - .MaliatAvarezWidth - .DiscontTotalWidth - .DiscontWidth - 15
+                    If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .TotalPriceWidth + .NetPriceWidth + .UnitWidth) + 15) > .DetailLoc.Width Then
+                        .UnitWidth = .DetailLoc.Width - .TotalPriceWidth - .NetPriceWidth - IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) - 15
                     End If
                     If .UnitWidth < 5 Then
                         .UnitWidth = 5
-                        If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .NetPriceWidth) + 20) > .DetailLoc.Width Then
-                            .NetPriceWidth = .DetailLoc.Width - .TotalPriceWidth - .GrandTotalWidth - .MaliatAvarezWidth - .DiscontTotalWidth - .DiscontWidth - 20
+                        If ((IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .TotalPriceWidth + .NetPriceWidth) + 20) > .DetailLoc.Width Then
+                            .NetPriceWidth = .DetailLoc.Width - .TotalPriceWidth - IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) - 20
                         End If
                         If .NetPriceWidth < 5 Then
                             .NetPriceWidth = 5
-                            If (IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + 25) > .DetailLoc.Width Then
-                                .TotalPriceWidth = .DetailLoc.Width - .GrandTotalWidth - .MaliatAvarezWidth - .DiscontTotalWidth - .DiscontWidth - 25
+                            If (IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) + .TotalPriceWidth + 25) > .DetailLoc.Width Then
+                                .TotalPriceWidth = .DetailLoc.Width - IIf(IsNewTax, .GrandTotalWidth + .MaliatAvarezWidth + .DiscontTotalWidth + .DiscontWidth, 0) - 25
                             End If
                             If .TotalPriceWidth < 5 Then
                                 If IsNewTax Then
@@ -122,9 +122,9 @@ Partial Public Class FactorPrint
                                             End If
                                         End If
                                     End If
+                                Else
+                                    .TotalPriceWidth = 5
                                 End If
-                            Else
-                                .TotalPriceWidth = .DetailLoc.Width - 30
                             End If
                         End If
                     End If
