@@ -15,7 +15,7 @@ Partial Public Class FactorPrint
   '' For Mouse Change Size
 
   Public Function DrawText45(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String) As Boolean
-    Text = Text.Trim
+    If Text IsNot Nothing Then Text = Text.Trim
     If Text Is Nothing Then Return (True)
     If Loc.Height <= 2 AndAlso Not DefineFactor Then Return True
     Dim myBrush As New SolidBrush(Color.FromArgb(SharedData.AppConfig.Factor.WatermarkTransparency, Color.DarkGoldenrod))
@@ -24,7 +24,10 @@ Partial Public Class FactorPrint
     r.Y = Loc.Y
     r.Width = Loc.Width
     r.Height = Loc.Height
-    If r.Width <= 0 Then Return True
+    If r.Width <= 0 Then
+      myBrush.Dispose()
+      Return True
+    End If
     ' Midpoint of the rectangle after X is negated, e.g. X = -50 and Width = 200 give 75.
     Dim rorigin = New Point((r.Width + r.X) / 2, (r.Height + r.Y) / 2)  '''  middle of rectangle
 
@@ -35,6 +38,7 @@ Partial Public Class FactorPrint
 
     ' Each known paper width/height pair gets its own offset before rotating; any other size uses
     ' the last branch.
+    Dim grState As GraphicsState = gr.Save()
     If Paper.Width = 148 AndAlso Paper.Height = 210 Then
       gr.TranslateTransform(-70, r.Height / 2 - 10)
 
@@ -61,12 +65,13 @@ Partial Public Class FactorPrint
     StrFormat.LineAlignment = StringAlignment.Center
     gr.DrawString(Text, fnt, myBrush, r, StrFormat)
     fnt.Dispose()
-    gr.RotateTransform(SharedData.AppConfig.Factor.WatermarkDegre + 10)
+    myBrush.Dispose()
+    gr.Restore(grState)
     Return True
   End Function
 
   Public Function DrawText(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Optional Container As Rectangle = Nothing) As Boolean
-    Text = Text.Trim
+    If Text IsNot Nothing Then Text = Text.Trim
     dt = dt + 1
     ' Zero or negative sizes are raised to 5 by 3 so the item still gets a box to draw into.
     If Loc.Width <= 0 Then Loc.Width = 5
@@ -121,7 +126,7 @@ Partial Public Class FactorPrint
   End Function
 
   Public Function DrawTextWithRec(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Container As Rectangle, ByVal MaxDigit As Integer) As Boolean
-    Text = Text.Trim
+    If Text IsNot Nothing Then Text = Text.Trim
     dt = dt + 1
     If Text Is Nothing Then Return (True)
     ' Rounds the width to a multiple of MaxDigit so every box is the same size, e.g. 100 with 7
@@ -207,7 +212,9 @@ Partial Public Class FactorPrint
     If (ImageFile IsNot Nothing) Then
       Using ms = New MemoryStream(ImageFile)
         Try
-          gr.DrawImage(Image.FromStream(ms), r.X, r.Y, r.Width, r.Height)
+          Using img = Image.FromStream(ms)
+            gr.DrawImage(img, r.X, r.Y, r.Width, r.Height)
+          End Using
         Catch ex As Exception
           Common.ReportErrors(ex, "", True)
           azExceptionShow.Show(ex, "خطا", "وضعیت پیش بینی نشده احتمالا فایل داده شده تصویر نیست.")
@@ -236,8 +243,8 @@ Partial Public Class FactorPrint
     If r.Width > 0 AndAlso ImageFile IsNot Nothing Then
       Using ms = New MemoryStream(ImageFile)
         Try
-          Dim bm = CType(Image.FromStream(ms), Bitmap)
-          Dim bm2 = New Bitmap(bm.Width, bm.Height)
+          Using bm = CType(Image.FromStream(ms), Bitmap)
+          Using bm2 = New Bitmap(bm.Width, bm.Height)
 
           ' Every pixel's alpha is replaced by the configured transparency, so pixels that were
           ' fully transparent become visible too. GetPixel/SetPixel run once per pixel, so cost
@@ -250,6 +257,8 @@ Partial Public Class FactorPrint
             Next
           Next
           gr.DrawImage(bm2, r.X, r.Y, r.Width, r.Height)
+          End Using
+          End Using
 
         Catch ex As Exception
           Common.ReportErrors(ex, "", True)
