@@ -31,7 +31,7 @@ Partial Public Class FactorPrint
                     ' the sign of Delta decides between Margin.Width and 5.
                     If temp >= 5 AndAlso temp < ActiveFactor.Margin.Width Then
                         Loc.Width = temp
-                    ElseIf e.Delta > 0 Then
+                    ElseIf e.Delta < 0 Then
                         Loc.Width = ActiveFactor.Margin.Width
                     Else
                         Loc.Width = 5
@@ -43,7 +43,7 @@ Partial Public Class FactorPrint
                 ' bounds.
                 If temp >= 0 AndAlso temp < ActiveFactor.Margin.Width Then
                     Loc.X = temp
-                ElseIf e.Delta > 0 Then
+                ElseIf e.Delta < 0 Then
                     Loc.X = ActiveFactor.Margin.Width
                 Else
                     Loc.X = 0
@@ -53,17 +53,17 @@ Partial Public Class FactorPrint
                     Dim temp As Integer = CInt(Loc.Height - (e.Delta / 120))
                     If temp >= 0 AndAlso temp < ActiveFactor.Margin.Height Then
                         Loc.Height = temp
-                    ElseIf e.Delta > 0 Then
+                    ElseIf e.Delta < 0 Then
                         Loc.Height = ActiveFactor.Margin.Height
                     Else
-                        Loc.X = 0
+                        Loc.Height = 0
                     End If
                 End If
             Else
                 Dim temp As Integer = CInt(Loc.Y - (e.Delta / 120))
                 If temp >= 0 AndAlso temp < ActiveFactor.Margin.Height Then
                     Loc.Y = temp
-                ElseIf e.Delta > 0 Then
+                ElseIf e.Delta < 0 Then
                     Loc.Y = ActiveFactor.Margin.Height
                 Else
                     Loc.Y = 0
@@ -84,7 +84,7 @@ Partial Public Class FactorPrint
                 Dim temp As Integer = CInt(Loc - (e.Delta / 120))
                 If temp >= 0 AndAlso temp < ActiveFactor.Margin.Width Then
                     Loc = temp
-                ElseIf e.Delta > 0 Then
+                ElseIf e.Delta < 0 Then
                     Loc = ActiveFactor.Margin.Width
                 Else
                     Loc = 0
@@ -93,7 +93,7 @@ Partial Public Class FactorPrint
                 Dim temp As Integer = CInt(Loc - (e.Delta / 120))
                 If temp >= 0 AndAlso temp < ActiveFactor.Margin.Height Then
                     Loc = temp
-                ElseIf e.Delta > 0 Then
+                ElseIf e.Delta < 0 Then
                     Loc = ActiveFactor.Margin.Height
                 Else
                     Loc = 0
@@ -322,9 +322,9 @@ Partial Public Class FactorPrint
                 Case ActiveItems.SellerShenasLbl
                     MoveLocation(ActiveFactor.SellerShenasLblLoc, e)
                 Case ActiveItems.SellType
-                    MoveLocation(ActiveFactor.ValueSumLoc, e)
-                Case ActiveItems.ValueSum
                     MoveLocation(ActiveFactor.SellTypeLoc, e)
+                Case ActiveItems.ValueSum
+                    MoveLocation(ActiveFactor.ValueSumLoc, e)
                 Case ActiveItems.SellTypeLbl
                     MoveLocation(ActiveFactor.SellTypeLblLoc, e)
                 Case ActiveItems.Sum
