@@ -153,6 +153,8 @@ Public Class FactorReport
                 msg.AddOne()
                 ' Keeps the progress message painted during a long loop.
                 Application.DoEvents()
+                [Rem] = 0
+                Fee = 0
                 FirstR = FindAccListRow(Row.OrderCode, True)
                 If FirstR IsNot Nothing Then
                     ' Set to 0 because reading a null typed column throws.
@@ -230,8 +232,8 @@ Public Class FactorReport
     End Sub
     Private Sub grdMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         If dtMain.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dtMain.DefaultView.Count Then
-                grdMain.CurrentCell = grdMain.Rows(dtMain.DefaultView.Count).Cells(grdMain.FirstColumn)
+            If grdMain.CurrentRowIndex >= dtMain.DefaultView.Count Then
+                grdMain.CurrentCell = grdMain.Rows(dtMain.DefaultView.Count - 1).Cells(grdMain.FirstColumn)
             End If
             btnModify.Enabled = True
         Else
