@@ -63,14 +63,15 @@ Public Class FactorReportPrint
 
 
         Dim n As Integer = 0
+        Dim LastMatched As Boolean = False
         If Options.rbSortAsGrid.IsChecked AndAlso
            AccDt.DefaultView.Sort.Trim <> String.Empty Then
             ' Tokens that name a column of the report's first table fill sort slots 0, 1, 2 in
             ' order. A DESC token flips the slot just filled. For example, "[Date] DESC Price"
             ' gives slot 0 Date descending and slot 1 Price.
-            For Each s As String In AccDt.DefaultView.Sort.ToUpper.Split(" "c)
+            For Each s As String In AccDt.DefaultView.Sort.ToUpper.Split(New Char() {" "c, ","c}, StringSplitOptions.RemoveEmptyEntries)
                 Select Case s
-                    Case "DESC" : prp.DataDefinition.SortFields(n - 1).SortDirection = SortDirection.DescendingOrder
+                    Case "DESC" : If LastMatched Then prp.DataDefinition.SortFields(n - 1).SortDirection = SortDirection.DescendingOrder
 
                     Case Else
                         If s.StartsWith("[") Then
@@ -81,6 +82,7 @@ Public Class FactorReportPrint
                         End If
 
                         Dim DBField As FieldDefinition = prp.Database.Tables(0).Fields(s)
+                        LastMatched = DBField IsNot Nothing
                         ' Tokens with no matching report field take no slot, so n counts only
                         ' matched fields.
                         If DBField IsNot Nothing Then
@@ -153,6 +155,10 @@ Public Class FactorReportPrint
             Try
                 prp.PrintToPrinter(1, False, FromPage, ToPage)
             Catch ex As Exception
+                FenletorLib.azExceptionShow.Show(ex, "", "")
+            Finally
+                prp.Close()
+                prp.Dispose()
             End Try
 
         Else
@@ -203,12 +209,14 @@ Public Class FactorReportPrint
 
                 Select Case .PrintRange
                     Case System.Drawing.Printing.PrintRange.AllPages
+                        FromPage = 0
+                        ToPage = 0
                     Case System.Drawing.Printing.PrintRange.Selection
                     Case System.Drawing.Printing.PrintRange.SomePages
                 End Select
 
                 Try
-                    rp.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    rp.PrintToPrinter(.Copies, .Collate, FromPage, ToPage)
                 Catch ex As Exception
                     FenletorLib.azExceptionShow.Show(ex, "", "")
                 End Try
