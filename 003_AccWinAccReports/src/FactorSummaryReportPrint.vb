@@ -60,11 +60,12 @@ Public Class FactorSummaryReportPrint
             Else
                 ' DataView sort text is split into tokens, e.g. "[DATE] DESC" gives "[DATE]" then
                 ' "DESC". It is upper-cased so "desc" also matches.
-                For Each s In AccDt.DefaultView.Sort.ToUpper.Split(" "c)
+                Dim LastMatched As Boolean = False
+                For Each s In AccDt.DefaultView.Sort.ToUpper.Split(New Char() {" "c, ","c}, StringSplitOptions.RemoveEmptyEntries)
                     If s = "DESC" Then
                         ' DESC reverses the field added just before it, so it only has effect when
                         ' it follows a matched field name.
-                        rpt.DataDefinition.SortFields(SortCount - 1).SortDirection = SortDirection.DescendingOrder
+                        If LastMatched Then rpt.DataDefinition.SortFields(SortCount - 1).SortDirection = SortDirection.DescendingOrder
                         Continue For
                     Else
                         ' DataView wraps column names in brackets; they are stripped so the lookup
@@ -72,6 +73,7 @@ Public Class FactorSummaryReportPrint
                         If s.StartsWith("[") Then s = s.Substring(1)
                         If s.EndsWith("]") Then s = s.Substring(0, s.Length - 1)
                         Dim Fld As FieldDefinition = rpt.Database.Tables(0).Fields(s)
+                        LastMatched = Not Fld Is Nothing
 
                         ' Columns the report table lacks are skipped without taking a slot, so the
                         ' sort fields stay contiguous.
@@ -125,8 +127,8 @@ Public Class FactorSummaryReportPrint
         ' preview.
         If Options.rbPrintOn.IsChecked Then
             rpt.PrintOptions.PrinterName = Options.cbPrinterList.SelectedItem
-            Dim FromPage As Integer
-            Dim ToPage As Integer
+            Dim FromPage As Integer = 1
+            Dim ToPage As Integer = 10000
 
 
             If Options.rbPageSelected.IsChecked Then
@@ -134,8 +136,12 @@ Public Class FactorSummaryReportPrint
                 ToPage = Options.txtPageTo.Value
             End If
             Try
-                rpt.PrintToPrinter(1, False, 1, 10000)
+                rpt.PrintToPrinter(1, False, FromPage, ToPage)
             Catch ex As Exception
+                azExceptionShow.Show(ex, "", "")
+            Finally
+                rpt.Close()
+                rpt.Dispose()
             End Try
         Else
             Me.CrystalReportViewer2.ReportSource = rpt
@@ -197,13 +203,15 @@ Public Class FactorSummaryReportPrint
 
                 Select Case .PrintRange
                     Case PrintRange.AllPages
+                        FromPage = 0
+                        ToPage = 0
                     Case PrintRange.Selection
                     Case PrintRange.SomePages
                 End Select
 
                 Try
                     ' Copies, collation and page range all come from the dialog.
-                    cust_rpt_doc.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    cust_rpt_doc.PrintToPrinter(.Copies, .Collate, FromPage, ToPage)
                 Catch ex As Exception
                     azExceptionShow.Show(ex, "", "")
                 End Try
