@@ -34,12 +34,23 @@ Public Class ImportExcel
 
     Dim MyExcelApp As Excel.Application = Nothing
     Dim MyWorkbook As Excel.Workbook = Nothing
+    Private Sub CloseExcel()
+        If MyWorkbook IsNot Nothing Then
+            MyWorkbook.Close(False)
+            MyWorkbook = Nothing
+        End If
+        If MyExcelApp IsNot Nothing Then
+            MyExcelApp.Quit()
+            MyExcelApp = Nothing
+        End If
+    End Sub
     Private Sub RefreshSheets()
         If txtFilePath.Text.Trim.Length <= 0 Then
             AzMsgBox.Show("لطفاً فايل را مشخص كنيد")
             Exit Sub
         End If
         WaitMessage.Show("در حال پردازش فايل داده شده...", "")
+        CloseExcel()
         MyExcelApp = New Excel.Application
         ' Opened read-only. App and workbook stay in fields because RefreshList and btnOk_Click
         ' read from them later.
@@ -141,6 +152,7 @@ Public Class ImportExcel
         pwm.Maximum = 10
         pwm.Value = 1
         pwm.Show()
+        Try
         Dim ws As Excel._Worksheet = MyWorkbook.Sheets(cbSheets.SelectedIndex + 1)
         pwm.Value = 2
         pwm.Value = 3
@@ -185,7 +197,9 @@ Public Class ImportExcel
                 End If
             End If
         Next
-        pwm.Dispose()
+        Finally
+            pwm.Dispose()
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -194,5 +208,9 @@ Public Class ImportExcel
 
     Private Sub ImportExcel_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Me.WindowState = FormWindowState.Maximized
+    End Sub
+
+    Private Sub ImportExcel_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        CloseExcel()
     End Sub
 End Class
