@@ -19,8 +19,8 @@ Partial Public Class LedgerElectronic
         ' The buttons act on the current row, so they are enabled only when the view has rows and
         ' a current row exists.
         If dsMain.AccDocumentGoods.DefaultView.Count > 0 AndAlso grdMainNoAutoSize.CurrentRow Is Nothing = False AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-            If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccDocumentGoods.DefaultView.Count Then
-                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocumentGoods.DefaultView.Count
+            If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccDocumentGoods.DefaultView.Count Then
+                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocumentGoods.DefaultView.Count - 1
             End If
             btnSelect.Enabled = True
             btnShowDoc.Enabled = True
@@ -254,8 +254,8 @@ Partial Public Class LedgerElectronic
         ' Filter selects the rows before the start date, while Filter1 selects the rows from the
         ' start date through the end date. Both dates use the yyyy/MM/dd text that SQL Server
         ' style 111 parses.
-        Filter = Filter1 & " AND DocDate < Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
-        Filter1 &= " AND DocDate >= Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+        Filter = Filter1 & " AND DocDate < Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+        Filter1 &= " AND DocDate >= Convert(datetime, '" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate <= Convert(datetime, '" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23\:59\:59.997", Globalization.CultureInfo.InvariantCulture) & "', 111)"
 
         Return True
     End Function
