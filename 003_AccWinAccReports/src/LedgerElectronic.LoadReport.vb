@@ -127,7 +127,7 @@ Partial Public Class LedgerElectronic
          I2 += 1
       Next
 
-      Me.dsMain.AccDocumentGoods.DefaultView.Sort = "[Number]"
+      Me.dsMain.AccDocumentGoods.DefaultView.Sort = "[DocDate], [Number], [IsDebit] DESC, [TotalCode], [ShowOrder], [ItemID]"
 
       ' A 10-character date loses its first two characters, so yyyy/mm/dd is shown as yy/mm/dd.
       If SharedData.AppConfig.Company.TarikhBaGharn = False Then
@@ -189,7 +189,7 @@ Partial Public Class LedgerElectronic
          Else
             Dim ShowDoc As New ShowDocItem
             If Me.ParentForm IsNot Nothing Then ShowDoc.Left = Me.Left + Me.ParentForm.DesktopLocation.X
-            ShowDoc.Left = Me.Left + 30
+            ShowDoc.Left = Me.Left + 30 + If(Me.ParentForm IsNot Nothing, Me.ParentForm.DesktopLocation.X, 0)
             ShowDoc.Width = Me.Width - 30
             ShowDoc.Top = Me.PointToScreen(New Point(1, Me.grdMainNoAutoSize.GetCellDisplayRectangle(0, Me.grdMainNoAutoSize.CurrentRowIndex, True).Top)).Y
             ShowDoc.ShowDialog(Row.ItemID)
@@ -352,10 +352,13 @@ Partial Public Class LedgerElectronic
                      Dim TrucksDate As Date = Nothing
                      If SelectionDialog Is Nothing OrElse SelectionDialog.RepeatSelection = False Then
                         If SelectionDialog Is Nothing Then SelectionDialog = New SelectSellFactorMeanDateType
-                        ' This reads as (ShowDialog = OK) = False. On cancel, Exit Select leaves
-                        ' the type Select, and the row is still added below with the carried-over
-                        ' date and number.
-                        If SelectionDialog.ShowDialog = DialogResult.OK = False Then Exit Select
+                        ' This reads as (ShowDialog = OK) = False. On cancel, the row's own date
+                        ' and number are used, and Exit Select leaves the type Select.
+                        If SelectionDialog.ShowDialog = DialogResult.OK = False Then
+                           ChequeDate.GeorgianValue = CDate(Row("DocDate"))
+                           DocLastNumber = CType(Row("Number"), Int32)
+                           Exit Select
+                        End If
                      End If
                      Dim BuyTime As Short
                      Dim BuyTimeVal As Short
