@@ -156,16 +156,19 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
         Try
 
             If txtSearch.Text.Trim <> "" Then
-                Dim tStd = Language.StandardText(txtSearch.Text.Trim, True, False)
-                Dim tKer = Language.StandardText(txtSearch.Text.Trim, True, True)
+                Dim tStd = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+                Dim tKer = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+                Dim tLike = EscapeLike(txtSearch.Text.Trim)
+                Dim tEq = txtSearch.Text.Trim.Replace("'", "''")
+                Dim tRev = EscapeLike(StrRevBySeparator(txtSearch.Text.Trim, "/"))
                 ' Replaces the whole filter, including the date filter and the Selected view.
                 ' Amounts match by prefix, the number only exactly, and dates either as typed or
                 ' with the parts between "/" reversed.
-                dsMain.AccDocumentGoods.DefaultView.RowFilter = $" (Description like '%{tStd}%' OR Description like '%{tKer}%' OR Convert(Debit, 'System.String') like '{txtSearch.Text.Trim}%' " &
-                $" OR Convert(Credit, 'System.String') like '{txtSearch.Text.Trim}%' " &
-                 $" OR Convert(Number, 'System.String') = '{txtSearch.Text.Trim}' " &
-                 $" OR DocDatePer like '%{txtSearch.Text.Trim}%'" &
-                 $" OR DocDatePer like '%{StrRevBySeparator(txtSearch.Text.Trim, "/")}%')"
+                dsMain.AccDocumentGoods.DefaultView.RowFilter = $" (Description like '%{tStd}%' OR Description like '%{tKer}%' OR Convert(Debit, 'System.String') like '{tLike}%' " &
+                $" OR Convert(Credit, 'System.String') like '{tLike}%' " &
+                 $" OR Convert(Number, 'System.String') = '{tEq}' " &
+                 $" OR DocDatePer like '%{tLike}%'" &
+                 $" OR DocDatePer like '%{tRev}%')"
             Else
                 ' An empty search clears every filter, not only the search.
                 dsMain.AccDocumentGoods.DefaultView.RowFilter = ""
@@ -273,6 +276,7 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
                 If CRow.RowState <> DataRowState.Detached Then
                     If Not CRow.IsBackColorNull Then
                         If CRow.BackColor = Color.MistyRose.ToArgb Then
+                            If CRow Is Row Then Exit For
                             Continue For
                         End If
                     End If
@@ -283,6 +287,8 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
                     ' row is coloured red where the period's own entries balance up to it.
                     If Credit = Debit Then
                         CRow.ForeColor = Color.Red.ToArgb
+                    Else
+                        CRow.ForeColor = grdMainNoAutoSize.ForeColor.ToArgb
                     End If
 
 
