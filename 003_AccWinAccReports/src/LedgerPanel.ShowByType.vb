@@ -42,6 +42,7 @@ Partial Public Class LedgerPanel
         _PreSelectItems = PreSelectItems
         _Type = Type
 
+        Me.MaximumSize = Size.Empty
         Me.Height = 585
         If AccTools.AccToolsSettings.UseCombinedReports Then
             Me.Width = 800
@@ -60,8 +61,11 @@ Partial Public Class LedgerPanel
         Me.acAccountTo.Enabled = True
         Me.acGoodsType.Enabled = True
         Me.acAccount.Visible = True
-        Me.acAccountTo.Visible = True
+        Me.acAccountTo.Visible = Not AccTools.AccToolsSettings.UseCombinedReports
         Me.acGoodsType.Visible = True
+        Me.Panel6.Visible = True
+        Me.Panel7.Visible = True
+        Me.Panel8.Visible = True
         Me.gbType.Visible = True
         Select Case _Type
             Case AccTools.AccTypes.BookType.Total
@@ -146,7 +150,7 @@ Partial Public Class LedgerPanel
         Filter = " not TotalID is null "
         ' A new range walk starts only when no walk is in progress, an end account is chosen and
         ' the normal type is selected.
-        If MultiAccount = False AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
+        If MultiAccount = False AndAlso acAccount.SelectedRow IsNot Nothing AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.Sort = "Code"
             ' This narrows the shared AccList view that other code also reads. It must be cleared
             ' again, which happens after the last row or in the single-account branch. Codes are
@@ -345,8 +349,8 @@ Partial Public Class LedgerPanel
             ' Filter is copied from Filter1 before the range is appended, so the before-range
             ' records pass the same account, goods and flag conditions. Style 111 reads the
             ' yyyy/MM/dd text.
-            Filter = Filter1 & " AND DocDate <  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
-            Filter1 &= " AND DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            Filter = Filter1 & " AND DocDate <  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+            Filter1 &= " AND DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23\:59\:59.997", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         ElseIf rbByDocNo.Checked Then
             ' Document-number mode: the before-range records are the documents numbered below
             ' txtDocFrom.
@@ -355,7 +359,7 @@ Partial Public Class LedgerPanel
         Else
             ' With neither radio checked, Filter1 gets no range at all, while Filter is still
             ' limited to dates before txtDateFrom.
-            Filter = Filter1 & " AND DocDate <  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+            Filter = Filter1 & " AND DocDate <  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         End If
 
 
