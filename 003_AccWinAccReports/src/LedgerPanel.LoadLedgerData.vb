@@ -162,7 +162,7 @@ Partial Public Class LedgerPanel
                                         , dr.ItemID, dr.TotalID, 0, 0, 0 _
                                         , dr.Credit, 0 _
                                         , title, dr.DocDate, dr.DocDatePer _
-                                    , dr.DocDatePer, totalRow.Code, "", "", "" _
+                                    , dr.DocDatePer, If(totalRow Is Nothing, "", totalRow.Code), "", "", "" _
                                     , "", 0, 0, False, 0, 0, 0, 0, rb.Text, 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
                                     newDr.SetForeColorNull()
                                     newDr.SetBackColorNull()
@@ -191,6 +191,7 @@ Partial Public Class LedgerPanel
                         ' appends " Where " to this text, so without the restore the clauses would
                         ' pile up.
                         daDocumentGoods.SelectCommand.CommandText = sqlStr
+                        daDocumentGoods.SelectCommand.Connection.Close()
                     End Try
                     If cbSumOfPreviusePage.Checked Then
                         For i As Integer = 0 To 3
