@@ -160,9 +160,12 @@ Partial Public Class LedgerPanel
                         If daDocumentGoods.SelectCommand.Connection.State = ConnectionState.Closed Then
                             daDocumentGoods.SelectCommand.Connection.Open()
                         End If
-                        daDocumentGoods.SelectCommand.ExecuteNonQuery()
-                        daDocumentGoods.SelectCommand.Connection.Close()
-                        daDocumentGoods.SelectCommand.CommandType = CommandType.Text
+                        Try
+                            daDocumentGoods.SelectCommand.ExecuteNonQuery()
+                        Finally
+                            daDocumentGoods.SelectCommand.Connection.Close()
+                            daDocumentGoods.SelectCommand.CommandType = CommandType.Text
+                        End Try
                         ' Each bucket takes ID 0 and the smallest UserNumber as its Number.
                         daDocumentGoods.SelectCommand.CommandText = "SELECT 0 as ID, Min(UserNumber) as Number, 0 as UserNumber, TempDate as Docdate, Flags, 0 as ItemID, TotalID, 0 as ControlID, 0 as DetailID1, 0 as DetailID2,IsPermanent, Sum(Credit) as Credit, Sum(Debit) as Debit, 'به شــرح سنـد' as Description, dbo.FARSI_DATE2(TempDate) as DocDatePer, 0 as Selected FROM AccDocumentGoodsPhase2 WITH(NOLOCK) Where " & FilterFull & " GROUP BY dbo.IsZero(Credit), TempNumber, TempDate, TotalID, Flags, IsPermanent order by number"
                     End If
@@ -210,7 +213,9 @@ Partial Public Class LedgerPanel
                             ' Debit 500 and Credit 200 give a new row with Credit 200, and the
                             ' original keeps Debit 500 with Credit 0.
                             If rw.Credit <> 0 And rw.Debit <> 0 Then
-                                Dim rw1 As dsReports.AccDocumentGoodsRow = LedgerData.AddAccDocumentGoodsRow(rw.ID, rw.Number, rw.UserNumber, rw.DocDate, rw.Flags, rw.IsPermanent, rw.ItemID, rw.TotalID, 0, 0, 0, rw.Credit, 0, TempDesc, rw.DocDate, rw.DocDatePer, rw.DocDatePer, x.Code, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
+                                Dim xCode As String = ""
+                                If Not x Is Nothing Then xCode = x.Code
+                                Dim rw1 As dsReports.AccDocumentGoodsRow = LedgerData.AddAccDocumentGoodsRow(rw.ID, rw.Number, rw.UserNumber, rw.DocDate, rw.Flags, rw.IsPermanent, rw.ItemID, rw.TotalID, 0, 0, 0, rw.Credit, 0, TempDesc, rw.DocDate, rw.DocDatePer, rw.DocDatePer, xCode, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
                                 rw1.SetForeColorNull()
                                 rw1.SetBackColorNull()
 
@@ -360,16 +365,19 @@ Partial Public Class LedgerPanel
                                                 End If
                                             Next
                                         Case Document.RelatedObjectType.Factor, Document.RelatedObjectType.FactorBreif
-                                            Dim items As dsFactor.AccFactorDetailRow() = DirectCast(dsf.AccFactorDetail.Select("DocItemID=" & rw.ID & " AND DocItemRelationID=" & rw.RelationID), dsFactor.AccFactorDetailRow())
+                                            Dim items As dsFactor.AccFactorDetailRow() = DirectCast(dsf.AccFactorDetail.Select("DocHeaderID=" & rw.ID & " AND DocItemRelationID=" & rw.RelationID), dsFactor.AccFactorDetailRow())
                                             For l As Integer = 0 To items.Length - 1
                                                 Dim row As dsFactor.AccFactorDetailRow = items(l)
 
                                                 Dim pr As dsFactor.AccFactorRow = dsf.AccFactor.FindByID(row.FactorID)
 
-                                                ' PayTime days are added once for each detail row
-                                                ' whose factor matches this row's person account.
+                                                ' The details are those of this voucher and
+                                                ' relation. PayTime days are added once, for the
+                                                ' first detail whose factor matches this row's
+                                                ' person account.
                                                 If rw.TotalID = pr.PersonTotalID AndAlso rw.ControlID = pr.PersonControlID AndAlso rw.DetailID1 = pr.PersonDetailID1 AndAlso rw.DetailID2 = pr.PersonDetailID2 Then
                                                     endDate = endDate.AddDays(pr.PayTime)
+                                                    Exit For
                                                 End If
                                             Next
                                     End Select
