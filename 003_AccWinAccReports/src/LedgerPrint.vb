@@ -82,6 +82,7 @@ Public Class LedgerPrint
         CrysRpt.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
 
         Dim I As Integer = 0
+        Dim LastMatched As Boolean = False
         Dim Items As String()
         If _Options.rbSortAsGrid.IsChecked AndAlso AccDt.DefaultView.Sort.Trim <> String.Empty Then
             ' Upper-casing lets a lower-case "desc" match the DESC check below. Tokens still carry
@@ -104,12 +105,14 @@ Public Class LedgerPrint
             If item.ToUpper = "DOCDATEPER" Then item = "DocDate"
             If item = "DESC" Then
                 ' DESC follows the field it modifies, so it targets the last filled slot, which is
-                ' I - 1, shifted by one when grouped.
-                CrysRpt.DataDefinition.SortFields(I - 1 + IIf(GroupByCode, 1, 0)).SortDirection = SortDirection.DescendingOrder
+                ' I - 1, shifted by one when grouped. It is skipped when that field is not in the
+                ' report.
+                If LastMatched Then CrysRpt.DataDefinition.SortFields(I - 1 + IIf(GroupByCode, 1, 0)).SortDirection = SortDirection.DescendingOrder
                 Continue For
             End If
 
             Dim field As FieldDefinition = CrysRpt.Database.Tables(0).Fields(item)
+            LastMatched = field IsNot Nothing
             If field IsNot Nothing Then
                 ' When grouped, slot 0 is left for the group sort, so sort fields start at slot 1.
                 CrysRpt.DataDefinition.SortFields(I + IIf(GroupByCode, 1, 0)).Field = field
@@ -117,10 +120,9 @@ Public Class LedgerPrint
             End If
         Next
 
-        ' Counts split tokens, not filled slots, so every slot from there to 4 is disposed.
-        ' Example: the default order splits into 4 tokens, so only slot 4 goes; grouped, it starts
-        ' at 5 and none go; the standard-books order gives 7 tokens and none go.
-        I = Items.Length + IIf(GroupByCode, 1, 0)
+        ' Counts filled slots, so every unfilled slot from there to 4 is disposed.
+        ' Grouped, the count is shifted by one for the group sort slot.
+        I = I + IIf(GroupByCode, 1, 0)
         For I = I To 4
             CrysRpt.DataDefinition.SortFields(I).Dispose()
         Next
@@ -225,12 +227,17 @@ Public Class LedgerPrint
 
         If _Options.rbPrintOn.IsChecked Then
             CrysRpt.PrintOptions.PrinterName = _Options.cbPrinterList.SelectedItem
+            Dim From As Integer = 1
+            Dim [To] As Integer = 10000
             If _Options.rbPageSelected.IsChecked Then
-                Dim From As Integer = Convert.ToInt32(_Options.txtPageFrom.Value)
-                Dim [To] As Integer = Convert.ToInt32(_Options.txtPageTo.Value)
+                From = Convert.ToInt32(_Options.txtPageFrom.Value)
+                [To] = Convert.ToInt32(_Options.txtPageTo.Value)
             End If
-            ' Prints one uncollated copy of pages 1 through 10000.
-            CrysRpt.PrintToPrinter(1, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, 1 through 10000 by default.
+            CrysRpt.PrintToPrinter(1, False, From, [To])
+            CrysRpt.Close()
+            CrysRpt.Dispose()
+            Me.Dispose()
         Else
             CrystalReportViewer.ReportSource = CrysRpt
             ' Copied so the viewer applies the same record filter as the report.
@@ -277,6 +284,8 @@ Public Class LedgerPrint
             report.PrintOptions.PrinterName = PS.PrinterName
             Select Case PS.PrintRange
                 Case System.Drawing.Printing.PrintRange.AllPages
+                    from = 0
+                    [to] = 0
 
                 Case System.Drawing.Printing.PrintRange.Selection
 
@@ -285,7 +294,7 @@ Public Class LedgerPrint
             End Select
             Try
                 ' Uses the copies, collation and page range chosen in the dialog.
-                report.PrintToPrinter(PS.Copies, PS.Collate, PS.FromPage, PS.ToPage)
+                report.PrintToPrinter(PS.Copies, PS.Collate, from, [to])
             Catch ex As Exception
                 azExceptionShow.Show(ex, "", "")
             End Try
