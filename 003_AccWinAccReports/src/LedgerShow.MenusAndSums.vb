@@ -72,10 +72,13 @@ Partial Public Class LedgerShow
 
                             If sel Is Nothing OrElse Not sel.RepeatSelection Then
                                 If sel Is Nothing Then sel = New SelectSellFactorMeanDateType
-                                ' Cancelling skips the order branch. DestDate and DestNumber
-                                ' keep what the previous row set, which for the first row is
-                                ' today and 0, and the row is still added below.
-                                If sel.ShowDialog() <> DialogResult.OK Then Exit Select
+                                ' Cancelling skips the order branch, and the row's own date
+                                ' and number are used.
+                                If sel.ShowDialog() <> DialogResult.OK Then
+                                    DestDate.GeorgianValue = dsAccDocumentGoodsRow.DocDate
+                                    DestNumber = dsAccDocumentGoodsRow.Number
+                                    Exit Select
+                                End If
                             End If
 
                             If s.GetTrucksDateAndNumber(SourceObjectID, TrucksNumber, TrucksDate, DocDate, SellTime, SellTimeType, BuyTime, BuyTimeType) Then
@@ -217,15 +220,17 @@ Partial Public Class LedgerShow
             If txtSearch.Text.Trim <> "" Then
                 ' Two normalized forms of the text and the raw text are searched. Single
                 ' quotes are doubled so the text cannot end the filter's string literal.
-                Dim sTxt1 = Replace(Language.StandardText(txtSearch.Text.Trim, True, False), "'", "''")
-                Dim sTxt2 = Replace(Language.StandardText(txtSearch.Text.Trim, True, True), "'", "''")
-                Dim sTxt3 = Replace(txtSearch.Text.Trim, "'", "''")
+                ' In the LIKE patterns the wildcard and bracket characters are put in brackets
+                ' so that they match themselves.
+                Dim sTxt1 = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+                Dim sTxt2 = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+                Dim sTxt3 = EscapeLike(txtSearch.Text.Trim)
                 ' Debit and Credit match by prefix and Number only exactly. The date matches
                 ' anywhere, both as typed and in the form returned by StrRevBySeparator.
                 dsMain.AccDocumentGoods.DefaultView.RowFilter = " (Description like '%" & sTxt1 & "%' OR Description like '%" & sTxt2 & "%' OR Convert(Debit, 'System.String') like '" & sTxt3 & "%' " &
                                                                 " OR Convert(Credit, 'System.String') like '" & sTxt3 & "%' " &
-                                                                " OR Convert(Number, 'System.String') = '" & sTxt3 & "' " &
-                                                                " OR DocDatePer like '%" & sTxt3 & "%' OR DocDatePer like '%" & Replace(Common.StrRevBySeparator(txtSearch.Text.Trim, "/"), "'", "''") & "%')"
+                                                                " OR Convert(Number, 'System.String') = '" & Replace(txtSearch.Text.Trim, "'", "''") & "' " &
+                                                                " OR DocDatePer like '%" & sTxt3 & "%' OR DocDatePer like '%" & EscapeLike(Common.StrRevBySeparator(txtSearch.Text.Trim, "/")) & "%')"
             Else
                 ' An empty box clears every filter, including _EndDateFilter.
                 dsMain.AccDocumentGoods.DefaultView.RowFilter = ""
@@ -474,7 +479,10 @@ Partial Public Class LedgerShow
 
                 If row.RowState = DataRowState.Detached Then Continue For
                 If Not Convert.IsDBNull(row("BackColor")) Then
-                    If CInt(row("BackColor")) = Color.MistyRose.ToArgb Then Continue For
+                    If CInt(row("BackColor")) = Color.MistyRose.ToArgb Then
+                        If CurrentRow Is row Then Exit For
+                        Continue For
+                    End If
                 End If
 
                 LastDebitSum += row.Debit
@@ -498,7 +506,7 @@ Partial Public Class LedgerShow
                         Else
                             ' With a descending sort, the previous number must be equal or one
                             ' above. Here a current FactorNum of 0 is ignored instead.
-                            If Not Convert.IsDBNull(rowP("FactorNum")) AndAlso CInt(row("FactorNum")) <> 0 AndAlso CInt(rowP("FactorNum")) <> CInt(row("FactorNum")) + 1 AndAlso CInt(rowP("FactorNum")) <> CInt(row("FactorNum")) Then
+                            If Not Convert.IsDBNull(rowP("FactorNum")) AndAlso Not Convert.IsDBNull(row("FactorNum")) AndAlso CInt(row("FactorNum")) <> 0 AndAlso CInt(rowP("FactorNum")) <> CInt(row("FactorNum")) + 1 AndAlso CInt(rowP("FactorNum")) <> CInt(row("FactorNum")) Then
                                 row.ForeColor = Color.Red.ToArgb
                                 rowP.ForeColor = Color.Red.ToArgb
                             End If
