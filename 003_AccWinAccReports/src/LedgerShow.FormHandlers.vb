@@ -234,6 +234,7 @@ Partial Public Class LedgerShow
                         Else
                             Dim AccwInfo As New AccWarehouseInfo
                             AccwInfo.Show(CType(_LedgerForm.acAccount.SelectedRow, dsAccounts.AccListRow), False)
+                            AccwInfo.Dispose()
                         End If
 
                     Else
@@ -394,15 +395,15 @@ Partial Public Class LedgerShow
 
     Private Sub btnSelectDebit_Click(sender As Object, e As EventArgs) Handles btnSelectDebit.Click
         If Not Me.DesignMode Then
+            Dim ra As Boolean = grdMainNoAutoSize.GenRowSelectedEvent
+            Dim oldDS As Object = grdMainNoAutoSize.DataSource
             Try
                 Me.UseWaitCursor = True
                 Me.SuspendLayout()
                 grdMainNoAutoSize.SuspendLayout()
-                Dim ra As Boolean = grdMainNoAutoSize.GenRowSelectedEvent
                 ' Row-selected events are turned off for the bulk change and restored at the end.
                 ' The sums are then recalculated once by the direct call after the Try block.
                 grdMainNoAutoSize.GenRowSelectedEvent = False
-                Dim oldDS As Object = grdMainNoAutoSize.DataSource
                 ' When the table has more rows than ListItemsDataSource, the grid is unbound
                 ' during the loop and rebound to the same source afterwards.
                 If dsMain.AccDocumentGoods.Rows.Count > grdMainNoAutoSize.ListItemsDataSource Then
@@ -425,6 +426,13 @@ Partial Public Class LedgerShow
                 grdMainNoAutoSize.ResumeLayout()
                 grdMainNoAutoSize.GenRowSelectedEvent = ra
             Catch ex As Exception
+                If grdMainNoAutoSize.DataSource Is Nothing Then
+                    grdMainNoAutoSize.DataSource = oldDS
+                End If
+                Me.ResumeLayout()
+                grdMainNoAutoSize.ResumeLayout()
+                grdMainNoAutoSize.GenRowSelectedEvent = ra
+                AzMsgBox.Show(ex.Message, "خطا")
             Finally
                 Me.UseWaitCursor = False
             End Try
@@ -436,13 +444,13 @@ Partial Public Class LedgerShow
 
     Private Sub btnSelectCredit_Click(sender As Object, e As EventArgs) Handles btnSelectCredit.Click
         If Not Me.DesignMode Then
+            Dim ra As Boolean = grdMainNoAutoSize.GenRowSelectedEvent
+            Dim oldDS As Object = grdMainNoAutoSize.DataSource
             Try
                 Me.UseWaitCursor = True
                 Me.SuspendLayout()
                 grdMainNoAutoSize.SuspendLayout()
-                Dim ra As Boolean = grdMainNoAutoSize.GenRowSelectedEvent
                 grdMainNoAutoSize.GenRowSelectedEvent = False
-                Dim oldDS As Object = grdMainNoAutoSize.DataSource
                 ' Same steps as the debit selection, testing Credit instead of Debit.
                 If dsMain.AccDocumentGoods.Rows.Count > grdMainNoAutoSize.ListItemsDataSource Then
                     grdMainNoAutoSize.DataSource = Nothing
@@ -461,6 +469,13 @@ Partial Public Class LedgerShow
                 grdMainNoAutoSize.ResumeLayout()
                 grdMainNoAutoSize.GenRowSelectedEvent = ra
             Catch ex As Exception
+                If grdMainNoAutoSize.DataSource Is Nothing Then
+                    grdMainNoAutoSize.DataSource = oldDS
+                End If
+                Me.ResumeLayout()
+                grdMainNoAutoSize.ResumeLayout()
+                grdMainNoAutoSize.GenRowSelectedEvent = ra
+                AzMsgBox.Show(ex.Message, "خطا")
             Finally
                 Me.UseWaitCursor = False
             End Try
