@@ -39,9 +39,9 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
     Private Sub grdMain_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles grdMainNoAutoSize.Paint
         'Added 9510/22
         If dsMain.AccDocumentGoods.DefaultView.Count > 0 AndAlso grdMainNoAutoSize.CurrentRow IsNot Nothing AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-            ' Pulls the current index back when the view holds fewer rows than the index.
-            If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccDocumentGoods.DefaultView.Count Then
-                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocumentGoods.DefaultView.Count
+            ' Pulls the current index back to the last row when it lies beyond the end of the view.
+            If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccDocumentGoods.DefaultView.Count Then
+                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccDocumentGoods.DefaultView.Count - 1
             End If
             ' The sell-factor controls appear in ledger mode, or otherwise when the user lacks
             ' News system access.
@@ -173,8 +173,8 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
                             End If
                         Else    'اگر مرتب سازی بر اساس شماره فاکتور به صورت نزولی است
                             ' Descending: 105 followed by 103 marks both rows. A current number of
-                            ' zero skips the check.
-                            If Not PrevDR.IsFactorNumNull AndAlso .FactorNum <> 0 AndAlso PrevDR.FactorNum <> .FactorNum + 1 AndAlso PrevDR.FactorNum <> .FactorNum Then
+                            ' zero, or none, skips the check.
+                            If Not PrevDR.IsFactorNumNull AndAlso Not .IsFactorNumNull AndAlso .FactorNum <> 0 AndAlso PrevDR.FactorNum <> .FactorNum + 1 AndAlso PrevDR.FactorNum <> .FactorNum Then
                                 .ForeColor = System.Drawing.Color.Red.ToArgb
                                 PrevDR.ForeColor = System.Drawing.Color.Red.ToArgb
                             End If
@@ -218,7 +218,7 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
                                 PrevDR.ForeColor = System.Drawing.Color.Red.ToArgb
                             End If
                         Else
-                            If Not PrevDR.IsFactorNumNull AndAlso .FactorNum <> 0 AndAlso PrevDR.FactorNum <> .FactorNum + 1 AndAlso PrevDR.FactorNum <> .FactorNum Then
+                            If Not PrevDR.IsFactorNumNull AndAlso Not .IsFactorNumNull AndAlso .FactorNum <> 0 AndAlso PrevDR.FactorNum <> .FactorNum + 1 AndAlso PrevDR.FactorNum <> .FactorNum Then
                                 .ForeColor = System.Drawing.Color.Red.ToArgb
                                 PrevDR.ForeColor = System.Drawing.Color.Red.ToArgb
                             End If
@@ -345,7 +345,7 @@ Partial Public Class LedgerShow : Inherits AccTools.BaseFormRad
             Filter &= " AND Number >= " & .txtNumberFrom.Value & " AND Number <=" & .txtNumberTo.Value
             ' A time of day is added to the To date so lines dated on that day are included. Style
             ' 111 matches the yyyy/MM/dd layout.
-            Filter &= " AND DocDate >= Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime, '" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            Filter &= " AND DocDate >= Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate <= Convert(datetime, '" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23\:59\:59.997", Globalization.CultureInfo.InvariantCulture) & "', 111)"
             Filter &= " AND UserNumber >= " & .txtUserFrom.Value & " AND UserNumber <=" & .txtUserTo.Value
             ' Checking cbPermanent keeps only rows with IsPermanent=0.
             If .cbPermanent.Checked Then
