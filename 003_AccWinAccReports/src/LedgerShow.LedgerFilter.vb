@@ -253,8 +253,8 @@ Partial Public Class LedgerShow
                 ' Filter is taken from Filter1 before the range is added, so the opening balance
                 ' keeps the same account and flag conditions and only covers the time before the
                 ' start. Style 111 makes SQL Server read the text as yyyy/mm/dd.
-                Filter = Filter1 & " AND DocDate < Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
-                Filter1 &= " AND DocDate >= Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime, '" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                Filter = Filter1 & " AND DocDate < Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+                Filter1 &= " AND DocDate >= Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate <= Convert(datetime, '" & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23\:59\:59.997", Globalization.CultureInfo.InvariantCulture) & "', 111)"
 
             ElseIf .rbByDocNo.Checked Then
                 ' Document numbers go in unquoted and are compared as numbers. The opening balance
@@ -264,7 +264,7 @@ Partial Public Class LedgerShow
             Else
                 ' With neither option chosen, Filter1 gets no range, while the opening balance
                 ' still ends before txtDateFrom.
-                Filter = Filter1 & " AND DocDate < Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+                Filter = Filter1 & " AND DocDate < Convert(datetime, '" & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
             End If
         End With
         Return ComputeLedgerFilter
