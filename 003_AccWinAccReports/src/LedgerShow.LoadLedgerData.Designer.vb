@@ -888,7 +888,7 @@ Partial Class LedgerShow
         Me.BindingNavigatorMoveNextItem.Image = My.Resources.Resources.resultset_previous
         Me.BindingNavigatorMoveNextItem.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.BindingNavigatorMoveNextItem.Name = "BindingNavigatorMoveNextItem"
-        Me.BindingNavigatorMoveNextItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorMoveNextItem.RightToLeftAutoMirrorImage = False
         Me.BindingNavigatorMoveNextItem.Size = New System.Drawing.Size(23, 29)
         Me.BindingNavigatorMoveNextItem.Text = "Move next"
         Me.BindingNavigatorMoveNextItem.ToolTipText = "انتخاب شده بعدی"
