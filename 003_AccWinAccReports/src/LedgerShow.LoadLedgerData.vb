@@ -107,6 +107,7 @@ Partial Public Class LedgerShow
                             btnShowDoc.Enabled = False
                         End If
 
+                        Dim intFirstRow = dsMain.AccDocumentGoods.Count
                         dsMain.AccDocumentGoods.BeginLoadData()
                         daDocumentGoods.Fill(dsMain.AccDocumentGoods)
                         For Each row In dsMain.AccDocumentGoods
@@ -137,14 +138,12 @@ Partial Public Class LedgerShow
                             End If
 
                             Dim intCount = dsMain.AccDocumentGoods.Count
-                            lblCreditItem.Value = 0
-                            lblDebitItem.Value = 0
                             ' This placeholder stays until the position text is set after loading.
                             lblTotalItem.Text = "«خالی»"
                             ' Walk the rows backwards by index from the count taken before the
                             ' loop, because the loop appends new rows; counting down from the old
                             ' count visits only loaded rows and never the ones added here.
-                            Do While intCount > 0
+                            Do While intCount > intFirstRow
                                 intCount -= 1
                                 Dim rowGoods = dsMain.AccDocumentGoods(intCount)
                                 Dim sAccString = ""
@@ -167,7 +166,7 @@ Partial Public Class LedgerShow
                                     Dim Row = dsMain.AccDocumentGoods.AddAccDocumentGoodsRow(
                                         rowGoods.ID, rowGoods.Number, rowGoods.UserNumber, rowGoods.DocDate, rowGoods.Flags,
                                         rowGoods.IsPermanent, rowGoods.ItemID, rowGoods.TotalID, 0, 0, 0, rowGoods.Credit, 0, sAccString,
-                                        rowGoods.DocDate, rowGoods.DocDatePer, rowGoods.DocDatePer, acTotal.Code, "", "", "",
+                                        rowGoods.DocDate, rowGoods.DocDatePer, rowGoods.DocDatePer, If(acTotal Is Nothing, "", acTotal.Code), "", "", "",
                                         "", 0, 0, False, 0, 0, 0, 0, ctlAcc.Text, 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
                                     ' The added row gets no fore or back colour of its own.
                                     Row.SetForeColorNull()
@@ -180,7 +179,8 @@ Partial Public Class LedgerShow
                                 rowGoods.Description = sAccString
                             Loop
                         ElseIf _LedgerForm.Type = AccTools.AccTypes.BookType.Journal Then
-                            For Each rowGoods In dsMain.AccDocumentGoods
+                            For intRow = intFirstRow To dsMain.AccDocumentGoods.Count - 1
+                                Dim rowGoods = dsMain.AccDocumentGoods(intRow)
                                 Dim row = AccTools.SharedData.FindAccListRow(rowGoods.TotalID, rowGoods.ControlID, rowGoods.DetailID1, rowGoods.DetailID2, True, False)
                                 If AccTools.SharedData.AppConfig.Global.ShowDocDescInJournal Then
                                     rowGoods.Description = "(" & AccTools.Common.MakeCodeJoinable(row.Code) & ") " & row.Title & " - " & rowGoods.Description
@@ -191,7 +191,10 @@ Partial Public Class LedgerShow
                         End If
 
                     Finally
+                        If daDocumentGoods.SelectCommand.CommandType = CommandType.StoredProcedure AndAlso daDocumentGoods.SelectCommand.Connection.State <> ConnectionState.Closed Then daDocumentGoods.SelectCommand.Connection.Close()
                         daDocumentGoods.SelectCommand.CommandText = sOldCommand
+                        daDocumentGoods.SelectCommand.CommandType = CommandType.Text
+                        daDocumentGoods.SelectCommand.Parameters.Clear()
                     End Try
 
                     If f.cbColapseCheques.Checked Then
@@ -204,13 +207,15 @@ Partial Public Class LedgerShow
                             ' reached through the view, so they are skipped.
                             If rowGoods.RowState <> DataRowState.Detached AndAlso rowGoods.RelationID > 0 AndAlso rowGoods.Description.StartsWith("صدور چك") Then
                                 ' Other cheque lines of the same document are removed and this
-                                ' line is renamed with their count. With three such lines in
-                                ' document 7, two are removed and the text counts 2. Amounts on
-                                ' the removed lines are not added to the kept line.
+                                ' line is renamed with the count of all of them. With three such
+                                ' lines in document 7, two are removed and the text counts 3.
+                                ' Amounts on the removed lines are added to the kept line.
                                 Dim arrDels As AccDocumentGoodsRow() = dsMain.AccDocumentGoods.Select("RelationID > 0 AND Description like 'صدور چك%' AND ID=" & rowGoods.ID & " AND ItemID <> " & rowGoods.ItemID)
                                 If arrDels.Length > 0 Then
-                                    rowGoods.Description = "وصول " & arrDels.Length & " فقره چك"
+                                    rowGoods.Description = "وصول " & (arrDels.Length + 1).ToString & " فقره چك"
                                     For Each rowDel In arrDels
+                                        rowGoods.Credit += rowDel.Credit
+                                        rowGoods.Debit += rowDel.Debit
                                         dsMain.AccDocumentGoods.Rows.Remove(rowDel)
                                     Next
                                 End If
@@ -348,6 +353,8 @@ Partial Public Class LedgerShow
                             lblAccount.Text &= " " & AccTools.SharedData.AppConfig.DefDocument.Project & " " & _LedgerForm.acProjectFrom.Text
                         End If
                     End If
+                    Dim nCreditPrevStart = SumCreditPrev
+                    Dim nDebitPrevStart = SumDebitPrev
                     For it = 0 To 3
                         ' Switch on the tag column rather than the row position, because a UNION
                         ' without ORDER BY does not fix the row order. Item counts are added only
@@ -369,8 +376,8 @@ Partial Public Class LedgerShow
                     ' Carried-over sums are added to the totals only when that option is set.
                     ' Otherwise they are zeroed so the carry-over labels show 0.
                     If f.cbSumOfPreviusePage.Checked Then
-                        lblCreditSum.Value += SumCreditPrev
-                        lblDebitSum.Value += SumDebitPrev
+                        lblCreditSum.Value += SumCreditPrev - nCreditPrevStart
+                        lblDebitSum.Value += SumDebitPrev - nDebitPrevStart
                     Else
                         SumCreditPrev = 0
                         SumDebitPrev = 0
