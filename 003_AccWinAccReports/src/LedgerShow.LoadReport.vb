@@ -686,7 +686,7 @@ Partial Public Class LedgerShow
                                                 ' The date is written as yyyy/MM/dd to match CONVERT
                                                 ' style 111, so the format and the style must change
                                                 ' together.
-                                                ChequeFilter = "Status in (" & AccTypes.ChequeStatus.UnCashed & "," & AccTypes.ChequeStatus.JoziReceive & ") AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+                                                ChequeFilter = "Status in (" & AccTypes.ChequeStatus.UnCashed & "," & AccTypes.ChequeStatus.JoziReceive & ") AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
                                             Else
                                                 ChequeFilter = "Status=" & AccTypes.ChequeStatus.UnCashed
                                             End If
@@ -706,7 +706,7 @@ Partial Public Class LedgerShow
                                             If Row.DetailID1 > 0 Then ChequeFilter &= " AND DetailID1=" & Row.DetailID1
                                             If Row.DetailID2 > 0 Then ChequeFilter &= " AND DetailID2=" & Row.DetailID2
                                             ChequeFilter &= ")"
-                                            ChequeFilter &= " AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+                                            ChequeFilter &= " AND ChequeDate > Convert(datetime,'" & _LedgerForm.txtDateNow.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
                                         End If
                                         dsoDoc.EnforceConstraints = False
                                         ChequeDoc.FillByFilter(dsoDoc, ChequeFilter)
@@ -1063,26 +1063,29 @@ Partial Public Class LedgerShow
 
                 lblTotalItem.Text = "1 از " & dsMain.AccDocumentGoods.Count
 
-                If dtPrev.Rows(0).Item(0) Is DBNull.Value Then
+                ' Rows are matched by their tag in column 2, not by position.
+                Dim CreditIdx As Integer = If(CInt(dtPrev.Rows(0).Item(2)) = 1, 0, 1)
+                Dim DebitIdx As Integer = 1 - CreditIdx
+                If dtPrev.Rows(CreditIdx).Item(0) Is DBNull.Value Then
                     lblCreditSum.Value = 0
                 Else
-                    lblCreditSum.Value = dtPrev.Rows(0).Item(0)
+                    lblCreditSum.Value = dtPrev.Rows(CreditIdx).Item(0)
                 End If
-                If dtPrev.Rows(1).Item(0) Is DBNull.Value Then
+                If dtPrev.Rows(DebitIdx).Item(0) Is DBNull.Value Then
                     lblDebitSum.Value = 0
                 Else
-                    lblDebitSum.Value = dtPrev.Rows(1).Item(0)
+                    lblDebitSum.Value = dtPrev.Rows(DebitIdx).Item(0)
                 End If
 
-                If dtPrev.Rows(0).Item(1) Is DBNull.Value Then
+                If dtPrev.Rows(CreditIdx).Item(1) Is DBNull.Value Then
                     lblCreditItem.Value = 0
                 Else
-                    lblCreditItem.Value = dtPrev.Rows(0).Item(1)
+                    lblCreditItem.Value = dtPrev.Rows(CreditIdx).Item(1)
                 End If
-                If dtPrev.Rows(1).Item(1) Is DBNull.Value Then
+                If dtPrev.Rows(DebitIdx).Item(1) Is DBNull.Value Then
                     lblDebitItem.Value = 0
                 Else
-                    lblDebitItem.Value = dtPrev.Rows(1).Item(1)
+                    lblDebitItem.Value = dtPrev.Rows(DebitIdx).Item(1)
                 End If
 
                 If lblDebitSum.Value > lblCreditSum.Value Then
