@@ -37,7 +37,7 @@ Partial Public Class LedgerShow
                 If Me.ParentForm IsNot Nothing Then
                     frm.Left = Me.Left + Me.ParentForm.DesktopLocation.X
                 End If
-                frm.Left = Me.Left + 30
+                frm.Left = Me.Left + 30 + If(Me.ParentForm IsNot Nothing, Me.ParentForm.DesktopLocation.X, 0)
                 frm.Width = Me.Width - 30
                 frm.Top = Me.PointToScreen(New Point(1, Me.grdMainNoAutoSize.GetCellDisplayRectangle(0, Me.grdMainNoAutoSize.CurrentRowIndex, True).Top)).Y
                 frm.ShowDialog(Row.ItemID)
@@ -109,11 +109,11 @@ Partial Public Class LedgerShow
                     If .txtDescription.Text.Trim <> "" Then
                         If .cbSearchFromStart.Checked Then
                             ' Single quotes are doubled so the description stays inside the LIKE
-                            ' literal. With "search from start", the pattern has only a trailing
-                            ' wildcard.
-                            strFilter &= " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
+                            ' literal, and wildcards and brackets match as themselves. With
+                            ' "search from start", the pattern has only a trailing wildcard.
+                            strFilter &= " AND Description like '" & EscapeLike(.txtDescription.Text) & "%'"
                         Else
-                            strFilter &= " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                            strFilter &= " AND Description like '%" & EscapeLike(.txtDescription.Text) & "%'"
                         End If
                     End If
                     If .cbByNumber.Checked Then
@@ -122,11 +122,11 @@ Partial Public Class LedgerShow
                     If .cbByDate.Checked Then
                         ' The upper bound carries a time part after the date, so lines later in
                         ' the day on the end date still fall inside the range.
-                        strFilter &= " AND DocDate >= Convert(datetime, '" _
-                               & .txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") _
-                               & "', 111) AND DocDate <= Convert(datetime, '" _
-                               & .txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") _
-                               & "', 111)"
+                        strFilter &= " AND DocDate >= #" _
+                               & .txtDateFrom.DateValue.GeorgianValue.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) _
+                               & "# AND DocDate <= #" _
+                               & .txtDateTo.DateValue.GeorgianValue.ToString("MM/dd/yyyy 23:59:59", System.Globalization.CultureInfo.InvariantCulture) _
+                               & "#"
                     End If
                     If .cbByValue.Checked Then
                         ' A line matches if either its Debit or its Credit lies within the range.
@@ -318,8 +318,8 @@ Partial Public Class LedgerShow
                                     Next i
                                     ' Substring(3) removes the leading " و " separator, which is
                                     ' three characters. For example, " و A و B" becomes "A و B".
-                                    StrAccTitle = "حساب كل:" & StrAccTitle.Substring(3)
-                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(3)
+                                    StrAccTitle = "حساب كل:" & StrAccTitle.Substring(Math.Min(3, StrAccTitle.Length))
+                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(Math.Min(3, StrAccCode.Length))
                                 Else
                                     StrAccTitle = "نـام حساب كــل:"
                                     StrAccCode = "كـد حساب كــل:"
@@ -341,8 +341,8 @@ Partial Public Class LedgerShow
                                             End With
                                         End If
                                     Next i
-                                    StrAccTitle = "حساب معین:" & StrAccTitle.Substring(3)
-                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(3)
+                                    StrAccTitle = "حساب معین:" & StrAccTitle.Substring(Math.Min(3, StrAccTitle.Length))
+                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(Math.Min(3, StrAccCode.Length))
                                 Else
                                     StrAccTitle = "نـام حساب معین:"
                                     StrAccCode = "كـد حساب معین:"
@@ -364,8 +364,8 @@ Partial Public Class LedgerShow
                                             End With
                                         End If
                                     Next i
-                                    StrAccTitle = "حساب تفصیلی:" & StrAccTitle.Substring(3)
-                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(3)
+                                    StrAccTitle = "حساب تفصیلی:" & StrAccTitle.Substring(Math.Min(3, StrAccTitle.Length))
+                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(Math.Min(3, StrAccCode.Length))
                                 Else
                                     StrAccTitle = "نـام حساب تفصیلی:"
                                     StrAccCode = "كـد حساب تفصیلی:"
@@ -387,8 +387,8 @@ Partial Public Class LedgerShow
                                             End With
                                         End If
                                     Next i
-                                    StrAccTitle = "حساب تفصیلی:" & StrAccTitle.Substring(3)
-                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(3)
+                                    StrAccTitle = "حساب تفصیلی:" & StrAccTitle.Substring(Math.Min(3, StrAccTitle.Length))
+                                    StrAccCode = "كد حساب:" & StrAccCode.Substring(Math.Min(3, StrAccCode.Length))
                                 Else
                                     StrAccTitle = "نـام حساب تفصیلی:"
                                     StrAccCode = "كـد حساب تفصیلی:"
