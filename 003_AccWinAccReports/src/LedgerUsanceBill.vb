@@ -81,7 +81,15 @@ Partial Public Class LedgerUsanceBill
         End If
 
         Dim DateTitle = "DocDate"
-        If rbDateDue.Checked Then DateTitle = "EndDate"
+        If rbDateDue.Checked Then
+            DateTitle = "EndDate"
+            For Each lr As dsReports.AccDocumentGoodsRow In dtLedger
+                If lr.RowState <> DataRowState.Deleted AndAlso lr.IsEndDateNull Then
+                    lr.EndDate = lr.DocDate
+                    lr.EndDatePer = lr.DocDatePer
+                End If
+            Next
+        End If
 
         ' The sort string is the date column name, and it stays on the caller's table view after
         ' the dialog closes.
@@ -214,8 +222,7 @@ Partial Public Class LedgerUsanceBill
                 sumPrev += jdr.Credit - jdr.Debit
             Next
 
-            Dim AzPerDate As New FenletorLib.PersianDate
-            Dim af = dtLedger.AddAccDocumentGoodsRow(0, 0, 0, txtDateTo.DateValue.GeorgianValue, 0, False, 0, 0, 0, 0, 0, IIf(sumPrev > 0, sumPrev, 0), IIf(sumPrev < 0, -sumPrev, 0), "جمع سود مانده حساب ", txtDateTo.DateValue.GeorgianValue, "", AzPerDate.Value(SharedData.AppConfig.Company.TarikhShamsi, IIf(SharedData.AppConfig.Global.ChangeDigitShapes, SharedData.AppConfig.Global.RevDate, Not SharedData.AppConfig.Global.RevDate), Not SharedData.AppConfig.Company.TarikhBaGharn, "/"), "", "", "", "", "سود", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
+            Dim af = dtLedger.AddAccDocumentGoodsRow(0, 0, 0, txtDateTo.DateValue.GeorgianValue, 0, False, 0, 0, 0, 0, 0, IIf(sumPrev > 0, sumPrev, 0), IIf(sumPrev < 0, -sumPrev, 0), "جمع سود مانده حساب ", txtDateTo.DateValue.GeorgianValue, "", txtDateTo.DateValue.Value(SharedData.AppConfig.Company.TarikhShamsi, IIf(SharedData.AppConfig.Global.ChangeDigitShapes, SharedData.AppConfig.Global.RevDate, Not SharedData.AppConfig.Global.RevDate), Not SharedData.AppConfig.Company.TarikhBaGharn, "/"), "", "", "", "", "سود", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
             af.BackColor = Color.BurlyWood.ToArgb
             af.SetForeColorNull()
 
