@@ -42,6 +42,7 @@ Public Class LedgerUsanceBillPrint
 
         ' ------------------------ Sort
         Dim FieldCounter As Integer = 0
+        Dim LastMatched As Boolean = False
 
         If Options.rbSortAsGrid.IsChecked AndAlso Not AccDt.DefaultView.Sort.Trim = String.Empty Then
 
@@ -63,12 +64,16 @@ Public Class LedgerUsanceBillPrint
                 If FieldName.ToUpper = "DOCDATEPER" Then FieldName = "DocDate"
 
                 ' A DESC token refers to the column named just before it, not to a column of its
-                ' own.
+                ' own, and is skipped when that column is not in the report.
                 If FieldName = "DESC" Then
-                    rpt.DataDefinition.SortFields(FieldCounter - 1).SortDirection = CType(CrystalDecisions.Shared.SortDirection.DescendingOrder, CrystalDecisions.[Shared].SortDirection)
+                    If LastMatched Then rpt.DataDefinition.SortFields(FieldCounter - 1).SortDirection = CType(CrystalDecisions.Shared.SortDirection.DescendingOrder, CrystalDecisions.[Shared].SortDirection)
                 Else
                     ' ------------------------------------------------------------------------------ Add Sort 
                     Dim colField As CrystalDecisions.CrystalReports.Engine.FieldDefinition = rpt.Database.Tables(0).Fields(FieldName)
+                    LastMatched = colField IsNot Nothing
+                    rpt.DataDefinition.SortFields(FieldCounter).Field = colField
+                    rpt.DataDefinition.SortFields(FieldCounter).SortDirection = CrystalDecisions.[Shared].SortDirection.AscendingOrder
+                    FieldCounter += 1
 
                 End If
             Next
@@ -244,15 +249,19 @@ Public Class LedgerUsanceBillPrint
 
             rpt.PrintOptions.PrinterName = CStr(Options.cbPrinterList.SelectedItem)
 
+            Dim PageFrom As Integer = 1
+            Dim PageTo As Integer = 10000
             If Options.rbPageSelected.IsChecked Then
-                Dim PageFrom As Integer = Convert.ToInt32(Options.txtPageFrom.Value)
-                Dim PageTo As Integer = Convert.ToInt32(Options.txtPageTo.Value)
+                PageFrom = Convert.ToInt32(Options.txtPageFrom.Value)
+                PageTo = Convert.ToInt32(Options.txtPageTo.Value)
 
             End If
 
-            ' Direct printing sends one uncollated copy of pages 1 through 10000, ignoring the
-            ' page range chosen in the options.
-            rpt.PrintToPrinter(1, False, 1, 10000)
+            ' Direct printing sends one uncollated copy of the page range chosen in the options,
+            ' or of pages 1 through 10000.
+            rpt.PrintToPrinter(1, False, PageFrom, PageTo)
+            rpt.Close()
+            rpt.Dispose()
 
         Else
             CrystalReportViewer.ReportSource = rpt
@@ -261,7 +270,7 @@ Public Class LedgerUsanceBillPrint
             CrystalReportViewer.ViewTimeSelectionFormula = rpt.RecordSelectionFormula
 
             ' ---------------------
-            Me.MdiParent = MdiParent
+            Me.MdiParent = MainForm.MdiParent
             Me.Show()
 
         End If
@@ -313,12 +322,14 @@ Public Class LedgerUsanceBillPrint
 
                     Select Case .PrintRange
                         Case Printing.PrintRange.AllPages
+                            FromPage = 0
+                            ToPage = 0
                         Case Printing.PrintRange.Selection
                             Exit Select
                         Case Printing.PrintRange.SomePages
                     End Select
                     Try
-                        rpt.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                        rpt.PrintToPrinter(.Copies, .Collate, FromPage, ToPage)
                     Catch ex As Exception
                         ' Printer errors are shown to the user instead of being raised.
                         FenletorLib.azExceptionShow.Show(ex, "", "")
