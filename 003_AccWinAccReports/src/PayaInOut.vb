@@ -38,7 +38,7 @@ Public Class PayaInOut
             LockTrans.Dispose()
             LockTrans = Nothing
         End If
-        If myConnection.State = ConnectionState.Open Then
+        If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then
             myConnection.Close()
         End If
     End Sub
@@ -88,7 +88,7 @@ Public Class PayaInOut
         Dim Com As New SqlClient.SqlCommand("SELECT Count(*) as Total, " & _
                                             "CAST(Sum(Value) as DECIMAL) as SumValues " & _
                                             "FROM ViwPayainoutList WITH(NOLOCK)", Connection)
-        Dim drd As SqlClient.SqlDataReader
+        Dim drd As SqlClient.SqlDataReader = Nothing
         Com.CommandTimeout = Com.Connection.ConnectionTimeout
         If PayaIn = True Or PayaOut = True Then
             If WhereStr IsNot Nothing AndAlso WhereStr.Trim.Length > 0 Then
@@ -129,6 +129,7 @@ Public Class PayaInOut
                 Return 0
             End If
         Finally
+            If drd IsNot Nothing Then drd.Close()
             CloseConn()
         End Try
     End Function
@@ -144,11 +145,11 @@ Public Class PayaInOut
     End Function
 
     Public Function GetCount(ByRef SumValues As Decimal, ByVal PayaDate As Date, ByVal PayaIn As Boolean, ByVal PayaOut As Boolean) As Integer ' با شرط حذف
-        Return GetCount(SumValues, PayaIn, PayaOut, "FormDate= Convert(datetime,'" & PayaDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, PayaIn, PayaOut, "FormDate= Convert(datetime,'" & PayaDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal PayaDate As Date, ByVal PayaIn As Boolean, ByVal PayaOut As Boolean) As Integer ' با شرط حذف
-        Return GetCount(SumValues, PayaIn, PayaOut, "FormDate<= Convert(datetime,'" & PayaDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, PayaIn, PayaOut, "FormDate<= Convert(datetime,'" & PayaDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Sub FillByFilter(ByVal ds As AccWinData.dsDoc, ByVal Filter As String)
@@ -184,7 +185,9 @@ Public Class PayaInOut
         Dim Com As New SqlClient.SqlCommand("SELECT Top 1 FormDate FROM ViwPayainoutList WITH(NOLOCK) ORDER BY FormDate ASC", Connection)
         Dim objVal As Object
         Com.CommandTimeout = Com.Connection.ConnectionTimeout
-        Connection.Open()
+        If OpenConn() Then
+            Com.Transaction = LockTrans
+        End If
         Try
             objVal = Com.ExecuteScalar()
             If objVal Is Nothing OrElse objVal Is DBNull.Value Then
@@ -361,7 +364,7 @@ Public Class PayaInOut
                     Return 0
                 End If
             Finally
-                Connection.Close()
+                CloseConn()
             End Try
         Else
             Return rows(0).ID
@@ -398,7 +401,7 @@ Public Class PayaInOut
             If MaxNumber2 < CLng(objVal) Then MaxNumber2 = CInt(CLng(objVal))
             Return MaxNumber2 + 1
         Finally
-            Connection.Close()
+            CloseConn()
         End Try
     End Function
 End Class
