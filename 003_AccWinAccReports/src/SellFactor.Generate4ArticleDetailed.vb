@@ -651,11 +651,14 @@ Partial Public Class SellFactor
                     tmpDocItemRow.ControlID = tmpSellFactor.OrderControlID
                     tmpDocItemRow.DetailID1 = tmpSellFactor.OrderDetailID1
                     tmpDocItemRow.DetailID2 = tmpSellFactor.OrderDetailID2
-                    If SharedData.AppConfig.Company.SellFactor.DocUseSellAccount AndAlso SharedData.AppConfig.Warehouse.TotalAccountSell.TotalID > 0 AndAlso SharedData.AppConfig.Warehouse.TotalAccountGoods.TotalID > 0 AndAlso Not Common.GetCorespondAcc(Common.AccountType.Sell, tmpSellFactor.OrderTotalID, tmpSellFactor.OrderControlID, tmpSellFactor.OrderDetailID1, tmpSellFactor.OrderDetailID2) Is Nothing Then
-                        tmpDocItemRow.TotalID = tmpSellFactor.OrderTotalID
-                        tmpDocItemRow.ControlID = tmpSellFactor.OrderControlID
-                        tmpDocItemRow.DetailID1 = tmpSellFactor.OrderDetailID1
-                        tmpDocItemRow.DetailID2 = tmpSellFactor.OrderDetailID2
+                    If SharedData.AppConfig.Company.SellFactor.DocUseSellAccount AndAlso SharedData.AppConfig.Warehouse.TotalAccountSell.TotalID > 0 AndAlso SharedData.AppConfig.Warehouse.TotalAccountGoods.TotalID > 0 Then
+                        Dim tmpAccRow As dsAccounts.AccListRow = Common.GetCorespondAcc(Common.AccountType.Sell, tmpSellFactor.OrderTotalID, tmpSellFactor.OrderControlID, tmpSellFactor.OrderDetailID1, tmpSellFactor.OrderDetailID2)
+                        If Not tmpAccRow Is Nothing Then
+                            tmpDocItemRow.TotalID = tmpAccRow.TotalID
+                            tmpDocItemRow.ControlID = tmpAccRow.ControlID
+                            tmpDocItemRow.DetailID1 = tmpAccRow.DetailID1
+                            tmpDocItemRow.DetailID2 = tmpAccRow.DetailID2
+                        End If
                     End If
                 Else
                     tmpDocItemRow.TotalID = _Profit_Acc.TotalID
