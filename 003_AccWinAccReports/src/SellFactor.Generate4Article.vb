@@ -170,6 +170,8 @@ Partial Public Class SellFactor
                     Else
                         BuyerRow.CostCenter = .SellerCostCenter
                     End If
+                Else
+                    BuyerRow.CostCenter = 0
                 End If
                 If ActiveSettings.Company.SellFactor.PrjSellerDoc <> 2 Then
                     BuyerRow.Project = .SellerProject
