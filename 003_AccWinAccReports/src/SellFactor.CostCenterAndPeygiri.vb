@@ -102,10 +102,11 @@ Partial Public Class SellFactor
             If strCostCenter.StartsWith("32") OrElse strCostCenter.StartsWith("33") Then
                 Integer.TryParse(strCostCenter.Substring(2), Time)
             ElseIf strCostCenter.StartsWith("3A") OrElse strCostCenter.StartsWith("3B") Then
+                Type = If(strCostCenter.StartsWith("3A"), 10, 11)
                 Integer.TryParse(strCostCenter.Substring(2), Time)
             Else
                 Time = 0
-                If Type = 8 AndAlso strCostCenter = "3910" Then Type = 9
+                If Type = 8 AndAlso strCostCenter = "39100" Then Type = 9
             End If
             Return True
         Catch ex As Exception
@@ -362,7 +363,7 @@ Partial Public Class SellFactor
             ' contains both "@" and ",". It still returns True so the caller moves on to the next
             ' group.
             If InfoRow Is Nothing OrElse InfoRow.WareAddress.Trim.Length < 5 OrElse Not InfoRow.WareAddress.Contains("@") OrElse Not InfoRow.WareAddress.Contains(",") Then
-                AzMsgBox.Show("در مشخصات تکمیلی کالای «" & AOrder.Title & "» ایمیل گیرنده ثبت نشده است.", "توجه")
+                AzMsgBox.Show("در مشخصات تکمیلی کالای «" & If(AOrder Is Nothing, String.Empty, AOrder.Title) & "» ایمیل گیرنده ثبت نشده است.", "توجه")
                 dtEmailAddressTempTable.DefaultView.RowFilter = "OrderTotalID=" & TempRow.OrderTotalID & " AND OrderControlID=" & TempRow.OrderControlID & " AND OrderDetailID1=" & TempRow.OrderDetailID1 & " AND OrderDetailID2=" & TempRow.OrderDetailID2 & " AND SellerTotalID=" & TempRow.SellerTotalID & " AND SellerControlID=" & TempRow.SellerControlID & " AND SellerDetailID1=" & TempRow.SellerDetailID1 & " AND SellerDetailID2=" & TempRow.SellerDetailID2
                 ' Always removes view item 0. The filtered view shrinks as rows go, so stepping an
                 ' index would skip rows.
