@@ -414,6 +414,7 @@ Partial Public Class SellFactor
             msg &= vbCrLf & "تعداد نام کالای با طول بیش از 50 حرف: " & BadKalaNameLength
             HasError += 1
         End If
+        If HasError > 1 Then azMsgBox.Show(msg)
 
     End Sub
 
@@ -456,6 +457,7 @@ Partial Public Class SellFactor
         If Not IO.File.Exists(StartupPath & "\New Changes\OrderToEmani.mdb") Then Return String.Empty
 
         Dim dsDaf As New dsExchange
+        Dim ConvertedRows As New System.Collections.Generic.List(Of dsReports2.ViwAccSellFactorRow)
         For Each ordRow As dsReports2.ViwAccSellFactorRow In dtTable
             Try
                 Shamsi.GeorgianValue = ordRow.OrderDate
@@ -498,6 +500,7 @@ Partial Public Class SellFactor
                                    ordRow.DestCode.Trim, ordRow.AddressOrig, String.Empty, String.Empty, 0, 0, _
                                    0, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, False, False, 0, _
                                    ordRow.BTakhsis, ordRow.BKharidId)
+                ConvertedRows.Add(ordRow)
 
                 ' These settings are 1-based part positions, and 0 turns them off. The row is
                 ' already in dsDaf.Order here, so if CInt or GetCodePart throws, the row stays
@@ -527,8 +530,8 @@ Partial Public Class SellFactor
             WaitMessage.Hide()
 
             Dim WareCode = InfoRow.WareAddress.Split(","c)(0)
-            ' Every invoice in dtTable is marked, including any that failed to convert above.
-            SetPrintStatusBar(dtTable.Select(), WareCode)
+            ' Only invoices that were added to the exchange rows above are marked.
+            SetPrintStatusBar(ConvertedRows.ToArray(), WareCode)
         End If
 
         Return BaseFileName
