@@ -24,10 +24,10 @@ Partial Public Class SellFactor
                     If Row.IsFlagsNull Then Row.Flags = 0
 
                     If Reset Then
-                        ' This is reached only when the PrintStatus bit is clear, so Xor sets
-                        ' it. ReportDate is stamped only on that first change, and an
-                        ' already-marked row keeps its earlier date.
-                        If (Row.Flags And dsReports2.ViwSellFactorDetailBit.PrintStatus) = 0 Then
+                        ' This is reached only when the PrintStatus bit is set, so Xor clears
+                        ' it. ReportDate is stamped only on that change, and an unmarked row
+                        ' keeps its earlier date.
+                        If (Row.Flags And dsReports2.ViwSellFactorDetailBit.PrintStatus) <> 0 Then
                             Row.ReportDate = Now.ToString("yyyy/MM/dd")
                             Row.Flags = Row.Flags Xor dsReports2.ViwSellFactorDetailBit.PrintStatus
                         End If
@@ -78,8 +78,8 @@ Partial Public Class SellFactor
                 Return R.Title
             End If
         Catch ex As Exception
-            azExceptionShow.Show(ex, "توجه", "با توجه به خطای پیش آمده، وضعیت چاپ مقداردهی نشد.")
-            Return False
+            azExceptionShow.Show(ex, "توجه", "با توجه به خطای پیش آمده، عنوان مقصد مشخص نشد.")
+            Return Dest
         End Try
     End Function
 
