@@ -70,10 +70,10 @@ Partial Public Class SellFactor
                 .DescSellMain = Language.StandardText(.DescSellMain, , SharedData.AppConfig.Global.ChangeDigitShapes)
                 .DescSoodMain = Language.StandardText(.DescSoodMain, , SharedData.AppConfig.Global.ChangeDigitShapes)
                 .DescZianMain = Language.StandardText(.DescZianMain, , SharedData.AppConfig.Global.ChangeDigitShapes)
-                ' The text properties are rebuilt from the SMSOrder2Buyer and SMSTruck2Buyer
-                ' values converted to strings, so any text they held before is replaced.
-                .SMSOrder2BuyerText = Language.StandardText(CStr(.SMSOrder2Buyer), , SharedData.AppConfig.Global.ChangeDigitShapes)
-                .SMSTruck2BuyerText = Language.StandardText(CStr(.SMSTruck2Buyer), , SharedData.AppConfig.Global.ChangeDigitShapes)
+                ' The text properties are rewritten in standard form from the text they
+                ' already hold.
+                .SMSOrder2BuyerText = Language.StandardText(.SMSOrder2BuyerText, , SharedData.AppConfig.Global.ChangeDigitShapes)
+                .SMSTruck2BuyerText = Language.StandardText(.SMSTruck2BuyerText, , SharedData.AppConfig.Global.ChangeDigitShapes)
             End With
         End With
         With SharedData.AppConfig.Warehouse
