@@ -83,7 +83,7 @@ Partial Public Class SellFactor
                         ' A second row means several saved addresses. The first row's values,
                         ' already read above, go into the picker before the loop adds the rest.
                         If dr.Read() Then
-                            Dim frm As New SellFactorAddressSelect
+                            Using frm As New SellFactorAddressSelect
                             frm.dsoTemp.FactorSelect.AddFactorSelectRow(CShort(FoundCount), City, Destination, Address, Tel, _
                                 CodeMelli, PostalCode, FinancialCode, DestCode)
                             Dim i As Integer = 1
@@ -125,6 +125,7 @@ Partial Public Class SellFactor
                                 DestCode = String.Empty
                                 Return False
                             End If
+                            End Using
                         End If
                     End If
                     ' A single match returns True with its values and shows no dialog.
@@ -184,7 +185,7 @@ Partial Public Class SellFactor
                         ' Otherwise the date test follows WHERE directly.
                         If Not whereClause.EndsWith(" WHERE ") Then whereClause &= " AND "
                         ' The yyyy/MM/dd text matches CONVERT style 111.
-                        whereClause &= " [Date] BETWEEN Convert(datetime, '" & DateFrom.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime, '" & DateTo.ToString("yyyy/MM/dd") & "', 111)"
+                        whereClause &= " [Date] BETWEEN Convert(datetime, '" & DateFrom.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111) AND Convert(datetime, '" & DateTo.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111)"
                     End If
                     whereClause &= ")"
                 End If
@@ -249,13 +250,13 @@ Partial Public Class SellFactor
                             If dr.IsDBNull(21) Then
                                 OrderPariod = 0
                             Else
-                                OrderPariod = (CType(IIf(IsDBNull(i), 1, 0), Decimal) / AppConfig.Company.SellFactor.UnitMultiply)
+                                OrderPariod = (CType(IIf(dr.IsDBNull(i + 1), 0, dr(i + 1)), Decimal) / AppConfig.Company.SellFactor.UnitMultiply)
                             End If
                             i += 1
                             i += 1
-                            Dim OrderTotalID As Long = IIf(dr.IsDBNull(i), String.Empty, dr(i))
+                            Dim OrderTotalID As Long = IIf(dr.IsDBNull(i), 0, dr(i))
                             i += 1
-                            Dim WareDate As Date = IIf(dr.IsDBNull(i), String.Empty, dr(i))
+                            Dim WareDate As Date = IIf(dr.IsDBNull(i), Now.Date, dr(i))
                             ' Remaining quantity is the start quantity less SFKosorat percent,
                             ' minus OrderPariod, e.g. start 1000, SFKosorat 2, OrderPariod 0 gives
                             ' 980.
