@@ -55,7 +55,7 @@ Partial Public Class SellFactor
                 Dim ForOut As Decimal
                 Dim RemTonaj1 As Decimal
                 Dim Counter As Integer = 0
-                Dim ReportForm As New SellFactorAnbarSelect
+                Using ReportForm As New SellFactorAnbarSelect
                 Try
                     Dim Col As Integer = 0
                     While rdr.Read()
@@ -131,10 +131,10 @@ Partial Public Class SellFactor
                             End If
                             Col += 1
 
-                            SharayetFarush = CType(IIf(rdr.IsDBNull(Col), String.Empty, rdr(Col)), Long)
+                            SharayetFarush = CType(IIf(rdr.IsDBNull(Col), 0, rdr(Col)), Long)
                             Col += 1
 
-                            Dim ExpireDate As Date = CType(IIf(rdr.IsDBNull(Col), String.Empty, rdr(Col)), Date)
+                            Dim ExpireDate As Date = CType(IIf(rdr.IsDBNull(Col), Now.Date, rdr(Col)), Date)
 
                             'Mojavez Sarak
                             RemTonaj1 = CDec((((100 - Sarak) * MojavezCount) / 100) - ForOut)
@@ -243,6 +243,7 @@ Partial Public Class SellFactor
                         Return 3
                     End If
                 End If
+                End Using
 
             Finally
                 Me.CloseConn()
