@@ -91,7 +91,7 @@ Partial Public Class SellFactor
                         ' selection form first, then the rest. With a single match, the outputs
                         ' are filled and True is returned without a dialog.
                         If reader.Read Then
-                            Dim frm As New SellFactorAddressSelect
+                            Using frm As New SellFactorAddressSelect
                             ' The searched PostalCode is passed instead of column 6. Every row has
                             ' that code because of the WHERE filter. Counts above 32767 overflow
                             ' the Short conversion.
@@ -142,6 +142,7 @@ Partial Public Class SellFactor
                                 DestCode = String.Empty
                                 Return False
                             End If
+                            End Using
                         Else
                             Return True
                         End If
@@ -199,7 +200,7 @@ Partial Public Class SellFactor
                 myCmd.Parameters.AddWithValue("@Destination", If(Destination, String.Empty))
                 Dim reader As SqlDataReader = myCmd.ExecuteReader()
 
-                Dim frm As New SellFactorAddressSelect
+                Using frm As New SellFactorAddressSelect
                 Dim c As Integer = 0
                 Do While reader.Read
                     c += 1
@@ -253,6 +254,7 @@ Partial Public Class SellFactor
                     reader.Close()
                     Return False
                 End If
+                End Using
             Finally
                 CloseConn()
             End Try
@@ -331,12 +333,12 @@ Partial Public Class SellFactor
     End Function
     Public Function GetLastNumber([Date] As Date) As Integer
         ' In a .NET format string, "/" is the culture's date separator, and the year follows the
-        ' culture's calendar. The text matches SQL style 111 (yyyy/mm/dd) only under a "/"
-        ' separator and the Gregorian calendar. The date is compared at midnight, so orders later
+        ' culture's calendar. The invariant culture is used, so the text has a "/" separator and
+        ' a Gregorian year and matches SQL style 111 (yyyy/mm/dd). The date is compared at midnight, so orders later
         ' on that same day with a time part are left out. For example, 2020/05/01 compares against
         ' 2020-05-01 00:00.
         Using myCmd As New SqlCommand("SELECT Top 1 Number FROM AccSellFactor WITH(NOLOCK) where OrderDate <=  Convert(datetime,'" &
-                                      [Date].ToString("yyyy/MM/dd") & "', 111) ORDER BY Number DESC", myConnection)
+                                      [Date].ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111) ORDER BY Number DESC", myConnection)
             myCmd.CommandTimeout = myCmd.Connection.ConnectionTimeout
             If OpenConn() Then myCmd.Transaction = LockTrans
             Try
@@ -352,7 +354,7 @@ Partial Public Class SellFactor
         ' The comparison is against midnight, so every order on the given day counts as on or
         ' after it.
         Using mycmd As New SqlCommand("SELECT Top 1 Number FROM AccSellFactor WITH(NOLOCK) where OrderDate >=  Convert(datetime,'" _
-                                      & [Date].ToString("yyyy/MM/dd") & "', 111) ORDER BY Number ASC", myConnection)
+                                      & [Date].ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111) ORDER BY Number ASC", myConnection)
             mycmd.CommandTimeout = mycmd.Connection.ConnectionTimeout
             If OpenConn() Then mycmd.Transaction = LockTrans
             Try
