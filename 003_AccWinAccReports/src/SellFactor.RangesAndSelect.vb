@@ -559,7 +559,7 @@ Partial Public Class SellFactor
                 ' Filter is appended as raw SQL after WHERE and must be a complete condition.
                 cm.CommandText = "SELECT * FROM AccSellFactorTrucksView WITH(NOLOCK) WHERE " & Filter
                 Dim dr As SqlDataReader = cm.ExecuteReader()
-                ds.AccSellFactorTrucks.Load(dr, LoadOption.OverwriteChanges)
+                ds.AccSellFactorTrucksView.Load(dr, LoadOption.OverwriteChanges)
             Finally
                 CloseConn()
             End Try
