@@ -137,10 +137,10 @@ Partial Public Class SellFactor
                 dc.CommandText = "SELECT * FROM AccSellFactorTrucksView WITH (NOLOCK)"
                 ds.AccSellFactorTrucksView.Load(dc.ExecuteReader, LoadOption.OverwriteChanges)
 
-                Common.SetDataAdapterTransaction(SharedData.daSellFactor, LockTrans)
-                SharedData.SetConnection(SharedData.daSellFactor, myConnection)
                 If Lock AndAlso ds.AccSellFactor.Count > 0 Then
                     Try
+                        Common.SetDataAdapterTransaction(SharedData.daSellFactor, LockTrans)
+                        SharedData.SetConnection(SharedData.daSellFactor, myConnection)
                         If ds.AccSellFactor(0).Description.EndsWith(" ") Then
                             ds.AccSellFactor(0).Description = ds.AccSellFactor(0).Description.Trim()
                         Else
@@ -316,6 +316,7 @@ Partial Public Class SellFactor
             End If
 
 
+            Try
             ds.EnforceConstraints = False
             If TransIsMyOwn Then
                 ds.AccSellFactorTrucksView.Clear()
@@ -343,6 +344,9 @@ Partial Public Class SellFactor
             SharedData.FillZeroIDs(ds, dc)
 
             ds.EnforceConstraints = True
+            Finally
+                If Not TransIsMyOwn Then CloseConn()
+            End Try
             For Each row In ds.AccSellFactorTrucks
                 If row.IsDocHeaderIDNull Then row.DocHeaderID = 0
             Next
