@@ -121,9 +121,12 @@ Partial Public Class SellFactor
                 ReportErrors(ex, "", True)
                 azExceptionShow.Show(ex, String.Empty, "سفارش شماره " & MyNumber & "توسط فرد دیگری اصلاح شده است." & vbCrLf &
                                      "لطفاً جهت انجام اصلاحات لازم، این مورد را گزارش نمایید.")
+                If Not (TransIsMyOwn AndAlso CloseConnecton) Then Throw
             Catch ex As Exception
                 azExceptionShow.Show(ex, "خطای ذخیره", String.Empty)
                 ReportErrors(ex, "", True)
+                ' The caller still holds the open transaction, so it must learn that the save failed.
+                If Not (TransIsMyOwn AndAlso CloseConnecton) Then Throw
             Finally
                 ' Disposing an uncommitted SqlTransaction rolls it back, so a failed save that
                 ' owns the transaction is undone here.
