@@ -194,7 +194,7 @@ Partial Public Class SellFactor
       FinalDescription = FinalDescription.Replace(Language.StandardText("«تلفن راننده»"), String.Empty)
 
 
-      FinalDescription = FinalDescription.Replace(Language.StandardText("«واحد»"), GetUnitName(.RequestUnit))
+      If Not .IsRequestUnitNull Then FinalDescription = FinalDescription.Replace(Language.StandardText("«واحد»"), GetUnitName(.RequestUnit)) Else FinalDescription = FinalDescription.Replace(Language.StandardText("«واحد»"), String.Empty)
 
       FinalDescription = FinalDescription.Replace(Language.StandardText("«تاريخ»"), PersianDate.GeorgianToPersian(.OrderDate, Not AppConfig.Company.TarikhShamsi, Not AppConfig.Company.TarikhBaGharn, "/"))
 
