@@ -231,7 +231,7 @@ Partial Public Class SellFactor
 
         sDescRow = sDescRow.Replace(StandardText("«هزینه حمل»"), Math.Round(TruckRow.HamlPrice, Common.ActualPrecision(TruckRow.HamlPrice, SharedData.AppConfig.Company.SellFactor.OrderDecimals)))
         sDescRow = sDescRow.Replace(StandardText("«هزینه چاپر»"), Math.Round(TruckRow.ChaperPrice, Common.ActualPrecision(TruckRow.ChaperPrice, SharedData.AppConfig.Company.SellFactor.OrderDecimals)))
-        sDescRow = sDescRow.Replace(StandardText("«مقدار کیسه»"), Math.Round(CDec(TruckRow.Pack), Common.ActualPrecision(TruckRow.ChaperPrice, SharedData.AppConfig.Company.SellFactor.OrderDecimals)))
+        sDescRow = sDescRow.Replace(StandardText("«مقدار کیسه»"), Math.Round(CDec(TruckRow.Pack), Common.ActualPrecision(CDec(TruckRow.Pack), SharedData.AppConfig.Company.SellFactor.OrderDecimals)))
 
         sDescRow = sDescRow.Replace(StandardText("«بارنامه»"), TruckRow.BarName)
 
@@ -262,7 +262,7 @@ Partial Public Class SellFactor
         sDescRow = sDescRow.Replace(StandardText("«نام راننده»"), TruckRow.TruckName)
         sDescRow = sDescRow.Replace(StandardText("«تلفن راننده»"), TruckRow.TruckTel)
 
-        Dim RequestU As SmallListsRow = SharedData.dsoApp.SmallLists.FindByID(SellFactorRow.RequestUnit)
+        Dim RequestU As SmallListsRow = If(SellFactorRow.IsRequestUnitNull, Nothing, SharedData.dsoApp.SmallLists.FindByID(SellFactorRow.RequestUnit))
         Dim ReuestUnt As String = String.Empty
         If RequestU IsNot Nothing Then
             ReuestUnt = RequestU.Title.Trim
