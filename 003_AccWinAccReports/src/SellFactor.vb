@@ -114,8 +114,7 @@ Partial Public Class SellFactor
             If OpenConn() Then Command.Transaction = LockTrans
             Try
 
-                Dim DataReader As SqlClient.SqlDataReader
-                DataReader = Command.ExecuteReader(CommandBehavior.SingleResult)
+                Using DataReader As SqlClient.SqlDataReader = Command.ExecuteReader(CommandBehavior.SingleResult)
                 If DataReader.Read Then
                     TruckNo = DataReader.GetString(1)
                     OrderDate = DataReader.GetDateTime(2)
@@ -130,6 +129,7 @@ Partial Public Class SellFactor
                     DataReader.Close()
                     Return False
                 End If
+                End Using
             Finally
                 CloseConn()
             End Try
@@ -269,7 +269,7 @@ Partial Public Class SellFactor
         Dim tmpDS As New AccWinData.dsDoc
         Using Command As New SqlClient.SqlCommand(String.Empty, myConnection)
             Command.CommandTimeout = Command.Connection.ConnectionTimeout
-            OpenConn()
+            If OpenConn() Then Command.Transaction = LockTrans
             Try
                 tmpDS.AccSellFactorTrucks.Clear()
                 tmpDS.AccSellFactor.Clear()
@@ -406,7 +406,9 @@ Partial Public Class SellFactor
                 If OpenConn() Then Command.Transaction = LockTrans
                 Try
                     Command.CommandText = "SELECT " & FieldName & " FROM " & TableName & " WITH(NOLOCK) WHERE ID=" & CStr(ID)
-                    Return CStr(Command.ExecuteScalar())
+                    Dim Val As Object = Command.ExecuteScalar()
+                    If Val Is DBNull.Value Then Return String.Empty
+                    Return CStr(Val)
                 Finally
                     CloseConn()
                 End Try
