@@ -62,7 +62,7 @@ Public Class SellFactorSearch
         End If
         If cbByDate.Checked Then
             ' Dates are formatted as yyyy/MM/dd to match Convert style 111.
-            Filter &= " AND OrderDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND OrderDate <=  Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            Filter &= " AND OrderDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111) AND OrderDate <  Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.Date.AddDays(1).ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111)"
         End If
         If cbByBuyPrice.Checked Then
             Filter &= " AND BuyPrice >= " & txtBuyFrom.Value & " AND BuyPrice <= " & txtBuyTo.Value
