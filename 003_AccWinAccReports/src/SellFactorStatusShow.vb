@@ -22,7 +22,7 @@ Public Class SellFactorStatusShow
 
     Private Sub grdMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         If dtMain.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dtMain.DefaultView.Count Then grdMain.CurrentRowIndex = dtMain.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dtMain.DefaultView.Count Then grdMain.CurrentRowIndex = dtMain.DefaultView.Count - 1
             btnSelect.Enabled = True
             btnDetail.Enabled = True
         Else
@@ -164,9 +164,9 @@ Public Class SellFactorStatusShow
                 If _Account("DetailID2") > 0 Then Filter &= " AND SellerDetailID2=" & _Account("DetailID2")
             End If
         End If
-        ' Style 111 parses yyyy/mm/dd. The upper bound carries a time of day so rows later on the
-        ' last day are kept.
-        Filter &= " AND OrderDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND OrderDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+        ' Style 111 parses yyyy/mm/dd. The upper bound is the start of the next day so rows later
+        ' on the last day are kept.
+        Filter &= " AND OrderDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111) AND OrderDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.Date.AddDays(1).ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "', 111)"
         Filter &= " AND Number >= " & Me.txtDocFrom.Value & " AND Number <=" & Me.txtDocTo.Value
         Filter &= " AND ControlD=0 "
         ' Completed rows are excluded unless the completed box is checked. ControlD must always be
