@@ -43,6 +43,7 @@ Public Class WareCountListPrint
         ' This keeps the report page size tied to the printer's paper.
         rc.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
         Dim SortIndex As Integer = 0
+        Dim LastMatched As Boolean = False
         If DT.DefaultView.Sort.Trim <> String.Empty Then
             ' The sort string is split on spaces, so commas stay on the tokens and are trimmed
             ' below. For example, "Code DESC, Name" gives "CODE", "DESC," and "NAME", which become
@@ -58,9 +59,10 @@ Public Class WareCountListPrint
                 If FName = "DESC" Then
                     ' A DESC token changes the field assigned just before it, so it must follow a
                     ' field name.
-                    rc.DataDefinition.SortFields(SortIndex - 1).SortDirection = SortDirection.DescendingOrder
+                    If LastMatched Then rc.DataDefinition.SortFields(SortIndex - 1).SortDirection = SortDirection.DescendingOrder
                 Else
                     Dim sf As FieldDefinition = rc.Database.Tables(0).Fields(FName)
+                    LastMatched = Not sf Is Nothing
                     ' Columns the report table lacks are skipped without advancing SortIndex, so
                     ' the next matched column takes that sort slot.
                     If Not sf Is Nothing Then
@@ -128,13 +130,17 @@ Public Class WareCountListPrint
         End If
         If Options.rbPrintOn.IsChecked Then
             rc.PrintOptions.PrinterName = CStr(Options.cbPrinterList.SelectedItem)
+            Dim StartPage As Integer = 1
+            Dim EndPage As Integer = 10000
             If Options.rbPageSelected.IsChecked Then
-                Dim StartPage As Integer = CInt(Options.txtPageFrom.Value)
-                Dim EndPage As Integer = CInt(Options.txtPageTo.Value)
+                StartPage = CInt(Options.txtPageFrom.Value)
+                EndPage = CInt(Options.txtPageTo.Value)
 
             End If
-            ' This prints one uncollated copy of pages 1 to 10000.
-            rc.PrintToPrinter(1, False, 1, 10000)
+            ' This prints one uncollated copy of the chosen pages, or of pages 1 to 10000.
+            rc.PrintToPrinter(1, False, StartPage, EndPage)
+            rc.Close()
+            rc.Dispose()
         Else
             Me.CrystalReportViewer2.ReportSource = rc
             ' The viewer applies the same filter, so the preview matches the printed rows.
@@ -180,11 +186,13 @@ Public Class WareCountListPrint
             Dim EndPage As Integer = PSet.ToPage
             Select Case PSet.PrintRange
                 Case Printing.PrintRange.AllPages
+                    StartPage = 0
+                    EndPage = 0
                 Case Printing.PrintRange.Selection
                 Case Printing.PrintRange.SomePages
             End Select
             Try
-                rc.PrintToPrinter(PSet.Copies, PSet.Collate, PSet.FromPage, PSet.ToPage)
+                rc.PrintToPrinter(PSet.Copies, PSet.Collate, StartPage, EndPage)
             Catch ex As Exception
                 azExceptionShow.Show(ex, "", "")
             End Try
