@@ -32,7 +32,7 @@ Public Class WareCountPanel
         btnPrint_Click(sender, e)
     End Sub
 
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If Me.acAccount.Enabled Then Me.acAccount.txtTitle.Focus()
     End Sub
 
@@ -76,7 +76,7 @@ Public Class WareCountPanel
                 ' the first row always does the lookup.
                 If acID <> u Then
                     Dim acRow = dtUnit.FindByID(acID)
-                    If acRow IsNot Nothing Then us = acRow.Title
+                    If acRow IsNot Nothing Then us = acRow.Title Else us = ""
                 End If
                 Dim code As String = j.Code
                 ' Drops the selected warehouse's code and the two characters after it, so rows
