@@ -25,10 +25,10 @@ Public Class WareSelectTotal
 #End Region
 
     ''' <summary>
-    ''' Runs on GotFocus despite the name, moving input to the title box only while the picker is
+    ''' Runs when the form is activated, moving input to the title box only while the picker is
     ''' enabled.
     ''' </summary>
-    Private Sub WareSelectTotal_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub WareSelectTotal_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
         End If
