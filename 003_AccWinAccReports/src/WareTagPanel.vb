@@ -40,7 +40,7 @@ Public Class WareTagPanel
         btnPrint_Click(sender, e)
     End Sub
 
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
         End If
@@ -84,6 +84,8 @@ Public Class WareTagPanel
                     Dim dru As dsApplication.SmallListsRow = dtu.FindByID(uid)
                     If dru IsNot Nothing Then
                         ut = dru.Title
+                    Else
+                        ut = ""
                     End If
                 End If
                 Dim wid As String = dr.Code
