@@ -137,7 +137,7 @@ Public Class WareTotalBenefit
                          " Sum(Request) as Request, CASE WHEN Sum(Request)<>0 THEN Sum(NetPrice*Request)/Sum(Request) ELSE 0 END NetPrice," & _
                          " Sum(TotalPrice) as TotalPrice, Sum(NetPrice*Request) as ComputedTotalPrice " & _
                          " from dbo.ViwAccWareHouse with(nolock) " & _
-                         " where FormType in (0,2) and Date BETWEEN Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)" & _
+                         " where FormType in (0,2) and Date >= Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)" & _
                          " group by RequestUnit, UnitName, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2 "
                 adpWare.Fill(dsoTemp.WareInValues)
 
@@ -148,10 +148,10 @@ Public Class WareTotalBenefit
                         " Sum(CASE WHEN Type in (1,4) THEN TotalPrice+Avarez-Discont+Maliat ELSE -(TotalPrice+Avarez-Discont+Maliat) END) as TotalPrice," &
                         " Sum(CASE WHEN Type in (1,4) THEN (NetPrice*Request+Avarez-Discont+Maliat) ELSE -(NetPrice*Request+Avarez-Discont+Maliat) END) as ComputedTotalPrice " &
                         " from dbo.ViwAccFactor with(nolock) " & _
-                        " where Type in (1,4) AND Date BETWEEN Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
-                ' When ticked, only invoices whose WareOutID matches an existing AccWarehouse row
+                        " where Type in (1,4) AND Date >= Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+                ' When not ticked, only invoices whose WareOutID matches an existing AccWarehouse row
                 ' are counted.
-                If cbIncludeNonOutput.Checked Then comWare.CommandText &= " AND FactorID in (select id from AccFactor with(nolock) where WareOutID in (Select ID from AccWarehouse with(nolock)))"
+                If Not cbIncludeNonOutput.Checked Then comWare.CommandText &= " AND FactorID in (select id from AccFactor with(nolock) where WareOutID in (Select ID from AccWarehouse with(nolock)))"
                 ' When ticked, only lines with a nonzero DocItemID that still exists in AccDocItem
                 ' are counted.
                 If cbIncludeDocumented.Checked Then comWare.CommandText &= " AND DocItemID<>0 and DocItemID in (Select Id from AccDocItem)"
@@ -172,7 +172,7 @@ Public Class WareTotalBenefit
                       " Sum(Request) as Request, CASE WHEN Sum(Request)<>0 THEN Sum(NetPrice*Request)/Sum(Request) ELSE 0 END as NetPrice," & _
                       " Sum(TotalPrice) as TotalPrice, Sum(NetPrice*Request) as ComputedTotalPrice " & _
                       " from dbo.ViwAccWareHouse with(nolock) " & _
-                      " where FormType in (0,2,13,120,4,6,7,9) and Date BETWEEN Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)" &
+                      " where FormType in (0,2,13,120,4,6,7,9) and Date >= Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)" &
                       " group by RequestUnit, UnitName, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2 "
                 adpWare.Fill(dsoTemp.WareInValues)
 
@@ -180,7 +180,7 @@ Public Class WareTotalBenefit
                       " Sum(Request) as Request, CASE WHEN Sum(Request)<>0 THEN Sum(NetPrice*Request)/Sum(Request) ELSE 0 END as NetPrice," &
                       " Sum(TotalPrice) as TotalPrice, Sum(NetPrice*Request) as ComputedTotalPrice " & _
                       " from dbo.ViwAccWareHouse with(nolock) " & _
-                      " where not FormType in (0,2,13,120,4,6,7,9) and Date BETWEEN Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "',111) "
+                      " where not FormType in (0,2,13,120,4,6,7,9) and Date >= Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "',111) "
                 If cbIncludeDocumented.Checked Then comWare.CommandText &= " AND DocItemID<>0 and DocItemID in (Select Id from AccDocItem)"
                 comWare.CommandText &= " group by RequestUnit, UnitName, OrderTotalID, OrderControlID, OrderDetailID1, OrderDetailID2 "
                 adpWare.Fill(dsoTemp.WareOutValues)
@@ -424,6 +424,9 @@ Public Class WareTotalBenefit
                     ' filtering.
                     Dim List As dsTemp.WareTotalBenefitRow = CType(CType(grdMain.CurrentRow.DataBoundItem, DataRowView).Row, dsTemp.WareTotalBenefitRow)
                     If List IsNot Nothing Then
+                        If frmWareBookPanel Is Nothing OrElse frmWareBookPanel.IsDisposed Then
+                            frmWareBookPanel = New WarehousePanel
+                        End If
                         frmWareBookPanel.acAccount.SetSelected(List.TotalID, List.ControlID, List.DetailID1, List.DetailID2)
                         frmWareBookPanel.rbByDate.Checked = True
                         Using Document As New Warehouse
@@ -512,6 +515,9 @@ Public Class WareTotalBenefit
                 If grdMain.CurrentRowIndex >= 0 Then
                     Dim List As dsTemp.WareTotalBenefitRow = CType(CType(grdMain.CurrentRow.DataBoundItem, DataRowView).Row, dsTemp.WareTotalBenefitRow)
                     If List IsNot Nothing Then
+                        If frmLedgerPanel Is Nothing OrElse frmLedgerPanel.IsDisposed Then
+                            frmLedgerPanel = New LedgerPanel
+                        End If
                         frmLedgerPanel.acAccount.SetSelected(List.TotalID, List.ControlID, List.DetailID1, List.DetailID2)
                         With List
                             ' The ledger type follows the deepest nonzero level of the selected
