@@ -313,9 +313,9 @@ Partial Public Class Warehouse
             cmd.Transaction = LockTrans
         End If
         Try
-            ' CloseConnection closes the connection when the reader is closed. CloseConn()
-            ' still runs afterwards in Finally.
-            Dim reader As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ' Closing the reader leaves the connection open. CloseConn() runs afterwards in
+            ' Finally.
+            Dim reader As SqlDataReader = cmd.ExecuteReader()
             Dim Str As String = String.Empty
             Dim Count As Integer = 0
             Do While reader.Read
