@@ -580,11 +580,12 @@ Partial Public Class POSPrint
         Dim ZoomValue As Double
 
         ' An empty box means 100% and a trailing % is optional. Text that does not parse
-        ' (culture-dependent for decimals) leaves the current zoom as it is.
+        ' (culture-dependent for decimals), or a zoom of zero or less, leaves the current zoom
+        ' as it is.
         ZoomText = txtZoom.Text.Trim
         If ZoomText.Length = 0 Then ZoomText = "100"
         If ZoomText.EndsWith("%") Then ZoomText = ZoomText.Substring(0, ZoomText.Length - 1)
-        If Not Double.TryParse(ZoomText, ZoomValue) Then Exit Sub
+        If Not Double.TryParse(ZoomText, ZoomValue) OrElse ZoomValue <= 0 Then Exit Sub
         ' Stored as a ratio: "75%" gives 0.75.
         ZoomRatio = ZoomValue / 100
         SetZoomCheck()
