@@ -88,7 +88,7 @@ Public Class POSPrintListGoods
     Private OldY As Integer = -1
     Private PreviuseMouseLoc As Point
     ''' <summary>
-    ''' 1 means 100%. Printing sets it to 1, and it stays there until txtZoom changes.
+    ''' 1 means 100%. Printing draws at 1 and then restores it.
     ''' </summary>
     Private ZoomRatio As Single = 1.0F
     Private FontSelect As New FontDialog()
@@ -140,7 +140,7 @@ Public Class POSPrintListGoods
             Call POSPrintListGoods_Load(Nothing, Nothing)
             Call btnPrint.PerformClick()
         Else
-            Call MyBase.ShowDialog()
+            Return MyBase.ShowDialog()
         End If
     End Function
 
@@ -242,7 +242,7 @@ Public Class POSPrintListGoods
         Dim MyPaperKind As PaperKind = Printing.PaperKind.Custom
         MyPaperKind = Printing.PaperKind.Custom
         PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize =
-            New PaperSize("Custom", Paper.Width, Paper.Height)
+            New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         ' If the printer lists a size of kind Custom, that entry replaces the size built just
         ' above.
@@ -254,10 +254,10 @@ Public Class POSPrintListGoods
         Next ps
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         ' The right margin mirrors the left margin, and the bottom mirrors the top.
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = ActivePOS.Margin.Left
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = ActivePOS.Margin.Top
-        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = ActivePOS.Margin.Top
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Left = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Right = CInt(ActivePOS.Margin.Left * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Top = CInt(ActivePOS.Margin.Top * 100 / 25.4)
+        PrintDialog1.PrinterSettings.DefaultPageSettings.Margins.Bottom = CInt(ActivePOS.Margin.Top * 100 / 25.4)
 
         ' With _DirectPrint the dialog's current settings are used without showing it.
         If _DirectPrint OrElse PrintDialog1.ShowDialog() = vbOK Then
@@ -269,8 +269,10 @@ Public Class POSPrintListGoods
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' With IsScreen False, DrawItems forces ZoomRatio to 1 and applies CalibrateX and
-        ' CalibrateY.
+        ' CalibrateY; the screen zoom is restored afterwards.
+        Dim OldZoom As Single = ZoomRatio
         DrawItems(e.Graphics, False)
+        ZoomRatio = OldZoom
         e.HasMorePages = False
     End Sub
     Sub SetLocations()
@@ -284,7 +286,7 @@ Public Class POSPrintListGoods
         pnlPaper.Height = Paper.Height * DPM * ZoomRatio
 
         If pnlPaper.Width > ClientSize.Width Then
-            pnlPaper.Top = 0
+            pnlPaper.Left = 0
         Else
             ' Centres the paper in pnlMain; a negative offset is clamped to 0.
             pnlPaper.Left = (pnlMain.Width - pnlPaper.Width) / 2
@@ -347,7 +349,7 @@ Public Class POSPrintListGoods
             If .CodeWidth < 5 Then
                 .CodeWidth = 5
                 If .TitleWidth + .NetPriceWidth + 10 > .DetailLoc.Width Then
-                    .TitleWidth = .DetailLoc.Width - 10
+                    .TitleWidth = .DetailLoc.Width - .NetPriceWidth - 10
                     If .NetPriceWidth + 15 > .DetailLoc.Width Then
                         .NetPriceWidth = .DetailLoc.Width - 15
                     End If
@@ -364,6 +366,7 @@ Public Class POSPrintListGoods
         ' parameter.
         _IsScreen = IsScreen
         nText += 1
+        If MyPen IsNot Nothing Then MyPen.Dispose()
         MyPen = New Pen(Color.Black, 0.2)
         StrFormat.LineAlignment = StringAlignment.Center
         StrFormat.FormatFlags = StringFormatFlags.DirectionRightToLeft
@@ -724,9 +727,11 @@ Public Class POSPrintListGoods
         If ImagePos.Width > 0 Then
             ' The file is read from disk on every draw.
             If File.Exists(ImageFile) Then
-                gr.DrawImage(Image.FromFile(ImageFile),
-                             ImagePos.X, ImagePos.Y,
-                             ImagePos.Width, ImagePos.Height)
+                Using Img As Image = Image.FromFile(ImageFile)
+                    gr.DrawImage(Img,
+                                 ImagePos.X, ImagePos.Y,
+                                 ImagePos.Width, ImagePos.Height)
+                End Using
             End If
             If DefinePOS Then
                 If IsActive Then
@@ -908,8 +913,9 @@ Public Class POSPrintListGoods
             If My.Computer.Keyboard.ShiftKeyDown Then
                 If Resize Then
                     Dim R As Integer = CInt(Loc.Width - e.Delta / 120)
-                    ' A width below 5 mm, or one reaching the margin width, falls back to 5 mm.
-                    If R >= 5 AndAlso R < ActivePOS.Margin.Width Then
+                    ' A width below 5 mm, or one reaching the margin width, falls back to 5 mm;
+                    ' the margin itself may widen up to the paper's right edge.
+                    If R >= 5 AndAlso (R < ActivePOS.Margin.Width OrElse (Loc = ActivePOS.Margin AndAlso Loc.X + R <= Paper.Width)) Then
                         Loc.Width = R
                     Else
                         Loc.Width = 5
@@ -928,7 +934,7 @@ Public Class POSPrintListGoods
                     If R >= 0 AndAlso R < ActivePOS.Margin.Height Then
                         Loc.Height = R
                     Else
-                        Loc.X = 0
+                        Loc.Height = If(R < 0, 0, ActivePOS.Margin.Height)
                     End If
                 End If
             Else
@@ -957,9 +963,9 @@ Public Class POSPrintListGoods
                     Loc = R
                 Else
                     If e.Delta > 0 Then
-                        Loc = ActivePOS.Margin.Width
-                    Else
                         Loc = 0
+                    Else
+                        Loc = ActivePOS.Margin.Width
                     End If
                 End If
             Else
@@ -968,9 +974,9 @@ Public Class POSPrintListGoods
                     Loc = R
                 Else
                     If e.Delta > 0 Then
-                        Loc = ActivePOS.Margin.Height
-                    Else
                         Loc = 0
+                    Else
+                        Loc = ActivePOS.Margin.Height
                     End If
                 End If
             End If
@@ -1017,9 +1023,12 @@ Public Class POSPrintListGoods
         If Painting OrElse e.ClipRectangle.Width = 0 OrElse
             e.ClipRectangle.Height = 0 Then Exit Sub
         Painting = True
-        tspInfo.Text = e.ClipRectangle.ToString
-        DrawItems(e.Graphics, True)
-        Painting = False
+        Try
+            tspInfo.Text = e.ClipRectangle.ToString
+            DrawItems(e.Graphics, True)
+        Finally
+            Painting = False
+        End Try
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -1510,7 +1519,7 @@ Public Class POSPrintListGoods
 
     ''' <summary>
     ''' Accepts "150", "150%" or an empty box, which is taken as 100. Text that Double.Parse cannot
-    ''' read raises an exception here.
+    ''' read raises an exception here; a zoom of zero or less leaves the zoom as it is.
     ''' </summary>
     Private Sub txtZoom_TextChanged(sender As Object, e As EventArgs) Handles txtZoom.TextChanged
         Dim Val As String = txtZoom.Text.Trim
@@ -1518,6 +1527,7 @@ Public Class POSPrintListGoods
         If Val.EndsWith("%") Then
             Val = Val.Substring(0, Val.Length - 1)
         End If
+        If Double.Parse(Val) <= 0 Then Exit Sub
         ZoomRatio = CType(Double.Parse(Val) / 100, Single)
         SetZoomCheck()
         SetPictureSize()
@@ -1613,20 +1623,21 @@ Public Class POSPrintListGoods
     End Function
 
     ''' <summary>
-    ''' Five ';'-separated parts: name, size, style name, unit name and character set. StrToFont
+    ''' Five ';'-separated parts: name, size, style number, unit name and character set. StrToFont
     ''' reads them back in the same order.
     ''' </summary>
     Private Function FontToStr(ByVal fnt As Font) As String
         Return fnt.Name & ";" &
             fnt.Size.ToString & ";" &
-            fnt.Style.ToString & ";" &
+            CInt(fnt.Style).ToString & ";" &
             fnt.Unit.ToString & ";" &
             fnt.GdiCharSet.ToString
     End Function
 
     ''' <summary>
-    ''' Style and unit are read back by enum name, as FontToStr wrote them. Missing parts or unknown
-    ''' names throw, and the FormDefinition setter catches the exception.
+    ''' Style and unit are read back by Enum.Parse, which takes the style number FontToStr writes as
+    ''' well as a name. Missing parts or unknown names throw, and the FormDefinition setter catches
+    ''' the exception.
     ''' </summary>
     Private Function StrToFont(ByVal Str As String) As Font
         Dim Vals() As String = Str.Split(";"c)
