@@ -438,6 +438,64 @@ Public Class POSTests
     End Sub
 
     <Fact>
+    Public Sub ReceiptLayoutWithABoldItalicFontIsReadBackWhole()
+        ' The layout designer's title font (field 40, "name;size;style;unit;charset") is made bold
+        ' italic and the layout saved.
+        Dim Saved As String = Nothing
+        Using Designer As New POS.POSPrint
+            POSCompany.WhileShown(Designer, Sub() Designer.ShowDialog(Nothing, True),
+                                  Sub()
+                                      Dim Fields() As String = Designer.FormDefinition.Split(","c)
+                                      Dim TitleFont() As String = Fields(40).Split(";"c)
+                                      TitleFont(2) = CInt(FontStyle.Bold Or FontStyle.Italic).ToString
+                                      Fields(40) = String.Join(";", TitleFont)
+                                      Designer.FormDefinition = String.Join(",", Fields)
+                                      Saved = Designer.FormDefinition
+                                      Designer.btnSave.PerformClick()
+                                  End Sub)
+        End Using
+        ' A layout has 62 fields; the last two are the paper's width and height.
+        Assert.Equal(62, Saved.Split(","c).Length)
+
+        ' The receipt of a sale, opened for printing, reads the whole layout back.
+        Dim Sale As New POS.dsPOS
+        Using Data As New POS.POSData
+            Data.FillByID(Data.GetFirstID(), Sale, False)
+        End Using
+        Dim Used As String = Nothing
+        Using Receipt As New POS.POSPrint
+            POSCompany.WhileShown(Receipt, Sub() Receipt.ShowDialog(CType(Sale.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow), False),
+                                  Sub() Used = Receipt.FormDefinition)
+        End Using
+        Assert.Equal(Saved.Split(","c)(40), Used.Split(","c)(40))
+        Assert.Equal("80", Used.Split(","c)(60))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptTableWithAWideTotalColumnStaysInsideTheMargin()
+        ' The receipt of a sale with the total price column (field 17) widened to 30 mm; fields 17 to
+        ' 21 are the widths of total price, unit price, unit, quantity and title, and the row number
+        ' keeps at least 5 mm of the 72 mm table.
+        Dim Sale As New POS.dsPOS
+        Using Data As New POS.POSData
+            Data.FillByID(Data.GetFirstID(), Sale, False)
+        End Using
+        Dim Widths() As Integer = Nothing
+        Using Receipt As New POS.POSPrint
+            POSCompany.WhileShown(Receipt, Sub() Receipt.ShowDialog(CType(Sale.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow), False),
+                                  Sub()
+                                      Dim Fields() As String = Receipt.FormDefinition.Split(","c)
+                                      Fields(17) = "30"
+                                      Receipt.FormDefinition = String.Join(",", Fields)
+                                      Receipt.SetLocations()
+                                      Widths = Receipt.FormDefinition.Split(","c).Skip(17).Take(5).Select(Function(w) Integer.Parse(w)).ToArray()
+                                  End Sub)
+        End Using
+        Assert.Equal(30, Widths(0))
+        Assert.InRange(Widths.Sum() + 5, 0, 72)
+    End Sub
+
+    <Fact>
     Public Sub OptionsAreSavedAndReadBack()
         Using Options As New POS.POSOptions
             POSCompany.WhileShown(Options, Sub() Options.ShowDialog(),
