@@ -120,7 +120,9 @@ Partial Public Class FactorPrint
                     _rec.Width = Paper.Width * DPM * ZoomRatio
                     _rec.Height = Paper.Height * DPM * ZoomRatio
                     If .FactorImage.Trim.Length > 0 Then
-                        gr.DrawImage(Image.FromFile(.FactorImage.Trim), _rec)
+                        Using Img As Image = Image.FromFile(.FactorImage.Trim)
+                            gr.DrawImage(Img, _rec)
+                        End Using
                     End If
                 Catch ex As Exception
 
