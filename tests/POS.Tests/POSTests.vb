@@ -504,6 +504,7 @@ Public Class POSTests
                                       Options.txtNote2.Text = "تا ساعت ۲۲ باز است"
                                       Options.txtHundred.Value = 3
                                       Options.rbHundredRound.Checked = True
+                                      Options.cbPrintUnit.Checked = False
                                       Options.btnOk.PerformClick()
                                   End Sub)
         End Using
@@ -514,5 +515,27 @@ Public Class POSTests
         Assert.Equal("تا ساعت ۲۲ باز است", Saved.POS.Note2)
         Assert.Equal(3, Saved.POS.HundredValue)
         Assert.False(Saved.POS.HundredDiscont)
+        Assert.False(Saved.POS.PrintUnit)
+    End Sub
+
+    <Fact>
+    Public Sub ShortcutTextsTypedAsTheCodeRunTheirCommand()
+        ' A shortcut's text typed in the code box and added with F9 runs that shortcut: "F9" (add) only clears
+        ' the box, "F11" moves to the customer's payment box.
+        Dim Cleared As String = Nothing
+        Dim PayedFocused As Boolean
+        Using Desk As New POS.POSForm
+            POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                  Sub()
+                                      Desk.txtOrderCode.Text = "F9"
+                                      POSCompany.Press(Desk.txtOrderCode, Keys.F9)
+                                      Cleared = Desk.txtOrderCode.Text
+                                      Desk.txtOrderCode.Text = "F11"
+                                      POSCompany.Press(Desk.txtOrderCode, Keys.F9)
+                                      PayedFocused = Desk.txtPayed.ContainsFocus
+                                  End Sub)
+        End Using
+        Assert.Equal("", Cleared)
+        Assert.True(PayedFocused)
     End Sub
 End Class
