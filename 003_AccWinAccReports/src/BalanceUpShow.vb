@@ -56,8 +56,8 @@ Public Class BalanceUpShow
             grdMainNoAutoSize.CurrentRowIndex >= 0 Then
             ' Keeps the current row index from pointing past the end of a view that has just
             ' shrunk.
-            If grdMainNoAutoSize.CurrentRowIndex > dsMain.AccBalanceReport.DefaultView.Count Then _
-                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count
+            If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccBalanceReport.DefaultView.Count Then _
+                grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count - 1
             btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 2097152) > 0
             btnSelect.Enabled = True
             btnShowDoc.Enabled = (AccTools.PublicValues.CurUser.Access.Document And 2) > 0
@@ -222,17 +222,17 @@ Public Class BalanceUpShow
     Private Sub BalanceShow_Activated(ByVal sender As Object, _
                               ByVal e As System.EventArgs) Handles MyBase.Activated
 
-        ' The title column takes the form width left over after the other visible columns. The
-        ' hidden ID column is not counted.
-        dgcTitle.Width = Me.Width - (dgcSelected.Width + _
+        ' The title column takes the form width left over after the other visible columns, but
+        ' never less than its minimum width (a width below it is refused). The hidden ID column is
+        ' not counted.
+        dgcTitle.Width = Math.Max(dgcTitle.MinimumWidth, Me.Width - (dgcSelected.Width + _
                                      dgcCode.Width + _
                                      dgcCredit.Width + _
                                      dgcDebit.Width + _
                                      dgcRemCredit.Width + _
                                      dgcRemDebit.Width + _
                                      dgcFirstCredit.Width + _
-                                     dgcFirstDebit.Width) - 0
-        If dgcTitle.Width < 0 Then dgcTitle.Width = 0
+                                     dgcFirstDebit.Width) - 0)
 
         grdMainNoAutoSize.Focus()
     End Sub
@@ -339,13 +339,13 @@ Public Class BalanceUpShow
         Dim WithSum As Boolean = bf.cbShowSum.Checked
 
         daBalanceUpReport.SelectCommand.Parameters.Item("@StartDate").Value = bf.txtDateFrom.DateValue.GeorgianValue
-        ' The end bound passed is the chosen end day plus 71999.9 seconds, that is 19:59:59.9 on
-        ' that day, not the end of the day.
-        daBalanceUpReport.SelectCommand.Parameters.Item("@EndDate").Value = bf.txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+        ' The end bound passed is the chosen end day plus 86399.9 seconds, that is 23:59:59.9 on
+        ' that day, the end of the day.
+        daBalanceUpReport.SelectCommand.Parameters.Item("@EndDate").Value = bf.txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
         daBalanceUpReport.SelectCommand.Parameters.Item("@StartNum").Value = bf.txtDocFrom.Value
         daBalanceUpReport.SelectCommand.Parameters.Item("@EndNum").Value = bf.txtDocTo.Value
         daBalanceUpReportInitial.SelectCommand.Parameters.Item("@StartDate").Value = bf.txtDateFrom.DateValue.GeorgianValue
-        daBalanceUpReportInitial.SelectCommand.Parameters.Item("@EndDate").Value = bf.txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+        daBalanceUpReportInitial.SelectCommand.Parameters.Item("@EndDate").Value = bf.txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
         daBalanceUpReportInitial.SelectCommand.Parameters.Item("@StartNum").Value = bf.txtDocFrom.Value
         daBalanceUpReportInitial.SelectCommand.Parameters.Item("@EndNum").Value = bf.txtDocTo.Value
 
@@ -529,6 +529,9 @@ Public Class BalanceUpShow
                         FirsDr(0).RemDebit = mdr.RemDebit - FirsDr(0).RemCredit
                         FirsDr(0).RemCredit = 0
                     End If
+                Else
+                    FirsDr(0).RemDebit = mdr.RemDebit
+                    FirsDr(0).RemCredit = mdr.RemCredit
                 End If
             Else
                 ' An account found only in the opening data is added as a new row carrying its
@@ -696,8 +699,8 @@ Public Class BalanceUpShow
         grdMainNoAutoSize.DataSource = dsMain.AccBalanceReport.DefaultView
         ' Opening-balance columns are shown only in six-column mode.
         If _BalanceForm.cb6Col.Checked Then
-            dgcFirstDebit.Width = 14
-            dgcFirstCredit.Width = 14
+            dgcFirstDebit.Width = dgcDebit.Width
+            dgcFirstCredit.Width = dgcDebit.Width
             dgcFirstDebit.Visible = True
             dgcFirstCredit.Visible = True
         Else
@@ -809,11 +812,12 @@ Public Class BalanceUpShow
 
     Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            ' The two normalised variants and the raw text all have single quotes doubled. Without
-            ' that, a quote in the search text would break the RowFilter expression.
-            Dim SearchText As String = FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim SearchText2 As String = FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            Dim RawText As String = txtSearch.Text.Trim.Replace("'", "''")
+            ' The two normalised variants and the raw text all have single quotes doubled and like
+            ' wildcards and brackets bracketed. Without that, such a character in the search text
+            ' would break the RowFilter expression.
+            Dim SearchText As String = EscapeLike(FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim SearchText2 As String = EscapeLike(FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, True))
+            Dim RawText As String = EscapeLike(txtSearch.Text.Trim)
             ' Replacing RowFilter here also ends the "selected only" view set by btnShowSelected.
             dsMain.AccBalanceReport.DefaultView.RowFilter = "Title like '%" & SearchText & "%' OR " & _
                 "Title like '%" & SearchText2 & "%' OR " & _
