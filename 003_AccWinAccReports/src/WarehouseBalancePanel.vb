@@ -241,7 +241,7 @@ Public Class WarehouseBalancePanel
     ''' <summary>
     ''' The item title gets focus when the picker is usable, and the start date otherwise.
     ''' </summary>
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If acAccount.Enabled = True Then
             acAccount.txtTitle.Focus()
         Else
@@ -295,9 +295,9 @@ Public Class WarehouseBalancePanel
         ' @ByDate is 1 for dates, 0 for form numbers and NULL for voucher numbers.
         If rbByDate.Checked Then daAccWarehouseBalance.SelectCommand.Parameters("@ByDate").Value = 1 Else If rbByNum.Checked Then daAccWarehouseBalance.SelectCommand.Parameters("@ByDate").Value = 0 Else daAccWarehouseBalance.SelectCommand.Parameters("@ByDate").Value = DBNull.Value
         daAccWarehouseBalance.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue.Date
-        ' The end bound is moved 71999.9 seconds, that is 19 h 59 min 59.9 s, past midnight of the
+        ' The end bound is moved 86399.9 seconds, that is 23 h 59 min 59.9 s, past midnight of the
         ' last day.
-        daAccWarehouseBalance.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.Date.AddSeconds(71999.9)
+        daAccWarehouseBalance.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.Date.AddSeconds(86399.9)
         ' Outside form-number mode, the voucher range fills @StartNum and @EndNum. Only @ByDate
         ' tells the two ranges apart.
         If rbByNum.Checked Then
@@ -365,7 +365,7 @@ Public Class WarehouseBalancePanel
         If rbByDate.Checked Then
             ' yyyy/MM/dd matches SQL Server convert style 111. Every mode except date uses the
             ' form-number range.
-            StrWhere = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            StrWhere = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         Else
             StrWhere = " Number >= " & txtNumFrom.Value & " AND Number <=" & txtNumTo.Value
         End If
