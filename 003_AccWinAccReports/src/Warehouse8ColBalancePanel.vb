@@ -171,10 +171,10 @@ Public Class Warehouse8ColBalancePanel
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this runs on GotFocus. It focuses the item title when the item picker is
+    ''' Runs when the form is activated. It focuses the item title when the item picker is
     ''' enabled, otherwise the start date.
     ''' </summary>
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
             Return
@@ -227,9 +227,9 @@ Public Class Warehouse8ColBalancePanel
             daAccWarehouse8ColBalance.SelectCommand.Parameters("@ByDate").Value = DBNull.Value
         End If
         daAccWarehouse8ColBalance.SelectCommand.Parameters("@StartDate").Value = txtDateFrom.DateValue.GeorgianValue
-        ' 71999.9 seconds is 19 h 59 min 59.9 s, so the end bound is set just before 20:00 of the
+        ' 86399.9 seconds is 23 h 59 min 59.9 s, so the end bound is set just before the end of the
         ' chosen day rather than at its midnight start.
-        daAccWarehouse8ColBalance.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(71999.9)
+        daAccWarehouse8ColBalance.SelectCommand.Parameters("@EndDate").Value = txtDateTo.DateValue.GeorgianValue.AddSeconds(86399.9)
         If rbByNum.Checked Then
             daAccWarehouse8ColBalance.SelectCommand.Parameters("@StartNum").Value = txtNumFrom.Value
             daAccWarehouse8ColBalance.SelectCommand.Parameters("@EndNum").Value = txtNumTo.Value
