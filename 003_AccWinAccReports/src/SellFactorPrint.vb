@@ -64,6 +64,7 @@ Public Class SellFactorPrint
         MyRep.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
 
         Dim cnt As Integer = 0
+        Dim LastMatched As Boolean = False
         If Options.rbSortAsGrid.IsChecked Then
             If AccDt.DefaultView.Sort.Trim <> String.Empty Then
                 ' Each token that is not DESC names a field and fills the next report sort slot,
@@ -72,14 +73,15 @@ Public Class SellFactorPrint
                 ' descending order.
                 Dim k As String() = AccDt.DefaultView.Sort.ToUpper.Split(" "c)
                 For Each s As String In k
-                    If s = "DESC" Then
+                    If s = "DESC" OrElse s = "DESC," Then
                         ' This requires a field token to come before DESC, because it changes slot
                         ' cnt - 1.
-                        MyRep.DataDefinition.SortFields(cnt - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
+                        If LastMatched Then MyRep.DataDefinition.SortFields(cnt - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
                     Else
                         If s.StartsWith("[") Then s = s.Substring(1)
                         If s.EndsWith("]") Then s = s.Substring(0, s.Length - 1)
                         Dim fname As FieldDefinition = MyRep.Database.Tables(0).Fields.Item(s)
+                        LastMatched = fname IsNot Nothing
                         ' A token that matches no report field is skipped and does not use up a
                         ' sort slot.
                         If fname IsNot Nothing Then
@@ -166,6 +168,8 @@ Public Class SellFactorPrint
             Catch ex As Exception
                 FenletorLib.azExceptionShow.Show(ex, "توجه", "با توجه به خطای پیش آمده، این چاپ منظور نشد")
             End Try
+            MyRep.Close()
+            MyRep.Dispose()
         Else
             CrystalReportViewer2.ReportSource = MyRep
             ' The viewer is given the same record filter that was set on the report.
@@ -221,6 +225,8 @@ Public Class SellFactorPrint
 
                 Select Case ps.PrintRange
                     Case PrintRange.AllPages
+                        prfrom = 0
+                        prto = 0
                     Case PrintRange.Selection
                         'selected text or image. Not supported by this dialog
                     Case PrintRange.SomePages
