@@ -328,4 +328,75 @@ Public Class BalanceTests
             End Using
         End Using
     End Sub
+
+    ''' <summary>The rows that BalanceShow's print hands to the report.</summary>
+    Private Shared Function Printed(ByVal Show As BalanceShow) As DataTable
+        SampleCompany.AcceptPrintOptions(Sub() Member(Of Button)(Show, "btnPrint").PerformClick())
+        Dim Print As BalancePrint = Application.OpenForms.OfType(Of BalancePrint).Single
+        Try
+            Dim Report As Object = Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer").ReportSource
+            Return Member(Of IList(Of DataTable))(Report, "Tables")(0).Copy
+        Finally
+            Print.Close()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub BalanceToADayTakesItsVouchersOfTheEvening()
+        ' voucher 93 at 21:00 of 1405/06/20: cash D 7,000,000, bank C 7,000,000
+        Dim Day As New Date(2026, 9, 11)
+        SampleCompany.WithVoucher(93, Day.AddHours(21), {{1, 1, 1, 7000000, 0}, {1, 2, 2, 0, 7000000}},
+            Sub(Header)
+                Dim t = Balance(AccTypes.BookType.Control,
+                                Sub(p)
+                                    Member(Of AccAccountFull)(p, "acAccount").SetSelected(1, 0, 0, 0)
+                                    Member(Of Telerik.WinControls.UI.RadRadioButton)(p, "rbByDate").IsChecked = True
+                                    Member(Of AccDateFull)(p, "txtDateFrom").DateValue = New PersianDate(Day)
+                                    Member(Of AccDateFull)(p, "txtDateTo").DateValue = New PersianDate(Day)
+                                End Sub)
+                AssertSums(Row(t, "صندوق"), 7000000D, 0D)
+                AssertSums(Row(t, "بانک"), 0D, 7000000D)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintedBalanceTakesThePermanentBoxAsItStandsAtEachPrint()
+        Using Panel As New BalancePanel
+            Panel.Show(AccTypes.BookType.Total)
+            Using Show As New BalanceShow
+                Show.Show(Panel)
+                ' only vouchers 1 to 3 are permanent: the sale of voucher 3, C 22,500,000
+                Member(Of Telerik.WinControls.UI.RadCheckBox)(Panel, "cbPermanent").Checked = True
+                AssertSums(Row(Printed(Show), "درآمدها"), 0D, 22500000D)
+                Member(Of Telerik.WinControls.UI.RadCheckBox)(Panel, "cbPermanent").Checked = False
+                AssertSums(Row(Printed(Show), "درآمدها"), 0D, 68500000D)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SixColumnPrintKeepsTheOpeningRemainderOfAnAccountSquareInThePeriod()
+        ' voucher 94 moves 7,000,000 into the cash and out again on 1405/06/20; before that day the
+        ' cash holds D 50,000,000 C 3,000,000
+        Dim Day As New Date(2026, 9, 11)
+        SampleCompany.WithVoucher(94, Day, {{1, 1, 1, 7000000, 0}, {1, 1, 1, 0, 7000000}},
+            Sub(Header)
+                Using Panel As New BalancePanel
+                    Panel.Show(AccTypes.BookType.Control)
+                    Member(Of AccAccountFull)(Panel, "acAccount").SetSelected(1, 0, 0, 0)
+                    Member(Of Telerik.WinControls.UI.RadRadioButton)(Panel, "rbByDate").IsChecked = True
+                    Member(Of AccDateFull)(Panel, "txtDateFrom").DateValue = New PersianDate(Day)
+                    Member(Of AccDateFull)(Panel, "txtDateTo").DateValue = New PersianDate(Day)
+                    Member(Of Telerik.WinControls.UI.RadCheckBox)(Panel, "cb6Col").Checked = True
+                    Using Show As New BalanceShow
+                        Show.Show(Panel)
+                        Dim Cash As DataRow = Row(Printed(Show), "صندوق")
+                        AssertSums(Cash, 7000000D, 7000000D)
+                        Assert.Equal(50000000D, CDec(Cash("FirstDebit")))
+                        Assert.Equal(3000000D, CDec(Cash("FirstCredit")))
+                        Assert.Equal(47000000D, CDec(Cash("RemDebit")))
+                    End Using
+                End Using
+            End Sub)
+    End Sub
 End Class
