@@ -181,6 +181,23 @@ Public Class SellFactorTests
     End Sub
 
     <Fact>
+    Public Sub ResetPrintStatusUnmarksTheTrucks()
+        Scalar("UPDATE AccSellFactorTrucks SET Flags = 1 WHERE SellFactorID = 1")
+        Try
+            Dim Table As New dsReports2.ViwSellFactorDetailDataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwSellFactorDetail WHERE ID = 1 ORDER BY TruckDate", SharedData.MainConnection.ConnectionString)
+                da.Fill(Table)
+            End Using
+            DocumentsCompany.CloseMessages(Sub() SellFactor.SetPrintStatus(Table.ToArray, True))
+            ' the list's trucks are unmarked as the database's are
+            Assert.All(Table, Sub(r) Assert.Equal(0, r.Flags And dsReports2.ViwSellFactorDetailBit.PrintStatus))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM AccSellFactorTrucks WHERE SellFactorID = 1 AND (Flags & 1) = 1")))
+        Finally
+            Scalar("UPDATE AccSellFactorTrucks SET Flags = 0, ReportDate = NULL WHERE SellFactorID = 1")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OrderListPreviewShowsTheOrders()
         Dim Table As New dsReports2.ViwAccSellFactorDataTable
         Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ViwAccSellFactor ORDER BY Number", SharedData.MainConnection.ConnectionString)
@@ -259,6 +276,34 @@ Public Class SellFactorTests
             Editor.Clear()
             Assert.False(Other.IsLocked(2))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrucksOfAFilterFillTheTruckList()
+        Using Order As New SellFactor
+            Dim ds As New dsDoc
+            Order.FillTrucksByFilter("SellFactorID = 1", ds)
+            Assert.Equal(2, ds.AccSellFactorTrucksView.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PermitListLeavesWhatItsOrdersTake()
+        ' a permit of 3000 in warehouse form 3 (number 2); order 1 (2 t) is loaded on it
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccWarehouseDetails (WarehouseID, OrderTotalID, OrderControlID, OrderDetailID1, SFMojavez, SFTonaj, SFAfzayesh1, SFSarak) " &
+                                     "VALUES (3, 1, 5, 6, N'M-77', 3000, 3000, N'0'); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Scalar("UPDATE AccSellFactor SET WareOrderID = " & ID & " WHERE ID = 1")
+            Dim dt As New dsTemp.AnbarSelectDataTable
+            Using Order As New SellFactor
+                Assert.True(Order.FillAnbarSelect(dt, Nothing, New Date(2027, 1, 1), New Date(2026, 1, 1), 0, True))
+            End Using
+            Assert.Equal(1, dt.Count)
+            Assert.Equal(2998D, dt(0).RemTonaj)
+            Assert.Equal("2", dt(0).SharayetFarush)
+        Finally
+            Scalar("UPDATE AccSellFactor SET WareOrderID = 0 WHERE ID = 1; DELETE FROM AccWarehouseDetails WHERE ID = " & ID)
+        End Try
     End Sub
 
     <Fact>
