@@ -51,6 +51,7 @@ Public Class WareCountPrint
         rptDoc.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
         'Sort Data
         Dim i As Integer = 0
+        Dim LastMatched As Boolean = False
         If DT.DefaultView.Sort.Trim <> String.Empty Then
             'Replace Field name with CrystalReport Field object
             Dim FName() As String = DT.DefaultView.Sort.ToUpper.Split(New Char() {" "c})
@@ -64,10 +65,11 @@ Public Class WareCountPrint
                 ' A DESC token reverses the sort slot filled just before it, so it has to come
                 ' after its column name.
                 If fn = "DESC" Then
-                    rptDoc.DataDefinition.SortFields(i - 1).SortDirection = SortDirection.DescendingOrder
+                    If LastMatched Then rptDoc.DataDefinition.SortFields(i - 1).SortDirection = SortDirection.DescendingOrder
                     Continue For
                 End If
                 Dim crFD As FieldDefinition = rptDoc.Database.Tables(0).Fields(fn)
+                LastMatched = Not crFD Is Nothing
                 ' Only a token that matches a report field takes the next sort slot.
                 If Not crFD Is Nothing Then
                     rptDoc.DataDefinition.SortFields(i).Field = crFD
@@ -127,13 +129,15 @@ Public Class WareCountPrint
         End If
         If Options.rbPrintOn.IsChecked Then
             rptDoc.PrintOptions.PrinterName = Options.cbPrinterList.SelectedItem
-            Dim pFrom As Integer, pTo As Integer
+            Dim pFrom As Integer = 1, pTo As Integer = 10000
             If Options.rbPageSelected.IsChecked Then
                 pFrom = CType(Options.txtPageFrom.Value, Integer)
                 pTo = CType(Options.txtPageTo.Value, Integer)
             End If
-            ' Prints one uncollated copy of pages 1 through 10000.
-            rptDoc.PrintToPrinter(1, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, or of pages 1 through 10000.
+            rptDoc.PrintToPrinter(1, False, pFrom, pTo)
+            rptDoc.Close()
+            rptDoc.Dispose()
         Else
             CrystalReportViewer2.ReportSource = rptDoc
             ' The viewer applies the same record filter as the report.
@@ -184,11 +188,13 @@ Public Class WareCountPrint
                 Dim Pto As Integer = .ToPage
                 Select Case .PrintRange
                     Case System.Drawing.Printing.PrintRange.AllPages
+                        PFrom = 0
+                        Pto = 0
                     Case System.Drawing.Printing.PrintRange.Selection
                     Case System.Drawing.Printing.PrintRange.SomePages
                 End Select
                 Try
-                    aReport.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    aReport.PrintToPrinter(.Copies, .Collate, PFrom, Pto)
                 Catch ex As Exception
                     azExceptionShow.Show(ex, "", "")
                 End Try
