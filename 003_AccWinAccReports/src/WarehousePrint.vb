@@ -65,6 +65,7 @@ Public Class WarehousePrint
         CRD.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
         '-------------Sort-----------
         Dim FieldCount As Integer = 0
+        Dim LastMatched As Boolean = False
         If _DT.DefaultView.Sort.Trim() <> String.Empty Then
             ' The sort string is split on spaces, so each token may carry brackets or commas. For
             ' example, "[DocDatePer] DESC, Code" gives "[DOCDATEPER]", "DESC," and "CODE", which
@@ -90,14 +91,15 @@ Public Class WarehousePrint
                 If F.ToUpper() = "DOCDATEPER" Then F = "DocDate"
                 If F = "DESC" Then
                     Try
-                        ' DESC applies to the sort field set just before it. If DESC comes first,
-                        ' the index is -1 and the exception is swallowed.
-                        CRD.DataDefinition.SortFields(FieldCount - 1).SortDirection = SortDirection.DescendingOrder
+                        ' DESC applies to the sort field set just before it. A DESC that comes first
+                        ' or follows a column the report lacks is skipped.
+                        If LastMatched Then CRD.DataDefinition.SortFields(FieldCount - 1).SortDirection = SortDirection.DescendingOrder
                     Catch ex As Exception
                     End Try
                     Continue For
                 End If
                 oField = CRD.Database.Tables(0).Fields(F)
+                LastMatched = Not oField Is Nothing
                 If Not oField Is Nothing Then
                     Try
                         ' This only works when the report layout already defines at least
@@ -174,14 +176,16 @@ Public Class WarehousePrint
         '------------' Printing direct, without Preview
         If _Options.rbPrintOn.IsChecked Then
             CRD.PrintOptions.PrinterName = CStr(_Options.cbPrinterList.SelectedItem)
-            Dim FromPage As Integer, ToPage As Integer
+            Dim FromPage As Integer = 1, ToPage As Integer = 10000
             If _Options.rbPageSelected.IsChecked Then
                 FromPage = _Options.txtPageFrom.Value
                 ToPage = _Options.txtPageTo.Value
             End If
-            ' Direct printing sends one uncollated copy of pages 1 to 10000. Exit Sub leaves the
-            ' form unshown.
-            CRD.PrintToPrinter(1, False, 1, 10000)
+            ' Direct printing sends one uncollated copy of the chosen pages, or of pages 1 to
+            ' 10000. Exit Sub leaves the form unshown, so the report is released here.
+            CRD.PrintToPrinter(1, False, FromPage, ToPage)
+            CRD.Close()
+            CRD.Dispose()
             Exit Sub
         End If
         '================================================
@@ -226,6 +230,8 @@ Public Class WarehousePrint
 
             Select Case PrinterSettings.PrintRange
                 Case Drawing.Printing.PrintRange.AllPages
+                    PrintFrom = 0
+                    PrintTo = 0
                 Case Drawing.Printing.PrintRange.Selection
                 Case Drawing.Printing.PrintRange.SomePages
             End Select
@@ -233,7 +239,7 @@ Public Class WarehousePrint
             Try
                 ' The printer is given the copies, collation and page range chosen in the dialog.
                 ' Print errors are shown to the user instead of being thrown.
-                CR.PrintToPrinter(PrinterSettings.Copies, PrinterSettings.Collate, PrinterSettings.FromPage, PrinterSettings.ToPage)
+                CR.PrintToPrinter(PrinterSettings.Copies, PrinterSettings.Collate, PrintFrom, PrintTo)
             Catch ex As Exception
                 azExceptionShow.Show(ex, "", "")
             End Try
