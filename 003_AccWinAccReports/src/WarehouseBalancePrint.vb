@@ -36,6 +36,7 @@ Public Class WarehouseBalancePrint
         rptAcc.SetDataSource(AccDt)
 
         Dim k As Integer = 0
+        Dim LastMatched As Boolean = False
 
         If AccDt.DefaultView.Sort.Trim <> String.Empty Then
             Dim f As FieldDefinition
@@ -56,11 +57,12 @@ Public Class WarehouseBalancePrint
                 ' field filled just before it.
                 If s = "DESC" Then
                     Try
-                        rptAcc.DataDefinition.SortFields(k - 1).SortDirection = SortDirection.DescendingOrder
+                        If LastMatched Then rptAcc.DataDefinition.SortFields(k - 1).SortDirection = SortDirection.DescendingOrder
                     Catch ex As Exception
                     End Try
                 Else
                     f = rptAcc.Database.Tables(0).Fields(s)
+                    LastMatched = Not f Is Nothing
                     If Not f Is Nothing Then
                         Try
                             ' k counts the report sort fields filled so far, in the same order as
@@ -155,13 +157,17 @@ Public Class WarehouseBalancePrint
 
         If Options.rbPrintOn.IsChecked Then
             rptAcc.PrintOptions.PrinterName = Options.cbPrinterList.SelectedItem
+            Dim FromPage As Integer = 1
+            Dim ToPage As Integer = 10000
             If Options.rbPageSelected.IsChecked Then
-                Dim FromPage As Integer = Options.txtPageFrom.Value
-                Dim ToPage As Integer = Options.txtPageTo.Value
+                FromPage = Options.txtPageFrom.Value
+                ToPage = Options.txtPageTo.Value
             End If
-            ' This prints one uncollated copy of pages 1 to 10000, so a report of up to 10000
-            ' pages prints in full.
-            rptAcc.PrintToPrinter(1, False, 1, 10000)
+            ' This prints one uncollated copy of the chosen pages, or of pages 1 to 10000, so a
+            ' report of up to 10000 pages prints in full.
+            rptAcc.PrintToPrinter(1, False, FromPage, ToPage)
+            rptAcc.Close()
+            rptAcc.Dispose()
             Exit Sub
         End If
 
@@ -225,6 +231,8 @@ Public Class WarehouseBalancePrint
 
                 Select Case .PrintRange
                     Case PrintRange.AllPages        'Print all pages in the current selection. 
+                        FromPage = 0
+                        ToPage = 0
                     Case PrintRange.Selection       'Print the current selection.
                     Case PrintRange.SomePages       'Print only the range of pages given by the FromPage property and the ToPage property
                 End Select
@@ -232,7 +240,7 @@ Public Class WarehouseBalancePrint
                 Try
                     ' The copies, collation and page range chosen in the dialog go straight to the
                     ' report.
-                    rptAcc.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    rptAcc.PrintToPrinter(.Copies, .Collate, FromPage, ToPage)
                 Catch ex As Exception
                     FenletorLib.azExceptionShow.Show(ex)
                 End Try
