@@ -34,6 +34,7 @@ Public Class Warehouse8ColBalancePrint
         Report.SetDataSource(AccDt)
 
         Dim m As Integer = 0
+        Dim LastMatched As Boolean = False
         If AccDt.DefaultView.Sort.Trim <> String.Empty Then
             Dim sf As FieldDefinition
             ' The view sort string is split on spaces. For example, "[DocDatePer] DESC, Code"
@@ -51,13 +52,14 @@ Public Class Warehouse8ColBalancePrint
                 If s = "DESC" Then
                     Try
                         ' DESC follows the field it applies to, so it changes the sort field added
-                        ' last (m - 1). A DESC before any field fails on index -1 and is ignored.
-                        Report.DataDefinition.SortFields(m - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
+                        ' last (m - 1). A DESC before any field or after an unknown one is skipped.
+                        If LastMatched Then Report.DataDefinition.SortFields(m - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
                     Catch ex As Exception
 
                     End Try
                 Else
                     sf = Report.Database.Tables(0).Fields(s)
+                    LastMatched = sf IsNot Nothing
                     If sf IsNot Nothing Then
                         Try
                             ' m counts the report sort slots filled so far. Each field found takes
@@ -134,14 +136,16 @@ Public Class Warehouse8ColBalancePrint
 
         If Options.rbPrintOn.IsChecked Then
             Report.PrintOptions.PrinterName = CStr(Options.cbPrinterList.SelectedItem)
-            Dim fp As Integer
-            Dim tp As Integer
+            Dim fp As Integer = 1
+            Dim tp As Integer = 10000
             If Options.rbPageSelected.IsChecked Then
                 fp = Options.txtPageFrom.Value
                 tp = Options.txtPageTo.Value
             End If
-            ' Pages 1 to 10000 means the whole report, one copy, uncollated.
-            Report.PrintToPrinter(1, False, 1, 10000)
+            ' The chosen pages, or pages 1 to 10000 (the whole report), one copy, uncollated.
+            Report.PrintToPrinter(1, False, fp, tp)
+            Report.Close()
+            Report.Dispose()
         Else
             CrystalReportViewer2.ReportSource = Report
             ' The viewer gets the same formula so the preview shows the same records as a direct
@@ -193,6 +197,8 @@ Public Class Warehouse8ColBalancePrint
             Dim nToPage As Integer = prnSettings.ToPage
             Select Case prnSettings.PrintRange
                 Case Printing.PrintRange.AllPages
+                    nFromPage = 0
+                    nToPage = 0
                 Case Printing.PrintRange.Selection
                 Case Printing.PrintRange.SomePages
             End Select
