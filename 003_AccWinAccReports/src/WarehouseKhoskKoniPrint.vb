@@ -67,6 +67,7 @@ Public Class WarehouseKhoskKoniPrint
 
         '*************Sort Data:
         Dim i As Integer = 0
+        Dim LastMatched As Boolean = False
         ' Turns the view's sort string, e.g. "[AccCode] ASC, [DocDatePer] DESC", into report sort
         ' fields. Splitting on spaces gives tokens like "[ACCCODE]" and "DESC", which are stripped
         ' of brackets and commas.
@@ -80,11 +81,11 @@ Public Class WarehouseKhoskKoniPrint
                 ' The DocDatePer column has no field of that name in the report, so sorting on it
                 ' is mapped to DocDate.
                 If s.ToUpper = "DOCDATEPER" Then s = "DocDate"
-                ' DESC applies to the field set just before it (index i-1). A leading DESC gives
-                ' index -1, and the failure is ignored.
+                ' DESC applies to the field set just before it (index i-1). A leading DESC, or one
+                ' after a column the report lacks, is skipped.
                 If s = "DESC" Then
                     Try
-                        rptDocument.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
+                        If LastMatched Then rptDocument.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
                     Catch ex As Exception
 
                     End Try
@@ -92,6 +93,7 @@ Public Class WarehouseKhoskKoniPrint
                     Dim _Field As CrystalDecisions.CrystalReports.Engine.FieldDefinition
                     ' Fields are looked up in the report's first table only.
                     _Field = rptDocument.Database.Tables(0).Fields(s)
+                    LastMatched = Not _Field Is Nothing
 
                     If Not _Field Is Nothing Then
                         Try
@@ -175,13 +177,17 @@ Public Class WarehouseKhoskKoniPrint
         End If
         If _Options.rbPrintOn.IsChecked Then
             rptDocument.PrintOptions.PrinterName = CStr(_Options.cbPrinterList.SelectedItem)
+            Dim PageFrom = 1
+            Dim PageTo = 10000
             If _Options.rbPageSelected.IsChecked Then
-                Dim PageFrom = CInt(_Options.txtPageFrom.Value)
-                Dim PageTo = CInt(_Options.txtPageTo.Value)
+                PageFrom = CInt(_Options.txtPageFrom.Value)
+                PageTo = CInt(_Options.txtPageTo.Value)
             End If
-            ' Prints one uncollated copy of pages 1 to 10000, which in practice means every page
-            ' of the report.
-            rptDocument.PrintToPrinter(1, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, or of pages 1 to 10000, which in
+            ' practice means every page of the report.
+            rptDocument.PrintToPrinter(1, False, PageFrom, PageTo)
+            rptDocument.Close()
+            rptDocument.Dispose()
 
         Else
             '***************Show Report
@@ -235,6 +241,8 @@ Public Class WarehouseKhoskKoniPrint
                 Dim s2 As Integer = .ToPage
                 Select Case .PrintRange
                     Case Drawing.Printing.PrintRange.AllPages
+                        s1 = 0
+                        s2 = 0
 
                     Case Drawing.Printing.PrintRange.Selection
 
@@ -242,7 +250,7 @@ Public Class WarehouseKhoskKoniPrint
 
                 End Select
                 Try
-                    rpt.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    rpt.PrintToPrinter(.Copies, .Collate, s1, s2)
                 Catch ex As Exception
                     ' A print failure is reported to the user and leaves the preview open.
                     FenletorLib.azExceptionShow.Show(ex, "", "")
