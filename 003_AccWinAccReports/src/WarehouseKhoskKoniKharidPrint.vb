@@ -33,6 +33,7 @@ Public Class WarehouseKhoskKoniKharidPrint
         rptDoc.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
 
         Dim i As Integer = 0
+        Dim LastMatched As Boolean = False
         ' Each token of the view's sort string is read in order: a column name adds the next
         ' report sort field, and a following DESC reverses the field just added.
         If _DT.DefaultView.Sort.Trim() <> String.Empty Then
@@ -52,14 +53,15 @@ Public Class WarehouseKhoskKoniKharidPrint
                 If s = "DESC" Then
                     Try
                         ' DESC belongs to the field added before it, hence i - 1; a DESC with no
-                        ' earlier field throws here and is ignored.
-                        rptDoc.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
+                        ' earlier field, or after an unknown one, is skipped.
+                        If LastMatched Then rptDoc.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
                     Catch ex As Exception
 
                     End Try
                 Else
 
                     crField = rptDoc.Database.Tables(0).Fields(s)
+                    LastMatched = Not (crField Is Nothing)
                     If Not (crField Is Nothing) Then
                         Try
                             ' SortFields(i) must already exist in the report design; i counts how
@@ -132,13 +134,17 @@ Public Class WarehouseKhoskKoniKharidPrint
         End If
         If _Options.rbPrintOn.IsChecked Then
             rptDoc.PrintOptions.PrinterName = _Options.cbPrinterList.SelectedItem
+            Dim iFrom As Integer = 1
+            Dim iTo As Integer = 10000
             If _Options.rbPageSelected.IsChecked Then
-                Dim iFrom As Integer = _Options.txtPageFrom.Value
-                Dim iTo As Integer = _Options.txtPageTo.Value
+                iFrom = _Options.txtPageFrom.Value
+                iTo = _Options.txtPageTo.Value
             End If
-            ' Prints one uncollated copy of pages 1 to 10000, which covers the whole report for
-            ' anything up to 10000 pages.
-            rptDoc.PrintToPrinter(1, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, or of pages 1 to 10000, which covers
+            ' the whole report for anything up to 10000 pages.
+            rptDoc.PrintToPrinter(1, False, iFrom, iTo)
+            rptDoc.Close()
+            rptDoc.Dispose()
         Else
 
             CrystalReportViewer2.ReportSource = rptDoc
@@ -187,6 +193,8 @@ Public Class WarehouseKhoskKoniKharidPrint
                 intPageTo = .ToPage
                 Select Case .PrintRange
                     Case PrintRange.AllPages
+                        intPageFrom = 0
+                        intPageTo = 0
 
                     Case PrintRange.Selection
 
@@ -195,7 +203,7 @@ Public Class WarehouseKhoskKoniKharidPrint
                 End Select
                 Try
                     ' Print errors are reported to the user, and the preview stays open.
-                    rptCRed1.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    rptCRed1.PrintToPrinter(.Copies, .Collate, intPageFrom, intPageTo)
                 Catch ex As Exception
                     FenletorLib.azExceptionShow.Show(ex, "", "")
                 End Try
