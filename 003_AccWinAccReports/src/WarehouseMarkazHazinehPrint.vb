@@ -45,6 +45,7 @@ Public Class WarehouseMarkazHazinehPrint
         rptDoc.PrintOptions.DissociatePageSizeAndPrinterPaperSize = False
 
         Dim SortCount As Integer = 0
+        Dim LastMatched As Boolean = False
         If _DT.DefaultView.Sort.Trim <> String.Empty Then
             ' The view's sort string is split on spaces, so each column name and each direction
             ' word becomes its own token. For example "DocDatePer DESC, Amount" gives
@@ -62,9 +63,10 @@ Public Class WarehouseMarkazHazinehPrint
                 ' matched column.
                 If SortField = "DESC" Then
                     'SortField not exist and return Desc, then must set last SortField.SortDirection to DESC
-                    rptDoc.DataDefinition.SortFields(SortCount - 1).SortDirection = SortDirection.DescendingOrder
+                    If LastMatched Then rptDoc.DataDefinition.SortFields(SortCount - 1).SortDirection = SortDirection.DescendingOrder
                 Else
                     Dim objSortField_ As FieldDefinition = rptDoc.Database.Tables(0).Fields(SortField)
+                    LastMatched = Not objSortField_ Is Nothing
                     If Not objSortField_ Is Nothing Then
                         ' Fills the report's sort slots in order. SortCount only advances when the
                         ' column exists in the report's table, so unknown tokens such as ASC leave
@@ -135,13 +137,17 @@ Public Class WarehouseMarkazHazinehPrint
 
         If _Options.rbPrintOn.IsChecked Then
             rptDoc.PrintOptions.PrinterName = CType(_Options.cbPrinterList.SelectedItem, String)
+            Dim FromPage As Integer = 1
+            Dim ToPage As Integer = 10000
             If _Options.rbPageSelected.IsChecked Then
-                Dim FromPage As Integer = CInt(_Options.txtPageFrom.Value)
-                Dim ToPage As Integer = CInt(_Options.txtPageTo.Value)
+                FromPage = CInt(_Options.txtPageFrom.Value)
+                ToPage = CInt(_Options.txtPageTo.Value)
             End If
             Const PRINT_ALLPAGES As Integer = 1
-            ' Prints one uncollated copy of pages 1 through 10000.
-            rptDoc.PrintToPrinter(PRINT_ALLPAGES, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, or of pages 1 through 10000.
+            rptDoc.PrintToPrinter(PRINT_ALLPAGES, False, FromPage, ToPage)
+            rptDoc.Close()
+            rptDoc.Dispose()
         Else
             CrystalReportViewer2.ReportSource = rptDoc
             ' Gives the viewer the same row filter the report uses.
@@ -202,12 +208,14 @@ Public Class WarehouseMarkazHazinehPrint
             Dim nToPage As Integer = oPrinterSettings.ToPage
             Select Case oPrinterSettings.PrintRange
                 Case System.Drawing.Printing.PrintRange.AllPages
+                    nFromPage = 0
+                    nToPage = 0
                 Case System.Drawing.Printing.PrintRange.Selection
                 Case System.Drawing.Printing.PrintRange.SomePages
             End Select
             ' Printer errors are shown to the user and do not close the preview.
             Try
-                Report.PrintToPrinter(oPrinterSettings.Copies, oPrinterSettings.Collate, oPrinterSettings.FromPage, oPrinterSettings.ToPage)
+                Report.PrintToPrinter(oPrinterSettings.Copies, oPrinterSettings.Collate, nFromPage, nToPage)
             Catch ex As Exception
                 FenletorLib.azExceptionShow.Show(ex, "", "")
             End Try
