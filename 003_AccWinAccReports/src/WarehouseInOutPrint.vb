@@ -40,6 +40,7 @@ Public Class WarehouseInOutPrint
 
         dim D as new FenletorLib.PersianDate
         dim i as integer = 0
+        Dim LastMatched As Boolean = False
         if _DT.DefaultView.Sort.Trim() <> string.Empty Then
             ' The view's sort string is split on spaces. For example, "[DocDatePer] DESC, [Name]"
             ' gives the tokens "[DOCDATEPER]", "DESC," and "[NAME]". The trims below remove the
@@ -64,12 +65,13 @@ Public Class WarehouseInOutPrint
                 ' DESC is its own token, so it changes the direction of the sort field assigned
                 ' just before it.
                 If field = "DESC" Then
-                    Rpt.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
+                    If LastMatched Then Rpt.DataDefinition.SortFields(i - 1).SortDirection = CrystalDecisions.Shared.SortDirection.DescendingOrder
                 Else
                     dim df as CrystalDecisions.CrystalReports.Engine.FieldDefinition
                     ' Only columns found in the report's first table become sort fields. Other
                     ' names are skipped.
                     df = Rpt.Database.Tables(0).Fields(field)
+                    LastMatched = Not df Is Nothing
                     If Not df Is Nothing Then
                         Try
                             ' Each name fills the next sort slot, so the report must define at
@@ -147,6 +149,8 @@ Public Class WarehouseInOutPrint
                 ToP = CInt(_Options.txtPageTo.Value)
             End If
             Rpt.PrintToPrinter(1 , false , FromP , ToP)
+            Rpt.Close()
+            Rpt.Dispose()
         Else
             CrystalReportViewer2.ReportSource = Rpt
             ' The viewer applies the same record filter as the report.
@@ -192,13 +196,15 @@ Public Class WarehouseInOutPrint
             With PrintDialog1.PrinterSettings
                 Rpt.PrintOptions.PrinterName = .PrinterName
                 Dim R As Integer = .FromPage
-                R = .ToPage
+                Dim RTo As Integer = .ToPage
                 If .PrintRange = PrintRange.SomePages Then
                 ElseIf .PrintRange = PrintRange.Selection Then
                 ElseIf .PrintRange = PrintRange.AllPages Then
+                    R = 0
+                    RTo = 0
                 End If
                 Try
-                    Rpt.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    Rpt.PrintToPrinter(.Copies, .Collate, R, RTo)
                 Catch ex As Exception
                     FenletorLib.azExceptionShow.Show(ex, "", "")
                 End Try
