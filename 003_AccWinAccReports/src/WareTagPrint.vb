@@ -64,7 +64,7 @@ Public Class WareTagPrint
             With PrintDialog1.PrinterSettings
                 aReport.PrintOptions.PrinterName = .PrinterName
                 Try
-                    aReport.PrintToPrinter(.Copies, .Collate, .FromPage, .ToPage)
+                    aReport.PrintToPrinter(.Copies, .Collate, If(.PrintRange = System.Drawing.Printing.PrintRange.AllPages, 0, .FromPage), If(.PrintRange = System.Drawing.Printing.PrintRange.AllPages, 0, .ToPage))
                 Catch ex As Exception
                     azExceptionShow.Show(ex, "", "")
                 End Try
