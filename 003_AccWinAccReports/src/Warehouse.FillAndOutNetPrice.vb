@@ -151,7 +151,7 @@ Partial Public Class Warehouse : Implements IDisposable
         Dim cElement As Object
         Dim n As Integer = 0
 
-        OpenConn()
+        If OpenConn() Then Cmd.Transaction = LockTrans
         Try
             '------------------ Update AccWarehouse resetting mistaken parents.
             Cmd.CommandText = "Select Count(TakhfifDocHeaderID) " _
@@ -257,9 +257,9 @@ Partial Public Class Warehouse : Implements IDisposable
             ' DateFrom is exclusive here, unlike FillByDateInputs and FillByDateOutputs. Only the
             ' date part is sent, so DateTo compares against midnight of that day.
             Cmd.CommandText = "Select * FROM AccWarehouse With(NOLOCK) where [Date] > Convert(datetime, '" _
-                              & DateFrom.ToString("yyyy/MM/dd") _
+                              & DateFrom.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                               & "', 111) AND [Date] <= Convert(datetime, '" _
-                              & DateTo.ToString("yyyy/MM/dd") _
+                              & DateTo.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                               & "', 111) "
 
             ' This filters on WarehouseNo, while the input and output loaders filter on
@@ -308,9 +308,9 @@ Partial Public Class Warehouse : Implements IDisposable
             Cmd.CommandText = "SELECT * " _
                               & "FROM AccWarehouse WITH(NOLOCK)" _
                               & " where [Date] >= Convert(datetime, '" _
-                              & DateFrom.ToString("yyyy/MM/dd") _
+                              & DateFrom.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                               & "', 111) AND [Date] <= Convert(datetime, '" _
-                              & DateTo.ToString("yyyy/MM/dd") _
+                              & DateTo.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                               & "', 111) "
 
             If WarehouseNumbers.Trim.Length > 0 Then
@@ -362,9 +362,9 @@ Partial Public Class Warehouse : Implements IDisposable
 
             Cmd.CommandText = "SELECT * FROM AccWarehouse WITH(NOLOCK)" _
                             & " where [Date] >= Convert(datetime, '" _
-                            & DateFrom.ToString("yyyy/MM/dd") _
+                            & DateFrom.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                             & "', 111) AND [Date] <= Convert(datetime, '" _
-                            & DateTo.ToString("yyyy/MM/dd") _
+                            & DateTo.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) _
                             & "', 111) "
 
             If WarehouseNumbers.Trim.Length > 0 Then
