@@ -10,8 +10,8 @@ Public Class WarehouseRem
     Private Sub grdMain_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         ' Select is enabled only when the view has rows and a current row exists.
         If dsMain.ViwAccWarehouseRem.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouseRem.DefaultView.Count Then
-                grdMain.CurrentRowIndex = dsMain.ViwAccWarehouseRem.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouseRem.DefaultView.Count Then
+                grdMain.CurrentRowIndex = dsMain.ViwAccWarehouseRem.DefaultView.Count - 1
             End If
             btnSelect.Enabled = True
         Else
@@ -239,13 +239,13 @@ Public Class WarehouseRem
     Private Sub txtSearch_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim() <> "" Then
             ' The title is matched against two standardized forms of the text. Quotes are doubled
-            ' because the text ends up inside a RowFilter string literal. The numeric columns are
-            ' matched by prefix on their string form.
-            Dim ss1 = Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim ss2 = Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            Dim s = "OrderTitle like '%" & ss2 & "%' OR OrderTitle like '%" & ss1 & "%' OR Convert(DeliveryValue, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-                " OR Convert(Request, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-                " OR Convert(RequestRem, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' "
+            ' and like wildcards and brackets bracketed because the text ends up inside a RowFilter
+            ' string literal. The numeric columns are matched by prefix on their string form.
+            Dim ss1 = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim ss2 = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+            Dim s = "OrderTitle like '%" & ss2 & "%' OR OrderTitle like '%" & ss1 & "%' OR Convert(DeliveryValue, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+                " OR Convert(Request, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+                " OR Convert(RequestRem, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' "
             ' This filters only the rows already loaded and does not query the database again.
             dsMain.ViwAccWarehouseRem.DefaultView.RowFilter = s
         Else
