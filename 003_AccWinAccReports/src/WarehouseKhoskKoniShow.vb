@@ -127,7 +127,7 @@ Public Class WarehouseKhoskKoniShow
     Private Sub grdMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         ' The buttons work only when the view has rows and a current row.
         If dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count - 1
             btnPrint.Enabled = True
             btnSelect.Enabled = True
             btnShowDoc.Enabled = True
@@ -276,8 +276,8 @@ DoNothing:
                 .txtDescription.Text = StandardText(.txtDescription.Text.Trim, True, SharedData.AppConfig.Global.ChangeDigitShapes)
                 If .txtDescription.Text.Trim <> "" Then
                     ' Single quotes are doubled so the text stays inside the filter's string
-                    ' literal.
-                    Dim searchText As String = .txtDescription.Text.Replace("'", "''")
+                    ' literal, and like wildcards and brackets are bracketed.
+                    Dim searchText As String = EscapeLike(.txtDescription.Text)
                     If .cbSearchFromStart.Checked Then
                         str &= " AND (Description like '" & searchText & "%' or PersonTitle like '" & searchText & "%')"
                     Else
