@@ -12,7 +12,7 @@ Public Class WarehouseBalanceShow
         If dsMain.AccWarehouseBalance.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
             ' Keeps the current row index from pointing beyond the view after filtering shrinks
             ' it.
-            If grdMain.CurrentRowIndex > dsMain.AccWarehouseBalance.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.AccWarehouseBalance.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.AccWarehouseBalance.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.AccWarehouseBalance.DefaultView.Count - 1
             ' Goods details need an account chosen on the balance panel, not just a current row.
             btnGoods.Enabled = (_BalanceForm.acAccount.SelectedRow IsNot Nothing)
             btnShowDoc.Enabled = True
@@ -454,10 +454,11 @@ Public Class WarehouseBalanceShow
                 .txtTitle.Text = StandardText(.txtTitle.Text.Trim, True, SharedData.AppConfig.Global.ChangeDigitShapes)
                 If .txtTitle.Text.Trim <> "" Then
                     If .cbSearchFromStart.Checked Then
-                        ' Quotes are doubled to match the DataView expression syntax.
-                        StrFilter &= " AND Title like '" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        ' Quotes are doubled and like wildcards and brackets bracketed to match the
+                        ' DataView expression syntax.
+                        StrFilter &= " AND Title like '" & EscapeLike(.txtTitle.Text) & "%'"
                     Else
-                        StrFilter &= " AND Title like '%" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        StrFilter &= " AND Title like '%" & EscapeLike(.txtTitle.Text) & "%'"
                     End If
                 End If
 
@@ -552,13 +553,13 @@ Public Class WarehouseBalanceShow
         If txtSearch.Text.Trim <> "" Then
             ' The title is matched in both digit shapes. Numeric columns match as a prefix of
             ' their string form, and the code matches anywhere.
-            Dim tmpS As String = StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''"), tmpS2 As String = StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            dsMain.AccWarehouseBalance.DefaultView.RowFilter = "Title like '%" & tmpS2 & "%' OR Title like '%" & tmpS & "%' OR Convert(RequestIn, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-             " OR Convert(RequestOut, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-             " OR Convert(RemRequest, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-             " OR Convert(Mean, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-             " OR Convert(RialRemRequest, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' " & _
-             " OR AccCode like '%" & txtSearch.Text.Trim.Replace("'", "''") & "%' "
+            Dim tmpS As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, False)), tmpS2 As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, True))
+            dsMain.AccWarehouseBalance.DefaultView.RowFilter = "Title like '%" & tmpS2 & "%' OR Title like '%" & tmpS & "%' OR Convert(RequestIn, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+             " OR Convert(RequestOut, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+             " OR Convert(RemRequest, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+             " OR Convert(Mean, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+             " OR Convert(RialRemRequest, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' " & _
+             " OR AccCode like '%" & EscapeLike(txtSearch.Text.Trim) & "%' "
         Else
             ' An empty box clears every filter, including a "Selected" filter.
             dsMain.AccWarehouseBalance.DefaultView.RowFilter = ""
