@@ -156,8 +156,8 @@ Public Class WarehouseKhoskKoniKharidShow
         ' Runs on every repaint and keeps the row buttons disabled while the view is empty or no
         ' row is current.
         If Me.dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > Me.dsMain.ViwAccWarehouse.DefaultView.Count Then
-                grdMain.CurrentRowIndex = Me.dsMain.ViwAccWarehouse.DefaultView.Count
+            If grdMain.CurrentRowIndex >= Me.dsMain.ViwAccWarehouse.DefaultView.Count Then
+                grdMain.CurrentRowIndex = Me.dsMain.ViwAccWarehouse.DefaultView.Count - 1
             End If
             btnPrint.Enabled = True
             btnSelect.Enabled = True
@@ -303,8 +303,8 @@ Public Class WarehouseKhoskKoniKharidShow
                 .txtDescription.Text = Language.StandardText(.txtDescription.Text.Trim, True, SharedData.AppConfig.Global.ChangeDigitShapes)
                 If .txtDescription.Text.Trim <> "" Then
                     ' Doubling single quotes keeps the typed text inside the string literal of the
-                    ' filter.
-                    Dim SearchText As String = .txtDescription.Text.Replace("'", "''")
+                    ' filter; like wildcards and brackets are bracketed.
+                    Dim SearchText As String = EscapeLike(.txtDescription.Text)
                     If .cbSearchFromStart.Checked Then
                         Filter &= " AND (Description like '" & SearchText & "%' or PersonTitle like '" & SearchText & "%')"
                     Else
