@@ -10,7 +10,7 @@ Public Class WarehouseInOutSummaryShow
         ' This runs in Paint so the buttons follow the view whenever it changes, including after a
         ' filter leaves it empty.
         If dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count - 1
             btnPrint.Enabled = True
             btnSelect.Enabled = True
             btnShowDoc.Enabled = True
@@ -232,10 +232,10 @@ Public Class WarehouseInOutSummaryShow
                 If .txtDescription.Text.Trim <> "" Then
                     If .cbSearchFromStart.Checked Then
                         ' Single quotes are doubled to escape them inside the expression's string
-                        ' literal.
-                        FilterExpression &= " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        ' literal, and like wildcards and brackets are bracketed.
+                        FilterExpression &= " AND Description like '" & EscapeLike(.txtDescription.Text) & "%'"
                     Else
-                        FilterExpression &= " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        FilterExpression &= " AND Description like '%" & EscapeLike(.txtDescription.Text) & "%'"
                     End If
                 End If
                 If .cbByNumber.Checked Then
