@@ -14,7 +14,7 @@ Partial Public Class WarehouseShow
         If Me.dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso Me.grdMain.CurrentRowIndex >= 0 Then
             ' This runs on every paint, so the buttons follow the row count and the current
             ' row as soon as the grid is redrawn.
-            If Me.grdMain.CurrentRowIndex > Me.dsMain.ViwAccWarehouse.DefaultView.Count Then Me.grdMain.CurrentRowIndex = Me.dsMain.ViwAccWarehouse.DefaultView.Count
+            If Me.grdMain.CurrentRowIndex >= Me.dsMain.ViwAccWarehouse.DefaultView.Count Then Me.grdMain.CurrentRowIndex = Me.dsMain.ViwAccWarehouse.DefaultView.Count - 1
 
             btnPrint.Enabled = True
             btnSelect.Enabled = True
