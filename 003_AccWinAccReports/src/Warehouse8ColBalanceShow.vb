@@ -14,8 +14,8 @@ Public Class Warehouse8ColBalanceShow
     ''' </summary>
     Private Sub grdMain_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles grdMain.Paint
         If dsMain.AccWarehouse8ColBalance.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.AccWarehouse8ColBalance.DefaultView.Count Then
-                grdMain.CurrentRowIndex = dsMain.AccWarehouse8ColBalance.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.AccWarehouse8ColBalance.DefaultView.Count Then
+                grdMain.CurrentRowIndex = dsMain.AccWarehouse8ColBalance.DefaultView.Count - 1
             End If
             btnGoods.Enabled = _BalanceForm.acAccount.SelectedRow IsNot Nothing
             btnShowDoc.Enabled = True
@@ -621,9 +621,9 @@ Public Class Warehouse8ColBalanceShow
 
                 If .txtTitle.Text.Trim <> "" Then
                     If .cbSearchFromStart.Checked Then
-                        Filter &= " AND Title like '" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        Filter &= " AND Title like '" & EscapeLike(.txtTitle.Text) & "%'"
                     Else
-                        Filter &= " AND Title like '%" & .txtTitle.Text.Replace("'", "''") & "%'"
+                        Filter &= " AND Title like '%" & EscapeLike(.txtTitle.Text) & "%'"
                     End If
                 End If
                 If Filter.Length <= 5 Then
@@ -757,14 +757,14 @@ Public Class Warehouse8ColBalanceShow
     ''' <summary>
     ''' Title is matched in two normalized forms, from the last argument of StandardText, so either
     ''' character variant finds the row. The numeric columns are converted to text and matched by
-    ''' prefix. Title and ShowCode are matched anywhere in the text. Single quotes are doubled for
-    ''' the DataView expression. This replaces any filter set by btnSearch or btnShowSelected.
+    ''' prefix. Title and ShowCode are matched anywhere in the text. Single quotes are doubled and
+    ''' like wildcards and brackets bracketed for the DataView expression. This replaces any filter set by btnSearch or btnShowSelected.
     ''' </summary>
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            Dim ArabicWord As String = StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim PersianWord As String = StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            Dim SearchWord As String = txtSearch.Text.Trim.Replace("'", "''")
+            Dim ArabicWord As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, False))
+            Dim PersianWord As String = EscapeLike(StandardText(txtSearch.Text.Trim, True, True))
+            Dim SearchWord As String = EscapeLike(txtSearch.Text.Trim)
             dsMain.AccWarehouse8ColBalance.DefaultView.RowFilter = _
                 "Title like '%" & ArabicWord & "%' OR Title like '%" & PersianWord & "%'" &
                 " OR Convert(RequestFirst, 'System.String') like '" & SearchWord & "%' " &
