@@ -145,9 +145,9 @@ Public Class WarehouseKhoskKoniPanel
     End Sub
 
     ''' <summary>
-    ''' This is wired to GotFocus and puts the cursor on the item title when it is enabled.
+    ''' Runs when the form is activated and puts the cursor on the item title when it is enabled.
     ''' </summary>
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
         Else
@@ -165,8 +165,8 @@ Public Class WarehouseKhoskKoniPanel
         Dim strDate, strDocRange As String
         If rbByDate.Checked Then
             ' Georgian values are formatted yyyy/MM/dd to match SQL Server convert style 111.
-            strDate = " Date >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
-            strDocRange = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            strDate = " Date >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+            strDocRange = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         Else
             strDate = " Number >= " & txtDocFrom.Value & " AND Number <=" & txtDocTo.Value
             strDocRange = strDate
