@@ -144,9 +144,9 @@ Public Class WarehouseKhoskKoniKharidPanel
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles GotFocus, not Activated.
+    ''' Runs when the form is activated.
     ''' </summary>
-    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub Warehouse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
         Else
@@ -168,8 +168,8 @@ Public Class WarehouseKhoskKoniKharidPanel
         Dim m_SelectCommand As String
 
         If rbByDate.Checked = True Then
-            whereStr = " Date >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
-            selectStr = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+            whereStr = " Date >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
+            selectStr = " DocDate >=  Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND DocDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         Else
             whereStr = " Number >= " & txtDocFrom.Value & " AND Number <=" & txtDocTo.Value
             selectStr = whereStr
