@@ -180,7 +180,7 @@ Public Class WarehouseMarkazHazinehPanel
     ''' <summary>
     ''' Focus goes to the account box when it is enabled, otherwise to the start date.
     ''' </summary>
-    Private Sub WarehouseMarkazHazineh_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub WarehouseMarkazHazineh_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If Me.acAccount.Enabled Then
             Me.acAccount.txtTitle.Focus()
         Else
@@ -197,11 +197,11 @@ Public Class WarehouseMarkazHazinehPanel
         Dim CondPer As String = String.Empty
         If Me.rbByDate.Checked Then
             CondDoc = " Date >= " & _
-                     " Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND " & _
-                     "Date <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                     " Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND " & _
+                     "Date < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
             CondPer = " DocDate >= " & _
-                     " Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND " & _
-                     "DocDate <= Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+                     " Convert(datetime,'" & txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND " & _
+                     "DocDate < Convert(datetime,'" & txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         Else
             CondDoc = " Number >= " & Me.txtDocFrom.Value & " AND " & _
                                 "Number <=" & Me.txtDocTo.Value
