@@ -194,6 +194,20 @@ Public Class DocumentsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DocsShowSearchTakesBracketsAndStarsAsText()
+        Using Form As New DocsShow
+            Form.Show(4)
+            Application.DoEvents()
+            Dim Lines = DocumentsCompany.Member(Of dsReports2)(Form, "dsMain").AccDocs
+            Dim Search = DocumentsCompany.Member(Of Control)(Form, "txtSearch")
+            Search.Text = "[چک"
+            Assert.Equal(0, Lines.DefaultView.Count)
+            Search.Text = "چک*123"
+            Assert.Equal(0, Lines.DefaultView.Count)
+        End Using
+    End Sub
+
     ''' <summary>Prints voucher Number from the print panel (as entered or standard) to the preview; gives the preview's rows.</summary>
     Private Shared Function PrintPreview(ByVal Number As Integer, ByVal Standard As Boolean) As DataTable
         Dim Preview As DocPrint = Nothing
@@ -775,5 +789,18 @@ Public Class DocumentWritesTests
         Dim Now = Numbers()
         Assert.Equal(4, Now.Count)
         Assert.Equal(New List(Of Long) From {9001, 9002, 9003, 9004}, Now)
+    End Sub
+
+    <Fact>
+    Public Sub ReplacingImportLeavesOneVoucherWithTheFileLines()
+        SaveVoucher(9001, New Date(2026, 10, 1), 1000)
+        Dim Before = Snapshot()
+        Dim File = SampleCompany.TempFile("DocumentsTests6.ACDF")
+        Export(File)
+        Document.DeleteDocs(9001, 9001)
+        SaveVoucher(9001, New Date(2026, 10, 1), 7000, 8000)
+        Import(File, "rbRepeatReplace")
+        Assert.Equal(New List(Of Long) From {9001}, Numbers())
+        Assert.Equal(Before, Snapshot())
     End Sub
 End Class
