@@ -22,7 +22,7 @@ Partial Public Class LedgerPanel
         ' The range is expanded only at the start of a walk, and only when an end account is
         ' chosen and the normal type is selected. Otherwise the single account in acAccount is
         ' used.
-        If Not MultiAccount AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
+        If Not MultiAccount AndAlso Me.acAccount.SelectedRow IsNot Nothing AndAlso acAccountTo.SelectedRow IsNot Nothing AndAlso rbTypeNormal.Checked Then
             ' Sorting by Code makes the walk follow account codes. The RowFilter compares Code as
             ' text, inclusive at both ends.
             AccTools.SharedData.dsoAccounts.AccList.DefaultView.Sort = "Code"
@@ -284,8 +284,8 @@ Partial Public Class LedgerPanel
         If rbByDate.Checked Then
             ' FilterBefore is strictly before the start date, and FilterFull begins at that same
             ' date, so the two never overlap. Style 111 reads the text as yyyy/mm/dd.
-            FilterBefore = FilterFull & " AND DocDate <  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") + "', 111)"
-            FilterFull &= " AND DocDate >=  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") + "', 111) AND DocDate <= Convert(datetime,'" + txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") + "', 111)"
+            FilterBefore = FilterFull & " AND DocDate <  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) + "', 111)"
+            FilterFull &= " AND DocDate >=  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) + "', 111) AND DocDate < Convert(datetime,'" + txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) + "', 111)"
         ElseIf rbByDocNo.Checked Then
             ' The number range is inclusive at both ends. FilterBefore takes numbers below
             ' txtDocFrom.
@@ -294,7 +294,7 @@ Partial Public Class LedgerPanel
         Else
             ' With neither option selected, FilterFull has no period limit, yet FilterBefore still
             ' cuts at the start date.
-            FilterBefore = FilterFull & " AND DocDate <  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") + "', 111)"
+            FilterBefore = FilterFull & " AND DocDate <  Convert(datetime,'" + txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) + "', 111)"
         End If
 
         Return MultiAccount
