@@ -16,7 +16,7 @@ Partial Public Class FactorPanel
 
         ' The date bound is the first clause and has no leading AND, and every later clause starts
         ' with " AND ". Style 111 reads the yyyy/MM/dd text built from the Georgian value.
-        strWhere = " Date >=  Convert(datetime,'" & Me.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111) AND Date <= Convert(datetime,'" & Me.txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd 23:59.99") & "', 111)"
+        strWhere = " Date >=  Convert(datetime,'" & Me.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND Date < Convert(datetime,'" & Me.txtDateTo.DateValue.GeorgianValue.AddDays(1).ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
 
         If Me.cbByUserNumber.Checked Then
             strWhere &= " AND UserNumber >= " & Me.txtDocFrom.Value & " AND UserNumber <=" & Me.txtDocTo.Value
