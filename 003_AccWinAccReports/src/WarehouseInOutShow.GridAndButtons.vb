@@ -12,7 +12,7 @@ Partial Public Class WarehouseInOutShow
     Private Sub grdMain_Paint(sender As Object, e As PaintEventArgs) Handles grdMain.Paint
         If dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso _
         grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouse.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count - 1
 
             btnPrint.Enabled = True
             btnSelect.Enabled = True
@@ -273,10 +273,10 @@ Partial Public Class WarehouseInOutShow
                 If .txtDescription.Text.Trim <> "" Then
                     If .cbSearchFromStart.Checked Then
                         ' Single quotes are doubled so the typed text stays inside the
-                        ' filter's string literal.
-                        SearchCriteria = SearchCriteria & " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        ' filter's string literal, and like wildcards and brackets are bracketed.
+                        SearchCriteria = SearchCriteria & " AND Description like '" & EscapeLike(.txtDescription.Text) & "%'"
                     Else
-                        SearchCriteria = SearchCriteria & " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                        SearchCriteria = SearchCriteria & " AND Description like '%" & EscapeLike(.txtDescription.Text) & "%'"
                     End If
                 End If
 
@@ -394,9 +394,9 @@ Partial Public Class WarehouseInOutShow
             ' The text is normalized twice, differing only in the last StandardText argument,
             ' and both forms are tried on each text column. That lets a match succeed
             ' whichever form the stored text uses.
-            Dim KsearchVal As String = Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim YsearchVal As String = Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            Dim SearchText As String = txtSearch.Text.Trim.Replace("'", "''")
+            Dim KsearchVal As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim YsearchVal As String = EscapeLike(Language.StandardText(txtSearch.Text.Trim, True, True))
+            Dim SearchText As String = EscapeLike(txtSearch.Text.Trim)
             ' Numeric columns are matched by prefix on their string form, Code and DatePer by
             ' substring. DatePer is also tried with the text passed through StrRevBySeparator
             ' on "/".
