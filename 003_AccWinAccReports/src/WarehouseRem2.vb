@@ -8,7 +8,7 @@ Public Class WarehouseRem2
     Private Sub grdMain_Paint(sender As Object, e As PaintEventArgs) Handles grdMain.Paint
         ' Select is enabled only while the view has rows and a current row exists.
         If dsMain.ViwAccWarehouseRem.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouseRem.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouseRem.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouseRem.DefaultView.Count Then grdMain.CurrentRowIndex = dsMain.ViwAccWarehouseRem.DefaultView.Count - 1
             btnSelect.Enabled = True
         Else
             btnSelect.Enabled = False
@@ -232,12 +232,13 @@ Public Class WarehouseRem2
 
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            Dim Search As String = FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, False).Replace("'", "''")
-            Dim SearchT As String = FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, True).Replace("'", "''")
-            ' Quotes are doubled for the DataView filter syntax. The title is matched anywhere, in
-            ' both standardized forms of the search text. DeliveryValue, Request and RequestRem
-            ' match only when their text starts with the raw input.
-            Dim F As String = "OrderTitle like '%" & SearchT & "%' OR OrderTitle like '%" & Search & "%' OR Convert(DeliveryValue, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%'  OR Convert(Request, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%'  OR Convert(RequestRem, 'System.String') like '" & txtSearch.Text.Trim.Replace("'", "''") & "%' "
+            Dim Search As String = EscapeLike(FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, False))
+            Dim SearchT As String = EscapeLike(FenletorLib.Language.StandardText(txtSearch.Text.Trim, True, True))
+            ' Quotes are doubled and like wildcards and brackets bracketed for the DataView filter
+            ' syntax. The title is matched anywhere, in both standardized forms of the search text.
+            ' DeliveryValue, Request and RequestRem match only when their text starts with the raw
+            ' input.
+            Dim F As String = "OrderTitle like '%" & SearchT & "%' OR OrderTitle like '%" & Search & "%' OR Convert(DeliveryValue, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%'  OR Convert(Request, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%'  OR Convert(RequestRem, 'System.String') like '" & EscapeLike(txtSearch.Text.Trim) & "%' "
             dsMain.ViwAccWarehouseRem.DefaultView.RowFilter = F
         Else
             dsMain.ViwAccWarehouseRem.DefaultView.RowFilter = ""
