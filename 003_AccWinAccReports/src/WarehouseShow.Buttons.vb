@@ -20,8 +20,8 @@ Partial Public Class WarehouseShow
                 .txtDescription.Text = Language.StandardText(.txtDescription.Text.Trim, True, SharedData.AppConfig.Global.ChangeDigitShapes)
                 If .txtDescription.Text.Trim <> "" Then
                     ' Single quotes are doubled so the text stays inside the quoted literal of the
-                    ' filter expression.
-                    Dim sDescription As String = Replace(.txtDescription.Text, "'", "''")
+                    ' filter expression, and like wildcards and brackets are bracketed.
+                    Dim sDescription As String = EscapeLike(.txtDescription.Text)
 
                     If .cbSearchFromStart.Checked Then
                         sSearch &= " AND (Description like '" & sDescription & "%' or PersonTitle like '" & sDescription & "%' or DetailDescription like '" & sDescription & "%')"
@@ -221,9 +221,9 @@ Partial Public Class WarehouseShow
     ''' </summary>
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            Dim rowStandardFilter As String = Replace(DirectCast(txtSearch, FenletorLib.SearchBox).StandardText, "'", "''")
-            Dim rowStandardFilterDigits As String = Replace(DirectCast(txtSearch, FenletorLib.SearchBox).StandardTextAndDigit, "'", "''")
-            Dim searchText As String = Replace(txtSearch.Text.Trim, "'", "''")
+            Dim rowStandardFilter As String = EscapeLike(DirectCast(txtSearch, FenletorLib.SearchBox).StandardText)
+            Dim rowStandardFilterDigits As String = EscapeLike(DirectCast(txtSearch, FenletorLib.SearchBox).StandardTextAndDigit)
+            Dim searchText As String = EscapeLike(txtSearch.Text.Trim)
 
             ' Each text column is matched against both standardized forms of the input, so text
             ' typed with either digit shape is found.
