@@ -279,6 +279,43 @@ Public Class BalanceTests
     End Sub
 
     <Fact>
+    Public Sub PersonsPositionsPutHavalehOrdersInTheHavalehColumns()
+        ' order 1 as havaleh on both sides: 2 t, 1000 kg of it in voucher 8, so 1000 kg still open
+        FactorsTests.Scalar("UPDATE AccSellFactor SET SellType = 6, BuyType = 6 WHERE ID = 1")
+        Try
+            Using Form As New DebitCreditPersons
+                Run(Sub() Form.Show())
+                Member(Of AccDateFull)(Form, "txtDateFrom").DateValue = New PersianDate(1405, 1, 1)
+                Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+                Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
+                Dim t = Member(Of dsTemp)(Form, "dsoTemp").DebitCreditPersons
+                Dim Karimi = CType(t.Select("TotalID=1 AND ControlID=3 AND DetailID1=5")(0), dsTemp.DebitCreditPersonsRow)
+                Assert.Equal(46000000D, Karimi.OrderSellHavaleh)
+                Assert.Equal(0D, Karimi.OrderSellRouz)
+                Dim Pars = CType(t.Select("TotalID=2 AND ControlID=6 AND DetailID1=4")(0), dsTemp.DebitCreditPersonsRow)
+                Assert.Equal(40000000D, Pars.OrderBuyHavaleh)
+                Assert.Equal(0D, Pars.OrderBuyRouz)
+            End Using
+        Finally
+            FactorsTests.Scalar("UPDATE AccSellFactor SET SellType = 1, BuyType = 1 WHERE ID = 1")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PersonsSearchTakesBracketsAndStarsAsText()
+        For Each Form As Form In {CType(New DebitCreditPersons, Form), New DebitCreditPersons2}
+            Using Form
+                Run(Sub() Form.Show())
+                Member(Of AccDateFull)(Form, "txtDateTo").DateValue = New PersianDate(1405, 12, 29)
+                Run(Sub() Member(Of Control)(Form, "btnRefresh").GetType.GetMethod("PerformClick").Invoke(Member(Of Control)(Form, "btnRefresh"), Nothing))
+                Member(Of Control)(Form, "txtSearch").Text = "[کریمی"
+                Member(Of Control)(Form, "txtSearch").Text = "حسن*کریمی"
+                Assert.True(Member(Of Control)(Form, "btnRefresh").Enabled)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub AccountWithVoucherLinesCannotBeDeleted()
         Dim Objects As String = ""
         Assert.True(Accounts.IsAccountDeleteable(1, 1, 1, 0, False, True, Objects) > 0)
