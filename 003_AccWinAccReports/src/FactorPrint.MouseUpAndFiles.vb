@@ -221,7 +221,7 @@ Partial Public Class FactorPrint
                 MoveLocation(ActiveFactor.SellerTelLoc, MovePoint)
                 MoveLocation(ActiveFactor.SellerTelLblLoc, MovePoint)
                 MoveLocation(ActiveFactor.SellerTitleLoc, MovePoint)
-                MoveLocation(ActiveFactor.SellerTelLoc, MovePoint)
+                MoveLocation(ActiveFactor.SellerTitleLblLoc, MovePoint)
                 MoveLocation(ActiveFactor.SellerWebLoc, MovePoint)
                 MoveLocation(ActiveFactor.SellerWebLblLoc, MovePoint)
                 MoveLocation(ActiveFactor.SellerShenasLoc, MovePoint)
