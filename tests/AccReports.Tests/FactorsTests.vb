@@ -56,6 +56,29 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub NotSentBoxKeepsTheUnsentInvoicesBesideTheAcceptedOnes()
+        Using Form As FactorList = List(AccTypes.FactorType.Sell)
+            ' "not sent" and "accepted" checked, "failed" clear: both unsent sales invoices stay.
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxSendFailed").Checked = False
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
+            Assert.Equal(2, Form.dsoMain.AccFactor.Count)
+            ' "not sent" clear as well: only sent invoices, and none of them is.
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxNotSend").Checked = False
+            ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
+            Assert.Equal(0, Form.dsoMain.AccFactor.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchTakesAPercentSignAsItIs()
+        Using Form As FactorList = List(AccTypes.FactorType.Sell)
+            Form.dsoMain.AccFactor.FindByID(3).Description = "تخفیف 5% نقدی"
+            ChequeForms.Control(Of Control)(Form, "txtSearch").Text = "5% نقدی"
+            Assert.Equal(3L, CType(Form.dsoMain.AccFactor.DefaultView.Cast(Of DataRowView).Single.Row, dsFactor.AccFactorRow).ID)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CorrectionTakesThePlaceOfTheInvoiceItCorrectsInTheTotals()
         ' Sales 2 sent to the tax system as the correction (TaxIns 2) of sales 1.
         Scalar("UPDATE AccFactor SET TaxIns = 2, IrID = 2 WHERE ID = 3")
@@ -99,6 +122,23 @@ Public Class FactorsTests
                 Dim Kinds = Grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("dgcFormType").Value)).ToList
                 Assert.Equal(1, Kinds.Where(Function(k) k = Common.FactorFormName(AccTypes.FactorType.Buy, 1)).Count)
                 Assert.Equal(3, Kinds.Where(Function(k) k = Common.FactorFormName(AccTypes.FactorType.Sell, 1)).Count)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoodsReportGivesALineWithoutItsGoodsAccountNoStock()
+        Using Panel As New FactorPanel
+            Panel.Show(AccTypes.FactorReportType.Kala)
+            Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+            Panel.FillDataTable(Lines)
+            ' the goods of the second line has no account (any more)
+            Lines(1).OrderCode = "99999"
+            Using Report As New FactorReport
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() Report.Show(Lines, AccTypes.FactorReportType.Kala, Panel, False)))
+                Assert.NotEqual(0D, Lines(0).WareFee)
+                Assert.Equal(0D, Lines(1).WareFee)
+                Assert.Equal(0D, Lines(1).WareRem)
             End Using
         End Using
     End Sub
