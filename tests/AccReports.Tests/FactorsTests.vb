@@ -270,4 +270,38 @@ Public Class FactorsTests
             Scalar("DELETE FROM SmallLists WHERE [Type]=21")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LayoutWithABoldItalicTitleIsReadBackWhole()
+        Dim Field = GetType(FactorPrint).GetField("ActiveFactor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim Printed As FactorPrint.FactorDefinitionType
+        Try
+            ' The designer of sales invoices: the title's font made bold and italic, and the layout saved.
+            Using Designer As New FactorPrint
+                AddHandler Designer.Shown,
+                    Sub()
+                        Dim Def = CType(Field.GetValue(Designer), FactorPrint.FactorDefinitionType)
+                        Def.TitleFont = New Font(Def.TitleFont, FontStyle.Bold Or FontStyle.Italic)
+                        Field.SetValue(Designer, Def)
+                        ChequeForms.Control(Of ToolStripButton)(Designer, "btnSave").PerformClick()
+                        Designer.Close()
+                    End Sub
+                Designer.ShowDialog(CType(Nothing, dsFactor.AccFactorRow), True, AccTypes.FactorType.Sell)
+            End Using
+            Dim ds As New dsFactor
+            Dim Data As New Factor
+            Data.FillByID(3, ds, False, True)
+            Using Print As New FactorPrint
+                AddHandler Print.Shown,
+                    Sub()
+                        Printed = CType(Field.GetValue(Print), FactorPrint.FactorDefinitionType)
+                        Print.Close()
+                    End Sub
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() Print.ShowDialog(ds.AccFactor.FindByID(3), False)))
+            End Using
+            Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Printed.TitleFont.Style)
+        Finally
+            Scalar("DELETE FROM SmallLists WHERE [Type]=21")
+        End Try
+    End Sub
 End Class
