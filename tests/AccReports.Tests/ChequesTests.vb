@@ -94,6 +94,17 @@ Public Class ChequesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WeightedMeanGridKeepsItsChequesOnRefresh()
+        Dim ds As New dsReports
+        ds.AccChequeReport.Merge(Report(True, False, False, False, False, False))
+        Using Form As New ChequeWeightedMean
+            Form.Show(ds, False)
+            ChequeForms.Control(Of Button)(Form, "btnRefresh").PerformClick()
+            Assert.Equal(2, ChequeForms.Control(Of azDataGridViw)(Form, "grdMain").Rows.Cast(Of DataGridViewRow).Count(Function(Row) Not Row.IsNewRow))
+        End Using
+    End Sub
+
     ''' <summary>Runs a statement on the sample (a fault made for a test, and its undoing).</summary>
     Private Shared Sub Execute(ByVal Sql As String)
         Using Conn = PublicValues.GetConnection(60), Com As New SqlClient.SqlCommand(Sql, Conn)
@@ -113,6 +124,18 @@ Public Class ChequesTests
             ' The matched cheque is listed with its voucher.
             Dim Rows = ChequeForms.Control(Of dsReports)(Form, "dsMain").AccChequeReport
             Assert.Equal(1, Rows.Select("ChequeNo=7001").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAllIssuedChequesTwiceKeepsTheirSum()
+        Using Form As New ChequeErrors
+            Assert.Empty(DocumentsCompany.CloseMessages(Sub() Form.Show()))
+            Dim Grid = ChequeForms.Control(Of azDataGridViw)(Form, "grdMain")
+            Grid.SelectAll()
+            Grid.SelectAll()
+            ' Cheque 7001 (40,000,000) is not cashed.
+            Assert.Equal(40000000D, ChequeForms.Control(Of FenletorLib.AccRialLabel)(Form, "lblSelValueSumUnCashed").Value)
         End Using
     End Sub
 
