@@ -124,12 +124,15 @@ Public Class DocPrint : Inherits BaseForm
         ' On direct printing the form is never shown, and the viewer gets no report source.
         If Options.rbPrintOn.IsChecked Then
             rpt.PrintOptions.PrinterName = CType(Options.cbPrinterList.SelectedItem(), String)
+            Dim fromPg As Int32 = 1, toPg As Int32 = 10000
             If Options.rbPageSelected.IsChecked Then
-                Dim fromPg As Int32 = CType(Options.txtPageFrom.Value, Int32)
-                Dim toPg As Int32 = CType(Options.txtPageTo.Value, Int32)
+                fromPg = CType(Options.txtPageFrom.Value, Int32)
+                toPg = CType(Options.txtPageTo.Value, Int32)
             End If
-            ' Prints one uncollated copy of pages 1 through 10000.
-            rpt.PrintToPrinter(1, False, 1, 10000)
+            ' Prints one uncollated copy of the chosen pages, or of pages 1 through 10000.
+            rpt.PrintToPrinter(1, False, fromPg, toPg)
+            rpt.Close()
+            rpt.Dispose()
 
         Else
             CrystalReportViewer.ReportSource = rpt
@@ -180,6 +183,8 @@ Public Class DocPrint : Inherits BaseForm
             Dim toPg As Int32 = settings.ToPage
             Select Case settings.PrintRange
                 Case PrintRange.AllPages
+                    fromPg = 0
+                    toPg = 0
                 Case PrintRange.Selection
                 Case PrintRange.SomePages
             End Select
