@@ -430,7 +430,7 @@ Partial Public Class POSForm
     Private Sub grdMainAutoResize_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdMainAutoResize.Paint
         If dsoPOS.ViwPOSDetail.DefaultView.Count > 0 AndAlso grdMainAutoResize.CurrentRowIndex >= 0 Then
             ' Keeps the current cell inside the view after lines are removed.
-            If grdMainAutoResize.CurrentRowIndex > dsoPOS.ViwPOSDetail.DefaultView.Count Then grdMainAutoResize.CurrentCell = grdMainAutoResize.Rows(dsoPOS.ViwPOSDetail.DefaultView.Count - 1).Cells(grdMainAutoResize.FirstColumn)
+            If grdMainAutoResize.CurrentRowIndex >= dsoPOS.ViwPOSDetail.DefaultView.Count Then grdMainAutoResize.CurrentCell = grdMainAutoResize.Rows(dsoPOS.ViwPOSDetail.DefaultView.Count - 1).Cells(grdMainAutoResize.FirstColumn)
             ' Deleting lines here depends on the Factor access bit 4.
             btnDelete.Enabled = (CurUser.Access.Factor And 4L) <> 0
             btnGoList.Enabled = True
