@@ -21,9 +21,9 @@ Public Class POSCashShow
                 If _PanelForm.rbByDate.Checked Then
                     ' Style 111 matches the yyyy/MM/dd text written here.
                     Filter &= " AND CashDate >=  Convert(datetime,'" & _
-                                        _PanelForm.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & _
+                                        _PanelForm.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & _
                                         "', 111) AND CashDate <= Convert(datetime,'" & _
-                                        _PanelForm.txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & _
+                                        _PanelForm.txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & _
                                         "', 111)"
                 End If
                 If _PanelForm.cbCashNames.Text.Trim().Length > 0 Then Filter &= " AND CashName = N'" & _PanelForm.cbCashNames.Text.Trim.Replace("'", "''") & "'"
