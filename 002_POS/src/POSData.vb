@@ -149,11 +149,11 @@ Public Class POSData
         Return Me.GetCount(V)
     End Function
     Public Function GetCount(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
-        Return Me.GetCount(SumValues, "[Date]= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return Me.GetCount(SumValues, "[Date]= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
-        Return Me.GetCount(SumValues, "[Date]<= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return Me.GetCount(SumValues, "[Date]<= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Sub FindByID(ByVal ID As Int64, ByVal ds As dsPOS)
@@ -587,7 +587,7 @@ Public Class POSData
             ds.EnforceConstraints = False
             ds.POSDetail.Clear()
             ds.POSMain.Clear()
-            cmd.CommandText = "SELECT * FROM POSMain WITH(NOLOCK) where [Date] >  Convert(datetime,'" & DateFrom.ToString("yyyy/MM/dd") & "', 111) AND [Date] <=  Convert(datetime,'" & DateTo.ToString("yyyy/MM/dd") & "', 111) "
+            cmd.CommandText = "SELECT * FROM POSMain WITH(NOLOCK) where [Date] >  Convert(datetime,'" & DateFrom.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND [Date] <=  Convert(datetime,'" & DateTo.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) "
             If POSNumbers.Trim.Length > 0 Then cmd.CommandText &= " AND POSNo in (" & POSNumbers & ")"
             If Type = 1 Or Type = 2 Then
                 cmd.CommandText &= " AND Type =" & Type - 1
