@@ -23,8 +23,8 @@ Public Class POSReportShow
                 If PanelForm.rbByDate.Checked Then
                     ' Style 111 in Convert reads yyyy/MM/dd, so the format string and the style
                     ' must change together.
-                    SqlWhere &= " AND CashDate >=  Convert(datetime,'" & PanelForm.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)" & _
-                        " AND CashDate <= Convert(datetime,'" & PanelForm.txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd") & "', 111)"
+                    SqlWhere &= " AND CashDate >=  Convert(datetime,'" & PanelForm.txtDateFrom.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)" & _
+                        " AND CashDate <= Convert(datetime,'" & PanelForm.txtDateTo.DateValue.GeorgianValue.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
                 End If
 
                 If PanelForm.rbByDocNo.Checked Then
