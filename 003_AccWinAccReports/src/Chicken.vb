@@ -314,7 +314,7 @@ Public Class Chicken
 
     Public Function GetLastNumber(ByVal [Date] As Date) As Integer
         Dim cmd As New SqlCommand("SELECT Top 1 Number FROM Chicken WITH(NOLOCK) where OrderDate <= " & _
-                    " Convert(datetime,'" & [Date].ToString("yyyy/MM/dd") & "', 111) ORDER BY Number DESC", myConnection)
+                    " Convert(datetime,'" & [Date].ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) ORDER BY Number DESC", myConnection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
         If OpenConn() Then
             cmd.Transaction = LockTrans
@@ -334,7 +334,7 @@ Public Class Chicken
 
     Public Function GetFirstNumber(ByVal [Date] As Date) As Integer
         Dim cmd As New SqlCommand("SELECT Top 1 Number FROM Chicken WITH(NOLOCK) where OrderDate >= " & _
-                    " Convert(datetime,'" & [Date].ToString("yyyy/MM/dd") & "', 111) ORDER BY Number ASC", myConnection)
+                    " Convert(datetime,'" & [Date].ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) ORDER BY Number ASC", myConnection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
         If OpenConn() Then
             cmd.Transaction = LockTrans
