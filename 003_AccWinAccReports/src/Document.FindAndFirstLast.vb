@@ -324,9 +324,8 @@ Partial Public Class Document
     End Function
 
     Public Function GetItemCount(ByVal AfterDate As Date) As Long
-        ' The count is inclusive of AfterDate. The "/" in the format string is replaced by the
-        ' current culture's date separator, so the literal sent depends on the thread culture.
-        Using Comm As New SqlClient.SqlCommand("SELECT Count(*) FROM AccDocItem WITH(NOLOCK) where  HeaderID in (Select ID from AccDocHeader WITH(NOLOCK) where DOCDATE >= '" & AfterDate.ToString("yyyy/MM/dd") & "')", myConnection)
+        ' The count is inclusive of AfterDate.
+        Using Comm As New SqlClient.SqlCommand("SELECT Count(*) FROM AccDocItem WITH(NOLOCK) where  HeaderID in (Select ID from AccDocHeader WITH(NOLOCK) where DOCDATE >= '" & AfterDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "')", myConnection)
             Comm.CommandTimeout = Comm.Connection.ConnectionTimeout
             If OpenConn() Then Comm.Transaction = LockTrans
             Try
