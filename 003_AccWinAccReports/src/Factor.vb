@@ -103,7 +103,7 @@ Public Class Factor
         End If
         If OpenConn() Then com.Transaction = LockTrans
         Try
-            Dim dr As SqlDataReader = com.ExecuteReader(CommandBehavior.SingleRow)
+            Using dr As SqlDataReader = com.ExecuteReader(CommandBehavior.SingleRow)
             If dr.Read Then
                 If dr.IsDBNull(1) Then
                     SumValues = 0
@@ -119,6 +119,7 @@ Public Class Factor
                 SumValues = 0
                 Return 0
             End If
+            End Using
         Finally
             CloseConn()
         End Try
@@ -128,10 +129,10 @@ Public Class Factor
         Return GetCount(Sv, CType(Nothing, String))
     End Function
     Public Function GetCount(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
-        Return GetCount(SumValues, "[Date]=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, "[Date]=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
-        Return GetCount(SumValues, "[Date]<= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, "[Date]<= Convert(datetime,'" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
     Public Shared Function DeleteWares(ByVal FactorFrom As Long, ByVal FactorTo As Long, ByVal Types As String) As Integer
         AzMsgBox.ShowUnderConstruction()
@@ -740,7 +741,7 @@ Public Class Factor
             ds.EnforceConstraints = False
             ds.AccFactorDetail.Clear()
             ds.AccFactor.Clear()
-            com.CommandText = "SELECT * FROM AccFactor WITH(NOLOCK) where [Date] >  Convert(datetime,'" & DateFrom.ToString("yyyy/MM/dd") & "', 111) AND [Date] <=  Convert(datetime,'" & DateTo.ToString("yyyy/MM/dd") & "', 111) "
+            com.CommandText = "SELECT * FROM AccFactor WITH(NOLOCK) where [Date] >  Convert(datetime,'" & DateFrom.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) AND [Date] <=  Convert(datetime,'" & DateTo.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111) "
             If FactorNumbers.Trim.Length > 0 Then com.CommandText &= " AND FactorNo in (" & FactorNumbers & ")"
             If Type = 1 Or Type = 2 Then com.CommandText &= " AND Type =" & Type - 1
             ds.AccFactor.Load(com.ExecuteReader, LoadOption.OverwriteChanges)
@@ -1643,18 +1644,18 @@ Public Class Factor
         Dim s As String
         Try
             With HeaderRow
-                s = "INSERT INTO [dbo].[TaxFactorHeader] ([ID],[Number],[UserNumber],[Taxid],[Date],[DatePer],[Indatim],[CreateDate],[CreateDatePer],[Indati2m],[Inty],[Inno],[Irtaxid],[Inp],[Ins],[Tins],[Description],[UpdateDate],[Updater],[Tob],[Bid],[Tinb],[Sbc],[Bpc],[Bbc],[Ft],[Bpn],[Scln],[Scc],[Crn],[Billid],[PersonTitle],[TprdisTotalPrice],[TdisDiscont],[Tadis],[TvamMaliatAfzodeh],[TodamSayerMaliat],[TbillPaid],[Setm],[CapNaghdi],[InspNesieh],[TvopPaiedTax],[Tax17],[Cdcn],[Cdcd],[Tonw],[Torv],[Tocv],[UID],[ReferenceNumber],[InsertDate],[Inserter]) VALUES  (" & .ID & "," & .Number.ToString & "," & .UserNumber.ToString & ",'" & SqlText(.Taxid) & "',Convert(datetime, '" & ._Date.ToString("yyyy/MM/dd HH:mm:ss") & "', 111),'" & SqlText(.DatePer) & "'," & .Indatim.ToString & ",Convert(datetime, '" & .CreateDate.ToString("yyyy/MM/dd HH:mm:ss") & "', 111),'" & SqlText(.CreateDatePer) & "'," & .Indati2m.ToString & "," & .Inty.ToString & ",'" & SqlText(.Inno) & "','" & SqlText(.Irtaxid) & "'," & .Inp.ToString & "," & .Ins.ToString & ",'" & SqlText(.Tins) & "','" & SqlText(.Description) & "',Convert(datetime, '" & .UpdateDate.ToString("yyyy/MM/dd HH:mm:ss") & "', 111)," & .Updater.ToString & "," & .Tob.ToString & ",'" & SqlText(.Bid) & "','" & SqlText(.Tinb) & "','" & SqlText(.Sbc) & "','" & SqlText(.Bpc) & "','" & SqlText(.Bbc) & "'," & .Ft.ToString & ",'" & SqlText(.Bpn) & "','" & SqlText(.Scln) & "','" & SqlText(.Scc) & "','" & SqlText(.Crn) & "','" & SqlText(.Billid) & "',N'" & SqlText(.PersonTitle) & "'," & .TprdisTotalPrice.ToString & "," & .TdisDiscont.ToString & "," & .Tadis.ToString & "," & .TvamMaliatAfzodeh.ToString & "," & .TodamSayerMaliat.ToString & "," & .TbillPaid.ToString & "," & .Setm.ToString & "," & .CapNaghdi.ToString & "," & .InspNesieh.ToString & "," & .TvopPaiedTax.ToString & "," & .Tax17.ToString & ",'" & SqlText(.Cdcn) & "'," & .Cdcd.ToString & "," & .Tonw.ToString & "," & .Torv.ToString & "," & .Tocv.ToString & ",'" & .UID.ToString & "','" & .ReferenceNumber.ToString & "',Convert(datetime, '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', 111)," & PublicValues.CurUser.ID & ")"
+                s = "INSERT INTO [dbo].[TaxFactorHeader] ([ID],[Number],[UserNumber],[Taxid],[Date],[DatePer],[Indatim],[CreateDate],[CreateDatePer],[Indati2m],[Inty],[Inno],[Irtaxid],[Inp],[Ins],[Tins],[Description],[UpdateDate],[Updater],[Tob],[Bid],[Tinb],[Sbc],[Bpc],[Bbc],[Ft],[Bpn],[Scln],[Scc],[Crn],[Billid],[PersonTitle],[TprdisTotalPrice],[TdisDiscont],[Tadis],[TvamMaliatAfzodeh],[TodamSayerMaliat],[TbillPaid],[Setm],[CapNaghdi],[InspNesieh],[TvopPaiedTax],[Tax17],[Cdcn],[Cdcd],[Tonw],[Torv],[Tocv],[UID],[ReferenceNumber],[InsertDate],[Inserter]) VALUES  (" & .ID & "," & .Number.ToString & "," & .UserNumber.ToString & ",'" & SqlText(.Taxid) & "',Convert(datetime, '" & ._Date.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111),'" & SqlText(.DatePer) & "'," & .Indatim.ToString & ",Convert(datetime, '" & .CreateDate.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111),'" & SqlText(.CreateDatePer) & "'," & .Indati2m.ToString & "," & .Inty.ToString & ",'" & SqlText(.Inno) & "','" & SqlText(.Irtaxid) & "'," & .Inp.ToString & "," & .Ins.ToString & ",'" & SqlText(.Tins) & "','" & SqlText(.Description) & "',Convert(datetime, '" & .UpdateDate.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111)," & .Updater.ToString & "," & .Tob.ToString & ",'" & SqlText(.Bid) & "','" & SqlText(.Tinb) & "','" & SqlText(.Sbc) & "','" & SqlText(.Bpc) & "','" & SqlText(.Bbc) & "'," & .Ft.ToString & ",'" & SqlText(.Bpn) & "','" & SqlText(.Scln) & "','" & SqlText(.Scc) & "','" & SqlText(.Crn) & "','" & SqlText(.Billid) & "',N'" & SqlText(.PersonTitle) & "'," & .TprdisTotalPrice.ToString & "," & .TdisDiscont.ToString & "," & .Tadis.ToString & "," & .TvamMaliatAfzodeh.ToString & "," & .TodamSayerMaliat.ToString & "," & .TbillPaid.ToString & "," & .Setm.ToString & "," & .CapNaghdi.ToString & "," & .InspNesieh.ToString & "," & .TvopPaiedTax.ToString & "," & .Tax17.ToString & ",'" & SqlText(.Cdcn) & "'," & .Cdcd.ToString & "," & .Tonw.ToString & "," & .Torv.ToString & "," & .Tocv.ToString & ",'" & .UID.ToString & "','" & .ReferenceNumber.ToString & "',Convert(datetime, '" & Now.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111)," & PublicValues.CurUser.ID & ")"
             End With
             If ExecuteSQL(s) > 0 Then
                 For Each bdr As dsTax.FactorBodyRow In HeaderRow.GetFactorBodyRows
                     With bdr
-                        ExecuteSQL("INSERT INTO [dbo].[TaxFactorBody] ([HeaderLogID]," & vbTab & "[HeaderID]," & vbTab & "[Sstid],[Sstt],[Mu],[Am],[Fee],[Cfee],[Cut],[Exr],[Prdis],[Dis],[Adis],[Vra],[Vam],[Odt],[Odr],[Odam],[Olt],[Olr],[Olam],[Consfee],[Spro],[Bros],[Tcpbs],[Cop],[Vop],[Bsrn],[Tsstam],[Nw],[Ssrv],[Sscv],[InsertDate],[Inserter]) VALUES  (IDENT_CURRENT('TaxFactorHeader')," & .HeaderID & ",'" & SqlText(.Sstid) & "',N'" & SqlText(.Sstt) & "','" & SqlText(.Mu) & "'," & .Am.ToString & "," & .Fee.ToString & "," & .Cfee.ToString & ",'" & SqlText(.Cut) & "'," & .Exr.ToString & "," & .Prdis.ToString & "," & .Dis.ToString & "," & .Adis.ToString & "," & .Vra.ToString & "," & .Vam.ToString & ",'" & SqlText(.Odt) & "'," & .Odr.ToString & "," & .Odam.ToString & ",'" & SqlText(.Olt) & "'," & .Olr.ToString & "," & .Olam.ToString & "," & .Consfee.ToString & "," & .Spro.ToString & "," & .Bros.ToString & "," & .Tcpbs.ToString & "," & .Cop.ToString & "," & .Vop.ToString & ",'" & SqlText(.Bsrn) & "'," & .Tsstam.ToString & "," & .Nw.ToString & "," & .Ssrv.ToString & "," & .Sscv.ToString & ",Convert(datetime,'" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', 111)," & PublicValues.CurUser.ID & ")")
+                        ExecuteSQL("INSERT INTO [dbo].[TaxFactorBody] ([HeaderLogID]," & vbTab & "[HeaderID]," & vbTab & "[Sstid],[Sstt],[Mu],[Am],[Fee],[Cfee],[Cut],[Exr],[Prdis],[Dis],[Adis],[Vra],[Vam],[Odt],[Odr],[Odam],[Olt],[Olr],[Olam],[Consfee],[Spro],[Bros],[Tcpbs],[Cop],[Vop],[Bsrn],[Tsstam],[Nw],[Ssrv],[Sscv],[InsertDate],[Inserter]) VALUES  (IDENT_CURRENT('TaxFactorHeader')," & .HeaderID & ",'" & SqlText(.Sstid) & "',N'" & SqlText(.Sstt) & "','" & SqlText(.Mu) & "'," & .Am.ToString & "," & .Fee.ToString & "," & .Cfee.ToString & ",'" & SqlText(.Cut) & "'," & .Exr.ToString & "," & .Prdis.ToString & "," & .Dis.ToString & "," & .Adis.ToString & "," & .Vra.ToString & "," & .Vam.ToString & ",'" & SqlText(.Odt) & "'," & .Odr.ToString & "," & .Odam.ToString & ",'" & SqlText(.Olt) & "'," & .Olr.ToString & "," & .Olam.ToString & "," & .Consfee.ToString & "," & .Spro.ToString & "," & .Bros.ToString & "," & .Tcpbs.ToString & "," & .Cop.ToString & "," & .Vop.ToString & ",'" & SqlText(.Bsrn) & "'," & .Tsstam.ToString & "," & .Nw.ToString & "," & .Ssrv.ToString & "," & .Sscv.ToString & ",Convert(datetime,'" & Now.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111)," & PublicValues.CurUser.ID & ")")
                     End With
                 Next
                 If HeaderRow.Table.DataSet IsNot Nothing Then
                     For Each rdr As dsTax.ResultsRow In CType(HeaderRow.Table.DataSet, dsTax).Results.Select("ReferenceNumber='" & HeaderRow.ReferenceNumber.ToString & "'")
                         With rdr
-                            ExecuteSQL("INSERT INTO [dbo].[TaxResults] ([UID],[ReferenceNumber],[Status],[FAILED],[ConfirmationReferenceId],[Type],[code],[msg],[detail],[InsertDate],[Inserter]) VALUES  ('" & .UID.ToString & "','" & .ReferenceNumber.ToString & "','" & SqlText(.Status) & "'," & IIf(.FAILED, 0, 1) & ",'" & .ConfirmationReferenceId.ToString & "','" & .Type & "','" & .code & "',N'" & SqlText(.msg) & "','" & SqlText(.Detail.ToString) & "',Convert(datetime,'" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', 111)," & PublicValues.CurUser.ID & ")")
+                            ExecuteSQL("INSERT INTO [dbo].[TaxResults] ([UID],[ReferenceNumber],[Status],[FAILED],[ConfirmationReferenceId],[Type],[code],[msg],[detail],[InsertDate],[Inserter]) VALUES  ('" & .UID.ToString & "','" & .ReferenceNumber.ToString & "','" & SqlText(.Status) & "'," & IIf(.FAILED, 0, 1) & ",'" & .ConfirmationReferenceId.ToString & "','" & .Type & "','" & .code & "',N'" & SqlText(.msg) & "','" & SqlText(.Detail.ToString) & "',Convert(datetime,'" & Now.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', 111)," & PublicValues.CurUser.ID & ")")
                         End With
                     Next
                 End If
