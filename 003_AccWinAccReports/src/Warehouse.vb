@@ -235,7 +235,7 @@ Imports AccWin.AccTools.PublicValues
             WCommand.Transaction = LockTrans
         End If
         Try
-            Dim dr As SqlDataReader = WCommand.ExecuteReader(CommandBehavior.SingleRow)
+            Using dr As SqlDataReader = WCommand.ExecuteReader(CommandBehavior.SingleRow)
             If dr.Read Then
                 If dr.IsDBNull(1) Then
                     SumValues = 0
@@ -250,6 +250,7 @@ Imports AccWin.AccTools.PublicValues
             Else
                 SumValues = 0
             End If
+            End Using
 
             ' Reached only when no row came back. Count(*) with no GROUP BY always returns one
             ' row.
@@ -269,11 +270,11 @@ Imports AccWin.AccTools.PublicValues
     Public Function GetCount(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
         ' Style 111 reads yyyy/mm/dd, matching the format string. The time of TheDate is
         ' dropped, so rows match only where [Date] falls exactly at midnight of that day.
-        Return GetCount(SumValues, "[Date]=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, "[Date]=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
 
     Public Function GetCountUpto(ByRef SumValues As Decimal, ByVal TheDate As Date) As Integer
-        Return GetCount(SumValues, "[Date]<=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd") & "', 111)")
+        Return GetCount(SumValues, "[Date]<=Convert(datetime, '" & TheDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)")
     End Function
     Public Sub FindByID(ByVal ID As Long, ByVal ds As AccWinData.dsDoc)
 
@@ -319,7 +320,7 @@ Imports AccWin.AccTools.PublicValues
         ' Counts lines up to UptoDate, by date only. The header-type test starts as "not
         ' InOrOut in", and the passes below rewrite that exact text by string replacement. The
         ' filter text must keep this wording, or the replacements silently stop matching.
-        Dim Filter As Object = " WarehouseID in (Select ID from dbo.AccWarehouse WITH(NOLOCK) where (not InOrOut in " & AccTypes.WareTypeInputs & ") and [Date] <= Convert(datetime, '" & UptoDate.ToString("yyyy/MM/dd") & "', 111)"
+        Dim Filter As Object = " WarehouseID in (Select ID from dbo.AccWarehouse WITH(NOLOCK) where (not InOrOut in " & AccTypes.WareTypeInputs & ") and [Date] <= Convert(datetime, '" & UptoDate.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "', 111)"
         If WarehouseNo > 0 Then
             Filter &= " AND WarehouseID=" & WarehouseNo
         End If
