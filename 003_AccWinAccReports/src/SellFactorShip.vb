@@ -54,7 +54,7 @@ Public Class SellFactorShip
             LockTrans.Dispose()
             LockTrans = Nothing
         End If
-        If myConnection.State = ConnectionState.Open Then
+        If ConnIsMine AndAlso myConnection.State = ConnectionState.Open Then
             myConnection.Close()
         End If
     End Sub
@@ -115,7 +115,7 @@ Public Class SellFactorShip
 
         If OpenConn() Then cmdN.Transaction = LockTrans
         Try
-            Dim rdr As SqlDataReader = cmdN.ExecuteReader(CommandBehavior.SingleRow)
+            Using rdr As SqlDataReader = cmdN.ExecuteReader(CommandBehavior.SingleRow)
             If rdr.Read Then
                 ' SUM is NULL when no truck matches, so an empty result gives a weight of 0.
                 If rdr.IsDBNull(1) Then
@@ -132,6 +132,7 @@ Public Class SellFactorShip
                 SumWeigh = 0
                 Return 0
             End If
+            End Using
         Finally
             CloseConn()
         End Try
