@@ -319,6 +319,36 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub UsanceBillByDueDateTakesTheVoucherDateOfLinesWithoutOne()
+        ' The ledger read company by company leaves every due date empty.
+        AccToolsSettings.UseCombinedReports = True
+        Try
+            Using Panel As New LedgerPanel
+                Panel.Show(AccTypes.BookType.Detail1)
+                Panel.acAccount.SetSelected(1, 3, 3, 0)
+                Control(Of CheckBox)(Panel, "cbShowEndDate").Checked = True
+                Using Ledger As New LedgerShow
+                    Ledger.Show(Panel, False)
+                    Using Bill As New LedgerUsanceBill(True)
+                        Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                        Bill.GetType().GetField("dtLedger", Flags).SetValue(Bill, Control(Of dsReports)(Ledger, "dsMain").AccDocumentGoods)
+                        Control(Of AccDateFull)(Bill, "txtDateTo").GeorgianValue = New Date(2026, 9, 6)
+                        Control(Of RadioButton)(Bill, "rbDateDue").Checked = True
+                        Control(Of RadioButton)(Bill, "rbRateMonth").Checked = True
+                        Control(Of RadioButton)(Bill, "rbLoanSimple").Checked = True
+                        Control(Of NumericUpDown)(Bill, "txtRate").Value = 3
+                        Bill.GetType().GetMethod("btnCalc_Click", Flags).Invoke(Bill, New Object() {Nothing, EventArgs.Empty})
+                        ' The same days as by the vouchers' dates.
+                        Assert.Equal(-1144275D, Label(Bill, "lblUsance"))
+                    End Using
+                End Using
+            End Using
+        Finally
+            AccToolsSettings.UseCombinedReports = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoanRatesAreConvertedBetweenMonthsAndYears()
         ' 12% a year compounded monthly is 1% a month: two months on 1,000,000.
         Assert.Equal(1020100D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 60, 12, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
