@@ -349,6 +349,28 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseOnCreditIsPrintedDueAfterItsTerm()
+        ' Purchase invoice 1 from شرکت پارس تجارت (voucher 2, 1405/01/15) is paid in 30 days.
+        Dim File As String = SampleCompany.TempFile("accwin-ledger-due.csv")
+        Using Panel As New LedgerPanel
+            Panel.Show(AccTypes.BookType.Detail1)
+            Panel.acAccount.SetSelected(2, 6, 4, 0)
+            Panel.rbByEndDate.Checked = True
+            Panel.txtEndDateFrom.DateValue = New PersianDate(1405, 1, 1)
+            Panel.txtEndDateTo.DateValue = New PersianDate(1405, 12, 29)
+            SampleCompany.AcceptPrintOptions(Sub() Panel.GetType().GetMethod("btnPrint_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Panel, New Object() {Nothing, EventArgs.Empty}))
+            Dim Print As LedgerPrint = Application.OpenForms.OfType(Of LedgerPrint).Single
+            Try
+                Dim Report = CType(Control(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer").ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                Report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.CharacterSeparatedValues, File)
+                Assert.Contains("1405/02/14", IO.File.ReadAllText(File))
+            Finally
+                Print.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LoanRatesAreConvertedBetweenMonthsAndYears()
         ' 12% a year compounded monthly is 1% a month: two months on 1,000,000.
         Assert.Equal(1020100D, LedgerUsanceBill.azLoanCalculator.Calculate(1000000D, 60, 12, LedgerUsanceBill.azLoanCalculator.TermTypes.Day,
