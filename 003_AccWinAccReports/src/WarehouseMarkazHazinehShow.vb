@@ -19,8 +19,8 @@ Public Class WarehouseMarkazHazinehShow
         ' Buttons are re-enabled on every repaint. This keeps them in step with filter changes
         ' that empty or refill the view.
         If dsMain.ViwAccWarehouse.DefaultView.Count > 0 AndAlso grdMain.CurrentRowIndex >= 0 Then
-            If grdMain.CurrentRowIndex > dsMain.ViwAccWarehouse.DefaultView.Count Then
-                grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count
+            If grdMain.CurrentRowIndex >= dsMain.ViwAccWarehouse.DefaultView.Count Then
+                grdMain.CurrentRowIndex = dsMain.ViwAccWarehouse.DefaultView.Count - 1
             End If
             ' Activating Buttons
             btnPrint.Enabled = True
@@ -400,10 +400,10 @@ Public Class WarehouseMarkazHazinehShow
             If .txtDescription.Text.Trim <> "" Then
                 If .cbSearchFromStart.Checked Then
                     ' Single quotes are doubled so the search text stays one string literal in the
-                    ' filter expression.
-                    sRowFilter &= " AND Description like '" & .txtDescription.Text.Replace("'", "''") & "%'"
+                    ' filter expression, and like wildcards and brackets are bracketed.
+                    sRowFilter &= " AND Description like '" & EscapeLike(.txtDescription.Text) & "%'"
                 Else
-                    sRowFilter &= " AND Description like '%" & .txtDescription.Text.Replace("'", "''") & "%'"
+                    sRowFilter &= " AND Description like '%" & EscapeLike(.txtDescription.Text) & "%'"
                 End If
             End If
             If .cbByNumber.Checked Then
