@@ -68,7 +68,15 @@ Public Class ChequePrint
 
         If Options IsNot Nothing AndAlso Options.rbPrintOn.IsChecked Then
             rptDoc.PrintOptions.PrinterName = Options.cbPrinterList.SelectedItem
-            rptDoc.PrintToPrinter(1, False, 1, 10000)
+            Dim PageFrom As Integer = 1, PageTo As Integer = 10000
+            If Options.rbPageSelected.IsChecked Then
+                PageFrom = CInt(Options.txtPageFrom.Value)
+                PageTo = CInt(Options.txtPageTo.Value)
+            End If
+            rptDoc.PrintToPrinter(1, False, PageFrom, PageTo)
+            ' The form is never shown on this path, so FormClosed never releases this report.
+            rptDoc.Close()
+            rptDoc.Dispose()
             Exit Sub
         End If
         CrystalReportViewer.ReportSource = rptDoc
