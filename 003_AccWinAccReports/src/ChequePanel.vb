@@ -297,9 +297,10 @@ Public Class ChequePanel
         btnPrint_Click(sender, e)
     End Sub
     ''' <summary>
-    ''' Runs on GotFocus. Focus goes to the account title box unless that selector is disabled.
+    ''' Runs when the form is activated. Focus goes to the account title box unless that selector
+    ''' is disabled.
     ''' </summary>
-    Private Sub Cheque_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub Cheque_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         If acAccount.Enabled Then
             acAccount.txtTitle.Focus()
         Else
