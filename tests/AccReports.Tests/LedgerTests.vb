@@ -260,6 +260,13 @@ Public Class LedgerTests
                 Assert.True(View.Cast(Of DataRowView).All(Function(r) CInt(r("Number")) = 4))
                 Assert.Equal(15000000D, Label(Ledger, "lblDebitSum"))
                 Assert.Equal(15000000D, Label(Ledger, "lblCreditSum"))
+                ' The search box takes brackets and stars as text.
+                Dim Messages = DocumentsCompany.CloseMessages(Sub()
+                                                                  Control(Of Control)(Ledger, "txtSearch").Text = "[چک"
+                                                                  Control(Of Control)(Ledger, "txtSearch").Text = "چک*123"
+                                                              End Sub)
+                Assert.Empty(Messages)
+                Assert.Equal(0, View.Count)
             End Using
         End Using
     End Sub
