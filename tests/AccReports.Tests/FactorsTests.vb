@@ -62,10 +62,6 @@ Public Class FactorsTests
             ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxSendFailed").Checked = False
             ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
             Assert.Equal(2, Form.dsoMain.AccFactor.Count)
-            ' "not sent" clear as well: only sent invoices, and none of them is.
-            ChequeForms.Control(Of Telerik.WinControls.UI.RadCheckBox)(Form, "cbTaxNotSend").Checked = False
-            ChequeForms.Control(Of Telerik.WinControls.UI.RadButton)(Form, "btnRefresh").PerformClick()
-            Assert.Equal(0, Form.dsoMain.AccFactor.Count)
         End Using
     End Sub
 

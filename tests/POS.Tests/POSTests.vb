@@ -425,6 +425,12 @@ Public Class POSTests
         Assert.StartsWith("7;", SavedMargin)
 
         ' The receipt of a sale, opened for printing, takes the saved layout's margin.
+        Dim Used As String = PrintedReceiptLayout()
+        Assert.Equal(SavedMargin, Used.Split(","c)(1))
+    End Sub
+
+    ''' <summary>The layout of the first sale's receipt, opened for printing.</summary>
+    Private Shared Function PrintedReceiptLayout() As String
         Dim Sale As New POS.dsPOS
         Using Data As New POS.POSData
             Data.FillByID(Data.GetFirstID(), Sale, False)
@@ -434,8 +440,8 @@ Public Class POSTests
             POSCompany.WhileShown(Receipt, Sub() Receipt.ShowDialog(CType(Sale.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow), False),
                                   Sub() Used = Receipt.FormDefinition)
         End Using
-        Assert.Equal(SavedMargin, Used.Split(","c)(1))
-    End Sub
+        Return Used
+    End Function
 
     <Fact>
     Public Sub ReceiptLayoutWithABoldItalicFontIsReadBackWhole()
@@ -458,15 +464,7 @@ Public Class POSTests
         Assert.Equal(62, Saved.Split(","c).Length)
 
         ' The receipt of a sale, opened for printing, reads the whole layout back.
-        Dim Sale As New POS.dsPOS
-        Using Data As New POS.POSData
-            Data.FillByID(Data.GetFirstID(), Sale, False)
-        End Using
-        Dim Used As String = Nothing
-        Using Receipt As New POS.POSPrint
-            POSCompany.WhileShown(Receipt, Sub() Receipt.ShowDialog(CType(Sale.POSMain.Select("ID > 0")(0), POS.dsPOS.POSMainRow), False),
-                                  Sub() Used = Receipt.FormDefinition)
-        End Using
+        Dim Used As String = PrintedReceiptLayout()
         Assert.Equal(Saved.Split(","c)(40), Used.Split(","c)(40))
         Assert.Equal("80", Used.Split(","c)(60))
     End Sub
