@@ -233,10 +233,11 @@ Partial Public Class Warehouse : Implements IDisposable
             End If
 
         Catch ex As Exception
+            Throw
         Finally
             CloseConn()
         End Try
-        Return Nothing
+        Return n
     End Function
 
     Public Sub FillByDate(ByVal ds As dsDoc, ByVal DateFrom As Date, ByVal DateTo As Date, ByVal WarehouseNumbers As String, ByVal Type As Integer)
@@ -509,9 +510,10 @@ Partial Public Class Warehouse : Implements IDisposable
             sw = New System.IO.StreamWriter(LogFileName, True)
         Else
             sw = New System.IO.StreamWriter(LogFileName, True)
-            sw.WriteLine("Warehouse, Number, FormType, Code, DocNumber, NetPrice, NewNetPrice")
+            sw.WriteLine("Warehouse, Number, FormType, Code, Title, DocNumber, NetPrice, NewNetPrice")
         End If
 
+        Try
         ' Prices have to be worked out in date order, because LastNetPrice, LastTotalPrice and
         ' LastNextPrice carry over from one line to the next.
         ds.AccWarehouse.DefaultView.Sort = "Date"
@@ -560,8 +562,9 @@ Partial Public Class Warehouse : Implements IDisposable
                 SetProgressValue(Progress, Progress.Value1 + 1)
             End If
         Next
-
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
 
         If Progress IsNot Nothing Then
             Progress.Visible = False
