@@ -62,6 +62,7 @@ Partial Public Class Warehouse
             sw = New StreamWriter(logPath, True)
             sw.WriteLine("Warehouse, Number, FormType, Code, DocNumber, NetPrice, NewNetPrice")
         End If
+        Try
 
 
         Dim accDetail As dsAccounts.AccListRow
@@ -144,7 +145,9 @@ Partial Public Class Warehouse
 
         Next
 
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
         If Progress IsNot Nothing Then Progress.Visible = False
         Return SavedCount
     End Function
@@ -184,7 +187,7 @@ Partial Public Class Warehouse
                 cmd.CommandText = "SELECT * FROM AccWarehouseDetails WITH(NOLOCK) WHERE ID=0 OR WarehouseID = " & ID
                 ds.AccWarehouseDetails.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
-                cmd.CommandText = "SELECT * FROM AccWarehouseDelivery WITH(NOLOCK) WHERE FLAGS=0 and ID=0 OR WareDetailsID in (SELECT ID FROM AccWarehouseDetails WITH(NOLOCK) WHERE ID=0 OR WarehouseID = " & ID & ")"
+                cmd.CommandText = "SELECT * FROM AccWarehouseDelivery WITH(NOLOCK) WHERE FLAGS=0 and (ID=0 OR WareDetailsID in (SELECT ID FROM AccWarehouseDetails WITH(NOLOCK) WHERE ID=0 OR WarehouseID = " & ID & "))"
                 ds.AccWarehouseDelivery.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
                 cmd.CommandText = "SELECT * FROM ViwAccWarehouseDetails WITH(NOLOCK) WHERE ID=0 OR WarehouseID = " & ID
@@ -396,7 +399,7 @@ Partial Public Class Warehouse
             ds.WareCount.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             cmd.CommandText = "SELECT ID, TotalID, ControlID, DetailID1, DetailID2, Unit, Count1, Count2, Count3, WarehouseID, ExistCount, Title, Date, UpdateDate, Updater, DatePer, Description, Code, UnitName FROM ViwWareCount WITH(NOLOCK) WHERE ID=0 OR WarehouseID=" & WarehouseID
             ds.ViwWareCount.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            If TransIsMyOwn AndAlso ds.WareCount.DefaultView.Count > 0 Then
+            If Lock AndAlso TransIsMyOwn AndAlso ds.WareCount.DefaultView.Count > 0 Then
                 cmd.CommandText = "Update WareCount SET Description=Description+' ' WHERE ID= " & ds.WareCount(0).ID
                 cmd.ExecuteNonQuery()
             End If
