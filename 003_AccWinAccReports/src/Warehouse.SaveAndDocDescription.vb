@@ -113,7 +113,7 @@ Partial Public Class Warehouse
         Catch ex As Exception
             ' This rolls back the shared transaction even when the caller owns it, so earlier
             ' work in the same transaction is lost too.
-            LockTrans.Rollback()
+            If LockTrans.Connection IsNot Nothing Then LockTrans.Rollback()
             AzExceptionShow.Show(ex, "خطای ذخیره")
             Common.ReportErrors(ex)
             Return False
@@ -321,7 +321,7 @@ Partial Public Class Warehouse
             Dim r As dsDoc.ViwAccWarehouseDetailsRow = Row.GetViwAccWarehouseDetailsRows(0)
             ' An empty value means no unit has been seen yet. Once two units differ, the
             ' mixed-units label stays, because no later name equals it.
-            If Unit <> r.UnitName Then
+            If Not r.IsUnitNameNull AndAlso Unit <> r.UnitName Then
                 If Unit = "" Then
                     Unit = r.UnitName
                 Else
