@@ -315,9 +315,9 @@ Partial Public Class Warehouse
                         arcr.DetailID2 = afi.DetailID2
                     Else
                         ' Reached when the type is not ResidKala or the warehouse has no
-                        ' fixed-in account. A low-bits value of 0 uses the person; any other
-                        ' value except 4 uses afi as returned for this warehouse.
-                        If (Row.Flags And 7) = 0 Then
+                        ' fixed-in account. A low-bits value of 0, or no fixed-in account, uses
+                        ' the person; any other value except 4 uses afi for this warehouse.
+                        If (Row.Flags And 7) = 0 OrElse afi.TotalID = 0 Then
                             arcr.TotalID = Row.PersonTotalID
                             arcr.ControlID = Row.PersonControlID
                             arcr.DetailID1 = Row.PersonDetailID1
@@ -386,9 +386,9 @@ Partial Public Class Warehouse
                         arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
                         arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                     Else
-                        ' A low-bits value of 0 uses the person; any other value except 2 uses
-                        ' FixedOutAccount as configured.
-                        If (Row.Flags And 7) = 0 Then
+                        ' A low-bits value of 0, or no configured FixedOutAccount, uses the
+                        ' person; any other value except 2 uses FixedOutAccount as configured.
+                        If (Row.Flags And 7) = 0 OrElse AppConfig.Warehouse.FixedOutAccount.TotalID = 0 Then
                             arcr.TotalID = Row.PersonTotalID
                             arcr.ControlID = Row.PersonControlID
                             arcr.DetailID1 = Row.PersonDetailID1
