@@ -230,6 +230,7 @@ Partial Public Class Warehouse : Implements IDisposable
           "FETCH Next FROM myCursor INTO @ID, @WarehouseID, @Number, @Date, @OrderTitle, @Request, @NetPrice, @TotalPrice" + vbNewLine + _
           "While @@FETCH_STATUS = 0" + vbNewLine + _
           "BEGIN" + vbNewLine + _
+          "Select @NumberOut=NULL, @RequestOut=NULL, @TotalPriceOut=NULL, @NetPriceOut=NULL" + vbNewLine + _
           "Select @NumberOut=Number, @RequestOut=Request, @TotalPriceOut=TotalPrice, @NetPriceOut=TotalPrice/Request from (" + vbNewLine + _
           "Select Number, Sum(Request) As Request, Sum(TotalPrice) As TotalPrice, min(Description) As Description" + vbNewLine + _
           "from ViwAccWareHouse where FormType=1 And PersonTotalID = " & Person.TotalID & _
@@ -301,7 +302,12 @@ Partial Public Class Warehouse : Implements IDisposable
         Dim res As Object
         If OpenConn() Then com.Transaction = LockTrans
         Try
-            res = com.ExecuteScalar
+            res = Nothing
+            Using rdr As SqlDataReader = com.ExecuteReader
+                Do
+                    If rdr.Read Then res = rdr(0)
+                Loop While rdr.NextResult
+            End Using
             If res Is Nothing OrElse res Is DBNull.Value Then Return "وضعیت پیش بینی نشده"
             Return res.ToString
         Finally
