@@ -356,13 +356,15 @@ Imports AccWin.AccTools.PublicValues
             If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 - Reminder Else Reminder = CDec(Temp) - Reminder
             Remaind.CommandText = Remaind.CommandText.Replace("InOrOut in " & AccTypes.WareTypeInputs, "not InOrOut in " & AccTypes.WareTypeInputs)
             ' Third pass: back to non-input types, with the warehouse match moved to
-            ' WarehouseIDTo, so lines sent into this warehouse from elsewhere are added. The
-            ' rename only changes the query when WarehouseNo > 0 added a WarehouseID= clause,
-            ' because the subquery test uses "WarehouseID in", not "=". Example: inputs 100,
-            ' outputs 30, transfers in 20 give 100 - 30 + 20 = 90.
-            Remaind.CommandText = Remaind.CommandText.Replace("WarehouseID=", "WarehouseIDTo=")
-            Temp = Remaind.ExecuteScalar
-            If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 + Reminder Else Reminder = CDec(Temp) + Reminder
+            ' WarehouseIDTo, so lines sent into this warehouse from elsewhere are added. It runs
+            ' only when WarehouseNo > 0 added a WarehouseID= clause to rename (the subquery test
+            ' uses "WarehouseID in", not "="); over every warehouse the result stays inputs less
+            ' outputs. Example: inputs 100, outputs 30, transfers in 20 give 100 - 30 + 20 = 90.
+            If WarehouseNo > 0 Then
+                Remaind.CommandText = Remaind.CommandText.Replace("WarehouseID=", "WarehouseIDTo=")
+                Temp = Remaind.ExecuteScalar
+                If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 + Reminder Else Reminder = CDec(Temp) + Reminder
+            End If
         Finally
             If State = True Then
                 Conn.Close()
