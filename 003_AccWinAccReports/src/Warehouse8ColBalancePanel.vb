@@ -92,6 +92,13 @@ Public Class Warehouse8ColBalancePanel
     End Sub
 
     Private Function ValidateOk() As Boolean
+        If Not (cbInput.Checked OrElse cbOutput.Checked OrElse cbInitial.Checked OrElse cbInReturn.Checked OrElse cbOutReturn.Checked OrElse _
+                cbAmaniOur.Checked OrElse cbAmaniOurReturn.Checked OrElse cbAmaniOther.Checked OrElse cbAmaniOtherReturn.Checked OrElse _
+                cbInTolid.Checked OrElse cbInTolidReturn.Checked OrElse cbSellOut.Checked OrElse cbMoveFrom.Checked OrElse _
+                cbMoveTo.Checked OrElse cbSellReturn.Checked) Then
+            AzMsgBox.Show("حداقل یک نوع سند را انتخاب کنید", "توجه")
+            Return False
+        End If
         Return True
     End Function
 
@@ -119,7 +126,7 @@ Public Class Warehouse8ColBalancePanel
         po.cbUseAlternate.Enabled = True
         po.cbMultiLine.Enabled = True
         po.gbPrintRegion.Enabled = False
-        If po.ShowDialog() = DialogResult.OK Then
+        If ValidateOk() AndAlso po.ShowDialog() = DialogResult.OK Then
             Dim rpt As New Warehouse8ColBalancePrint
             Dim title, fromText, toText, wareName, wareCode As String
             Dim ds As New AccWinData.dsReports2
@@ -298,7 +305,7 @@ Public Class Warehouse8ColBalancePanel
             Next
         Else
             For Each row As AccWinData.dsReports2.AccWarehouse8ColBalanceRow In ds.AccWarehouse8ColBalance
-                accRow = SharedData.FindAccListRow(row.AccCode, True)
+                If row.IsAccCodeNull() Then accRow = Nothing Else accRow = SharedData.FindAccListRow(row.AccCode, True)
                 If accRow IsNot Nothing Then
                     If rbRialByOutput.Checked Then
                         Warehouse.ComputeNetPrice(accRow, txtDateTo.DateValue.GeorgianValue, remRial, remRequest, mean, AccConfigurationValues.WarehouseMeanTypes.ByOutput, 0, CLng(txtWarehouse.Value), Nothing)
@@ -357,7 +364,9 @@ Public Class Warehouse8ColBalancePanel
                 ' The goods-account code plus three more characters are cut from the display code.
                 ' With goods code "11", "1100012345" shows as "12345". Codes outside that prefix,
                 ' or no longer than prefix plus three, show whole.
-                If row.AccCode.Trim() <> goodsRow.Code AndAlso row.AccCode.StartsWith(goodsRow.Code) AndAlso row.AccCode.Length > goodsRow.Code.Length + 3 Then
+                If row.IsAccCodeNull() Then
+                    row.ShowCode = "«یافت نشد»"
+                ElseIf row.AccCode.Trim() <> goodsRow.Code AndAlso row.AccCode.StartsWith(goodsRow.Code) AndAlso row.AccCode.Length > goodsRow.Code.Length + 3 Then
                     row.ShowCode = row.AccCode.Substring(goodsRow.Code.Length + 3)
                 Else
                     row.ShowCode = row.AccCode
