@@ -67,7 +67,7 @@ Public Class Warehouse8ColBalancePrint
                             Report.DataDefinition.SortFields(m).Field = sf
                             m += 1
                         Catch ex As Exception
-                            m -= 1
+                            Exit For
                         End Try
                     End If
                 End If
