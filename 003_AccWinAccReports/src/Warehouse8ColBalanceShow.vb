@@ -499,7 +499,7 @@ Public Class Warehouse8ColBalanceShow
                     .cbAmaniOur.Checked = _BalanceForm.cbAmaniOur.Checked
                     .cbAmaniOurReturn.Checked = _BalanceForm.cbAmaniOurReturn.Checked
 
-                    .cbCountOnly.Checked = _BalanceForm.cbShowMean.Checked
+                    .cbCountOnly.Checked = Not _BalanceForm.cbShowMean.Checked
                     .cbShowNote.CheckState = _BalanceForm.cbShowNote.CheckState
 
 
