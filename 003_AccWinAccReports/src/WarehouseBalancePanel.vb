@@ -235,7 +235,7 @@ Public Class WarehouseBalancePanel
     End Sub
 
     Private Sub miPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miPrint.Click
-        btnPrint_Click(sender, e)
+        btnPrint_Click(btnPrint, e)
     End Sub
 
     ''' <summary>
@@ -269,7 +269,7 @@ Public Class WarehouseBalancePanel
         Else
             AccCode = CType(acAccount.SelectedRow, dsAccounts.AccListRow).Code
         End If
-        PrepareData(ds, SharedData.MainConnection, AccCode)
+        PrepareData(ds, Conn, AccCode)
 
     End Sub
 
@@ -844,6 +844,8 @@ Public Class WarehouseBalancePanel
         If txtWarehouse.Value > 0 Then
             cbGroupByWarehouse.Checked = False
             cbGroupByWarehouse.Enabled = False
+        Else
+            cbGroupByWarehouse.Enabled = True
         End If
     End Sub
     Private Sub cbShowOrderPoint_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbShowOrderPoint.CheckedChanged
