@@ -70,7 +70,7 @@ Public Class WarehouseBalancePrint
                             rptAcc.DataDefinition.SortFields(k).Field = f
                             k += 1
                         Catch ex As Exception
-                            k = k - 1
+                            Exit For
                         End Try
                     End If
                 End If
