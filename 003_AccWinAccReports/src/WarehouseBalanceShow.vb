@@ -488,7 +488,7 @@ Public Class WarehouseBalanceShow
             Dim _AccInfo As New AccountInfo
             Dim Row As dsReports2.AccWarehouseBalanceRow = dsMain.AccWarehouseBalance.DefaultView(grdMain.CurrentRowIndex).Row
             With _BalanceForm
-                Dim ColRect As Rectangle = grdMain.GetCellDisplayRectangle(grdMain.CurrentRowIndex, 1, True)
+                Dim ColRect As Rectangle = grdMain.GetCellDisplayRectangle(1, grdMain.CurrentRowIndex, True)
                 Dim Pnt As New Point(ColRect.Top, 0)
                 _AccInfo.Top = grdMain.PointToClient(Pnt).Y
                 ' Details are opened for the account chosen on the balance panel, not for the grid
