@@ -80,6 +80,7 @@ Public Class WarehouseGroupChange
                 End If
                 If rbRequest.Checked AndAlso DetailRow.Request <> txtRequest.Value Then
                     DetailRow.Request = txtRequest.Value
+                    DetailRow.TotalPrice = DetailRow.Request * DetailRow.NetPrice
                     DataObj.UpdateDetail(dsMain)
                     If cbGenDoc.Checked OrElse cbRegenDoc.Checked AndAlso Not Wh.IsDocItemIDNull AndAlso Wh.DocItemID > 0 Then
                         RaiseEvent ShowDocument(sender, New LedgerShow.ShowDocEvent(Wh.WarehouseID, Document.RelatedObjectType.None, 0, True, True))
