@@ -74,12 +74,12 @@ Public Class WarehouseInOutPrint
                     LastMatched = Not df Is Nothing
                     If Not df Is Nothing Then
                         Try
-                            ' Each name fills the next sort slot, so the report must define at
-                            ' least as many sort fields as the view sorts on.
+                            ' Each name fills the next sort slot; names beyond the report's
+                            ' sort slots are ignored.
                             Rpt.DataDefinition.SortFields(i).Field = df
                             i = i + 1
                         Catch ex As Exception
-                            i = i - 1
+                            Exit For
                         End Try
                     End If
                 End If
