@@ -69,7 +69,7 @@ Public Class WarehouseKhoskKoniKharidPrint
                             rptDoc.DataDefinition.SortFields(i).Field = crField
                             i += 1
                         Catch ex As Exception
-                            i -= 1
+                            Exit For
                         End Try
                     End If
 
