@@ -396,7 +396,7 @@ Partial Class WarehouseKhoskKoniPanel
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "Data Source=.;Initial Catalog=""Accounting 1386"";Persist Security Info=True;User ID=sa;Password=<password>"
+        Me.SqlConnection1.ConnectionString = "Data Source=.;Initial Catalog=""Accounting 1386"";Integrated Security=True"
         Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
         '
         'SqlCommand2
