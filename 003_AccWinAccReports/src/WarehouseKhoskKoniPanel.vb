@@ -230,7 +230,11 @@ Public Class WarehouseKhoskKoniPanel
                     warehouseNos.Add(warehouseValue.ToString())
                 End If
             Next
-            strDate &= " AND WarehouseNo in (" & String.Join(",", warehouseNos) & ")"
+            If warehouseNos.Count > 0 Then
+                strDate &= " AND WarehouseNo in (" & String.Join(",", warehouseNos) & ")"
+            Else
+                strDate &= " AND 1=0"
+            End If
         End If
 
 
