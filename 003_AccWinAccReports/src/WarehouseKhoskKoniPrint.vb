@@ -100,7 +100,7 @@ Public Class WarehouseKhoskKoniPrint
                             rptDocument.DataDefinition.SortFields(i).Field = _Field
                             i += 1
                         Catch ex As Exception
-                            i -= 1 ' if error happens, i should not be incremented second time for next object
+                            Exit For ' the report has no further sort slots, so the remaining fields are not applied
                         End Try
                     End If
                 End If
