@@ -177,8 +177,8 @@ Public Class WarehouseKhoskKoniShow
         Next
 
         ' This is an inclusive upper index. For example, 25 displayed rows and 10 rows in the
-        ' table give 9, so the loop reads indexes 0 to 9.
-        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), dsMain.ViwAccWarehouse.Count - 1)
+        ' view give 9, so the loop reads indexes 0 to 9.
+        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), dsMain.ViwAccWarehouse.DefaultView.Count - 1)
         Dim j As dsReports2.ViwAccWarehouseRow, RequestSumIn As Long = 0, RequestSumOut As Long = 0
         For i As Integer = 0 To LastNumber
             j = CType(dsMain.ViwAccWarehouse.DefaultView(i).Row, dsReports2.ViwAccWarehouseRow)
@@ -209,12 +209,12 @@ Public Class WarehouseKhoskKoniShow
                 lblRequestSelSum.Value -= dr.RequestIn
                 lblRequestSelSum.Value -= dr.RequestOut
                 lblTotalSelSum.Value -= dr.TotalPrice
-                lblTotalSelSum.Value -= dr.TotalPrice
+                If dr.RequestOut > 0 Then lblTotalSelSum.Value -= dr.TotalPrice
             Else
                 lblRequestSelSum.Value += dr.RequestIn
                 lblRequestSelSum.Value += dr.RequestOut
                 lblTotalSelSum.Value += dr.TotalPrice
-                lblTotalSelSum.Value += dr.TotalPrice
+                If dr.RequestOut > 0 Then lblTotalSelSum.Value += dr.TotalPrice
             End If
         End If
         lblSelCount.Value = grdMain.SelectedCount
