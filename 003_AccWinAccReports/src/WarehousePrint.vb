@@ -102,12 +102,12 @@ Public Class WarehousePrint
                 LastMatched = Not oField Is Nothing
                 If Not oField Is Nothing Then
                     Try
-                        ' This only works when the report layout already defines at least
-                        ' FieldCount + 1 sort fields.
+                        ' Each column takes the next sort slot the layout defines; columns
+                        ' beyond its slots are left out.
                         CRD.DataDefinition.SortFields(FieldCount).Field = oField
                         FieldCount += 1
                     Catch ex As Exception
-                        FieldCount -= 1
+                        Exit For
                     End Try
                 End If
             Next
