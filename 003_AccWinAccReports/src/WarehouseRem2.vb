@@ -131,7 +131,11 @@ Public Class WarehouseRem2
                     Dim N As Integer
                     If Integer.TryParse(No, N) Then Nos.Add(N.ToString)
                 Next
-                ViwAccWarehouseRem2.SelectCommand.CommandText &= " WarehouseNo in (" & String.Join(",", Nos) & ")"
+                If Nos.Count = 0 Then
+                    ViwAccWarehouseRem2.SelectCommand.CommandText &= " 1 = 0"
+                Else
+                    ViwAccWarehouseRem2.SelectCommand.CommandText &= " WarehouseNo in (" & String.Join(",", Nos) & ")"
+                End If
             End If
             ' Removes the dangling "AND " left by the last clause. The next line removes "WHERE "
             ' when no clause was added at all.
