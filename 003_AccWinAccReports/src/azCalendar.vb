@@ -61,7 +61,7 @@ Public Class azCalendar
             Try
                 ' Section header for the month, e.g. month 3 gives "[03]". If the header is
                 ' missing, the first loop reaches the end of the file and no events load.
-                Dim BeginStr As String = "[0" & MonthNo & "]"
+                Dim BeginStr As String = "[" & MonthNo.ToString("00") & "]"
                 While Not rd.EndOfStream
                     If rd.ReadLine = BeginStr Then Exit While
                 End While
