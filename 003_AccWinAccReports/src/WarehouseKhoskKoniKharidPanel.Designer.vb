@@ -426,8 +426,7 @@ Partial Class WarehouseKhoskKoniKharidPanel
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "Data Source=.;Initial Catalog=""Accounting 1386"";Persist Security Info=True;User ID" & _
-            "=sa;Password=<password>"
+        Me.SqlConnection1.ConnectionString = "Data Source=.;Initial Catalog=""Accounting 1386"";Integrated Security=True"
         Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
         '
         'SqlCommand2
