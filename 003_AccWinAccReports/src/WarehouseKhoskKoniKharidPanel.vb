@@ -210,7 +210,11 @@ Public Class WarehouseKhoskKoniKharidPanel
                 Dim warehouseNo As Long
                 If Long.TryParse(part, warehouseNo) Then warehouseNos.Add(warehouseNo.ToString())
             Next
-            whereStr &= " AND WarehouseNo in (" & String.Join(",", warehouseNos) & ")"
+            If warehouseNos.Count > 0 Then
+                whereStr &= " AND WarehouseNo in (" & String.Join(",", warehouseNos) & ")"
+            Else
+                whereStr &= " AND 1=0"
+            End If
         End If
 
         daViwAccWareHouse.SelectCommand.Connection = SharedData.MainConnection
