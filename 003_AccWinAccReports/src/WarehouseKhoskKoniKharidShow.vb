@@ -208,7 +208,7 @@ Public Class WarehouseKhoskKoniKharidShow
 
         ' Capped at Count - 1 because the loop below indexes DefaultView up to and including
         ' LastNumber.
-        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), Me.dsMain.ViwAccWarehouse.Count - 1)
+        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), Me.dsMain.ViwAccWarehouse.DefaultView.Count - 1)
 
         Dim USum As Int64 = 0
         Dim Rsum As Int64 = 0
@@ -242,12 +242,12 @@ Public Class WarehouseKhoskKoniKharidShow
                     Me.lblRequestSelSum.Value -= .RequestIn
                     Me.lblRequestSelSum.Value -= .RequestOut
                     Me.lblTotalSelSum.Value -= .TotalPrice
-                    Me.lblTotalSelSum.Value -= .TotalPrice
+                    If .RequestOut > 0 Then Me.lblTotalSelSum.Value -= .TotalPrice
                 Else
                     Me.lblRequestSelSum.Value += .RequestIn
                     Me.lblRequestSelSum.Value += .RequestOut
                     Me.lblTotalSelSum.Value += .TotalPrice
-                    Me.lblTotalSelSum.Value += .TotalPrice
+                    If .RequestOut > 0 Then Me.lblTotalSelSum.Value += .TotalPrice
                 End If
             End With
         End If
