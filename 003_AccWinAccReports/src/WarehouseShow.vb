@@ -101,8 +101,8 @@ Partial Public Class WarehouseShow
         Next
 
         ' The loop below is inclusive, so capping at Count - 1 keeps the index inside the
-        ' table. With an empty table the bound is -1 and the loop does not run.
-        LastNumber = Math.Min(Me.grdMain.DisplayedRowCount(False), Me.dsMain.ViwAccWarehouse.Count - 1)
+        ' view. With an empty view the bound is -1 and the loop does not run.
+        LastNumber = Math.Min(Me.grdMain.DisplayedRowCount(False), Me.dsMain.ViwAccWarehouse.DefaultView.Count - 1)
 
         Dim OutSum As Long = 0, _
             InSum As Long = 0
