@@ -97,8 +97,8 @@ Public Class WarehouseMarkazHazinehShow
         For Each dr As ViwAccWarehouseRow In dsMain.ViwAccWarehouse.Select("not ForeColor is null")
             dr.SetForeColorNull()
         Next
-        ' With an empty table this gives -1, so the loop below does not run.
-        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), dsMain.ViwAccWarehouse.Count - 1)
+        ' With an empty view this gives -1, so the loop below does not run.
+        LastNumber = Math.Min(grdMain.DisplayedRowCount(False), dsMain.ViwAccWarehouse.DefaultView.Count - 1)
         Dim SumOut As Long = 0
         Dim SumIn As Long = 0
         For i As Integer = 0 To LastNumber
