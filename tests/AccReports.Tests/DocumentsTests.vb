@@ -480,6 +480,20 @@ Public Class DocumentsTests
         End While
         Assert.True(Form.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub CalendarShowsTheEventsOfMonthTen()
+        IO.File.WriteAllText("AzCalendarEvents.ini", "[10]" & vbCrLf & "5=جشن 1" & vbCrLf, Text.Encoding.Unicode)
+        Try
+            Using Form As New azCalendar
+                Form.Show(New PersianDate(1404, 10, 5).GeorgianValue)
+                Dim Day = DocumentsCompany.Member(Of ListView)(Form, "lvDays").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "5" AndAlso i.ForeColor <> SystemColors.InactiveBorder)
+                Assert.Equal("جشن" & vbCrLf, Day.ToolTipText)
+            End Using
+        Finally
+            IO.File.Delete("AzCalendarEvents.ini")
+        End Try
+    End Sub
 End Class
 
 ''' <summary>The voucher tests that write: they run alone, on vouchers 9001 and up that they remove again.</summary>

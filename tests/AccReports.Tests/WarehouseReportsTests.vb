@@ -422,4 +422,43 @@ Public Class WarehouseReportsTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DryingSalesSelectedReceiptCountsItsPriceOnce()
+        WithPanel(Of WarehouseKhoskKoniPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseKhoskKoniShow
+                    Show.Show(Panel)
+                    Dim Row = CType(Main(Show).ViwAccWarehouse.DefaultView(0).Row, dsReports2.ViwAccWarehouseRow)
+                    Member(Of azDataGridViw)(Show, "grdMain").SelectRow(Row, True)
+                    Assert.Equal(0D, Row.RequestOut)
+                    Assert.Equal(CDec(Row.TotalPrice), Member(Of AccRialLabel)(Show, "lblTotalSelSum").Value)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DryingSalesSortWhileTheSearchShowsOneLine()
+        WithPanel(Of WarehouseKhoskKoniPanel)(
+            Sub(Panel)
+                Using Show As New WarehouseKhoskKoniShow
+                    Show.Show(Panel)
+                    Main(Show).ViwAccWarehouse.DefaultView.RowFilter = "PersonTitle <> 'شرکت پارس تجارت'"
+                    Dim Grid = Member(Of azDataGridViw)(Show, "grdMain")
+                    Grid.Sort(Grid.Columns("dgcNumber"), System.ComponentModel.ListSortDirection.Descending)
+                    Assert.Equal(1, Grid.Rows.Count)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DryingSalesOfAWarehouseNamedInLettersAreNone()
+        WithPanel(Of WarehouseKhoskKoniPanel)(
+            Sub(Panel)
+                Member(Of TextBox)(Panel, "txtWarehouse").Text = "اصلی"
+                Dim ds As New dsReports2
+                Panel.PrepareData(ds)
+                Assert.Equal(0, ds.ViwAccWarehouse.Count)
+            End Sub)
+    End Sub
 End Class
