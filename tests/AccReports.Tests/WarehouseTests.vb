@@ -427,4 +427,40 @@ Public Class WarehouseTests
             SharedData.AppConfig.Warehouse.DetailOutText = OutText
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GroupChangeOfTheQuantityRevaluesTheLines()
+        Dim ChangeTo = Sub(Request As Decimal)
+                           Using Panel As WarehousePanel = BookPanel(Oil), Change As New WarehouseGroupChange
+                               Member(Of TextBox)(Panel, "txtWarehouse").Text = "2"
+                               Dim ds As New dsReports2
+                               Panel.PrepareData(ds)
+                               Member(Of RadioButton)(Change, "rbRequest").Checked = True
+                               Member(Of CheckBox)(Change, "cbRecalculatePrice").Checked = False
+                               Member(Of CheckBox)(Change, "cbGenDoc").Checked = False
+                               Member(Of CheckBox)(Change, "cbRegenDoc").Checked = False
+                               ' Its question is answered yes.
+                               Dim Yes As New Timer With {.Interval = 200}
+                               AddHandler Yes.Tick, Sub()
+                                                        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal AndAlso w.GetType.Name = "MsgForm").ToArray
+                                                            f.Controls.OfType(Of Control).SelectMany(Function(c) If(TypeOf c Is Button, {c}, c.Controls.OfType(Of Control)().ToArray)).OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.Yes).PerformClick()
+                                                        Next
+                                                    End Sub
+                               AddHandler Change.Shown, Sub()
+                                                            Member(Of AccCurrency)(Change, "txtRequest").Value = Request
+                                                            Yes.Start()
+                                                            Change.BeginInvoke(New Action(Sub() Member(Of Button)(Change, "btnOk").PerformClick()))
+                                                        End Sub
+                               Change.ShowDialog(ds.ViwAccWarehouse.Select().Cast(Of dsReports2.ViwAccWarehouseRow).ToArray)
+                               Yes.Dispose()
+                           End Using
+                       End Sub
+        Try
+            ChangeTo(60D)
+            Assert.Equal(3300000D, CDec(Scalar("SELECT TotalPrice FROM AccWarehouseDetails WHERE ID=6")))
+        Finally
+            ChangeTo(100D)
+        End Try
+        Assert.Equal(5500000D, CDec(Scalar("SELECT TotalPrice FROM AccWarehouseDetails WHERE ID=6")))
+    End Sub
 End Class
