@@ -401,7 +401,8 @@ Partial Public Class WarehouseShow
             Dim sumIn2 As Decimal
 
             Dim minusCount As Integer = 0
-            For Each row As dsReports2.ViwAccWarehouseRow In dsMain.ViwAccWarehouse.DefaultView
+            For Each rowView As DataRowView In dsMain.ViwAccWarehouse.DefaultView
+                Dim row As dsReports2.ViwAccWarehouseRow = CType(rowView.Row, dsReports2.ViwAccWarehouseRow)
                 ' A row counts as an issue only when RequestOut is nonzero, so rows with zero
                 ' quantity on both sides are counted as receipts.
                 If CBool(row.RequestOut) Then

@@ -58,6 +58,16 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub StockCardReloadRecountsTheBook()
+        Using Panel As WarehousePanel = BookPanel(Rice), Book As New WarehouseShow
+            Book.Show(Panel)
+            Member(Of Button)(Book, "btnReload").PerformClick()
+            Dim View As DataView = Member(Of dsReports2)(Book, "dsMain").ViwAccWarehouse.DefaultView
+            Assert.Equal({1000D, 3000D, 2500D, 1500D}, View.Cast(Of DataRowView).Select(Function(r) CDec(r("RequestRem"))).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StockCardSearchKeepsTheLinesOfTheDates()
         Using Panel As WarehousePanel = BookPanel(Rice), Book As New WarehouseShow
             Book.Show(Panel)
