@@ -815,7 +815,7 @@ Public Class Factor
                 ds.AccDocItem.Load(com.ExecuteReader, LoadOption.OverwriteChanges)
                 Common.SetDataAdapterTransaction(SharedData.daFactor, LockTrans)
                 SharedData.SetConnection(SharedData.daFactor, myConnection)
-                If TransIsMyOwn AndAlso ds.AccFactor.DefaultView.Count > 0 Then
+                If Lock AndAlso TransIsMyOwn AndAlso ds.AccFactor.DefaultView.Count > 0 Then
                     Try
                         If ds.AccFactor(0).Description.EndsWith(" ") Then
                             ds.AccFactor(0).Description = ds.AccFactor(0).Description.Trim
@@ -865,7 +865,7 @@ Public Class Factor
                 ds.AccDocItem.Load(com.ExecuteReader, LoadOption.OverwriteChanges)
                 Common.SetDataAdapterTransaction(SharedData.daFactor, LockTrans)
                 SharedData.SetConnection(SharedData.daFactor, myConnection)
-                If TransIsMyOwn AndAlso ds.AccFactor.DefaultView.Count > 0 Then
+                If Lock AndAlso TransIsMyOwn AndAlso ds.AccFactor.DefaultView.Count > 0 Then
                     Try
                         If ds.AccFactor(0).Description.EndsWith(" ") Then
                             ds.AccFactor(0).Description = ds.AccFactor(0).Description.Trim
