@@ -643,7 +643,7 @@ Public Class POSData
                 Me.daPOSMain.Transaction = LockTrans
                 Me.daPOSMain.Connection = Me.myConnection
 
-                If Me.TransIsMyOwn AndAlso ds.POSMain.DefaultView.Count > 0 Then
+                If Lock AndAlso Me.TransIsMyOwn AndAlso ds.POSMain.DefaultView.Count > 0 Then
                     Try
                         If ds.POSMain.Item(0).Description.EndsWith(" ") Then
                             ds.POSMain.Item(0).Description = ds.POSMain.Item(0).Description.Trim()
@@ -855,7 +855,7 @@ Public Class POSData
         strB.Append("بابت ")
         strB.Append(dr.Request)
         strB.Append(" ")
-        strB.Append(dr.GetViwPOSDetailRows(0).UnitName)
+        If Not dr.GetViwPOSDetailRows(0).IsUnitNameNull Then strB.Append(dr.GetViwPOSDetailRows(0).UnitName)
         strB.Append(" ")
         strB.Append(dr.GetViwPOSDetailRows(0).OrderTitle)
         strB.Append(" في ")
@@ -928,7 +928,7 @@ Public Class POSData
         For Each dr As dsPOS.POSDetailRow In MainRow.GetPOSDetailRows
             Dim vr As dsPOS.ViwPOSDetailRow = dr.GetViwPOSDetailRows(0)
 
-            If Unit <> vr.UnitName Then
+            If Not vr.IsUnitNameNull AndAlso Unit <> vr.UnitName Then
                 If Unit = "" Then Unit = vr.UnitName Else Unit = "«واحدهاي مختلف»"
             End If
             If OrderName <> vr.OrderTitle Then
