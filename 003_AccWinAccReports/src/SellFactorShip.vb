@@ -356,7 +356,7 @@ Public Class SellFactorShip
 
         Common.SetDataAdapterTransaction(SharedData.daSellFactorShip, LockTrans)
         SharedData.SetConnection(SharedData.daSellFactorShip, myConnection)
-        If ds.AccSellFactorShip.Count > 0 Then
+        If Lock AndAlso ds.AccSellFactorShip.Count > 0 Then
             Try
                 ' Toggling a trailing space makes the row differ from the loaded values, so
                 ' Update sends a real UPDATE inside LockTrans. SQL Server holds that row lock
