@@ -120,6 +120,50 @@ Public Class WarehouseReportsTests
     End Sub
 
     <Fact>
+    Public Sub EightColumnBalanceAsksForAKindWhenNoneIsChecked()
+        WithPanel(Of Warehouse8ColBalancePanel)(
+            Sub(Panel)
+                For Each Kind In Member(Of GroupBox)(Panel, "gbFormType").Controls.OfType(Of CheckBox)()
+                    Kind.Checked = False
+                Next
+                Dim Said = DocumentsCompany.CloseMessages(Sub() Member(Of Button)(Panel, "btnShow").PerformClick())
+                Dim Shown = Application.OpenForms.OfType(Of Warehouse8ColBalanceShow).ToArray
+                For Each Show In Shown
+                    Show.Close()
+                Next
+                Assert.Empty(Shown)
+                Assert.Single(Said)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EightColumnDrillDownShowsThePricesWhenTheMeanIsAsked()
+        WithPanel(Of Warehouse8ColBalancePanel)(
+            Sub(Panel)
+                Member(Of CheckBox)(Panel, "cbShowMean").Checked = True
+                Using Show As New Warehouse8ColBalanceShow
+                    Show.Show(Panel)
+                    Member(Of Button)(Show, "btnShowDoc").PerformClick()
+                    Dim Book = Application.OpenForms.OfType(Of WarehouseShow).Last
+                    Try
+                        Assert.True(Member(Of DataGridViewColumn)(Book, "dgcTotalPrice").Visible)
+                    Finally
+                        Book.Close()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BalancePrintsFromItsMenu()
+        WithPanel(Of WarehouseBalancePanel)(
+            Sub(Panel)
+                Assert.Empty(DocumentsCompany.CloseMessages(Sub() SampleCompany.AcceptPrintOptions(Sub() Member(Of MenuItem)(Panel, "miPrint").PerformClick())))
+                Application.OpenForms.OfType(Of WarehouseBalancePrint).Single.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReceiptsAndIssuesListEveryLineWithItsVerification()
         WithPanel(Of WarehouseInOutPanel)(
             Sub(Panel)
