@@ -975,7 +975,7 @@ Public Class POSData
         Dim drItem As dsPOS.AccDocItemRow
         drItem = dtbItems.NewAccDocItemRow
 
-        With CType(Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2), AccWinData.dsAccounts.AccListRow)
+        With Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
             drItem.TotalID = .TotalID
             drItem.ControlID = .ControlID
             drItem.DetailID1 = .DetailID1
@@ -994,10 +994,10 @@ Public Class POSData
 
         'Kharidar
         drItem = dtbItems.NewAccDocItemRow
-        drItem.TotalID = CType(tr.POSMainRow, dsPOS.POSMainRow).PersonTotalID
-        drItem.ControlID = CType(tr.POSMainRow, dsPOS.POSMainRow).PersonControlID
-        drItem.DetailID1 = CType(tr.POSMainRow, dsPOS.POSMainRow).PersonDetailID1
-        drItem.DetailID2 = CType(tr.POSMainRow, dsPOS.POSMainRow).PersonDetailID2
+        drItem.TotalID = tr.POSMainRow.PersonTotalID
+        drItem.ControlID = tr.POSMainRow.PersonControlID
+        drItem.DetailID1 = tr.POSMainRow.PersonDetailID1
+        drItem.DetailID2 = tr.POSMainRow.PersonDetailID2
         drItem.Credit = tr.TotalPrice
         drItem.Debit = 0
         drItem.Description = Desc
@@ -1057,7 +1057,7 @@ Public Class POSData
                             dr = Found(0)
                             dr.Debit += fdr.TotalPrice
                         Else
-                            With CType(Common.GetCorespondAcc(Common.AccountType.Sell, fdr.OrderTotalID, fdr.OrderControlID, fdr.OrderDetailID1, fdr.OrderDetailID2), AccWinData.dsAccounts.AccListRow)
+                            With Common.GetCorespondAcc(Common.AccountType.Sell, fdr.OrderTotalID, fdr.OrderControlID, fdr.OrderDetailID1, fdr.OrderDetailID2)
                                 dr = ds.AccDocItem.AddAccDocItemRow( _
                                 ds.AccDocHeader.FindByID(HeadID), .TotalID, .ControlID, .DetailID1, .DetailID2, _
                                 0, fdr.TotalPrice, StrMemo, Me.GetDocItemCount(DocNum) + 1, MaxRelationID, _
@@ -1137,7 +1137,7 @@ Public Class POSData
                         If Not fdr.POSMainRow.IsDocHeaderIDNull Then fdr.POSMainRow.SetDocHeaderIDNull()
                         SellTotalPrice += fdr.TotalPrice
                         Dim MaxRelationID As Int32 = Me.GetMaxRelationID(HeadID) + 1
-                        With CType(Common.GetCorespondAcc(Common.AccountType.Sell, fdr.OrderTotalID, fdr.OrderControlID, fdr.OrderDetailID1, fdr.OrderDetailID2), AccWinData.dsAccounts.AccListRow)
+                        With Common.GetCorespondAcc(Common.AccountType.Sell, fdr.OrderTotalID, fdr.OrderControlID, fdr.OrderDetailID1, fdr.OrderDetailID2)
                             dr = ds.AccDocItem.AddAccDocItemRow( _
                             ds.AccDocHeader.FindByID(HeadID), .TotalID, .ControlID, .DetailID1, .DetailID2, _
                             0, fdr.TotalPrice, StrMemo, Me.GetDocItemCount(DocNum) + 1, MaxRelationID, _
