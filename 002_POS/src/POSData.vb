@@ -437,7 +437,7 @@ Public Class POSData
             cmd.CommandText = "SELECT * FROM POSDetail WITH(NOLOCK) where MainID in (" & cmd.CommandText.Replace("* FROM", "ID FROM") & ")"
             If FilterDetail.Trim.Length > 0 Then cmd.CommandText &= " AND " & FilterDetail
             ds.POSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
-            Dim Strr As String = cmd.CommandText
+            Dim DetailQuery As String = cmd.CommandText
             If FilterDetail.Trim.Length > 0 Then
                 ds.POSMain.Clear()
                 cmd.CommandText = "SELECT * FROM POSMain WITH(NOLOCK) "
@@ -446,7 +446,7 @@ Public Class POSData
                 ds.POSMain.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
             End If
 
-            cmd.CommandText = "SELECT * FROM ViwPOSDetail WITH(NOLOCK) where ID in (" & Strr.Replace("SELECT * FROM", "SELECT ID FROM") & ")"
+            cmd.CommandText = "SELECT * FROM ViwPOSDetail WITH(NOLOCK) where ID in (" & DetailQuery.Replace("SELECT * FROM", "SELECT ID FROM") & ")"
             ds.ViwPOSDetail.Load(cmd.ExecuteReader, LoadOption.OverwriteChanges)
 
             cmd.CommandText = "SELECT * FROM POSCash WITH(NOLOCK) "
