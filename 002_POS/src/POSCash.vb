@@ -126,7 +126,7 @@ Public Class POSCash
         If SharedData.AppConfig.POS.DocGeneration = AccConfigurationValues.WarehouseDocGenerationTypes.Coded Then
             If txtPayCash.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayCash, txtPayCash.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(0), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayCash, txtPayCash.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayCash), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 ' Every loaded sale row is linked to the new cash row's ID.
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDPay = MyRow.ID
@@ -139,7 +139,7 @@ Public Class POSCash
             End If
             If txtPayPOS.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(1), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayPOS), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDPay = MyRow.ID
                 Next
@@ -151,7 +151,7 @@ Public Class POSCash
             End If
             If txtPayCredit.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayCredit, txtPayCredit.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(2), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayCredit, txtPayCredit.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayCredit), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDCredit = MyRow.ID
                 Next
@@ -167,21 +167,21 @@ Public Class POSCash
             End If
             If txtPayCash.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayCash, txtPayCash.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(0), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayCash, txtPayCash.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayCash), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDPay = MyRow.ID
                 Next
             End If
             If txtPayPOS.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(1), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayPOS), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDPay = MyRow.ID
                 Next
             End If
             If txtPayCredit.Value <> 0 Then
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
-                        Now(), CashTypes.PayCredit, txtPayCredit.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(2), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
+                        Now(), CashTypes.PayCredit, txtPayCredit.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayCredit), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
                     MyMainRow.CashIDCredit = MyRow.ID
                 Next
