@@ -60,40 +60,40 @@ Public Class POSCashShow
     ''' 370.
     ''' </summary>
     Private Sub SumUpto(EndRow As dsPOS.POSCashRow)
-        Dim y1, y2, y3, y4, y5, y6 As Decimal
-        y1 = 0 : y2 = 0 : y3 = 0 : y4 = 0 : y5 = 0 : y6 = 0
+        Dim PayCashSum, CashOutSum, CashMissedSum, CashAddSum, PayCreditSum, PayPOSSum As Decimal
+        PayCashSum = 0 : CashOutSum = 0 : CashMissedSum = 0 : CashAddSum = 0 : PayCreditSum = 0 : PayPOSSum = 0
         For Each RowView As DataRowView In dsoPOS.POSCash.DefaultView
-            Dim x As dsPOS.POSCashRow = CType(RowView.Row, dsPOS.POSCashRow)
-            Select Case x.Action
+            Dim CashRow As dsPOS.POSCashRow = CType(RowView.Row, dsPOS.POSCashRow)
+            Select Case CashRow.Action
                 Case POS.POSCash.CashTypes.PayCash
-                    y1 += x.Value
+                    PayCashSum += CashRow.Value
                 Case POS.POSCash.CashTypes.CashOut
-                    y2 += x.Value
+                    CashOutSum += CashRow.Value
                 Case POS.POSCash.CashTypes.CashMissed
-                    y3 += x.Value
+                    CashMissedSum += CashRow.Value
                 Case POS.POSCash.CashTypes.CashAdd
-                    y4 += x.Value
+                    CashAddSum += CashRow.Value
                 Case POS.POSCash.CashTypes.PayCredit
-                    y5 += x.Value
+                    PayCreditSum += CashRow.Value
                 Case POS.POSCash.CashTypes.PayPOS
-                    y6 += x.Value
+                    PayPOSSum += CashRow.Value
             End Select
             ' Each row's colour reflects the running remainder up to that row: red when negative,
             ' green when exactly zero, default otherwise.
-            If y1 - y2 - y3 + y4 < 0 Then
-                x.ForeColor = Drawing.Color.Red.ToArgb()
-            ElseIf y1 - y2 - y3 + y4 = 0 Then
-                x.ForeColor = Drawing.Color.Green.ToArgb()
+            If PayCashSum - CashOutSum - CashMissedSum + CashAddSum < 0 Then
+                CashRow.ForeColor = Drawing.Color.Red.ToArgb()
+            ElseIf PayCashSum - CashOutSum - CashMissedSum + CashAddSum = 0 Then
+                CashRow.ForeColor = Drawing.Color.Green.ToArgb()
             Else
-                x.SetForeColorNull()
+                CashRow.SetForeColorNull()
             End If
-            x.SetBackColorNull()
+            CashRow.SetBackColorNull()
             ' The check comes after the row is added and coloured, so EndRow itself counts in the
             ' totals.
-            If x Is EndRow Then Exit For
+            If CashRow Is EndRow Then Exit For
         Next
-        lblPayPOS.Value = y6
-        lblRemainder.Value = y1 - y2 - y3 + y4
+        lblPayPOS.Value = PayPOSSum
+        lblRemainder.Value = PayCashSum - CashOutSum - CashMissedSum + CashAddSum
         ' Grand total = card sales (PayPOS) + till remainder.
         lblTotal.Value = lblPayPOS.Value + lblRemainder.Value
     End Sub
