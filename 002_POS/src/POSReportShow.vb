@@ -4,7 +4,7 @@ Public Class POSReportShow
     Public Property PanelForm As POSReportPanel
 
     Private Sub LoadReport()
-        Using tblConfig As New POSData
+        Using DataObj As New POSData
             ' Both grids are unbound while the dataset is refilled and its rows edited, then
             ' rebound at the end.
             grdMain.DataSource = Nothing
@@ -54,7 +54,7 @@ Public Class POSReportShow
                 End With
             End If
 
-            tblConfig.Fill(dsoPOS, SqlWhere, SqlWhere2)
+            DataObj.Fill(dsoPOS, SqlWhere, SqlWhere2)
 
             Dim PerDate As New FenletorLib.PersianDate
             For Each row As dsPOS.POSMainRow In dsoPOS.POSMain
@@ -101,12 +101,12 @@ Public Class POSReportShow
             ' Only items without a code are filled in, so entering a receipt again does not redo
             ' them.
             If dsrDet.IsOrderCodeNull OrElse dsrDet.OrderCode.Trim.Length <= 0 Then
-                Dim tblDet As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow( _
+                Dim OrderRow As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow( _
                                                                     dsrDet.OrderTotalID, dsrDet.OrderControlID, dsrDet.OrderDetailID1, dsrDet.OrderDetailID2, True, False)
-                If tblDet IsNot Nothing Then
-                    dsrDet.OrderTitle = tblDet.Title
+                If OrderRow IsNot Nothing Then
+                    dsrDet.OrderTitle = OrderRow.Title
                     ' Strips the U+202A and U+202B direction marks from the code.
-                    dsrDet.OrderCode = tblDet.Code.Replace(ChrW(&H202A), "")
+                    dsrDet.OrderCode = OrderRow.Code.Replace(ChrW(&H202A), "")
                     dsrDet.OrderCode = dsrDet.OrderCode.Replace(ChrW(&H202B), "")
                     ' Keeps the last CodeLen characters; with CodeLen 4, "0012345" becomes "2345".
                     If dsrDet.OrderCode.Length > SharedData.AppConfig.POS.CodeLen Then
