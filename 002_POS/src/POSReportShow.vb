@@ -124,7 +124,7 @@ Public Class POSReportShow
     End Sub
 
 
-    Private Sub POSCashShow_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub POSReportShow_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         grdMain.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
     End Sub
 
