@@ -14,7 +14,7 @@ Public Class POSOptions
     ''' Fills every control from a fresh AccConfigurationValues, which also becomes
     ''' SharedData.AppConfig. btnOk_Click writes into this same instance.
     ''' </summary>
-    Private Sub AccOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub POSOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SharedData.AppConfig = New AccConfigurationValues
 
         ' All four rial buttons show the company's price unit instead of the designer text.
