@@ -218,7 +218,7 @@ Partial Public Class POSForm
         Return LoadRec(DataObj.GetIDByNumber(Number), Number)
     End Function
 
-    Private Sub DefDocument_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub POSForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         ' The return button's caption shows the Shift variant while Shift is held. It is refreshed
         ' on mouse and key events.
         If My.Computer.Keyboard.ShiftKeyDown Then
@@ -228,7 +228,7 @@ Partial Public Class POSForm
         End If
     End Sub
 
-    Private Sub DefDocument_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub POSForm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If My.Computer.Keyboard.ShiftKeyDown Then
             btnReturn.Text = "برگشت از &عودتي"
         Else
@@ -284,7 +284,7 @@ Partial Public Class POSForm
         End If
     End Sub
 
-    Private Sub DocPOS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub POSForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Shift Then
             btnReturn.Text = "برگشت از &عودتي"
         Else
@@ -320,7 +320,7 @@ Partial Public Class POSForm
         End If
     End Sub
 
-    Private Sub DocPOS_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub POSForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         ' Releases the data object's contents when the form closes.
         If DataObj IsNot Nothing Then DataObj.Clear()
         If ActiveRow IsNot Nothing Then ActiveRow = Nothing

@@ -96,7 +96,7 @@ Partial Public Class POSForm
 
     End Sub
 
-    Private Sub DocPOS_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub POSForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim I As dsPOS.POSDetailRow
 
         ' Only a new sale is rolled back when the form is cancelled. The detail and view rows are
