@@ -203,22 +203,22 @@ Partial Public Class POSForm
                 If SharedData.AppConfig.POS.FixedDecimal AndAlso OrderRequest > 1 Then OrderRequest /= 10 ^ (SharedData.AppConfig.POS.ValueLen - SharedData.AppConfig.POS.FixedLen)
             End If
         End If
-        Dim DID As Integer
-        Dim DeRoID As Long
-        ' Takes the deepest account level that has an ID. DID (3 down to 0) and that ID select the
+        Dim Level As Integer
+        Dim AccID As Long
+        ' Takes the deepest account level that has an ID. Level (3 down to 0) and that ID select the
         ' warehouse price row.
         If OrderRow.DetailID2 > 0 Then
-            DID = AccLevels.Level.Detail2
-            DeRoID = OrderRow.DetailID2
+            Level = AccLevels.Level.Detail2
+            AccID = OrderRow.DetailID2
         ElseIf OrderRow.DetailID1 > 0 Then
-            DID = AccLevels.Level.Detail1
-            DeRoID = OrderRow.DetailID1
+            Level = AccLevels.Level.Detail1
+            AccID = OrderRow.DetailID1
         ElseIf OrderRow.ControlID > 0 Then
-            DID = AccLevels.Level.Control
-            DeRoID = OrderRow.ControlID
+            Level = AccLevels.Level.Control
+            AccID = OrderRow.ControlID
         Else
-            DID = AccLevels.Level.Total
-            DeRoID = OrderRow.TotalID
+            Level = AccLevels.Level.Total
+            AccID = OrderRow.TotalID
         End If
 
         Dim OrderPrice As Decimal
@@ -230,7 +230,7 @@ Partial Public Class POSForm
             UnitID = CLng(cbUnit.SelectedValue)
             UnitName = cbUnit.Text
         Else
-            SharedData.dsoAccounts.AccWarehouseInfo.DefaultView.RowFilter = " (Type=" & DID & ") AND (AccID=" & DeRoID & ")"
+            SharedData.dsoAccounts.AccWarehouseInfo.DefaultView.RowFilter = " (Type=" & Level & ") AND (AccID=" & AccID & ")"
             If SharedData.dsoAccounts.AccWarehouseInfo.DefaultView.Count > 0 Then
                 ' When several warehouse rows match, the last one in the view supplies the unit
                 ' and price.
