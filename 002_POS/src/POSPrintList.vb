@@ -696,10 +696,10 @@ Public Class POSPrintList
         End If
 
         Dim Fn As Font
-        Dim gB As SolidBrush = Brsh
+        Dim ItemBrsh As SolidBrush = Brsh
         If (Loc.Height <= 2) OrElse (Container.Width <> 0 AndAlso Loc.IntersectsWith(Container) = False) Then
             If _IsScreen Then
-                gB = GrayBrsh
+                ItemBrsh = GrayBrsh
             Else
                 Return True
             End If
@@ -707,30 +707,30 @@ Public Class POSPrintList
         If Text.Trim.Length <= 0 AndAlso _IsScreen Then
             Text = "«خالي»"
         End If
-        Dim gLeft As New RectangleF(Loc.X + ActivePOS.Margin.Left, Loc.Y + ActivePOS.Margin.Top, _
+        Dim ScreenRec As New RectangleF(Loc.X + ActivePOS.Margin.Left, Loc.Y + ActivePOS.Margin.Top, _
                                  Loc.Width, Loc.Height)
         If Not _IsScreen Then
-            If gLeft.Width <= 2 OrElse gLeft.Height <= 2 Then Return True
+            If ScreenRec.Width <= 2 OrElse ScreenRec.Height <= 2 Then Return True
 
 
-            gLeft.X -= CalibrateX
-            gLeft.Y -= CalibrateY
+            ScreenRec.X -= CalibrateX
+            ScreenRec.Y -= CalibrateY
         End If
-        If gLeft.Width > 0 Then
+        If ScreenRec.Width > 0 Then
             ' The font is rebuilt for each call with its size multiplied by ZoomRatio, and
             ' disposed right after drawing.
             Fn = New Font(ItemFont.FontFamily, ItemFont.Size * ZoomRatio, ItemFont.Style, ItemFont.Unit, ItemFont.GdiCharSet)
-            PageText.Draw(gr, _IsScreen, Text, Fn, gB, gLeft, StrFormat)
+            PageText.Draw(gr, _IsScreen, Text, Fn, ItemBrsh, ScreenRec, StrFormat)
             Fn.Dispose()
             If DefinePOS Then
                 If IsActive Then
-                    gr.DrawRectangle(ActivePen, gLeft.X, gLeft.Y, gLeft.Width, gLeft.Height)
+                    gr.DrawRectangle(ActivePen, ScreenRec.X, ScreenRec.Y, ScreenRec.Width, ScreenRec.Height)
                 End If
             End If
         Else
             If DefinePOS Then
                 If IsActive Then
-                    gr.DrawLine(ActivePen, gLeft.X, gLeft.Y, gLeft.X, gLeft.Y + gLeft.Height)
+                    gr.DrawLine(ActivePen, ScreenRec.X, ScreenRec.Y, ScreenRec.X, ScreenRec.Y + ScreenRec.Height)
                 End If
             End If
         End If
@@ -743,27 +743,27 @@ Public Class POSPrintList
     ''' </summary>
     Public Function DrawImage(ByVal gr As Graphics, ByVal IsActive As Boolean, ByVal Loc As Rectangle, ByVal ImageFile As String) As Boolean
         If (Loc.Width <= 2 OrElse Loc.Height <= 2) AndAlso Not DefinePOS Then Return True
-        Dim gLeft As New RectangleF(Loc.X + ActivePOS.Margin.Left, Loc.Y + ActivePOS.Margin.Top, _
+        Dim ScreenRec As New RectangleF(Loc.X + ActivePOS.Margin.Left, Loc.Y + ActivePOS.Margin.Top, _
                         Loc.Width, Loc.Height)
         If Not _IsScreen Then
-            gLeft.X -= CalibrateX
-            gLeft.Y -= CalibrateY
+            ScreenRec.X -= CalibrateX
+            ScreenRec.Y -= CalibrateY
         End If
-        If gLeft.Width > 0 Then
+        If ScreenRec.Width > 0 Then
             If IO.File.Exists(ImageFile) Then
                 Using img As Image = Image.FromFile(ImageFile)
-                    gr.DrawImage(img, gLeft.X, gLeft.Y, gLeft.Width, gLeft.Height)
+                    gr.DrawImage(img, ScreenRec.X, ScreenRec.Y, ScreenRec.Width, ScreenRec.Height)
                 End Using
             End If
             If DefinePOS Then
                 If IsActive Then
-                    gr.DrawRectangle(ActivePen, gLeft.X, gLeft.Y, gLeft.Width, gLeft.Height)
+                    gr.DrawRectangle(ActivePen, ScreenRec.X, ScreenRec.Y, ScreenRec.Width, ScreenRec.Height)
                 End If
             End If
         Else
             If DefinePOS Then
                 If IsActive Then
-                    gr.DrawLine(ActivePen, gLeft.X, gLeft.Y, gLeft.X, gLeft.Y + gLeft.Height)
+                    gr.DrawLine(ActivePen, ScreenRec.X, ScreenRec.Y, ScreenRec.X, ScreenRec.Y + ScreenRec.Height)
                 End If
             End If
         End If
