@@ -1186,7 +1186,7 @@ Public Class POSPrintList
     End Sub
 
     ''' <summary>
-    ''' This only draws the drag preview; the layout changes in MouseUp. rcOld receives the moved
+    ''' This only draws the drag preview; the layout changes in MouseUp. NewLoc receives the moved
     ''' position, clamped to the margin. The union of old and new is repainted, with width and
     ''' height doubled after scaling, and then the moved outline is drawn straight onto the panel.
     ''' </summary>
@@ -1194,30 +1194,30 @@ Public Class POSPrintList
         If DefinePOS = False Then Exit Sub
         If Move.X = 0 AndAlso Move.Y = 0 Then Exit Sub
 
-        Dim rcOld As Rectangle = Loc
+        Dim NewLoc As Rectangle = Loc
         Dim NewX As Integer = Loc.X - Move.X
         If NewX >= 0 AndAlso NewX < ActivePOS.Margin.Width Then
-            rcOld.X = NewX
+            NewLoc.X = NewX
         Else
             If NewX > 0 Then
-                rcOld.X = ActivePOS.Margin.Width
+                NewLoc.X = ActivePOS.Margin.Width
             Else
-                rcOld.X = 0
+                NewLoc.X = 0
             End If
         End If
         Dim NewY As Integer = Loc.Y - Move.Y
         If NewY >= 0 AndAlso NewY < ActivePOS.Margin.Height Then
-            rcOld.Y = NewY
+            NewLoc.Y = NewY
         Else
             If NewY > 0 Then
-                rcOld.Y = ActivePOS.Margin.Height
+                NewLoc.Y = ActivePOS.Margin.Height
             Else
-                rcOld.Y = 0
+                NewLoc.Y = 0
             End If
         End If
         tspInfo.Text = RectToStr(Loc)
         Using gr As Graphics = pnlPaper.CreateGraphics()
-            Loc = Rectangle.Union(Loc, rcOld)
+            Loc = Rectangle.Union(Loc, NewLoc)
             Loc.X = CInt(Loc.X * (DPM * ZoomRatio))
             Loc.Y = CInt(Loc.Y * (DPM * ZoomRatio))
             Loc.Width = CInt(Loc.Width * (DPM * ZoomRatio * 2))
@@ -1226,7 +1226,7 @@ Public Class POSPrintList
             pnlPaper.Update()
             gr.PageUnit = GraphicsUnit.Millimeter
             gr.PageScale = ZoomRatio
-            DrawRectangle(gr, False, rcOld)
+            DrawRectangle(gr, False, NewLoc)
         End Using
     End Sub
     ''' <summary>
@@ -1237,23 +1237,23 @@ Public Class POSPrintList
         If DefinePOS = False Then Exit Sub
         If Move = 0 Then Exit Sub
 
-        Dim rcOld As Integer = Loc - Move
+        Dim NewPos As Integer = Loc - Move
 
         If Vertical Then
-            If rcOld < 0 OrElse rcOld >= ActivePOS.Margin.Width Then
-                If rcOld > 0 Then
-                    rcOld = ActivePOS.Margin.Width
+            If NewPos < 0 OrElse NewPos >= ActivePOS.Margin.Width Then
+                If NewPos > 0 Then
+                    NewPos = ActivePOS.Margin.Width
                 Else
-                    rcOld = 0
+                    NewPos = 0
                 End If
             End If
         Else
 
-            If rcOld < 0 OrElse rcOld >= ActivePOS.Margin.Height Then
-                If rcOld > 0 Then
-                    rcOld = ActivePOS.Margin.Height
+            If NewPos < 0 OrElse NewPos >= ActivePOS.Margin.Height Then
+                If NewPos > 0 Then
+                    NewPos = ActivePOS.Margin.Height
                 Else
-                    rcOld = 0
+                    NewPos = 0
                 End If
             End If
         End If
@@ -1282,11 +1282,11 @@ Public Class POSPrintList
             gr.PageUnit = GraphicsUnit.Millimeter
             gr.PageScale = ZoomRatio
             If Vertical Then
-                DrawLine(gr, False, rcOld, StartPoint, rcOld, EndPoint)
+                DrawLine(gr, False, NewPos, StartPoint, NewPos, EndPoint)
             Else
-                DrawLine(gr, False, StartPoint, rcOld, EndPoint, rcOld)
+                DrawLine(gr, False, StartPoint, NewPos, EndPoint, NewPos)
             End If
-            OldY = rcOld
+            OldY = NewPos
         End Using
     End Sub
     ''' <summary>
