@@ -991,31 +991,31 @@ Public Class POSPrintCashList
     Private Sub DrawLocation(ByVal Loc As Rectangle, ByVal Move As Point)
         If Not DefinePOS Then Exit Sub
         If Move.X = 0 AndAlso Move.Y = 0 Then Exit Sub
-        Dim NL As Rectangle = Loc
+        Dim NewLoc As Rectangle = Loc
         Dim S As Integer
         S = Loc.X - Move.X
         If S >= 0 AndAlso S < ActivePOS.Margin.Width Then
-            NL.X = S
+            NewLoc.X = S
         Else
             If S > 0 Then
-                NL.X = ActivePOS.Margin.Width
+                NewLoc.X = ActivePOS.Margin.Width
             Else
-                NL.X = 0
+                NewLoc.X = 0
             End If
         End If
         S = Loc.Y - Move.Y
         If S >= 0 AndAlso S < ActivePOS.Margin.Height Then
-            NL.Y = S
+            NewLoc.Y = S
         Else
             If S > 0 Then
-                NL.Y = ActivePOS.Margin.Height
+                NewLoc.Y = ActivePOS.Margin.Height
             Else
-                NL.Y = 0
+                NewLoc.Y = 0
             End If
         End If
         tspInfo.Text = RectToStr(Loc)
         Using gr As Graphics = pnlPaper.CreateGraphics()
-            Loc = Rectangle.Union(Loc, NL)
+            Loc = Rectangle.Union(Loc, NewLoc)
             Loc.X = Loc.X * (DPM * ZoomRatio)
             Loc.Y = Loc.Y * (DPM * ZoomRatio)
             Loc.Width = Loc.Width * (DPM * ZoomRatio * 2)
@@ -1024,7 +1024,7 @@ Public Class POSPrintCashList
             pnlPaper.Update()
             gr.PageUnit = GraphicsUnit.Millimeter
             gr.PageScale = ZoomRatio
-            DrawRectangle(gr, False, NL)
+            DrawRectangle(gr, False, NewLoc)
         End Using
     End Sub
     ''' <summary>
