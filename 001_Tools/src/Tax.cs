@@ -761,17 +761,17 @@ namespace Tools
             {
                 TaxApiService.Instance.TaxApis.GetServerInformation();
                 TaxApiService.Instance.TaxApis.RequestToken();
-                FiscalInformationModel sim = TaxApiService.Instance.TaxApis.GetFiscalInformation(FiscalID);
+                FiscalInformationModel FiscalInfo = TaxApiService.Instance.TaxApis.GetFiscalInformation(FiscalID);
 
                 WaitMessage.Hide();
                 string RSLT;
-                if (sim == null)
+                if (FiscalInfo == null)
                     RSLT = "وضعیت پیش بینی نشده";
                 else
                 {
-                    RSLT = sim.FiscalStatus == FiscalStatus.Active ? "فعال" : "غیرفعال";
-                    RSLT += "\n" + sim.EconomicCode;
-                    RSLT += "\n" + sim.NameTrade;
+                    RSLT = FiscalInfo.FiscalStatus == FiscalStatus.Active ? "فعال" : "غیرفعال";
+                    RSLT += "\n" + FiscalInfo.EconomicCode;
+                    RSLT += "\n" + FiscalInfo.NameTrade;
                 }
 
                 return RSLT;
@@ -807,8 +807,8 @@ namespace Tools
                 {
                     for (int Index = 1; Index < CodeAdd; Index++)
                     {
-                        EconomicCodeModel sim = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim() + Index.ToString("0000"));
-                        if (sim == null)
+                        EconomicCodeModel Taxpayer = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim() + Index.ToString("0000"));
+                        if (Taxpayer == null)
                         {
                             // The "no data" text is set only while nothing has been found. If a
                             // later suffix hits, its name is appended to that text rather than
@@ -824,17 +824,17 @@ namespace Tools
                         }
                         NoData = 0;
                         if (RSLT == string.Empty)
-                            RSLT = sim.NameTrade;
-                        else RSLT += "X\n" + sim.NameTrade;
+                            RSLT = Taxpayer.NameTrade;
+                        else RSLT += "X\n" + Taxpayer.NameTrade;
                     }
                 }
                 else
                 {
-                    EconomicCodeModel sim = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
-                    if (sim == null)
+                    EconomicCodeModel Taxpayer = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
+                    if (Taxpayer == null)
                         RSLT = "اطلاعاتی از سامانه مودیان ارسال نشد.";
                     else
-                        RSLT = sim.NameTrade;
+                        RSLT = Taxpayer.NameTrade;
                 }
                 WaitMessage.Hide();
                 return RSLT;
@@ -860,29 +860,29 @@ namespace Tools
                     EconomicCode = EconomicCode.Trim() + "0001";
                 TaxApiService.Instance.TaxApis.GetServerInformation();
                 TaxApiService.Instance.TaxApis.RequestToken();
-                EconomicCodeModel sim = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
+                EconomicCodeModel Taxpayer = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
                 WaitMessage.Hide();
 
-                if (sim == null)
+                if (Taxpayer == null)
                     return "اطلاعاتی از سامانه مودیان ارسال نشد.\n\nدر صورتی‌که خطای با متن انگلیسی دریافت نکردید، این وضعیت معمولا به معنی عدم ثبت نام شناسه استعلام شده در سامانه مودیان است.";
 
                 if (asJacson)
-                    return sim.ToString();
+                    return Taxpayer.ToString();
 
                 string Info = "اطلاعات دریافتی از سامانه مودیان:\n";
 
                 // The <BLU> tags are kept in the text as they are, for whatever displays it.
-                Info += "\nوضعیت: <BLU> " + sim.TaxpayerStatus + "</BLU>";
-                if (sim.TaxpayerType != null)
-                    Info += "\nنـــوع: <BLU> " + sim.TaxpayerType + "</BLU>";
-                Info += "\nنــــام: <BLU> " + sim.NameTrade + "</BLU>";
-                if (sim.PostalcodeTaxpayer != null)
-                    Info += "\nکد پستی:<BLU> " + sim.PostalcodeTaxpayer + "</BLU>";
-                if (sim.AddressTaxpayer != null)
-                    Info += "\nآدرس:<BLU> " + sim.AddressTaxpayer + "</BLU>";
+                Info += "\nوضعیت: <BLU> " + Taxpayer.TaxpayerStatus + "</BLU>";
+                if (Taxpayer.TaxpayerType != null)
+                    Info += "\nنـــوع: <BLU> " + Taxpayer.TaxpayerType + "</BLU>";
+                Info += "\nنــــام: <BLU> " + Taxpayer.NameTrade + "</BLU>";
+                if (Taxpayer.PostalcodeTaxpayer != null)
+                    Info += "\nکد پستی:<BLU> " + Taxpayer.PostalcodeTaxpayer + "</BLU>";
+                if (Taxpayer.AddressTaxpayer != null)
+                    Info += "\nآدرس:<BLU> " + Taxpayer.AddressTaxpayer + "</BLU>";
 
-                PostalCode = sim.PostalcodeTaxpayer;
-                Address = sim.AddressTaxpayer;
+                PostalCode = Taxpayer.PostalcodeTaxpayer;
+                Address = Taxpayer.AddressTaxpayer;
 
                 return Info;
             }
@@ -917,8 +917,8 @@ namespace Tools
                     for (int Index = 1; Index < NationIDCount; ++Index)
                     {
 
-                        EconomicCodeModel sim = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode + Index.ToString("0000"));
-                        if (sim == null)
+                        EconomicCodeModel Taxpayer = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode + Index.ToString("0000"));
+                        if (Taxpayer == null)
                         {
                             if (Rslt == string.Empty)
                                 Rslt = "اطلاعاتی از سامانه مودیان ارسال نشد.\n\nدر صورتی‌که خطای با متن انگلیسی دریافت نکردید، این وضعیت معمولا به معنی عدم ثبت نام شناسه استعلام شده در سامانه مودیان است.";
@@ -933,14 +933,14 @@ namespace Tools
                         if (Rslt == string.Empty)
                             Rslt += "اطلاعات دریافتی از سامانه مودیان:\n";
 
-                        Rslt += "\nوضعیت: <BLU> " + sim.TaxpayerStatus + "</BLU>";
-                        if (sim.TaxpayerType != null)
-                            Rslt += "\nنـــوع: <BLU> " + sim.TaxpayerType + "</BLU>";
-                        Rslt += "\nنــــام: <BLU> " + sim.NameTrade + "</BLU>";
-                        if (sim.PostalcodeTaxpayer != null)
-                            Rslt += "\nکد پستی:<BLU> " + sim.PostalcodeTaxpayer + "</BLU>";
-                        if (sim.AddressTaxpayer != null)
-                            Rslt += "\nآدرس:<BLU> " + sim.AddressTaxpayer + "</BLU>";
+                        Rslt += "\nوضعیت: <BLU> " + Taxpayer.TaxpayerStatus + "</BLU>";
+                        if (Taxpayer.TaxpayerType != null)
+                            Rslt += "\nنـــوع: <BLU> " + Taxpayer.TaxpayerType + "</BLU>";
+                        Rslt += "\nنــــام: <BLU> " + Taxpayer.NameTrade + "</BLU>";
+                        if (Taxpayer.PostalcodeTaxpayer != null)
+                            Rslt += "\nکد پستی:<BLU> " + Taxpayer.PostalcodeTaxpayer + "</BLU>";
+                        if (Taxpayer.AddressTaxpayer != null)
+                            Rslt += "\nآدرس:<BLU> " + Taxpayer.AddressTaxpayer + "</BLU>";
                         Rslt += "\nکد اقتصادی:<BLU> " + EconomicCode + Index.ToString("0000") + "</BLU>";
                         Rslt += "\n";
                         if (CountSucc == 0)
@@ -951,7 +951,7 @@ namespace Tools
                             ResEconomicCode = EconomicCode + Index.ToString("0000");
                         }
                         CountSucc++;
-                        Rslt2 += EconomicCode + Index.ToString("0000") + "\t" + sim.NameTrade + "\t" + sim.TaxpayerStatus + "\n";
+                        Rslt2 += EconomicCode + Index.ToString("0000") + "\t" + Taxpayer.NameTrade + "\t" + Taxpayer.TaxpayerStatus + "\n";
 
                     }
                     WaitMessage.Hide();
@@ -961,22 +961,22 @@ namespace Tools
                 }
                 // Any length other than 10 is sent as it stands. On success it is echoed back in
                 // ResEconomicCode.
-                EconomicCodeModel sim1 = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
+                EconomicCodeModel TaxpayerInfo = TaxApiService.Instance.TaxApis.GetEconomicCodeInformation(EconomicCode.Trim());
                 WaitMessage.Hide();
-                if (sim1 == null)
+                if (TaxpayerInfo == null)
                     return "اطلاعاتی از سامانه مودیان ارسال نشد.\n\nدر صورتی‌که خطای با متن انگلیسی دریافت نکردید، این وضعیت معمولا به معنی عدم ثبت نام شناسه استعلام شده در سامانه مودیان است.";
                 else ResEconomicCode = EconomicCode;
 
                 string Info = "اطلاعات دریافتی از سامانه مودیان:\n";
 
-                Info += "\nوضعیت: <BLU> " + sim1.TaxpayerStatus + "</BLU>";
-                if (sim1.TaxpayerType != null)
-                    Info += "\nنـــوع: <BLU> " + sim1.TaxpayerType + "</BLU>";
-                Info += "\nنــــام: <BLU> " + sim1.NameTrade + "</BLU>";
-                if (sim1.PostalcodeTaxpayer != null)
-                    Info += "\nکد پستی:<BLU> " + sim1.PostalcodeTaxpayer + "</BLU>";
-                if (sim1.AddressTaxpayer != null)
-                    Info += "\nآدرس:<BLU> " + sim1.AddressTaxpayer + "</BLU>";
+                Info += "\nوضعیت: <BLU> " + TaxpayerInfo.TaxpayerStatus + "</BLU>";
+                if (TaxpayerInfo.TaxpayerType != null)
+                    Info += "\nنـــوع: <BLU> " + TaxpayerInfo.TaxpayerType + "</BLU>";
+                Info += "\nنــــام: <BLU> " + TaxpayerInfo.NameTrade + "</BLU>";
+                if (TaxpayerInfo.PostalcodeTaxpayer != null)
+                    Info += "\nکد پستی:<BLU> " + TaxpayerInfo.PostalcodeTaxpayer + "</BLU>";
+                if (TaxpayerInfo.AddressTaxpayer != null)
+                    Info += "\nآدرس:<BLU> " + TaxpayerInfo.AddressTaxpayer + "</BLU>";
                 return Info;
             }
             catch (Exception E)
@@ -996,10 +996,10 @@ namespace Tools
             try
             {
                 SearchDto dto = new SearchDto(Page, Size);
-                SearchResultModel<ServiceStuffModel> sim = TaxApiService.Instance.TaxApis.GetServiceStuffList(dto);
+                SearchResultModel<ServiceStuffModel> StuffList = TaxApiService.Instance.TaxApis.GetServiceStuffList(dto);
                 WaitMessage.Hide();
-                if (sim != null)
-                    return sim.ToString();
+                if (StuffList != null)
+                    return StuffList.ToString();
             }
             catch (Exception E)
             {
@@ -1018,9 +1018,9 @@ namespace Tools
             WaitMessage.Show("در حال ارتباط با سامانه مودیان...", "");
             try
             {
-                string sim = TaxApiService.Instance.TaxIdGenerator.GenerateTaxId(MemodyID, FactorID, FactorDate);
+                string TaxId = TaxApiService.Instance.TaxIdGenerator.GenerateTaxId(MemodyID, FactorID, FactorDate);
                 WaitMessage.Hide();
-                return sim;
+                return TaxId;
             }
             catch (Exception E)
             {
