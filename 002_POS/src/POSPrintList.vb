@@ -303,7 +303,7 @@ Public Class POSPrintList
 
         PrintDialog1.PrinterSettings.DefaultPageSettings.Landscape = False
         Dim PType As PaperKind = PaperKind.Custom
-        PType = CType(PaperKind.Custom, PaperKind)
+        PType = PaperKind.Custom
         ' A "Custom" size is built from Paper. It is replaced by the printer's first Custom paper
         ' size when the printer lists one.
         PrintDialog1.PrinterSettings.DefaultPageSettings.PaperSize = New PaperSize("Custom", CInt(Paper.Width * 100 / 25.4), CInt(Paper.Height * 100 / 25.4))
