@@ -15,7 +15,7 @@ Partial Public Class POSPrint
 
     Public Function DrawText(gr As Graphics, IsActive As Boolean, ItemFont As Font, Loc As Rectangle, Text As String, Optional Container As Rectangle = Nothing) As Boolean
 
-        dt += 1
+        DrawTextCount += 1
 
         If Text Is Nothing Then Return True
         If Loc.Height <= 2 AndAlso Not _IsScreen Then Return True

@@ -41,7 +41,7 @@ Partial Public Class POSPrint
     Dim bDash As New HatchBrush(HatchStyle.DarkVertical, Color.Black, Color.White)
     Dim pDash As New Pen(bDash, 0.3)
 
-    Dim dt As Integer = 0
+    Dim DrawTextCount As Integer = 0
     Dim CalibrateX As Integer = 4 ' 4 Tal
     Dim CalibrateY As Integer = 4 ' 4 Tal
     Public ActiveItem As ActiveItems

@@ -41,7 +41,7 @@ Public Class POSPrintCash
     Dim nText As Integer = 0
     Dim bDash As New Drawing2D.HatchBrush(Drawing2D.HatchStyle.DarkVertical, Color.Black, Color.White)
     Dim pDash As New Pen(bDash, 0.3)
-    Dim dt As Integer = 0
+    Dim DrawTextCount As Integer = 0
     ''' <summary>
     ''' با توجه به خطای گرافیکی در نرم افزار این مقدار برای کالیبراسیون تعریف شده است
     ''' </summary>
@@ -405,7 +405,7 @@ Public Class POSPrintCash
         'مستطیلی که پر می شود
         Dim TextBound As RectangleF
 
-        dt += 1
+        DrawTextCount += 1
         If Text Is Nothing Then Return True
         '-------------اگر میزان درج سلول برای این نوع فاکتور کم تر از مقدار مورد انتظار باشد چیزی درج نمی شود----------------
         If Loc.Height <= 2 AndAlso Not DefinePOS Then Return True
