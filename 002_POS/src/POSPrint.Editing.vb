@@ -142,33 +142,33 @@ Partial Public Class POSPrint
     End Sub
     Private Sub DrawLocation(ByVal Loc As Rectangle, ByVal Move As Point)
         If DefinePOS AndAlso (Move.X <> 0 OrElse Move.Y <> 0) Then
-            Dim Move2 As Rectangle
+            Dim NewLoc As Rectangle
             Dim TmpLoc As Integer
 
-            Move2 = Loc
+            NewLoc = Loc
             ' Move is start minus current, so subtracting it shifts the outline with the mouse. X
             ' is kept within 0..Margin.Width: for example, 80 with a margin width of 72 gives 72,
             ' and -3 gives 0.
             TmpLoc = Loc.X - Move.X
             If TmpLoc >= 0 AndAlso TmpLoc < ActivePOS.Margin.Width Then
-                Move2.X = TmpLoc
+                NewLoc.X = TmpLoc
             ElseIf TmpLoc > 0 Then
-                Move2.X = ActivePOS.Margin.Width
+                NewLoc.X = ActivePOS.Margin.Width
             Else
-                Move2.X = 0
+                NewLoc.X = 0
             End If
             TmpLoc = Loc.Y - Move.Y
             If TmpLoc >= 0 AndAlso TmpLoc < ActivePOS.Margin.Height Then
-                Move2.Y = TmpLoc
+                NewLoc.Y = TmpLoc
             ElseIf TmpLoc > 0 Then
-                Move2.Y = ActivePOS.Margin.Height
+                NewLoc.Y = ActivePOS.Margin.Height
             Else
-                Move2.Y = 0
+                NewLoc.Y = 0
             End If
             ' Shows the position the drag started from, not the clamped target.
             tspInfo.Text = RectToStr(Loc)
             Using Gr As Graphics = pnlPaper.CreateGraphics
-                Loc = Rectangle.Union(Loc, Move2)
+                Loc = Rectangle.Union(Loc, NewLoc)
                 Loc.X = CInt(Loc.X * (DPM * ZoomRatio))
                 Loc.Y = CInt(Loc.Y * (DPM * ZoomRatio))
                 ' Width and height are scaled by twice the zoom factor, so the repainted area
@@ -183,7 +183,7 @@ Partial Public Class POSPrint
                 pnlPaper.Update()
                 Gr.PageUnit = GraphicsUnit.Millimeter
                 Gr.PageScale = ZoomRatio
-                DrawRectangle(Gr, False, Move2)
+                DrawRectangle(Gr, False, NewLoc)
             End Using
         End If
     End Sub
@@ -194,24 +194,24 @@ Partial Public Class POSPrint
     ''' </summary>
     Private Sub DrawLocation(ByVal Loc As Integer, ByVal Move As Integer, ByVal Vertical As Boolean, ByVal StartPoint As Integer, ByVal EndPoint As Integer)
         If DefinePOS AndAlso Move <> 0 Then
-            Dim Move2 As Integer
+            Dim NewPos As Integer
             Dim InvalidRect As Rectangle
 
-            Move2 = Loc - Move
+            NewPos = Loc - Move
             If Vertical Then
-                If Move2 < 0 OrElse Move2 >= ActivePOS.Margin.Width Then
-                    If Move2 > 0 Then
-                        Move2 = ActivePOS.Margin.Width
+                If NewPos < 0 OrElse NewPos >= ActivePOS.Margin.Width Then
+                    If NewPos > 0 Then
+                        NewPos = ActivePOS.Margin.Width
                     Else
-                        Move2 = 0
+                        NewPos = 0
                     End If
                 End If
             Else
-                If Move2 < 0 OrElse Move2 >= ActivePOS.Margin.Height Then
-                    If Move2 > 0 Then
-                        Move2 = ActivePOS.Margin.Height
+                If NewPos < 0 OrElse NewPos >= ActivePOS.Margin.Height Then
+                    If NewPos > 0 Then
+                        NewPos = ActivePOS.Margin.Height
                     Else
-                        Move2 = 0
+                        NewPos = 0
                     End If
                 End If
             End If
@@ -241,12 +241,12 @@ Partial Public Class POSPrint
                 Gr.PageUnit = GraphicsUnit.Millimeter
                 Gr.PageScale = ZoomRatio
                 If Vertical Then
-                    DrawLine(Gr, False, Move2, StartPoint, Move2, EndPoint)
+                    DrawLine(Gr, False, NewPos, StartPoint, NewPos, EndPoint)
                 Else
-                    DrawLine(Gr, False, StartPoint, Move2, EndPoint, Move2)
+                    DrawLine(Gr, False, StartPoint, NewPos, EndPoint, NewPos)
                 End If
                 ' Remembers where the guide now sits, so the next move erases exactly that strip.
-                OldY = Move2
+                OldY = NewPos
             End Using
         End If
     End Sub
