@@ -1306,11 +1306,7 @@ Public Class POSPrintCashList
         If dsDefinition.Count > 0 Then
             dsDefinition(0).Description = Me.FormDefinition
         Else
-            Dim Id As String = ""
-
-            Id = "چارچوب چاپ ليست كالا"
-
-            dsDefinition.AddSmallListsRow(90, Id, 0, Me.FormDefinition)
+            dsDefinition.AddSmallListsRow(90, "چارچوب چاپ ليست كالا", 0, Me.FormDefinition)
         End If
         SharedData.daSmallLists.Update(dsDefinition)
     End Sub
