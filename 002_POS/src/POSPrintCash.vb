@@ -1274,10 +1274,7 @@ Public Class POSPrintCash
         If dsDefinition.Count > 0 Then
             dsDefinition.Item(0).Description = Me.FormDefinition
         Else
-            Dim tmp As String = ""
-
-            tmp = "چارچوب رسيد فروش"
-            dsDefinition.AddSmallListsRow(60, tmp, 0, Me.FormDefinition)
+            dsDefinition.AddSmallListsRow(60, "چارچوب رسيد فروش", 0, Me.FormDefinition)
         End If
         SharedData.daSmallLists.Update(dsDefinition)
     End Sub
