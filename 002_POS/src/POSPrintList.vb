@@ -1541,9 +1541,7 @@ Public Class POSPrintList
         If dsDefinition.Count > 0 Then
             dsDefinition(0).Description = Me.FormDefinition
         Else
-            Dim defName As String = ""
-            defName = "چارچوب چاپ ليست كالا"
-            dsDefinition.AddSmallListsRow(80, defName, 0, Me.FormDefinition)
+            dsDefinition.AddSmallListsRow(80, "چارچوب چاپ ليست كالا", 0, Me.FormDefinition)
         End If
         daSmallLists.Update(dsDefinition)
     End Sub
