@@ -1541,9 +1541,7 @@ Public Class POSPrintListGoods
         If dsDefinition.Count > 0 Then
             dsDefinition(0).Description = FormDefinition
         Else
-            Dim Comments As String = ""
-            Comments = "چارچوب چاپ ليست كالا"
-            dsDefinition.AddSmallListsRow(70, Comments, 0, FormDefinition)
+            dsDefinition.AddSmallListsRow(70, "چارچوب چاپ ليست كالا", 0, FormDefinition)
         End If
         SharedData.daSmallLists.Update(dsDefinition)
     End Sub
