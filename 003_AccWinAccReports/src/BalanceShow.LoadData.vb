@@ -306,18 +306,18 @@ Partial Public Class BalanceShow
                                 ' matching row in dtTemp is still added with zero amounts, and it
                                 ' may be removed later when cbShowAll is off.
                                 If Not SharedData.AppConfig.Global.StandardBalancReport Then
-                                    Dim bb = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
-                                    If bb.Length > 0 Then
-                                        Dim BB1 = bb(0)
+                                    Dim Matches = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
+                                    If Matches.Length > 0 Then
+                                        Dim Match = Matches(0)
                                         ' The tenth argument is the row's level, the same value
                                         ' the type 3 branch sets through MainRow.Level. ForeColor
                                         ' and BackColor are left null on every added heading.
-                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(BB1.Debit, BB1.Credit, BB1.RemDebit, BB1.RemCredit, BB1.AccID, BB1.Title, BB1.Selected, BB1.AccCode, BB1.ReportCount, 2, BB1.FirstDebit, BB1.FirstCredit, 0, 0)
+                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(Match.Debit, Match.Credit, Match.RemDebit, Match.RemCredit, Match.AccID, Match.Title, Match.Selected, Match.AccCode, Match.ReportCount, 2, Match.FirstDebit, Match.FirstCredit, 0, 0)
                                             .SetForeColorNull()
                                             .SetBackColorNull()
                                         End With
 
-                                        BB1 = Nothing
+                                        Match = Nothing
                                     Else
                                         With dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.TotalID, R.Title, False, R.Code.Trim(), 0, 2, 0, 0D, 0, 0)
                                             .SetForeColorNull()
@@ -409,15 +409,15 @@ Partial Public Class BalanceShow
                         For Each R As dsAccounts.AccListRow In SharedData.dsoAccounts.AccList
                             If R.ControlID = 0 Then
                                 If Not SharedData.AppConfig.Global.StandardBalancReport Then
-                                    Dim bb = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
-                                    If bb.Length > 0 Then
-                                        Dim BB1 = bb(0)
-                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(BB1.Debit, BB1.Credit, BB1.RemDebit, BB1.RemCredit, BB1.AccID, BB1.Title, BB1.Selected, BB1.AccCode, BB1.ReportCount, 2, BB1.FirstDebit, BB1.FirstCredit, 0, 0)
+                                    Dim Matches = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
+                                    If Matches.Length > 0 Then
+                                        Dim Match = Matches(0)
+                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(Match.Debit, Match.Credit, Match.RemDebit, Match.RemCredit, Match.AccID, Match.Title, Match.Selected, Match.AccCode, Match.ReportCount, 2, Match.FirstDebit, Match.FirstCredit, 0, 0)
                                             .SetForeColorNull()
                                             .SetBackColorNull()
                                         End With
 
-                                        BB1 = Nothing
+                                        Match = Nothing
                                     Else
                                         With dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.TotalID, R.Title, False, R.Code.Trim(), 0, 2, 0, 0D, 0, 0)
                                             .SetForeColorNull()
@@ -435,15 +435,15 @@ Partial Public Class BalanceShow
                                 If Not SharedData.AppConfig.Global.StandardBalancReport Then
                                     ' Control headings are looked up by code alone, with the
                                     ' embedding marks stripped.
-                                    Dim bb = DirectCast(dtTemp.Select("AccCode='" & R.Code.Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "").Trim & "'"), dsReports.AccBalanceReportRow())
-                                    If bb.Length > 0 Then
-                                        Dim BB1 = bb(0)
-                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(BB1.Debit, BB1.Credit, BB1.RemDebit, BB1.RemCredit, BB1.AccID, BB1.Title, BB1.Selected, BB1.AccCode, BB1.ReportCount, 3, BB1.FirstDebit, BB1.FirstCredit, 0, 0)
+                                    Dim Matches = DirectCast(dtTemp.Select("AccCode='" & R.Code.Replace(ChrW(&H202A), "").Replace(ChrW(&H202B), "").Trim & "'"), dsReports.AccBalanceReportRow())
+                                    If Matches.Length > 0 Then
+                                        Dim Match = Matches(0)
+                                        With dsMain.AccBalanceReport.AddAccBalanceReportRow(Match.Debit, Match.Credit, Match.RemDebit, Match.RemCredit, Match.AccID, Match.Title, Match.Selected, Match.AccCode, Match.ReportCount, 3, Match.FirstDebit, Match.FirstCredit, 0, 0)
                                             .SetForeColorNull()
                                             .SetBackColorNull()
                                         End With
 
-                                        BB1 = Nothing
+                                        Match = Nothing
                                     Else
                                         With dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.ControlID, R.Title, False, R.Code.Trim(), 0, 3, 0, 0D, 0, 0)
                                             .SetForeColorNull()
@@ -542,13 +542,13 @@ Partial Public Class BalanceShow
                             Dim MainRow As dsReports.AccBalanceReportRow = Nothing
                             If R.ControlID = 0 Then
                                 If Not SharedData.AppConfig.Global.StandardBalancReport Then
-                                    Dim bb = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
-                                    If bb.Length > 0 Then
-                                        Dim BB1 = bb(0)
-                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(BB1.Debit, BB1.Credit, BB1.RemDebit, BB1.RemCredit, BB1.AccID, BB1.Title, BB1.Selected, BB1.AccCode, BB1.ReportCount, 2, BB1.FirstDebit, BB1.FirstCredit, 0, 0)
+                                    Dim Matches = DirectCast(dtTemp.Select("AccID=" & R.TotalID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
+                                    If Matches.Length > 0 Then
+                                        Dim Match = Matches(0)
+                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(Match.Debit, Match.Credit, Match.RemDebit, Match.RemCredit, Match.AccID, Match.Title, Match.Selected, Match.AccCode, Match.ReportCount, 2, Match.FirstDebit, Match.FirstCredit, 0, 0)
                                         MainRow.SetForeColorNull()
                                         MainRow.SetBackColorNull()
-                                        BB1 = Nothing
+                                        Match = Nothing
                                     Else
                                         MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.TotalID, R.Title, False, R.Code.Trim(), 0, 2, 0, 0D, 0, 0)
                                         MainRow.SetForeColorNull()
@@ -564,13 +564,13 @@ Partial Public Class BalanceShow
                                 If Not SharedData.AppConfig.Global.StandardBalancReport Then
                                     ' At this level the lookup matches AccID against ControlID
                                     ' rather than TotalID.
-                                    Dim bb = DirectCast(dtTemp.Select("AccID=" & R.ControlID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
-                                    If bb.Length > 0 Then
-                                        Dim BB1 = bb(0)
-                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(BB1.Debit, BB1.Credit, BB1.RemDebit, BB1.RemCredit, BB1.AccID, BB1.Title, BB1.Selected, BB1.AccCode, BB1.ReportCount, 3, BB1.FirstDebit, BB1.FirstCredit, 0, 0)
+                                    Dim Matches = DirectCast(dtTemp.Select("AccID=" & R.ControlID & " AND AccCode='" & R.Code.Trim & "'"), dsReports.AccBalanceReportRow())
+                                    If Matches.Length > 0 Then
+                                        Dim Match = Matches(0)
+                                        MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(Match.Debit, Match.Credit, Match.RemDebit, Match.RemCredit, Match.AccID, Match.Title, Match.Selected, Match.AccCode, Match.ReportCount, 3, Match.FirstDebit, Match.FirstCredit, 0, 0)
                                         MainRow.SetForeColorNull()
                                         MainRow.SetBackColorNull()
-                                        BB1 = Nothing
+                                        Match = Nothing
                                     Else
                                         MainRow = dsMain.AccBalanceReport.AddAccBalanceReportRow(0D, 0D, 0D, 0D, R.ControlID, R.Title, False, R.Code.Trim(), 0, 3, 0, 0D, 0, 0)
                                         MainRow.SetForeColorNull()
