@@ -738,9 +738,9 @@ Partial Public Class BalanceShow
             ' For every AccList account whose RemSumCredit is null, all report rows whose code
             ' starts with its code are removed, whatever cbShowAll says. For example, code "11"
             ' removes "11", "110" and "1101".
-            Dim RR1 = DirectCast(SharedData.dsoAccounts.AccList.Select("RemSumCredit is Null"), dsAccounts.AccListRow())
-            If RR1.Length > 0 Then
-                For Each R As dsAccounts.AccListRow In RR1
+            Dim IncompleteAccounts = DirectCast(SharedData.dsoAccounts.AccList.Select("RemSumCredit is Null"), dsAccounts.AccListRow())
+            If IncompleteAccounts.Length > 0 Then
+                For Each R As dsAccounts.AccListRow In IncompleteAccounts
                     For Each R2 As dsReports.AccBalanceReportRow In dsMain.AccBalanceReport.Select("AccCode Like '" & R.Code & "%'")
                         dsMain.AccBalanceReport.Rows.Remove(R2)
                     Next
