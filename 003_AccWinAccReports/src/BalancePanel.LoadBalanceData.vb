@@ -636,11 +636,11 @@ Partial Public Class BalancePanel
 
                     'حذف آنچه که اطلاعات کامل ندارد
 
-                    Dim drdist As dsAccounts.AccListRow() = DirectCast(dsoAccounts.AccList.Select("RemSumCredit is Null"), dsAccounts.AccListRow())
+                    Dim IncompleteAccounts As dsAccounts.AccListRow() = DirectCast(dsoAccounts.AccList.Select("RemSumCredit is Null"), dsAccounts.AccListRow())
                     ' Accounts in this company's chart with no RemSumCredit are treated as
                     ' incomplete.
-                    If drdist.Length > 0 Then
-                        For Each drRep As dsAccounts.AccListRow In drdist
+                    If IncompleteAccounts.Length > 0 Then
+                        For Each drRep As dsAccounts.AccListRow In IncompleteAccounts
                             ' Like with a trailing % matches by prefix. The account's own row
                             ' goes, and so does every row whose code begins with its code.
                             For Each drTmp As dsReports.AccBalanceReportRow In dt.Select("AccCode Like '" & drRep.Code & "%'")
