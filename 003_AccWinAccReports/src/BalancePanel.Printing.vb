@@ -206,7 +206,7 @@ Partial Public Class BalancePanel
                 daBalanceReport.SelectCommand.Connection = MainConnection
                 daBalanceReportInitial.SelectCommand.Connection = MainConnection
 
-                Dim dt1III As New dsReports.AccBalanceReportDataTable
+                Dim dtHeaders As New dsReports.AccBalanceReportDataTable
                 Dim dtDetail As New dsReports.AccBalanceReportDataTable
                 Dim dt2III As New dsReports.AccBalanceReportDataTable
                 ' The adapters are reused between clicks. IDs and parent code are reset so that
@@ -282,7 +282,7 @@ Partial Public Class BalancePanel
 
                     Select Case _Type
                         Case BookType.Control
-                            dt1III.Clear()
+                            dtHeaders.Clear()
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                             daBalanceReport.SelectCommand.Parameters("@ControlID").Value = 0
                             daBalanceReport.SelectCommand.Parameters("@DetailID").Value = 0
@@ -293,7 +293,7 @@ Partial Public Class BalancePanel
                             Else
                                 daBalanceReport.SelectCommand.Parameters("@SellFactorSellBuyType").Value = ""
                             End If
-                            daBalanceReport.Fill(dt1III)
+                            daBalanceReport.Fill(dtHeaders)
                             If cb6Col.IsChecked Then
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
                                 daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = 0
@@ -302,7 +302,7 @@ Partial Public Class BalancePanel
                                 daBalanceReportInitial.SelectCommand.Parameters("@CostCenterFilter").Value = CostCenterFilter
                                 daBalanceReportInitial.SelectCommand.Parameters("@ProjectFilter").Value = ProjectFilter
                                 daBalanceReportInitial.Fill(dt2)
-                                CombineTables(dt1III, dt2)
+                                CombineTables(dtHeaders, dt2)
                             End If
 
                             'حداقل قابل انتخاب را سطح حساب تعیین می کند
@@ -319,11 +319,11 @@ Partial Public Class BalancePanel
 
                                     If Not AppConfig.Global.StandardBalancReport Then
                                         ' Header row for the total account, copied from the
-                                        ' top-level query in dt1III and matched on ID and code. If
+                                        ' top-level query in dtHeaders and matched on ID and code. If
                                         ' it is missing, a zero row with the account's title takes
                                         ' its place. Either way it gets an explicit ReportCount,
                                         ' so the stamping loop below leaves it alone.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dt1III.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
                                         If RS.Length > 0 Then
                                             With RS(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
@@ -382,8 +382,8 @@ Partial Public Class BalancePanel
 
                         Case BookType.Detail1
                             dt1.Clear()
-                            dt1III.Clear()
-                            dt1III.Clear()
+                            dtHeaders.Clear()
+                            dtHeaders.Clear()
                             dtDetail.Clear()
                             dt2III.Clear()
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
@@ -396,7 +396,7 @@ Partial Public Class BalancePanel
                             Else
                                 daBalanceReport.SelectCommand.Parameters("@SellFactorSellBuyType").Value = ""
                             End If
-                            daBalanceReport.Fill(dt1III)
+                            daBalanceReport.Fill(dtHeaders)
                             If cb6Col.IsChecked Then
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
                                 daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = 0
@@ -405,7 +405,7 @@ Partial Public Class BalancePanel
                                 daBalanceReportInitial.SelectCommand.Parameters("@CostCenterFilter").Value = CostCenterFilter
                                 daBalanceReportInitial.SelectCommand.Parameters("@ProjectFilter").Value = ProjectFilter
                                 daBalanceReportInitial.Fill(dt2)
-                                CombineTables(dt1III, dt2)
+                                CombineTables(dtHeaders, dt2)
                             End If
                             For Each accRow As dsAccounts.AccListRow In dsoAccounts.AccList
                                 If accRow.ControlID = 0 Then
@@ -418,7 +418,7 @@ Partial Public Class BalancePanel
                                     Else
                                         daBalanceReport.SelectCommand.Parameters("@SellFactorSellBuyType").Value = ""
                                     End If
-                                    daBalanceReport.Fill(dt1III)
+                                    daBalanceReport.Fill(dtHeaders)
                                     If cb6Col.IsChecked Then
                                         daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = accRow.TotalID
                                         daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = accRow.Code.Replace("‪", "").Replace("‫", "").Trim
@@ -426,7 +426,7 @@ Partial Public Class BalancePanel
                                         daBalanceReportInitial.SelectCommand.Parameters("@CostCenterFilter").Value = CostCenterFilter
                                         daBalanceReportInitial.SelectCommand.Parameters("@ProjectFilter").Value = ProjectFilter
                                         daBalanceReportInitial.Fill(dt2)
-                                        CombineTables(dt1III, dt2)
+                                        CombineTables(dtHeaders, dt2)
                                     End If
                                 End If
                             Next
@@ -443,7 +443,7 @@ Partial Public Class BalancePanel
                                 If accRow.ControlID = 0 Then
                                     ReportCount += 1
                                     If Not AppConfig.Global.StandardBalancReport Then
-                                        Dim RS() As dsReports.AccBalanceReportRow = dt1III.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
                                         If RS.Length > 0 Then
                                             With RS(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
@@ -485,8 +485,8 @@ Partial Public Class BalancePanel
 
                                     If Not AppConfig.Global.StandardBalancReport Then
                                         ' This lookup goes by code alone, because the matching row
-                                        ' in dt1III may carry a different AccID than TotalID.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dt1III.Select("AccCode='" & accRow.Code.Trim & "'")
+                                        ' in dtHeaders may carry a different AccID than TotalID.
+                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccCode='" & accRow.Code.Trim & "'")
                                         If RS.Length > 0 Then
                                             With RS(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
@@ -544,7 +544,7 @@ Partial Public Class BalancePanel
                             ' Level 4: total, control and detail accounts give headers at levels 1
                             ' to 3, and leaf rows land at level 4.
                             Level = 4
-                            dt1III.Clear()
+                            dtHeaders.Clear()
                             daBalanceReport.SelectCommand.Parameters("@ParentCode").Value = ""
                             daBalanceReport.SelectCommand.Parameters("@ControlID").Value = 0
                             daBalanceReport.SelectCommand.Parameters("@DetailID").Value = 0
@@ -555,7 +555,7 @@ Partial Public Class BalancePanel
                             Else
                                 daBalanceReport.SelectCommand.Parameters("@SellFactorSellBuyType").Value = ""
                             End If
-                            daBalanceReport.Fill(dt1III)
+                            daBalanceReport.Fill(dtHeaders)
                             If cb6Col.IsChecked Then
                                 daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = ""
                                 daBalanceReportInitial.SelectCommand.Parameters("@ControlID").Value = 0
@@ -564,9 +564,9 @@ Partial Public Class BalancePanel
                                 daBalanceReportInitial.SelectCommand.Parameters("@CostCenterFilter").Value = CostCenterFilter
                                 daBalanceReportInitial.SelectCommand.Parameters("@ProjectFilter").Value = ProjectFilter
                                 daBalanceReportInitial.Fill(dt2)
-                                CombineTables(dt1III, dt2)
+                                CombineTables(dtHeaders, dt2)
                             End If
-                            ' First pass: dt1III gets the child rows of every total account as
+                            ' First pass: dtHeaders gets the child rows of every total account as
                             ' well as the top-level rows already in it. The second loop finds its
                             ' header figures there.
                             For Each accRow As dsAccounts.AccListRow In dsoAccounts.AccList
@@ -580,7 +580,7 @@ Partial Public Class BalancePanel
                                     Else
                                         daBalanceReport.SelectCommand.Parameters("@SellFactorSellBuyType").Value = ""
                                     End If
-                                    daBalanceReport.Fill(dt1III)
+                                    daBalanceReport.Fill(dtHeaders)
                                     If cb6Col.IsChecked Then
                                         daBalanceReportInitial.SelectCommand.Parameters("@TotalID").Value = accRow.TotalID
                                         daBalanceReportInitial.SelectCommand.Parameters("@ParentCode").Value = accRow.Code.Replace("‪", "").Replace("‫", "").Trim
@@ -588,7 +588,7 @@ Partial Public Class BalancePanel
                                         daBalanceReportInitial.SelectCommand.Parameters("@CostCenterFilter").Value = CostCenterFilter
                                         daBalanceReportInitial.SelectCommand.Parameters("@ProjectFilter").Value = ProjectFilter
                                         daBalanceReportInitial.Fill(dt2)
-                                        CombineTables(dt1III, dt2)
+                                        CombineTables(dtHeaders, dt2)
                                     End If
                                 End If
                             Next
@@ -598,7 +598,7 @@ Partial Public Class BalancePanel
                                 If accRow.ControlID = 0 Then
                                     ReportCount += 1
                                     If Not AppConfig.Global.StandardBalancReport Then
-                                        Dim RS() As dsReports.AccBalanceReportRow = dt1III.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
                                         If RS.Length > 0 Then
                                             With RS(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
@@ -640,7 +640,7 @@ Partial Public Class BalancePanel
                                         ' Here the control account's row is matched on ControlID
                                         ' as AccID together with its code. The header sits at
                                         ' level 2, one above detail and two above the leaf level.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dt1III.Select("AccID=" & accRow.ControlID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.ControlID & " AND AccCode='" & accRow.Code.Trim & "'")
                                         If RS.Length > 0 Then
                                             With RS(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
