@@ -323,9 +323,9 @@ Partial Public Class BalancePanel
                                         ' it is missing, a zero row with the account's title takes
                                         ' its place. Either way it gets an explicit ReportCount,
                                         ' so the stamping loop below leaves it alone.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
-                                        If RS.Length > 0 Then
-                                            With RS(0)
+                                        Dim Matches() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        If Matches.Length > 0 Then
+                                            With Matches(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
                                                 drTmp = dt1.AddAccBalanceReportRow(.Debit, .Credit, .RemDebit, .RemCredit, .AccID, .Title, .Selected, .AccCode, ReportCount, Level - 1, .FirstDebit, .FirstCredit, 0, 0)
                                                 drTmp.SetForeColorNull()
@@ -443,9 +443,9 @@ Partial Public Class BalancePanel
                                 If accRow.ControlID = 0 Then
                                     ReportCount += 1
                                     If Not AppConfig.Global.StandardBalancReport Then
-                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
-                                        If RS.Length > 0 Then
-                                            With RS(0)
+                                        Dim Matches() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        If Matches.Length > 0 Then
+                                            With Matches(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
                                                 drTmp = dt1.AddAccBalanceReportRow(.Debit, .Credit, .RemDebit, .RemCredit, .AccID, .Title, .Selected, .AccCode, ReportCount, Level - 2, .FirstDebit, .FirstCredit, 0, 0)
                                                 drTmp.SetForeColorNull()
@@ -486,9 +486,9 @@ Partial Public Class BalancePanel
                                     If Not AppConfig.Global.StandardBalancReport Then
                                         ' This lookup goes by code alone, because the matching row
                                         ' in dtHeaders may carry a different AccID than TotalID.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccCode='" & accRow.Code.Trim & "'")
-                                        If RS.Length > 0 Then
-                                            With RS(0)
+                                        Dim Matches() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccCode='" & accRow.Code.Trim & "'")
+                                        If Matches.Length > 0 Then
+                                            With Matches(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
                                                 drTmp = dt1.AddAccBalanceReportRow(.Debit, .Credit, .RemDebit, .RemCredit, .AccID, .Title, .Selected, .AccCode, ReportCount, Level - 1, .FirstDebit, .FirstCredit, 0, 0)
                                                 drTmp.SetForeColorNull()
@@ -598,9 +598,9 @@ Partial Public Class BalancePanel
                                 If accRow.ControlID = 0 Then
                                     ReportCount += 1
                                     If Not AppConfig.Global.StandardBalancReport Then
-                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
-                                        If RS.Length > 0 Then
-                                            With RS(0)
+                                        Dim Matches() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.TotalID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        If Matches.Length > 0 Then
+                                            With Matches(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
                                                 drTmp = dt1.AddAccBalanceReportRow(.Debit, .Credit, .RemDebit, .RemCredit, .AccID, .Title, .Selected, .AccCode, ReportCount, Level - 3, .FirstDebit, .FirstCredit, 0, 0)
                                                 drTmp.SetForeColorNull()
@@ -640,9 +640,9 @@ Partial Public Class BalancePanel
                                         ' Here the control account's row is matched on ControlID
                                         ' as AccID together with its code. The header sits at
                                         ' level 2, one above detail and two above the leaf level.
-                                        Dim RS() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.ControlID & " AND AccCode='" & accRow.Code.Trim & "'")
-                                        If RS.Length > 0 Then
-                                            With RS(0)
+                                        Dim Matches() As dsReports.AccBalanceReportRow = dtHeaders.Select("AccID=" & accRow.ControlID & " AND AccCode='" & accRow.Code.Trim & "'")
+                                        If Matches.Length > 0 Then
+                                            With Matches(0)
                                                 Dim drTmp As dsReports.AccBalanceReportRow
                                                 drTmp = dt1.AddAccBalanceReportRow(.Debit, .Credit, .RemDebit, .RemCredit, .AccID, .Title, .Selected, .AccCode, ReportCount, Level - 2, .FirstDebit, .FirstCredit, 0, 0)
                                                 drTmp.SetForeColorNull()
