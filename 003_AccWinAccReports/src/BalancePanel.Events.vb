@@ -79,7 +79,7 @@ Partial Public Class BalancePanel
         ' Load mode suspends notifications and index upkeep while rows are changed and added in
         ' the loop.
         dtMain.BeginLoadData()
-        Dim ra, r() As AccBalanceReportRow
+        Dim AddedRow, r() As AccBalanceReportRow
         For Each rnew As AccBalanceReportRow In dtInitial
             If rnew.Credit > 0 OrElse rnew.Debit > 0 Then
                 ' Only rows with an opening debit or credit are merged. Quotes in the code are
@@ -120,14 +120,14 @@ Partial Public Class BalancePanel
                 Else
                     ' Accounts that exist only in the opening table become new rows carrying the
                     ' opening figures.
-                    ra = dtMain.AddAccBalanceReportRow(0, 0, rnew.RemDebit, rnew.RemCredit,
+                    AddedRow = dtMain.AddAccBalanceReportRow(0, 0, rnew.RemDebit, rnew.RemCredit,
                                                   rnew.AccID, rnew.Title, rnew.Selected, rnew.AccCode,
                                                   rnew.ReportCount, rnew.Level, rnew.Debit,
                                                   rnew.Credit, 0, 0)
                     ' Colours are cleared to null so these rows take the report's default
                     ' formatting.
-                    ra.SetForeColorNull()
-                    ra.SetBackColorNull()
+                    AddedRow.SetForeColorNull()
+                    AddedRow.SetBackColorNull()
                 End If
             End If
         Next
