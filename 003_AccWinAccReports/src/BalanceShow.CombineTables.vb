@@ -46,9 +46,9 @@ Partial Public Class BalanceShow
                     End If
 
                 Else
-                    Dim rr As AccBalanceReportRow = dtMain.AddAccBalanceReportRow(0, 0, R.RemDebit, R.RemCredit, R.AccID, R.Title, R.Selected, R.AccCode.Trim, R.ReportCount, R.Level, R.Debit, R.Credit, 0, 0)
-                    rr.SetForeColorNull()
-                    rr.SetBackColorNull()
+                    Dim AddedRow As AccBalanceReportRow = dtMain.AddAccBalanceReportRow(0, 0, R.RemDebit, R.RemCredit, R.AccID, R.Title, R.Selected, R.AccCode.Trim, R.ReportCount, R.Level, R.Debit, R.Credit, 0, 0)
+                    AddedRow.SetForeColorNull()
+                    AddedRow.SetBackColorNull()
 
                 End If
             End If
