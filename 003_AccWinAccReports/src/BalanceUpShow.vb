@@ -851,16 +851,16 @@ Public Class BalanceUpShow
             lblComputing.Visible = False
         End If
         If dsMain.AccBalanceReport.DefaultView.Count > 0 Then
-            Dim X As AccBalanceReportRow
-            X = Nothing
+            Dim CurRow As AccBalanceReportRow
+            CurRow = Nothing
             If grdMainNoAutoSize.CurrentRow IsNot Nothing AndAlso grdMainNoAutoSize.CurrentRowIndex >= 0 Then
-                X = CType(CType(grdMainNoAutoSize.CurrentRow.DataBoundItem, DataRowView).Row, AccBalanceReportRow)
+                CurRow = CType(CType(grdMainNoAutoSize.CurrentRow.DataBoundItem, DataRowView).Row, AccBalanceReportRow)
             End If
-            If X IsNot Nothing Then
+            If CurRow IsNot Nothing Then
                 btnShowDoc.Text = "Enter: دفتر "
                 ' The number of hyphen-separated segments in the code picks the ledger level named
                 ' on the button.
-                Select Case X.AccCode.Split("-"c).Length
+                Select Case CurRow.AccCode.Split("-"c).Length
                     Case 1
                         btnShowDoc.Text &= "كل"
                     Case 2
@@ -893,9 +893,9 @@ Public Class BalanceUpShow
                     LastRemDebitSum += rs.RemDebit
                     LastRemCreditSum += rs.RemCredit
                 End If
-                ' X is Nothing when there is no current row, so the loop never exits early and
+                ' CurRow is Nothing when there is no current row, so the loop never exits early and
                 ' every row in the view is summed.
-                If rs Is X Then Exit For
+                If rs Is CurRow Then Exit For
             Next
         End If
 
