@@ -491,52 +491,52 @@ Public Class BalanceUpShow
     ''' AccCode, and the opening Debit and Credit go into FirstDebit and FirstCredit.
     ''' </summary>
     Public Shared Sub CombineTables(ByVal dtMain As AccBalanceReportDataTable, ByVal dtInitial As AccBalanceReportDataTable)
-        Dim FirsDr As AccBalanceReportRow()
-        Dim mdr As AccBalanceReportRow
+        Dim Matches As AccBalanceReportRow()
+        Dim InitialRow As AccBalanceReportRow
         ' BeginLoadData suspends notifications, index upkeep and constraint checks until
         ' EndLoadData, which keeps the per-row Select and update loop cheap.
         dtMain.BeginLoadData()
 
-        For Each mdr In dtInitial
+        For Each InitialRow In dtInitial
             ' DoEvents lets clicks and other events run in the middle of this loop, while dtMain
             ' is in load mode.
             System.Windows.Forms.Application.DoEvents()
             ' Opening rows with nothing positive on either side are skipped and add no row.
-            If mdr.Credit <= 0 AndAlso mdr.Debit <= 0 Then Continue For
-            FirsDr = dtMain.Select("AccID=" & mdr.AccID & _
-                                   " AND AccCode='" & mdr.AccCode & "'")
-            If FirsDr.Length > 0 Then
-                FirsDr(0).FirstDebit = CLng(mdr.Debit)
-                FirsDr(0).FirstCredit = mdr.Credit
+            If InitialRow.Credit <= 0 AndAlso InitialRow.Debit <= 0 Then Continue For
+            Matches = dtMain.Select("AccID=" & InitialRow.AccID & _
+                                   " AND AccCode='" & InitialRow.AccCode & "'")
+            If Matches.Length > 0 Then
+                Matches(0).FirstDebit = CLng(InitialRow.Debit)
+                Matches(0).FirstCredit = InitialRow.Credit
                 ' Remainders on the same side are added together; opposite sides are netted. For
                 ' example, RemDebit 500 against an opening RemCredit 800 gives RemCredit 300 and
                 ' RemDebit 0.
-                If FirsDr(0).RemCredit > 0 AndAlso mdr.RemCredit > 0 Then
-                    FirsDr(0).RemCredit += mdr.RemCredit
-                ElseIf FirsDr(0).RemDebit > 0 AndAlso mdr.RemDebit > 0 Then
-                    FirsDr(0).RemDebit += mdr.RemDebit
-                ElseIf FirsDr(0).RemDebit > 0 Then
-                    If FirsDr(0).RemDebit >= mdr.RemCredit Then
-                        FirsDr(0).RemDebit -= mdr.RemCredit
+                If Matches(0).RemCredit > 0 AndAlso InitialRow.RemCredit > 0 Then
+                    Matches(0).RemCredit += InitialRow.RemCredit
+                ElseIf Matches(0).RemDebit > 0 AndAlso InitialRow.RemDebit > 0 Then
+                    Matches(0).RemDebit += InitialRow.RemDebit
+                ElseIf Matches(0).RemDebit > 0 Then
+                    If Matches(0).RemDebit >= InitialRow.RemCredit Then
+                        Matches(0).RemDebit -= InitialRow.RemCredit
                     Else
-                        FirsDr(0).RemCredit = mdr.RemCredit - FirsDr(0).RemDebit
-                        FirsDr(0).RemDebit = 0
+                        Matches(0).RemCredit = InitialRow.RemCredit - Matches(0).RemDebit
+                        Matches(0).RemDebit = 0
                     End If
-                ElseIf FirsDr(0).RemCredit > 0 Then
-                    If FirsDr(0).RemCredit >= mdr.RemDebit Then
-                        FirsDr(0).RemCredit -= mdr.RemDebit
+                ElseIf Matches(0).RemCredit > 0 Then
+                    If Matches(0).RemCredit >= InitialRow.RemDebit Then
+                        Matches(0).RemCredit -= InitialRow.RemDebit
                     Else
-                        FirsDr(0).RemDebit = mdr.RemDebit - FirsDr(0).RemCredit
-                        FirsDr(0).RemCredit = 0
+                        Matches(0).RemDebit = InitialRow.RemDebit - Matches(0).RemCredit
+                        Matches(0).RemCredit = 0
                     End If
                 Else
-                    FirsDr(0).RemDebit = mdr.RemDebit
-                    FirsDr(0).RemCredit = mdr.RemCredit
+                    Matches(0).RemDebit = InitialRow.RemDebit
+                    Matches(0).RemCredit = InitialRow.RemCredit
                 End If
             Else
                 ' An account found only in the opening data is added as a new row carrying its
                 ' opening figures.
-                Dim ndr As AccBalanceReportRow = dtMain.AddAccBalanceReportRow(0, 0, mdr.RemDebit, mdr.RemCredit, mdr.AccID, mdr.Title, mdr.Selected, mdr.AccCode, mdr.ReportCount, mdr.Level, CLng(mdr.Debit), mdr.Credit, 0, 0)
+                Dim ndr As AccBalanceReportRow = dtMain.AddAccBalanceReportRow(0, 0, InitialRow.RemDebit, InitialRow.RemCredit, InitialRow.AccID, InitialRow.Title, InitialRow.Selected, InitialRow.AccCode, InitialRow.ReportCount, InitialRow.Level, CLng(InitialRow.Debit), InitialRow.Credit, 0, 0)
                 ndr.SetForeColorNull()
                 ndr.SetBackColorNull()
             End If
