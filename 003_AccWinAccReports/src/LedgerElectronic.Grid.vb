@@ -224,9 +224,9 @@ Partial Public Class LedgerElectronic
         ' A double-click on the grid opens the document only from a data cell outside the
         ' selection column. Calls from other senders open it directly.
         If sender Is grdMainNoAutoSize Then
-            Dim aa = grdMainNoAutoSize.HitTest(grdMainNoAutoSize.PointToClient(Control.MousePosition).X, grdMainNoAutoSize.PointToClient(Control.MousePosition).Y)
+            Dim hti = grdMainNoAutoSize.HitTest(grdMainNoAutoSize.PointToClient(Control.MousePosition).X, grdMainNoAutoSize.PointToClient(Control.MousePosition).Y)
 
-            If aa.Type <> DataGridViewHitTestType.Cell OrElse grdMainNoAutoSize.Columns(aa.ColumnIndex).DataPropertyName.ToLower = "selected" Then Exit Sub
+            If hti.Type <> DataGridViewHitTestType.Cell OrElse grdMainNoAutoSize.Columns(hti.ColumnIndex).DataPropertyName.ToLower = "selected" Then Exit Sub
         End If
 
         btnShowDoc_Click(sender, e)
