@@ -208,11 +208,11 @@ Partial Public Class LedgerUsanceBill
             For Each idr As dsReports.AccDocumentGoodsRow In dtAdd
                 ' Each row is copied field by field, because a DataRow can belong to only one
                 ' table.
-                Dim af = dtLedger.AddAccDocumentGoodsRow(idr.ID, idr.Number, idr.UserNumber, idr.DocDate, idr.Flags, idr.IsPermanent, idr.ItemID, idr.TotalID, idr.ControlID, idr.DetailID1, idr.DetailID2, idr.Credit, idr.Debit, idr.Description, idr.EndDate, idr.EndDatePer, idr.DocDatePer, idr.TotalCode, idr.ControlCode, idr.DetailCode1, idr.DetailCode2, idr.AccTitle, idr.BackColor, idr.ForeColor, idr.Selected, idr.RelationID, idr.ShowOrder, idr.FactorNum, idr.Confirmed, idr.IsDebit, idr.SysName, idr.Code, idr.CreditPrev, idr.DebitPrev, idr.CostCenter, idr.Project, idr.Detail2Title, idr.TempNumber, idr.TempDate, idr.Detail1Title, idr.ControlTitle, idr.TotalTitle, 0, "-1", 0, 0)
+                Dim AddedRow = dtLedger.AddAccDocumentGoodsRow(idr.ID, idr.Number, idr.UserNumber, idr.DocDate, idr.Flags, idr.IsPermanent, idr.ItemID, idr.TotalID, idr.ControlID, idr.DetailID1, idr.DetailID2, idr.Credit, idr.Debit, idr.Description, idr.EndDate, idr.EndDatePer, idr.DocDatePer, idr.TotalCode, idr.ControlCode, idr.DetailCode1, idr.DetailCode2, idr.AccTitle, idr.BackColor, idr.ForeColor, idr.Selected, idr.RelationID, idr.ShowOrder, idr.FactorNum, idr.Confirmed, idr.IsDebit, idr.SysName, idr.Code, idr.CreditPrev, idr.DebitPrev, idr.CostCenter, idr.Project, idr.Detail2Title, idr.TempNumber, idr.TempDate, idr.Detail1Title, idr.ControlTitle, idr.TotalTitle, 0, "-1", 0, 0)
                 ' The inserted interest rows get this back colour so they stand apart from ledger
                 ' rows.
-                af.BackColor = Color.BurlyWood.ToArgb
-                af.SetForeColorNull()
+                AddedRow.BackColor = Color.BurlyWood.ToArgb
+                AddedRow.SetForeColorNull()
             Next
         Else
             Dim sumPrev As Decimal = 0
@@ -222,9 +222,9 @@ Partial Public Class LedgerUsanceBill
                 sumPrev += jdr.Credit - jdr.Debit
             Next
 
-            Dim af = dtLedger.AddAccDocumentGoodsRow(0, 0, 0, txtDateTo.DateValue.GeorgianValue, 0, False, 0, 0, 0, 0, 0, IIf(sumPrev > 0, sumPrev, 0), IIf(sumPrev < 0, -sumPrev, 0), "جمع سود مانده حساب ", txtDateTo.DateValue.GeorgianValue, "", txtDateTo.DateValue.Value(SharedData.AppConfig.Company.TarikhShamsi, IIf(SharedData.AppConfig.Global.ChangeDigitShapes, SharedData.AppConfig.Global.RevDate, Not SharedData.AppConfig.Global.RevDate), Not SharedData.AppConfig.Company.TarikhBaGharn, "/"), "", "", "", "", "سود", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
-            af.BackColor = Color.BurlyWood.ToArgb
-            af.SetForeColorNull()
+            Dim AddedRow = dtLedger.AddAccDocumentGoodsRow(0, 0, 0, txtDateTo.DateValue.GeorgianValue, 0, False, 0, 0, 0, 0, 0, IIf(sumPrev > 0, sumPrev, 0), IIf(sumPrev < 0, -sumPrev, 0), "جمع سود مانده حساب ", txtDateTo.DateValue.GeorgianValue, "", txtDateTo.DateValue.Value(SharedData.AppConfig.Company.TarikhShamsi, IIf(SharedData.AppConfig.Global.ChangeDigitShapes, SharedData.AppConfig.Global.RevDate, Not SharedData.AppConfig.Global.RevDate), Not SharedData.AppConfig.Company.TarikhBaGharn, "/"), "", "", "", "", "سود", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
+            AddedRow.BackColor = Color.BurlyWood.ToArgb
+            AddedRow.SetForeColorNull()
 
         End If
 
