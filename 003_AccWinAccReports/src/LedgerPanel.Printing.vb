@@ -197,11 +197,11 @@ Partial Public Class LedgerPanel
                             i -= 1
                             Dim rw As dsReports.AccDocumentGoodsRow = LedgerData.Item(i)
                             Dim TempDesc As String = ""
-                            Dim x As dsAccounts.AccListRow = SharedData.FindAccListRow(rw.TotalID, rw.ControlID, rw.DetailID1, rw.DetailID2, False, True)
-                            If Not x Is Nothing Then
+                            Dim accRow As dsAccounts.AccListRow = SharedData.FindAccListRow(rw.TotalID, rw.ControlID, rw.DetailID1, rw.DetailID2, False, True)
+                            If Not accRow Is Nothing Then
                                 ' The code is passed through StandardText so that the digit-shape
                                 ' setting applies to it.
-                                TempDesc = Language.StandardText("(" & x.Code.Trim & ") ", False, SharedData.AppConfig.Global.ChangeDigitShapes) & x.Title
+                                TempDesc = Language.StandardText("(" & accRow.Code.Trim & ") ", False, SharedData.AppConfig.Global.ChangeDigitShapes) & accRow.Title
                             End If
                             If Me.Type = AccTypes.BookType.Journal Then
                                 If SharedData.AppConfig.Global.ShowConstDescInJournal Then TempDesc &= " - " & txt
@@ -213,9 +213,9 @@ Partial Public Class LedgerPanel
                             ' Debit 500 and Credit 200 give a new row with Credit 200, and the
                             ' original keeps Debit 500 with Credit 0.
                             If rw.Credit <> 0 And rw.Debit <> 0 Then
-                                Dim xCode As String = ""
-                                If Not x Is Nothing Then xCode = x.Code
-                                Dim rw1 As dsReports.AccDocumentGoodsRow = LedgerData.AddAccDocumentGoodsRow(rw.ID, rw.Number, rw.UserNumber, rw.DocDate, rw.Flags, rw.IsPermanent, rw.ItemID, rw.TotalID, 0, 0, 0, rw.Credit, 0, TempDesc, rw.DocDate, rw.DocDatePer, rw.DocDatePer, xCode, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
+                                Dim accCode As String = ""
+                                If Not accRow Is Nothing Then accCode = accRow.Code
+                                Dim rw1 As dsReports.AccDocumentGoodsRow = LedgerData.AddAccDocumentGoodsRow(rw.ID, rw.Number, rw.UserNumber, rw.DocDate, rw.Flags, rw.IsPermanent, rw.ItemID, rw.TotalID, 0, 0, 0, rw.Credit, 0, TempDesc, rw.DocDate, rw.DocDatePer, rw.DocDatePer, accCode, "", "", "", "", 0, 0, False, 0, 0, 0, 0, "", 0, 0, 0, 0, "", 0, Now.Date, "", "", "", 0, "-1")
                                 rw1.SetForeColorNull()
                                 rw1.SetBackColorNull()
 
@@ -230,12 +230,12 @@ Partial Public Class LedgerPanel
                         If Me.Type = AccTypes.BookType.Journal Then
                             For Each rw As dsReports.AccDocumentGoodsRow In LedgerData
                                 If rw.TotalID > 0 Then
-                                    Dim x As dsAccounts.AccListRow = SharedData.FindAccListRow(rw.TotalID, rw.ControlID, rw.DetailID1, rw.DetailID2, True, False)
-                                    If Not x Is Nothing Then
+                                    Dim accRow As dsAccounts.AccListRow = SharedData.FindAccListRow(rw.TotalID, rw.ControlID, rw.DetailID1, rw.DetailID2, True, False)
+                                    If Not accRow Is Nothing Then
                                         If AccTools.SharedData.AppConfig.Global.ShowDocDescInJournal Then
-                                            rw.Description = "(" & x.Code.Replace(Common.CodeSeparator, "-") & ") " & x.Title & " - " & rw.Description
+                                            rw.Description = "(" & accRow.Code.Replace(Common.CodeSeparator, "-") & ") " & accRow.Title & " - " & rw.Description
                                         Else
-                                            rw.Description = "(" & x.Code.Replace(Common.CodeSeparator, "-") & ") " & x.Title
+                                            rw.Description = "(" & accRow.Code.Replace(Common.CodeSeparator, "-") & ") " & accRow.Title
                                         End If
                                     End If
                                 End If
