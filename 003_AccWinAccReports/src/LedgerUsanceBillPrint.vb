@@ -232,12 +232,12 @@ Public Class LedgerUsanceBillPrint
         If SharedData.AppConfig.Global.LeftMargin Then
             ' The PageMargins constructor takes left, top, right, bottom, so passing the right
             ' margin first swaps the sides: left 500 and right 200 become left 200 and right 500.
-            Dim dd As CrystalDecisions.Shared.PageMargins = rpt.PrintOptions.PageMargins
+            Dim OldMargin As CrystalDecisions.Shared.PageMargins = rpt.PrintOptions.PageMargins
 
-            Dim NewMargin As New CrystalDecisions.Shared.PageMargins(dd.rightMargin, _
-                                                                        dd.topMargin, _
-                                                                        dd.leftMargin, _
-                                                                        dd.bottomMargin)
+            Dim NewMargin As New CrystalDecisions.Shared.PageMargins(OldMargin.rightMargin, _
+                                                                        OldMargin.topMargin, _
+                                                                        OldMargin.leftMargin, _
+                                                                        OldMargin.bottomMargin)
 
             rpt.PrintOptions.ApplyPageMargins(NewMargin)
 
