@@ -292,11 +292,11 @@ Partial Public Class LedgerShow
                             ' Controls 1 through 14 are read.
                             For Index As Integer = 1 To 14
                                 If .AccForm.acControls(Index).SelectedRow IsNot Nothing Then
-                                    Dim cd As AccTools.AccAccountFull
-                                    cd = .AccForm.acControls(Index)
-                                    lblAccount.Text &= " و " & cd.SelectedRow("Title")
-                                    lblCode.Text &= " و " & cd.SelectedRow("Code")
-                                    cd = Nothing
+                                    Dim acControl As AccTools.AccAccountFull
+                                    acControl = .AccForm.acControls(Index)
+                                    lblAccount.Text &= " و " & acControl.SelectedRow("Title")
+                                    lblCode.Text &= " و " & acControl.SelectedRow("Code")
+                                    acControl = Nothing
                                 End If
                             Next
                             ' Each selected control adds a three-character separator before
