@@ -632,11 +632,11 @@ Public Class Accounts
         FillListValues = FillValues
         FillListNoSpace = FillNoSpace
         dsLoadedList = dsLoadList
-        CType(dsLoadList.AccList, AccListDataTable).Clear()
-        CType(dsLoadList.AccList, AccListDataTable).AcceptChanges()
+        dsLoadList.AccList.Clear()
+        dsLoadList.AccList.AcceptChanges()
         ' BeginLoadData suspends notifications, index upkeep and constraints while rows are added.
         ' EndLoadData further down turns them back on.
-        CType(dsLoadList.AccList, AccListDataTable).BeginLoadData()
+        dsLoadList.AccList.BeginLoadData()
         If FillValues Then
             dtDocValues = New AccWinData.dsDoc.AccValuesInDocsDataTable
             SharedData.daAccValuesInDocs.SelectCommand.Connection = Conn
@@ -644,17 +644,17 @@ Public Class Accounts
             SharedData.daAccValuesInDocs.SelectCommand.Connection = SharedData.MainConnection
         End If
 
-        CType(dsLoadList.AccTotalControl, AccTotalControlDataTable).Clear()
-        CType(dsLoadList.AccControlDetail, AccControlDetailDataTable).Clear()
-        CType(dsLoadList.AccDetailDetail, AccDetailDetailDataTable).Clear()
-        CType(dsLoadList.AccCommittee, AccCommitteeDataTable).Clear()
-        CType(dsLoadList.AccWarehouseInfo, AccWarehouseInfoDataTable).Clear()
-        CType(dsLoadList.AccPersonInfo, AccPersonInfoDataTable).Clear()
+        dsLoadList.AccTotalControl.Clear()
+        dsLoadList.AccControlDetail.Clear()
+        dsLoadList.AccDetailDetail.Clear()
+        dsLoadList.AccCommittee.Clear()
+        dsLoadList.AccWarehouseInfo.Clear()
+        dsLoadList.AccPersonInfo.Clear()
 
-        CType(dsLoadList.AccTotal, AccTotalDataTable).Clear()
+        dsLoadList.AccTotal.Clear()
 
-        CType(dsLoadList.AccControl, AccControlDataTable).Clear()
-        CType(dsLoadList.AccDetail, AccDetailDataTable).Clear()
+        dsLoadList.AccControl.Clear()
+        dsLoadList.AccDetail.Clear()
 
 
         ' The shared adapters are pointed at the given connection for one fill only. They are then
@@ -664,27 +664,27 @@ Public Class Accounts
         SharedData.daCommittee.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daTotal.SelectCommand.Connection = Conn
-        SharedData.daTotal.Fill(CType(dsLoadList.AccTotal, AccTotalDataTable))
+        SharedData.daTotal.Fill(dsLoadList.AccTotal)
         SharedData.daTotal.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daControl.SelectCommand.Connection = Conn
-        SharedData.daControl.Fill(CType(dsLoadList.AccControl, AccControlDataTable))
+        SharedData.daControl.Fill(dsLoadList.AccControl)
         SharedData.daControl.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daDetail.SelectCommand.Connection = Conn
-        SharedData.daDetail.Fill(CType(dsLoadList.AccDetail, AccDetailDataTable))
+        SharedData.daDetail.Fill(dsLoadList.AccDetail)
         SharedData.daDetail.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daTotalControl.SelectCommand.Connection = Conn
-        SharedData.daTotalControl.Fill(CType(dsLoadList.AccTotalControl, AccTotalControlDataTable))
+        SharedData.daTotalControl.Fill(dsLoadList.AccTotalControl)
         SharedData.daTotalControl.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daControlDetail.SelectCommand.Connection = Conn
-        SharedData.daControlDetail.Fill(CType(dsLoadList.AccControlDetail, AccControlDetailDataTable))
+        SharedData.daControlDetail.Fill(dsLoadList.AccControlDetail)
         SharedData.daControlDetail.SelectCommand.Connection = SharedData.MainConnection
 
         SharedData.daDetailDetail.SelectCommand.Connection = Conn
-        SharedData.daDetailDetail.Fill(CType(dsLoadList.AccDetailDetail, AccDetailDetailDataTable))
+        SharedData.daDetailDetail.Fill(dsLoadList.AccDetailDetail)
         SharedData.daDetailDetail.SelectCommand.Connection = SharedData.MainConnection
 
         ' These are declared once for all totals and are not reset inside the loop. When
@@ -757,8 +757,8 @@ Public Class Accounts
                 Next
             End If
         End If
-        CType(dsLoadList.AccList, AccListDataTable).EndLoadData()
-        CType(dsLoadList.AccList, AccListDataTable).AcceptChanges()
+        dsLoadList.AccList.EndLoadData()
+        dsLoadList.AccList.AcceptChanges()
     End Sub
     Private Shared dsLoadedList As AccWinData.dsAccounts
     Private Shared dtDocValues As AccWinData.dsDoc.AccValuesInDocsDataTable
