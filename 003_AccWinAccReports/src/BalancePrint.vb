@@ -215,7 +215,7 @@ Public Class BalancePrint
 
         ' Amounts show two decimals unless the company setting is None, which gives zero decimals.
         CrystalReport.SetParameterValue("RialDecimal", IIf(SharedData.AppConfig.Company.RialDecimal = AccConfigurationValues.CompanyInfo.DecimalShowType.NoDecimal, 0, 2))
-        CrystalReport.SetParameterValue("MultiLine", CType(Options.cbMultiLine.Checked, Boolean))
+        CrystalReport.SetParameterValue("MultiLine", Options.cbMultiLine.Checked)
 
         ' The parameter is always given a value, so Nothing becomes an empty string.
         If Description Is Nothing Then Description = ""
