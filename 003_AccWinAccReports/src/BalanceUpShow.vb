@@ -160,7 +160,7 @@ Public Class BalanceUpShow
             Dim drs As DataRow() = dsMain.AccBalanceReport.Select("Selected")
             For i As Integer = 0 To drs.Length - 1
                 Dim dr As AccBalanceReportRow = drs(i)
-                lblSelDebitSum.Value += dr.Debit + CDec(dr.FirstDebit)
+                lblSelDebitSum.Value += dr.Debit + dr.FirstDebit
                 lblSelCreditSum.Value += dr.Credit + dr.FirstCredit
             Next
         Else
@@ -168,10 +168,10 @@ Public Class BalanceUpShow
             ' When e.Action is True the row's amounts are taken off the running sums; otherwise
             ' they are added.
             If e.Action Then
-                lblSelDebitSum.Value -= dr.Debit + CDec(dr.FirstDebit)
+                lblSelDebitSum.Value -= dr.Debit + dr.FirstDebit
                 lblSelCreditSum.Value -= dr.Credit + dr.FirstCredit
             Else
-                lblSelDebitSum.Value += dr.Debit + CDec(dr.FirstDebit)
+                lblSelDebitSum.Value += dr.Debit + dr.FirstDebit
                 lblSelCreditSum.Value += dr.Credit + dr.FirstCredit
             End If
         End If
