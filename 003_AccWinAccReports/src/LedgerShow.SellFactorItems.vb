@@ -60,8 +60,8 @@ Partial Public Class LedgerShow
         For Each SInfo As dsReports2.ViwAccSellFactorRow In dtSfInfo
             ' The account title replaces OrderName only when an account row is found; otherwise
             ' OrderName keeps its current value.
-            Dim FAccList As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
-            If FAccList IsNot Nothing Then SInfo.OrderName = FAccList.Title
+            Dim OrderAccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
+            If OrderAccRow IsNot Nothing Then SInfo.OrderName = OrderAccRow.Title
             ' The remaining quantity is Request * UnitMultiply - TrucksWeight. For example,
             ' Request 25 with UnitMultiply 1000 and 18000 already trucked leaves 7000. The
             ' remainder is not clamped, so an order shipped beyond its request gives a negative
@@ -113,8 +113,8 @@ Partial Public Class LedgerShow
             SharedData.daSellFactor.SelectCommand.CommandText = TCommand
         End Try
         For Each SInfo As dsReports2.ViwAccSellFactorRow In dtSfInfo
-            Dim FAccList As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
-            If FAccList IsNot Nothing Then SInfo.OrderName = FAccList.Title
+            Dim OrderAccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
+            If OrderAccRow IsNot Nothing Then SInfo.OrderName = OrderAccRow.Title
             FName = "بار نرفته - " &
               SellFactor.GenerateDocDescription(
                 2, SInfo.Number, SInfo.OrderName, (SInfo.Request * SharedData.AppConfig.Company.SellFactor.UnitMultiply - SInfo.TrucksWeight),
@@ -151,8 +151,8 @@ Partial Public Class LedgerShow
             SharedData.daSellFactor.SelectCommand.CommandText = TCommand
         End Try
         For Each SInfo As dsReports2.ViwAccSellFactorRow In dtSfInfo
-            Dim FAccList As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
-            If FAccList IsNot Nothing Then SInfo.OrderName = FAccList.Title
+            Dim OrderAccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
+            If OrderAccRow IsNot Nothing Then SInfo.OrderName = OrderAccRow.Title
             ' The first argument is 1 for the (False, False) filter passes and 2 for the (True,
             ' False) passes. Only the first pass passes RequestTrucksUnit in the later slot where
             ' the others pass 0.
@@ -196,8 +196,8 @@ Partial Public Class LedgerShow
             SharedData.daSellFactor.SelectCommand.CommandText = TCommand
         End Try
         For Each SInfo As dsReports2.ViwAccSellFactorRow In dtSfInfo
-            Dim FAccList As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
-            If FAccList IsNot Nothing Then SInfo.OrderName = FAccList.Title
+            Dim OrderAccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(SInfo.OrderTotalID, SInfo.OrderControlID, SInfo.OrderDetailID1, SInfo.OrderDetailID2, True, False)
+            If OrderAccRow IsNot Nothing Then SInfo.OrderName = OrderAccRow.Title
             FName = "بار نرفته - " &
                SellFactor.GenerateDocDescription(
                1, SInfo.Number, SInfo.OrderName, (SInfo.Request * SharedData.AppConfig.Company.SellFactor.UnitMultiply - SInfo.TrucksWeight),
