@@ -192,13 +192,13 @@ Public Class ChequeInErrors
             ' Fills dsoDoc with cheques of every status together with the voucher lines used
             ' below.
             DataObj.Fill(dsoDoc, AccTypes.ChequeStatus.All, "", True, True)
-            Dim ststr As String
+            Dim SearchStr As String
             Dim str As String
             Dim dr() As AccWinData.dsDoc.AccDocItemRow
             Dim dr1() As AccWinData.dsDoc.AccDocItemRow
             Dim dr2() As AccWinData.dsDoc.AccDocItemRow
             Dim dr3() As AccWinData.dsDoc.AccDocItemRow
-            Dim crr() As AccWinData.dsDoc.AccChequeInCreditRow = Nothing
+            Dim Credits() As AccWinData.dsDoc.AccChequeInCreditRow = Nothing
             Dim TotalCashedSum As Long = 0
             Dim TotalUnCashedSum As Long = 0
             Dim pdt As New FenletorLib.PersianDate
@@ -209,9 +209,9 @@ Public Class ChequeInErrors
                 Dim Amount As Decimal = 0
                 pdt.GeorgianValue = dcq.ChequeDate
                 'دريافت چك 100012 ⁄ 1389-03-02 بابت
-                ststr = "Description Like '%دريافت چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
-                ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
-                dr = dsoDoc.AccDocItem.Select(ststr)
+                SearchStr = "Description Like '%دريافت چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                SearchStr = FenletorLib.Language.StandardText(SearchStr, False, AppConfig.Global.ChangeDigitShapes)
+                dr = dsoDoc.AccDocItem.Select(SearchStr)
                 If dr.Length > 0 Then
                     For Each drr As AccWinData.dsDoc.AccDocItemRow In dr
                         ' Amount is set once per cheque and never reset between sections. The
@@ -239,9 +239,9 @@ Public Class ChequeInErrors
                 End If
 
                 'وصول چك دريافتي 100012 ⁄ 1389/3/5
-                ststr = "Description Like '%وصول چك دريافتي " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
-                ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
-                dr1 = dsoDoc.AccDocItem.Select(ststr)
+                SearchStr = "Description Like '%وصول چك دريافتي " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                SearchStr = FenletorLib.Language.StandardText(SearchStr, False, AppConfig.Global.ChangeDigitShapes)
+                dr1 = dsoDoc.AccDocItem.Select(SearchStr)
                 If dr1.Length > 0 Then
                     For Each drr As AccWinData.dsDoc.AccDocItemRow In dr1
                         If Amount = 0 Then
@@ -275,9 +275,9 @@ Public Class ChequeInErrors
                     End If
                 End If
                 'در جریان وصول چک دریافتنی
-                ststr = "Description Like '%در جريان وصول " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
-                ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
-                dr2 = dsoDoc.AccDocItem.Select(ststr)
+                SearchStr = "Description Like '%در جريان وصول " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                SearchStr = FenletorLib.Language.StandardText(SearchStr, False, AppConfig.Global.ChangeDigitShapes)
+                dr2 = dsoDoc.AccDocItem.Select(SearchStr)
                 If dr2.Length > 0 Then
                     For Each drr As AccWinData.dsDoc.AccDocItemRow In dr2
                         If Amount = 0 Then
@@ -294,9 +294,9 @@ Public Class ChequeInErrors
                     End If
                 End If
                 'واگذاري چك 100012 ⁄ 1389-03-02 بابت
-                ststr = "Description Like '%واگذاري چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "/") & "%' OR Description Like '%وصول چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
-                ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
-                dr3 = dsoDoc.AccDocItem.Select(ststr)
+                SearchStr = "Description Like '%واگذاري چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "/") & "%' OR Description Like '%وصول چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                SearchStr = FenletorLib.Language.StandardText(SearchStr, False, AppConfig.Global.ChangeDigitShapes)
+                dr3 = dsoDoc.AccDocItem.Select(SearchStr)
                 If dr3.Length > 0 Then
                     For Each drr As AccWinData.dsDoc.AccDocItemRow In dr3
                         If Amount = 0 Then
@@ -313,9 +313,9 @@ Public Class ChequeInErrors
                     End If
                 End If
                 'عودت چك 100012 ⁄ 1389-03-02 بابت
-                ststr = "Description Like '%عودت چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "/") & "%' OR Description Like '%وصول چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
-                ststr = FenletorLib.Language.StandardText(ststr, False, AppConfig.Global.ChangeDigitShapes)
-                dr3 = dsoDoc.AccDocItem.Select(ststr)
+                SearchStr = "Description Like '%عودت چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "/") & "%' OR Description Like '%وصول چك " & dcq.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
+                SearchStr = FenletorLib.Language.StandardText(SearchStr, False, AppConfig.Global.ChangeDigitShapes)
+                dr3 = dsoDoc.AccDocItem.Select(SearchStr)
                 If dr3.Length > 0 Then
                     For Each drr As AccWinData.dsDoc.AccDocItemRow In dr3
                         If Amount = 0 Then
@@ -331,18 +331,18 @@ Public Class ChequeInErrors
                         str += "- مبلغ چک با سند عودت مغایرت دارد"
                     End If
                 End If
-                Dim Ids1 As String = GetIDs(dr)
-                AddIDs(Ids1, dr2)
-                AddIDs(Ids1, dr1)
-                AddIDs(Ids1, dr3)
-                Dim ccr() As AccWinData.dsDoc.AccChequeInRow = dsoDoc.AccChequeIn.Select("DocItemID in " + Ids1, "", DataViewRowState.CurrentRows)
+                Dim ItemIDs As String = GetIDs(dr)
+                AddIDs(ItemIDs, dr2)
+                AddIDs(ItemIDs, dr1)
+                AddIDs(ItemIDs, dr3)
+                Dim ccr() As AccWinData.dsDoc.AccChequeInRow = dsoDoc.AccChequeIn.Select("DocItemID in " + ItemIDs, "", DataViewRowState.CurrentRows)
                 ' Exactly one credit row per cheque is expected. Both none and more than one are
                 ' reported.
-                crr = dsoDoc.AccChequeInCredit.Select("ChequeInID = " & dcq.ID, "", DataViewRowState.CurrentRows)
-                If crr.Length <= 0 Then
+                Credits = dsoDoc.AccChequeInCredit.Select("ChequeInID = " & dcq.ID, "", DataViewRowState.CurrentRows)
+                If Credits.Length <= 0 Then
                     str += "- اطلاعات بستانکار چک وجود ندارد"
-                ElseIf crr.Length > 1 Then
-                    str += "- تعداد «" & crr.Length & "» قلم اطلاعات بستانکار چک وجود دارد"
+                ElseIf Credits.Length > 1 Then
+                    str += "- تعداد «" & Credits.Length & "» قلم اطلاعات بستانکار چک وجود دارد"
                 End If
                 ' Every problem text appended above starts with "- ", so a hyphen anywhere in the
                 ' message is what puts the cheque in the list.
@@ -537,9 +537,9 @@ Public Class ChequeInErrors
         dsoDoc.Relations.Clear()
         Dim str As String
         Dim dr() As AccWinData.dsDoc.AccDocItemRow
-        Dim cr1 As Integer = 0
-        Dim cr2 As Integer = 0
-        Dim cr3 As Integer = 0
+        Dim ReceiptLinks As Integer = 0
+        Dim CashLinks As Integer = 0
+        Dim ReturnLinks As Integer = 0
         Dim pdt As New FenletorLib.PersianDate
         For Each drChequeIn As AccWinData.dsDoc.AccChequeInRow In dsoDoc.AccChequeIn
             pdt.GeorgianValue = drChequeIn.ChequeDate
@@ -554,7 +554,7 @@ Public Class ChequeInErrors
                 If dr.Length > 0 Then
                     drChequeIn.DocItemID = dr(0).ID
                     drChequeIn.DocItemRelationID = dr(0).RelationID
-                    cr1 += 1
+                    ReceiptLinks += 1
                 End If
             End If
             ' A cheque that already has a cashing line only has its status raised from UnCashed to
@@ -562,7 +562,7 @@ Public Class ChequeInErrors
             If drChequeIn.CashDocItemID > 0 Then
                 If drChequeIn.Status = AccTools.AccTypes.ChequeStatus.UnCashed Then
                     drChequeIn.Status = AccTools.AccTypes.ChequeStatus.Cashed
-                    cr2 += 1
+                    CashLinks += 1
                 End If
             Else
                 str = " Description Like 'وصول چك دريافتي " & drChequeIn.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
@@ -573,7 +573,7 @@ Public Class ChequeInErrors
                     drChequeIn.CashDocItemID = dr(0).ID
                     drChequeIn.CashItemRelationID = dr(0).RelationID
                     drChequeIn.Status = AccTools.AccTypes.ChequeStatus.Cashed
-                    cr2 += 1
+                    CashLinks += 1
                 End If
             End If
             ' This runs after the cashing step. A cheque made Cashed above is no longer UnCashed,
@@ -582,7 +582,7 @@ Public Class ChequeInErrors
             If drChequeIn.ReturnDocItemID > 0 Then
                 If drChequeIn.Status = AccTools.AccTypes.ChequeStatus.UnCashed Then
                     drChequeIn.Status = AccTools.AccTypes.ChequeStatus.Refunded
-                    cr3 += 1
+                    ReturnLinks += 1
                 End If
             Else
                 str = " Description Like 'برگشت چك " & drChequeIn.ChequeNo & " ⁄ " & pdt.Value(AppConfig.Company.TarikhShamsi, CBool(IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate)), Not AppConfig.Company.TarikhBaGharn, "-") & "%'"
@@ -592,22 +592,22 @@ Public Class ChequeInErrors
                     drChequeIn.ReturnDocItemID = dr(0).ID
                     drChequeIn.ReturnItemRelationID = dr(0).RelationID
                     drChequeIn.Status = AccTools.AccTypes.ChequeStatus.Refunded
-                    cr3 += 1
+                    ReturnLinks += 1
                 End If
             End If
         Next
         ' Only the AccChequeIn table is written back.
         daChequeIn.Update(dsoDoc.AccChequeIn)
         str = ""
-        If (cr1 > 0) Then
-            str = "ارتباط تعداد «" & cr1 & "» چک با بندهای دریافت ایجاد شد."
+        If (ReceiptLinks > 0) Then
+            str = "ارتباط تعداد «" & ReceiptLinks & "» چک با بندهای دریافت ایجاد شد."
         End If
-        If (cr2 > 0) Then
+        If (CashLinks > 0) Then
             ' Each count goes in its own paragraph, separated by a blank line.
-            str += Chr(13) + Chr(10) + Chr(13) + Chr(10) & "ارتباط تعداد «" & cr2 & "» چک با بندهای وصول یا واگذاری ایجاد شد."
+            str += Chr(13) + Chr(10) + Chr(13) + Chr(10) & "ارتباط تعداد «" & CashLinks & "» چک با بندهای وصول یا واگذاری ایجاد شد."
         End If
-        If (cr3 > 0) Then
-            str += Chr(13) + Chr(10) + Chr(13) + Chr(10) & "ارتباط تعداد «" & cr3 & "» چک با بندهای برگشت ایجاد شد."
+        If (ReturnLinks > 0) Then
+            str += Chr(13) + Chr(10) + Chr(13) + Chr(10) & "ارتباط تعداد «" & ReturnLinks & "» چک با بندهای برگشت ایجاد شد."
         End If
         ' The message is shown even when nothing was linked.
         If str = "" Then
