@@ -246,7 +246,7 @@ Public Class CashInOut
         ds.viwCashInOutList.Load(Cmd.ExecuteReader, Data.LoadOption.OverwriteChanges)
     End Sub
 
-    Public Sub Fill(ByVal ds As AccWinData.dsDoc, Optional ByVal Status As AccTypes.ChequeStatus = 255, Optional ByVal Filter As String = "", Optional ByVal LoadDocs As Boolean = False)
+    Public Sub Fill(ByVal ds As AccWinData.dsDoc, Optional ByVal Status As AccTypes.ChequeStatus = AccTypes.ChequeStatus.All, Optional ByVal Filter As String = "", Optional ByVal LoadDocs As Boolean = False)
         Dim Cmd As New SqlCommand("", Connection)
         Cmd.CommandTimeout = Cmd.Connection.ConnectionTimeout
         If OpenConn() Then Cmd.Transaction = LockTrans
@@ -259,7 +259,7 @@ Public Class CashInOut
                 ds.AccDocItem.Load(Cmd.ExecuteReader, Data.LoadOption.OverwriteChanges)
             End If
 
-            If Status = 255 Then
+            If Status = AccTypes.ChequeStatus.All Then
                 If Filter.Trim = "" Then
                     ds.EnforceConstraints = False
                     Cmd.CommandText = "SELECT * FROM ViwCashinoutList WITH(NOLOCK)"
