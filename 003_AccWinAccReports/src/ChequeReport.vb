@@ -175,8 +175,8 @@ Public NotInheritable Class ChequeReport
             If DateValue.Date < Panel.txtDateFrom.GeorgianValue.Date OrElse DateValue.Date > Panel.txtDateTo.GeorgianValue.Date Then Continue For
             Dim Status As Integer = CInt(Val(FormDataItem(Data, 3)))
             If Panel.rbShowCashed.IsChecked AndAlso Status <> AccTypes.ChequeStatus.Cashed Then Continue For
-            If Panel.rbShowUnCashed.IsChecked AndAlso Status <> 0 AndAlso Status <> 4 Then Continue For
-            If Panel.rbShowReturned.IsChecked AndAlso Status <> 2 AndAlso Status <> 3 Then Continue For
+            If Panel.rbShowUnCashed.IsChecked AndAlso Status <> AccTypes.ChequeStatus.UnCashed AndAlso Status <> AccTypes.ChequeStatus.Fraudulent Then Continue For
+            If Panel.rbShowReturned.IsChecked AndAlso Status <> AccTypes.ChequeStatus.Refunded AndAlso Status <> AccTypes.ChequeStatus.Returned Then Continue For
             Dim Own() As Long = {CLng(Item("TotalID")), CLng(Item("ControlID")), CLng(Item("DetailID1")), CLng(Item("DetailID2"))}
             Dim Other() As Long = {CLng(Val(FormDataItem(Data, 6))), CLng(Val(FormDataItem(Data, 7))), CLng(Val(FormDataItem(Data, 8))), CLng(Val(FormDataItem(Data, 9)))}
             If Not InAccount(Own, AccountRow) OrElse Not InAccount(Other, PersonRow) Then Continue For
