@@ -794,7 +794,7 @@ Public Class Chicken
             SharedData.SetConnection(SharedData.daDocItem, myConnection)
             Dim Old As Integer = -1
             Dim Num As Integer
-            If Not Deleted Then Num = CInt(ds.Chicken(0).Number)
+            If Not Deleted Then Num = ds.Chicken(0).Number
             Try
                 If Deleted Then
                     daChicken.Update(ds.Chicken)
