@@ -53,19 +53,19 @@ Public Class DocImport
         WaitObj.Show()
         WaitObj.Refresh()
 
-        Dim A As New dsDoc
-        Dim A1 As New dsDoc
-        Dim At As New dsAccounts
+        Dim FileDocs As New dsDoc
+        Dim StoredDoc As New dsDoc
+        Dim FileAccounts As New dsAccounts
 
-        A.ReadXml(txtFile.Text)
+        FileDocs.ReadXml(txtFile.Text)
         ' The account list sits beside the voucher file with "a" appended to its name, for example
-        ' DocFiles.ACDFa. When it is absent, At stays empty, every At.AccTotal.Count test fails,
+        ' DocFiles.ACDFa. When it is absent, FileAccounts stays empty, every FileAccounts.AccTotal.Count test fails,
         ' and items keep the account IDs from the file unchanged.
         If File.Exists(txtFile.Text & "a") Then
-            At.ReadXml(txtFile.Text & "a")
+            FileAccounts.ReadXml(txtFile.Text & "a")
             ' Total 0 and control 0 of the chart only hold the cost centres and projects: a line's ID
             ' of 0 is no level, as the lookups below take an ID with no row.
-            For Each Zero As DataRow In At.AccTotal.Select("ID = 0").Concat(At.AccControl.Select("ID = 0")).ToList
+            For Each Zero As DataRow In FileAccounts.AccTotal.Select("ID = 0").Concat(FileAccounts.AccControl.Select("ID = 0")).ToList
                 Zero.Table.Rows.Remove(Zero)
             Next
         End If
@@ -74,15 +74,15 @@ Public Class DocImport
         WaitObj.Message = "در حال پردازش اسناد دریافت شده..."
         ' With four or fewer headers the bar keeps its 1 to 5 range. For ten headers the range is
         ' raised to 15 and starts at 2, which leaves room for one step per header.
-        If A.AccDocHeader.Count > 4 Then
-            WaitObj.Maximum = A.AccDocHeader.Count * 1.5
-            WaitObj.Value = A.AccDocHeader.Count * 0.2
+        If FileDocs.AccDocHeader.Count > 4 Then
+            WaitObj.Maximum = FileDocs.AccDocHeader.Count * 1.5
+            WaitObj.Value = FileDocs.AccDocHeader.Count * 0.2
         End If
         ' Everything added to dsoDoc is written by the single save after the loop, so rows left
         ' from earlier use are cleared first.
         SharedData.dsoDoc.Clear()
 
-        For Each DocHeader As dsDoc.AccDocHeaderRow In A.AccDocHeader
+        For Each DocHeader As dsDoc.AccDocHeaderRow In FileDocs.AccDocHeader
             ' Headers with an ID of zero or less are skipped together with their items.
             If DocHeader.ID <= 0 Then Continue For
             WaitObj.AddOne()
@@ -105,18 +105,18 @@ Public Class DocImport
                     For Each DocItemX As dsDoc.AccDocItemRow In DocHeader.GetAccDocItemRows
                         ' This path only remaps items to accounts already in the chart and creates
                         ' none.
-                        If At.AccTotal.Count > 0 Then
+                        If FileAccounts.AccTotal.Count > 0 Then
                             Dim AccCode As String = ""
-                            If Not At.AccTotal.FindByID(DocItemX.TotalID) Is Nothing Then AccCode = At.AccTotal.FindByID(DocItemX.TotalID).Code
-                            If Not At.AccControl.FindByID(DocItemX.ControlID) Is Nothing Then AccCode &= "-" & At.AccControl.FindByID(DocItemX.ControlID).Code
-                            If Not At.AccDetail.FindByID(DocItemX.DetailID1) Is Nothing Then AccCode &= "-" & At.AccDetail.FindByID(DocItemX.DetailID1).Code
-                            If Not At.AccDetail.FindByID(DocItemX.DetailID2) Is Nothing Then AccCode &= "-" & At.AccDetail.FindByID(DocItemX.DetailID2).Code
-                            Dim AL1 As dsAccounts.AccListRow = SharedData.FindAccListRow(AccCode, True)
-                            If AL1 IsNot Nothing Then
-                                DocItemX.TotalID = AL1.TotalID
-                                DocItemX.ControlID = AL1.ControlID
-                                DocItemX.DetailID1 = AL1.DetailID1
-                                DocItemX.DetailID2 = AL1.DetailID2
+                            If Not FileAccounts.AccTotal.FindByID(DocItemX.TotalID) Is Nothing Then AccCode = FileAccounts.AccTotal.FindByID(DocItemX.TotalID).Code
+                            If Not FileAccounts.AccControl.FindByID(DocItemX.ControlID) Is Nothing Then AccCode &= "-" & FileAccounts.AccControl.FindByID(DocItemX.ControlID).Code
+                            If Not FileAccounts.AccDetail.FindByID(DocItemX.DetailID1) Is Nothing Then AccCode &= "-" & FileAccounts.AccDetail.FindByID(DocItemX.DetailID1).Code
+                            If Not FileAccounts.AccDetail.FindByID(DocItemX.DetailID2) Is Nothing Then AccCode &= "-" & FileAccounts.AccDetail.FindByID(DocItemX.DetailID2).Code
+                            Dim AccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(AccCode, True)
+                            If AccRow IsNot Nothing Then
+                                DocItemX.TotalID = AccRow.TotalID
+                                DocItemX.ControlID = AccRow.ControlID
+                                DocItemX.DetailID1 = AccRow.DetailID1
+                                DocItemX.DetailID2 = AccRow.DetailID2
                             End If
                         End If
 
@@ -154,19 +154,19 @@ Public Class DocImport
                         CurDoc = SharedData.dsoDoc.AccDocHeader.AddAccDocHeaderRow(.Number, .UserNumber, .DocDate, .DocValue, .Description, .Flags, .IsPermanent, .UpdateDate, .Updater, .DocDatePer)
                     End With
                 ElseIf rbRepeatReplace.Checked Then
-                    ' The stored voucher is loaded into the separate A1, so deleting its items
+                    ' The stored voucher is loaded into the separate StoredDoc, so deleting its items
                     ' does not touch dsoDoc. Its items and then its header are deleted, through their own Save
                     ' calls before the final save. The imported header is then added as a new row.
-                    DataObj.FillByID(DataObj.GetIDByNumber(DocHeader.Number), A1, False, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
-                    CurDoc = A1.AccDocHeader.FindByID(DataObj.GetIDByNumber(DocHeader.Number))
+                    DataObj.FillByID(DataObj.GetIDByNumber(DocHeader.Number), StoredDoc, False, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
+                    CurDoc = StoredDoc.AccDocHeader.FindByID(DataObj.GetIDByNumber(DocHeader.Number))
                     For Each DocItem As dsDoc.AccDocItemRow In CurDoc.GetAccDocItemRows
                         DocItem.Delete()
                     Next
-                    If DataObj.Save(A1, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, True) Then
+                    If DataObj.Save(StoredDoc, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, True) Then
                         ' Save's lock check reads each header's ID, which a deleted row no longer gives,
                         ' so the header, checked by the save above, goes in a save of its own.
                         CurDoc.Delete()
-                        DataObj.Save(A1, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
+                        DataObj.Save(StoredDoc, True, True, SharedData.AppConfig.Warehouse.InsertByDoc, False)
                     End If
                     With DocHeader
                         CurDoc = SharedData.dsoDoc.AccDocHeader.AddAccDocHeaderRow(.Number, .UserNumber, .DocDate, .DocValue, .Description, .Flags, .IsPermanent, .UpdateDate, .Updater, .DocDatePer)
@@ -182,15 +182,15 @@ Public Class DocImport
             End If
             If Not CurDoc Is Nothing Then
                 For Each DocItemX As dsDoc.AccDocItemRow In DocHeader.GetAccDocItemRows
-                    If At.AccTotal.Count > 0 Then
+                    If FileAccounts.AccTotal.Count > 0 Then
                         ' The code joins with "-" the trimmed codes of the levels the accounts
                         ' file knows. A level not found is skipped, so total 1, control 10 and an
                         ' unknown detail give "1-10".
                         Dim AccCode As String = ""
-                        Dim CurTotal As dsAccounts.AccTotalRow = At.AccTotal.FindByID(DocItemX.TotalID)
-                        Dim cntrl As dsAccounts.AccControlRow = At.AccControl.FindByID(DocItemX.ControlID)
-                        Dim d1 As dsAccounts.AccDetailRow = At.AccDetail.FindByID(DocItemX.DetailID1)
-                        Dim d2 As dsAccounts.AccDetailRow = At.AccDetail.FindByID(DocItemX.DetailID2)
+                        Dim CurTotal As dsAccounts.AccTotalRow = FileAccounts.AccTotal.FindByID(DocItemX.TotalID)
+                        Dim cntrl As dsAccounts.AccControlRow = FileAccounts.AccControl.FindByID(DocItemX.ControlID)
+                        Dim d1 As dsAccounts.AccDetailRow = FileAccounts.AccDetail.FindByID(DocItemX.DetailID1)
+                        Dim d2 As dsAccounts.AccDetailRow = FileAccounts.AccDetail.FindByID(DocItemX.DetailID2)
                         With DocItemX
                             If Not CurTotal Is Nothing Then
                                 AccCode = CurTotal.Code.Trim
@@ -367,12 +367,12 @@ Public Class DocImport
 
                         ' When the code resolves, the item is moved onto local IDs. Otherwise it
                         ' keeps the IDs from the file.
-                        Dim AL1 As dsAccounts.AccListRow = SharedData.FindAccListRow(AccCode, False)
-                        If AL1 IsNot Nothing Then
-                            DocItemX.TotalID = AL1.TotalID
-                            DocItemX.ControlID = AL1.ControlID
-                            DocItemX.DetailID1 = AL1.DetailID1
-                            DocItemX.DetailID2 = AL1.DetailID2
+                        Dim AccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(AccCode, False)
+                        If AccRow IsNot Nothing Then
+                            DocItemX.TotalID = AccRow.TotalID
+                            DocItemX.ControlID = AccRow.ControlID
+                            DocItemX.DetailID1 = AccRow.DetailID1
+                            DocItemX.DetailID2 = AccRow.DetailID2
                         End If
                     End If
                     With DocItemX
