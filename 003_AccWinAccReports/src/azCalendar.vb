@@ -51,13 +51,13 @@ Public Class azCalendar
         "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", ""}
 
     Private Sub LoadEvents(ByVal MonthNo As Integer)
-        Const FileA As String = "AzCalendarEvents.ini"
+        Const EventsFile As String = "AzCalendarEvents.ini"
         ' Cleared on every call so events from the month shown before do not carry over.
         For I As Integer = 0 To MonthEvents.Length - 1 Step 1
             MonthEvents.SetValue("", I)
         Next
-        If IO.File.Exists(FileA) Then
-            Dim rd As New IO.StreamReader(FileA, System.Text.Encoding.Unicode)
+        If IO.File.Exists(EventsFile) Then
+            Dim rd As New IO.StreamReader(EventsFile, System.Text.Encoding.Unicode)
             Try
                 ' Section header for the month, e.g. month 3 gives "[03]". If the header is
                 ' missing, the first loop reaches the end of the file and no events load.
@@ -96,16 +96,16 @@ Public Class azCalendar
         cbMonth.SelectedIndex = ActiveDate.Month - 1
         numYear.Value = ActiveDate.Year
         Dim FromPd As New PersianDate(ActiveDate.Year, ActiveDate.Month, 1)
-        Dim TilPD As New PersianDate(ActiveDate.Year, ActiveDate.Month, 1)
+        Dim PrevMonthPd As New PersianDate(ActiveDate.Year, ActiveDate.Month, 1)
         ' Only used for the previous month's day count.
-        TilPD.Add("MONTH", -1)
+        PrevMonthPd.Add("MONTH", -1)
         Dim n As Integer = 0
         lvDays.Items.Clear()
         If FromPd.DayOfWeek > 0 Then
             For n = 0 To FromPd.DayOfWeek - 1 Step 1
                 ' Leading cells show the last days of the previous month. Example: if that month
                 ' has 31 days and the 1st falls in column 3, the cells read 29, 30, 31.
-                Dim item As ListViewItem = lvDays.Items.Add(CStr(TilPD.MonthDays - FromPd.DayOfWeek + n + 1))
+                Dim item As ListViewItem = lvDays.Items.Add(CStr(PrevMonthPd.MonthDays - FromPd.DayOfWeek + n + 1))
                 item.BackColor = SystemColors.Window
                 item.ForeColor = SystemColors.InactiveBorder
                 item.ToolTipText = "تعطيل"
