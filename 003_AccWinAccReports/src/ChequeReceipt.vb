@@ -520,16 +520,16 @@ Public Class ChequeReceipt
     Public Function ClearErrors() As Integer
         Dim CMM As New SqlClient.SqlCommand("select id From AccChequeReceiptItem WITH(NoLock) WHERE ChequeReceiptID IN (Select ID from AccChequeReceipt WITH(NoLock) where status=0)", Connection)
         CMM.CommandTimeout = 3
-        Dim X As Object
+        Dim Results As Object
         OpenConn()
         Try
-            X = CMM.ExecuteNonQuery
-            If X Is Nothing OrElse X Is DBNull.Value Then Return 0
-            If CInt(X) = 0 Then Return 0
+            Results = CMM.ExecuteNonQuery
+            If Results Is Nothing OrElse Results Is DBNull.Value Then Return 0
+            If CInt(Results) = 0 Then Return 0
             CMM.CommandText = "DELETE AccChequeReceiptItem where id in (select id From AccChequeReceiptItem WITH(NoLock) WHERE ChequeReceiptID IN (Select ID from AccChequeReceipt WITH(NoLock) where status=0))"
-            X = CMM.ExecuteNonQuery
-            If X Is Nothing OrElse X Is DBNull.Value Then Return 0
-            Return X
+            Results = CMM.ExecuteNonQuery
+            If Results Is Nothing OrElse Results Is DBNull.Value Then Return 0
+            Return Results
 
         Catch ex As Exception
         Finally
