@@ -128,13 +128,13 @@ Public Class CashInOut
     End Function
 
     Public Function GetCount() As Integer
-        Dim f1 As Decimal
-        Return GetCount(f1, True, True)
+        Dim SumValues As Decimal
+        Return GetCount(SumValues, True, True)
     End Function
 
     Public Function GetCount(ByVal CashIn As Boolean, ByVal CashOut As Boolean) As Integer
-        Dim f1 As Decimal
-        Return GetCount(f1, CashIn, CashOut)
+        Dim SumValues As Decimal
+        Return GetCount(SumValues, CashIn, CashOut)
     End Function
 
     Public Function GetCount(ByRef SumValues As Decimal, ByVal CashDate As Date, ByVal CashIn As Boolean, ByVal CashOut As Boolean) As Integer
