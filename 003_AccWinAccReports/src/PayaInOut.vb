@@ -135,13 +135,13 @@ Public Class PayaInOut
     End Function
 
     Public Function GetCount() As Integer
-        Dim t As Decimal
-        Return GetCount(t, True, True)
+        Dim SumValues As Decimal
+        Return GetCount(SumValues, True, True)
     End Function
 
     Public Function GetCount(ByVal PayaIn As Boolean, ByVal PayaOut As Boolean) As Integer
-        Dim t As Decimal
-        Return GetCount(t, PayaIn, PayaOut)
+        Dim SumValues As Decimal
+        Return GetCount(SumValues, PayaIn, PayaOut)
     End Function
 
     Public Function GetCount(ByRef SumValues As Decimal, ByVal PayaDate As Date, ByVal PayaIn As Boolean, ByVal PayaOut As Boolean) As Integer ' با شرط حذف
