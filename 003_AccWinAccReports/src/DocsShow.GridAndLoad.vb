@@ -78,9 +78,9 @@ Partial Public Class DocsShow
         ' in the same order. The running totals below depend on row order, so without this the
         ' red marks could move between sorts.
         If dsMain.AccDocs.DefaultView.Sort.IndexOf("[ItemID]") < 0 Then dsMain.AccDocs.DefaultView.Sort &= ", [ItemID]"
-        LastNumber = dsMain.AccDocs.DefaultView.Count - 1
+        LastRowIndex = dsMain.AccDocs.DefaultView.Count - 1
         Dim Credit As Long = 0, Debit As Long = 0, x As Integer
-        For x = 0 To LastNumber
+        For x = 0 To LastRowIndex
             Doc = dsMain.AccDocs.DefaultView(x).Row
             Debit = Debit + Doc.Debit
             Credit = Credit + Doc.Credit
@@ -109,9 +109,9 @@ Partial Public Class DocsShow
             Doc.SetForeColorNull()
         Next
         If dsMain.AccDocs.DefaultView.Sort.IndexOf("[ItemID]") < 0 Then dsMain.AccDocs.DefaultView.Sort &= ", [ItemID]"
-        LastNumber = dsMain.AccDocs.DefaultView.Count - 1
+        LastRowIndex = dsMain.AccDocs.DefaultView.Count - 1
         Dim Credit As Long = 0, Debit As Long = 0, x As Integer
-        For x = 0 To LastNumber
+        For x = 0 To LastRowIndex
             Doc = dsMain.AccDocs.DefaultView(x).Row
             Debit = Debit + Doc.Debit
             Credit = Credit + Doc.Credit
@@ -267,7 +267,7 @@ Partial Public Class DocsShow
     End Sub
 
     Private Sub LoadReport()
-        LastNumber = 0
+        LastRowIndex = 0
         Dim Filter As String = ""
         Cursor = Cursors.WaitCursor
         ' The grid stays unbound while the table is refilled and the amounts are cut, and it

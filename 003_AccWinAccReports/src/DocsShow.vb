@@ -27,7 +27,7 @@ Partial Public Class DocsShow
     ''' All three counters start at zero or False for every new form instance. No value carries over
     ''' from a previously closed copy of this screen.
     ''' </summary>
-    Private LastNumber As Long = 0
+    Private LastRowIndex As Long = 0
     Private Recalc As Boolean = False
     Private _DocNumber As Long = 0
 
