@@ -334,7 +334,7 @@ Public Class ChequePanel
         ' The title is rebuilt on every toggle. Each group appends its name followed by " و".
         Text = "تهیه گزارش اسناد "
         If ChequeOut AndAlso ChequeIn Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " اسناد دریافتنی/پرداختنی و"
         ElseIf ChequeOut Then
             acAccount.AccType = 0
@@ -347,24 +347,24 @@ Public Class ChequePanel
         ' Any cash or internet selection resets the account type to -1 after the cheque block
         ' runs. A mixed selection is therefore never limited to one cheque side.
         If CashOut AndAlso CashIn Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " دریافت/پرداخت نقدی و"
         ElseIf CashOut Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " پرداخت نقدی و"
         ElseIf CashIn Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " دریافت نقدی و"
         End If
 
         If PayaOut AndAlso PayaIn Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " دریافت/پرداخت اینترنتی و"
         ElseIf PayaOut Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " پرداخت اینترنتی و"
         ElseIf PayaIn Then
-            acAccount.AccType = -1
+            acAccount.AccType = AccTypes.AccType.Undefined
             Text &= " دریافت اینترنتی و"
         End If
 
