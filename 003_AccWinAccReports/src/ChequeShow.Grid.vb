@@ -75,14 +75,14 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
 					SumNoCashed += ChequeTrans.ChequeValue
 					lblNoCashed.Value += 1
 
-				Case 4
+				Case AccTypes.ChequeStatus.Fraudulent
 					SumNoCashed += ChequeTrans.ChequeValue
 					lblNoCashed.Value += 1
 
-				Case 3 ' Returned from bank 
+				Case AccTypes.ChequeStatus.Returned ' Returned from bank 
 					SumReturnedFromBank += ChequeTrans.ChequeValue
 
-				Case 2 ' Returned from customer 
+				Case AccTypes.ChequeStatus.Refunded ' Returned from customer 
 					SumReturnedFromCustomer += ChequeTrans.ChequeValue
 
 				Case Else
@@ -332,15 +332,15 @@ Partial Public Class ChequeShow : Inherits BaseFormKryp
                     lblNoCashed.Value += 1
 
                 ' Status 4 is summed and counted together with the uncashed cheques.
-                Case 4
+                Case AccTypes.ChequeStatus.Fraudulent
                     SumNoCashed += ChequeTrans.ChequeValue
                     lblNoCashed.Value += 1
 
-                Case 3 ' Returned from bank 
+                Case AccTypes.ChequeStatus.Returned ' Returned from bank 
 					ChequeTrans.ForeColor = Color.Red.ToArgb
 					SumReturnedFromBank += ChequeTrans.ChequeValue
 
-				Case 2 ' Returned from customer 
+				Case AccTypes.ChequeStatus.Refunded ' Returned from customer 
 					ChequeTrans.ForeColor = Color.YellowGreen.ToArgb
 					SumReturnedFromCustomer += ChequeTrans.ChequeValue
 
