@@ -241,7 +241,7 @@ Partial Public Class Document
                 End If
                 Dim Reader As SqlDataReader
                 Reader = cmd.ExecuteReader
-                Dim intNumber As Integer
+                Dim intInOrOut As Integer
                 Dim intWareNum As Integer
 
                 Dim dtpDate As Date
@@ -261,7 +261,7 @@ Partial Public Class Document
                         ' Fixed column layout: 0 InOROut, 1 Number, 2 Date, 3 WarehouseID, 4
                         ' ForID, 5 TotalPrice, 6 CashValue, 7 Remainder. Changing the select
                         ' list or the Detail subquery shifts these indexes.
-                        intNumber = IIf(Reader.IsDBNull(0), 0, Reader(0))
+                        intInOrOut = IIf(Reader.IsDBNull(0), 0, Reader(0))
                         intWareNum = IIf(Reader.IsDBNull(1), 0, Reader(1))
                         ' A missing receipt date is shown as today.
                         dtpDate = IIf(Reader.IsDBNull(2), Now.Date, Reader(2))
@@ -272,7 +272,7 @@ Partial Public Class Document
                         Remainder = IIf(Reader.IsDBNull(7), 0, Reader(7))
                         dtpPersianDate = New PersianDate(dtpDate)
                         ' The label depends only on whether column 0 (InOROut) is zero.
-                        FormName = IIf(intNumber = 0, "رسید", "اول دوره")
+                        FormName = IIf(intInOrOut = 0, "رسید", "اول دوره")
                         ' The caller's ForType is stamped on every row unchanged, and the
                         ' selected row hands it back.
                         Cheques.dsoTemp.ForChequeSelect.AddForChequeSelectRow(FormName, intWareNum, dtpPersianDate.Value(AppConfig.Company.TarikhShamsi, False, Not AppConfig.Company.TarikhBaGharn, "/"), intWarehouse, TotalPrice, CStr(CashValue), CDbl(Remainder), CStr(longTotalID), ForType)
@@ -378,7 +378,7 @@ Partial Public Class Document
                 End If
                 Dim Reader As SqlDataReader
                 Reader = cmd.ExecuteReader
-                Dim intNumber As Integer
+                Dim intInOrOut As Integer
                 Dim intWareNum As Integer
 
                 Dim dtpDate As Date
@@ -394,7 +394,7 @@ Partial Public Class Document
                 While Reader.Read
                     If Reader(1) > 0 Then
                         RowNum += 1
-                        intNumber = IIf(Reader.IsDBNull(0), 0, Reader(0))
+                        intInOrOut = IIf(Reader.IsDBNull(0), 0, Reader(0))
                         intWareNum = IIf(Reader.IsDBNull(1), 0, Reader(1))
                         dtpDate = IIf(Reader.IsDBNull(2), Now.Date, Reader(2))
                         intWarehouse = IIf(Reader.IsDBNull(3), 0, Reader(3))
@@ -403,7 +403,7 @@ Partial Public Class Document
                         PayaValue = IIf(Reader.IsDBNull(6), 0, Reader(6))
                         Remainder = IIf(Reader.IsDBNull(7), 0, Reader(7))
                         dtpPersianDate = New PersianDate(dtpDate)
-                        FormName = IIf(intNumber = 0, "رسید", "اول دوره")
+                        FormName = IIf(intInOrOut = 0, "رسید", "اول دوره")
                         Cheques.dsoTemp.ForChequeSelect.AddForChequeSelectRow(FormName, intWareNum, dtpPersianDate.Value(AppConfig.Company.TarikhShamsi, False, Not AppConfig.Company.TarikhBaGharn, "/"), intWarehouse, TotalPrice, CStr(PayaValue), CDbl(Remainder), CStr(longTotalID), ForType)
                     End If
                 End While
