@@ -159,15 +159,15 @@ Public Class ChequeErrors
                     ' the stored descriptions.
                     SearchStr = Language.StandardText(SearchStr, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     CommonItems = dsoDoc.AccDocItem.Select(SearchStr)
-                    Dim SumValue As Decimal = 0
+                    Dim Amount As Decimal = 0
                     If CommonItems.Length > 0 Then
                         For Each DocItem In CommonItems
                             ' The first line sets the expected amount, which is the larger of
                             ' Credit and Debit. Every later line must carry the same amount,
                             ' or a mismatch message is appended.
-                            If SumValue = 0 Then
-                                SumValue = Math.Max(DocItem.Credit, DocItem.Debit)
-                            ElseIf SumValue <> Math.Max(DocItem.Credit, DocItem.Debit) Then
+                            If Amount = 0 Then
+                                Amount = Math.Max(DocItem.Credit, DocItem.Debit)
+                            ElseIf Amount <> Math.Max(DocItem.Credit, DocItem.Debit) Then
                                 ErrText &= "- بندهاي سند اختلاف مبلغ دارند"
                             End If
                         Next
@@ -184,7 +184,7 @@ Public Class ChequeErrors
                         End If
                         ' Infos are matched both on the cheque and on the amount found above.
                         ' If no cheque was found, the list is "(-1)" and nothing matches.
-                        CommonInfos = dsoDoc.AccChequeOutItemInfo.Select("ChequeOutID in " & GetIDs(CommonCheques) & " AND ChequeValue=" & SumValue, "", DataViewRowState.CurrentRows)
+                        CommonInfos = dsoDoc.AccChequeOutItemInfo.Select("ChequeOutID in " & GetIDs(CommonCheques) & " AND ChequeValue=" & Amount, "", DataViewRowState.CurrentRows)
                         If CommonInfos.Length <> 1 Then
                             If CommonInfos.Length <= 0 Then
                                 ErrText &= "- اطلاعات فرعي وجود ندارد"
