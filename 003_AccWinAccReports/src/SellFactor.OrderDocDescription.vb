@@ -96,7 +96,7 @@ Partial Public Class SellFactor
 
       ' Types 8 and 9 print the secondary prices. Profit and loss below always use the main
       ' prices.
-      If DescType = 8 OrElse DescType = 9 Then
+      If DescType = DocDescType.Girande2 OrElse DescType = DocDescType.Girande3 Then
         FinalDescription = FinalDescription.Replace(Language.StandardText("«فی فروش»"), Math.Round(SellPrice2, ActualPrecision(SellPrice2, AppConfig.Company.SellFactor.OrderDecimals)))
         FinalDescription = FinalDescription.Replace(Language.StandardText("«فی خرید»"), Math.Round(BuyPrice2, ActualPrecision(BuyPrice2, AppConfig.Company.SellFactor.OrderDecimals)))
 
@@ -117,9 +117,9 @@ Partial Public Class SellFactor
       ' Types 5 and 6 get no due date. Type 1 uses the buy terms and every other type the sell
       ' terms. At most one Add runs on ShamsiDate, so the order date is shifted once. When the
       ' terms code is not in the list, both due texts stay empty.
-      If DescType = 5 OrElse DescType = 6 Then
+      If DescType = DocDescType.Haml OrElse DescType = DocDescType.Chapper Then
         BuyTime = String.Empty : SellTime = String.Empty
-      ElseIf DescType = 1 Then
+      ElseIf DescType = DocDescType.Bharg1 Then
         If .BuyType = 1 OrElse .BuyType = 2 OrElse .BuyType = 6 OrElse .BuyType = 7 OrElse .BuyType = 4 OrElse .BuyType = 10 OrElse .BuyType = 11 Then
           ' Codes 1 and 10 add BuyTime under "M". Codes 2, 4, 6, 7 and 11 add it under "D".
           If .BuyType = 1 OrElse .BuyType = 10 Then ShamsiDate.Add("M", .BuyTime) _

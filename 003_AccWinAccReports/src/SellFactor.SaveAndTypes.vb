@@ -240,23 +240,23 @@ Partial Public Class SellFactor
         ' An unlisted DescType leaves the template empty, so the result is empty. Type 7
         ' reuses the sell template with its first word swapped.
         Select Case DescType
-            Case 1
+            Case DocDescType.Bharg1
                 t = AppConfig.Company.SellFactor.DescBuy
-            Case 2
+            Case DocDescType.Bharg2
                 t = AppConfig.Company.SellFactor.DescSell
-            Case 7
+            Case DocDescType.Girande1
                 t = AppConfig.Company.SellFactor.DescSell.Replace("فروش ", "سایر درآمدها ")
-            Case 8
+            Case DocDescType.Girande2
                 t = AppConfig.Company.SellFactor.DescBuy
-            Case 9
+            Case DocDescType.Girande3
                 t = AppConfig.Company.SellFactor.DescSell
-            Case 3
+            Case DocDescType.Sood
                 t = AppConfig.Company.SellFactor.DescSood
-            Case 4
+            Case DocDescType.Zian
                 t = AppConfig.Company.SellFactor.DescZian
-            Case 5
+            Case DocDescType.Haml
                 t = AppConfig.Company.SellFactor.DescHaml
-            Case 6
+            Case DocDescType.Chapper
                 t = AppConfig.Company.SellFactor.DescChapper
         End Select
         t = t.Replace(Language.StandardText("«سفارش»"), Common.GetShortAccountName(OrderTitle)).Trim()
@@ -297,12 +297,12 @@ Partial Public Class SellFactor
         Dim pSellDate As New PersianDate(SellDate)
         Dim pOrderDate As New PersianDate(OrderDate)
         ' Types 5 and 6 never carry due dates.
-        If DescType = 5 OrElse DescType = 6 Then
+        If DescType = DocDescType.Haml OrElse DescType = DocDescType.Chapper Then
             tbuy = String.Empty
             tsell = String.Empty
         Else
             'تا مشخص شود آیا نیاز به تاریخ بارنامه هست یا خیر
-            If DescType = 1 Then
+            If DescType = DocDescType.Bharg1 Then
                 If BuyType = 1 OrElse BuyType = 2 OrElse BuyType = 6 OrElse BuyType = 7 OrElse BuyType = 4 OrElse BuyType = 10 OrElse BuyType = 11 Then
                     If BuyType = 1 OrElse BuyType = 10 Then 'By Month
                         pBuyDate.Add("M", BuyTime)
