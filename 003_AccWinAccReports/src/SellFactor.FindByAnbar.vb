@@ -274,7 +274,7 @@ Partial Public Class SellFactor
 
                     Dim Mojavez As String = CStr(IIf(rdr.IsDBNull(3), String.Empty, rdr(3))).Trim 'Mojavez
                     Dim MojavezCount As Decimal = CDec(IIf(rdr.IsDBNull(4), 0, rdr(4))) 'Mojavez Tonaj
-                    Dim Mojavez9 As Double = CDbl(IIf(rdr.IsDBNull(14), 0, rdr(14))) 'Mojavez Sarak
+                    Dim Sarak As Double = CDbl(IIf(rdr.IsDBNull(14), 0, rdr(14))) 'Mojavez Sarak
                     ' A null Description becomes the string "0" here, while the list overload
                     ' yields an empty string.
                     ResidDesc = CType(IIf(rdr.IsDBNull(16), 0, rdr(16)), String) 'Mojavez USER
@@ -287,7 +287,7 @@ Partial Public Class SellFactor
                         ForOut = rdr(18) / SharedData.AppConfig.Company.SellFactor.UnitMultiply
                     End If
                     'Mojavez Sarak
-                    Dim RemTonaj1 As Decimal = CDec(((((100 - Mojavez9) * MojavezCount) / 100)) - ForOut)
+                    Dim RemTonaj1 As Decimal = CDec(((((100 - Sarak) * MojavezCount) / 100)) - ForOut)
                     RemTonaj = RemTonaj1
                     ShomMojavez = Mojavez
                     rdr.Close()
