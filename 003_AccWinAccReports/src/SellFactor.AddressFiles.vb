@@ -302,14 +302,14 @@ Partial Public Class SellFactor
                 ' Destination50 and DestinationBandar come from the same trimmed name with
                 ' different column limits. When both are exceeded, the second message
                 ' overwrites the first.
-                Dim DestinationBandar50 = OrdRow.Destination.Trim
+                Dim Destination50 = OrdRow.Destination.Trim
                 If dtMain.Destination50Column.MaxLength > 0 AndAlso _
-                    DestinationBandar50.Length > dtMain.Destination50Column.MaxLength Then
-                    DestinationBandar50 = DestinationBandar50.Substring(0, dtMain.Destination50Column.MaxLength)
+                    Destination50.Length > dtMain.Destination50Column.MaxLength Then
+                    Destination50 = Destination50.Substring(0, dtMain.Destination50Column.MaxLength)
                     OrdRow.RowError = "طول نام گیرنده بیش از " & dtMain.Destination50Column.MaxLength & " حرف است. اضافی برای ارسال به مدلل و ایمانی حذف شد."
                     BadDestinationLength += 1
                 End If
-                OrdRow.Destination50 = DestinationBandar50
+                OrdRow.Destination50 = Destination50
 
                 Dim DestinationBandar = OrdRow.Destination.Trim
                 If dtMain.DestinationBandarColumn.MaxLength > 0 AndAlso _
@@ -379,9 +379,9 @@ Partial Public Class SellFactor
 
                 ' On success TryParse fills MGoodNo and Continue For skips the error line. On
                 ' failure MGoodNo is set to 0.
-                Dim ll = SharedData.FindAccListRow(OrdRow.OrderTotalID, OrdRow.OrderControlID, OrdRow.OrderDetailID1, OrdRow.OrderDetailID2, True, False)
-                If Not ll Is Nothing Then
-                    Dim warehouseInfo = Common.GetWarehouseInfo(ll)
+                Dim OrderAcc = SharedData.FindAccListRow(OrdRow.OrderTotalID, OrdRow.OrderControlID, OrdRow.OrderDetailID1, OrdRow.OrderDetailID2, True, False)
+                If Not OrderAcc Is Nothing Then
+                    Dim warehouseInfo = Common.GetWarehouseInfo(OrderAcc)
                     If Not warehouseInfo Is Nothing AndAlso Not warehouseInfo.IsBarCodeNull Then
                         If Integer.TryParse(warehouseInfo.BarCode, OrdRow.MGoodNo) Then
                             Continue For
