@@ -231,10 +231,10 @@ Partial Public Class SellFactor
         'Order>> DiscountDate
         'توضیحات در این فرم فقط می‌تواند تاریخ حمل یا تاریخ بارنامه داشته باشد که در این صورت تاریخ حمل نشان داده می‌شود
         Dim t As String = String.Empty
-        Dim tbuy As String = String.Empty
-        Dim tsell As String = String.Empty
-        Dim j As dsApplication.SmallListsRow
-        Dim u As dsApplication.SmallListsRow
+        Dim DueText As String = String.Empty
+        Dim OrderDueText As String = String.Empty
+        Dim TypeRow As dsApplication.SmallListsRow
+        Dim UnitRow As dsApplication.SmallListsRow
         Dim tst As String
 
         ' An unlisted DescType leaves the template empty, so the result is empty. Type 7
@@ -261,18 +261,18 @@ Partial Public Class SellFactor
         End Select
         t = t.Replace(Language.StandardText("«سفارش»"), Common.GetShortAccountName(OrderTitle)).Trim()
         t = t.Replace(Language.StandardText("«سفارش-»"), OrderTitle).Trim()
-        j = dsoApp.SmallLists.FindByID(TypeNum)
-        If j Is Nothing Then
+        TypeRow = dsoApp.SmallLists.FindByID(TypeNum)
+        If TypeRow Is Nothing Then
             t = t.Replace(Language.StandardText("«نوع»"), String.Empty)
         Else
-            t = t.Replace(Language.StandardText("«نوع»"), j.Title)
+            t = t.Replace(Language.StandardText("«نوع»"), TypeRow.Title)
         End If
         ' The rounded number converts to text implicitly, so the current culture decides the
         ' decimal separator.
         t = t.Replace(Language.StandardText("«وزن»"), Math.Round(Weigh, ActualPrecision(Weigh, AppConfig.Company.SellFactor.OrderDecimals)))
-        u = dsoApp.SmallLists.FindByID(Unit)
+        UnitRow = dsoApp.SmallLists.FindByID(Unit)
         tst = String.Empty
-        If Not u Is Nothing Then tst = u.Title.Trim
+        If Not UnitRow Is Nothing Then tst = UnitRow.Title.Trim
         t = t.Replace(Language.StandardText("«واحد حمل»"), tst)
         t = t.Replace(Language.StandardText("«واحدحمل»"), tst)
         t = t.Replace(Language.StandardText("«شماره خودرو»"), "نرفته")
@@ -298,8 +298,8 @@ Partial Public Class SellFactor
         Dim pOrderDate As New PersianDate(OrderDate)
         ' Types 5 and 6 never carry due dates.
         If DescType = DocDescType.Haml OrElse DescType = DocDescType.Chapper Then
-            tbuy = String.Empty
-            tsell = String.Empty
+            DueText = String.Empty
+            OrderDueText = String.Empty
         Else
             'تا مشخص شود آیا نیاز به تاریخ بارنامه هست یا خیر
             If DescType = DocDescType.Bharg1 Then
@@ -311,8 +311,8 @@ Partial Public Class SellFactor
                         pBuyDate.Add("D", BuyTime)
                         pOrderDate.Add("D", BuyTime)
                     End If
-                    tbuy = " سررسید " & pBuyDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
-                    tsell = " سررسید " & pOrderDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
+                    DueText = " سررسید " & pBuyDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
+                    OrderDueText = " سررسید " & pOrderDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
                 End If
             ElseIf SellType = 1 OrElse SellType = 2 OrElse SellType = 6 OrElse SellType = 7 OrElse SellType = 4 OrElse SellType = 10 OrElse SellType = 11 Then
                 If SellType = 1 OrElse SellType = 10 Then 'By Month
@@ -325,12 +325,12 @@ Partial Public Class SellFactor
                 ' The first due date counts from the term's start date. For example, sell code
                 ' 2 with 30 days shipped on day X falls due on X+30. The second due date
                 ' always counts from the order date.
-                tbuy = " سررسید " & pSellDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
-                tsell = " سررسید " & pOrderDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
+                DueText = " سررسید " & pSellDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
+                OrderDueText = " سررسید " & pOrderDate.Value(AppConfig.Company.TarikhShamsi, IIf(AppConfig.Global.ChangeDigitShapes, AppConfig.Global.RevDate, Not AppConfig.Global.RevDate), Not AppConfig.Company.TarikhBaGharn, "/")
             End If
         End If
-        t = t.Replace(Language.StandardText("«سررسید»"), tbuy)
-        t = t.Replace(Language.StandardText("«سررسیدسفارش»"), tsell)
+        t = t.Replace(Language.StandardText("«سررسید»"), DueText)
+        t = t.Replace(Language.StandardText("«سررسیدسفارش»"), OrderDueText)
         t = t.Replace(Language.StandardText("«شماره سفارش»"), Number.ToString)
         t = t.Replace(Language.StandardText("«سریال»"), Serial)
         t = t.Replace(Language.StandardText("«تاريخ»"), PersianDate.GeorgianToPersian(OrderDate, Not AppConfig.Company.TarikhShamsi, Not AppConfig.Company.TarikhBaGharn, "/"))
@@ -371,9 +371,9 @@ Partial Public Class SellFactor
         t = t.Replace(Language.StandardText("«درخواست»"), Request.ToString("#"))
         t = t.Replace(Language.StandardText("«نام راننده»"), TruckName)
         t = t.Replace(Language.StandardText("«تلفن راننده»"), TruckTel)
-        u = dsoApp.SmallLists.FindByID(OrderUnit)
+        UnitRow = dsoApp.SmallLists.FindByID(OrderUnit)
         tst = String.Empty
-        If Not u Is Nothing Then tst = u.Title.Trim
+        If Not UnitRow Is Nothing Then tst = UnitRow.Title.Trim
         t = t.Replace(Language.StandardText("«واحد»"), tst)
         ' This second pass also replaces any of these placeholders that arrived inside values
         ' substituted after the first pass.
