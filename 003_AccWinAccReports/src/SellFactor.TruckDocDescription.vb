@@ -262,13 +262,13 @@ Partial Public Class SellFactor
         sDescRow = sDescRow.Replace(StandardText("«نام راننده»"), TruckRow.TruckName)
         sDescRow = sDescRow.Replace(StandardText("«تلفن راننده»"), TruckRow.TruckTel)
 
-        Dim RequestU As SmallListsRow = If(SellFactorRow.IsRequestUnitNull, Nothing, SharedData.dsoApp.SmallLists.FindByID(SellFactorRow.RequestUnit))
-        Dim ReuestUnt As String = String.Empty
-        If RequestU IsNot Nothing Then
-            ReuestUnt = RequestU.Title.Trim
+        Dim RequestUnitRow As SmallListsRow = If(SellFactorRow.IsRequestUnitNull, Nothing, SharedData.dsoApp.SmallLists.FindByID(SellFactorRow.RequestUnit))
+        Dim RequestUnitTitle As String = String.Empty
+        If RequestUnitRow IsNot Nothing Then
+            RequestUnitTitle = RequestUnitRow.Title.Trim
         End If
 
-        sDescRow = sDescRow.Replace(StandardText("«واحد»"), ReuestUnt)
+        sDescRow = sDescRow.Replace(StandardText("«واحد»"), RequestUnitTitle)
 
         ' Both date placeholders take the order date.
         sDescRow = sDescRow.Replace(StandardText("«تاريخ»"), PersianDate.GeorgianToPersian(SellFactorRow.OrderDate, Not SharedData.AppConfig.Company.TarikhShamsi, Not SharedData.AppConfig.Company.TarikhBaGharn, "/"))
