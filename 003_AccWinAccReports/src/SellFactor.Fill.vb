@@ -160,18 +160,18 @@ Partial Public Class SellFactor
         End Using
     End Sub
     Public Sub FillPrev(ByVal ds As AccWinData.dsDoc, ByVal Filter As String)
-        Dim _Filter = myConnection.Database.Split(" "c)
+        Dim SplitDBName = myConnection.Database.Split(" "c)
         Dim _Year As Integer
-        Dim _Ready As String
-        If (_Filter.Length > 1) And IsNumeric(_Filter(_Filter.Length - 1)) Then
-            _Year = Integer.Parse(_Filter(_Filter.Length - 1))
-            _Ready = String.Join(" ", _Filter, 0, _Filter.Length - 1)
+        Dim BaseName As String
+        If (SplitDBName.Length > 1) And IsNumeric(SplitDBName(SplitDBName.Length - 1)) Then
+            _Year = Integer.Parse(SplitDBName(SplitDBName.Length - 1))
+            BaseName = String.Join(" ", SplitDBName, 0, SplitDBName.Length - 1)
 
         Else
             _Year = 1385
-            _Ready = myConnection.Database
+            BaseName = myConnection.Database
         End If
-        Dim DB = _Ready & " " & (_Year - 1)
+        Dim DB = BaseName & " " & (_Year - 1)
         Dim SafeDB = DB.Replace("]", "]]")
         Using dc As New SqlCommand(String.Empty, myConnection)
             dc.CommandTimeout = dc.Connection.ConnectionTimeout
