@@ -24,17 +24,17 @@ Partial Public Class SellFactor
                 ' year is 1385, giving "<name> 1384".
                 Dim db() = SharedData.MainConnection.Database.Split(New Char() {" "c})
                 Dim yr As Integer
-                Dim bn As String
+                Dim BaseName As String
                 If db.Length > 1 And IsNumeric(db(db.Length - 1)) Then
                     yr = Integer.Parse(db(db.Length - 1))
-                    bn = String.Join(" ", db, 0, db.Length - 1)
+                    BaseName = String.Join(" ", db, 0, db.Length - 1)
                 Else
                     yr = 1385
-                    bn = SharedData.MainConnection.Database
+                    BaseName = SharedData.MainConnection.Database
                 End If
 
                 If SharedData.AppConfig.Company.SellFactor.OrderLoadPrevYear Then
-                    Dim LastYear As String = bn & " " & (yr - 1)
+                    Dim LastYear As String = BaseName & " " & (yr - 1)
                     ' The previous-year select runs only when sys.databases has a database with
                     ' exactly that name. The database name is placed inside brackets with "]"
                     ' doubled, so a "]" in it cannot end the identifier early.
@@ -170,17 +170,17 @@ Partial Public Class SellFactor
             Try
                 Dim db() = SharedData.MainConnection.Database.Split(New Char() {" "c})
                 Dim yr As Integer
-                Dim bn As String
+                Dim BaseName As String
                 If db.Length > 1 And IsNumeric(db(db.Length - 1)) Then
                     yr = Integer.Parse(db(db.Length - 1))
-                    bn = String.Join(" ", db, 0, db.Length - 1)
+                    BaseName = String.Join(" ", db, 0, db.Length - 1)
                 Else
                     yr = 1385
-                    bn = SharedData.MainConnection.Database
+                    BaseName = SharedData.MainConnection.Database
                 End If
 
                 If SharedData.AppConfig.Company.SellFactor.OrderLoadPrevYear Then
-                    Dim LastYear As String = bn & " " & (yr - 1)
+                    Dim LastYear As String = BaseName & " " & (yr - 1)
                     myCmd.CommandText = "IF  EXISTS (SELECT name FROM sys.databases WHERE name =  @LastYear) " &
                                         "begin " &
                                             " Select Count(*) as Num, MelliCode, Address, MelliCode, City, Tel, PostalCode, FinancialCode, DestCode FROM AccSellFactor WITH(NOLOCK) WHERE " &
