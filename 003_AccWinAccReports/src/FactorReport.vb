@@ -187,20 +187,20 @@ Public Class FactorReport
     Private Sub Factor_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         If DesignMode Then Return
         grdMain.Focus()
-        Dim frm1 As String = Common.NumberFormat(AppConfig.Warehouse.Decimals)
-        dgcNetPrice.DefaultCellStyle.Format = frm1
-        dgcTotalPrice.DefaultCellStyle.Format = frm1
-        dgcValue.DefaultCellStyle.Format = frm1
-        dgcValue2.DefaultCellStyle.Format = frm1
-        dgcAvarezTotal.DefaultCellStyle.Format = frm1
-        dgcDiscontTotal.DefaultCellStyle.Format = frm1
-        dgcHaml.DefaultCellStyle.Format = frm1
-        dgcPayableTotal.DefaultCellStyle.Format = frm1
-        dgcWareFee.DefaultCellStyle.Format = frm1
-        dgcWareTotal.DefaultCellStyle.Format = frm1
-        dgcProfit.DefaultCellStyle.Format = frm1
-        dgcWareRem.DefaultCellStyle.Format = frm1
-        dgcWareRemTotal.DefaultCellStyle.Format = frm1
+        Dim DecimalFormat As String = Common.NumberFormat(AppConfig.Warehouse.Decimals)
+        dgcNetPrice.DefaultCellStyle.Format = DecimalFormat
+        dgcTotalPrice.DefaultCellStyle.Format = DecimalFormat
+        dgcValue.DefaultCellStyle.Format = DecimalFormat
+        dgcValue2.DefaultCellStyle.Format = DecimalFormat
+        dgcAvarezTotal.DefaultCellStyle.Format = DecimalFormat
+        dgcDiscontTotal.DefaultCellStyle.Format = DecimalFormat
+        dgcHaml.DefaultCellStyle.Format = DecimalFormat
+        dgcPayableTotal.DefaultCellStyle.Format = DecimalFormat
+        dgcWareFee.DefaultCellStyle.Format = DecimalFormat
+        dgcWareTotal.DefaultCellStyle.Format = DecimalFormat
+        dgcProfit.DefaultCellStyle.Format = DecimalFormat
+        dgcWareRem.DefaultCellStyle.Format = DecimalFormat
+        dgcWareRemTotal.DefaultCellStyle.Format = DecimalFormat
         ' With cbUseUnit2 checked, the first quantity and unit columns show the second unit and
         ' the second pair shows the main unit.
         If PanelForm.cbUseUnit2.Checked Then
