@@ -72,7 +72,7 @@ Partial Public Class FactorPrint
 
   Public Function DrawText(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Optional Container As Rectangle = Nothing) As Boolean
     If Text IsNot Nothing Then Text = Text.Trim
-    dt = dt + 1
+    DrawTextCount = DrawTextCount + 1
     ' Zero or negative sizes are raised to 5 by 3 so the item still gets a box to draw into.
     If Loc.Width <= 0 Then Loc.Width = 5
     If Loc.Height <= 0 Then Loc.Height = 3
@@ -127,7 +127,7 @@ Partial Public Class FactorPrint
 
   Public Function DrawTextWithRec(ByVal gr As System.Drawing.Graphics, ByVal IsActive As Boolean, ByVal ItemFont As Drawing.Font, ByVal Loc As Rectangle, ByVal Text As String, Container As Rectangle, ByVal MaxDigit As Integer) As Boolean
     If Text IsNot Nothing Then Text = Text.Trim
-    dt = dt + 1
+    DrawTextCount = DrawTextCount + 1
     If Text Is Nothing Then Return (True)
     ' Rounds the width to a multiple of MaxDigit so every box is the same size, e.g. 100 with 7
     ' digits gives 7 * 14 = 98. MaxDigit must be positive.

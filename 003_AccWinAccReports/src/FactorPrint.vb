@@ -87,7 +87,7 @@ Partial Public Class FactorPrint : Inherits AccTools.BaseFormRad
     Dim PageCount As Integer = 1
     Dim _IsScreen As Boolean = False
     Dim nText As Integer = 0
-    Dim dt As Integer = 0
+    Dim DrawTextCount As Integer = 0
     Public ActiveItem As ActiveItems
     Dim MouseDownStart As Point
     Dim AbortClick As Boolean = False
