@@ -95,7 +95,7 @@ Partial Public Class SellFactor
     ''' standard form.
     ''' </summary>
     Public Shared Sub AppStandardTexts()
-        Dim dt As dsApplication = New dsApplication()
+        Dim ds As dsApplication = New dsApplication()
         Dim cn As SqlClient.SqlConnection = PublicValues.GetConnection(240)
         Dim st As String
         Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(String.Empty, cn)
@@ -106,14 +106,14 @@ Partial Public Class SellFactor
             Try
                 ' Only one table of the typed dataset is filled. Turning constraints off stops
                 ' keys or relations to the tables left empty from rejecting the load.
-                dt.EnforceConstraints = False
+                ds.EnforceConstraints = False
                 ' NOLOCK reads without taking shared locks, so rows other transactions have
                 ' not yet committed can be read and rewritten.
                 cm.CommandText = "SELECT * FROM MelliCards WITH (NOLOCK) ORDER BY ID"
                 ' OverwriteChanges loads every row as Unchanged, with original and current
                 ' values equal. The only pending changes are then the ones made in the loop.
-                dt.MelliCards.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
-                For Each dr As dsApplication.MelliCardsRow In dt.MelliCards
+                ds.MelliCards.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
+                For Each dr As dsApplication.MelliCardsRow In ds.MelliCards
                     st = Language.StandardText(dr.Name, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     ' The new text is assigned only when it differs, because setting a column
                     ' marks the row Modified even when the value is the same. Rows whose text
@@ -128,7 +128,7 @@ Partial Public Class SellFactor
                 Next
                 Common.SetDataAdapterTransaction(SharedData.daSmallLists, Nothing)
                 SharedData.SetConnection(SharedData.daSmallLists, cn)
-                SharedData.daSmallLists.Update(dt.SmallLists)
+                SharedData.daSmallLists.Update(ds.SmallLists)
             Finally
                 ' The connection is not held in a Using block, so it is closed here even when
                 ' the read or the update throws.
@@ -142,17 +142,17 @@ Partial Public Class SellFactor
     ''' in memory.
     ''' </summary>
     Public Shared Sub UserStandardTexts()
-        Dim dt As dsUsers = New dsUsers()
+        Dim ds As dsUsers = New dsUsers()
         Dim cn As SqlClient.SqlConnection = PublicValues.GetConnection(240)
         Dim st As String
         Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(String.Empty, cn)
             cm.CommandTimeout = cm.Connection.ConnectionTimeout
             cn.Open()
             Try
-                dt.EnforceConstraints = False
+                ds.EnforceConstraints = False
                 cm.CommandText = "SELECT * FROM SecUser WITH (NOLOCK) ORDER BY ID"
-                dt.SecUser.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
-                For Each dr As dsUsers.SecUserRow In dt.SecUser
+                ds.SecUser.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
+                For Each dr As dsUsers.SecUserRow In ds.SecUser
                     st = Language.StandardText(dr.Name, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     If dr.Name <> st Then
                         dr.Name = st
@@ -178,17 +178,17 @@ Partial Public Class SellFactor
     ''' and description texts are rewritten in standard form in memory.
     ''' </summary>
     Public Shared Sub ChickenStandardTexts()
-        Dim dt As dsChicken = New dsChicken()
+        Dim ds As dsChicken = New dsChicken()
         Dim cn As SqlClient.SqlConnection = PublicValues.GetConnection(240)
         Dim st As String
         Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(String.Empty, cn)
             cm.CommandTimeout = cm.Connection.ConnectionTimeout
             cn.Open()
             Try
-                dt.EnforceConstraints = False
+                ds.EnforceConstraints = False
                 cm.CommandText = "SELECT * FROM Chicken WITH (NOLOCK) ORDER BY ID"
-                dt.Chicken.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
-                For Each dr As dsChicken.ChickenRow In dt.Chicken
+                ds.Chicken.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
+                For Each dr As dsChicken.ChickenRow In ds.Chicken
                     st = Language.StandardText(dr.TruckRunner, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     If dr.TruckRunner <> st Then
                         dr.TruckRunner = st
@@ -226,17 +226,17 @@ Partial Public Class SellFactor
     ''' are rewritten in standard form and saved back.
     ''' </summary>
     Public Shared Sub FacStandardTexts()
-        Dim dt As dsFactor = New dsFactor()
+        Dim ds As dsFactor = New dsFactor()
         Dim cn As SqlClient.SqlConnection = PublicValues.GetConnection(240)
         Dim st As String
         Using cm As SqlClient.SqlCommand = New SqlClient.SqlCommand(String.Empty, cn)
             cm.CommandTimeout = cm.Connection.ConnectionTimeout
             cn.Open()
             Try
-                dt.EnforceConstraints = False
+                ds.EnforceConstraints = False
                 cm.CommandText = "SELECT * FROM AccFactor WITH (NOLOCK) ORDER BY ID"
-                dt.AccFactor.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
-                For Each dr As dsFactor.AccFactorRow In dt.AccFactor
+                ds.AccFactor.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
+                For Each dr As dsFactor.AccFactorRow In ds.AccFactor
                     st = Language.StandardText(dr.PersonAddress, , SharedData.AppConfig.Global.ChangeDigitShapes)
                     ' The new text is assigned only when it differs, so an invoice whose
                     ' fields are already standard stays Unchanged and the Update below skips
@@ -260,7 +260,7 @@ Partial Public Class SellFactor
                 SharedData.SetConnection(SharedData.daFactor, cn)
                 ' Update writes only rows whose state is Modified, which here means invoices
                 ' whose address, financial code or description changed in the loop.
-                SharedData.daFactor.Update(dt.AccFactor)
+                SharedData.daFactor.Update(ds.AccFactor)
             Finally
                 ' The connection is closed here even when the read or the update throws.
                 cn.Close()
