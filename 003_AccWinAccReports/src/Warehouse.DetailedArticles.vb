@@ -15,9 +15,9 @@ Partial Public Class Warehouse
     ''' project from the parent warehouse row, and are left with HeaderID and RelationID 0.
     ''' </summary>
     Public Function GenerateDetailedArticle(ByVal tr As AccWinData.dsDoc.AccWarehouseDetailsRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
-        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
-        Dim dsc As String = GenerateDocDescription(tr, Type)
-        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        Dim tblDocs As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim DetailDesc As String = GenerateDocDescription(tr, Type)
+        Dim DocItemRow As AccWinData.dsDoc.AccDocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             ' AmaniMaNazdDigaran is not in this list, unlike in the discount and freight
             ' methods. Its goods lines therefore take the Case Else path and are debited from
@@ -32,15 +32,15 @@ Partial Public Class Warehouse
                 ' Nothing means no account row was found. The order IDs from the detail are
                 ' then posted as they stand.
                 If aro Is Nothing Then
-                    arcr.TotalID = tr.OrderTotalID
-                    arcr.ControlID = tr.OrderControlID
-                    arcr.DetailID1 = tr.OrderDetailID1
-                    arcr.DetailID2 = tr.OrderDetailID2
+                    DocItemRow.TotalID = tr.OrderTotalID
+                    DocItemRow.ControlID = tr.OrderControlID
+                    DocItemRow.DetailID1 = tr.OrderDetailID1
+                    DocItemRow.DetailID2 = tr.OrderDetailID2
                 Else
-                    arcr.TotalID = aro.TotalID
-                    arcr.ControlID = aro.ControlID
-                    arcr.DetailID1 = aro.DetailID1
-                    arcr.DetailID2 = aro.DetailID2
+                    DocItemRow.TotalID = aro.TotalID
+                    DocItemRow.ControlID = aro.ControlID
+                    DocItemRow.DetailID1 = aro.DetailID1
+                    DocItemRow.DetailID2 = aro.DetailID2
                 End If
             Case Else
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala OrElse Type = AccWin.AccTools.AccTypes.WarehouseType.ForoshKala Then
@@ -51,29 +51,29 @@ Partial Public Class Warehouse
                         Dim asll As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                         asll = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
                         If asll Is Nothing Then
-                            arcr.TotalID = tr.OrderTotalID
-                            arcr.ControlID = tr.OrderControlID
-                            arcr.DetailID1 = tr.OrderDetailID1
-                            arcr.DetailID2 = tr.OrderDetailID2
+                            DocItemRow.TotalID = tr.OrderTotalID
+                            DocItemRow.ControlID = tr.OrderControlID
+                            DocItemRow.DetailID1 = tr.OrderDetailID1
+                            DocItemRow.DetailID2 = tr.OrderDetailID2
                         Else
-                            arcr.TotalID = asll.TotalID
-                            arcr.ControlID = asll.ControlID
-                            arcr.DetailID1 = asll.DetailID1
-                            arcr.DetailID2 = asll.DetailID2
+                            DocItemRow.TotalID = asll.TotalID
+                            DocItemRow.ControlID = asll.ControlID
+                            DocItemRow.DetailID1 = asll.DetailID1
+                            DocItemRow.DetailID2 = asll.DetailID2
                         End If
                     Else
                         ' A TotalID of 0 means no fixed out account is configured, so the
                         ' document's person account is used instead.
                         If AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
-                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                            DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                         Else
-                            arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
-                            arcr.ControlID = tr.AccWarehouseRow.PersonControlID
-                            arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
-                            arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                            DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
+                            DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
+                            DocItemRow.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                            DocItemRow.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
                         End If
                     End If
                 Else
@@ -87,53 +87,53 @@ Partial Public Class Warehouse
                         amd = SharedData.FindAccListRow(tr.AccWarehouseRow.PersonTotalID, tr.AccWarehouseRow.PersonControlID, tr.AccWarehouseRow.PersonDetailID1, tr.AccWarehouseRow.PersonDetailID2, True, False)
                     End If
                     If amd Is Nothing = False Then
-                        arcr.TotalID = amd.TotalID
-                        arcr.ControlID = amd.ControlID
-                        arcr.DetailID1 = amd.DetailID1
-                        arcr.DetailID2 = amd.DetailID2
+                        DocItemRow.TotalID = amd.TotalID
+                        DocItemRow.ControlID = amd.ControlID
+                        DocItemRow.DetailID1 = amd.DetailID1
+                        DocItemRow.DetailID2 = amd.DetailID2
                     Else
-                        arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
-                        arcr.ControlID = tr.AccWarehouseRow.PersonControlID
-                        arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
-                        arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                        DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
+                        DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
+                        DocItemRow.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                        DocItemRow.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
                     End If
                 End If
         End Select
 
-        arcr.Credit = 0
-        arcr.Debit = tr.TotalPrice
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder
+        DocItemRow.Credit = 0
+        DocItemRow.Debit = tr.TotalPrice
+        DocItemRow.Description = DetailDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder
         ' ShowOrder is passed ByVal, so this increment stays local and the caller's counter is
         ' unchanged. With the + 1 below, the pair gets ShowOrder and ShowOrder + 2, e.g. 5 and
         ' 7.
         ShowOrder += 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = tr.AccWarehouseRow.CostCenter
-        arcr.Project = tr.AccWarehouseRow.Project
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = tr.AccWarehouseRow.CostCenter
+        DocItemRow.Project = tr.AccWarehouseRow.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
 
-        arcr = tarc.NewAccDocItemRow
+        DocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 Dim afi As AccTools.AccConfigurationValues.Account = AccWin.AccTools.AccConfigurationValues.GetFixedInAccount(CInt(tr.AccWarehouseRow.WarehouseID))
                 ' The warehouse's fixed-in account is used only for ResidKala. The other
                 ' incoming types credit the person even when such an account is configured.
                 If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                    arcr.TotalID = afi.TotalID
-                    arcr.ControlID = afi.ControlID
-                    arcr.DetailID1 = afi.DetailID1
-                    arcr.DetailID2 = afi.DetailID2
+                    DocItemRow.TotalID = afi.TotalID
+                    DocItemRow.ControlID = afi.ControlID
+                    DocItemRow.DetailID1 = afi.DetailID1
+                    DocItemRow.DetailID2 = afi.DetailID2
                 Else
-                    arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
-                    arcr.ControlID = tr.AccWarehouseRow.PersonControlID
-                    arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
-                    arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                    DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
+                    DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
+                    DocItemRow.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                    DocItemRow.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
                 End If
             Case Else
                 Dim aro1 As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
@@ -145,59 +145,59 @@ Partial Public Class Warehouse
                         aro1 = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                         aro1 = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
                         If aro1 Is Nothing Then
-                            arcr.TotalID = tr.OrderTotalID
-                            arcr.ControlID = tr.OrderControlID
-                            arcr.DetailID1 = tr.OrderDetailID1
-                            arcr.DetailID2 = tr.OrderDetailID2
+                            DocItemRow.TotalID = tr.OrderTotalID
+                            DocItemRow.ControlID = tr.OrderControlID
+                            DocItemRow.DetailID1 = tr.OrderDetailID1
+                            DocItemRow.DetailID2 = tr.OrderDetailID2
                         Else
-                            arcr.TotalID = aro1.TotalID
-                            arcr.ControlID = aro1.ControlID
-                            arcr.DetailID1 = aro1.DetailID1
-                            arcr.DetailID2 = aro1.DetailID2
+                            DocItemRow.TotalID = aro1.TotalID
+                            DocItemRow.ControlID = aro1.ControlID
+                            DocItemRow.DetailID1 = aro1.DetailID1
+                            DocItemRow.DetailID2 = aro1.DetailID2
                         End If
                     Else
                         If AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
-                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                            DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                         Else
-                            arcr.TotalID = tr.AccWarehouseRow.PersonTotalID
-                            arcr.ControlID = tr.AccWarehouseRow.PersonControlID
-                            arcr.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
-                            arcr.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
+                            DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
+                            DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
+                            DocItemRow.DetailID1 = tr.AccWarehouseRow.PersonDetailID1
+                            DocItemRow.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
                         End If
                     End If
                 Else
                     ' Other types credit the item's order account, taken through the account
                     ' list when it has a matching row.
                     If aro1 Is Nothing Then
-                        arcr.TotalID = tr.OrderTotalID
-                        arcr.ControlID = tr.OrderControlID
-                        arcr.DetailID1 = tr.OrderDetailID1
-                        arcr.DetailID2 = tr.OrderDetailID2
+                        DocItemRow.TotalID = tr.OrderTotalID
+                        DocItemRow.ControlID = tr.OrderControlID
+                        DocItemRow.DetailID1 = tr.OrderDetailID1
+                        DocItemRow.DetailID2 = tr.OrderDetailID2
                     Else
-                        arcr.TotalID = aro1.TotalID
-                        arcr.ControlID = aro1.ControlID
-                        arcr.DetailID1 = aro1.DetailID1
-                        arcr.DetailID2 = aro1.DetailID2
+                        DocItemRow.TotalID = aro1.TotalID
+                        DocItemRow.ControlID = aro1.ControlID
+                        DocItemRow.DetailID1 = aro1.DetailID1
+                        DocItemRow.DetailID2 = aro1.DetailID2
                     End If
                 End If
         End Select
-        arcr.Credit = tr.TotalPrice
-        arcr.Debit = 0
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder + 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = tr.AccWarehouseRow.CostCenter
-        arcr.Project = tr.AccWarehouseRow.Project
+        DocItemRow.Credit = tr.TotalPrice
+        DocItemRow.Debit = 0
+        DocItemRow.Description = DetailDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder + 1
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = tr.AccWarehouseRow.CostCenter
+        DocItemRow.Project = tr.AccWarehouseRow.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
-        Return tarc
+        Return tblDocs
     End Function
     ''' <summary>
     ''' Builds the discount pair for Row.Takhfif. Incoming types, here including
@@ -206,86 +206,86 @@ Partial Public Class Warehouse
     ''' account.
     ''' </summary>
     Public Function GenerateTakhfifArticle(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
-        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
-        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت تخفیف ")
+        Dim tblDocs As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim WareDesc As String = GenerateDocDescription(Row, Type, "بابت تخفیف ")
 
-        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        Dim DocItemRow As AccWinData.dsDoc.AccDocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                 Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
                 ' As for goods lines, the fixed-in account applies only to ResidKala with a
                 ' nonzero TotalID.
                 If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                    arcr.TotalID = afi.TotalID
-                    arcr.ControlID = afi.ControlID
-                    arcr.DetailID1 = afi.DetailID1
-                    arcr.DetailID2 = afi.DetailID2
+                    DocItemRow.TotalID = afi.TotalID
+                    DocItemRow.ControlID = afi.ControlID
+                    DocItemRow.DetailID1 = afi.DetailID1
+                    DocItemRow.DetailID2 = afi.DetailID2
                 Else
-                    arcr.TotalID = Row.PersonTotalID
-                    arcr.ControlID = Row.PersonControlID
-                    arcr.DetailID1 = Row.PersonDetailID1
-                    arcr.DetailID2 = Row.PersonDetailID2
+                    DocItemRow.TotalID = Row.PersonTotalID
+                    DocItemRow.ControlID = Row.PersonControlID
+                    DocItemRow.DetailID1 = Row.PersonDetailID1
+                    DocItemRow.DetailID2 = Row.PersonDetailID2
                 End If
             Case Else
-                arcr.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
-                arcr.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
-                arcr.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
-                arcr.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
+                DocItemRow.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
+                DocItemRow.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
+                DocItemRow.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
+                DocItemRow.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
 
         End Select
-        arcr.Credit = 0
-        arcr.Debit = Row.Takhfif
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder
+        DocItemRow.Credit = 0
+        DocItemRow.Debit = Row.Takhfif
+        DocItemRow.Description = WareDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder
         ShowOrder += 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = Row.CostCenter
-        arcr.Project = Row.Project
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = Row.CostCenter
+        DocItemRow.Project = Row.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
 
-        arcr = tarc.NewAccDocItemRow
+        DocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                arcr.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
-                arcr.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
-                arcr.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
-                arcr.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
+                DocItemRow.TotalID = AppConfig.Warehouse.TakhfifAccount.TotalID
+                DocItemRow.ControlID = AppConfig.Warehouse.TakhfifAccount.ControlID
+                DocItemRow.DetailID1 = AppConfig.Warehouse.TakhfifAccount.DetailID1
+                DocItemRow.DetailID2 = AppConfig.Warehouse.TakhfifAccount.DetailID2
 
             Case Else
                 ' Only HavaleKala uses FixedOutAccount here; ForoshKala and other outgoing
                 ' types credit the person.
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                         AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
-                    arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                    arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                    arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                    arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                    DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                    DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                    DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                    DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                 Else
-                    arcr.TotalID = Row.PersonTotalID
-                    arcr.ControlID = Row.PersonControlID
-                    arcr.DetailID1 = Row.PersonDetailID1
-                    arcr.DetailID2 = Row.PersonDetailID2
+                    DocItemRow.TotalID = Row.PersonTotalID
+                    DocItemRow.ControlID = Row.PersonControlID
+                    DocItemRow.DetailID1 = Row.PersonDetailID1
+                    DocItemRow.DetailID2 = Row.PersonDetailID2
                 End If
         End Select
-        arcr.Credit = Row.Takhfif
-        arcr.Debit = 0
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder + 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = Row.CostCenter
-        arcr.Project = Row.Project
+        DocItemRow.Credit = Row.Takhfif
+        DocItemRow.Debit = 0
+        DocItemRow.Description = WareDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder + 1
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = Row.CostCenter
+        DocItemRow.Project = Row.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
-        Return tarc
+        Return tblDocs
     End Function
     ''' <summary>
     ''' Builds the freight and other-cost pair for Row.HamlAndOther, credit row first. Each side
@@ -293,111 +293,111 @@ Partial Public Class Warehouse
     ''' when set, replaces the result.
     ''' </summary>
     Public Function GenerateHamlArticle(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
-        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
-        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
+        Dim tblDocs As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim WareDesc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
 
-        Dim arcr As AccWinData.dsDoc.AccDocItemRow = tarc.NewAccDocItemRow
+        Dim DocItemRow As AccWinData.dsDoc.AccDocItemRow = tblDocs.NewAccDocItemRow
         ' Only the low three bits of Flags are examined. A value of 4 (e.g. Flags = 12, since
         ' 12 And 7 = 4) puts the person on the credit side whatever the type.
         If (Row.Flags And 7) = 4 Then
-            arcr.TotalID = Row.PersonTotalID
-            arcr.ControlID = Row.PersonControlID
-            arcr.DetailID1 = Row.PersonDetailID1
-            arcr.DetailID2 = Row.PersonDetailID2
+            DocItemRow.TotalID = Row.PersonTotalID
+            DocItemRow.ControlID = Row.PersonControlID
+            DocItemRow.DetailID1 = Row.PersonDetailID1
+            DocItemRow.DetailID2 = Row.PersonDetailID2
         Else
             Select Case Type
                 Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
                     Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
                     If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                        arcr.TotalID = afi.TotalID
-                        arcr.ControlID = afi.ControlID
-                        arcr.DetailID1 = afi.DetailID1
-                        arcr.DetailID2 = afi.DetailID2
+                        DocItemRow.TotalID = afi.TotalID
+                        DocItemRow.ControlID = afi.ControlID
+                        DocItemRow.DetailID1 = afi.DetailID1
+                        DocItemRow.DetailID2 = afi.DetailID2
                     Else
                         ' Reached when the type is not ResidKala or the warehouse has no
                         ' fixed-in account. A low-bits value of 0, or no fixed-in account, uses
                         ' the person; any other value except 4 uses afi for this warehouse.
                         If (Row.Flags And 7) = 0 OrElse afi.TotalID = 0 Then
-                            arcr.TotalID = Row.PersonTotalID
-                            arcr.ControlID = Row.PersonControlID
-                            arcr.DetailID1 = Row.PersonDetailID1
-                            arcr.DetailID2 = Row.PersonDetailID2
+                            DocItemRow.TotalID = Row.PersonTotalID
+                            DocItemRow.ControlID = Row.PersonControlID
+                            DocItemRow.DetailID1 = Row.PersonDetailID1
+                            DocItemRow.DetailID2 = Row.PersonDetailID2
                         Else
-                            arcr.TotalID = afi.TotalID
-                            arcr.ControlID = afi.ControlID
-                            arcr.DetailID1 = afi.DetailID1
-                            arcr.DetailID2 = afi.DetailID2
+                            DocItemRow.TotalID = afi.TotalID
+                            DocItemRow.ControlID = afi.ControlID
+                            DocItemRow.DetailID1 = afi.DetailID1
+                            DocItemRow.DetailID2 = afi.DetailID2
 
                         End If
                     End If
                 Case Else
-                    arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
-                    arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
-                    arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
-                    arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+                    DocItemRow.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+                    DocItemRow.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+                    DocItemRow.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+                    DocItemRow.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
             End Select
         End If
         ' Applied after every choice above, so a nonnull, positive HamlDocCreditTotalID on the
         ' row overrides all branches, including the Flags ones. All four IDs are taken from
         ' the row together.
         If Not Row.IsHamlDocCreditTotalIDNull AndAlso Row.HamlDocCreditTotalID > 0 Then
-            arcr.TotalID = Row.HamlDocCreditTotalID
-            arcr.ControlID = Row.HamlDocCreditControlID
-            arcr.DetailID1 = Row.HamlDocCreditDetailID1
-            arcr.DetailID2 = Row.HamlDocCreditDetailID2
+            DocItemRow.TotalID = Row.HamlDocCreditTotalID
+            DocItemRow.ControlID = Row.HamlDocCreditControlID
+            DocItemRow.DetailID1 = Row.HamlDocCreditDetailID1
+            DocItemRow.DetailID2 = Row.HamlDocCreditDetailID2
         End If
-        arcr.Credit = Row.HamlAndOther
-        arcr.Debit = 0
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder
+        DocItemRow.Credit = Row.HamlAndOther
+        DocItemRow.Debit = 0
+        DocItemRow.Description = WareDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder
         ShowOrder += 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = Row.CostCenter
-        arcr.Project = Row.Project
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = Row.CostCenter
+        DocItemRow.Project = Row.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
 
-        arcr = tarc.NewAccDocItemRow
+        DocItemRow = tblDocs.NewAccDocItemRow
         ' A low-bits value of 2 puts the person on the debit side. Values 4 and 2 cannot both
         ' hold, so this test sends at most one side to the person; the value 0 can still reach
         ' the person on either side below.
         If (Row.Flags And 7) = 2 Then
-            arcr.TotalID = Row.PersonTotalID
-            arcr.ControlID = Row.PersonControlID
-            arcr.DetailID1 = Row.PersonDetailID1
-            arcr.DetailID2 = Row.PersonDetailID2
+            DocItemRow.TotalID = Row.PersonTotalID
+            DocItemRow.ControlID = Row.PersonControlID
+            DocItemRow.DetailID1 = Row.PersonDetailID1
+            DocItemRow.DetailID2 = Row.PersonDetailID2
         Else
             Select Case Type
                 Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                    arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
-                    arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
-                    arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
-                    arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+                    DocItemRow.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+                    DocItemRow.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+                    DocItemRow.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+                    DocItemRow.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
 
                 Case Else
                     If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                             AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
-                        arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                        arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                        arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                        arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                        DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                        DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                        DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                        DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                     Else
                         ' A low-bits value of 0, or no configured FixedOutAccount, uses the
                         ' person; any other value except 2 uses FixedOutAccount as configured.
                         If (Row.Flags And 7) = 0 OrElse AppConfig.Warehouse.FixedOutAccount.TotalID = 0 Then
-                            arcr.TotalID = Row.PersonTotalID
-                            arcr.ControlID = Row.PersonControlID
-                            arcr.DetailID1 = Row.PersonDetailID1
-                            arcr.DetailID2 = Row.PersonDetailID2
+                            DocItemRow.TotalID = Row.PersonTotalID
+                            DocItemRow.ControlID = Row.PersonControlID
+                            DocItemRow.DetailID1 = Row.PersonDetailID1
+                            DocItemRow.DetailID2 = Row.PersonDetailID2
                         Else
-                            arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                            arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                            arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                            arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                            DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                            DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                            DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                            DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                         End If
                     End If
             End Select
@@ -405,25 +405,25 @@ Partial Public Class Warehouse
         ' Same override for the debit side, keyed on HamlDocDebitTotalID; it wins over the
         ' Flags and type branches.
         If Not Row.IsHamlDocDebitTotalIDNull AndAlso Row.HamlDocDebitTotalID > 0 Then
-            arcr.TotalID = Row.HamlDocDebitTotalID
-            arcr.ControlID = Row.HamlDocDebitControlID
-            arcr.DetailID1 = Row.HamlDocDebitDetailID1
-            arcr.DetailID2 = Row.HamlDocDebitDetailID2
+            DocItemRow.TotalID = Row.HamlDocDebitTotalID
+            DocItemRow.ControlID = Row.HamlDocDebitControlID
+            DocItemRow.DetailID1 = Row.HamlDocDebitDetailID1
+            DocItemRow.DetailID2 = Row.HamlDocDebitDetailID2
         End If
-        arcr.Credit = 0
-        arcr.Debit = Row.HamlAndOther
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder + 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = Row.CostCenter
-        arcr.Project = Row.Project
+        DocItemRow.Credit = 0
+        DocItemRow.Debit = Row.HamlAndOther
+        DocItemRow.Description = WareDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder + 1
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = Row.CostCenter
+        DocItemRow.Project = Row.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
-        Return tarc
+        Return tblDocs
     End Function
     ''' <summary>
     ''' Variant of GenerateHamlArticle that spreads the debit over goods lines. It adds one
@@ -433,85 +433,85 @@ Partial Public Class Warehouse
     ''' details, only the credit row is returned.
     ''' </summary>
     Public Function GenerateHamlArticle2(ByVal Row As AccWinData.dsDoc.AccWarehouseRow, ByVal Type As AccWin.AccTools.AccTypes.WarehouseType, ByVal ShowOrder As Integer) As AccWinData.dsDoc.AccDocItemDataTable
-        Dim tarc As New AccWinData.dsDoc.AccDocItemDataTable
-        Dim dsc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
+        Dim tblDocs As New AccWinData.dsDoc.AccDocItemDataTable
+        Dim WareDesc As String = GenerateDocDescription(Row, Type, "بابت حمل و سایر هزینه‌ها ")
 
         Dim warehouseDetails() As AccWinData.dsDoc.AccWarehouseDetailsRow
         warehouseDetails = Row.GetAccWarehouseDetailsRows()
-        Dim arcr As AccWinData.dsDoc.AccDocItemRow
+        Dim DocItemRow As AccWinData.dsDoc.AccDocItemRow
         For Each warehouseDetail As AccWinData.dsDoc.AccWarehouseDetailsRow In warehouseDetails
             ' Details with a null, zero or negative Haml produce no row.
             If Not warehouseDetail.IsHamlNull AndAlso warehouseDetail.Haml > 0 Then
-                arcr = tarc.NewAccDocItemRow
+                DocItemRow = tblDocs.NewAccDocItemRow
                 ' By default each debit goes to the detail's order account. HavaleKala uses
                 ' the configured fixed out account instead when its TotalID is nonzero.
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala AndAlso
                     AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
-                    arcr.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
-                    arcr.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
-                    arcr.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
-                    arcr.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
+                    DocItemRow.TotalID = AppConfig.Warehouse.FixedOutAccount.TotalID
+                    DocItemRow.ControlID = AppConfig.Warehouse.FixedOutAccount.ControlID
+                    DocItemRow.DetailID1 = AppConfig.Warehouse.FixedOutAccount.DetailID1
+                    DocItemRow.DetailID2 = AppConfig.Warehouse.FixedOutAccount.DetailID2
                 Else
-                    arcr.TotalID = warehouseDetail.OrderTotalID
-                    arcr.ControlID = warehouseDetail.OrderControlID
-                    arcr.DetailID1 = warehouseDetail.OrderDetailID1
-                    arcr.DetailID2 = warehouseDetail.OrderDetailID2
+                    DocItemRow.TotalID = warehouseDetail.OrderTotalID
+                    DocItemRow.ControlID = warehouseDetail.OrderControlID
+                    DocItemRow.DetailID1 = warehouseDetail.OrderDetailID1
+                    DocItemRow.DetailID2 = warehouseDetail.OrderDetailID2
                 End If
 
                 ' The row-level debit override replaces the per-detail account on each debit
                 ' row, so all of them then post to that one account.
                 If Not Row.IsHamlDocDebitTotalIDNull AndAlso Row.HamlDocDebitTotalID > 0 Then
-                    arcr.TotalID = Row.HamlDocDebitTotalID
-                    arcr.ControlID = Row.HamlDocDebitControlID
-                    arcr.DetailID1 = Row.HamlDocDebitDetailID1
-                    arcr.DetailID2 = Row.HamlDocDebitDetailID2
+                    DocItemRow.TotalID = Row.HamlDocDebitTotalID
+                    DocItemRow.ControlID = Row.HamlDocDebitControlID
+                    DocItemRow.DetailID1 = Row.HamlDocDebitDetailID1
+                    DocItemRow.DetailID2 = Row.HamlDocDebitDetailID2
                 End If
 
-                arcr.Credit = 0
-                arcr.Debit = warehouseDetail.Haml
-                arcr.Description = dsc
-                arcr.RelationID = 0
-                arcr.HeaderID = 0
+                DocItemRow.Credit = 0
+                DocItemRow.Debit = warehouseDetail.Haml
+                DocItemRow.Description = WareDesc
+                DocItemRow.RelationID = 0
+                DocItemRow.HeaderID = 0
                 ' Every debit row gets ShowOrder + 1 and the credit row gets ShowOrder. The
                 ' credit therefore sorts ahead of the debits, which all share one number.
-                arcr.ShowOrder = ShowOrder + 1
-                arcr.UpdateDate = Now
-                arcr.Updater = 0
-                arcr.CostCenter = Row.CostCenter
-                arcr.Project = Row.Project
+                DocItemRow.ShowOrder = ShowOrder + 1
+                DocItemRow.UpdateDate = Now
+                DocItemRow.Updater = 0
+                DocItemRow.CostCenter = Row.CostCenter
+                DocItemRow.Project = Row.Project
 
-                tarc.AddAccDocItemRow(arcr)
+                tblDocs.AddAccDocItemRow(DocItemRow)
             End If
         Next
         ' The single credit goes to HamlAccount unless the row carries its own credit account.
-        arcr = tarc.NewAccDocItemRow
-        arcr.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
-        arcr.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
-        arcr.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
-        arcr.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
+        DocItemRow = tblDocs.NewAccDocItemRow
+        DocItemRow.TotalID = AppConfig.Warehouse.HamlAccount.TotalID
+        DocItemRow.ControlID = AppConfig.Warehouse.HamlAccount.ControlID
+        DocItemRow.DetailID1 = AppConfig.Warehouse.HamlAccount.DetailID1
+        DocItemRow.DetailID2 = AppConfig.Warehouse.HamlAccount.DetailID2
 
 
         If Not Row.IsHamlDocCreditTotalIDNull AndAlso Row.HamlDocCreditTotalID > 0 Then
-            arcr.TotalID = Row.HamlDocCreditTotalID
-            arcr.ControlID = Row.HamlDocCreditControlID
-            arcr.DetailID1 = Row.HamlDocCreditDetailID1
-            arcr.DetailID2 = Row.HamlDocCreditDetailID2
+            DocItemRow.TotalID = Row.HamlDocCreditTotalID
+            DocItemRow.ControlID = Row.HamlDocCreditControlID
+            DocItemRow.DetailID1 = Row.HamlDocCreditDetailID1
+            DocItemRow.DetailID2 = Row.HamlDocCreditDetailID2
         End If
-        arcr.Credit = Row.HamlAndOther
-        arcr.Debit = 0
-        arcr.Description = dsc
-        arcr.RelationID = 0
-        arcr.HeaderID = 0
-        arcr.ShowOrder = ShowOrder
+        DocItemRow.Credit = Row.HamlAndOther
+        DocItemRow.Debit = 0
+        DocItemRow.Description = WareDesc
+        DocItemRow.RelationID = 0
+        DocItemRow.HeaderID = 0
+        DocItemRow.ShowOrder = ShowOrder
         ShowOrder += 1
-        arcr.UpdateDate = Now
-        arcr.Updater = 0
-        arcr.CostCenter = Row.CostCenter
-        arcr.Project = Row.Project
+        DocItemRow.UpdateDate = Now
+        DocItemRow.Updater = 0
+        DocItemRow.CostCenter = Row.CostCenter
+        DocItemRow.Project = Row.Project
 
-        tarc.AddAccDocItemRow(arcr)
+        tblDocs.AddAccDocItemRow(DocItemRow)
 
-        Return tarc
+        Return tblDocs
     End Function
 
 End Class
