@@ -23,24 +23,24 @@ Partial Public Class Warehouse
             ' methods. Its goods lines therefore take the Case Else path and are debited from
             ' the order account.
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                Dim aro As AccWinData.dsAccounts.AccListRow = AccWin.AccTools.SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                Dim OrderAccount As AccWinData.dsAccounts.AccListRow = AccWin.AccTools.SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                 ' When UseTotalBuyForDoc is set, the corresponding Buy account replaces the
                 ' account-list lookup.
                 If AccWin.AccTools.SharedData.AppConfig.Warehouse.UseTotalBuyForDoc = True Then
-                    aro = AccTools.Common.GetCorespondAcc(Common.AccountType.Buy, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                    OrderAccount = AccTools.Common.GetCorespondAcc(Common.AccountType.Buy, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
                 End If
                 ' Nothing means no account row was found. The order IDs from the detail are
                 ' then posted as they stand.
-                If aro Is Nothing Then
+                If OrderAccount Is Nothing Then
                     DocItemRow.TotalID = tr.OrderTotalID
                     DocItemRow.ControlID = tr.OrderControlID
                     DocItemRow.DetailID1 = tr.OrderDetailID1
                     DocItemRow.DetailID2 = tr.OrderDetailID2
                 Else
-                    DocItemRow.TotalID = aro.TotalID
-                    DocItemRow.ControlID = aro.ControlID
-                    DocItemRow.DetailID1 = aro.DetailID1
-                    DocItemRow.DetailID2 = aro.DetailID2
+                    DocItemRow.TotalID = OrderAccount.TotalID
+                    DocItemRow.ControlID = OrderAccount.ControlID
+                    DocItemRow.DetailID1 = OrderAccount.DetailID1
+                    DocItemRow.DetailID2 = OrderAccount.DetailID2
                 End If
             Case Else
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.HavaleKala OrElse Type = AccWin.AccTools.AccTypes.WarehouseType.ForoshKala Then
@@ -48,18 +48,18 @@ Partial Public Class Warehouse
                     ' on and a final total account with TotalID above 0 is configured.
                     ' Otherwise FixedOutAccount is used, then the person.
                     If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
-                        Dim asll As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
-                        asll = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
-                        If asll Is Nothing Then
+                        Dim SellAccount As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                        SellAccount = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        If SellAccount Is Nothing Then
                             DocItemRow.TotalID = tr.OrderTotalID
                             DocItemRow.ControlID = tr.OrderControlID
                             DocItemRow.DetailID1 = tr.OrderDetailID1
                             DocItemRow.DetailID2 = tr.OrderDetailID2
                         Else
-                            DocItemRow.TotalID = asll.TotalID
-                            DocItemRow.ControlID = asll.ControlID
-                            DocItemRow.DetailID1 = asll.DetailID1
-                            DocItemRow.DetailID2 = asll.DetailID2
+                            DocItemRow.TotalID = SellAccount.TotalID
+                            DocItemRow.ControlID = SellAccount.ControlID
+                            DocItemRow.DetailID1 = SellAccount.DetailID1
+                            DocItemRow.DetailID2 = SellAccount.DetailID2
                         End If
                     Else
                         ' A TotalID of 0 means no fixed out account is configured, so the
@@ -77,20 +77,20 @@ Partial Public Class Warehouse
                         End If
                     End If
                 Else
-                    Dim amd As AccWinData.dsAccounts.AccListRow
+                    Dim DebitAccount As AccWinData.dsAccounts.AccListRow
                     ' For AmaniMaNazdDigaran the debit comes from the item's order
                     ' account; every other remaining type uses the person account. Either way,
                     ' a failed lookup falls back to the person IDs.
                     If Type = AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran Then
-                        amd = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                        DebitAccount = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                     Else
-                        amd = SharedData.FindAccListRow(tr.AccWarehouseRow.PersonTotalID, tr.AccWarehouseRow.PersonControlID, tr.AccWarehouseRow.PersonDetailID1, tr.AccWarehouseRow.PersonDetailID2, True, False)
+                        DebitAccount = SharedData.FindAccListRow(tr.AccWarehouseRow.PersonTotalID, tr.AccWarehouseRow.PersonControlID, tr.AccWarehouseRow.PersonDetailID1, tr.AccWarehouseRow.PersonDetailID2, True, False)
                     End If
-                    If amd Is Nothing = False Then
-                        DocItemRow.TotalID = amd.TotalID
-                        DocItemRow.ControlID = amd.ControlID
-                        DocItemRow.DetailID1 = amd.DetailID1
-                        DocItemRow.DetailID2 = amd.DetailID2
+                    If DebitAccount Is Nothing = False Then
+                        DocItemRow.TotalID = DebitAccount.TotalID
+                        DocItemRow.ControlID = DebitAccount.ControlID
+                        DocItemRow.DetailID1 = DebitAccount.DetailID1
+                        DocItemRow.DetailID2 = DebitAccount.DetailID2
                     Else
                         DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
                         DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
@@ -121,14 +121,14 @@ Partial Public Class Warehouse
         DocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                Dim afi As AccTools.AccConfigurationValues.Account = AccWin.AccTools.AccConfigurationValues.GetFixedInAccount(CInt(tr.AccWarehouseRow.WarehouseID))
+                Dim FixedAccount As AccTools.AccConfigurationValues.Account = AccWin.AccTools.AccConfigurationValues.GetFixedInAccount(CInt(tr.AccWarehouseRow.WarehouseID))
                 ' The warehouse's fixed-in account is used only for ResidKala. The other
                 ' incoming types credit the person even when such an account is configured.
-                If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                    DocItemRow.TotalID = afi.TotalID
-                    DocItemRow.ControlID = afi.ControlID
-                    DocItemRow.DetailID1 = afi.DetailID1
-                    DocItemRow.DetailID2 = afi.DetailID2
+                If Not FixedAccount.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                    DocItemRow.TotalID = FixedAccount.TotalID
+                    DocItemRow.ControlID = FixedAccount.ControlID
+                    DocItemRow.DetailID1 = FixedAccount.DetailID1
+                    DocItemRow.DetailID2 = FixedAccount.DetailID2
                 Else
                     DocItemRow.TotalID = tr.AccWarehouseRow.PersonTotalID
                     DocItemRow.ControlID = tr.AccWarehouseRow.PersonControlID
@@ -136,24 +136,24 @@ Partial Public Class Warehouse
                     DocItemRow.DetailID2 = tr.AccWarehouseRow.PersonDetailID2
                 End If
             Case Else
-                Dim aro1 As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                Dim OrderAccount As AccWinData.dsAccounts.AccListRow = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
                 ' For AmaniMaNazdDigaran the credit follows the same order as the
                 ' HavaleKala and ForoshKala debit: Sale-corresponding account, else
                 ' FixedOutAccount, else person.
                 If Type = AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran Then
                     If AppConfig.Warehouse.UseTotalFinalForDoc = True AndAlso AppConfig.Warehouse.TotalAccountFinal.TotalID > 0 Then
-                        aro1 = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
-                        aro1 = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
-                        If aro1 Is Nothing Then
+                        OrderAccount = SharedData.FindAccListRow(tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2, True, False)
+                        OrderAccount = Common.GetCorespondAcc(Common.AccountType.Sell, tr.OrderTotalID, tr.OrderControlID, tr.OrderDetailID1, tr.OrderDetailID2)
+                        If OrderAccount Is Nothing Then
                             DocItemRow.TotalID = tr.OrderTotalID
                             DocItemRow.ControlID = tr.OrderControlID
                             DocItemRow.DetailID1 = tr.OrderDetailID1
                             DocItemRow.DetailID2 = tr.OrderDetailID2
                         Else
-                            DocItemRow.TotalID = aro1.TotalID
-                            DocItemRow.ControlID = aro1.ControlID
-                            DocItemRow.DetailID1 = aro1.DetailID1
-                            DocItemRow.DetailID2 = aro1.DetailID2
+                            DocItemRow.TotalID = OrderAccount.TotalID
+                            DocItemRow.ControlID = OrderAccount.ControlID
+                            DocItemRow.DetailID1 = OrderAccount.DetailID1
+                            DocItemRow.DetailID2 = OrderAccount.DetailID2
                         End If
                     Else
                         If AppConfig.Warehouse.FixedOutAccount.TotalID <> 0 Then
@@ -171,16 +171,16 @@ Partial Public Class Warehouse
                 Else
                     ' Other types credit the item's order account, taken through the account
                     ' list when it has a matching row.
-                    If aro1 Is Nothing Then
+                    If OrderAccount Is Nothing Then
                         DocItemRow.TotalID = tr.OrderTotalID
                         DocItemRow.ControlID = tr.OrderControlID
                         DocItemRow.DetailID1 = tr.OrderDetailID1
                         DocItemRow.DetailID2 = tr.OrderDetailID2
                     Else
-                        DocItemRow.TotalID = aro1.TotalID
-                        DocItemRow.ControlID = aro1.ControlID
-                        DocItemRow.DetailID1 = aro1.DetailID1
-                        DocItemRow.DetailID2 = aro1.DetailID2
+                        DocItemRow.TotalID = OrderAccount.TotalID
+                        DocItemRow.ControlID = OrderAccount.ControlID
+                        DocItemRow.DetailID1 = OrderAccount.DetailID1
+                        DocItemRow.DetailID2 = OrderAccount.DetailID2
                     End If
                 End If
         End Select
@@ -212,14 +212,14 @@ Partial Public Class Warehouse
         Dim DocItemRow As AccWinData.dsDoc.AccDocItemRow = tblDocs.NewAccDocItemRow
         Select Case Type
             Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
+                Dim FixedAccount As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
                 ' As for goods lines, the fixed-in account applies only to ResidKala with a
                 ' nonzero TotalID.
-                If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                    DocItemRow.TotalID = afi.TotalID
-                    DocItemRow.ControlID = afi.ControlID
-                    DocItemRow.DetailID1 = afi.DetailID1
-                    DocItemRow.DetailID2 = afi.DetailID2
+                If Not FixedAccount.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                    DocItemRow.TotalID = FixedAccount.TotalID
+                    DocItemRow.ControlID = FixedAccount.ControlID
+                    DocItemRow.DetailID1 = FixedAccount.DetailID1
+                    DocItemRow.DetailID2 = FixedAccount.DetailID2
                 Else
                     DocItemRow.TotalID = Row.PersonTotalID
                     DocItemRow.ControlID = Row.PersonControlID
@@ -307,26 +307,26 @@ Partial Public Class Warehouse
         Else
             Select Case Type
                 Case AccWin.AccTools.AccTypes.WarehouseType.ResidKala, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzForoshKala, AccWin.AccTools.AccTypes.WarehouseType.ResidTolidKala, AccWin.AccTools.AccTypes.WarehouseType.EntghalBeAnbar, AccWin.AccTools.AccTypes.WarehouseType.ResidAmaniKala, AccWin.AccTools.AccTypes.WarehouseType.AmaniMaNazdDigaran, AccWin.AccTools.AccTypes.WarehouseType.FirstMojodi, AccWin.AccTools.AccTypes.WarehouseType.BargashtAzMasraf, AccWin.AccTools.AccTypes.WarehouseType.BargashtAmaniMaNazdDigaran 'Order In
-                    Dim afi As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
-                    If Not afi.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
-                        DocItemRow.TotalID = afi.TotalID
-                        DocItemRow.ControlID = afi.ControlID
-                        DocItemRow.DetailID1 = afi.DetailID1
-                        DocItemRow.DetailID2 = afi.DetailID2
+                    Dim FixedAccount As AccTools.AccConfigurationValues.Account = AccTools.AccConfigurationValues.GetFixedInAccount(CInt(Row.WarehouseID))
+                    If Not FixedAccount.TotalID = 0 AndAlso Type = AccWin.AccTools.AccTypes.WarehouseType.ResidKala Then
+                        DocItemRow.TotalID = FixedAccount.TotalID
+                        DocItemRow.ControlID = FixedAccount.ControlID
+                        DocItemRow.DetailID1 = FixedAccount.DetailID1
+                        DocItemRow.DetailID2 = FixedAccount.DetailID2
                     Else
                         ' Reached when the type is not ResidKala or the warehouse has no
                         ' fixed-in account. A low-bits value of 0, or no fixed-in account, uses
-                        ' the person; any other value except 4 uses afi for this warehouse.
-                        If (Row.Flags And 7) = 0 OrElse afi.TotalID = 0 Then
+                        ' the person; any other value except 4 uses FixedAccount for this warehouse.
+                        If (Row.Flags And 7) = 0 OrElse FixedAccount.TotalID = 0 Then
                             DocItemRow.TotalID = Row.PersonTotalID
                             DocItemRow.ControlID = Row.PersonControlID
                             DocItemRow.DetailID1 = Row.PersonDetailID1
                             DocItemRow.DetailID2 = Row.PersonDetailID2
                         Else
-                            DocItemRow.TotalID = afi.TotalID
-                            DocItemRow.ControlID = afi.ControlID
-                            DocItemRow.DetailID1 = afi.DetailID1
-                            DocItemRow.DetailID2 = afi.DetailID2
+                            DocItemRow.TotalID = FixedAccount.TotalID
+                            DocItemRow.ControlID = FixedAccount.ControlID
+                            DocItemRow.DetailID1 = FixedAccount.DetailID1
+                            DocItemRow.DetailID2 = FixedAccount.DetailID2
 
                         End If
                     End If
