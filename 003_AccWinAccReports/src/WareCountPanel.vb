@@ -59,7 +59,7 @@ Public Class WareCountPanel
         Dim acID As Long
         Dim u As Long
         Dim us As String = ""
-        Dim dtUnit As dsApplication.SmallListsDataTable = Common.GetSmallList(1)
+        Dim dtUnit As dsApplication.SmallListsDataTable = Common.GetSmallList(AccTypes.SmallListTypes.Unit)
 
         ds.WareCount.Clear()
 
