@@ -43,27 +43,27 @@ Public Class WareCountPanel
 #Region " Preview - Print Functiones "
     Public Sub PrepareData(ByRef ds As dsReports2)
 
-        Dim acleaf As dsAccounts.AccListRow = Me.acAccount.SelectedRow
+        Dim SelectedAccount As dsAccounts.AccListRow = Me.acAccount.SelectedRow
         Dim strFilter As String = "Type=4"
         Dim strTitle As String
         ' With no selection, every warehouse account is listed.
-        If acleaf Is Nothing Then
+        If SelectedAccount Is Nothing Then
             strTitle = "«كلیه انبارها»"
         Else
             ' Prefix match picks up every account under the chosen warehouse; quotes are doubled
             ' for the filter expression.
-            strFilter &= " AND Code Like '" & acleaf.Code.Replace("'", "''") & "%'"
-            strTitle = acleaf.Title
-            Dim wareCode As String = acleaf.Code
+            strFilter &= " AND Code Like '" & SelectedAccount.Code.Replace("'", "''") & "%'"
+            strTitle = SelectedAccount.Title
+            Dim wareCode As String = SelectedAccount.Code
         End If
-        Dim acID As Long
-        Dim u As Long
-        Dim us As String = ""
+        Dim UnitID As Long
+        Dim LastUnitID As Long
+        Dim UnitTitle As String = ""
         Dim dtUnit As dsApplication.SmallListsDataTable = Common.GetSmallList(AccTypes.SmallListTypes.Unit)
 
         ds.WareCount.Clear()
 
-        u = -1
+        LastUnitID = -1
         ds.EnforceConstraints = False
 
         Dim f() = SharedData.dsoAccounts.AccList.Select(strFilter)
@@ -71,20 +71,20 @@ Public Class WareCountPanel
             If Common.IsAccountLeaf(j.Code) Then
                 Dim acinfo As dsAccounts.AccWarehouseInfoRow = Common.GetWarehouseInfo(j)
                 ' Accounts without warehouse info fall back to the configured default unit.
-                If acinfo IsNot Nothing Then acID = acinfo.Unit Else acID = SharedData.AppConfig.Global.DefaultUnit
-                ' Consecutive rows with the same unit reuse the previous title; u starts at -1 so
+                If acinfo IsNot Nothing Then UnitID = acinfo.Unit Else UnitID = SharedData.AppConfig.Global.DefaultUnit
+                ' Consecutive rows with the same unit reuse the previous title; LastUnitID starts at -1 so
                 ' the first row always does the lookup.
-                If acID <> u Then
-                    Dim acRow = dtUnit.FindByID(acID)
-                    If acRow IsNot Nothing Then us = acRow.Title Else us = ""
+                If UnitID <> LastUnitID Then
+                    Dim UnitRow = dtUnit.FindByID(UnitID)
+                    If UnitRow IsNot Nothing Then UnitTitle = UnitRow.Title Else UnitTitle = ""
                 End If
                 Dim code As String = j.Code
                 ' Drops the selected warehouse's code and the two characters after it, so rows
                 ' show codes relative to it; the selected account itself keeps its full code.
-                If acleaf IsNot Nothing AndAlso code.Length > acleaf.Code.Length Then code = code.Substring(acleaf.Code.Length + 2)
+                If SelectedAccount IsNot Nothing AndAlso code.Length > SelectedAccount.Code.Length Then code = code.Substring(SelectedAccount.Code.Length + 2)
                 With j
-                    Dim row As dsReports2.ViwWareCountRow = ds.ViwWareCount.AddViwWareCountRow(.TotalID, .ControlID, .DetailID1, .DetailID2, acID, 0, 0, 0, 1, 0, 0, 0, .Title,
-                                                                             Now(), Now(), 0, "", "", code, us, 0, 0, strTitle, 0)
+                    Dim row As dsReports2.ViwWareCountRow = ds.ViwWareCount.AddViwWareCountRow(.TotalID, .ControlID, .DetailID1, .DetailID2, UnitID, 0, 0, 0, 1, 0, 0, 0, .Title,
+                                                                             Now(), Now(), 0, "", "", code, UnitTitle, 0, 0, strTitle, 0)
                     ' Count columns are nulled so the printed sheet shows blank boxes to fill in
                     ' rather than zeros.
                     row.SetCount1Null()
@@ -92,7 +92,7 @@ Public Class WareCountPanel
                     row.SetCount3Null()
                 End With
 
-                u = acID
+                LastUnitID = UnitID
             End If
         Next
     End Sub
