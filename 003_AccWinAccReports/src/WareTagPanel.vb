@@ -28,8 +28,8 @@ Public Class WareTagPanel
         PrepareData(ds)
         ' An empty result shows a message instead of an empty report.
         If ds.ViwWareCount.Count > 0 Then
-            Dim fmc As New WareTagPrint
-            fmc.ShowReport("تگ انبارگردانی", ds.ViwWareCount, MdiParent)
+            Dim frm As New WareTagPrint
+            frm.ShowReport("تگ انبارگردانی", ds.ViwWareCount, MdiParent)
         Else
             FenletorLib.AzMsgBox.Show("انبار انتخاب شده كالا ندارد!")
         End If
@@ -51,51 +51,51 @@ Public Class WareTagPanel
     End Sub
 
     Public Sub PrepareData(ByRef ds As dsReports2)
-        Dim sf As String
-        Dim dac As dsAccounts.AccListRow = CType(acAccount.SelectedRow, dsAccounts.AccListRow)
+        Dim strTitle As String
+        Dim SelectedAccount As dsAccounts.AccListRow = CType(acAccount.SelectedRow, dsAccounts.AccListRow)
         Dim fltr As String = "Type=4"
-        ' With no warehouse picked, every warehouse account is listed, and sf carries the scope
+        ' With no warehouse picked, every warehouse account is listed, and strTitle carries the scope
         ' label into each row.
-        If dac Is Nothing Then
-            sf = "«كلیه انبارها»"
+        If SelectedAccount Is Nothing Then
+            strTitle = "«كلیه انبارها»"
         Else
             ' Quotes are doubled so the code stays one literal in the Select expression.
-            fltr &= " AND Code Like '" & dac.Code.Replace("'", "''") & "%'"
-            sf = dac.Title
+            fltr &= " AND Code Like '" & SelectedAccount.Code.Replace("'", "''") & "%'"
+            strTitle = SelectedAccount.Title
         End If
-        Dim ttUtID As Long
-        Dim uid As Long
-        Dim ut As String = ""
-        Dim dtu As dsApplication.SmallListsDataTable = Common.GetSmallList(AccTypes.SmallListTypes.Unit)
+        Dim LastUnitID As Long
+        Dim UnitID As Long
+        Dim UnitTitle As String = ""
+        Dim dtUnit As dsApplication.SmallListsDataTable = Common.GetSmallList(AccTypes.SmallListTypes.Unit)
         ds.WareCount.Clear()
-        ttUtID = -1
+        LastUnitID = -1
         ds.EnforceConstraints = False
         For Each dr As dsAccounts.AccListRow In SharedData.dsoAccounts.AccList.Select(fltr)
             ' Only leaf accounts get a tag.
             If Common.IsAccountLeaf(dr.Code) Then
-                Dim dwi As dsAccounts.AccWarehouseInfoRow = Common.GetWarehouseInfo(dr)
-                If dwi IsNot Nothing Then
-                    uid = dwi.Unit
+                Dim WareInfo As dsAccounts.AccWarehouseInfoRow = Common.GetWarehouseInfo(dr)
+                If WareInfo IsNot Nothing Then
+                    UnitID = WareInfo.Unit
                 Else
                     ' An item without warehouse info gets unit 0.
-                    uid = 0
+                    UnitID = 0
                 End If
-                If uid <> ttUtID Then
-                    Dim dru As dsApplication.SmallListsRow = dtu.FindByID(uid)
-                    If dru IsNot Nothing Then
-                        ut = dru.Title
+                If UnitID <> LastUnitID Then
+                    Dim UnitRow As dsApplication.SmallListsRow = dtUnit.FindByID(UnitID)
+                    If UnitRow IsNot Nothing Then
+                        UnitTitle = UnitRow.Title
                     Else
-                        ut = ""
+                        UnitTitle = ""
                     End If
                 End If
-                Dim wid As String = dr.Code
-                If dac IsNot Nothing Then
+                Dim code As String = dr.Code
+                If SelectedAccount IsNot Nothing Then
                     ' Drops the warehouse prefix and two more characters, e.g. prefix "1201" (4)
                     ' on "120100015" keeps "015".
-                    wid = wid.Substring(dac.Code.Length + 2)
+                    code = code.Substring(SelectedAccount.Code.Length + 2)
                 End If
                 With dr
-                    With ds.ViwWareCount.AddViwWareCountRow(.TotalID, .ControlID, .DetailID1, .DetailID2, uid, 0D, 0D, 0D, 1L, 0D, 0D, 0D, .Title, Now, Now, 0L, "", "", wid, ut, 0D, 0D, sf, 0D)
+                    With ds.ViwWareCount.AddViwWareCountRow(.TotalID, .ControlID, .DetailID1, .DetailID2, UnitID, 0D, 0D, 0D, 1L, 0D, 0D, 0D, .Title, Now, Now, 0L, "", "", code, UnitTitle, 0D, 0D, strTitle, 0D)
                         ' Counts start null, overriding the zeros passed to the row constructor.
                         .SetCount1Null()
                         .SetCount2Null()
