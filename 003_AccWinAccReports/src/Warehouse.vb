@@ -291,8 +291,8 @@ Imports AccWin.AccTools.PublicValues
 
             ' Loads nothing when the header is already in ds, so rows already there are
             ' neither refreshed nor overwritten.
-            Dim tmpID As AccWinData.dsDoc.AccWarehouseRow = ds.AccWarehouse.FindByID(ID)
-            If tmpID Is Nothing Then
+            Dim HeaderRow As AccWinData.dsDoc.AccWarehouseRow = ds.AccWarehouse.FindByID(ID)
+            If HeaderRow Is Nothing Then
                 WCommand.CommandText = "SELECT * FROM AccWarehouse WITH(NOLOCK) WHERE ID=" & ID
                 ds.AccWarehouse.Load(WCommand.ExecuteReader(), LoadOption.OverwriteChanges)
 
