@@ -344,16 +344,16 @@ Imports AccWin.AccTools.PublicValues
             Conn.Open()
             State = True
         End If
-        Dim Reminder As Decimal
+        Dim Remainder As Decimal
         Try
             Remaind.CommandType = CommandType.Text
             Dim Temp As Object = Remaind.ExecuteScalar
-            If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 Else Reminder = CDec(Temp)
+            If Temp Is Nothing OrElse Temp Is DBNull.Value Then Remainder = 0 Else Remainder = CDec(Temp)
             ' Second pass: flipping the filter to input document types turns the running value
             ' into inputs minus the outputs from the first pass.
             Remaind.CommandText = Remaind.CommandText.Replace("not InOrOut in " & AccTypes.WareTypeInputs, "InOrOut in " & AccTypes.WareTypeInputs)
             Temp = Remaind.ExecuteScalar
-            If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 - Reminder Else Reminder = CDec(Temp) - Reminder
+            If Temp Is Nothing OrElse Temp Is DBNull.Value Then Remainder = 0 - Remainder Else Remainder = CDec(Temp) - Remainder
             Remaind.CommandText = Remaind.CommandText.Replace("InOrOut in " & AccTypes.WareTypeInputs, "not InOrOut in " & AccTypes.WareTypeInputs)
             ' Third pass: back to non-input types, with the warehouse match moved to
             ' WarehouseIDTo, so lines sent into this warehouse from elsewhere are added. It runs
@@ -363,7 +363,7 @@ Imports AccWin.AccTools.PublicValues
             If WarehouseNo > 0 Then
                 Remaind.CommandText = Remaind.CommandText.Replace("WarehouseID=", "WarehouseIDTo=")
                 Temp = Remaind.ExecuteScalar
-                If Temp Is Nothing OrElse Temp Is DBNull.Value Then Reminder = 0 + Reminder Else Reminder = CDec(Temp) + Reminder
+                If Temp Is Nothing OrElse Temp Is DBNull.Value Then Remainder = 0 + Remainder Else Remainder = CDec(Temp) + Remainder
             End If
         Finally
             If State = True Then
@@ -371,7 +371,7 @@ Imports AccWin.AccTools.PublicValues
             End If
 
         End Try
-        Return Reminder
+        Return Remainder
     End Function
 
     Public Shared Function GetFormTypeValues(ByVal ac As AccListRow, ByVal WarehouseNo As Long, ByVal FormType As Integer, Optional ByVal Conn As SqlClient.SqlConnection = Nothing) As Decimal
