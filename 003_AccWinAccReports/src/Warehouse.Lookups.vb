@@ -513,10 +513,10 @@ Partial Public Class Warehouse
             CloseConn()
         End Try
     End Function
-    Private Function GetMax(ByVal Filed As String) As Integer
+    Private Function GetMax(ByVal Field As String) As Integer
         Dim cmd As SqlCommand
-        ' Filed becomes part of the SQL text as a column name. Returns 0 on an empty table.
-        cmd = New SqlCommand("SELECT Max(" & Filed & ") FROM AccWarehouse WITH(NOLOCK)", Connection)
+        ' Field becomes part of the SQL text as a column name. Returns 0 on an empty table.
+        cmd = New SqlCommand("SELECT Max(" & Field & ") FROM AccWarehouse WITH(NOLOCK)", Connection)
         cmd.CommandTimeout = Connection.ConnectionTimeout
         If OpenConn() = True Then
             cmd.Transaction = LockTrans
