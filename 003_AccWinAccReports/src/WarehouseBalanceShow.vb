@@ -577,11 +577,11 @@ Public Class WarehouseBalanceShow
             ' Addresses are filled each time the box is checked. Rows with no account or no
             ' warehouse info keep their earlier value.
             For Each i As dsReports2.AccWarehouseBalanceRow In dsMain.AccWarehouseBalance
-                Dim ai As dsAccounts.AccListRow = SharedData.FindAccListRow(i.AccCode, AccTools.AccTypes.AccType.Warehouse)
-                If ai Is Nothing Then Continue For
-                Dim aiw As dsAccounts.AccWarehouseInfoRow = GetWarehouseInfo(ai)
-                If aiw Is Nothing Then Continue For
-                i.WarehouseAddress = aiw.WareAddress
+                Dim AccRow As dsAccounts.AccListRow = SharedData.FindAccListRow(i.AccCode, AccTools.AccTypes.AccType.Warehouse)
+                If AccRow Is Nothing Then Continue For
+                Dim WareInfo As dsAccounts.AccWarehouseInfoRow = GetWarehouseInfo(AccRow)
+                If WareInfo Is Nothing Then Continue For
+                i.WarehouseAddress = WareInfo.WareAddress
             Next
         Else
             ' Unchecking only hides the column and leaves the filled addresses in place.
