@@ -446,9 +446,7 @@ Partial Public Class Warehouse
                 WareName += "(" & i & ")"
             End If
             If ac IsNot Nothing Then
-                Dim WarehourseNo As Integer = i
-                Dim Row As dsAccounts.AccListRow = ac
-                Dim Remainder As Decimal = GetRemainder(WarehourseNo, Row)
+                Dim Remainder As Decimal = GetRemainder(i, ac)
                 ' Only a nonzero remainder is shown, with Decimals places: Decimals = 2 turns
                 ' 1234.5 into "[1,234.50]", with separators taken from the current culture.
                 If Remainder <> 0 Then WareName += " [" & Remainder.ToString("N" & SharedData.AppConfig.Warehouse.Decimals) + "]"
