@@ -51,7 +51,7 @@ Public Class WarehousePanel
         txtWarehouse.Text = PublicValues.CurUser.Access.Warehouses
         acAccount.AccType = AccTypes.AccType.Warehouse
         ' Only a user with the price right sees the values.
-        If (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) = 0 Then
+        If (PublicValues.CurUser.Access.Warehouse And FinancialAccess.Price) = 0 Then
             cbCountOnly.Checked = True
             cbCountOnly.Enabled = False
         End If
