@@ -72,7 +72,7 @@ Public Class Warehouse8ColBalancePanel
             ' FinancialAccess.Price is 2^32, so this tests bit 32 of the warehouse access value. The mask
             ' only fits in a Long, and an access value that fits in 32 bits always leaves the mean
             ' options hidden.
-            hasMeanAccess = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
+            hasMeanAccess = (PublicValues.CurUser.Access.Warehouse And FinancialAccess.Price) > 0
             cbShowMean.Visible = hasMeanAccess
             pnlMeanType.Visible = hasMeanAccess
             If Not hasMeanAccess Then
