@@ -41,7 +41,7 @@ Public Class WareTotalBenefit
                 rbRialByWareInFactor.Checked = True
                 ' Print follows a single flag bit of CurUser.Access.Factor, and only in Factor
                 ' mode. The other modes leave btnPrint as designed.
-                btnPrint.Enabled = (CLng(CurUser.Access.Factor) And 524288L) > 0L
+                btnPrint.Enabled = (CurUser.Access.Factor And 524288L) > 0L
         End Select
         MyBase.Show()
     End Sub
