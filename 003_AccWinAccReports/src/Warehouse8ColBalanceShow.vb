@@ -179,7 +179,7 @@ Public Class Warehouse8ColBalanceShow
         End If
         ' The access test runs after the cbShowMean branch, so for dgcRialRemRequest the access
         ' bit decides the final visibility.
-        Dim rial As Boolean = (CLng(CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
+        Dim rial As Boolean = (CurUser.Access.Warehouse And FinancialAccess.Price) > 0
         dgcRialRemRequest.Visible = rial
         dgcFirstRial.Visible = rial
         dgcInRial.Visible = rial
