@@ -84,7 +84,7 @@ Public Class WarehouseBalancePanel
 
         ' The access value is widened to Long because the tested bit lies above the 32-bit range.
         ' Users without it are forced into count-only, and the valuation options are hidden.
-        Dim HasPriceAccess As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
+        Dim HasPriceAccess As Boolean = (PublicValues.CurUser.Access.Warehouse And FinancialAccess.Price) > 0
         cbCountOnly.Visible = HasPriceAccess
         pnlMeanType.Visible = HasPriceAccess
         If Not HasPriceAccess Then cbCountOnly.Checked = True
