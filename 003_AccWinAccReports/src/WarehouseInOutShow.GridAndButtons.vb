@@ -168,7 +168,7 @@ Partial Public Class WarehouseInOutShow
             ' The access value is widened to Long before the And, because the mask is a single
             ' bit above the 32-bit range; that bit alone decides whether the price columns are
             ' shown.
-            Dim HasDollar As Boolean = (CLng(PublicValues.CurUser.Access.Warehouse) And FinancialAccess.Price) > 0
+            Dim HasDollar As Boolean = (PublicValues.CurUser.Access.Warehouse And FinancialAccess.Price) > 0
             dgcPrice.Visible = HasDollar
             dgcTotalPrice.Visible = HasDollar
 
