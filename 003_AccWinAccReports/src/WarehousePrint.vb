@@ -25,7 +25,7 @@ Public Class WarehousePrint
         ' Print type 2 always uses the second landscape layout. Any paper choice other than A4
         ' landscape, including plain A4, prints on A3 portrait.
         If PrintType = 2 Then
-            CRD = CType(New rptWarehouseA4Landscape2, ReportClass)
+            CRD = New rptWarehouseA4Landscape2
             '-------------------
             If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Landscape Then
                 CRD.PrintOptions.PaperSize = PaperSize.PaperA4
@@ -39,15 +39,15 @@ Public Class WarehousePrint
             If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Portrait Then
                 ' CountOnly picks the layout without amounts, and only on A4 portrait paper.
                 If CountOnly Then
-                    CRD = CType(New rptWarehouseA4PortraitNoRiall, ReportClass)
+                    CRD = New rptWarehouseA4PortraitNoRiall
                 Else
-                    CRD = CType(New rptWarehouseA4Portrait, ReportClass)
+                    CRD = New rptWarehouseA4Portrait
                 End If
                 '---------------
                 CRD.PrintOptions.PaperSize = PaperSize.PaperA4
                 CRD.PrintOptions.PaperOrientation = PaperOrientation.Portrait
             Else
-                CRD = CType(New rptWarehouseA4Landscape, ReportClass)
+                CRD = New rptWarehouseA4Landscape
                 '-------------------
                 If _Options.Paper = AccTools.PrinterOptions.PaperType.A4Landscape Then
                     CRD.PrintOptions.PaperSize = PaperSize.PaperA4
@@ -132,8 +132,8 @@ Public Class WarehousePrint
         CRD.SetParameterValue("Title", _Title)
         CRD.SetParameterValue("CoName", AccTools.SharedData.AppConfig.Company.Title)
         '------------
-        CRD.SetParameterValue("SumDebit", CType(0, Object))
-        CRD.SetParameterValue("SumCredit", CType(0, Object))
+        CRD.SetParameterValue("SumDebit", 0)
+        CRD.SetParameterValue("SumCredit", 0)
         '-----------
         CRD.SetParameterValue("FromLabel", _FromLabel)
         CRD.SetParameterValue("ToLabel", _ToLabel)
