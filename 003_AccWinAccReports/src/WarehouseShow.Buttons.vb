@@ -221,8 +221,8 @@ Partial Public Class WarehouseShow
     ''' </summary>
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.Trim <> "" Then
-            Dim rowStandardFilter As String = EscapeLike(DirectCast(txtSearch, FenletorLib.SearchBox).StandardText)
-            Dim rowStandardFilterDigits As String = EscapeLike(DirectCast(txtSearch, FenletorLib.SearchBox).StandardTextAndDigit)
+            Dim rowStandardFilter As String = EscapeLike(txtSearch.StandardText)
+            Dim rowStandardFilterDigits As String = EscapeLike(txtSearch.StandardTextAndDigit)
             Dim searchText As String = EscapeLike(txtSearch.Text.Trim)
 
             ' Each text column is matched against both standardized forms of the input, so text
