@@ -432,7 +432,7 @@ Partial Public Class Warehouse : Implements IDisposable
     ''' whichever row the server yields first.
     ''' </summary>
     Public Function GetDocIDByNumber(ByVal Number As Long) As Long
-        SecLog.SaveLog("Document GetDocIDByNumber Number=" & Number, CType(0, SecLog.JournalSectioID), CType(0, SecLog.JournalType))
+        SecLog.SaveLog("Document GetDocIDByNumber Number=" & Number, SecLog.JournalSectioID.None, SecLog.JournalType.None)
         Dim com As New SqlCommand("SELECT ID FROM AccDocHeader WITH(NOLOCK) WHERE Number=" & Number, myConnection)
         com.CommandTimeout = com.Connection.ConnectionTimeout
         Dim res As Object
