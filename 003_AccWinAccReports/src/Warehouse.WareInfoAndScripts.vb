@@ -75,7 +75,7 @@ Partial Public Class Warehouse : Implements IDisposable
         If Not Info.IsUnitNull Then Unit1 = Info.Unit
         If Not Info.IsUnitSecondaryNull Then Unit2 = Info.UnitSecondary
         If Not Info.IsPakagingNull Then Pakaging = Info.Pakaging
-        If Not Info.IsAvarezNull Then Avarez = CDec(Info.Avarez)
+        If Not Info.IsAvarezNull Then Avarez = Info.Avarez
         ' Sell price is preferred when positive, then Price when positive, otherwise 0.
         If Not Info.IsPriceSellNull AndAlso Info.PriceSell > 0 Then Return Info.PriceSell
         If Not Info.IsPriceNull AndAlso Info.Price > 0 Then Return Info.Price
