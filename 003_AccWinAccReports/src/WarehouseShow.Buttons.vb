@@ -396,9 +396,9 @@ Partial Public Class WarehouseShow
             lblRialRequestOutSum.Value = 0
             lblRialRequestInSum.Value = 0
 
-            Dim sumIn As Decimal
+            Dim RunningRem As Decimal
 
-            Dim sumIn2 As Decimal
+            Dim RunningRem2 As Decimal
 
             Dim minusCount As Integer = 0
             For Each rowView As DataRowView In dsMain.ViwAccWarehouse.DefaultView
@@ -418,13 +418,13 @@ Partial Public Class WarehouseShow
                 ' Running balances are added up in the order of the current sort, so changing the
                 ' sort changes every RequestRem. Example: rows (In 10, Out 0) then (In 0, Out 4)
                 ' give balances 10 and then 6.
-                sumIn += row.RequestIn - row.RequestOut
-                sumIn2 += row.RequestIn2 - row.RequestOut2
+                RunningRem += row.RequestIn - row.RequestOut
+                RunningRem2 += row.RequestIn2 - row.RequestOut2
 
-                row.RequestRem = sumIn
-                row.RequestRem2 = sumIn2
+                row.RequestRem = RunningRem
+                row.RequestRem2 = RunningRem2
                 ' Decrease is taken off this row's shown balance only and is not carried into
-                ' sumIn. With sumIn 6 and Decrease 1 the row shows 5, but the next row still
+                ' RunningRem. With RunningRem 6 and Decrease 1 the row shows 5, but the next row still
                 ' starts from 6.
                 row.RequestRem -= row.Decrease
 
