@@ -704,8 +704,8 @@ Public Class Warehouse8ColBalanceShow
                 Dim Title As String = lblTitle.Text
                 Dim FromDate As String = lblFrom.Text & lblFromValue.Text
                 Dim ToDate As String = lblTo.Text & lblToValue.Text
-                Dim AccountRow As String = lblAccType.Text & lblAccTitle.Text
-                Dim CodeAccountRow As String = lblAccCodeLabel.Text & lblAccCode.Text
+                Dim AccTitle As String = lblAccType.Text & lblAccTitle.Text
+                Dim AccCode As String = lblAccCodeLabel.Text & lblAccCode.Text
                 Dim RialRequestRemTitle As String = dgcRialRemRequest.HeaderText
                 Dim MeanTitle As String = dgcMean.HeaderText
 
@@ -715,7 +715,7 @@ Public Class Warehouse8ColBalanceShow
                 ' running totals follow the new order.
                 dsMain.AccWarehouse8ColBalance.DefaultView.Sort = "AccCode"
                 ' The table itself is passed, not the filtered view.
-                Report.ShowReport(Title, dsMain.AccWarehouse8ColBalance, FromDate, ToDate, AccountRow, CodeAccountRow, PrintDialog1, Me.MdiParent)
+                Report.ShowReport(Title, dsMain.AccWarehouse8ColBalance, FromDate, ToDate, AccTitle, AccCode, PrintDialog1, Me.MdiParent)
             End If
         Else
             _BalanceForm.btnPrint_Click(sender, e)
