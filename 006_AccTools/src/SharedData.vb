@@ -176,10 +176,10 @@ Public Module SharedData
     End Function
 
     Private Sub MakeRowCommand(ByVal Table As String, ByVal e As SqlRowUpdatingEventArgs)
-        Dim Sel As SqlCommand = e.Command
+        Dim AdapterCommand As SqlCommand = e.Command
         Dim da As SqlDataAdapter = Adapters(Table)
-        Dim cn As SqlConnection = If(Sel IsNot Nothing, Sel.Connection, da.SelectCommand.Connection)
-        Dim tr As SqlTransaction = If(Sel IsNot Nothing, Sel.Transaction, da.SelectCommand.Transaction)
+        Dim cn As SqlConnection = If(AdapterCommand IsNot Nothing, AdapterCommand.Connection, da.SelectCommand.Connection)
+        Dim tr As SqlTransaction = If(AdapterCommand IsNot Nothing, AdapterCommand.Transaction, da.SelectCommand.Transaction)
         If cn Is Nothing Then cn = da.SelectCommand.Connection
         If tr Is Nothing Then tr = da.SelectCommand.Transaction
         Dim Row As DataRow = e.Row
@@ -190,7 +190,7 @@ Public Module SharedData
         Next
         Dim Key As DataColumn = Row.Table.Columns("ID")
         Dim com As New SqlCommand("", cn, tr)
-        com.CommandTimeout = If(Sel IsNot Nothing, Sel.CommandTimeout, 240)
+        com.CommandTimeout = If(AdapterCommand IsNot Nothing, AdapterCommand.CommandTimeout, 240)
         Select Case e.StatementType
             Case StatementType.Insert
                 Dim Names As New List(Of String), Values As New List(Of String)
