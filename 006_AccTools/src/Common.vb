@@ -354,18 +354,18 @@ Public Module Common
         Dim Text As String = FenletorLib.Language.ReversNumFromStandardText(If(Description, ""))
         ' The number follows "شماره" or the word cheque (چك/چک and the words of its kind), the date
         ' the number after a slash (/ or ⁄), written yyyy/MM/dd or dd-MM-yyyy.
-        Dim n As Match = Regex.Match(Text, "(?:شماره\s*:?|چ[كک][^\d/⁄]*)\s*(\d+)")
-        Dim d As Match = Regex.Match(Text, "(\d{4})\s*/\s*(\d{1,2})\s*/\s*(\d{1,2})")
-        Dim r As Match = Regex.Match(Text, "(\d{1,2})\s*-\s*(\d{1,2})\s*-\s*(\d{4})")
-        If Not n.Success OrElse Not (d.Success OrElse r.Success) Then Return False
+        Dim Number As Match = Regex.Match(Text, "(?:شماره\s*:?|چ[كک][^\d/⁄]*)\s*(\d+)")
+        Dim YearFirst As Match = Regex.Match(Text, "(\d{4})\s*/\s*(\d{1,2})\s*/\s*(\d{1,2})")
+        Dim DayFirst As Match = Regex.Match(Text, "(\d{1,2})\s*-\s*(\d{1,2})\s*-\s*(\d{4})")
+        If Not Number.Success OrElse Not (YearFirst.Success OrElse DayFirst.Success) Then Return False
         Dim pd As New FenletorLib.PersianDate()
-        If d.Success Then
-            pd.Value() = d.Groups(1).Value & "/" & d.Groups(2).Value & "/" & d.Groups(3).Value
+        If YearFirst.Success Then
+            pd.Value() = YearFirst.Groups(1).Value & "/" & YearFirst.Groups(2).Value & "/" & YearFirst.Groups(3).Value
         Else
-            pd.Value() = r.Groups(3).Value & "/" & r.Groups(2).Value & "/" & r.Groups(1).Value
+            pd.Value() = DayFirst.Groups(3).Value & "/" & DayFirst.Groups(2).Value & "/" & DayFirst.Groups(1).Value
         End If
         If pd.ErrorValue <> 0 Then Return False
-        If Not Long.TryParse(n.Groups(1).Value, ChequeNumber) Then Return False
+        If Not Long.TryParse(Number.Groups(1).Value, ChequeNumber) Then Return False
         ChequeDate = pd
         Return True
     End Function
