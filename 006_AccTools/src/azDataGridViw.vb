@@ -446,25 +446,25 @@ Public Class azDataGridViw
     Public Function ExportExcel(ByVal Title As String, Optional ByVal AskFile As Boolean = True, Optional ByVal OpenFile As Boolean = True, Optional ByVal OnlySelected As Boolean = False) As String
         Dim f As String = If(AskFile, Me.AskFile(Title, "xls", "Excel|*.xls"), Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N") & ".xls"))
         If f Is Nothing Then Return ""
-        Dim x As New System.Text.StringBuilder
-        x.AppendLine("<?xml version=""1.0"" encoding=""utf-8""?>")
-        x.AppendLine("<Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet"">")
-        x.AppendLine("<Worksheet ss:Name=""Sheet1"" ss:RightToLeft=""1""><Table>")
-        x.AppendLine("<Row><Cell><Data ss:Type=""String"">" & System.Security.SecurityElement.Escape(Title) & "</Data></Cell></Row>")
+        Dim Xml As New System.Text.StringBuilder
+        Xml.AppendLine("<?xml version=""1.0"" encoding=""utf-8""?>")
+        Xml.AppendLine("<Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet"">")
+        Xml.AppendLine("<Worksheet ss:Name=""Sheet1"" ss:RightToLeft=""1""><Table>")
+        Xml.AppendLine("<Row><Cell><Data ss:Type=""String"">" & System.Security.SecurityElement.Escape(Title) & "</Data></Cell></Row>")
         For Each Line As String() In Table(OnlySelected)
-            x.Append("<Row>")
+            Xml.Append("<Row>")
             For Each v As String In Line
                 Dim d As Decimal
                 If Decimal.TryParse(v, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, d) Then
-                    x.Append("<Cell><Data ss:Type=""Number"">" & d.ToString(Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>")
+                    Xml.Append("<Cell><Data ss:Type=""Number"">" & d.ToString(Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>")
                 Else
-                    x.Append("<Cell><Data ss:Type=""String"">" & System.Security.SecurityElement.Escape(v) & "</Data></Cell>")
+                    Xml.Append("<Cell><Data ss:Type=""String"">" & System.Security.SecurityElement.Escape(v) & "</Data></Cell>")
                 End If
             Next
-            x.AppendLine("</Row>")
+            Xml.AppendLine("</Row>")
         Next
-        x.AppendLine("</Table></Worksheet></Workbook>")
-        File.WriteAllText(f, x.ToString, System.Text.Encoding.UTF8)
+        Xml.AppendLine("</Table></Worksheet></Workbook>")
+        File.WriteAllText(f, Xml.ToString, System.Text.Encoding.UTF8)
         If OpenFile Then OpenWritten(f)
         Return f
     End Function
