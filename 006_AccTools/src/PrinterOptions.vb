@@ -64,8 +64,8 @@ Public Class PrinterOptions
         For Each p As String In PrinterSettings.InstalledPrinters
             cbPrinterList.Items.Add(p)
         Next
-        Dim Def As String = New PrinterSettings().PrinterName
-        If cbPrinterList.Items.Contains(Def) Then cbPrinterList.SelectedItem = Def Else If cbPrinterList.Items.Count > 0 Then cbPrinterList.SelectedIndex = 0
+        Dim DefaultPrinter As String = New PrinterSettings().PrinterName
+        If cbPrinterList.Items.Contains(DefaultPrinter) Then cbPrinterList.SelectedItem = DefaultPrinter Else If cbPrinterList.Items.Count > 0 Then cbPrinterList.SelectedIndex = 0
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()>
