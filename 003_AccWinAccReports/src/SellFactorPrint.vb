@@ -53,8 +53,8 @@ Public Class SellFactorPrint
             MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
         ElseIf Options.Paper = PrinterOptions.PaperType.A5Landscape Then
-            MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA3
-            MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
+            MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA5
+            MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
         Else
             MyRep.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             MyRep.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait

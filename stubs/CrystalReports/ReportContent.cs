@@ -226,9 +226,9 @@ namespace CrystalDecisions
                     page.Landscape = options.PaperOrientation == PaperOrientation.Landscape;
                 if (options.PaperSize != Shared.PaperSize.DefaultPaperSize)
                 {
-                    var kind = options.PaperSize == Shared.PaperSize.PaperA3 ? PaperKind.A3 : PaperKind.A4;
+                    var kind = options.PaperSize == Shared.PaperSize.PaperA3 ? PaperKind.A3 : options.PaperSize == Shared.PaperSize.PaperA5 ? PaperKind.A5 : PaperKind.A4;
                     page.PaperSize = doc.PrinterSettings.PaperSizes.Cast<System.Drawing.Printing.PaperSize>().FirstOrDefault(p => p.Kind == kind)
-                        ?? (kind == PaperKind.A3 ? new System.Drawing.Printing.PaperSize("A3", 1169, 1654) : new System.Drawing.Printing.PaperSize("A4", 827, 1169));
+                        ?? (kind == PaperKind.A3 ? new System.Drawing.Printing.PaperSize("A3", 1169, 1654) : kind == PaperKind.A5 ? new System.Drawing.Printing.PaperSize("A5", 583, 827) : new System.Drawing.Printing.PaperSize("A4", 827, 1169));
                 }
                 var m = options.PageMargins;
                 // Twips to hundredths of an inch.

@@ -8,6 +8,7 @@ namespace CrystalDecisions.Shared
         DefaultPaperSize = 0,
         PaperA3 = 8,
         PaperA4 = 9,
+        PaperA5 = 11,
     }
 
     /// <summary>Page orientation of a report's print options.</summary>

@@ -204,12 +204,16 @@ Public Class SellFactorTests
             da.Fill(Table)
         End Using
         Dim Options As New PrinterOptions
+        Options.Paper = PrinterOptions.PaperType.A5Landscape
         Using Print As New SellFactorPrint
             Print.ShowReport("سفارشات", Table, Options, "", 0, False, "", AccTypes.SellFactorReportType.Normal, "", "")
             Dim Viewer = Member(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(Print, "CrystalReportViewer2")
             Dim Report = CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             Assert.NotNull(Report)
             Assert.Equal(3, Table.Count)
+            ' on the paper chosen
+            Assert.Equal(CrystalDecisions.Shared.PaperSize.PaperA5, Report.PrintOptions.PaperSize)
+            Assert.Equal(CrystalDecisions.Shared.PaperOrientation.Landscape, Report.PrintOptions.PaperOrientation)
         End Using
     End Sub
 
