@@ -64,9 +64,9 @@ Partial Public Class POSForm
         Panel6.Enabled = Enable
         GroupBox2.Enabled = Enable
         btnSave.Enabled = Enable
-        btnPrint.Enabled = Enable
+        btnPrint.Enabled = Enable AndAlso (CurUser.Access.POS And 64L) <> 0
         btnDeletePOS.Enabled = Enable
-        btnNewCustomer.Enabled = True
+        btnNewCustomer.Enabled = (CurUser.Access.POS And 32L) <> 0
         btnReturn.Enabled = Enable
         btnUser.Enabled = Enable
     End Sub
@@ -431,8 +431,7 @@ Partial Public Class POSForm
         If dsoPOS.ViwPOSDetail.DefaultView.Count > 0 AndAlso grdMainAutoResize.CurrentRowIndex >= 0 Then
             ' Keeps the current cell inside the view after lines are removed.
             If grdMainAutoResize.CurrentRowIndex >= dsoPOS.ViwPOSDetail.DefaultView.Count Then grdMainAutoResize.CurrentCell = grdMainAutoResize.Rows(dsoPOS.ViwPOSDetail.DefaultView.Count - 1).Cells(grdMainAutoResize.FirstColumn)
-            ' Deleting lines here depends on the Factor access bit 4.
-            btnDelete.Enabled = (CurUser.Access.Factor And 4L) <> 0
+            btnDelete.Enabled = (CurUser.Access.POS And 4L) <> 0
             btnGoList.Enabled = True
         Else
             btnDelete.Enabled = False

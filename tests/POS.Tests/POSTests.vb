@@ -517,6 +517,35 @@ Public Class POSTests
     End Sub
 
     <Fact>
+    Public Sub ButtonsBarredByTheUsersRightsStayOffWhileMovingBetweenSales()
+        ' A user who may sell but not delete lines (bit 4), edit old sales (8), add customers (32) or print
+        ' (64): the last sale is shown read-only, then the desk moves on to a new sale and a line is added.
+        Dim Saved As Long = PublicValues.CurUser.Access.POS
+        PublicValues.CurUser.Access.POS = Saved And Not (4L Or 8L Or 32L Or 64L)
+        Dim NewCustomer, Print, DeleteLine As Boolean
+        Try
+            Using Desk As New POS.POSForm
+                POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                      Sub()
+                                          Desk.btnPrevNum.PerformClick()
+                                          Desk.btnNextNum.PerformClick()
+                                          NewCustomer = Desk.btnNewCustomer.Enabled
+                                          Print = Desk.btnPrint.Enabled
+                                          Desk.txtOrderCode.Text = "10011"
+                                          Desk.btnAdd.PerformClick()
+                                          Desk.grdMainAutoResize.Refresh()
+                                          DeleteLine = Desk.btnDelete.Enabled
+                                      End Sub)
+            End Using
+        Finally
+            PublicValues.CurUser.Access.POS = Saved
+        End Try
+        Assert.False(NewCustomer)
+        Assert.False(Print)
+        Assert.False(DeleteLine)
+    End Sub
+
+    <Fact>
     Public Sub ShortcutTextsTypedAsTheCodeRunTheirCommand()
         ' A shortcut's text typed in the code box and added with F9 runs that shortcut: "F9" (add) only clears
         ' the box, "F11" moves to the customer's payment box.
