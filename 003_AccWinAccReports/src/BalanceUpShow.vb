@@ -12,6 +12,8 @@ Public Class BalanceUpShow
     Private dtTemp2 As New AccBalanceReportDataTable
     Private dtTemp3 As New AccBalanceReportDataTable
     Private dtTemp4 As New AccBalanceReportDataTable
+    ' The print right of the report type loaded, which the paint handler applies again.
+    Private PrintAllowed As Boolean
 
     Public Sub New()
         InitializeComponent()
@@ -58,7 +60,7 @@ Public Class BalanceUpShow
             ' shrunk.
             If grdMainNoAutoSize.CurrentRowIndex >= dsMain.AccBalanceReport.DefaultView.Count Then _
                 grdMainNoAutoSize.CurrentRowIndex = dsMain.AccBalanceReport.DefaultView.Count - 1
-            btnPrint.Enabled = (AccTools.PublicValues.CurUser.Access.Reports And 2097152) > 0
+            btnPrint.Enabled = PrintAllowed
             btnSelect.Enabled = True
             btnShowDoc.Enabled = (AccTools.PublicValues.CurUser.Access.Document And 2) > 0
         Else
@@ -316,6 +318,7 @@ Public Class BalanceUpShow
             lblTitle.Text = "تـــراز دفتــر کــل از جـزء"
             lblAccType.Text = "حساب جزء:"
         End If
+        PrintAllowed = btnPrint.Enabled
 
 
         If bf.rbByDate.Checked OrElse bf.rbByAll.Checked Then

@@ -165,6 +165,27 @@ Public Class BalanceTests
     End Sub
 
     <Fact>
+    Public Sub UpwardBalanceOfDetailsPrintsOnlyWithTheDetailRight()
+        Dim Rights As Long = PublicValues.CurUser.Access.Reports
+        ' the total-ledger print right (2097152) without the detail one (33554432)
+        PublicValues.CurUser.Access.Reports = 2097152
+        Try
+            Using Panel As New BalanceUpPanel
+                Panel.Show()
+                Member(Of RadioButton)(Panel, "rbTypeDetailTotal").Checked = True
+                Using Show As New BalanceUpShow
+                    Show.Show(Panel)
+                    Assert.True(Member(Of dsReports)(Show, "dsMain").AccBalanceReport.Count > 0)
+                    Member(Of Control)(Show, "grdMainNoAutoSize").Refresh()
+                    Assert.False(Member(Of Button)(Show, "btnPrint").Enabled)
+                End Using
+            End Using
+        Finally
+            PublicValues.CurUser.Access.Reports = Rights
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProfitFooterWithTheParentLevelsCountsTheGoodsOnce()
         Using Form As New WareTotalBenefit
             Form.Show(WareTotalBenefit.SellPriceType.WareOut)
