@@ -219,7 +219,7 @@ Partial Public Class Document
             Comm.CommandTimeout = Comm.Connection.ConnectionTimeout
             If OpenConn() Then Comm.Transaction = LockTrans
             Try
-
+                ds.EnforceConstraints = False
                 Comm.CommandText = "SELECT * FROM AccChequeOut WITH(NOLOCK) WHERE ID=" & ID
                 ds.AccChequeOut.Load(Comm.ExecuteReader(), Data.LoadOption.OverwriteChanges)
 
@@ -235,8 +235,8 @@ Partial Public Class Document
                     ' Each info row runs its own pair of queries, so a cheque with N info rows
                     ' costs 2N round trips.
                     For Each Item As dsDoc.AccChequeOutItemInfoRow In Info
-                        ' This method does not replace null CashDocItemID or ReturnDocItemID with
-                        ' 0 before building the list.
+                        If Item.IsCashDocItemIDNull Then Item.CashDocItemID = 0
+                        If Item.IsReturnDocItemIDNull Then Item.ReturnDocItemID = 0
                         Dim IDList As String = "WITH(NOLOCK) WHERE ID <> 0 AND ID IN (" & Item.CashDocItemID & "," & Item.ReturnDocItemID & "," & Item.AccChequeOutRow.DocItemID & ")"
                         Comm.CommandText = "SELECT * FROM AccDocItem " & IDList
                         ds.AccDocItem.Load(Comm.ExecuteReader(), Data.LoadOption.OverwriteChanges)
@@ -244,7 +244,7 @@ Partial Public Class Document
                         ds.AccDocHeader.Load(Comm.ExecuteReader(), Data.LoadOption.OverwriteChanges)
                     Next
                 End If
-
+                ds.EnforceConstraints = True
             Finally
                 CloseConn()
             End Try

@@ -154,6 +154,23 @@ Public Class ChequesTests
     End Sub
 
     <Fact>
+    Public Sub IssuedChequeWithNoCashingOrReturnLineIsLoaded()
+        ' The table lets an issued cheque hold no cashing or return line at all (null).
+        Execute("UPDATE AccChequeOutItemInfo SET CashDocItemID=NULL, ReturnDocItemID=NULL WHERE ChequeNo=7001")
+        Try
+            Dim ds As New dsDoc
+            Using Doc As New Document
+                Doc.FindChequeOutByID(1, ds)
+            End Using
+            Assert.Equal(7001D, ds.AccChequeOutItemInfo.Single.ChequeNo)
+            ' The line of voucher 11 that paid it.
+            Assert.Equal(12L, ds.AccDocItem.Single.ID)
+        Finally
+            Execute("UPDATE AccChequeOutItemInfo SET CashDocItemID=0, ReturnDocItemID=0 WHERE ChequeNo=7001")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReceivedChequeWhoseAmountDiffersFromItsVoucherIsListed()
         Execute("UPDATE AccChequeIn SET ChequeValue=21000000 WHERE ChequeNo=654321")
         Try
