@@ -940,7 +940,7 @@ Public Class Factor
                     Dim i2 As Integer = ds.AccDocItem.DefaultView.Count
                     If ID = -1 Then
                         AzMsgBox.Show("به دلیل وضعیت پیش بینی نشده، ممکن است یک یا چند فاکتور فروش شما با مشکل مواجه شود" & vbNewLine & vbNewLine & "ضمن عذرخواهی از مشکل پیش آمده، خواهشمندیم جهت انجام اصلاحات لازم،این مورد را گزارش نمایید.", "خطای داخلی")
-                        ID = vr.RelationTableID
+                        ID = 0
                     End If
                     While i2 > 0
                         i2 -= 1

@@ -213,6 +213,46 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub BriefInvoiceVoucherLineWithoutItsInvoiceLosesItsTemporaryLink()
+        ' A voucher line of a brief invoice (link 13) still holding a temporary link number,
+        ' with no invoice line of its own in the data set.
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccDocItem (HeaderID, Description, RelationTable, RelationTableID) VALUES (0, N'test', 13, 0); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Dim ds As New dsFactor
+            Using Conn = PublicValues.GetConnection(60), da As New SqlClient.SqlDataAdapter("SELECT * FROM AccDocItem WHERE ID=" & ID, Conn)
+                da.Fill(ds.AccDocItem)
+            End Using
+            Dim Line = ds.AccDocItem(0)
+            Line.RelationTableID = 10000001
+            ' The error message is closed; a second one means the line kept its number and the
+            ' loop went round again: the line is made a plain one so that the case ends.
+            Dim Messages As Integer = 0
+            Dim Closer As New Timer With {.Interval = 200}
+            AddHandler Closer.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                        If f.Modal AndAlso f.GetType.FullName.Contains("AzMsgBox") Then
+                            Messages += 1
+                            If Messages > 1 Then Line.RelationTable = 0
+                            f.Close()
+                        End If
+                    Next
+                End Sub
+            Closer.Start()
+            Try
+                GetType(Factor).GetMethod("UpdateRelationTableIDs", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, New Object() {ds})
+            Finally
+                Closer.Stop()
+                Closer.Dispose()
+            End Try
+            Assert.Equal(1, Messages)
+            Assert.Equal(0L, CLng(Scalar("SELECT RelationTableID FROM AccDocItem WHERE ID=" & ID)))
+        Finally
+            Scalar("DELETE FROM AccDocItem WHERE ID=" & ID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RenumberingMovesTheNumbersAndBack()
         Dim Data As New Factor
         Try
