@@ -80,7 +80,7 @@ Partial Public Class FactorPanel
                 strWhere &= " AND SellType=1 "
             End If
             If Me.cbExport.Checked Then
-                strWhere &= " AND SellType= "
+                strWhere &= " AND SellType<>1 "
             End If
         End If
 

@@ -106,6 +106,18 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub SalesReportOfExportsAloneListsThem()
+        Using Panel As New FactorPanel
+            Panel.Show(AccTypes.FactorReportType.Factor)
+            ' Domestic sales cleared: the sample's sales (sell type 0, not domestic) are exports.
+            ChequeForms.Control(Of CheckBox)(Panel, "cbIran").Checked = False
+            Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+            Panel.FillDataTable(Lines)
+            Assert.Equal(3, Lines.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GoodsReportNamesTheKindOfEachLine()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Kala)
