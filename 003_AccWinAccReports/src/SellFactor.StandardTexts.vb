@@ -114,21 +114,26 @@ Partial Public Class SellFactor
                 ' values equal. The only pending changes are then the ones made in the loop.
                 ds.MelliCards.Load(cm.ExecuteReader, LoadOption.OverwriteChanges)
                 For Each dr As dsApplication.MelliCardsRow In ds.MelliCards
-                    st = Language.StandardText(dr.Name, , SharedData.AppConfig.Global.ChangeDigitShapes)
-                    ' The new text is assigned only when it differs, because setting a column
-                    ' marks the row Modified even when the value is the same. Rows whose text
-                    ' is already standard stay Unchanged and are not written back.
-                    If dr.Name <> st Then
-                        dr.Name = st
+                    ' Both columns allow NULL; a NULL text is left as it is.
+                    If Not dr.IsNameNull Then
+                        st = Language.StandardText(dr.Name, , SharedData.AppConfig.Global.ChangeDigitShapes)
+                        ' The new text is assigned only when it differs, because setting a column
+                        ' marks the row Modified even when the value is the same. Rows whose text
+                        ' is already standard stay Unchanged and are not written back.
+                        If dr.Name <> st Then
+                            dr.Name = st
+                        End If
                     End If
-                    st = Language.StandardText(dr.NameNoSpace, , SharedData.AppConfig.Global.ChangeDigitShapes)
-                    If dr.NameNoSpace <> st Then
-                        dr.NameNoSpace = st
+                    If Not dr.IsNameNoSpaceNull Then
+                        st = Language.StandardText(dr.NameNoSpace, , SharedData.AppConfig.Global.ChangeDigitShapes)
+                        If dr.NameNoSpace <> st Then
+                            dr.NameNoSpace = st
+                        End If
                     End If
                 Next
-                Common.SetDataAdapterTransaction(SharedData.daSmallLists, Nothing)
-                SharedData.SetConnection(SharedData.daSmallLists, cn)
-                SharedData.daSmallLists.Update(ds.SmallLists)
+                Common.SetDataAdapterTransaction(SharedData.daMelliCards, Nothing)
+                SharedData.SetConnection(SharedData.daMelliCards, cn)
+                SharedData.daMelliCards.Update(ds.MelliCards)
             Finally
                 ' The connection is not held in a Using block, so it is closed here even when
                 ' the read or the update throws.

@@ -45,6 +45,7 @@ Public Module SharedData
     Public daPayedFor As SqlDataAdapter = NewAdapter("AccPaiedFor")
     Public daSelAndBuyForm1 As SqlDataAdapter = NewAdapter("AccSelAndBuyForm1")
     Public daSmallLists As SqlDataAdapter = NewAdapter("SmallLists")
+    Public daMelliCards As SqlDataAdapter = NewAdapter("MelliCards")
     Public daUserNotes As SqlDataAdapter = NewAdapter("UserNotes")
     Public daFactor As SqlDataAdapter = NewAdapter("AccFactor")
     Public daFactorDetail As SqlDataAdapter = NewAdapter("AccFactorDetail")

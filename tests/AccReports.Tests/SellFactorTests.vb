@@ -292,6 +292,18 @@ Public Class SellFactorTests
     End Sub
 
     <Fact>
+    Public Sub CardNamesAreSavedInStandardForm()
+        ' card 1's name written with the Arabic yeh; the sample's cards have no NameNoSpace
+        Scalar("UPDATE MelliCards SET Name = N'حس" & ChrW(&H64A) & "ن' WHERE MelliCode = N'0012345678'")
+        Try
+            SellFactor.AppStandardTexts()
+            Assert.Equal("حس" & ChrW(&H6CC) & "ن", CStr(Scalar("SELECT Name FROM MelliCards WHERE MelliCode = N'0012345678'")))
+        Finally
+            Scalar("UPDATE MelliCards SET Name = N'حسن' WHERE MelliCode = N'0012345678'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PermitListLeavesWhatItsOrdersTake()
         ' a permit of 3000 in warehouse form 3 (number 2); order 1 (2 t) is loaded on it
         Dim ID As Long = CLng(Scalar("INSERT INTO AccWarehouseDetails (WarehouseID, OrderTotalID, OrderControlID, OrderDetailID1, SFMojavez, SFTonaj, SFAfzayesh1, SFSarak) " &
