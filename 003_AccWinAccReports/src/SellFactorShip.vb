@@ -348,9 +348,11 @@ Public Class SellFactorShip
                 & " FROM AccSellFactorShip as Ship WITH(NOLOCK)" _
                 & " left outer join (SELECT Shomareh , SUM(VaznCottage) as VaznCottage FROM AccSellFactorShip WITH(NOLOCK) group by Shomareh) as Keshti on  Ship.Shomareh = Keshti.Shomareh" _
                 & " left outer join (select Cottage, Sum(Request) as SumRequest, Sum(TrucksWeight) as SumTrucksWeight from dbo.ViwAccSellFactor WITH(NOLOCK) where not Cottage is null group by Cottage) as Ord on  Ship.Cottage = Ord.Cottage "
-        ' With no account given, every ship is loaded.
+        ' Only the ship with this ID is loaded; with an account given, only if it is that account's.
+        cmdN.CommandText &= " WHERE ship.ID=@ID"
+        cmdN.Parameters.AddWithValue("@ID", ID)
         If acKala IsNot Nothing Then
-            cmdN.CommandText &= " WHERE ship.KalaTotalID=" & acKala.TotalID & " AND ship.KalaControlID=" & acKala.ControlID & " AND ship.KalaDetailID1=" & acKala.DetailID1 & " AND ship.KalaDetailID2=" & acKala.DetailID2
+            cmdN.CommandText &= " AND ship.KalaTotalID=" & acKala.TotalID & " AND ship.KalaControlID=" & acKala.ControlID & " AND ship.KalaDetailID1=" & acKala.DetailID1 & " AND ship.KalaDetailID2=" & acKala.DetailID2
         End If
         ds.AccSellFactorShip.Load(cmdN.ExecuteReader, Data.LoadOption.OverwriteChanges)
 

@@ -118,6 +118,12 @@ Public Class SellFactorTests
         Try
             Using Ship As New SellFactorShip
                 Dim ds As New dsDoc
+                ' this ship alone, not the sample's ship 1 as well
+                Ship.FillByID(ID, ds, False, Nothing)
+                Assert.Equal({ID}, ds.AccSellFactorShip.Select(Function(r) r.ID).ToArray)
+            End Using
+            Using Ship As New SellFactorShip
+                Dim ds As New dsDoc
                 Ship.Fill(ds, "ID = " & ID)
                 Assert.Equal(-1D, Ship.CottageRem("99999-T"))
                 ds.AccSellFactorShip(0).Delete()
