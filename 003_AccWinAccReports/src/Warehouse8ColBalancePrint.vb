@@ -75,9 +75,9 @@ Public Class Warehouse8ColBalancePrint
         End If
 
         If Options.rbPrintAll.IsChecked Then
-            ' The view's RowFilter becomes the Crystal selection formula as it stands, so the
-            ' report shows the rows the grid shows.
-            Report.RecordSelectionFormula = AccDt.DefaultView.RowFilter
+            ' An empty formula shows every row. The view's RowFilter is no Crystal formula, so the
+            ' grid's filter is not passed on.
+            Report.RecordSelectionFormula = ""
         ElseIf Options.rbPrintSelected.IsChecked Then
             ' This keeps only the rows whose Selected field is true.
             Report.RecordSelectionFormula = "{AccBalanceReport.Selected}"

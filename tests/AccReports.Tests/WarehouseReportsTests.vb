@@ -346,6 +346,8 @@ Public Class WarehouseReportsTests
                     Show.Show(Panel)
                     Dim Options As New PrinterOptions
                     Options.Paper = PrinterOptions.PaperType.A4Landscape
+                    ' All rows print, though the grid shows only those selected.
+                    Main(Show).AccWarehouse8ColBalance.DefaultView.RowFilter = "Selected"
                     Print.ShowReport("گردش و موجودی انبار 8 ستونی", Main(Show).AccWarehouse8ColBalance, "", "", "", "", Options, Nothing)
                     Dim Rows = Printed(Print)
                     Assert.Equal(2, Rows.Rows.Count)
