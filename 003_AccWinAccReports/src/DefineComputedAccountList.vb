@@ -72,10 +72,10 @@ Public Class DefineComputedAccountList
         ' Skips the call when no row is current or the index is beyond the table.
         If grdMain.CurrentRowIndex < 0 OrElse dtMain.Count <= grdMain.CurrentRowIndex Then Exit Sub
         ActiveMainRow = CType(dtMain.DefaultView.Item(grdMain.CurrentRowIndex).Row, dsApplication.TitleVaueRow)
-        ' Title is the only link between a grid row and its SmallLists row, so the first row with
-        ' the same title is used. Quotes are doubled so the title stays one literal in the Select
+        ' Title is the only link between a grid row and its SmallLists row, so the first type-10 row
+        ' with the same title is used. Quotes are doubled so the title stays one literal in the Select
         ' expression.
-        Rows = CType(dtGrid.Table.Select("Title='" & ActiveMainRow.Title.Replace("'", "''") & "'"), dsApplication.SmallListsRow())
+        Rows = CType(dtGrid.Table.Select("Type=10 AND Title='" & ActiveMainRow.Title.Replace("'", "''") & "'"), dsApplication.SmallListsRow())
         If Rows.Length > 0 Then
             ActiveRow = Rows(0)
         Else

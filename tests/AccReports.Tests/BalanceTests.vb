@@ -229,6 +229,17 @@ Public Class BalanceTests
             Assert.Equal(1, t.Rows.Count)
             Assert.Equal(258000000D, CDec(t.Rows(0)("Value")))
         End Using
+        ' a unit (type 1) of the same title, ahead of it in the shared table: the special balance's own row is the one edited
+        Dim Unit = SharedData.dsoApp.SmallLists.First(Function(r) r.Type = 1)
+        Unit.Title = "نقدینگی صندوق و بانک"
+        Try
+            Using Form As New DefineComputedAccountList
+                Form.Show()
+                Assert.Equal(10, Member(Of dsApplication.SmallListsRow)(Form, "ActiveRow").Type)
+            End Using
+        Finally
+            Unit.RejectChanges()
+        End Try
     End Sub
 
     <Fact>
