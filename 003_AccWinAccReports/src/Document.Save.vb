@@ -29,27 +29,27 @@ Partial Public Class Document
         ' With no header row nothing is written and no connection or transaction is touched.
         If ds.AccDocHeader.Count <= 0 Then Return False
 
-        ' Only Unchanged rows are standardized here. Rows already Added or Modified keep their
-        ' text as entered.
+        ' Only Added and Modified rows are standardized here. Unchanged rows keep their stored
+        ' text and stay Unchanged, and deleted rows are skipped.
         If AccToolsSettings.StandardizeText Then
             SecLog.SaveLog("Document Save StandardizeText")
             For Each dr As dsDoc.AccDocItemRow In ds.AccDocItem
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next
             For Each dr As dsDoc.AccDocHeaderRow In ds.AccDocHeader
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next
             For Each dr As dsDoc.AccDocAttachRow In ds.AccDocAttach
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next
             For Each dr As dsDoc.AccSelAndBuyForm1Row In ds.AccSelAndBuyForm1
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                     dr.TruckNo = Language.StandardText(dr.TruckNo, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
@@ -59,24 +59,24 @@ Partial Public Class Document
             ' Updates and the Finally block follow the same condition.
             If UseWarehouse Then
                 For Each dr As dsDoc.AccWarehouseRow In ds.AccWarehouse
-                    If dr.RowState = DataRowState.Unchanged Then
+                    If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                         dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                     End If
                 Next
             End If
 
             For Each dr As dsDoc.AccSellFactorRow In ds.AccSellFactor
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next
             For Each dr As dsDoc.AccChequeInRow In ds.AccChequeIn
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next
             For Each dr As dsDoc.AccChequeOutRow In ds.AccChequeOut
-                If dr.RowState = DataRowState.Unchanged Then
+                If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified Then
                     dr.Description = Language.StandardText(dr.Description, False, SharedData.AppConfig.Global.ChangeDigitShapes)
                 End If
             Next

@@ -530,7 +530,8 @@ Public Class DocumentWritesTests
         Dim Header = ds.AccDocHeader.AddAccDocHeaderRow(Number, Number, Day, Amounts.Sum, "سند آزمون " & Number, 1, False, Now, 1, "")
         Dim Order As Integer = 1
         For Each Amount As Decimal In Amounts
-            ds.AccDocItem.AddAccDocItemRow(Header, 1, 1, 1, 0, 0, Amount, "بدهکار " & Amount, Order, Order, Now, 1, 0, 0, 0, 0, "", 0, 0)
+            ' the debit line typed with the Arabic kaf
+            ds.AccDocItem.AddAccDocItemRow(Header, 1, 1, 1, 0, 0, Amount, "بده" & ChrW(&H643) & "ار " & Amount, Order, Order, Now, 1, 0, 0, 0, 0, "", 0, 0)
             ds.AccDocItem.AddAccDocItemRow(Header, 3, 8, 0, 0, Amount, 0, "بستانکار " & Amount, Order + 1, Order, Now, 1, 0, 0, 0, 0, "", 0, 0)
             Order += 2
         Next
@@ -560,6 +561,8 @@ Public Class DocumentWritesTests
         Using Doc As New Document
             Assert.True(Doc.IsExistNum(9001))
         End Using
+        ' the new line's text is stored in the standard form (Persian kaf)
+        Assert.Equal("بدهکار 1000", CStr(FactorsTests.Scalar("SELECT Description FROM AccDocItem WHERE Debit > 0 AND HeaderID = " & ID)))
     End Sub
 
     <Fact>
