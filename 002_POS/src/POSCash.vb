@@ -141,7 +141,7 @@ Public Class POSCash
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
                         Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayPOS), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
-                    MyMainRow.CashIDPay = MyRow.ID
+                    MyMainRow.CashIDPos = MyRow.ID
                 Next
                 If MyRow IsNot Nothing Then
                     If ObjPos.CreateArticle(dsoPOS, NumDocNumber.Value, MyRow) Then
@@ -176,7 +176,7 @@ Public Class POSCash
                 MyRow = dsoPOS.POSCash.AddPOSCashRow( _
                         Now(), CashTypes.PayPOS, txtPayPOS.Value, Now(), PublicValues.CurUser.ID, 0, Nothing, Nothing, ActionName(CashTypes.PayPOS), PublicValues.CurUser.Title, "", False, 0, 0, My.MySettings.Default.CashName)
                 For Each MyMainRow As POSMainRow In dsoPOS.POSMain
-                    MyMainRow.CashIDPay = MyRow.ID
+                    MyMainRow.CashIDPos = MyRow.ID
                 Next
             End If
             If txtPayCredit.Value <> 0 Then

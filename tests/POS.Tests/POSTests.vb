@@ -345,6 +345,7 @@ Public Class POSTests
     <Fact>
     Public Sub EndOfShiftPostsTheOpenSalesToTheVoucher()
         POSCompany.Sell("10011")
+        Dim Sale As Long = SellPartlyByCard()
         Dim LastItem As Long = CLng(POSCompany.Query("SELECT ISNULL(MAX(ID), 0) FROM AccDocItem").Rows(0)(0))
         Dim Shown As Decimal
         Dim DocNumber As Integer
@@ -368,7 +369,44 @@ Public Class POSTests
             Data.FillForCash(Open, "Status=0")
             Assert.Equal(0, Open.POSMain.Select("Status=0").Length)
         End Using
+        ' A sale paid in cash and by card is linked to the shift's cash row and to its card row.
+        Assert.Equal({CInt(POS.POSCash.CashTypes.PayCash), CInt(POS.POSCash.CashTypes.PayPOS)}, LinkedCashRows(Sale))
+
+        ' The same where each total of the shift gets its own voucher lines (coded).
+        Dim Generation = SharedData.AppConfig.POS.DocGeneration
+        SharedData.AppConfig.POS.DocGeneration = AccConfigurationValues.WarehouseDocGenerationTypes.Coded
+        Try
+            Sale = SellPartlyByCard()
+            Using Drawer As New POS.POSCash
+                POSCompany.WhileShown(Drawer, Sub() Drawer.ShowDialog(), Sub() Drawer.btnEndShift.PerformClick())
+            End Using
+        Finally
+            SharedData.AppConfig.POS.DocGeneration = Generation
+        End Try
+        Assert.Equal({CInt(POS.POSCash.CashTypes.PayCash), CInt(POS.POSCash.CashTypes.PayPOS)}, LinkedCashRows(Sale))
     End Sub
+
+    ''' <summary>Sells 2 kg of rice (90,000), 40,000 of it paid by card; gives the sale's ID.</summary>
+    Private Shared Function SellPartlyByCard() As Long
+        Using Desk As New POS.POSForm
+            POSCompany.WhileShown(Desk, Sub() Desk.ShowDialog(),
+                                  Sub()
+                                      Desk.txtOrderCode.Text = "10012"
+                                      Desk.btnAdd.PerformClick()
+                                      Desk.txtPOS.Value = 40000
+                                      Desk.btnSave.PerformClick()
+                                  End Sub)
+        End Using
+        Using Data As New POS.POSData
+            Return Data.GetLastPOS(PublicValues.CurUser.ID).ID
+        End Using
+    End Function
+
+    ''' <summary>The actions of the drawer rows a sale's cash payment (CashIDPay) and card payment (CashIDPos) point to.</summary>
+    Private Shared Function LinkedCashRows(ByVal Sale As Long) As Integer()
+        Dim Links As DataRow = POSCompany.Query("SELECT p.Action, c.Action FROM POSMain m LEFT JOIN POSCash p ON p.ID = m.CashIDPay LEFT JOIN POSCash c ON c.ID = m.CashIDPos WHERE m.ID = @p0", Sale).Rows(0)
+        Return {If(IsDBNull(Links(0)), -1, CInt(Links(0))), If(IsDBNull(Links(1)), -1, CInt(Links(1)))}
+    End Function
 
     ''' <summary>The drawer's remainder the cash report shows for this desk (all dates, all rows), through its panel.</summary>
     Private Shared Function DrawerRemainder() As Decimal
