@@ -1113,13 +1113,13 @@ Public Class POSData
                         Me.DocSave(ds, False, True)
                         Return False
                     End If
-                    Me.DocSave(ds, False, True)
+                    If Not Me.DocSave(ds, False, True) Then Return False
                     Return True
                 Catch ex As Exception
                     Common.ReportErrors(ex, "", True)
                     AzExceptionShow.Show(ex, "", "")
 
-                    Return True
+                    Return False
                 End Try
             Case AccConfigurationValues.WarehouseDocGenerationTypes.Brief
                 Try
@@ -1188,13 +1188,13 @@ Public Class POSData
                         Me.DocSave(ds, False, True)
                         Return False
                     End If
-                    Me.DocSave(ds, False, True)
+                    If Not Me.DocSave(ds, False, True) Then Return False
                     Return True
                 Catch ex As Exception
                     Common.ReportErrors(ex, "", True)
                     AzExceptionShow.Show(ex, "", "")
 
-                    Return True
+                    Return False
                 End Try
             Case AccConfigurationValues.WarehouseDocGenerationTypes.Detailed
         End Select
@@ -1359,12 +1359,12 @@ Public Class POSData
                         Now, PublicValues.CurUser.ID, 0, AccConfigurationValues.DocumentTypes.Sell, Row.ID, 0)
                     End With
             End Select
-            Me.DocSave(ds, False, True)
+            If Not Me.DocSave(ds, False, True) Then Return False
             Return True
         Catch ex As Exception
             Common.ReportErrors(ex, "", True)
             AzExceptionShow.Show(ex, "", "")
-            Return True
+            Return False
         End Try
     End Function
 #End Region

@@ -408,6 +408,36 @@ Public Class POSTests
         Return {If(IsDBNull(Links(0)), -1, CInt(Links(0))), If(IsDBNull(Links(1)), -1, CInt(Links(1)))}
     End Function
 
+    <Fact>
+    Public Sub EndOfShiftWhoseVoucherCannotBeBuiltIsNotReportedAsMade()
+        ' The sales account of the goods can't be found (the warehouse's sales total is not set), so the
+        ' shift's voucher, in either of its forms, is not made, and the drawer is told so.
+        POSCompany.Sell("10011")
+        Dim Config = SharedData.AppConfig.Warehouse
+        Dim Saved As AccConfigurationValues.Account = Config.TotalAccountSell
+        Config.TotalAccountSell = Nothing
+        Dim Made As New List(Of Boolean)
+        Try
+            Using Host As New Form, Data As New POS.POSData
+                POSCompany.WhileShown(Host, Sub() Host.ShowDialog(),
+                                      Sub()
+                                          For Each Generation In {AccConfigurationValues.WarehouseDocGenerationTypes.Temp2, AccConfigurationValues.WarehouseDocGenerationTypes.Brief}
+                                              Dim Open As New POS.dsPOS
+                                              Data.FillForCash(Open, "Status=0")
+                                              Made.Add(Data.CreateArticle(Generation, Data.GetDocLastNumber, Open))
+                                          Next
+                                      End Sub,
+                                      Function(ErrorBox)
+                                          ErrorBox.Close()
+                                          Return True
+                                      End Function)
+            End Using
+        Finally
+            Config.TotalAccountSell = Saved
+        End Try
+        Assert.Equal({False, False}, Made)
+    End Sub
+
     ''' <summary>The drawer's remainder the cash report shows for this desk (all dates, all rows), through its panel.</summary>
     Private Shared Function DrawerRemainder() As Decimal
         Using Panel As New POS.POSCashPanel
