@@ -957,7 +957,7 @@ Public Class Factor
         SharedData.daDocItem.Update(ds.AccDocItem)
     End Sub
     Public Function Save(ByVal ds As dsFactor, ByVal Deleted As Boolean, ByVal SaveDoc As Boolean, Optional ByVal CloseTrans As Boolean = False) As Boolean
-        For Each f As dsFactor.AccFactorRow In ds.AccFactor
+        For Each f As dsFactor.AccFactorRow In ds.AccFactor.ToArray
             If f.RowState <> DataRowState.Deleted AndAlso f.RowState <> DataRowState.Detached AndAlso Not AccTypes.SaveableFactorType(CType(f.Type, FactorType)) Then
                 f.Delete()
             End If

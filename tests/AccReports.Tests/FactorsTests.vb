@@ -197,6 +197,18 @@ Public Class FactorsTests
         Assert.Equal(New Date(2026, 9, 6), Data.GetLastDate(AccTypes.FactorType.Sell).Date)
     End Sub
 
+    <Fact>
+    Public Sub SavingDropsANewInvoiceOfAKindThatIsNotKept()
+        Dim ds As New dsFactor
+        Dim Row = ds.AccFactor.NewAccFactorRow
+        Row.Type = -1
+        ds.AccFactor.AddAccFactorRow(Row)
+        Using Data As New Factor
+            Assert.False(Data.Save(ds, False, False))
+        End Using
+        Assert.Equal(0, ds.AccFactor.Count)
+    End Sub
+
     ''' <summary>Runs a statement on the sample and gives its first value.</summary>
     Friend Shared Function Scalar(ByVal Sql As String) As Object
         Using Conn = PublicValues.GetConnection(60), Com As New SqlClient.SqlCommand(Sql, Conn)
