@@ -465,7 +465,7 @@ Partial Public Class FactorPrint
             Else
                 PageCount = Math.Ceiling((DetailRows.Length + IIf(UseNewTax, 1, 0)) / I)
             End If
-            If PageCount <= 0 Then PageCount = 0
+            If PageCount <= 0 Then PageCount = 1
             ' ItemHeigth2 is the number of rows left for the last page. If they do not fit the
             ' last page's own capacity a, one more page is added. Example: 31 rows, 14 per page
             ' and 3 pages leave 31 - 28 = 3, which fits when a is 11.

@@ -332,6 +332,48 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceWithoutLinesIsLaidOutOnOnePage()
+        Dim Field = GetType(FactorPrint).GetField("ActiveFactor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim Draw = GetType(FactorPrint).GetMethod("DrawItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim Pages As Integer = -1
+        Dim Failure As Exception = Nothing
+        Dim ds As New dsFactor
+        Dim Data As New Factor
+        Data.FillByID(3, ds, False, True)
+        ds.ViwAccFactorDetail.Clear()
+        Dim FullPage As Boolean = SharedData.AppConfig.Factor.PrintFullPage
+        SharedData.AppConfig.Factor.PrintFullPage = True
+        Try
+            Using Print As New FactorPrint
+                AddHandler Print.Shown,
+                    Sub()
+                        ' a layout whose blocks under the table are flattened: the table reaches the bottom margin
+                        Dim Def = CType(Field.GetValue(Print), FactorPrint.FactorDefinitionType)
+                        Def.SummaryLoc.Height = 0
+                        Def.PayableAlphabetLoc.Height = 0
+                        Def.DescriptionLoc.Height = 0
+                        Def.SellerSignLoc.Height = 0
+                        Field.SetValue(Print, Def)
+                        Try
+                            Using Page As New Bitmap(100, 100), gr As Graphics = Graphics.FromImage(Page)
+                                Draw.Invoke(Print, New Object() {gr, False})
+                            End Using
+                        Catch ex As Exception
+                            Failure = ex
+                        End Try
+                        Pages = ChequeForms.Control(Of ToolStripComboBox)(Print, "cbPageNumber").Items.Count
+                        Print.Close()
+                    End Sub
+                Print.ShowDialog(ds.AccFactor.FindByID(3), False)
+            End Using
+        Finally
+            SharedData.AppConfig.Factor.PrintFullPage = FullPage
+        End Try
+        Assert.Null(Failure)
+        Assert.Equal(1, Pages)
+    End Sub
+
+    <Fact>
     Public Sub LayoutWithABoldItalicTitleIsReadBackWhole()
         Dim Field = GetType(FactorPrint).GetField("ActiveFactor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Dim Printed As FactorPrint.FactorDefinitionType
