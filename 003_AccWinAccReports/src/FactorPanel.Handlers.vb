@@ -80,7 +80,7 @@ Partial Public Class FactorPanel
             frmrprt.Show(ds, _Type, Me, sender Is btnPrint)
         End If
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If CheckValidatation() = False Then Exit Sub
         Dim ds As New dsFactor.ViwAccFactorFactorDetailDataTable
         FillDataTable(ds)

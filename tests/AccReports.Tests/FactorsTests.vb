@@ -102,6 +102,9 @@ Public Class FactorsTests
             Panel.FillDataTable(Lines)
             Assert.Equal(3, Lines.Count)
             Assert.Equal(35000000D, CDec(Lines.Compute("SUM(TotalPrice)", "")))
+            ' With no invoice kind left there is nothing to print, and the print button says so once.
+            ChequeForms.Control(Of CheckBox)(Panel, "cbUseFactors").Checked = False
+            Assert.Single(DocumentsCompany.CloseMessages(Sub() ChequeForms.Control(Of Button)(Panel, "btnPrint").PerformClick()))
         End Using
     End Sub
 
