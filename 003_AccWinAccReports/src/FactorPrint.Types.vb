@@ -45,7 +45,7 @@ Partial Public Class FactorPrint
     ''' </summary>
     ShowBuyer = 33488896
 
-    ShowCode = 2 ^ 24
+    ShowCode = 2 ^ 27
     ShowUnit2 = 2 ^ 25
     ShowAlphabetRial = 2 ^ 26
 

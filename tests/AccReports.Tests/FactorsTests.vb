@@ -335,6 +335,13 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub EachPrintFlagHasABitOfItsOwn()
+        Dim t = GetType(FactorPrint.FactorPrintFlags)
+        Dim Bits = [Enum].GetNames(t).Select(Function(n) CLng([Enum].Parse(t, n))).Where(Function(v) v > 0 AndAlso (v And (v - 1)) = 0).ToList
+        Assert.Equal(Bits.Count, Bits.Distinct.Count)
+    End Sub
+
+    <Fact>
     Public Sub InvoiceWithoutLinesIsLaidOutOnOnePage()
         Dim Field = GetType(FactorPrint).GetField("ActiveFactor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Dim Draw = GetType(FactorPrint).GetMethod("DrawItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
