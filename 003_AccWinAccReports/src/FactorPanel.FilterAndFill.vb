@@ -181,7 +181,8 @@ Partial Public Class FactorPanel
             If Me.acVizitor.SelectedRow("DetailID2") > 0 Then
                 strWhere &= " AND VizitorDetailID2=" & Me.acVizitor.SelectedRow("DetailID2")
             End If
-        Else
+        ElseIf Me.cbVizitorNotNull.Checked AndAlso Not Me.cbVizitorNull.Checked Then
+            ' Only with 'has visitor' alone: an invoice without a visitor may hold NULL in these.
             strWhere &= " AND not VizitorTotalID IS NULL AND not VizitorControlID is NULL AND not VizitorDetailID1 is NULL AND NOT VizitorDetailID2 is NULL"
         End If
 

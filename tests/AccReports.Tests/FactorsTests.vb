@@ -121,6 +121,35 @@ Public Class FactorsTests
     End Sub
 
     <Fact>
+    Public Sub SalesReportWithoutVisitorListsAnInvoiceWhoseVisitorIsNull()
+        ' A sales invoice of the test's own whose visitor columns hold NULL (no visitor), with one line.
+        Dim ID As Long = CLng(Scalar("INSERT INTO AccFactor ([Type], Number, UserNumber, [Date], Description, VizitorTotalID, VizitorControlID, VizitorDetailID1, VizitorDetailID2) VALUES (1, 2, 2, CONVERT(datetime, '2026/09/06', 111), N'test', NULL, NULL, NULL, NULL); SELECT CAST(SCOPE_IDENTITY() AS bigint)"))
+        Try
+            Scalar("INSERT INTO AccFactorDetail (FactorID, Request, NetPrice, TotalPrice, Description) VALUES (" & ID & ", 1, 1000, 1000, N'test')")
+            Using Panel As New FactorPanel
+                Panel.Show(AccTypes.FactorReportType.Factor)
+                Dim Lines As New dsFactor.ViwAccFactorFactorDetailDataTable
+                ' neither box, 'no visitor' alone, then both boxes: the sample's three lines and the test's own
+                Panel.FillDataTable(Lines)
+                Assert.Equal(4, Lines.Count)
+                ChequeForms.Control(Of CheckBox)(Panel, "cbVizitorNull").Checked = True
+                Panel.FillDataTable(Lines)
+                Assert.Equal(4, Lines.Count)
+                ChequeForms.Control(Of CheckBox)(Panel, "cbVizitorNotNull").Checked = True
+                Panel.FillDataTable(Lines)
+                Assert.Equal(4, Lines.Count)
+                ' 'has visitor' alone: none has one
+                ChequeForms.Control(Of CheckBox)(Panel, "cbVizitorNull").Checked = False
+                Panel.FillDataTable(Lines)
+                Assert.Empty(Lines)
+            End Using
+        Finally
+            Scalar("DELETE FROM AccFactorDetail WHERE FactorID=" & ID)
+            Scalar("DELETE FROM AccFactor WHERE ID=" & ID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GoodsReportNamesTheKindOfEachLine()
         Using Panel As New FactorPanel
             Panel.Show(AccTypes.FactorReportType.Kala)
