@@ -364,18 +364,18 @@ Public Class POSData
         End Try
     End Function
 
-    Public Function IsLocked(ByVal ID As Int64) As Boolean
+    Public Function IsLocked(ByVal ID As Int64, Optional ByVal Table As String = "POSMain") As Boolean
         Dim cmd As New SqlCommand("", Connection)
         cmd.CommandTimeout = cmd.Connection.ConnectionTimeout
         Dim val As Object
 
         If Me.OpenConn Then cmd.Transaction = LockTrans
         Try
-            cmd.CommandText = "SELECT ID FROM POSMain WITH(READPAST) WHERE ID=" & ID
+            cmd.CommandText = "SELECT ID FROM " & Table & " WITH(READPAST) WHERE ID=" & ID
             val = cmd.ExecuteScalar
 
             If val Is Nothing OrElse val Is DBNull.Value Then
-                cmd.CommandText = "SELECT ID FROM POSMain WITH(NOLOCK) WHERE ID=" & ID
+                cmd.CommandText = "SELECT ID FROM " & Table & " WITH(NOLOCK) WHERE ID=" & ID
                 val = cmd.ExecuteScalar
                 If Not val Is Nothing AndAlso Not val Is DBNull.Value Then Return True
             End If
@@ -1470,7 +1470,7 @@ Public Class POSData
             Dim Count As Integer = 0
 
             For Each dr As dsPOS.AccDocHeaderRow In ds.AccDocHeader
-                If Me.IsLocked(dr.ID) Then
+                If Me.IsLocked(dr.ID, "AccDocHeader") Then
                     Count += 1
                     txt &= dr.Number & "</B></RED> و <RED><B>"
                     Numbers &= dr.Number & " و "

@@ -438,6 +438,36 @@ Public Class POSTests
         Assert.Equal({False, False}, Made)
     End Sub
 
+    <Fact>
+    Public Sub EndOfShiftPostsNothingToAVoucherSomeoneElseIsEditing()
+        ' Another user holds the shift's voucher open for editing (its header row locked in their transaction,
+        ' as the voucher form locks it): the shift's lines are not added to it, and the drawer is told so.
+        POSCompany.Sell("10011")
+        Dim LastItem As Long = CLng(POSCompany.Query("SELECT ISNULL(MAX(ID), 0) FROM AccDocItem").Rows(0)(0))
+        Dim Made As Boolean = True
+        Using Data As New POS.POSData, Host As New Form, Other As New SqlConnection(SharedData.MainConnection.ConnectionString)
+            Dim DocNumber As Integer = Data.GetDocLastNumber
+            Other.Open()
+            Using Editing As SqlTransaction = Other.BeginTransaction(), Lock As New SqlCommand("UPDATE AccDocHeader SET Description = Description WHERE Number = @Number", Other, Editing)
+                Lock.Parameters.AddWithValue("@Number", DocNumber)
+                Lock.ExecuteNonQuery()
+                POSCompany.WhileShown(Host, Sub() Host.ShowDialog(),
+                                      Sub()
+                                          Dim Open As New POS.dsPOS
+                                          Data.FillForCash(Open, "Status=0")
+                                          Made = Data.CreateArticle(SharedData.AppConfig.POS.DocGeneration, DocNumber, Open)
+                                      End Sub,
+                                      Function(LockedBox)
+                                          LockedBox.Close()
+                                          Return True
+                                      End Function)
+                Editing.Rollback()
+            End Using
+        End Using
+        Assert.False(Made)
+        Assert.Equal(0, CInt(POSCompany.Query("SELECT COUNT(*) FROM AccDocItem WHERE ID > @p0", LastItem).Rows(0)(0)))
+    End Sub
+
     ''' <summary>The drawer's remainder the cash report shows for this desk (all dates, all rows), through its panel.</summary>
     Private Shared Function DrawerRemainder() As Decimal
         Using Panel As New POS.POSCashPanel
