@@ -407,9 +407,11 @@ Partial Public Class LedgerShow
         If dsMain.AccDocumentGoods.DefaultView.Count > 0 Then
             [Rem] = lblSumCreditPrev.Value - lblSumDebitPrev.Value
             ' Where the loop signs each row by its account's credit type, a debit-type account
-            ' carries its balance over as debit minus credit.
+            ' carries its balance over as debit minus credit, as every account does under
+            ' ValueNegativeCredit alone.
             If (SharedData.AppConfig.Company.ValueNegativeBoth OrElse SharedData.AppConfig.Company.ValueNegativeDebit = False AndAlso SharedData.AppConfig.Company.ValueNegativeCredit = False) AndAlso
-                Common.GetCreditType(DirectCast(dsMain.AccDocumentGoods.DefaultView(0).Row, dsReports.AccDocumentGoodsRow).TotalID) <> 1 Then [Rem] = -[Rem]
+                Common.GetCreditType(DirectCast(dsMain.AccDocumentGoods.DefaultView(0).Row, dsReports.AccDocumentGoodsRow).TotalID) <> 1 OrElse
+                SharedData.AppConfig.Company.ValueNegativeBoth = False AndAlso SharedData.AppConfig.Company.ValueNegativeDebit = False AndAlso SharedData.AppConfig.Company.ValueNegativeCredit Then [Rem] = -[Rem]
 
 
             For Each drv As Data.DataRowView In dsMain.AccDocumentGoods.DefaultView
