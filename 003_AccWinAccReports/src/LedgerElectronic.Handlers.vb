@@ -204,7 +204,8 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
     ''' <summary>
     ''' Recomputes the running balance of every visible row in view order, so it must run again
     ''' after any change to the filter or sort. The start is the previous credit minus the previous
-    ''' debit: 100 credit and 40 debit give 60.
+    ''' debit: 100 credit and 40 debit give 60; under ValueNegativeCredit alone, where the rows add
+    ''' debit minus credit, it is the previous debit minus the previous credit (-60).
     ''' </summary>
     Private Sub ShowRem()
         If grdMainNoAutoSize.CurrentRowIndex > 500 AndAlso lblComputing.Width > 1 Then
@@ -215,6 +216,7 @@ Partial Public Class LedgerElectronic : Inherits BaseFormRad
         If dsMain.AccDocumentGoods.DefaultView.Count > 0 Then
             Dim Remain As Decimal
             Remain = lblSumCreditPrev.Value - lblSumDebitPrev.Value
+            If Not AppConfig.Company.ValueNegativeBoth AndAlso Not AppConfig.Company.ValueNegativeDebit AndAlso AppConfig.Company.ValueNegativeCredit Then Remain = -Remain
 
             For Each RowView As DataRowView In dsMain.AccDocumentGoods.DefaultView
                 Dim Row As dsReports.AccDocumentGoodsRow = RowView.Row

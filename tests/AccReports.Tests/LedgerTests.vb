@@ -122,6 +122,29 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub UnderTheNegativeCreditSettingTheCarriedOverBalanceIsDebitMinusCredit()
+        Dim Setting As Boolean = SharedData.AppConfig.Company.ValueNegativeCredit
+        SharedData.AppConfig.Company.ValueNegativeCredit = True
+        ' The spring's books 1,000,000 short of balance: the opening cash D 51,000,000.
+        FactorsTests.Scalar("UPDATE AccDocItem SET Debit=51000000 WHERE ID=1")
+        Try
+            ' The credit account: 66,000,000 carried over as -66,000,000, then D 40,000,000.
+            WithLedger(AccTypes.BookType.Total, {2, 0, 0, 0}, New PersianDate(1405, 3, 1),
+                       Sub(Ledger) Assert.Equal(-26000000D, CDec(Lines(Ledger)(0)("Remain"))))
+            ' The electronic books of summer: 1,000,000 carried over, then voucher 7's D 15,000,000.
+            Using Form As New LedgerElectronic
+                Form.Show()
+                Control(Of Telerik.WinControls.UI.RadRadioButton)(Form, "rbTabestan").IsChecked = True
+                Form.GetType().GetMethod("btnReload_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, New Object() {Nothing, EventArgs.Empty})
+                Assert.Equal(16000000D, CDec(Lines(Form)(0)("Remain")))
+            End Using
+        Finally
+            FactorsTests.Scalar("UPDATE AccDocItem SET Debit=50000000 WHERE ID=1")
+            SharedData.AppConfig.Company.ValueNegativeCredit = Setting
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PanelLetsTheFocusLeaveTheAccountOnceItHasHadIt()
         ' The panel's timer puts the focus on the account picker until the picker has it, then lets it go.
         Using Panel As New LedgerPanel
